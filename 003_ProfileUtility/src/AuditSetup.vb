@@ -1,0 +1,34 @@
+Imports System.IO
+Imports System.Runtime.InteropServices.WindowsRuntime
+Public Class AuditSetup
+    Private Sub ReturnBtn_Click(sender As Object, e As EventArgs) Handles ReturnBtn.Click
+        Dim FileName As String = "SettingsF4TM.XML"
+        Dim SaveFilename As String = Path.Combine(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings"), FileName)
+        ' Must precede SaveXML so the file holds the new choices.
+        Menus.AuditEnableCkBx = AuditEnableCkBx.Checked
+        Menus.AuditCommentCkBx = AuditCommentCkBx.Checked
+        Try
+            ' Passwords are converted only for the file write; the lines after SaveXML restore
+            ' them, so keep both pairs in this order.
+            Menus.FTPPW = Encrypt.PlainText(Menus.FTPPW)
+            Menus.AuditPassword = Encrypt.PlainText(Menus.AuditPassword)
+            If Not SaveXML(SaveFilename, Menus, GetType(MenuMgr)) Then
+                MessageBox.Show("Save XML File Error")
+            End If
+            Menus.FTPPW = Decrypt.EncryptText(Menus.FTPPW)
+            Menus.AuditPassword = Decrypt.EncryptText(Menus.AuditPassword)
+        Catch ex As Exception
+            MessageBox.Show("Directory Create Error")
+        End Try
+        ' Closes even when saving failed.
+        Me.Close()
+    End Sub
+
+    Private Sub AuditCommentCkBx_CheckedChanged(sender As Object, e As EventArgs) Handles AuditCommentCkBx.CheckedChanged
+
+    End Sub
+
+    Private Sub AuditSetup_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+
+    End Sub
+End Class

@@ -1,0 +1,6 @@
+''' <summary>
+''' Layout and default text come entirely from the designer partial class.
+''' </summary>
+Public Class BusyMessage
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class Main1
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents YCursorLbl As System.Windows.Forms.Label
+    Friend WithEvents XCursorLbl As System.Windows.Forms.Label
+    Friend WithEvents FastTimer As System.Windows.Forms.Timer
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents BatchGrpBx As System.Windows.Forms.GroupBox
+    Friend WithEvents ScanLbl1 As System.Windows.Forms.Label
+    Friend WithEvents ScanLbl2 As System.Windows.Forms.Label
+    Friend WithEvents ScanLbl3 As System.Windows.Forms.Label
+    Friend WithEvents ScanLbl4 As System.Windows.Forms.Label
+    Friend WithEvents ScanLbl5 As System.Windows.Forms.Label
+    Friend WithEvents DoubleTrackBar1 As DoubleTrackBar
+    Friend WithEvents MinTimeLbl As System.Windows.Forms.Label
+    Friend WithEvents MaxTimeLbl As System.Windows.Forms.Label
+    Friend WithEvents LeftValueLbl As System.Windows.Forms.Label
+    Friend WithEvents RightValueLbl As System.Windows.Forms.Label
+    Friend WithEvents CalenderLbl As System.Windows.Forms.Label
+    Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
+    Friend WithEvents ScanLbl7 As System.Windows.Forms.Label
+    Friend WithEvents ScanLbl6 As System.Windows.Forms.Label
+    Friend WithEvents ScanLbl8 As System.Windows.Forms.Label
+    Friend WithEvents DataLogPxBx As System.Windows.Forms.PictureBox
+    Friend WithEvents DataLogOffPxBx As System.Windows.Forms.PictureBox
+    Friend WithEvents MenuStrip2 As System.Windows.Forms.MenuStrip
+    Friend WithEvents AlarmsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Alarms14MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Alarms58MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LimitMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SoftwareAlarmsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenLoopDetectAlarmsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ControlMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProfilesMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Profiles110MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProfileEditorMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GraphSetupMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TuningMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PIDSetsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RemoteControlMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DataLogMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SetupDataLoggingMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewDataLogMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AnalogInputsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DatabaseMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UserInputMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BatchInputMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BatchMapMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BatchSetupMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ArchiveMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintGraphMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GraphPDFMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents QAReportsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewReportMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConfigureReportMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,67 @@
+Partial Class Main1
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents ButtonStartProfile As Button
+    Friend WithEvents ButtonPauseProfile As Button
+    Friend WithEvents EventGrpBx As GroupBox
+    Friend WithEvents EventBtn6 As Button
+    Friend WithEvents EventBtn7 As Button
+    Friend WithEvents EventBtn8 As Button
+    Friend WithEvents EventBtn5 As Button
+    Friend WithEvents EventBtn1 As Button
+    Friend WithEvents EventText5 As TextBox
+    Friend WithEvents EventBtn2 As Button
+    Friend WithEvents EventText1 As TextBox
+    Friend WithEvents EventText2 As TextBox
+    Friend WithEvents EventBtn3 As Button
+    Friend WithEvents EventText7 As TextBox
+    Friend WithEvents EventText8 As TextBox
+    Friend WithEvents EventText6 As TextBox
+    Friend WithEvents EventText4 As TextBox
+    Friend WithEvents EventText3 As TextBox
+    Friend WithEvents ProfileGrpBx As GroupBox
+    Friend WithEvents Label6 As Label
+    Friend WithEvents ProfileStatusValue1 As Label
+    Friend WithEvents StepTypeValue1 As Label
+    Friend WithEvents Label8 As Label
+    Friend WithEvents TotalTimeLbl As Label
+    Friend WithEvents Label7 As Label
+    Friend WithEvents StepTimeLbl As Label
+    Friend WithEvents PIDHeatValue1 As Label
+    Friend WithEvents PIDHeatLbl1 As Label
+    Friend WithEvents PIDHeatValue2 As Label
+    Friend WithEvents PIDHeatLbl2 As Label
+    Friend WithEvents AlarmGrpBx As GroupBox
+    Friend WithEvents AlarmStatus1 As Label
+    Friend WithEvents AlarmLbl5 As Label
+    Friend WithEvents AlarmStatus5 As Label
+    Friend WithEvents AlarmLbl1 As Label
+    Friend WithEvents ChartTimer As System.Windows.Forms.Timer
+    Friend WithEvents MouseValueY As Label
+    Friend WithEvents MouseValueX As Label
+    Friend WithEvents CurrentSetpoint1 As Label
+    Friend WithEvents TargetSPLbl1 As Label
+    Friend WithEvents StepTimeRemainLbl As Label
+    Friend WithEvents TotalTimeRaimLbl As Label
+    Friend WithEvents StepNumber As Label
+    Friend WithEvents CurrentSPLbl1 As Label
+    Friend WithEvents Zone1Lbl As Label
+    Friend WithEvents TargetSetpoint1 As Label
+    Friend WithEvents SaveFD As SaveFileDialog
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents PIDCoolValue2 As Label
+    Friend WithEvents PIDCoolLbl2 As Label
+    Friend WithEvents PIDCoolValue1 As Label
+    Friend WithEvents PIDCoolLbl1 As Label
+    Friend WithEvents ZoneValue1 As Label
+    Friend WithEvents ZoneValue2 As Label
+    Friend WithEvents ZoneValue4 As Label
+    Friend WithEvents Zone2Lbl As Label
+    Friend WithEvents PIDHeatValue3 As Label
+    Friend WithEvents PIDCoolValue3 As Label
+    Friend WithEvents PIDHeatValue4 As Label
+    Friend WithEvents PIDCoolValue4 As Label
+    Friend WithEvents LimitValue1 As Label
+    Friend WithEvents LimitValue2 As Label
+
+End Class

@@ -1,0 +1,52 @@
+Partial Class MainStartup
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents TopMenuStrip As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SettingsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddF4TMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HistTrendMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewDataFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EmailMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RegistrationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProgramTimer As System.Windows.Forms.Timer
+    Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
+    Friend WithEvents EditF4TMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LoginToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LoginMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SecurityMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RemoveF4TMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddNewF4MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CommsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LabelsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LogoutMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UserLoginLbl As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ComStatusLbl13 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ComStatusLbl1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ComStatusLbl2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ComStatusLbl3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ComStatusLbl4 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ComStatusLbl5 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ComStatusLbl6 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ComStatusLbl7 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ComStatusLbl8 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ComStatusLbl9 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ComStatusLbl10 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ComStatusLbl11 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ComStatusLbl12 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ComLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ProgressBarLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents DataViewProgressBar1 As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents NetworkTab As System.Windows.Forms.TabPage
+    Friend WithEvents AxMbaxp13 As AxMBAXPLib.AxMbaxp
+    Friend WithEvents RefreshBtn As System.Windows.Forms.Button
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents AxMbaxp3 As AxMBAXPLib.AxMbaxp
+    Friend WithEvents AxMbaxp2 As AxMBAXPLib.AxMbaxp
+    Friend WithEvents AxMbaxp1 As AxMBAXPLib.AxMbaxp
+End Class

@@ -1,0 +1,57 @@
+Partial Class PidSets
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PB1ALbl As System.Windows.Forms.Label
+    Friend WithEvents PIDSet1GrpBx As System.Windows.Forms.GroupBox
+    Friend WithEvents PIDSet2GrpBx As System.Windows.Forms.GroupBox
+    Friend WithEvents His2BTxBx As System.Windows.Forms.TextBox
+    Friend WithEvents His2BLbl As System.Windows.Forms.Label
+    Friend WithEvents DB2BTxBx As System.Windows.Forms.TextBox
+    Friend WithEvents DB2BLbl As System.Windows.Forms.Label
+    Friend WithEvents Der2BTxBx As System.Windows.Forms.TextBox
+    Friend WithEvents Der2BLbl As System.Windows.Forms.Label
+    Friend WithEvents Int2BTxBx As System.Windows.Forms.TextBox
+    Friend WithEvents Int2BLbl As System.Windows.Forms.Label
+    Friend WithEvents PB2BTxBx As System.Windows.Forms.TextBox
+    Friend WithEvents PB2BLbl As System.Windows.Forms.Label
+    Friend WithEvents His2ATxBx As System.Windows.Forms.TextBox
+    Friend WithEvents His2ALbl As System.Windows.Forms.Label
+    Friend WithEvents DB2ATxBx As System.Windows.Forms.TextBox
+    Friend WithEvents DB2ALbl As System.Windows.Forms.Label
+    Friend WithEvents Der2ATxBx As System.Windows.Forms.TextBox
+    Friend WithEvents Der2ALbl As System.Windows.Forms.Label
+    Friend WithEvents Int2ATxBx As System.Windows.Forms.TextBox
+    Friend WithEvents Int2ALbl As System.Windows.Forms.Label
+    Friend WithEvents PidSetLbl2 As System.Windows.Forms.Label
+    Friend WithEvents PidSetCmBx2 As System.Windows.Forms.ComboBox
+    Friend WithEvents PB2ATxBx As System.Windows.Forms.TextBox
+    Friend WithEvents PB2ALbl As System.Windows.Forms.Label
+    Friend WithEvents His1BTxBx As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents DB1BTxBx As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Der1BTxBx As System.Windows.Forms.TextBox
+    Friend WithEvents Der1BLbl As System.Windows.Forms.Label
+    Friend WithEvents Int1BTxBx As System.Windows.Forms.TextBox
+    Friend WithEvents Int1BLbl As System.Windows.Forms.Label
+    Friend WithEvents PB1BTxBx As System.Windows.Forms.TextBox
+    Friend WithEvents PB1BLbl As System.Windows.Forms.Label
+    Friend WithEvents His1ATxBx As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents DB1ATxBx As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Der1ATxBx As System.Windows.Forms.TextBox
+    Friend WithEvents Der1ALbl As System.Windows.Forms.Label
+    Friend WithEvents Int1ATxBx As System.Windows.Forms.TextBox
+    Friend WithEvents Int1ALbl As System.Windows.Forms.Label
+    Friend WithEvents PidSetLbl1 As System.Windows.Forms.Label
+    Friend WithEvents PidSetCmBx1 As System.Windows.Forms.ComboBox
+    Friend WithEvents PB1ATxBx As System.Windows.Forms.TextBox
+    Friend WithEvents CascadeGrpBx As System.Windows.Forms.GroupBox
+    Friend WithEvents His3BTxBx As System.Windows.Forms.TextBox
+    Friend WithEvents CasHisBLbl As System.Windows.Forms.Label
+    Friend WithEvents DB3BTxBx As System.Windows.Forms.TextBox
+    Friend WithEvents CasDBBLbl As System.Windows.Forms.Label
+    Friend WithEvents Der3BTxBx As System.Windows.Forms.TextBox
+    Friend WithEvents CasDerBLbl As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,55 @@
+Partial Class ProfileEditor
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents StepLstBx As System.Windows.Forms.ListBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents InsertAfterBtn As System.Windows.Forms.Button
+    Friend WithEvents InsertBeforeBtn As System.Windows.Forms.Button
+    Friend WithEvents DeleteStepBtn As System.Windows.Forms.Button
+    Friend WithEvents ExportBtn As System.Windows.Forms.Button
+    Friend WithEvents ImportBtn As System.Windows.Forms.Button
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents RampRate2TxBx As System.Windows.Forms.TextBox
+    Friend WithEvents RampRatelbl2 As System.Windows.Forms.Label
+    Friend WithEvents RampRate3TxBx As System.Windows.Forms.TextBox
+    Friend WithEvents RampRatelbl3 As System.Windows.Forms.Label
+    Friend WithEvents RampRate4TxBx As System.Windows.Forms.TextBox
+    Friend WithEvents RampRatelbl4 As System.Windows.Forms.Label
+    Friend WithEvents SendF4Btn As System.Windows.Forms.Button
+    Friend WithEvents SaveFD As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents FileLbl As System.Windows.Forms.Label
+    Friend WithEvents OpenFD As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents ProfileName As System.Windows.Forms.Label
+    Friend WithEvents ProfileNameTxBx As System.Windows.Forms.TextBox
+    Friend WithEvents EndLbl2 As System.Windows.Forms.Label
+    Friend WithEvents EndCmboBx2 As System.Windows.Forms.ComboBox
+    Friend WithEvents EndLbl3 As System.Windows.Forms.Label
+    Friend WithEvents EndCmboBx3 As System.Windows.Forms.ComboBox
+    Friend WithEvents EndLbl4 As System.Windows.Forms.Label
+    Friend WithEvents EndCmboBx4 As System.Windows.Forms.ComboBox
+    Friend WithEvents EndGrpBx As System.Windows.Forms.GroupBox
+    Friend WithEvents JumpStepTxBx As System.Windows.Forms.TextBox
+    Friend WithEvents WaitForGrpBx As System.Windows.Forms.GroupBox
+    Friend WithEvents WaitValueTxBx1 As System.Windows.Forms.TextBox
+    Friend WithEvents WaitValueLbl1 As System.Windows.Forms.Label
+    Friend WithEvents WaitLbl1 As System.Windows.Forms.Label
+    Friend WithEvents WaitValueTxBx4 As System.Windows.Forms.TextBox
+    Friend WithEvents WaitValueLbl4 As System.Windows.Forms.Label
+    Friend WithEvents WaitLbl4 As System.Windows.Forms.Label
+    Friend WithEvents WaitValueTxBx3 As System.Windows.Forms.TextBox
+    Friend WithEvents WaitValueLbl3 As System.Windows.Forms.Label
+    Friend WithEvents WaitLbl3 As System.Windows.Forms.Label
+    Friend WithEvents WaitValueTxBx2 As System.Windows.Forms.TextBox
+    Friend WithEvents WaitValueLbl2 As System.Windows.Forms.Label
+    Friend WithEvents WaitLbl2 As System.Windows.Forms.Label
+    Friend WithEvents ReturnBtn As System.Windows.Forms.Button
+    Friend WithEvents WaitCondCmboBx4 As System.Windows.Forms.ComboBox
+    Friend WithEvents WaitCondCmboBx3 As System.Windows.Forms.ComboBox
+    Friend WithEvents WaitCondCmboBx2 As System.Windows.Forms.ComboBox
+    Friend WithEvents WaitCondCmboBx1 As System.Windows.Forms.ComboBox
+    Friend WithEvents ViewProfileBtn As System.Windows.Forms.Button
+    Friend WithEvents CreateProfileBtn As System.Windows.Forms.Button
+    Friend WithEvents JumpProfileTxBx As System.Windows.Forms.TextBox
+    Friend WithEvents JumpProfileLbl As System.Windows.Forms.Label
+    Friend WithEvents EndSP2TxBx As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,3 @@
+Public Class RemoveIllegalFilenumeChars
+
+End Class

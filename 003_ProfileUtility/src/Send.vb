@@ -1,0 +1,4 @@
+Partial Public Class Send
+
+
+End Class

@@ -1,0 +1,4 @@
+Imports VB = Microsoft.VisualBasic
+Partial Public Class SetExit
+
+End Class

@@ -1,0 +1,54 @@
+Partial Class Setup
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents IPLbl4 As System.Windows.Forms.Label
+    Friend WithEvents IPLbl5 As System.Windows.Forms.Label
+    Friend WithEvents IPLbl6 As System.Windows.Forms.Label
+    Friend WithEvents ConfigPage As System.Windows.Forms.TabPage
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Units64 As System.Windows.Forms.TextBox
+    Friend WithEvents Units63 As System.Windows.Forms.TextBox
+    Friend WithEvents Units62 As System.Windows.Forms.TextBox
+    Friend WithEvents Units61 As System.Windows.Forms.TextBox
+    Friend WithEvents Units54 As System.Windows.Forms.TextBox
+    Friend WithEvents Units53 As System.Windows.Forms.TextBox
+    Friend WithEvents Units52 As System.Windows.Forms.TextBox
+    Friend WithEvents Units51 As System.Windows.Forms.TextBox
+    Friend WithEvents Units44 As System.Windows.Forms.TextBox
+    Friend WithEvents Units43 As System.Windows.Forms.TextBox
+    Friend WithEvents Units42 As System.Windows.Forms.TextBox
+    Friend WithEvents Units41 As System.Windows.Forms.TextBox
+    Friend WithEvents Units34 As System.Windows.Forms.TextBox
+    Friend WithEvents Units33 As System.Windows.Forms.TextBox
+    Friend WithEvents Units32 As System.Windows.Forms.TextBox
+    Friend WithEvents Units31 As System.Windows.Forms.TextBox
+    Friend WithEvents Units24 As System.Windows.Forms.TextBox
+    Friend WithEvents Units23 As System.Windows.Forms.TextBox
+    Friend WithEvents Units22 As System.Windows.Forms.TextBox
+    Friend WithEvents Units21 As System.Windows.Forms.TextBox
+    Friend WithEvents Units14 As System.Windows.Forms.TextBox
+    Friend WithEvents Units13 As System.Windows.Forms.TextBox
+    Friend WithEvents Units12 As System.Windows.Forms.TextBox
+    Friend WithEvents Units11 As System.Windows.Forms.TextBox
+    Friend WithEvents SlotTxBx64 As System.Windows.Forms.TextBox
+    Friend WithEvents SlotTxBx63 As System.Windows.Forms.TextBox
+    Friend WithEvents SlotTxBx62 As System.Windows.Forms.TextBox
+    Friend WithEvents SlotTxBx61 As System.Windows.Forms.TextBox
+    Friend WithEvents SlotTxBx54 As System.Windows.Forms.TextBox
+    Friend WithEvents SlotTxBx53 As System.Windows.Forms.TextBox
+    Friend WithEvents SlotTxBx52 As System.Windows.Forms.TextBox
+    Friend WithEvents SlotTxBx51 As System.Windows.Forms.TextBox
+    Friend WithEvents SlotTxBx44 As System.Windows.Forms.TextBox
+    Friend WithEvents SlotTxBx43 As System.Windows.Forms.TextBox
+    Friend WithEvents SlotTxBx42 As System.Windows.Forms.TextBox
+    Friend WithEvents SlotTxBx41 As System.Windows.Forms.TextBox
+    Friend WithEvents SlotTxBx34 As System.Windows.Forms.TextBox
+    Friend WithEvents SlotTxBx33 As System.Windows.Forms.TextBox
+    Friend WithEvents SlotTxBx32 As System.Windows.Forms.TextBox
+    Friend WithEvents SlotTxBx31 As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,60 @@
+Partial Class SetupEdit
+    Inherits System.Windows.Forms.Form
+
+
+    Friend WithEvents Units33 As System.Windows.Forms.TextBox
+    Friend WithEvents Units32 As System.Windows.Forms.TextBox
+    Friend WithEvents Units31 As System.Windows.Forms.TextBox
+    Friend WithEvents Units24 As System.Windows.Forms.TextBox
+    Friend WithEvents Units23 As System.Windows.Forms.TextBox
+    Friend WithEvents Units22 As System.Windows.Forms.TextBox
+    Friend WithEvents Units21 As System.Windows.Forms.TextBox
+    Friend WithEvents Units14 As System.Windows.Forms.TextBox
+    Friend WithEvents Units13 As System.Windows.Forms.TextBox
+    Friend WithEvents Units12 As System.Windows.Forms.TextBox
+    Friend WithEvents Units11 As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Units64 As System.Windows.Forms.TextBox
+    Friend WithEvents Units63 As System.Windows.Forms.TextBox
+    Friend WithEvents Units62 As System.Windows.Forms.TextBox
+    Friend WithEvents Units61 As System.Windows.Forms.TextBox
+    Friend WithEvents Units54 As System.Windows.Forms.TextBox
+    Friend WithEvents Units53 As System.Windows.Forms.TextBox
+    Friend WithEvents Units52 As System.Windows.Forms.TextBox
+    Friend WithEvents Units51 As System.Windows.Forms.TextBox
+    Friend WithEvents Units44 As System.Windows.Forms.TextBox
+    Friend WithEvents Units43 As System.Windows.Forms.TextBox
+    Friend WithEvents Units42 As System.Windows.Forms.TextBox
+    Friend WithEvents Units41 As System.Windows.Forms.TextBox
+    Friend WithEvents PVInfoLbl As System.Windows.Forms.Label
+    Friend WithEvents PV2UnitsTxBx As System.Windows.Forms.TextBox
+    Friend WithEvents PV1UnitsTxBx As System.Windows.Forms.TextBox
+    Friend WithEvents ProfileLbl2 As System.Windows.Forms.Label
+    Friend WithEvents ProfileLbl1 As System.Windows.Forms.Label
+    Friend WithEvents LP4CkBx As System.Windows.Forms.CheckBox
+    Friend WithEvents LP3CkBx As System.Windows.Forms.CheckBox
+    Friend WithEvents LP2CkBx As System.Windows.Forms.CheckBox
+    Friend WithEvents LP1CkBx As System.Windows.Forms.CheckBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents CntrlUnitLbl4 As System.Windows.Forms.TextBox
+    Friend WithEvents CntrlUnitLbl3 As System.Windows.Forms.TextBox
+    Friend WithEvents CntrlUnitLbl2 As System.Windows.Forms.TextBox
+    Friend WithEvents CntrlUnitLbl1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents DigitalInTxBx4 As System.Windows.Forms.TextBox
+    Friend WithEvents DigitalInTxBx3 As System.Windows.Forms.TextBox
+    Friend WithEvents DigitalInTxBx2 As System.Windows.Forms.TextBox
+    Friend WithEvents DigitalInTxBx1 As System.Windows.Forms.TextBox
+    Friend WithEvents InputStateLbl4 As System.Windows.Forms.Label
+    Friend WithEvents InputStateLbl3 As System.Windows.Forms.Label
+    Friend WithEvents InputStateLbl2 As System.Windows.Forms.Label
+    Friend WithEvents InputStateLbl1 As System.Windows.Forms.Label
+    Friend WithEvents PV4UnitsTxBx As System.Windows.Forms.TextBox
+    Friend WithEvents PV3UnitsTxBx As System.Windows.Forms.TextBox
+    Friend WithEvents ProfileLbl4 As System.Windows.Forms.Label
+    Friend WithEvents ProfileLbl3 As System.Windows.Forms.Label
+    Friend WithEvents AnalogScLbl As System.Windows.Forms.Label
+    Friend WithEvents InputScaleCmBx As System.Windows.Forms.ComboBox
+    Friend WithEvents AnalogScaleLbl As System.Windows.Forms.Label
+End Class

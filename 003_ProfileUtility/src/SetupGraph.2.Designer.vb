@@ -1,0 +1,55 @@
+Partial Class SetupGraph
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PID4Heat As Label
+    Friend WithEvents PenColorBtn16 As Button
+    Friend WithEvents PenChkBx16 As CheckBox
+    Friend WithEvents PID4Cool As Label
+    Friend WithEvents CurSPColorBtn1 As Button
+    Friend WithEvents CurrentSPCkBx1 As CheckBox
+    Friend WithEvents CurrentSP1 As Label
+    Friend WithEvents PenColorBtn18 As Button
+    Friend WithEvents PenChkBx18 As CheckBox
+    Friend WithEvents Limit1Lbl As Label
+    Friend WithEvents PenColorBtn19 As Button
+    Friend WithEvents PenChkBx19 As CheckBox
+    Friend WithEvents Limit2Lbl As Label
+    Friend WithEvents LeftAxisNameTxBx As TextBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents Label6 As Label
+    Friend WithEvents RightAxisNameTxBx As TextBox
+    Friend WithEvents Label9 As Label
+    Friend WithEvents LowBandChkBx As CheckBox
+    Friend WithEvents HighBandChkBx As CheckBox
+    Friend WithEvents ProfileSPGrpBx1 As GroupBox
+    Friend WithEvents PenColorBtn20 As Button
+    Friend WithEvents PenChkBx20 As CheckBox
+    Friend WithEvents SPLabel1 As Label
+    Friend WithEvents PenColorBtn21 As Button
+    Friend WithEvents PenChkBx21 As CheckBox
+    Friend WithEvents SPLabel2 As Label
+    Friend WithEvents PenColorBtn22 As Button
+    Friend WithEvents PenChkBx22 As CheckBox
+    Friend WithEvents SPLabel3 As Label
+    Friend WithEvents PenColorBtn23 As Button
+    Friend WithEvents PenChkBx23 As CheckBox
+    Friend WithEvents SPLabel4 As Label
+    Friend WithEvents ProfileSPGrpBx2 As GroupBox
+    Friend WithEvents Label10 As Label
+    Friend WithEvents Label11 As Label
+    Friend WithEvents LowBandChkBx2 As CheckBox
+    Friend WithEvents HighBandChkBx2 As CheckBox
+    Friend WithEvents CurSPColorBtn2 As Button
+    Friend WithEvents CurrentSP2 As Label
+    Friend WithEvents CurrentSPCkBx2 As CheckBox
+    Friend WithEvents CurSPBtn1 As Button
+    Friend WithEvents CurSPCkBx1 As CheckBox
+    Friend WithEvents PIDCurSP1 As Label
+    Friend WithEvents CurSPBtn2 As Button
+    Friend WithEvents CurSPCkBx2 As CheckBox
+    Friend WithEvents PIDCurSP2 As Label
+    Friend WithEvents CurSPBtn3 As Button
+    Friend WithEvents CurSPCkBx3 As CheckBox
+    Friend WithEvents PIDCurSP3 As Label
+    Friend WithEvents CurSPBtn4 As Button
+End Class

@@ -1,0 +1,57 @@
+Partial Class SetupGraph
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CurSPCkBx4 As System.Windows.Forms.CheckBox
+    Friend WithEvents PIDCurSP4 As System.Windows.Forms.Label
+    Friend WithEvents AxisGrpBx As System.Windows.Forms.GroupBox
+    Friend WithEvents YRHminBtn As System.Windows.Forms.Button
+    Friend WithEvents YminBtn As System.Windows.Forms.Button
+    Friend WithEvents YRHmaxBtn As System.Windows.Forms.Button
+    Friend WithEvents YmaxBtn As System.Windows.Forms.Button
+    Friend WithEvents PIDGrpBx4 As System.Windows.Forms.GroupBox
+    Friend WithEvents PIDGrpBx3 As System.Windows.Forms.GroupBox
+    Friend WithEvents PIDGrpBx2 As System.Windows.Forms.GroupBox
+    Friend WithEvents PIDGrpBx1 As System.Windows.Forms.GroupBox
+    Friend WithEvents SensorGrpBx As System.Windows.Forms.GroupBox
+    Friend WithEvents LimitGrpBx As System.Windows.Forms.GroupBox
+    Friend WithEvents AxisCmboBx9 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents AxisCmboBx10 As System.Windows.Forms.ComboBox
+    Friend WithEvents Zone2Axis As System.Windows.Forms.Label
+    Friend WithEvents TrendRunCkBx As System.Windows.Forms.CheckBox
+    Friend WithEvents RightScaleCkBx As System.Windows.Forms.CheckBox
+    Friend WithEvents LeftScaleCkBx As System.Windows.Forms.CheckBox
+    Friend WithEvents SampleBtn As System.Windows.Forms.Button
+    Friend WithEvents UnitsCmboBx As System.Windows.Forms.ComboBox
+    Friend WithEvents UnitsLbl As System.Windows.Forms.Label
+    Friend WithEvents SamRateValue As System.Windows.Forms.Label
+    Friend WithEvents MaxTimeLbl As System.Windows.Forms.Label
+    Friend WithEvents CalcTimeLbl As System.Windows.Forms.Label
+    Friend WithEvents UnitLbl As System.Windows.Forms.Label
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolTip2 As System.Windows.Forms.ToolTip
+    Friend WithEvents BackColorBtn As System.Windows.Forms.Button
+    Friend WithEvents BackColorLbl As System.Windows.Forms.Label
+    Friend WithEvents GridLineLbl As System.Windows.Forms.Label
+    Friend WithEvents GridLineBtn As System.Windows.Forms.Button
+    Friend WithEvents AnalogGrpBx As System.Windows.Forms.GroupBox
+    Friend WithEvents AInBtn14 As System.Windows.Forms.Button
+    Friend WithEvents AInTxBx14 As System.Windows.Forms.Label
+    Friend WithEvents AinCkBx14 As System.Windows.Forms.CheckBox
+    Friend WithEvents AinCkBx13 As System.Windows.Forms.CheckBox
+    Friend WithEvents AinBtn13 As System.Windows.Forms.Button
+    Friend WithEvents AinCkBx12 As System.Windows.Forms.CheckBox
+    Friend WithEvents AInBtn11 As System.Windows.Forms.Button
+    Friend WithEvents AinBtn12 As System.Windows.Forms.Button
+    Friend WithEvents AInTxBx11 As System.Windows.Forms.Label
+    Friend WithEvents AinCkBx11 As System.Windows.Forms.CheckBox
+    Friend WithEvents AInTxBx13 As System.Windows.Forms.Label
+    Friend WithEvents AInTxBx12 As System.Windows.Forms.Label
+    Friend WithEvents AInBtn64 As System.Windows.Forms.Button
+    Friend WithEvents AInTxBx64 As System.Windows.Forms.Label
+    Friend WithEvents AinCkBx64 As System.Windows.Forms.CheckBox
+    Friend WithEvents AinCkBx63 As System.Windows.Forms.CheckBox
+    Friend WithEvents AInBtn63 As System.Windows.Forms.Button
+    Friend WithEvents AinCkBx62 As System.Windows.Forms.CheckBox
+    Friend WithEvents AInBtn61 As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,61 @@
+Partial Class SetupMonitorGraph
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents AxisCmBx62 As System.Windows.Forms.ComboBox
+    Friend WithEvents AxisCmBx61 As System.Windows.Forms.ComboBox
+    Friend WithEvents AxisCmBx14 As System.Windows.Forms.ComboBox
+    Friend WithEvents AxisCmBx13 As System.Windows.Forms.ComboBox
+    Friend WithEvents AxisCmBx12 As System.Windows.Forms.ComboBox
+    Friend WithEvents AxisCmBx11 As System.Windows.Forms.ComboBox
+    Friend WithEvents AInBtn64 As System.Windows.Forms.Button
+    Friend WithEvents AInTxBx64 As System.Windows.Forms.Label
+    Friend WithEvents AinCkBx64 As System.Windows.Forms.CheckBox
+    Friend WithEvents AinCkBx63 As System.Windows.Forms.CheckBox
+    Friend WithEvents AInBtn63 As System.Windows.Forms.Button
+    Friend WithEvents AinCkBx62 As System.Windows.Forms.CheckBox
+    Friend WithEvents AInBtn61 As System.Windows.Forms.Button
+    Friend WithEvents AInBtn62 As System.Windows.Forms.Button
+    Friend WithEvents AInTxBx61 As System.Windows.Forms.Label
+    Friend WithEvents AinCkBx61 As System.Windows.Forms.CheckBox
+    Friend WithEvents AInTxBx63 As System.Windows.Forms.Label
+    Friend WithEvents AInTxBx62 As System.Windows.Forms.Label
+    Friend WithEvents AInBtn44 As System.Windows.Forms.Button
+    Friend WithEvents AInTxBx44 As System.Windows.Forms.Label
+    Friend WithEvents AinCkBx44 As System.Windows.Forms.CheckBox
+    Friend WithEvents AinCkBx43 As System.Windows.Forms.CheckBox
+    Friend WithEvents AInBtn43 As System.Windows.Forms.Button
+    Friend WithEvents AinCkBx42 As System.Windows.Forms.CheckBox
+    Friend WithEvents AInBtn41 As System.Windows.Forms.Button
+    Friend WithEvents AInBtn42 As System.Windows.Forms.Button
+    Friend WithEvents AInTxBx41 As System.Windows.Forms.Label
+    Friend WithEvents AinCkBx41 As System.Windows.Forms.CheckBox
+    Friend WithEvents AInTxBx43 As System.Windows.Forms.Label
+    Friend WithEvents AInTxBx42 As System.Windows.Forms.Label
+    Friend WithEvents AInBtn24 As System.Windows.Forms.Button
+    Friend WithEvents AInTxBx24 As System.Windows.Forms.Label
+    Friend WithEvents AinCkBx24 As System.Windows.Forms.CheckBox
+    Friend WithEvents AinCkBx23 As System.Windows.Forms.CheckBox
+    Friend WithEvents AInBtn23 As System.Windows.Forms.Button
+    Friend WithEvents AinCkBx22 As System.Windows.Forms.CheckBox
+    Friend WithEvents AInBtn21 As System.Windows.Forms.Button
+    Friend WithEvents AInBtn22 As System.Windows.Forms.Button
+    Friend WithEvents AInTxBx21 As System.Windows.Forms.Label
+    Friend WithEvents AinCkBx21 As System.Windows.Forms.CheckBox
+    Friend WithEvents AInTxBx23 As System.Windows.Forms.Label
+    Friend WithEvents AInTxBx22 As System.Windows.Forms.Label
+    Friend WithEvents AInBtn14 As System.Windows.Forms.Button
+    Friend WithEvents AInTxBx14 As System.Windows.Forms.Label
+    Friend WithEvents AinCkBx14 As System.Windows.Forms.CheckBox
+    Friend WithEvents AinCkBx13 As System.Windows.Forms.CheckBox
+    Friend WithEvents AinBtn13 As System.Windows.Forms.Button
+    Friend WithEvents AinCkBx12 As System.Windows.Forms.CheckBox
+    Friend WithEvents AInBtn11 As System.Windows.Forms.Button
+    Friend WithEvents AinBtn12 As System.Windows.Forms.Button
+    Friend WithEvents AInTxBx11 As System.Windows.Forms.Label
+    Friend WithEvents AinCkBx11 As System.Windows.Forms.CheckBox
+    Friend WithEvents AInTxBx13 As System.Windows.Forms.Label
+    Friend WithEvents AInTxBx12 As System.Windows.Forms.Label
+    Friend WithEvents YAxisFont As System.Windows.Forms.Button
+    Friend WithEvents XAxisFontBtn As System.Windows.Forms.Button
+
+End Class

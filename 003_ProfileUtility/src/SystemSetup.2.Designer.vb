@@ -1,0 +1,52 @@
+Partial Class SystemSetup
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents OutOffTxBx6 As TextBox
+    Friend WithEvents OutOffTxBx5 As TextBox
+    Friend WithEvents OutOffTxBx4 As TextBox
+    Friend WithEvents OutOffTxBx3 As TextBox
+    Friend WithEvents OutOffTxBx2 As TextBox
+    Friend WithEvents OutOffTxBx1 As TextBox
+    Friend WithEvents OutOffTxBx0 As TextBox
+    Friend WithEvents PMCkBx As CheckBox
+    Friend WithEvents ColorDialog1 As ColorDialog
+    Friend WithEvents IOOffColorBtn As Button
+    Friend WithEvents Label5 As Label
+    Friend WithEvents IOOnColorBtn As Button
+    Friend WithEvents SPLabel1 As Label
+    Friend WithEvents MacAddrTxBx As TextBox
+    Friend WithEvents MacLbl1 As Label
+    Friend WithEvents InOffColorBtn11 As Button
+    Friend WithEvents InOffColorBtn10 As Button
+    Friend WithEvents InOffColorBtn9 As Button
+    Friend WithEvents InOffColorBtn8 As Button
+    Friend WithEvents InOffColorBtn7 As Button
+    Friend WithEvents InOffColorBtn6 As Button
+    Friend WithEvents InOffColorBtn5 As Button
+    Friend WithEvents InOffColorBtn4 As Button
+    Friend WithEvents InOffColorBtn3 As Button
+    Friend WithEvents InOffColorBtn2 As Button
+    Friend WithEvents InOffColorBtn1 As Button
+    Friend WithEvents InOffColorBtn0 As Button
+    Friend WithEvents OutOnColorBtn7 As Button
+    Friend WithEvents OutOnColorBtn6 As Button
+    Friend WithEvents OutOnColorBtn5 As Button
+    Friend WithEvents OutOnColorBtn4 As Button
+    Friend WithEvents OutOnColorBtn3 As Button
+    Friend WithEvents OutOnColorBtn2 As Button
+    Friend WithEvents OutOnColorBtn1 As Button
+    Friend WithEvents OutOnColorBtn0 As Button
+    Friend WithEvents OutOffColorBtn7 As Button
+    Friend WithEvents OutOffColorBtn6 As Button
+    Friend WithEvents OutOffColorBtn5 As Button
+    Friend WithEvents OutOffColorBtn4 As Button
+    Friend WithEvents OutOffColorBtn3 As Button
+    Friend WithEvents OutOffColorBtn2 As Button
+    Friend WithEvents OutOffColorBtn1 As Button
+    Friend WithEvents OutOffColorBtn0 As Button
+    Friend WithEvents InOnColorBtn11 As Button
+    Friend WithEvents InOnColorBtn10 As Button
+    Friend WithEvents InOnColorBtn9 As Button
+    Friend WithEvents InOnColorBtn8 As Button
+    Friend WithEvents InOnColorBtn7 As Button
+End Class

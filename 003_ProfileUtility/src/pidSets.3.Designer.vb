@@ -1,0 +1,53 @@
+Partial Class PidSets
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CPB1TxBx As TextBox
+    Friend WithEvents Label27 As Label
+    Friend WithEvents Label18 As Label
+    Friend WithEvents Label19 As Label
+    Friend WithEvents HPB1UnitLbl As Label
+    Friend WithEvents Int1TxBx As TextBox
+    Friend WithEvents Der1TxBx As TextBox
+    Friend WithEvents Label29 As Label
+    Friend WithEvents Label30 As Label
+    Friend WithEvents Label31 As Label
+    Friend WithEvents PIDCmBx1T As ComboBox
+    Friend WithEvents HPB1TxBx As TextBox
+    Friend WithEvents Label32 As Label
+    Friend WithEvents CasInnerGrpBx As GroupBox
+    Friend WithEvents CPB2UnitLbl As Label
+    Friend WithEvents CPB2TxBx As TextBox
+    Friend WithEvents Label13 As Label
+    Friend WithEvents Label14 As Label
+    Friend WithEvents Label15 As Label
+    Friend WithEvents HPB2UnitLbl As Label
+    Friend WithEvents Int2TxBx As TextBox
+    Friend WithEvents Der2TxBx As TextBox
+    Friend WithEvents Label17 As Label
+    Friend WithEvents Label20 As Label
+    Friend WithEvents Label22 As Label
+    Friend WithEvents PIDCmBx2T As ComboBox
+    Friend WithEvents HPB2TxBx As TextBox
+    Friend WithEvents Label23 As Label
+    Friend WithEvents CasOuterGrpBx As GroupBox
+    Friend WithEvents CPB3UnitLbl As Label
+    Friend WithEvents CPB3TxBx As TextBox
+    Friend WithEvents Label25 As Label
+    Friend WithEvents Label26 As Label
+    Friend WithEvents Label28 As Label
+    Friend WithEvents HPB3UnitLbl As Label
+    Friend WithEvents Int3TxBx As TextBox
+    Friend WithEvents Der3TxBx As TextBox
+    Friend WithEvents Label35 As Label
+    Friend WithEvents Label36 As Label
+    Friend WithEvents Label37 As Label
+    Friend WithEvents PIDCmBx3T As ComboBox
+    Friend WithEvents HPB3TxBx As TextBox
+    Friend WithEvents Label38 As Label
+    Friend WithEvents PIDActiveLbl As Label
+    Friend WithEvents Label42 As Label
+    Friend WithEvents Label41 As Label
+    Friend WithEvents Label40 As Label
+    Friend WithEvents Label39 As Label
+    Friend WithEvents CrossOvrTypeCmBx As ComboBox
+End Class
