@@ -367,5 +367,8 @@ namespace MBAXPLib
 		
 		[DispId(0x2f), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
 		public virtual extern short LicenseKey([MarshalAs(UnmanagedType.BStr)] string key);
+
+		public virtual extern event _DMbaxpEvents_ResultOkEventHandler ResultOk;
+		public virtual extern event _DMbaxpEvents_ResultErrorEventHandler ResultError;
 	}
 }
