@@ -1,13 +1,12 @@
 #!/bin/bash
 # Builds every project and runs the xunit tests under Mono and Xvfb, with the stand-ins the tests talk to
-# (the Modbus device stand-in and mosquitto on 127.0.0.1).
+# (mosquitto on 127.0.0.1; the Modbus tests start the device stand-in themselves on 127.0.0.1:502).
 set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build ProcessView.sln -v q -nologo
 export MONO_IOMAP=all
 pids=()
 trap 'kill "${pids[@]}" 2>/dev/null || true' EXIT
-/usr/bin/python3 stubs/device/modbus_device.py --port 5020 & pids+=($!)
 mosquitto -p 1883 >/dev/null 2>&1 & pids+=($!)
 sleep 2
 RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)

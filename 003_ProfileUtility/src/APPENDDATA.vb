@@ -2,6 +2,56 @@ Public Class AppendData
     Private Shared _isUpdatingGrid As Boolean = False
 
     ''' <summary>
+    ''' Closes a data log when logging is ended by hand (ViewData.EndDataLogBtn): appends the
+    ''' trailer that CSVRepairUtility also restores, one blank row, "Data Log Ended", two blank rows
+    ''' and "End of Datalog File", with the text in the "* Data Log Notes" column. The rows go
+    ''' through WriteData.CreateCSVfile, so they also reach the backup file and StoreDataTable, and
+    ''' the viewer grid is refreshed. With encryption on, the plain copy in %TEMP%\DataLogTemp is
+    ''' written, as AddUser.Note does. Any exception ends the method silently.
+    ''' </summary>
+    Public Shared Sub Write(controlMain As Main1, setupInfoTemp As SetupInfo, viewData As ViewData, dataLogSetup As DataLogSetup, dataLogSettingsTemp As DataLogSettings)
+        Try
+            Dim tempFolderPath As String = IO.Path.Combine(IO.Path.GetTempPath(), "DataLogTemp")
+            If dataLogSetup.EncrptEnable Then
+                controlMain.FolderPath = IO.Path.GetFullPath(tempFolderPath)
+                controlMain.FullPath = IO.Path.Combine(controlMain.FolderPath, IO.Path.GetFileName(controlMain.DataLogFile))
+            Else
+                controlMain.FullPath = IO.Path.GetFullPath(controlMain.DataLogFile)
+                controlMain.FolderPath = IO.Path.GetDirectoryName(controlMain.FullPath)
+            End If
+            controlMain.FileName2 = IO.Path.GetFileName(controlMain.DataLogFile)
+
+            ' HeaderRow ends with the IsSummary column, which CreateCSVfile leaves out of the file.
+            Dim headerColumns As String() = controlMain.HeaderRow.Split(","c)
+            Dim notesIndex As Integer = Array.IndexOf(headerColumns, "* Data Log Notes")
+            If notesIndex < 0 Then notesIndex = headerColumns.Length - 2
+
+            For Each marker As String In {"", "Data Log Ended", "", "", "End of Datalog File"}
+                Dim fields(headerColumns.Length - 1) As String
+                For i As Integer = 0 To fields.Length - 1
+                    fields(i) = ""
+                Next
+                fields(notesIndex) = marker
+                fields(fields.Length - 1) = "0"
+                controlMain.DataRow = String.Join(",", fields)
+                WriteData.CreateCSVfile(controlMain.BackupPath, controlMain.FullPath, controlMain.HeaderRow, controlMain.DataRow,
+                                        dataLogSettingsTemp, controlMain.StoreDataTable, viewData, True, True, Nothing)
+            Next
+            controlMain.DataRow = ""
+
+            viewData.DataLogTable = controlMain.StoreDataTable
+            If viewData.IsHandleCreated Then
+                If viewData.DataViewerDGV.InvokeRequired Then
+                    viewData.DataViewerDGV.Invoke(Sub() UpdateDataGridView(viewData, controlMain.StoreDataTable))
+                Else
+                    UpdateDataGridView(viewData, controlMain.StoreDataTable)
+                End If
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Splits on commas outside double quotes and drops the quote characters. For example,
     ''' a,"b,c",d gives a | b,c | d. A doubled quote produces no character. An empty line gives one
     ''' empty field, and a trailing comma gives a trailing empty field.

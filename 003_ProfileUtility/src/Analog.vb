@@ -17,7 +17,7 @@ Partial Public Class Analog
     ''' with an empty Catch. If any step throws, every later layout step is skipped, but the context
     ''' menu wiring after the Try still runs.
     ''' </summary>
-    Private Sub Analog_Load(sender As Object, e As EventArgs)
+    Private Sub Analog_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' isLoaded and isInitialLoad are True only while this handler runs. They are cleared again
         ' at the end, once the context menu has been wired.
         isLoaded = True

@@ -1,4 +1,4 @@
-Public Class BusyMessage1
+Public Class ProfileLoading
 
     Private Sub BusyMessage1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Label1.ForeColor = Color.AliceBlue

@@ -150,7 +150,7 @@ Public Class CommOK
                     MainStartup.ComStatusLbl1.Visible = True
                     MainStartup.ComStatusLbl1.ForeColor = Color.DarkGreen
 
-                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.UsePort4000 Then
+                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.TCP_IP Then
 
                         MainStartup.ComStatusLbl1.Text = $"{AxMbaxp.IPAddr4} OK"
 
@@ -166,7 +166,7 @@ Public Class CommOK
                     MainStartup.ComStatusLbl2.Visible = True
                     MainStartup.ComStatusLbl2.ForeColor = Color.DarkGreen
 
-                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.UsePort4000 Then
+                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.TCP_IP Then
 
                         MainStartup.ComStatusLbl2.Text = $"{AxMbaxp.IPAddr4} OK"
 
@@ -183,7 +183,7 @@ Public Class CommOK
                     MainStartup.ComStatusLbl3.Visible = True
                     MainStartup.ComStatusLbl3.ForeColor = Color.DarkGreen
 
-                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.UsePort4000 Then
+                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.TCP_IP Then
                         MainStartup.ComStatusLbl3.Text = $"{AxMbaxp.IPAddr4} OK"
 
                     Else
@@ -195,7 +195,7 @@ Public Class CommOK
                     MainStartup.ComStatusLbl4.Visible = True
                     MainStartup.ComStatusLbl4.ForeColor = Color.DarkGreen
 
-                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.UsePort4000 Then
+                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.TCP_IP Then
                         MainStartup.ComStatusLbl4.Text = $"{AxMbaxp.IPAddr4} OK"
 
                     Else
@@ -207,7 +207,7 @@ Public Class CommOK
                     MainStartup.ComStatusLbl5.Visible = True
                     MainStartup.ComStatusLbl5.ForeColor = Color.DarkGreen
 
-                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.UsePort4000 Then
+                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.TCP_IP Then
                         MainStartup.ComStatusLbl5.Text = $"{AxMbaxp.IPAddr4} OK"
 
                     Else
@@ -219,7 +219,7 @@ Public Class CommOK
                     MainStartup.ComStatusLbl6.Visible = True
                     MainStartup.ComStatusLbl6.ForeColor = Color.DarkGreen
 
-                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.UsePort4000 Then
+                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.TCP_IP Then
                         MainStartup.ComStatusLbl6.Text = $"{AxMbaxp.IPAddr4} OK"
 
                     Else
@@ -231,7 +231,7 @@ Public Class CommOK
                     MainStartup.ComStatusLbl7.Visible = True
                     MainStartup.ComStatusLbl7.ForeColor = Color.DarkGreen
 
-                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.UsePort4000 Then
+                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.TCP_IP Then
                         MainStartup.ComStatusLbl7.Text = $"{AxMbaxp.IPAddr4} OK"
 
                     Else
@@ -243,7 +243,7 @@ Public Class CommOK
                     MainStartup.ComStatusLbl8.Visible = True
                     MainStartup.ComStatusLbl8.ForeColor = Color.DarkGreen
 
-                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.UsePort4000 Then
+                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.TCP_IP Then
                         MainStartup.ComStatusLbl8.Text = $"{AxMbaxp.IPAddr4} OK"
 
                     Else
@@ -255,7 +255,7 @@ Public Class CommOK
                     MainStartup.ComStatusLbl9.Visible = True
                     MainStartup.ComStatusLbl9.ForeColor = Color.DarkGreen
 
-                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.UsePort4000 Then
+                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.TCP_IP Then
                         MainStartup.ComStatusLbl9.Text = $"{AxMbaxp.IPAddr4} OK"
 
                     Else
@@ -267,7 +267,7 @@ Public Class CommOK
                     MainStartup.ComStatusLbl10.Visible = True
                     MainStartup.ComStatusLbl10.ForeColor = Color.DarkGreen
 
-                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.UsePort4000 Then
+                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.TCP_IP Then
                         MainStartup.ComStatusLbl10.Text = $"{AxMbaxp.IPAddr4} OK"
 
                     Else
@@ -279,7 +279,7 @@ Public Class CommOK
                     MainStartup.ComStatusLbl11.Visible = True
                     MainStartup.ComStatusLbl11.ForeColor = Color.DarkGreen
 
-                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.UsePort4000 Then
+                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.TCP_IP Then
                         MainStartup.ComStatusLbl11.Text = $"{AxMbaxp.IPAddr4} OK"
 
                     Else
@@ -291,7 +291,7 @@ Public Class CommOK
                     MainStartup.ComStatusLbl12.Visible = True
                     MainStartup.ComStatusLbl12.ForeColor = Color.DarkGreen
 
-                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.UsePort4000 Then
+                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.TCP_IP Then
                         MainStartup.ComStatusLbl12.Text = $"{AxMbaxp.IPAddr4} OK"
 
                     Else
@@ -303,7 +303,7 @@ Public Class CommOK
                     MainStartup.ComStatusLbl13.Visible = True
                     MainStartup.ComStatusLbl13.ForeColor = Color.DarkGreen
 
-                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.UsePort4000 Then
+                    If AxMbaxp.Connection() = MBAXPLib.enumConnection.TCP_IP Then
                         MainStartup.ComStatusLbl13.Text = $"{AxMbaxp.IPAddr4} OK"
 
                     Else
@@ -319,7 +319,7 @@ Public Class CommOK
                         MainStartup.ComStatusLbl14.Visible = True
                         MainStartup.ComStatusLbl14.ForeColor = Color.DarkGreen
 
-                        If AxMbaxp.Connection() = MBAXPLib.enumConnection.UsePort4000 Then
+                        If AxMbaxp.Connection() = MBAXPLib.enumConnection.TCP_IP Then
                             MainStartup.ComStatusLbl14.Text = $"{AxMbaxp.IPAddr4} OK"
 
                         Else
@@ -337,7 +337,7 @@ Public Class CommOK
                         MainStartup.ComStatusLbl15.Visible = True
                         MainStartup.ComStatusLbl15.ForeColor = Color.DarkGreen
 
-                        If AxMbaxp.Connection() = MBAXPLib.enumConnection.UsePort4000 Then
+                        If AxMbaxp.Connection() = MBAXPLib.enumConnection.TCP_IP Then
                             MainStartup.ComStatusLbl15.Text = $"{AxMbaxp.IPAddr4} OK"
 
                         Else

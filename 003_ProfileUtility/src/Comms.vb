@@ -413,16 +413,16 @@ Public Class Comms
             ' Only index 0 maps to 19200. Any other index, including -1 when nothing is selected,
             ' maps to 9600.
             If BaudRateCmboBx.SelectedIndex = 0 Then
-                ComPort.BaudRate = MBAXPLib.enumBaud.A19200baud
+                ComPort.BaudRate = MBAXPLib.enumBaud.B19200
                 SetupInfoTemp.BaudRate = 19200
             Else
-                ComPort.BaudRate = MBAXPLib.enumBaud.A9600baud
+                ComPort.BaudRate = MBAXPLib.enumBaud.B9600
                 SetupInfoTemp.BaudRate = 9600
             End If
 
             ' Framing is fixed at RTU 8-N-1. Only the baud rate and the port number vary.
-            ComPort.ProtocolMode = MBAXPLib.enumMode.MODBUSRTU
-            ComPort.Parity = MBAXPLib.enumParity.None
+            ComPort.ProtocolMode = MBAXPLib.enumMode.RTU
+            ComPort.Parity = MBAXPLib.enumParity.NONE
             ComPort.StopBits = MBAXPLib.enumStopBits.One
             ComPort.DataBits = MBAXPLib.enumBits.Eight
 

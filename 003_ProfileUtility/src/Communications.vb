@@ -128,7 +128,7 @@ Public Class Communications
                 Mbax.IPAddr3 = CShort(Int32.Parse(Numbers(2)))
                 Mbax.IPAddr4 = CShort(Int32.Parse(Numbers(3)))
                 Mbax.ConnectTimeout = 5000
-                Mbax.Connection = MBAXPLib.enumConnection.pvModeTCPIP
+                Mbax.Connection = MBAXPLib.enumConnection.TCP_IP
             Catch
                 MessageBox.Show("IPAddress was entered in the wrong format XXX.XXX.XXX.XXX")
             End Try
@@ -281,16 +281,16 @@ Public Class Communications
             If Mbax.IsConnected() = False Then
                 ' Index 0 selects 19200; every other index selects 9600.
                 If Setup.BaudRateCmboBx.SelectedIndex = 0 Then
-                    Mbax.BaudRate = MBAXPLib.enumBaud.pvBaud19200
+                    Mbax.BaudRate = MBAXPLib.enumBaud.B19200
                     SetupInfoTemp.BaudRate = 19200
                 Else
-                    Mbax.BaudRate = MBAXPLib.enumBaud.pvBaud9600
+                    Mbax.BaudRate = MBAXPLib.enumBaud.B9600
                     SetupInfoTemp.BaudRate = 9600
                 End If
-                Mbax.ProtocolMode = MBAXPLib.enumMode.pvModeModbusRTU
-                Mbax.Parity = MBAXPLib.enumParity.pvParityNone
-                Mbax.StopBits = MBAXPLib.enumStopBits.pv1StopBits
-                Mbax.DataBits = MBAXPLib.enumBits.pv8Bits
+                Mbax.ProtocolMode = MBAXPLib.enumMode.RTU
+                Mbax.Parity = MBAXPLib.enumParity.NONE
+                Mbax.StopBits = MBAXPLib.enumStopBits.One
+                Mbax.DataBits = MBAXPLib.enumBits.Eight
                 ' Uses whatever ComPort holds, including the previous value when the port text did
                 ' not parse.
                 Mbax.Connection = CInt(SetupInfoTemp.ComPort)

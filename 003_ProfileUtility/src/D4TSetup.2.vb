@@ -126,12 +126,11 @@ Partial Public Class D4TSetup
     End Sub
 
     ''' <summary>
-    ''' Returns the addresses of IP-enabled adapters from WMI, both IPv4 and IPv6. With no addresses
+    ''' Returns the unicast addresses of the local network interfaces, both IPv4 and IPv6. With no addresses
     ''' it returns one empty string.
     ''' </summary>
     Public Function LocalIPs() As String()
-        Dim objWMIService = GetObject("winmgmts:{impersonationLevel=impersonate}!\\.\root\cimv2")
-        Dim colItems = objWMIService.ExecQuery("SELECT * FROM Win32_NetworkAdapterConfiguration WHERE IPEnabled = True")
+        Dim colItems = System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces().Select(Function(n) New With {.IPAddress = n.GetIPProperties().UnicastAddresses.Select(Function(a) a.Address.ToString()).ToArray()})
 
         Dim ips As String = ""
         Dim ip As String = ""

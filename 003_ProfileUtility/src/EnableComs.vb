@@ -318,7 +318,7 @@ Public Class EnableComs
             If SetupInfoTemp.F4ChannelNumber < 4 And SetupInfoTemp.F4ChannelNumber <> 0 Then
                 ' This only runs while a connection exists. With LocalNone, neither 233 nor 234 is
                 ' changed.
-                If ComPort.Connection <> MBAXPLib.enumConnection.LocalNone Then
+                If ComPort.Connection <> MBAXPLib.enumConnection.TCP_IP Then
                     ' For channels below 4, 233 is enabled and 234 disabled. The block at 299 sets
                     ' them the opposite way. The two channel tests exclude each other, so only one
                     ' of the pair settings is applied.
@@ -331,7 +331,7 @@ Public Class EnableComs
                 ComPort.UpdateEnable(15)
                 ' The same connection check as at 293 applies here, so offline setups leave the
                 ' 233/234 pair untouched.
-                If ComPort.Connection <> MBAXPLib.enumConnection.LocalNone Then
+                If ComPort.Connection <> MBAXPLib.enumConnection.TCP_IP Then
                     ComPort.UpdateEnable(234) 'enable does not want to disable general poll for means that it disables everything listed.
                     ComPort.UpdateDisable(233) ' We now want to enable general poll
                 End If

@@ -25,14 +25,14 @@ Public Class F4SetStatic
         AxMbaxpIn = MainStartup.AxMbaxp51Serial
         ' Any baud rate other than 19200 falls back to 9600.
         If SetupInfoTemp.BaudRate = 19200 Then
-            AxMbaxpIn.BaudRate = MBAXPLib.enumBaud.bd19_2
+            AxMbaxpIn.BaudRate = MBAXPLib.enumBaud.B19200
         Else
-            AxMbaxpIn.BaudRate = MBAXPLib.enumBaud.bd9_6
+            AxMbaxpIn.BaudRate = MBAXPLib.enumBaud.B9600
         End If
-        AxMbaxpIn.ProtocolMode = MBAXPLib.enumMode.prModBus
-        AxMbaxpIn.Parity = MBAXPLib.enumParity.epNone
-        AxMbaxpIn.StopBits = MBAXPLib.enumStopBits.sb1
-        AxMbaxpIn.DataBits = MBAXPLib.enumBits.db8
+        AxMbaxpIn.ProtocolMode = MBAXPLib.enumMode.RTU
+        AxMbaxpIn.Parity = MBAXPLib.enumParity.NONE
+        AxMbaxpIn.StopBits = MBAXPLib.enumStopBits.One
+        AxMbaxpIn.DataBits = MBAXPLib.enumBits.Eight
         AxMbaxpIn.Connection = SetupInfoTemp.ComPort
 
         'if the license key has not been entered yet then change it

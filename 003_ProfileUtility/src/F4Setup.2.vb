@@ -148,4 +148,41 @@ Partial Public Class F4Setup
 
     End Sub
 
+    ''' <summary>
+    ''' Fills up to six address labels from ScannedArray in order, hiding the unused ones, as the
+    ''' other setup forms do. Does nothing while ScanErrorFlag is set.
+    ''' </summary>
+    Public Sub PopulateIPAddresses()
+        If Not ScanErrorFlag Then
+            Try
+                Dim Lbls() As Label = {IPLbl1, IPlbl2, IPLbl3, IPLbl4, IPLbl5, IPLbl6}
+                Dim Count As Integer = If(ScannedArray Is Nothing, 0, ScannedArray.Length)
+                For x = 0 To Lbls.Length - 1
+                    Lbls(x).Visible = x < Count
+                    If x < Count Then Lbls(x).Text = ScannedArray(x).ToString
+                Next
+            Catch
+            End Try
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Returns the addresses of the adapters that are up, both IPv4 and IPv6, without repeats.
+    ''' With no addresses it returns one empty string.
+    ''' </summary>
+    Public Function LocalIPs() As String()
+        Dim ips As String = ""
+        For Each nic In NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()
+            If nic.OperationalStatus <> NetworkInformation.OperationalStatus.Up Then Continue For
+            For Each ua In nic.GetIPProperties().UnicastAddresses
+                Dim ip As String = ua.Address.ToString()
+                If Array.IndexOf(ips.Split(","c), ip) < 0 Then
+                    If ips <> "" Then ips &= ","
+                    ips &= ip
+                End If
+            Next
+        Next
+        Return ips.Split(","c)
+    End Function
+
 End Class

@@ -1510,7 +1510,7 @@ Partial Class F4Setup
                 ComPort.IPAddr3 = Integer.Parse(CurrentIParray(2))
                 ComPort.IPAddr4 = Integer.Parse(CurrentIParray(3))
                 ComPort.ConnectTimeout = 5000
-                ComPort.Connection = enumConnection.modbCONNECT_TYPE_TCPIP
+                ComPort.Connection = enumConnection.TCP_IP
                 ComPort.DelayBetweenPoll = MainStartup.PollDelay
             Catch
                 MessageBox.Show("IPAddress was entered in the wrong format XXX.XXX.XXX.XXX")
@@ -1519,18 +1519,18 @@ Partial Class F4Setup
             ' Index 0 selects 19200 baud, and any other index selects 9600. The rate is stored
             ' both on the link and as a number in the settings.
             If BaudRateCmboBx.SelectedIndex = 0 Then
-                ComPort.BaudRate = enumBaud.modbBAUD_19200
+                ComPort.BaudRate = enumBaud.B19200
                 SetupInfoTemp.BaudRate = 19200
             Else
-                ComPort.BaudRate = enumBaud.modbBAUD_9600
+                ComPort.BaudRate = enumBaud.B9600
                 SetupInfoTemp.BaudRate = 9600
             End If
             ' Framing is fixed at 8 data bits, no parity and one stop bit, with no option on the
             ' form to change it.
-            ComPort.ProtocolMode = enumMode.modbMODE_NONE_CRC
-            ComPort.Parity = enumParity.modbPARITY_NONE
-            ComPort.StopBits = enumStopBits.modbSTOPBITS_ONE
-            ComPort.DataBits = enumBits.modbBITS_8
+            ComPort.ProtocolMode = enumMode.RTU
+            ComPort.Parity = enumParity.NONE
+            ComPort.StopBits = enumStopBits.One
+            ComPort.DataBits = enumBits.Eight
             ' The link takes the port number parsed from the combo box, for example 5 for COM5.
             ComPort.Connection = SetupInfoTemp.ComPort
 
@@ -1593,7 +1593,7 @@ Partial Class F4Setup
 
                 MainStartup.DataGridView1.Rows.Item(SetupInfoTemp.F4TRowNumber).Cells("F4tName").Value = SetupInfoTemp.F4tName
                 'move the controller name from setup to the datagridview
-                If ComPort.Connection <> enumConnection.modbCONNECT_TYPE_TCPIP Then
+                If ComPort.Connection <> enumConnection.TCP_IP Then
                     ' The serial address text reads, for example, "Slave #: 1" for network address
                     ' 1.
                     MainStartup.DataGridView1.Rows.Item(SetupInfoTemp.F4TRowNumber).Cells("NetworkAddress").Value = "Slave #: " & SetupInfoTemp.NetworkAddr

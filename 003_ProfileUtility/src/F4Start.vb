@@ -12,14 +12,14 @@ Public Class F4Start
         LocalControlLoop = MainStartup.AxMbaxp51Serial
         ' Any rate other than 19200 falls back to 9600.
         If SetupInfoTemp.BaudRate = 19200 Then
-            LocalControlLoop.BaudRate = MBAXPLib.enumBaud.BAUD_19200
+            LocalControlLoop.BaudRate = MBAXPLib.enumBaud.B19200
         Else
-            LocalControlLoop.BaudRate = MBAXPLib.enumBaud.BAUD_9600
+            LocalControlLoop.BaudRate = MBAXPLib.enumBaud.B9600
         End If
-        LocalControlLoop.ProtocolMode = MBAXPLib.enumMode.MODE_RTU
+        LocalControlLoop.ProtocolMode = MBAXPLib.enumMode.RTU
         LocalControlLoop.Parity = CType(0, MBAXPLib.enumParity)
-        LocalControlLoop.StopBits = MBAXPLib.enumStopBits.ONE_STOP_BIT
-        LocalControlLoop.DataBits = MBAXPLib.enumBits.EIGHT_DATA_BITS
+        LocalControlLoop.StopBits = MBAXPLib.enumStopBits.One
+        LocalControlLoop.DataBits = MBAXPLib.enumBits.Eight
         LocalControlLoop.Connection = CType(SetupInfoTemp.ComPort, MBAXPLib.enumConnection)
         ' The shared flag makes sure the key is applied only once per run.
         If (MainStartup.LicenseFlag = False) Then

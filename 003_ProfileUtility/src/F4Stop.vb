@@ -3,11 +3,11 @@ Public Class F4Stop
         Dim Axp1 As New AxMBAXPLib.AxMbaxp
         Axp1 = MainStartup.AxMbaxp51Serial
         ' Any baud rate other than 19200 falls back to 9600.
-        If (SetupInfoTemp.BaudRate = 19200) = True Then Axp1.BaudRate = MBAXPLib.enumBaud.cBaud192 Else Axp1.BaudRate = MBAXPLib.enumBaud.cBaud096
-        Axp1.ProtocolMode = MBAXPLib.enumMode.cModeRTU
-        Axp1.Parity = MBAXPLib.enumParity.cNone
-        Axp1.StopBits = MBAXPLib.enumStopBits.cSB1
-        Axp1.DataBits = MBAXPLib.enumBits.c8Bits
+        If (SetupInfoTemp.BaudRate = 19200) = True Then Axp1.BaudRate = MBAXPLib.enumBaud.B19200 Else Axp1.BaudRate = MBAXPLib.enumBaud.B9600
+        Axp1.ProtocolMode = MBAXPLib.enumMode.RTU
+        Axp1.Parity = MBAXPLib.enumParity.NONE
+        Axp1.StopBits = MBAXPLib.enumStopBits.One
+        Axp1.DataBits = MBAXPLib.enumBits.Eight
         Axp1.Connection = SetupInfoTemp.ComPort
         ' The shared flag means the key is applied only once per run, whichever class reaches this
         ' first.

@@ -29,7 +29,7 @@ Public Class GetD4T
             ComPort.IPAddr3 = Integer.Parse(IpAdd(2))
             ComPort.IPAddr4 = Integer.Parse(IpAdd(3))
             ComPort.ConnectTimeout = 5000 ' 5000 milliseconds = 5 seconds.
-            ComPort.Connection = MBAXPLib.enumConnection.en_ModbusTCP
+            ComPort.Connection = MBAXPLib.enumConnection.TCP_IP
         Catch
             MessageBox.Show("IPAddress was entered in the wrong format XXX.XXX.XXX.XXX")
         End Try

@@ -56,4 +56,134 @@ Partial Class MCT4ProfileEditor
     Friend WithEvents CurrentStepLbl As Label
     Friend WithEvents OpenFD As OpenFileDialog
     Friend WithEvents SaveFD As SaveFileDialog
+
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.ExcelExportBtn = New Button() With {.Name = "ExcelExportBtn", .Location = New Point(8, 8), .Size = New Size(100, 26), .TabIndex = 0, .Text = "Excel Export", .UseVisualStyleBackColor = True}
+        Me.ControlGrpBx2 = New GroupBox() With {.Name = "ControlGrpBx2", .Location = New Point(8, 42), .Size = New Size(228, 62), .TabIndex = 1, .Text = "Control 2"}
+        Me.SP2TxBx = New TextBox() With {.Name = "SP2TxBx", .Location = New Point(8, 24), .Size = New Size(100, 22), .TabIndex = 2}
+        Me.SP2Lbl = New Label() With {.Name = "SP2Lbl", .Location = New Point(114, 24), .Size = New Size(100, 20), .TabIndex = 3, .Text = "SP2"}
+        Me.ControlGrpBx1 = New GroupBox() With {.Name = "ControlGrpBx1", .Location = New Point(244, 42), .Size = New Size(334, 62), .TabIndex = 4, .Text = "Control 1"}
+        Me.GSoakLbl1 = New Label() With {.Name = "GSoakLbl1", .Location = New Point(8, 24), .Size = New Size(100, 20), .TabIndex = 5, .Text = "GSoak 1"}
+        Me.SP1TxBx = New TextBox() With {.Name = "SP1TxBx", .Location = New Point(114, 24), .Size = New Size(100, 22), .TabIndex = 6}
+        Me.SP1Lbl = New Label() With {.Name = "SP1Lbl", .Location = New Point(220, 24), .Size = New Size(100, 20), .TabIndex = 7, .Text = "SP1"}
+        Me.ProfileProgressBar1 = New ProgressBar() With {.Name = "ProfileProgressBar1", .Location = New Point(114, 8), .Size = New Size(200, 20), .TabIndex = 8}
+        Me.ProfileNumberLbl = New Label() With {.Name = "ProfileNumberLbl", .Location = New Point(320, 8), .Size = New Size(100, 20), .TabIndex = 9, .Text = "Profile Number"}
+        Me.CreateProfileBtn = New Button() With {.Name = "CreateProfileBtn", .Location = New Point(426, 8), .Size = New Size(100, 26), .TabIndex = 10, .Text = "Create Profile", .UseVisualStyleBackColor = True}
+        Me.ViewProfileBtn = New Button() With {.Name = "ViewProfileBtn", .Location = New Point(532, 8), .Size = New Size(100, 26), .TabIndex = 11, .Text = "View Profile", .UseVisualStyleBackColor = True}
+        Me.ReturnBtn = New Button() With {.Name = "ReturnBtn", .Location = New Point(638, 8), .Size = New Size(100, 26), .TabIndex = 12, .Text = "Return", .UseVisualStyleBackColor = True}
+        Me.ProfileNameTxBx = New TextBox() With {.Name = "ProfileNameTxBx", .Location = New Point(744, 8), .Size = New Size(100, 22), .TabIndex = 13}
+        Me.ProfileName = New Label() With {.Name = "ProfileName", .Location = New Point(850, 8), .Size = New Size(100, 20), .TabIndex = 14, .Text = "Profile Name"}
+        Me.FileLbl = New Label() With {.Name = "FileLbl", .Location = New Point(956, 8), .Size = New Size(100, 20), .TabIndex = 15, .Text = "File"}
+        Me.Panel1 = New Panel() With {.Name = "Panel1", .Location = New Point(8, 145), .Size = New Size(1158, 628), .TabIndex = 16, .Text = "Panel1"}
+        Me.UpdateProfileBtn = New Button() With {.Name = "UpdateProfileBtn", .Location = New Point(1062, 8), .Size = New Size(100, 26), .TabIndex = 17, .Text = "Update Profile", .UseVisualStyleBackColor = True}
+        Me.StepLstBx = New ListBox() With {.Name = "StepLstBx", .Location = New Point(8, 40), .Size = New Size(150, 95), .TabIndex = 18}
+        Me.Label2 = New Label() With {.Name = "Label2", .Location = New Point(164, 40), .Size = New Size(100, 20), .TabIndex = 19, .Text = "Steps"}
+        Me.InsertAfterBtn = New Button() With {.Name = "InsertAfterBtn", .Location = New Point(270, 40), .Size = New Size(100, 26), .TabIndex = 20, .Text = "Insert After", .UseVisualStyleBackColor = True}
+        Me.InsertBeforeBtn = New Button() With {.Name = "InsertBeforeBtn", .Location = New Point(376, 40), .Size = New Size(100, 26), .TabIndex = 21, .Text = "Insert Before", .UseVisualStyleBackColor = True}
+        Me.DeleteStepBtn = New Button() With {.Name = "DeleteStepBtn", .Location = New Point(482, 40), .Size = New Size(100, 26), .TabIndex = 22, .Text = "Delete Step", .UseVisualStyleBackColor = True}
+        Me.ExportBtn = New Button() With {.Name = "ExportBtn", .Location = New Point(588, 40), .Size = New Size(100, 26), .TabIndex = 23, .Text = "Export", .UseVisualStyleBackColor = True}
+        Me.ImportBtn = New Button() With {.Name = "ImportBtn", .Location = New Point(694, 40), .Size = New Size(100, 26), .TabIndex = 24, .Text = "Import", .UseVisualStyleBackColor = True}
+        Me.EventOutGrpBx = New GroupBox() With {.Name = "EventOutGrpBx", .Location = New Point(586, 42), .Size = New Size(480, 180), .TabIndex = 25, .Text = "Event Out"}
+        Me.EventCmboBx6 = New ComboBox() With {.Name = "EventCmboBx6", .Location = New Point(240, 24), .Size = New Size(110, 24), .TabIndex = 26}
+        Me.EventOutLbl6 = New Label() With {.Name = "EventOutLbl6", .Location = New Point(356, 24), .Size = New Size(100, 20), .TabIndex = 27, .Text = "Event Out 6"}
+        Me.EventCmboBx5 = New ComboBox() With {.Name = "EventCmboBx5", .Location = New Point(8, 136), .Size = New Size(110, 24), .TabIndex = 28}
+        Me.EventOutLbl5 = New Label() With {.Name = "EventOutLbl5", .Location = New Point(124, 136), .Size = New Size(100, 20), .TabIndex = 29, .Text = "Event Out 5"}
+        Me.EventCmboBx4 = New ComboBox() With {.Name = "EventCmboBx4", .Location = New Point(8, 108), .Size = New Size(110, 24), .TabIndex = 30}
+        Me.EventOutLbl4 = New Label() With {.Name = "EventOutLbl4", .Location = New Point(124, 108), .Size = New Size(100, 20), .TabIndex = 31, .Text = "Event Out 4"}
+        Me.EventCmboBx3 = New ComboBox() With {.Name = "EventCmboBx3", .Location = New Point(8, 80), .Size = New Size(110, 24), .TabIndex = 32}
+        Me.EventOutLbl3 = New Label() With {.Name = "EventOutLbl3", .Location = New Point(124, 80), .Size = New Size(100, 20), .TabIndex = 33, .Text = "Event Out 3"}
+        Me.EventCmboBx2 = New ComboBox() With {.Name = "EventCmboBx2", .Location = New Point(8, 52), .Size = New Size(110, 24), .TabIndex = 34}
+        Me.EventOutLbl2 = New Label() With {.Name = "EventOutLbl2", .Location = New Point(124, 52), .Size = New Size(100, 20), .TabIndex = 35, .Text = "Event Out 2"}
+        Me.EventCmboBx1 = New ComboBox() With {.Name = "EventCmboBx1", .Location = New Point(8, 24), .Size = New Size(110, 24), .TabIndex = 36}
+        Me.EventOutLbl1 = New Label() With {.Name = "EventOutLbl1", .Location = New Point(124, 24), .Size = New Size(100, 20), .TabIndex = 37, .Text = "Event Out 1"}
+        Me.TimeGrpBx = New GroupBox() With {.Name = "TimeGrpBx", .Location = New Point(8, 230), .Size = New Size(440, 90), .TabIndex = 38, .Text = "Time"}
+        Me.SecTxBx = New TextBox() With {.Name = "SecTxBx", .Location = New Point(8, 24), .Size = New Size(100, 22), .TabIndex = 39}
+        Me.SecLbl = New Label() With {.Name = "SecLbl", .Location = New Point(114, 24), .Size = New Size(100, 20), .TabIndex = 40, .Text = "Sec"}
+        Me.MinTxBx = New TextBox() With {.Name = "MinTxBx", .Location = New Point(220, 24), .Size = New Size(100, 22), .TabIndex = 41}
+        Me.MinLbl = New Label() With {.Name = "MinLbl", .Location = New Point(326, 24), .Size = New Size(100, 20), .TabIndex = 42, .Text = "Min"}
+        Me.HourTxBx = New TextBox() With {.Name = "HourTxBx", .Location = New Point(8, 52), .Size = New Size(100, 22), .TabIndex = 43}
+        Me.JumpGrpBx = New GroupBox() With {.Name = "JumpGrpBx", .Location = New Point(456, 230), .Size = New Size(440, 62), .TabIndex = 44, .Text = "Jump"}
+        Me.JumpStepTxBx = New TextBox() With {.Name = "JumpStepTxBx", .Location = New Point(8, 24), .Size = New Size(100, 22), .TabIndex = 45}
+        Me.JumpCntTxBx = New TextBox() With {.Name = "JumpCntTxBx", .Location = New Point(114, 24), .Size = New Size(100, 22), .TabIndex = 46}
+        Me.JumpCountLbl = New Label() With {.Name = "JumpCountLbl", .Location = New Point(220, 24), .Size = New Size(100, 20), .TabIndex = 47, .Text = "Jump Count"}
+        Me.JumpStepLbl = New Label() With {.Name = "JumpStepLbl", .Location = New Point(326, 24), .Size = New Size(100, 20), .TabIndex = 48, .Text = "Jump Step"}
+        Me.HrLbl = New Label() With {.Name = "HrLbl", .Location = New Point(114, 52), .Size = New Size(100, 20), .TabIndex = 49, .Text = "Hr"}
+        Me.StepTypeCmboBx = New ComboBox() With {.Name = "StepTypeCmboBx", .Location = New Point(8, 8), .Size = New Size(110, 24), .TabIndex = 50}
+        Me.Label4 = New Label() With {.Name = "Label4", .Location = New Point(124, 8), .Size = New Size(100, 20), .TabIndex = 51, .Text = "Step Type"}
+        Me.CurrentStepLbl = New Label() With {.Name = "CurrentStepLbl", .Location = New Point(800, 40), .Size = New Size(100, 20), .TabIndex = 52, .Text = "Current Step"}
+        Me.OpenFD = New OpenFileDialog()
+        Me.SaveFD = New SaveFileDialog()
+        Me.HoldbackGrpBx1 = New GroupBox() With {.Name = "HoldbackGrpBx1", .Location = New Point(8, 328), .Size = New Size(450, 90), .TabIndex = 53, .Text = "Holdback 1"}
+        Me.HoldBackLimTxBx1 = New TextBox() With {.Name = "HoldBackLimTxBx1", .Location = New Point(8, 24), .Size = New Size(100, 22), .TabIndex = 54}
+        Me.HoldbackLimLbl1 = New Label() With {.Name = "HoldbackLimLbl1", .Location = New Point(114, 24), .Size = New Size(100, 20), .TabIndex = 55, .Text = "Holdback Lim 1"}
+        Me.HoldBackLbl1 = New Label() With {.Name = "HoldBackLbl1", .Location = New Point(220, 24), .Size = New Size(100, 20), .TabIndex = 56, .Text = "Hold Back 1"}
+        Me.HoldBackCmBx1 = New ComboBox() With {.Name = "HoldBackCmBx1", .Location = New Point(326, 24), .Size = New Size(110, 24), .TabIndex = 57}
+        Me.Label8 = New Label() With {.Name = "Label8", .Location = New Point(8, 54), .Size = New Size(100, 20), .TabIndex = 58, .Text = ""}
+        Me.RampDwellGrpBx = New GroupBox() With {.Name = "RampDwellGrpBx", .Location = New Point(466, 328), .Size = New Size(460, 90), .TabIndex = 59, .Text = "Ramp Dwell"}
+        Me.DwellUnitLbl = New Label() With {.Name = "DwellUnitLbl", .Location = New Point(8, 24), .Size = New Size(100, 20), .TabIndex = 60, .Text = "Dwell Unit"}
+        Me.DwellUnitCmBx = New ComboBox() With {.Name = "DwellUnitCmBx", .Location = New Point(114, 24), .Size = New Size(110, 24), .TabIndex = 61}
+        Me.RampUnitLbl = New Label() With {.Name = "RampUnitLbl", .Location = New Point(230, 24), .Size = New Size(100, 20), .TabIndex = 62, .Text = "Ramp Unit"}
+        Me.RampUnitCmBx = New ComboBox() With {.Name = "RampUnitCmBx", .Location = New Point(336, 24), .Size = New Size(110, 24), .TabIndex = 63}
+        Me.Label14 = New Label() With {.Name = "Label14", .Location = New Point(8, 54), .Size = New Size(100, 20), .TabIndex = 64, .Text = ""}
+        Me.HoldbackGrpBx2 = New GroupBox() With {.Name = "HoldbackGrpBx2", .Location = New Point(8, 426), .Size = New Size(450, 90), .TabIndex = 65, .Text = "Holdback 2"}
+        Me.HoldBackLimTxBx2 = New TextBox() With {.Name = "HoldBackLimTxBx2", .Location = New Point(8, 24), .Size = New Size(100, 22), .TabIndex = 66}
+        Me.HoldbackLimLbl2 = New Label() With {.Name = "HoldbackLimLbl2", .Location = New Point(114, 24), .Size = New Size(100, 20), .TabIndex = 67, .Text = "Holdback Lim 2"}
+        Me.HoldBackLbl2 = New Label() With {.Name = "HoldBackLbl2", .Location = New Point(220, 24), .Size = New Size(100, 20), .TabIndex = 68, .Text = "Hold Back 2"}
+        Me.HoldBackCmBx2 = New ComboBox() With {.Name = "HoldBackCmBx2", .Location = New Point(326, 24), .Size = New Size(110, 24), .TabIndex = 69}
+        Me.Label11 = New Label() With {.Name = "Label11", .Location = New Point(8, 54), .Size = New Size(100, 20), .TabIndex = 70, .Text = ""}
+        Me.FinalSPGrpBx1 = New GroupBox() With {.Name = "FinalSPGrpBx1", .Location = New Point(466, 426), .Size = New Size(334, 62), .TabIndex = 71, .Text = "Final SP 1"}
+        Me.FinalSPTxBx1 = New TextBox() With {.Name = "FinalSPTxBx1", .Location = New Point(8, 24), .Size = New Size(100, 22), .TabIndex = 72}
+        Me.FinalSPLbl1 = New Label() With {.Name = "FinalSPLbl1", .Location = New Point(114, 24), .Size = New Size(100, 20), .TabIndex = 73, .Text = "Final SP 1"}
+        Me.Label18 = New Label() With {.Name = "Label18", .Location = New Point(220, 24), .Size = New Size(100, 20), .TabIndex = 74, .Text = ""}
+        Me.FinalSPGrpBx2 = New GroupBox() With {.Name = "FinalSPGrpBx2", .Location = New Point(808, 426), .Size = New Size(334, 62), .TabIndex = 75, .Text = "Final SP 2"}
+        Me.FinalSPTxBx2 = New TextBox() With {.Name = "FinalSPTxBx2", .Location = New Point(8, 24), .Size = New Size(100, 22), .TabIndex = 76}
+        Me.FinalSPLbl2 = New Label() With {.Name = "FinalSPLbl2", .Location = New Point(114, 24), .Size = New Size(100, 20), .TabIndex = 77, .Text = "Final SP 2"}
+        Me.Label19 = New Label() With {.Name = "Label19", .Location = New Point(220, 24), .Size = New Size(100, 20), .TabIndex = 78, .Text = ""}
+        Me.Button1 = New Button() With {.Name = "Button1", .Location = New Point(906, 40), .Size = New Size(100, 26), .TabIndex = 79, .Text = "Button1", .UseVisualStyleBackColor = True}
+        Me.EventCmboBx9 = New ComboBox() With {.Name = "EventCmboBx9", .Location = New Point(240, 108), .Size = New Size(110, 24), .TabIndex = 80}
+        Me.EventOutLbl9 = New Label() With {.Name = "EventOutLbl9", .Location = New Point(356, 108), .Size = New Size(100, 20), .TabIndex = 81, .Text = "Event Out 9"}
+        Me.EventCmboBx8 = New ComboBox() With {.Name = "EventCmboBx8", .Location = New Point(240, 80), .Size = New Size(110, 24), .TabIndex = 82}
+        Me.EventOutLbl8 = New Label() With {.Name = "EventOutLbl8", .Location = New Point(356, 80), .Size = New Size(100, 20), .TabIndex = 83, .Text = "Event Out 8"}
+        Me.EventCmboBx7 = New ComboBox() With {.Name = "EventCmboBx7", .Location = New Point(240, 52), .Size = New Size(110, 24), .TabIndex = 84}
+        Me.EventOutLbl7 = New Label() With {.Name = "EventOutLbl7", .Location = New Point(356, 52), .Size = New Size(100, 20), .TabIndex = 85, .Text = "Event Out 7"}
+        Me.ControlGrpBx3 = New GroupBox() With {.Name = "ControlGrpBx3", .Location = New Point(8, 524), .Size = New Size(228, 62), .TabIndex = 86, .Text = "Control 3"}
+        Me.SP3TxBx = New TextBox() With {.Name = "SP3TxBx", .Location = New Point(8, 24), .Size = New Size(100, 22), .TabIndex = 87}
+        Me.SP3Lbl = New Label() With {.Name = "SP3Lbl", .Location = New Point(114, 24), .Size = New Size(100, 20), .TabIndex = 88, .Text = "SP3"}
+        Me.FinalSPGrpBx3 = New GroupBox() With {.Name = "FinalSPGrpBx3", .Location = New Point(244, 524), .Size = New Size(334, 62), .TabIndex = 89, .Text = "Final SP 3"}
+        Me.FinalSPTxBx3 = New TextBox() With {.Name = "FinalSPTxBx3", .Location = New Point(8, 24), .Size = New Size(100, 22), .TabIndex = 90}
+        Me.FinalSPLbl3 = New Label() With {.Name = "FinalSPLbl3", .Location = New Point(114, 24), .Size = New Size(100, 20), .TabIndex = 91, .Text = "Final SP 3"}
+        Me.Label3 = New Label() With {.Name = "Label3", .Location = New Point(220, 24), .Size = New Size(100, 20), .TabIndex = 92, .Text = ""}
+        Me.HoldbackGrpBx3 = New GroupBox() With {.Name = "HoldbackGrpBx3", .Location = New Point(586, 524), .Size = New Size(450, 90), .TabIndex = 93, .Text = "Holdback 3"}
+        Me.HoldBackLimTxBx3 = New TextBox() With {.Name = "HoldBackLimTxBx3", .Location = New Point(8, 24), .Size = New Size(100, 22), .TabIndex = 94}
+        Me.HoldbackLimLbl3 = New Label() With {.Name = "HoldbackLimLbl3", .Location = New Point(114, 24), .Size = New Size(100, 20), .TabIndex = 95, .Text = "Holdback Lim 3"}
+        Me.HoldBackLbl3 = New Label() With {.Name = "HoldBackLbl3", .Location = New Point(220, 24), .Size = New Size(100, 20), .TabIndex = 96, .Text = "Hold Back 3"}
+        Me.HoldBackCmBx3 = New ComboBox() With {.Name = "HoldBackCmBx3", .Location = New Point(326, 24), .Size = New Size(110, 24), .TabIndex = 97}
+        Me.Label10 = New Label() With {.Name = "Label10", .Location = New Point(8, 54), .Size = New Size(100, 20), .TabIndex = 98, .Text = ""}
+        Me.StatusLabel = New Label() With {.Name = "StatusLabel", .Location = New Point(1012, 40), .Size = New Size(100, 20), .TabIndex = 99, .Text = "Status"}
+        Me.SuspendLayout()
+        Me.Panel1.Controls.AddRange(New System.Windows.Forms.Control() {Me.ControlGrpBx2, Me.ControlGrpBx1, Me.EventOutGrpBx, Me.TimeGrpBx, Me.JumpGrpBx, Me.StepTypeCmboBx, Me.Label4, Me.HoldbackGrpBx1, Me.RampDwellGrpBx, Me.HoldbackGrpBx2, Me.FinalSPGrpBx1, Me.FinalSPGrpBx2, Me.ControlGrpBx3, Me.FinalSPGrpBx3, Me.HoldbackGrpBx3})
+        Me.ControlGrpBx2.Controls.AddRange(New System.Windows.Forms.Control() {Me.SP2TxBx, Me.SP2Lbl})
+        Me.ControlGrpBx1.Controls.AddRange(New System.Windows.Forms.Control() {Me.GSoakLbl1, Me.SP1TxBx, Me.SP1Lbl})
+        Me.EventOutGrpBx.Controls.AddRange(New System.Windows.Forms.Control() {Me.EventCmboBx6, Me.EventOutLbl6, Me.EventCmboBx5, Me.EventOutLbl5, Me.EventCmboBx4, Me.EventOutLbl4, Me.EventCmboBx3, Me.EventOutLbl3, Me.EventCmboBx2, Me.EventOutLbl2, Me.EventCmboBx1, Me.EventOutLbl1, Me.EventCmboBx9, Me.EventOutLbl9, Me.EventCmboBx8, Me.EventOutLbl8, Me.EventCmboBx7, Me.EventOutLbl7})
+        Me.TimeGrpBx.Controls.AddRange(New System.Windows.Forms.Control() {Me.SecTxBx, Me.SecLbl, Me.MinTxBx, Me.MinLbl, Me.HourTxBx, Me.HrLbl})
+        Me.JumpGrpBx.Controls.AddRange(New System.Windows.Forms.Control() {Me.JumpStepTxBx, Me.JumpCntTxBx, Me.JumpCountLbl, Me.JumpStepLbl})
+        Me.HoldbackGrpBx1.Controls.AddRange(New System.Windows.Forms.Control() {Me.HoldBackLimTxBx1, Me.HoldbackLimLbl1, Me.HoldBackLbl1, Me.HoldBackCmBx1, Me.Label8})
+        Me.RampDwellGrpBx.Controls.AddRange(New System.Windows.Forms.Control() {Me.DwellUnitLbl, Me.DwellUnitCmBx, Me.RampUnitLbl, Me.RampUnitCmBx, Me.Label14})
+        Me.HoldbackGrpBx2.Controls.AddRange(New System.Windows.Forms.Control() {Me.HoldBackLimTxBx2, Me.HoldbackLimLbl2, Me.HoldBackLbl2, Me.HoldBackCmBx2, Me.Label11})
+        Me.FinalSPGrpBx1.Controls.AddRange(New System.Windows.Forms.Control() {Me.FinalSPTxBx1, Me.FinalSPLbl1, Me.Label18})
+        Me.FinalSPGrpBx2.Controls.AddRange(New System.Windows.Forms.Control() {Me.FinalSPTxBx2, Me.FinalSPLbl2, Me.Label19})
+        Me.ControlGrpBx3.Controls.AddRange(New System.Windows.Forms.Control() {Me.SP3TxBx, Me.SP3Lbl})
+        Me.FinalSPGrpBx3.Controls.AddRange(New System.Windows.Forms.Control() {Me.FinalSPTxBx3, Me.FinalSPLbl3, Me.Label3})
+        Me.HoldbackGrpBx3.Controls.AddRange(New System.Windows.Forms.Control() {Me.HoldBackLimTxBx3, Me.HoldbackLimLbl3, Me.HoldBackLbl3, Me.HoldBackCmBx3, Me.Label10})
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.ExcelExportBtn, Me.ProfileProgressBar1, Me.ProfileNumberLbl, Me.CreateProfileBtn, Me.ViewProfileBtn, Me.ReturnBtn, Me.ProfileNameTxBx, Me.ProfileName, Me.FileLbl, Me.Panel1, Me.UpdateProfileBtn, Me.StepLstBx, Me.Label2, Me.InsertAfterBtn, Me.InsertBeforeBtn, Me.DeleteStepBtn, Me.ExportBtn, Me.ImportBtn, Me.CurrentStepLbl, Me.Button1, Me.StatusLabel})
+        Me.AutoScaleDimensions = New SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = AutoScaleMode.Font
+        Me.ClientSize = New Size(1182, 787)
+        Me.Name = "MCT4ProfileEditor"
+        Me.StartPosition = FormStartPosition.CenterScreen
+        Me.Text = "MCT4 Profile Editor"
+        Me.ResumeLayout(False)
+    End Sub
 End Class

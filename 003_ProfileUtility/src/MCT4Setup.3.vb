@@ -6,8 +6,7 @@ Partial Public Class MCT4Setup
     Inherits System.Windows.Forms.Form
 
     Public Function LocalIPs() As String()
-        Dim wmi = GetObject("winmgmts:{impersonationLevel=impersonate}!\\.\root\cimv2")
-        Dim adapters = wmi.ExecQuery("SELECT * FROM Win32_NetworkAdapterConfiguration WHERE IPEnabled = True")
+        Dim adapters = System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces().Select(Function(n) New With {.IPAddress = n.GetIPProperties().UnicastAddresses.Select(Function(a) a.Address.ToString()).ToArray()})
         Dim ips As String = ""
 
         Dim IPstring As String = ""

@@ -36,7 +36,7 @@ Partial Public Class MCT4Setup
                     SetupInfoTemp.F4ChannelNumber = 20
 
                     'Moved to trap the error
-                    MC4TInit(SetupInfoTemp, ControlMain, Me, Control, DataLogSetup, DataLogSettingsTemp)
+                    SetupExit2.MC4TInit(SetupInfoTemp, ControlMain, Me, Control, DataLogSetup, DataLogSettingsTemp)
                     SaveSettings.MCT4SaveSetupValues(SetupInfoTemp, ControlMain, SetupMenu)
 
                     ' When communication cannot start, the Else branch reports the codes and
@@ -44,11 +44,11 @@ Partial Public Class MCT4Setup
                     If GetProfileValues.StartPolling(ComPort, SetupInfoTemp, ControlMain, Control, SetupGraph, DataLogSetup, ProfileEditor, SendEnable) Then 'False is there to stop writing when starting polling.
                         ' The three node flags are copied after MenuItems() and before
                         ' DisplayAllMenus, which receives SetupInfoTemp.
-                        MenuItems()
+                        SaveMenuPw.MenuItems()
                         SetupInfoTemp.TuneNode = TuneMenu
                         SetupInfoTemp.Alarms14Node = Alarm14Menu
                         SetupInfoTemp.Alarms58Node = Alarm58Menu
-                        DisplayAllMenus(SetupInfoTemp)
+                        Display.DisplayAllMenus(SetupInfoTemp)
                         'Menu Stuff
                         FileName1 = "SettingsF4T" & SetupInfoTemp.F4tNumber & ".XML"
 
@@ -248,8 +248,8 @@ Partial Public Class MCT4Setup
                                         System.IO.Directory.CreateDirectory(SetupPath)
                                     End If
                                     If Not File.Exists(SettingsFile) Then
-                                        DisplayAllMenus(SetupInfoTemp) '8-30-21 Need to add to create menus on first go round
-                                        MenuItems()
+                                        Display.DisplayAllMenus(SetupInfoTemp) '8-30-21 Need to add to create menus on first go round
+                                        SaveMenuPw.MenuItems()
                                     End If
                                     ' Saves MainStartup.Menus, not the local SetupMenu.
                                     If Not File1.SaveXML(SettingsFile, MainStartup.Menus, GetType(MenuMgr)) Then

@@ -2030,8 +2030,8 @@ Public Class MonitorChart
     Private Sub AnnotateBtn_Click(sender As Object, e As EventArgs) Handles AnnotateBtn.Click
 
         Dim PostAnnotation As Boolean = False
-        Dim Font As Drawing.Font
-        Dim ForeColor As Drawing.Color
+        Dim Font As System.Drawing.Font
+        Dim ForeColor As System.Drawing.Color
         For Each series As Series In Chart1.Series
             If series.Enabled And series.Points.Count > 10 Then  ' *** ALLOW THE CALLOUT ONCE THE GRAPH HAS MORE THAN 10 POINTS
                 Dim calloutAnnotation1 As New CalloutAnnotation
@@ -2056,8 +2056,8 @@ Public Class MonitorChart
                 If MainStartup.Menus.AnnoFont IsNot Nothing Then
                     'Load the Saved Font
                     Dim converter As New FontConverter()
-                    Font = CType(converter.ConvertFromString(CStr(MainStartup.Menus.AnnoFont)), Drawing.Font)
-                    ForeColor = DirectCast(System.Drawing.Color.FromArgb(CInt(MainStartup.Menus.AnnoColor)), Drawing.Color)
+                    Font = CType(converter.ConvertFromString(CStr(MainStartup.Menus.AnnoFont)), System.Drawing.Font)
+                    ForeColor = DirectCast(System.Drawing.Color.FromArgb(CInt(MainStartup.Menus.AnnoColor)), System.Drawing.Color)
                     calloutAnnotation1.Font = Font
                     calloutAnnotation1.ForeColor = ForeColor
                 End If
@@ -2088,11 +2088,11 @@ Public Class MonitorChart
         ' here. AnnotateBtn_Click, by contrast, tests only for Nothing.
         If MainStartup.Menus.AnnoFont <> Nothing Then
             'Load Saved Annotate Font Properties
-            FontDialog1.Font = CType(converter.ConvertFromString(CStr(MainStartup.Menus.AnnoFont)), Drawing.Font)
-            FontDialog1.Color = DirectCast(System.Drawing.Color.FromArgb(CInt(MainStartup.Menus.AnnoColor)), Drawing.Color)
+            FontDialog1.Font = CType(converter.ConvertFromString(CStr(MainStartup.Menus.AnnoFont)), System.Drawing.Font)
+            FontDialog1.Color = DirectCast(System.Drawing.Color.FromArgb(CInt(MainStartup.Menus.AnnoColor)), System.Drawing.Color)
         End If
 
-        If FontDialog1.ShowDialog() <> DialogResult.Cancel Then
+        If FontDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.Cancel Then
             For Each annotation As Annotation In Chart1.Annotations
                 ' Apply same Font to all annotations Globally
                 annotation.Font = FontDialog1.Font
@@ -2415,7 +2415,7 @@ Public Class MonitorChart
     ''' 1.505) is wider than that area (ratio 1.385), so it fills the width at 5400 x about 3587. It
     ''' is then centred vertically, 156 px down.
     ''' </summary>
-    Private Sub PrintDocument1_PrintPage(sender As Object, e As Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+    Private Sub PrintDocument1_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         ' Allow Chart to Print on Even 8 1/2 x 11 Paper
         e.Graphics.PageUnit = GraphicsUnit.Pixel
         Dim blowPercentX As Single = e.Graphics.DpiX / 100

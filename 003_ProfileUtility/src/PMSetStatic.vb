@@ -24,15 +24,15 @@ Public Class PMSetStatic
             ' other than 19200 becomes 9600.
             AxMbaxp1 = MainStartup.AxMbaxp51Serial
             If SetupInfoTemp.BaudRate = 19200 Then
-                AxMbaxp1.BaudRate = MBAXPLib.enumBaud.baud19200
+                AxMbaxp1.BaudRate = MBAXPLib.enumBaud.B19200
             Else
-                AxMbaxp1.BaudRate = MBAXPLib.enumBaud.baud9600
+                AxMbaxp1.BaudRate = MBAXPLib.enumBaud.B9600
             End If
 
-            AxMbaxp1.ProtocolMode = MBAXPLib.enumMode.MBAXPModeRTU
-            AxMbaxp1.Parity = MBAXPLib.enumParity.NoParity
-            AxMbaxp1.StopBits = MBAXPLib.enumStopBits.OneBit
-            AxMbaxp1.DataBits = MBAXPLib.enumBits.EightBits
+            AxMbaxp1.ProtocolMode = MBAXPLib.enumMode.RTU
+            AxMbaxp1.Parity = MBAXPLib.enumParity.NONE
+            AxMbaxp1.StopBits = MBAXPLib.enumStopBits.One
+            AxMbaxp1.DataBits = MBAXPLib.enumBits.Eight
 
             AxMbaxp1.Connection = SetupInfoTemp.ComPort
         Else

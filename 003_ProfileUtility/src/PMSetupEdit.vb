@@ -256,7 +256,7 @@ Public Class PMSetupEdit
         ControlMain.Chart1.Enabled = False
         Dim Name As String = NameTxBx1.Text
         Dim Start As Boolean = True
-        PMSaveSetupEditValues(SetupInfoTemp, ControlMain, Me)
+        SaveSettings.PMSaveSetupEditValues(SetupInfoTemp, ControlMain, Me)
         SaveSetupEdit.PMSaveValues(SetupInfoTemp, Me, ControlMain)
         ' VB's Or does not short-circuit, so StartPolling always runs, even when the row's
         ' NetworkAddress is "Off Line". Either a successful poll or an off-line row is enough to
@@ -264,7 +264,7 @@ Public Class PMSetupEdit
         If GetProfileValues.StartPolling(ComPort, SetupInfoTemp, ControlMain, Control, SetupGraph, DataLogSetup, ProfileEditor, Start) = True Or MainStartup.DataGridView1.Rows(a).Cells("NetworkAddress").Value = "Off Line" = True Then
             ' Controller addresses are written only for rows that are on line.
             If Not MainStartup.DataGridView1.Rows(a).Cells("NetworkAddress").Value = "Off Line" Then
-                PMSaveSetupEditValues(SetupInfoTemp, ControlMain, Me)
+                SaveSettings.PMSaveSetupEditValues(SetupInfoTemp, ControlMain, Me)
                 PMSetupExit.SaveAdresses(ComPort, ControlMain, SetupInfoTemp, Control, Alarm1, DataLogSetup, SetupGraph, ProfileEditor, Tune, SetupInfoTemp.RuiOffset)
             End If
 
@@ -277,13 +277,13 @@ Public Class PMSetupEdit
             End If
 
             ' A failed save shows no message, and execution continues to the reload.
-            Dim Save As Boolean = SaveXML(Path, SetupInfoTemp, GetType(SetupInfo))
+            Dim Save As Boolean = File1.SaveXML(Path, SetupInfoTemp, GetType(SetupInfo))
             If Save = True Then
                 MessageBox.Show("Setup Saved")
             End If
 
             ' The file is reloaded so the grid and chart below show the stored values.
-            SetupInfoTemp = ReadFile(SetupInfoTemp, FileName)
+            SetupInfoTemp = GetSetupInfo.ReadFile(SetupInfoTemp, FileName)
 
 
 

@@ -19,14 +19,14 @@ Public Class PMStart
         If SetupInfoTemp.IPAddress.ToString.Contains("Slave") Then
             ax = MainStartup.AxMbaxp51Serial
             If SetupInfoTemp.BaudRate = 19200 Then
-                ax.BaudRate = MBAXPLib.enumBaud.Baud19200
+                ax.BaudRate = MBAXPLib.enumBaud.B19200
             Else
-                ax.BaudRate = MBAXPLib.enumBaud.Baud9600
+                ax.BaudRate = MBAXPLib.enumBaud.B9600
             End If
-            ax.ProtocolMode = MBAXPLib.enumMode.ModbusRTU
-            ax.Parity = MBAXPLib.enumParity.ParityNone
-            ax.StopBits = MBAXPLib.enumStopBits.StopBits1
-            ax.DataBits = MBAXPLib.enumBits.Bits8
+            ax.ProtocolMode = MBAXPLib.enumMode.RTU
+            ax.Parity = MBAXPLib.enumParity.NONE
+            ax.StopBits = MBAXPLib.enumStopBits.One
+            ax.DataBits = MBAXPLib.enumBits.Eight
             ax.Connection = SetupInfoTemp.ComPort
         Else
             ax = MainStartup.AxMbaxp1

@@ -463,18 +463,16 @@ Partial Public Class PM_Setup
 
 
     ''' <summary>
-    ''' Queries WMI on the local machine for IP-enabled adapters and returns every address they
-    ''' report, IPv4 and IPv6, as one array. Members are reached by late binding on Object.
+    ''' Lists the local network interfaces and returns every unicast address they report, IPv4
+    ''' and IPv6, as one array. Members are reached by late binding on Object.
     ''' </summary>
     Public Function LocalIPs() As String()
         Dim TempObject, AnObject As Object
         Dim MyNICs As Object
         Dim MyAddresses As String = ""
         Dim MyIPAddress As String = ""
-        TempObject = GetObject("winmgmts:{impersonationLevel=impersonate}!\\.\root\cimv2")
 
-        MyNICs = TempObject.ExecQuery("SELECT * FROM Win32_NetworkAdapterConfiguration " _
-                                     & "WHERE IPEnabled = True")
+        MyNICs = System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces().Select(Function(n) New With {.IPAddress = n.GetIPProperties().UnicastAddresses.Select(Function(a) a.Address.ToString()).ToArray()})
         For Each AnObject In MyNICs
             For Each MyIPAddress In AnObject.IPAddress
                 If MyAddresses.IndexOf(MyIPAddress) < 0 Then

@@ -24,7 +24,7 @@ Partial Public Class PM_Setup
 
         'Initialize Ethernet Communications
         ComPort.ConnectTimeout = 5000
-        ComPort.Connection = MBAXPLib.enumConnection.enumTCPConnection
+        ComPort.Connection = MBAXPLib.enumConnection.TCP_IP
         ComPort.LicenseKey("XXXX-XXXX-XXXX-XXXX-XXXX-XXXX")
         ' Closes the previous link so that OpenConnection below uses the newly set address. The
         ' string octet is compared with 0, so an address starting with 0 skips the close.

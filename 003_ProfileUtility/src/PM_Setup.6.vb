@@ -906,7 +906,7 @@ Partial Public Class PM_Setup
             SetupInfoTemp.ComType = True
             ' A non-zero result from PortCheck is stored as ComPortNumber; only a zero result
             ' stores the port text in ComPort.
-            NewPortNumber = PortCheck(newcomport)
+            NewPortNumber = Duplicate.PortCheck(newcomport)
             If (NewPortNumber <> 0) Then
                 SetupInfoTemp.ComPortNumber = NewPortNumber
             Else
@@ -1449,10 +1449,10 @@ Partial Public Class PM_Setup
         ' polling starts.
         Call SaveSettings.PMSaveSetupValues(SetupInfoTemp, ControlMain, Me)
 
-        IPaddr = IPLabel.Text
+        GlobalVariables.IPaddr = IPLabel.Text
         Password.TextBox1.Text = ""
         If ModbusRTUCkBx.Checked = False Then
-            IPLabel.Text = IPaddr
+            IPLabel.Text = GlobalVariables.IPaddr
             ' An empty label falls back to a fixed default address, which is also written back to
             ' the label.
             If IPLabel.Text = "" Then IPLabel.Text = "192.168.0.222"
@@ -1468,7 +1468,7 @@ Partial Public Class PM_Setup
                 ComPort.IPAddr3 = Int32.Parse(netaddr(2))
                 ComPort.IPAddr4 = Int32.Parse(netaddr(3))
                 ComPort.ConnectTimeout = 5000
-                ComPort.Connection = MBAXPLib.enumConnection.cnEthernet
+                ComPort.Connection = MBAXPLib.enumConnection.TCP_IP
             Catch
                 MessageBox.Show("IPAddress was entered in the wrong format XXX.XXX.XXX.XXX")
             End Try

@@ -7,6 +7,7 @@ Imports System.IO
 Public Class Permission
 
     Public Shared Sub PreventDelete(FilePath1 As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then Return ' Unix files carry no ACLs (SetAccessControl throws under Mono)
         ' Deny Delete Permissions
         Dim UsersGroup As String = "Everyone"
         Dim fsInfo As New FileInfo(FilePath1)
@@ -23,6 +24,7 @@ Public Class Permission
         fsInfo.SetAccessControl(fileSec)
     End Sub
     Public Shared Sub AllowDelete(FilePath1 As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then Return ' Unix files carry no ACLs (SetAccessControl throws under Mono)
         ' ReEnable Delete Permissions
         Dim UsersGroup As String = "Everyone"
         Dim fsInfo As New FileInfo(FilePath1)

@@ -18,7 +18,7 @@ Partial Public Class ProfileEditor
 
             Try
 
-                SelectForm.Used(Of ProfileEditor)(Me.Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName,
+                SelectForm.Used(Me.Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName,
                     Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms,
                    Me, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
                 If CreateProfileBtn.Text = "Create New Profile" Then
@@ -117,7 +117,7 @@ Partial Public Class ProfileEditor
             Dim flag As Boolean
             Try
 
-                SelectForm.Used(Of ProfileEditor)(Me.Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName,
+                SelectForm.Used(Me.Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName,
                     Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms,
                    Me, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
                 ' Only Yes goes ahead; No and Cancel both show the cancelled message.
@@ -460,7 +460,7 @@ Partial Public Class ProfileEditor
     Private Sub JumpProfileTxBx_TextChanged(sender As Object, e As EventArgs) Handles JumpProfileTxBx.TextChanged
         If IsLoaded Then
 
-            SelectForm.Used(Of ProfileEditor)(Me.Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName,
+            SelectForm.Used(Me.Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName,
                     Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms,
                    Me, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
             Try
@@ -500,7 +500,7 @@ Partial Public Class ProfileEditor
     Private Sub PID1TxBx_TextChanged(sender As Object, e As EventArgs) Handles PID1TxBx.TextChanged
         If IsLoaded Then
 
-            SelectForm.Used(Of ProfileEditor)(Me.Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName,
+            SelectForm.Used(Me.Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName,
                     Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms,
                    Me, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
             Try
@@ -543,7 +543,7 @@ Partial Public Class ProfileEditor
     Private Sub PID2TxBx_TextChanged(sender As Object, e As EventArgs) Handles PID2TxBx.TextChanged
         If IsLoaded Then
 
-            SelectForm.Used(Of ProfileEditor)(Me.Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName,
+            SelectForm.Used(Me.Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName,
                     Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms,
                    Me, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
             Try

@@ -13,7 +13,7 @@ Partial Class Security1
     Friend WithEvents UserNameTxBx As System.Windows.Forms.TextBox
     Friend WithEvents UserNameLbl As System.Windows.Forms.Label
     Friend WithEvents SubmitBtn As System.Windows.Forms.Button
-    Friend WithEvents Menus As System.Windows.Forms.TabPage
+    Friend WithEvents MenusPage As System.Windows.Forms.TabPage
     Friend WithEvents MainLbl As System.Windows.Forms.Label
     Friend WithEvents DetailTreeVw As System.Windows.Forms.TreeView
     Friend WithEvents NetworkLbl As System.Windows.Forms.Label

@@ -80,7 +80,7 @@ Partial Class Security1
         Me.UserNameTxBx = New System.Windows.Forms.TextBox()
         Me.UserNameLbl = New System.Windows.Forms.Label()
         Me.SubmitBtn = New System.Windows.Forms.Button()
-        Me.Menus = New System.Windows.Forms.TabPage()
+        Me.MenusPage = New System.Windows.Forms.TabPage()
         Me.ProfileControlLbl = New System.Windows.Forms.Label()
         Me.MainCkBx = New System.Windows.Forms.CheckBox()
         Me.MainLbl = New System.Windows.Forms.Label()
@@ -119,7 +119,7 @@ Partial Class Security1
         Me.AutoLogoutCkBx = New System.Windows.Forms.CheckBox()
         Me.AddUser.SuspendLayout()
         Me.RoleGpBx.SuspendLayout()
-        Me.Menus.SuspendLayout()
+        Me.MenusPage.SuspendLayout()
         Me.SecureTab.SuspendLayout()
         Me.EditUser.SuspendLayout()
         CType(Me.UsersDataGridView, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -348,22 +348,22 @@ Partial Class Security1
         '
         'Menus
         '
-        Me.Menus.Controls.Add(Me.ProfileControlLbl)
-        Me.Menus.Controls.Add(Me.MainCkBx)
-        Me.Menus.Controls.Add(Me.MainLbl)
-        Me.Menus.Controls.Add(Me.DetailTreeVw)
-        Me.Menus.Controls.Add(Me.NetworkLbl)
-        Me.Menus.Controls.Add(Me.NetworkTreeVw)
-        Me.Menus.Controls.Add(Me.Label5)
-        Me.Menus.Controls.Add(Me.TypeListBx)
-        Me.Menus.Controls.Add(Me.SaveBtn)
-        Me.Menus.Location = New System.Drawing.Point(4, 25)
-        Me.Menus.Name = "Menus"
-        Me.Menus.Padding = New System.Windows.Forms.Padding(3)
-        Me.Menus.Size = New System.Drawing.Size(802, 588)
-        Me.Menus.TabIndex = 0
-        Me.Menus.Text = "User Access"
-        Me.Menus.UseVisualStyleBackColor = True
+        Me.MenusPage.Controls.Add(Me.ProfileControlLbl)
+        Me.MenusPage.Controls.Add(Me.MainCkBx)
+        Me.MenusPage.Controls.Add(Me.MainLbl)
+        Me.MenusPage.Controls.Add(Me.DetailTreeVw)
+        Me.MenusPage.Controls.Add(Me.NetworkLbl)
+        Me.MenusPage.Controls.Add(Me.NetworkTreeVw)
+        Me.MenusPage.Controls.Add(Me.Label5)
+        Me.MenusPage.Controls.Add(Me.TypeListBx)
+        Me.MenusPage.Controls.Add(Me.SaveBtn)
+        Me.MenusPage.Location = New System.Drawing.Point(4, 25)
+        Me.MenusPage.Name = "Menus"
+        Me.MenusPage.Padding = New System.Windows.Forms.Padding(3)
+        Me.MenusPage.Size = New System.Drawing.Size(802, 588)
+        Me.MenusPage.TabIndex = 0
+        Me.MenusPage.Text = "User Access"
+        Me.MenusPage.UseVisualStyleBackColor = True
         '
         'ProfileControlLbl
         '
@@ -650,7 +650,7 @@ Partial Class Security1
         '
         'SecureTab
         '
-        Me.SecureTab.Controls.Add(Me.Menus)
+        Me.SecureTab.Controls.Add(Me.MenusPage)
         Me.SecureTab.Controls.Add(Me.AddUser)
         Me.SecureTab.Controls.Add(Me.EditUser)
         Me.SecureTab.Controls.Add(Me.TabPage1)
@@ -996,8 +996,8 @@ Partial Class Security1
         Me.AddUser.PerformLayout()
         Me.RoleGpBx.ResumeLayout(False)
         Me.RoleGpBx.PerformLayout()
-        Me.Menus.ResumeLayout(False)
-        Me.Menus.PerformLayout()
+        Me.MenusPage.ResumeLayout(False)
+        Me.MenusPage.PerformLayout()
         Me.SecureTab.ResumeLayout(False)
         Me.EditUser.ResumeLayout(False)
         CType(Me.UsersDataGridView, System.ComponentModel.ISupportInitialize).EndInit()

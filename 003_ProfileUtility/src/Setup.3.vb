@@ -383,14 +383,11 @@ Partial Public Class Setup
     Public Function LocalIPs() As String()
 
 
-        'guaranteed to work on a windows machine
         Dim winmgmts As Object
         Dim wmiQuery As Object
-        'get a Wmi object--main wmi object
-        winmgmts = GetObject("winmgmts:{impersonationLevel=impersonate}!\\.\root\cimv2")
-        ' Only adapters with IP enabled are returned. Each one's IPAddress array can hold both
-        ' IPv4 and IPv6 entries.
-        wmiQuery = winmgmts.ExecQuery("SELECT * FROM Win32_NetworkAdapterConfiguration WHERE IPEnabled = True")
+        ' Every network interface with its unicast addresses (WMI is Windows-only). Each one's
+        ' IPAddress array can hold both IPv4 and IPv6 entries.
+        wmiQuery = System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces().Select(Function(n) New With {.IPAddress = n.GetIPProperties().UnicastAddresses.Select(Function(a) a.Address.ToString()).ToArray()})
 
         Dim netAdapter As Object 'this will iterate over our network adapters
         Dim ipaddr As Object 'ip adddress object

@@ -64,7 +64,5 @@ Partial Public Class Setup
 
     Public ScannedArray() As String
 
-    Public LimitUsed2 As String
-    Public LimitSlotNum2 As Integer
 
 End Class

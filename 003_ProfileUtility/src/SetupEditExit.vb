@@ -1111,17 +1111,17 @@ Public Class SetupEditExit
 
             Dim menuVisibilityFlag As Boolean = False
 
-            For Each data In varData
+            For Each item In varData
                 Try
                     ' Determine visibility based on varButton and varType
-                    Dim visible As Boolean = (data.VarButton = "Used")
-                    Dim isDigitalType As Boolean = (data.VarType = "Digital")
+                    Dim visible As Boolean = (item.VarButton = "Used")
+                    Dim isDigitalType As Boolean = (item.VarType = "Digital")
 
                     ' Get the properties of Variables form
-                    Dim varBtnPropertyInfo As PropertyInfo = variables.GetType().GetProperty($"VarBtn{data.Index}", BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance)
-                    Dim digitalLblPropertyInfo As PropertyInfo = variables.GetType().GetProperty($"DigitalLbl{data.Index}", BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance)
-                    Dim aVarBtnPropertyInfo As PropertyInfo = variables.GetType().GetProperty($"AVarBtn{data.Index}", BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance)
-                    Dim analogLblPropertyInfo As PropertyInfo = variables.GetType().GetProperty($"AnalogLbl{data.Index}", BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance)
+                    Dim varBtnPropertyInfo As PropertyInfo = variables.GetType().GetProperty($"VarBtn{item.Index}", BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance)
+                    Dim digitalLblPropertyInfo As PropertyInfo = variables.GetType().GetProperty($"DigitalLbl{item.Index}", BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance)
+                    Dim aVarBtnPropertyInfo As PropertyInfo = variables.GetType().GetProperty($"AVarBtn{item.Index}", BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance)
+                    Dim analogLblPropertyInfo As PropertyInfo = variables.GetType().GetProperty($"AnalogLbl{item.Index}", BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance)
 
                     ' Get the UI controls
                     Dim varBtn As Button = CType(varBtnPropertyInfo?.GetValue(variables), Button)

@@ -8,7 +8,7 @@ Public Class SetupEditInit
     Shared Sub SetupInit(SetupInfoTemp As SetupInfo, Setup1 As Profile.Utility.SetupEdit)
         ' When Version is Nothing, the whole fill is skipped and every control keeps its current
         ' value. The same guard wraps each method in this class.
-        If Version IsNot Nothing Then
+        If GlobalVariables.Version IsNot Nothing Then
             ' Any text left in the password box is cleared each time this screen is filled.
             Password.TextBox1.Text = ""
             Setup1.ProfileCkBx.Checked = SetupInfoTemp.ProfileUsed
@@ -397,7 +397,7 @@ Public Class SetupEditInit
     ''' digital inputs.
     ''' </summary>
     Shared Sub F4SetupInit(SetupInfoTemp As SetupInfo, Setup1 As F4SetupEdit)
-        If Version IsNot Nothing Then
+        If GlobalVariables.Version IsNot Nothing Then
             Setup1.F4NameTxtBx.Text = SetupInfoTemp.F4tName
             ' Only the exact string "YES" shows this zone's loop combo and units box. VB string
             ' equality treats Nothing as an empty string, so a missing value takes the NO branch
@@ -538,7 +538,7 @@ Public Class SetupEditInit
     ''' alarms, one limit button and two read-only flags.
     ''' </summary>
     Shared Sub PMSetupInit(SetupInfoTemp As SetupInfo, Setup1 As PMSetupEdit)
-        If Version IsNot Nothing Then
+        If GlobalVariables.Version IsNot Nothing Then
             Setup1.PMNameTxtBx.Text = SetupInfoTemp.F4tName
             Setup1.ProfileCkBx.Checked = SetupInfoTemp.ProfileUsed
             If SetupInfoTemp.ZoneButton1 = "YES" Then
@@ -618,7 +618,7 @@ Public Class SetupEditInit
     ''' third loop, six events and outputs, eight alarms and six read-only flags.
     ''' </summary>
     Shared Sub MCT4SetupInit(SetupInfoTemp As SetupInfo, Setup1 As MCT4SetupEdit)
-        If Version IsNot Nothing Then
+        If GlobalVariables.Version IsNot Nothing Then
             Setup1.NameTxtBx.Text = SetupInfoTemp.F4tName
             ' MCT4Config is used directly as the combo box index and must be in range for
             ' CtrlTypeCmBx.

@@ -371,4 +371,27 @@ Public Class SetupForm
         Return errMessage
     End Function
 
+    ''' <summary>
+    ''' Writes the entries back to the controller and to the saved setup, then closes the window.
+    ''' A setpoint or deviation that does not parse leaves the controller's value as it was.
+    ''' </summary>
+    Private Sub ExitButton_Click(sender As Object, e As EventArgs)
+        Try
+            Dim Value As Double
+            If ovenController IsNot Nothing Then
+                If Double.TryParse(txtSetpoint.Text, Value) Then ovenController.TemperatureSetpoint = Value
+                If Double.TryParse(txtDeviation.Text, Value) Then ovenController.TemperatureDeviation = Value
+                ovenController.AlarmEnabled = chkAlarmEnabled.Checked
+            End If
+            If setupInfo IsNot Nothing Then
+                setupInfo.MonitorPV = PVLstBx.SelectedItem
+                setupInfo.MonitorTempSP = txtSetpoint.Text
+                setupInfo.MonitorDev = txtDeviation.Text
+                setupInfo.MonitorAudible = chkAlarmEnabled.Checked
+            End If
+        Catch ex As Exception
+        End Try
+        Close()
+    End Sub
+
 End Class

@@ -29,7 +29,7 @@ Partial Public Class SetupMonitorGraph
     Public Control As Control1
     Dim Alarm11 As Utility.Alarm1
     Dim Alarm22 As Utility.Alarm2
-    Dim Limit As Utility.Limit
+    Dim Limit As Limit
     Dim SetupGraph As SetupGraph
     Dim Tune As Utility.Tune
     Dim DataLogSetup As DataLogSetup

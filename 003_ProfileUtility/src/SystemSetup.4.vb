@@ -438,7 +438,7 @@ Partial Public Class SystemSetup
                 If PLCCkBx.Checked Then
                     'Connect to PLC ComPort
                     ComPort = MainStartup.AxMbaxpPLC
-                    ComPort.Connection = MBAXPLib.enumConnection.cnEthernet
+                    ComPort.Connection = MBAXPLib.enumConnection.TCP_IP
                     ComPort.LicenseKey("YOUR-LICENSE-KEY")
                     Dim IPAddr() As String = MainStartup.Menus.PLCIPAddr.Split(".")
                     ComPort.IPAddr1 = CShort(IPAddr(0))

@@ -68,9 +68,9 @@ Partial Public Class Tune
     Dim il As Utility.Tune
     Dim DataLogSetup As DataLogSetup
     Dim SoftAlarms As SoftAlarms
-    Dim ProfileEditor As Profile.ProfileEditor
-    Private ViewData As Profile.ViewData
-    Private Profile1 As Profile.Profile1
+    Dim ProfileEditor As ProfileEditor
+    Private ViewData As ViewData
+    Private Profile1 As Profile1
     Private F4SetupEdit As F4SetupEdit
     ''' <summary>
     ''' This starts as an empty string rather than Nothing, so members such as Length can be read

@@ -1,6 +1,21 @@
 Partial Class MainStartup
     Inherits System.Windows.Forms.Form
 
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
@@ -1882,4 +1897,101 @@ Partial Class MainStartup
 
     End Sub
 
+    Friend WithEvents F4tName As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AlarmState As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ActiveProfile As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ProfileStatus As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CurrentStep As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents StepNumber As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents StepTime As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TotalTime As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents NetworkAddress As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend Shadows WithEvents Enabled As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents AddNewD4TOnlineMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditD4TConfigurationMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents QualityControlMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewAuditTrailMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportAuditTrailMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RemotePCMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SystemInformationMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DisplayScalingMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AxMbaxpRUI1 As AxMBAXPLib.AxMbaxp
+    Friend WithEvents MQTTStatusLbl As System.Windows.Forms.Label
+    Friend WithEvents ServerOnPxBx As System.Windows.Forms.PictureBox
+    Friend WithEvents PublishTimer As System.Windows.Forms.Timer
+    Friend WithEvents FastTimer As System.Windows.Forms.Timer
+    Friend WithEvents VersionToolStripLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ComStatusLbl20 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ComStatusLbl21 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ComStatusLbl22 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ComStatusLbl23 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ComStatusLbl24 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ComStatusLbl25 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel4 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel5 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel6 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel7 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel8 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel9 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel10 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel11 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel12 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel13 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel14 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel15 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel16 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel17 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel18 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel19 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel20 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel21 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel22 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel23 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel24 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel25 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel26 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel27 As System.Windows.Forms.ToolStripStatusLabel
+    'Pages and controls of the PLC I/O and analyzer tabs that SystemSetup adds to MainTab (not built here).
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
+    Friend WithEvents InputTxBx1 As System.Windows.Forms.TextBox
+    Friend WithEvents InputTxBx2 As System.Windows.Forms.TextBox
+    Friend WithEvents InputTxBx3 As System.Windows.Forms.TextBox
+    Friend WithEvents InputTxBx4 As System.Windows.Forms.TextBox
+    Friend WithEvents InputTxBx5 As System.Windows.Forms.TextBox
+    Friend WithEvents InputTxBx6 As System.Windows.Forms.TextBox
+    Friend WithEvents InputTxBx7 As System.Windows.Forms.TextBox
+    Friend WithEvents InputTxBx8 As System.Windows.Forms.TextBox
+    Friend WithEvents InputTxBx9 As System.Windows.Forms.TextBox
+    Friend WithEvents InputTxBx10 As System.Windows.Forms.TextBox
+    Friend WithEvents InputTxBx11 As System.Windows.Forms.TextBox
+    Friend WithEvents InputTxBx12 As System.Windows.Forms.TextBox
+    Friend WithEvents OutputTxBx1 As System.Windows.Forms.TextBox
+    Friend WithEvents OutputTxBx2 As System.Windows.Forms.TextBox
+    Friend WithEvents OutputTxBx3 As System.Windows.Forms.TextBox
+    Friend WithEvents OutputTxBx4 As System.Windows.Forms.TextBox
+    Friend WithEvents OutputTxBx5 As System.Windows.Forms.TextBox
+    Friend WithEvents OutputTxBx6 As System.Windows.Forms.TextBox
+    Friend WithEvents OutputTxBx7 As System.Windows.Forms.TextBox
+    Friend WithEvents OutputTxBx8 As System.Windows.Forms.TextBox
+    Friend WithEvents VibeLevelTxBx As System.Windows.Forms.TextBox
+    Friend WithEvents VibePressureTxBx As System.Windows.Forms.TextBox
+    Friend WithEvents UrlTextTxBx As System.Windows.Forms.TextBox
+    Friend WithEvents UrlTextTxBx2 As System.Windows.Forms.TextBox
+    Friend WithEvents UrlTextTxBx4 As System.Windows.Forms.TextBox
+    Friend WithEvents UrlTextTxBx5 As System.Windows.Forms.TextBox
+    Friend WithEvents WebView22 As Microsoft.Web.WebView2.WinForms.WebView2
+    Friend WithEvents WebView23 As Microsoft.Web.WebView2.WinForms.WebView2
+    Friend WithEvents WebView24 As Microsoft.Web.WebView2.WinForms.WebView2
+    Friend WithEvents WebView25 As Microsoft.Web.WebView2.WinForms.WebView2
+    Friend WithEvents WebView26 As Microsoft.Web.WebView2.WinForms.WebView2
+    Friend WithEvents AxMbaxpPLC As AxMBAXPLib.AxMbaxp
+    Friend WithEvents EditMenuMenuItem As System.Windows.Forms.ToolStripMenuItem
 End Class

@@ -145,7 +145,7 @@ Partial Public Class Setup
             ComPort.IPAddr3 = CShort(ipParts(2))
             ComPort.IPAddr4 = CShort(ipParts(3))
             ComPort.ConnectTimeout = 5000  ' 5 second timeout
-            ComPort.Connection = MBAXPLib.enumConnection.ENET0  ' Activates Ethernet Port to Com 0
+            ComPort.Connection = MBAXPLib.enumConnection.TCP_IP  ' Activates Ethernet Port to Com 0
             WriteToLog($"Ethernet settings configured for IP: {IPAddress1}")
         Catch ex As Exception
             WriteToLog($"Error configuring Ethernet settings: {ex.Message}")

@@ -1,0 +1,92 @@
+''' <summary>
+''' Starts the controller stand-in (stubs/device/modbus_device.py, Debian's python3-pymodbus) on
+''' 127.0.0.1:502, the port AxMbaxp uses when TCPIPPort is not set, with holding register 1328
+''' (the F4T units register, Main1.UnitsAddr) preset to 30 (°F). It is stopped after the tests.
+''' </summary>
+Public Class ModbusDeviceFixture
+    Implements System.IDisposable
+
+    Private ReadOnly Device As System.Diagnostics.Process
+
+    Public Sub New()
+        Dim Dir As New System.IO.DirectoryInfo(System.AppDomain.CurrentDomain.BaseDirectory)
+        Do Until Dir Is Nothing OrElse System.IO.File.Exists(System.IO.Path.Combine(Dir.FullName, "stubs", "device", "modbus_device.py"))
+            Dir = Dir.Parent
+        Loop
+        Dim Script As String = System.IO.Path.Combine(Dir.FullName, "stubs", "device", "modbus_device.py")
+        Device = System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo("/usr/bin/python3", """" & Script & """ --port 502 --hr 1328=30") With {.UseShellExecute = False})
+        ' Wait up to 10 s until the device takes connections.
+        For i As Integer = 1 To 100
+            Try
+                Using Probe As New System.Net.Sockets.TcpClient("127.0.0.1", 502)
+                End Using
+                Exit For
+            Catch ex As System.Net.Sockets.SocketException
+                System.Threading.Thread.Sleep(100)
+            End Try
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements System.IDisposable.Dispose
+        Device.Kill()
+        Device.WaitForExit()
+    End Sub
+End Class
+
+Public Class ModbusTests
+    Implements IClassFixture(Of ModbusDeviceFixture)
+
+    ''' <summary>An F4T on the device stand-in, as the program's settings name it.</summary>
+    Private Shared Function F4TSetup() As SetupInfo
+        Dim SetupInfoTemp As New SetupInfo
+        SetupInfoTemp.IPAddress = "127.0.0.1"
+        SetupInfoTemp.NetworkAddr = 1
+        SetupInfoTemp.F4ChannelNumber = 0
+        Return SetupInfoTemp
+    End Function
+
+    ''' <summary>A port set up the way the program sets one from SetupInfo.IPAddress.</summary>
+    Private Shared Function OpenPort(SetupInfoTemp As SetupInfo) As AxMBAXPLib.AxMbaxp
+        Dim ComPort As New AxMBAXPLib.AxMbaxp
+        Dim IPParts() As String = SetupInfoTemp.IPAddress.ToString.Split("."c)
+        ComPort.IPAddr1 = CShort(IPParts(0))
+        ComPort.IPAddr2 = CShort(IPParts(1))
+        ComPort.IPAddr3 = CShort(IPParts(2))
+        ComPort.IPAddr4 = CShort(IPParts(3))
+        ComPort.ConnectTimeout = 5000
+        Assert.True(ComPort.OpenConnection())
+        Return ComPort
+    End Function
+
+    <Fact>
+    Public Sub F4TSetpointIsWrittenToTheControllerAndReadBack()
+        Dim SetupInfoTemp As SetupInfo = F4TSetup()
+        Dim ControlMain As New Main1
+
+        F4TSetStatic.Setpoint(SetupInfoTemp, "1", "42.5")
+
+        Dim ComPort As AxMBAXPLib.AxMbaxp = OpenPort(SetupInfoTemp)
+        ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.SetPoint1Addr, 2, MainStartup.UpdateRate0)
+        ComPort.UpdateOnce(0)
+        For i As Integer = 1 To 500
+            If Not ComPort.IsBusy(0) Then Exit For
+            System.Threading.Thread.Sleep(10)
+        Next
+        Assert.Equal(0, CInt(ComPort.GetResult(0)))
+        Assert.Equal(42.5F, ComPort.Float(0, 0))
+        ComPort.CloseConnection()
+    End Sub
+
+    <Fact>
+    Public Sub F4TUnitsAreReadFromTheController()
+        Dim SetupInfoTemp As SetupInfo = F4TSetup()
+        Dim ControlMain As New Main1
+        Dim ComPort As AxMBAXPLib.AxMbaxp = OpenPort(SetupInfoTemp)
+
+        Read.F4TUnits(SetupInfoTemp, ControlMain, ComPort)
+
+        Assert.Equal("30", ControlMain.Units0.ToString)
+        Assert.Equal(Chr(176) & "F", ControlMain.Units)
+        ComPort.CloseConnection()
+    End Sub
+End Class
