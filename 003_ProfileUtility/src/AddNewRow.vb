@@ -1,5 +1,17 @@
 Public Class AddNewRow
     ''' <summary>
+    ''' Adds the grid row of a saved controller: its name and network address, and in the
+    ''' "Communications Enabled" column whether its Modbus connection is open; the web grid gets a
+    ''' row with its name. While the comms pop-up is active the controller is logged on line.
+    ''' </summary>
+    Public Shared Sub AddRow(ByVal ComPort As AxMBAXPLib.AxMbaxp, ByRef SetupInfoTemp As SetupInfo)
+        Dim RowIndex As Integer = MainStartup.DataGridView1.Rows.Add(New String(8) {SetupInfoTemp.F4tName, "", "", "", "", "", "", "", SetupInfoTemp.IPAddress})
+        MainStartup.DataGridView1.Rows(RowIndex).Cells("Enabled").Value = ComPort.IsConnected()
+        MainStartup.WebGridView2.Rows.Add(New String(7) {SetupInfoTemp.F4tName, "", "", "", "", "", "", ""})
+        AddComOK(SetupInfoTemp)
+    End Sub
+
+    ''' <summary>
     ''' Adds an "On-Line" row only while the comms pop-up is active and the last logged row belongs
     ''' to this controller. The table must already hold at least one row, or the index Count - 1 is
     ''' -1 and throws.

@@ -22,12 +22,12 @@ Partial Public Class Analog
     Dim Tune As Tune, DataLogSetup As DataLogSetup, Limit As Limit, ViewData As ViewData, Profile1 As Profile1, SetupEdit As SetupEdit, F4SetupEdit As F4SetupEdit
     Dim SoftAlarms As SoftAlarms, ProfileEditor As ProfileEditor, SetupGraph As SetupGraph, PMSetupEdit As PMSetupEdit, Variables As Variables, SetPointEdit As Analog
     Dim DataLogSettingsTemp As DataLogSettings, Database As Database, ReportSettingsTemp As ReportMgr, Tolerance As Tolerance, PidSets As PidSets, rs As New Resize
-    Dim isLoaded As Boolean, HideFlag As Boolean, wasMinimized As Boolean, previousFormSize As Drawing.Size, minWidth As Integer, minHeight As Integer
+    Dim isLoaded As Boolean, HideFlag As Boolean, wasMinimized As Boolean, previousFormSize As System.Drawing.Size, minWidth As Integer, minHeight As Integer
     Private Const GridSize As Integer = 20
     Private Const WM_SYSCOMMAND As Integer = &H112
     Private CurrentEditState As EditState = EditState.None
     Private SelectedLabel As Label
-    Private labelPositionsBeforeMinimize As New Dictionary(Of String, Drawing.Point)
+    Private labelPositionsBeforeMinimize As New Dictionary(Of String, System.Drawing.Point)
 
     Private Sub ConstrainAllVisibleLabels()
         ' Any exception, such as a label field being Nothing, ends the pass silently. Labels

@@ -311,6 +311,7 @@ Public Class BatchInfo
                 Dim brush As SolidBrush = New SolidBrush(Color.LightGray)
                 Dim brush2 As SolidBrush = New SolidBrush(Color.White)
                 Dim pen As System.Drawing.Pen = New Pen(Color.Black)
+                If PdfSharp.Fonts.GlobalFontSettings.FontResolver Is Nothing Then PdfSharp.Fonts.GlobalFontSettings.FontResolver = New DejaVuFontResolver()
                 Dim XFont1 = New PdfSharp.Drawing.XFont("Arial", 8)
                 Dim format As StringFormat = New StringFormat()
                 format.Alignment = StringAlignment.Center
@@ -475,7 +476,8 @@ Public Class BatchInfo
             Dim txtline4 As String = " "
             Dim txtline5 As String = " "
             Dim txtline6 As String = " "
-            Dim XFont1 = New PdfSharp.Drawing.XFont("Microsoft Sans Serif", 8, PdfSharp.Drawing.XFontStyle.Regular)
+            If PdfSharp.Fonts.GlobalFontSettings.FontResolver Is Nothing Then PdfSharp.Fonts.GlobalFontSettings.FontResolver = New DejaVuFontResolver()
+            Dim XFont1 = New PdfSharp.Drawing.XFont("Microsoft Sans Serif", 8, PdfSharp.Drawing.XFontStyleEx.Regular)
             If dt.Columns.Count > 0 Then dt.Columns(0).ColumnName = " " & SetupInfoTemp.BatchCol0
             If dt.Columns.Count > 4 Then dt.Columns(4).ColumnName = " " & SetupInfoTemp.BatchCol1
             If dt.Columns.Count > 8 Then dt.Columns(8).ColumnName = " " & SetupInfoTemp.BatchCol2
@@ -543,7 +545,7 @@ Public Class BatchInfo
             page.Orientation = PdfSharp.PageOrientation.Landscape
             Dim gfx = PdfSharp.Drawing.XGraphics.FromPdfPage(page)
 
-            Dim XFont = New PdfSharp.Drawing.XFont("Arial", 8, PdfSharp.Drawing.XFontStyle.Regular)
+            Dim XFont = New PdfSharp.Drawing.XFont("Arial", 8, PdfSharp.Drawing.XFontStyleEx.Regular)
             Dim cellFormat = New PdfSharp.Drawing.XStringFormat()
             cellFormat.LineAlignment = PdfSharp.Drawing.XLineAlignment.Center
             cellFormat.Alignment = PdfSharp.Drawing.XStringAlignment.Center
@@ -577,10 +579,9 @@ Public Class BatchInfo
             Chart1.Size = New Size(tempChart.Width, tempChart.Height)
             ' Save the chart image to disk
             Dim bmp As New Bitmap(ms)
-            ' XImage is loaded from this path below, so the folder must exist. Each export
-            ' overwrites the file. If the folder is missing or the file is locked, Save throws and
-            ' the Catch at the end ends the export with no PDF and no message.
-            Dim imageFilePath As String = "C:\Temp\capture.jpg"
+            ' XImage is loaded from this path below. Each export overwrites the file. If the file is
+            ' locked, Save throws and the Catch at the end ends the export with no PDF and no message.
+            Dim imageFilePath As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "capture.jpg")
             bmp.Save(imageFilePath, System.Drawing.Imaging.ImageFormat.Jpeg)
 
             ' Render the chart image on the PDF
@@ -803,7 +804,7 @@ Public Class BatchInfo
     ''' </summary>
     Sub DrawBatchTable(dt As DataTable, gfx As PdfSharp.Drawing.XGraphics, marginLeft As Double, marginTop As Double, document As PdfSharp.Pdf.PdfDocument, page As PdfSharp.Pdf.PdfPage)
 
-        Dim XFont1 = New PdfSharp.Drawing.XFont("Microsoft Sans Serif", 8, PdfSharp.Drawing.XFontStyle.Regular)
+        Dim XFont1 = New PdfSharp.Drawing.XFont("Microsoft Sans Serif", 8, PdfSharp.Drawing.XFontStyleEx.Regular)
         dt.Columns(0).ColumnName = " " & SetupInfoTemp.BatchCol0
         dt.Columns(4).ColumnName = " " & SetupInfoTemp.BatchCol1
         dt.Columns(8).ColumnName = " " & SetupInfoTemp.BatchCol2
@@ -854,7 +855,7 @@ Public Class BatchInfo
 
         gfx = PdfSharp.Drawing.XGraphics.FromPdfPage(page)
 
-        Dim XFont = New PdfSharp.Drawing.XFont("Arial", 8, PdfSharp.Drawing.XFontStyle.Regular)
+        Dim XFont = New PdfSharp.Drawing.XFont("Arial", 8, PdfSharp.Drawing.XFontStyleEx.Regular)
         Dim cellFormat = New PdfSharp.Drawing.XStringFormat()
         cellFormat.LineAlignment = PdfSharp.Drawing.XLineAlignment.Center
         cellFormat.Alignment = PdfSharp.Drawing.XStringAlignment.Center
@@ -940,4 +941,18 @@ Public Class BatchInfo
     End Sub
 
 
+End Class
+
+''' <summary>
+''' PDFsharp 6 (Core build) finds no fonts by itself: every family the PDFs ask for ("Arial",
+''' "Microsoft Sans Serif") is drawn with DejaVu Sans, regular or bold, from Debian's font folder.
+''' </summary>
+Public Class DejaVuFontResolver
+    Implements PdfSharp.Fonts.IFontResolver
+    Public Function ResolveTypeface(familyName As String, bold As Boolean, italic As Boolean) As PdfSharp.Fonts.FontResolverInfo Implements PdfSharp.Fonts.IFontResolver.ResolveTypeface
+        Return New PdfSharp.Fonts.FontResolverInfo(If(bold, "DejaVuSans-Bold", "DejaVuSans"))
+    End Function
+    Public Function GetFont(faceName As String) As Byte() Implements PdfSharp.Fonts.IFontResolver.GetFont
+        Return File.ReadAllBytes("/usr/share/fonts/truetype/dejavu/" & faceName & ".ttf")
+    End Function
 End Class

@@ -84,7 +84,7 @@ Partial Public Class Control1
                     End Select
                     'Audit Trail
                     If (MainStartup.Menus.AuditEnableCkBx = True) Then _
-                        Controller(ControlMain, TempControlMode, CMode3Label.Text, "Change Control Mode " & SetupInfoTemp.ZoneName3, SetupInfoTemp, DataLogSettingsTemp)
+                        AddAudit.Controller(ControlMain, TempControlMode, CMode3Label.Text, "Change Control Mode " & SetupInfoTemp.ZoneName3, SetupInfoTemp, DataLogSettingsTemp)
                 End If
                 ' Login1 is disposed here and on the rejected branch, whether or not it was shown.
                 Login1.Dispose()
@@ -175,7 +175,7 @@ Partial Public Class Control1
                     End Select
                     'Audit Trail
                     If (MainStartup.Menus.AuditEnableCkBx = True) Then _
-                        Controller(ControlMain, TempControlMode, CMode4Label.Text, "Change Control Mode " & SetupInfoTemp.ZoneName4, SetupInfoTemp, DataLogSettingsTemp)
+                        AddAudit.Controller(ControlMain, TempControlMode, CMode4Label.Text, "Change Control Mode " & SetupInfoTemp.ZoneName4, SetupInfoTemp, DataLogSettingsTemp)
                 End If
                 Login1.Dispose()
 
@@ -260,7 +260,7 @@ Partial Public Class Control1
                     End Select
                     'Audit Trail
                     If (MainStartup.Menus.AuditEnableCkBx = True) Then _
-                        Controller(ControlMain, TempControlMode, CMode4Label.Text, "Change Control Mode " & SetupInfoTemp.ZoneName4, SetupInfoTemp, DataLogSettingsTemp)
+                        AddAudit.Controller(ControlMain, TempControlMode, CMode4Label.Text, "Change Control Mode " & SetupInfoTemp.ZoneName4, SetupInfoTemp, DataLogSettingsTemp)
                 End If
                 Login1.Dispose()
 

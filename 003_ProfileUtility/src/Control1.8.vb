@@ -42,7 +42,7 @@ Partial Public Class Control1
                     ComPort.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, ControlMain.RampActionAddr2 + SetupInfoTemp.RuiOffset, MainStartup.UpdateRate0)
                     ComPort.Register(0, 0) = Temp
                     ComPort.UpdateOnce(0)
-                    If F4CommOK(ComPort) = True Then
+                    If WaitFor.F4CommOK(ComPort) = True Then
                     End If
 
                     ' Disposing the default Login1 instance means the next access creates a new
@@ -118,7 +118,7 @@ Partial Public Class Control1
                     Else
                         MessageBox.Show("Ramp Rate is not a valid entry")
                     End If
-                    If F4CommOK(ComPort) = True Then
+                    If WaitFor.F4CommOK(ComPort) = True Then
                     End If
                     If Not TempValue Is RampRateLbl1.Text And Not TempValue Is "" Then
                         ' The new value is logged as the parsed number, not the typed text. For
@@ -164,7 +164,7 @@ Partial Public Class Control1
                     Else
                         MessageBox.Show("Ramp Rate is not a valid entry")
                     End If
-                    If F4CommOK(ComPort) = True Then
+                    If WaitFor.F4CommOK(ComPort) = True Then
                     End If
                     If Not TempValue Is RampRateLbl2.Text And Not TempValue Is "" Then
                         AddAudit.Controller(ControlMain, TempValue, SetPoint.ToString, "Change Ramp Rate " & SetupInfoTemp.ZoneName2, SetupInfoTemp, DataLogSettingsTemp)
@@ -205,7 +205,7 @@ Partial Public Class Control1
                     Else
                         MessageBox.Show("Ramp Rate is not a valid entry")
                     End If
-                    If F4CommOK(ComPort) = True Then
+                    If WaitFor.F4CommOK(ComPort) = True Then
                     End If
                     If Not TempValue Is RampRateLbl3.Text And Not TempValue Is "" Then
                         AddAudit.Controller(ControlMain, TempValue, SetPoint.ToString, "Change Ramp Rate " & SetupInfoTemp.ZoneName3, SetupInfoTemp, DataLogSettingsTemp)
@@ -246,7 +246,7 @@ Partial Public Class Control1
                     Else
                         MessageBox.Show("Ramp Rate is not a valid entry")
                     End If
-                    If F4CommOK(ComPort) = True Then
+                    If WaitFor.F4CommOK(ComPort) = True Then
                     End If
                     If Not TempValue Is RampRateLbl4.Text And Not TempValue Is "" Then
                         AddAudit.Controller(ControlMain, TempValue, SetPoint.ToString, "Change Ramp Rate " & SetupInfoTemp.ZoneName4, SetupInfoTemp, DataLogSettingsTemp)

@@ -103,9 +103,6 @@ Partial Class F4SetupEdit
         Me.SetupTab.Size = New System.Drawing.Size(775, 591)
         Me.SetupTab.TabIndex = 199
         '
-    " Box above is ""Green"" which" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "means it is on the same subnet " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "as" &
-    " the Server IP Address to " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "work properly."
-        '
         'SensorPage
         '
         Me.SensorPage.Controls.Add(Me.InputScaleLbl)

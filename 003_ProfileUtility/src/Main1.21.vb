@@ -217,7 +217,7 @@ Partial Public Class Main1
                     If DataLogSettingsTemp.PromptUserCkBx = True And PausedFlag = False Then
                         DataLogUserValue.Visible = False
                         ' On cancel, DataLogFile keeps whatever value it already had.
-                        If DataLogUserValue.ShowDialog() = DialogResult.OK Then
+                        If DataLogUserValue.ShowDialog() = Windows.Forms.DialogResult.OK Then
                             Dim sdate = DateTime.Now
                             ' The name is built as path\ + date text + "_" + user value. The
                             ' extension is added below.

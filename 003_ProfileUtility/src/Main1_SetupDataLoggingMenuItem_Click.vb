@@ -190,7 +190,7 @@ Partial Public Class Main1
         ' Only files with the .encrypt extension are listed.
         OpenFD.Filter = "ENCRYPT Files|*.encrypt"
         ' Any result other than Cancel goes on to decrypt the file the user picked.
-        If OpenFD.ShowDialog <> DialogResult.Cancel Then
+        If OpenFD.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
             ' This keeps the chosen path in a public field, so it stays available after the dialog
             ' closes.
             strFileToDecrypt = OpenFD.FileName

@@ -1,6 +1,42 @@
 Partial Public Class MainStartup
     Inherits System.Windows.Forms.Form
 
+    Private Async Sub AxMbaxp1_ResultError(sender As Object, e As AxMBAXPLib._DMbaxpEvents_ResultErrorEvent) Handles AxMbaxp1.ResultError
+        ComError1 = Await MbaxpErrorHandler.HandleMbaxpResultError(e, AxMbaxp1, ComError1, ComStatusLbl1, ComFilePath, SetupInfo1)
+    End Sub
+
+    Private Async Sub AxMbaxp2_ResultError(sender As Object, e As AxMBAXPLib._DMbaxpEvents_ResultErrorEvent) Handles AxMbaxp2.ResultError
+        ComError2 = Await MbaxpErrorHandler.HandleMbaxpResultError(e, AxMbaxp2, ComError2, ComStatusLbl2, ComFilePath, SetupInfo2)
+    End Sub
+
+    Private Async Sub AxMbaxp3_ResultError(sender As Object, e As AxMBAXPLib._DMbaxpEvents_ResultErrorEvent) Handles AxMbaxp3.ResultError
+        ComError3 = Await MbaxpErrorHandler.HandleMbaxpResultError(e, AxMbaxp3, ComError3, ComStatusLbl3, ComFilePath, SetupInfo3)
+    End Sub
+
+    Private Async Sub AxMbaxp4_ResultError(sender As Object, e As AxMBAXPLib._DMbaxpEvents_ResultErrorEvent) Handles AxMbaxp4.ResultError
+        ComError4 = Await MbaxpErrorHandler.HandleMbaxpResultError(e, AxMbaxp4, ComError4, ComStatusLbl4, ComFilePath, SetupInfo4)
+    End Sub
+
+    Private Async Sub AxMbaxp5_ResultError(sender As Object, e As AxMBAXPLib._DMbaxpEvents_ResultErrorEvent) Handles AxMbaxp5.ResultError
+        ComError5 = Await MbaxpErrorHandler.HandleMbaxpResultError(e, AxMbaxp5, ComError5, ComStatusLbl5, ComFilePath, SetupInfo5)
+    End Sub
+
+    Private Async Sub AxMbaxp6_ResultError(sender As Object, e As AxMBAXPLib._DMbaxpEvents_ResultErrorEvent) Handles AxMbaxp6.ResultError
+        ComError6 = Await MbaxpErrorHandler.HandleMbaxpResultError(e, AxMbaxp6, ComError6, ComStatusLbl6, ComFilePath, SetupInfo6)
+    End Sub
+
+    Private Async Sub AxMbaxp7_ResultError(sender As Object, e As AxMBAXPLib._DMbaxpEvents_ResultErrorEvent) Handles AxMbaxp7.ResultError
+        ComError7 = Await MbaxpErrorHandler.HandleMbaxpResultError(e, AxMbaxp7, ComError7, ComStatusLbl7, ComFilePath, SetupInfo7)
+    End Sub
+
+    Private Async Sub AxMbaxp8_ResultError(sender As Object, e As AxMBAXPLib._DMbaxpEvents_ResultErrorEvent) Handles AxMbaxp8.ResultError
+        ComError8 = Await MbaxpErrorHandler.HandleMbaxpResultError(e, AxMbaxp8, ComError8, ComStatusLbl8, ComFilePath, SetupInfo8)
+    End Sub
+
+    Private Async Sub AxMbaxp9_ResultError(sender As Object, e As AxMBAXPLib._DMbaxpEvents_ResultErrorEvent) Handles AxMbaxp9.ResultError
+        ComError9 = Await MbaxpErrorHandler.HandleMbaxpResultError(e, AxMbaxp9, ComError9, ComStatusLbl9, ComFilePath, SetupInfo9)
+    End Sub
+
     ''' <summary>
     ''' Event handlers wired with Handles must be Subs, so this is Async Sub rather than a Function.
     ''' The continuation after Await resumes on the form's UI thread, so the flag is stored there.

@@ -83,6 +83,23 @@ Partial Public Class MainStartup
 
     End Sub
 
+    Private Async Sub AxMbaxp50_ResultError(ByVal sender As Object, ByVal e As AxMBAXPLib._DMbaxpEvents_ResultErrorEvent) Handles AxMbaxp50.ResultError
+
+        ComError50 = Await MbaxpErrorHandler.HandleMbaxpResultError(e, AxMbaxp50, ComError50, ComStatusLbl25, ComFilePath, SetupInfo50)
+
+    End Sub
+
+    ''' <summary>
+    ''' The serial link polls one controller at a time, so the error belongs to the controller
+    ''' LastSerialComs points at.
+    ''' </summary>
+    Private Async Sub AxMbaxp51Serial_ResultError(ByVal sender As Object, ByVal e As AxMBAXPLib._DMbaxpEvents_ResultErrorEvent) Handles AxMbaxp51Serial.ResultError
+
+        Dim SerialSetup As SetupInfo = CType(GetType(MainStartup).GetField("SetupInfo" & LastSerialComs)?.GetValue(Nothing), SetupInfo)
+        ComError51 = Await MbaxpErrorHandler.HandleMbaxpResultError(e, AxMbaxp51Serial, ComError51, ComStatusLbl25, ComFilePath, SerialSetup)
+
+    End Sub
+
 #End Region '***** LOCAL MBAXP VARIABLES *****
 
 End Class

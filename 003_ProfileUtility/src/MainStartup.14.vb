@@ -27,6 +27,18 @@ Partial Public Class MainStartup
         Public ClientPointers As Boolean
     End Structure
 
+    <DllImport("dbghelp.dll", SetLastError:=True)>
+    Private Shared Function MiniDumpWriteDump(hProcess As IntPtr, ProcessId As UInteger, hFile As IntPtr, DumpType As Integer, ByRef ExceptionParam As MINIDUMP_EXCEPTION_INFORMATION, UserStreamParam As IntPtr, CallbackParam As IntPtr) As Boolean
+    End Function
+
+    <DllImport("kernel32.dll", SetLastError:=True)>
+    Private Shared Function SetProcessInformation(hProcess As IntPtr, ProcessInformationClass As PROCESS_INFORMATION_CLASS, ByRef ProcessInformation As Integer, ProcessInformationSize As Integer) As Boolean
+    End Function
+
+    <DllImport("kernel32.dll")>
+    Private Shared Function GetCurrentThreadId() As UInteger
+    End Function
+
     Public Structure ControlStruct
         Public Name As String
         Public Position As Point

@@ -1068,4 +1068,72 @@ Partial Public Class MainStartup
     ' Exception handling state
     Public Shared RecentEvents As New List(Of String)
     Public Shared ExceptionLock As New Object
+
+    ' Modbus poll periods (ms), passed as the last argument of every request. UpdateRate0 stays 0, a
+    ' one-shot request run with UpdateOnce. 1 to 10 start at the F4T rate; Main1.ConfigureUpdateRates
+    ' sets them per controller type.
+    Public Shared UpdateRate0 As Integer = 0
+    Public Shared UpdateRate1 As Integer = 3000, UpdateRate2 As Integer = 3000, UpdateRate3 As Integer = 3000, UpdateRate4 As Integer = 3000, UpdateRate5 As Integer = 3000, UpdateRate6 As Integer = 3000, UpdateRate7 As Integer = 3000, UpdateRate8 As Integer = 3000, UpdateRate9 As Integer = 3000, UpdateRate10 As Integer = 3000
+    ' True once the Modbus control's LicenseKey has been sent in this process.
+    Public Shared LicenseFlag As Boolean = False
+    ' Reply timeout (ms) given to each panel's control, and the pause (ms) between serial polls.
+    Public Shared ComTimeout As Integer = 1000
+    Public Shared PollDelay As Integer = 0
+    ' Screen scale factors read by the forms' Load when Menus.DisplayScale is set; 1 keeps the designer size.
+    Public Shared widthScale As Single = 1
+    Public Shared heightScale As Single = 1
+    Public Shared fontScale As Single = 1
+    Public Shared TestScale As Single = 1
+    Public Shared m_Controls As New List(Of ControlStruct)
+    ' Users (Users_sh.xml + Users_dt.xml, read by Login1/Security1) and the registration serial number.
+    Public Shared UserTable As New DataTable("Users")
+    Public Shared CodeTable As New DataTable
+    Public Shared AccessPW As String = ""
+    Public Shared UserName As String = ""
+    Public Shared UserSignature As String = ""
+    Public Shared UserNotes2 As String = ""
+    Public Shared MeanofChange As String = ""
+    Public Shared AcceptReport As Boolean = False
+    ' Audit trail state shared by AddAudit, AuditTrail and AuditTrailHistory.
+    Public Shared AuditFileName As String = ""
+    Public Shared AuditDataRow As String = ""
+    Public Shared AuditHeaderRow As String = ""
+    Public Shared AuditDataTable As New DataTable
+    Public Shared AuditfsInput As FileStream
+    Public Shared AuditfsOutput As FileStream
+    Public Shared strFileToEncrypt As String = ""
+    ' Shared AES transforms of Encrypt.PlainText and Decrypt.EncryptText, keyed as User.Encrypt keys its own.
+    Private Shared ReadOnly SettingsKeyIV As Byte() = New Rfc2898DeriveBytes("ENCRYPTION_KEY_PLACEHOLDER", New Byte(12) {}).GetBytes(48)
+    Public Shared enc As System.Text.Encoding = System.Text.Encoding.Unicode
+    Public Shared encryptor As ICryptoTransform = Aes.Create().CreateEncryptor(SettingsKeyIV.Take(32).ToArray(), SettingsKeyIV.Skip(32).ToArray())
+    Public Shared decryptor As ICryptoTransform = Aes.Create().CreateDecryptor(SettingsKeyIV.Take(32).ToArray(), SettingsKeyIV.Skip(32).ToArray())
+    ' Controller set-up and panel state.
+    Public Shared D4TDisplayUnits As Integer = 0
+    Public Shared AlarmNumber As Integer = 0
+    Public Shared FirstTimeFlag2 As Integer = 0
+    Public Shared ScanEnabled As Boolean = False
+    Public Shared TempIPAddress As String = ""
+    Public Shared SavedIPs As New Dictionary(Of String, String)
+    Public Shared ControlMainNum As String = ""
+    Public Shared Isloaded As Boolean = False
+    Public Shared OEMEnable As Boolean = False
+    Public Shared ProductMapCkBx As Boolean = False
+    Public Shared MonitorTempAddr1 As Integer = 0
+    Public Shared PLCInputAddr, PLCOutputAddr, PLCRegisterAddr As Integer
+    Public Shared ScanInput1, ScanInput2, ScanInput3, ScanInput4, ScanInput5 As String
+    Public Shared ScanInputLbl1, ScanInputLbl2, ScanInputLbl3, ScanInputLbl4, ScanInputLbl5 As String
+    ' Chart points kept per series before the oldest is dropped (as Main1.MaxPoints).
+    Public Shared MaxDataPoints As Integer = 50000
+    ' Historical view (ViewData/DataView) axis names and scales.
+    Public Shared ManualDataView As Boolean = False
+    Public Shared ProfileName As String = ""
+    Public Shared YAxisName As String = ""
+    Public Shared YAxisName2 As String = ""
+    Public Shared YaxisScaleHigh, YaxisScaleLow, Y1ScaleMax, Y1ScaleMin, Y2ScaleMax, Y2ScaleMin As Double
+    ' Communication log file (all channels) and per-channel overrides by AxMbaxp name.
+    Public Shared ComFilePath As String = ""
+    Public Shared ComFilePaths As New Dictionary(Of String, String)
+    ' Serial-port access locks of channels 1 to 4 (see the ResultOk handlers).
+    Public Shared locObj1 As New Object, locObj2 As New Object, locObj3 As New Object, locObj4 As New Object
+    Private Shared _initializationErrors As New List(Of String)
 End Class

@@ -373,6 +373,8 @@ Partial Public Class MainStartup
 
         ' Capture full memory dump with improved error handling and proper dump file
         Dim memoryDumpPath As String = ""
+        ' The dump calls are Windows DLLs (dbghelp, kernel32); elsewhere, as under Mono, no dump is made.
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then
         Try
             ' Set process break on termination to ensure final dump happens
             If Environment.OSVersion.Version.Major >= 6 Then
@@ -468,6 +470,7 @@ Partial Public Class MainStartup
             errorContent.AppendLine($"Failed to create memory dump: {dumpEx.ToString() }")
             memoryDumpPath = ""
         End Try
+        End If
 
         ' Capture application state
         Try
@@ -561,5 +564,13 @@ Partial Public Class MainStartup
             End If
         End If
     End Sub
+
+    ''' <summary>
+    ''' One line with the managed heap, working set and private memory of this process, in MB.
+    ''' </summary>
+    Private Shared Function GetMemoryUsageReport() As String
+        Dim current = System.Diagnostics.Process.GetCurrentProcess()
+        Return $"Memory Usage: Managed Heap {GC.GetTotalMemory(False) / 1024 / 1024:N2} MB, Working Set {current.WorkingSet64 / 1024 / 1024:N2} MB, Private Memory {current.PrivateMemorySize64 / 1024 / 1024:N2} MB"
+    End Function
 
 End Class

@@ -531,6 +531,162 @@ Partial Public Class MainStartup
         ' and its own full set of numbered fields.
         CommOK.Values(AxMbaxp11, ComError11, LastSerialComs11, ComPortArray11, SerialComsFinished11, e, ProfileTime11, Ehandle11)
     End Sub
+
+    Private Sub AxMbaxp12_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp12.ResultOk
+        CommOK.Values(AxMbaxp12, ComError12, LastSerialComs12, ComPortArray12, SerialComsFinished12, e, ProfileTime12, Ehandle12)
+    End Sub
+
+    Private Sub AxMbaxp13_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp13.ResultOk
+        CommOK.Values(AxMbaxp13, ComError13, LastSerialComs13, ComPortArray13, SerialComsFinished13, e, ProfileTime13, Ehandle13)
+    End Sub
+
+    Private Sub AxMbaxp14_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp14.ResultOk
+        CommOK.Values(AxMbaxp14, ComError14, LastSerialComs14, ComPortArray14, SerialComsFinished14, e, ProfileTime14, Ehandle14)
+    End Sub
+
+    Private Sub AxMbaxp15_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp15.ResultOk
+        CommOK.Values(AxMbaxp15, ComError15, LastSerialComs15, ComPortArray15, SerialComsFinished15, e, ProfileTime15, Ehandle15)
+    End Sub
+
+    Private Sub AxMbaxp16_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp16.ResultOk
+        CommOK.Values(AxMbaxp16, ComError16, LastSerialComs16, ComPortArray16, SerialComsFinished16, e, ProfileTime16, Ehandle16)
+    End Sub
+
+    Private Sub AxMbaxp17_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp17.ResultOk
+        CommOK.Values(AxMbaxp17, ComError17, LastSerialComs17, ComPortArray17, SerialComsFinished17, e, ProfileTime17, Ehandle17)
+    End Sub
+
+    Private Sub AxMbaxp18_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp18.ResultOk
+        CommOK.Values(AxMbaxp18, ComError18, LastSerialComs18, ComPortArray18, SerialComsFinished18, e, ProfileTime18, Ehandle18)
+    End Sub
+
+    Private Sub AxMbaxp19_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp19.ResultOk
+        CommOK.Values(AxMbaxp19, ComError19, LastSerialComs19, ComPortArray19, SerialComsFinished19, e, ProfileTime19, Ehandle19)
+    End Sub
+
+    Private Sub AxMbaxp20_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp20.ResultOk
+        CommOK.Values(AxMbaxp20, ComError20, LastSerialComs20, ComPortArray20, SerialComsFinished20, e, ProfileTime20, Ehandle20)
+    End Sub
+
+    Private Sub AxMbaxp21_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp21.ResultOk
+        CommOK.Values(AxMbaxp21, ComError21, LastSerialComs21, ComPortArray21, SerialComsFinished21, e, ProfileTime21, Ehandle21)
+    End Sub
+
+    Private Sub AxMbaxp22_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp22.ResultOk
+        CommOK.Values(AxMbaxp22, ComError22, LastSerialComs22, ComPortArray22, SerialComsFinished22, e, ProfileTime22, Ehandle22)
+    End Sub
+
+    Private Sub AxMbaxp23_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp23.ResultOk
+        CommOK.Values(AxMbaxp23, ComError23, LastSerialComs23, ComPortArray23, SerialComsFinished23, e, ProfileTime23, Ehandle23)
+    End Sub
+
+    Private Sub AxMbaxp24_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp24.ResultOk
+        CommOK.Values(AxMbaxp24, ComError24, LastSerialComs24, ComPortArray24, SerialComsFinished24, e, ProfileTime24, Ehandle24)
+    End Sub
+
+    Private Sub AxMbaxp25_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp25.ResultOk
+        CommOK.Values(AxMbaxp25, ComError25, LastSerialComs25, ComPortArray25, SerialComsFinished25, e, ProfileTime25, Ehandle25)
+    End Sub
+
+    Private Sub AxMbaxp26_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp26.ResultOk
+        CommOK.Values(AxMbaxp26, ComError26, LastSerialComs26, ComPortArray26, SerialComsFinished26, e, ProfileTime26, Ehandle26)
+    End Sub
+
+    Private Sub AxMbaxp27_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp27.ResultOk
+        CommOK.Values(AxMbaxp27, ComError27, LastSerialComs27, ComPortArray27, SerialComsFinished27, e, ProfileTime27, Ehandle27)
+    End Sub
+
+    Private Sub AxMbaxp28_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp28.ResultOk
+        CommOK.Values(AxMbaxp28, ComError28, LastSerialComs28, ComPortArray28, SerialComsFinished28, e, ProfileTime28, Ehandle28)
+    End Sub
+
+    Private Sub AxMbaxp29_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp29.ResultOk
+        CommOK.Values(AxMbaxp29, ComError29, LastSerialComs29, ComPortArray29, SerialComsFinished29, e, ProfileTime29, Ehandle29)
+    End Sub
+
+    Private Sub AxMbaxp30_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp30.ResultOk
+        CommOK.Values(AxMbaxp30, ComError30, LastSerialComs30, ComPortArray30, SerialComsFinished30, e, ProfileTime30, Ehandle30)
+    End Sub
+
+    Private Sub AxMbaxp31_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp31.ResultOk
+        CommOK.Values(AxMbaxp31, ComError31, LastSerialComs31, ComPortArray31, SerialComsFinished31, e, ProfileTime31, Ehandle31)
+    End Sub
+
+    Private Sub AxMbaxp32_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp32.ResultOk
+        CommOK.Values(AxMbaxp32, ComError32, LastSerialComs32, ComPortArray32, SerialComsFinished32, e, ProfileTime32, Ehandle32)
+    End Sub
+
+    Private Sub AxMbaxp33_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp33.ResultOk
+        CommOK.Values(AxMbaxp33, ComError33, LastSerialComs33, ComPortArray33, SerialComsFinished33, e, ProfileTime33, Ehandle33)
+    End Sub
+
+    Private Sub AxMbaxp34_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp34.ResultOk
+        CommOK.Values(AxMbaxp34, ComError34, LastSerialComs34, ComPortArray34, SerialComsFinished34, e, ProfileTime34, Ehandle34)
+    End Sub
+
+    Private Sub AxMbaxp35_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp35.ResultOk
+        CommOK.Values(AxMbaxp35, ComError35, LastSerialComs35, ComPortArray35, SerialComsFinished35, e, ProfileTime35, Ehandle35)
+    End Sub
+
+    Private Sub AxMbaxp36_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp36.ResultOk
+        CommOK.Values(AxMbaxp36, ComError36, LastSerialComs36, ComPortArray36, SerialComsFinished36, e, ProfileTime36, Ehandle36)
+    End Sub
+
+    Private Sub AxMbaxp37_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp37.ResultOk
+        CommOK.Values(AxMbaxp37, ComError37, LastSerialComs37, ComPortArray37, SerialComsFinished37, e, ProfileTime37, Ehandle37)
+    End Sub
+
+    Private Sub AxMbaxp38_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp38.ResultOk
+        CommOK.Values(AxMbaxp38, ComError38, LastSerialComs38, ComPortArray38, SerialComsFinished38, e, ProfileTime38, Ehandle38)
+    End Sub
+
+    Private Sub AxMbaxp39_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp39.ResultOk
+        CommOK.Values(AxMbaxp39, ComError39, LastSerialComs39, ComPortArray39, SerialComsFinished39, e, ProfileTime39, Ehandle39)
+    End Sub
+
+    Private Sub AxMbaxp40_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp40.ResultOk
+        CommOK.Values(AxMbaxp40, ComError40, LastSerialComs40, ComPortArray40, SerialComsFinished40, e, ProfileTime40, Ehandle40)
+    End Sub
+
+    Private Sub AxMbaxp41_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp41.ResultOk
+        CommOK.Values(AxMbaxp41, ComError41, LastSerialComs41, ComPortArray41, SerialComsFinished41, e, ProfileTime41, Ehandle41)
+    End Sub
+
+    Private Sub AxMbaxp42_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp42.ResultOk
+        CommOK.Values(AxMbaxp42, ComError42, LastSerialComs42, ComPortArray42, SerialComsFinished42, e, ProfileTime42, Ehandle42)
+    End Sub
+
+    Private Sub AxMbaxp43_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp43.ResultOk
+        CommOK.Values(AxMbaxp43, ComError43, LastSerialComs43, ComPortArray43, SerialComsFinished43, e, ProfileTime43, Ehandle43)
+    End Sub
+
+    Private Sub AxMbaxp44_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp44.ResultOk
+        CommOK.Values(AxMbaxp44, ComError44, LastSerialComs44, ComPortArray44, SerialComsFinished44, e, ProfileTime44, Ehandle44)
+    End Sub
+
+    Private Sub AxMbaxp45_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp45.ResultOk
+        CommOK.Values(AxMbaxp45, ComError45, LastSerialComs45, ComPortArray45, SerialComsFinished45, e, ProfileTime45, Ehandle45)
+    End Sub
+
+    Private Sub AxMbaxp46_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp46.ResultOk
+        CommOK.Values(AxMbaxp46, ComError46, LastSerialComs46, ComPortArray46, SerialComsFinished46, e, ProfileTime46, Ehandle46)
+    End Sub
+
+    Private Sub AxMbaxp47_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp47.ResultOk
+        CommOK.Values(AxMbaxp47, ComError47, LastSerialComs47, ComPortArray47, SerialComsFinished47, e, ProfileTime47, Ehandle47)
+    End Sub
+
+    Private Sub AxMbaxp48_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp48.ResultOk
+        CommOK.Values(AxMbaxp48, ComError48, LastSerialComs48, ComPortArray48, SerialComsFinished48, e, ProfileTime48, Ehandle48)
+    End Sub
+
+    Private Sub AxMbaxp49_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp49.ResultOk
+        CommOK.Values(AxMbaxp49, ComError49, LastSerialComs49, ComPortArray49, SerialComsFinished49, e, ProfileTime49, Ehandle49)
+    End Sub
+
+    Private Sub AxMbaxp50_ResultOk(sender As Object, e As _DMbaxpEvents_ResultOkEvent) Handles AxMbaxp50.ResultOk
+        CommOK.Values(AxMbaxp50, ComError50, LastSerialComs50, ComPortArray50, SerialComsFinished50, e, ProfileTime50, Ehandle50)
+    End Sub
 #End Region
 
 End Class

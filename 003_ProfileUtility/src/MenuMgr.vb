@@ -6194,4 +6194,15 @@ Public Class MenuMgr
         End Set
     End Property
 
+    ' PLC I/O, event-output and analyzer settings of SystemSetup (shown by UpdatePLC), saved with the rest.
+    Public OnTextcolor, OffTextcolor, PLCOnColor, PLCOffColor As String
+    Public InOnColor0, InOnColor1, InOnColor2, InOnColor3, InOnColor4, InOnColor5, InOnColor6, InOnColor7, InOnColor8, InOnColor9, InOnColor10, InOnColor11 As String
+    Public InOffColor0, InOffColor1, InOffColor2, InOffColor3, InOffColor4, InOffColor5, InOffColor6, InOffColor7, InOffColor8, InOffColor9, InOffColor10, InOffColor11 As String
+    Public OutOnColor0, OutOnColor1, OutOnColor2, OutOnColor3, OutOnColor4, OutOnColor5, OutOnColor6, OutOnColor7 As String
+    Public OutOffColor0, OutOffColor1, OutOffColor2, OutOffColor3, OutOffColor4, OutOffColor5, OutOffColor6, OutOffColor7 As String
+    Public EventOutUsedCkBx, SettingsCkBx As Boolean
+    Public EventOutFile, VariableNumber As String
+    Public VibeUsedCkBx2, VibeUsedCkBx3, VibeUsedCkBx4 As Boolean
+    Public VibeMACAddr2, VibeMACAddr3, VibeMACAddr4 As String
+
 End Class

@@ -1992,7 +1992,8 @@ Public Class MonitorChart
         Clipboard.SetImage(chartbitmap)
         chartbitmap.Dispose()
 
-        Dim font3 As XFont = New XFont("Microsoft Sans Serif", 12, XFontStyle.Bold)
+        If PdfSharp.Fonts.GlobalFontSettings.FontResolver Is Nothing Then PdfSharp.Fonts.GlobalFontSettings.FontResolver = New DejaVuFontResolver()
+        Dim font3 As XFont = New XFont("Microsoft Sans Serif", 12, XFontStyleEx.Bold)
         '  ************ PDF WILL NOT WORK WITHOUT A XRECT IN THE DRAWSTRING ASSIGNMENT   ************
         gfx.DrawString(MainStartup.MainTab.SelectedTab.Text & " Trend Chart" & "                    Date: " &
                        Me.DateLabel.Text, font3, XBrushes.Navy, New XRect(20, 10, page.Width.Point, page.Height.Point), XStringFormats.TopLeft)
@@ -2001,7 +2002,8 @@ Public Class MonitorChart
         Dim ximage As Image
         ximage = My.Computer.Clipboard.GetImage
         '      *************  PASTE THE CHART IMAGE INTO GFX   *************
-        gfx.DrawImage(ximage, 20, 105)
+        Dim png As New MemoryStream : ximage.Save(png, System.Drawing.Imaging.ImageFormat.Png)
+        gfx.DrawImage(PdfSharp.Drawing.XImage.FromStream(png), 20, 105)
 
         '*********     ********************** SAVE THE PDF ************************  
         Me.SaveFD.OverwritePrompt = True

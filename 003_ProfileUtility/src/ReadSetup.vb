@@ -50,6 +50,7 @@ Public Class ReadSetup
             MainStartup.SetupInfo9 = GetSetupInfo.ReadFile(MainStartup.SetupInfo9, "SettingsF4T9.XML")
         End If
         If File.Exists(SetupDir & "\" & "SettingsF4T10.XML") Then
+            MainStartup.SetupInfo10 = GetSetupInfo.ReadFile(MainStartup.SetupInfo10, "SettingsF4T10.XML")
         End If
 
         ' Files are read in ascending order and each block stands alone, so a missing file

@@ -81,7 +81,7 @@ Public Class GetMenuMgr
         ''' parse errors are not caught here and reach the caller.
         ''' </summary>
         Public Shared Function Readfile(MenuMgrTemp As MenuMgr, Filename as string)
-        Dim FilePath As String = IO.Path.Combine(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings"), Filename)
+        Dim FilePath As String = System.IO.Path.Combine(System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings"), Filename)
         If System.IO.File.Exists(FilePath) Then
             ' The serializer type comes from the runtime type of MenuMgrTemp, so it must not be
             ' Nothing.
@@ -96,7 +96,7 @@ End Class
 
 Public Class GetPasswordMgr
     Public Shared Function Readfile(MenuMgrTemp As MenuMgr, Filename as string)
-        Dim FilePath As String = IO.Path.Combine(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings"), Filename)
+        Dim FilePath As String = System.IO.Path.Combine(System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings"), Filename)
         If System.IO.File.Exists(FilePath) Then
             ' The type is fixed here, so MenuMgrTemp may be Nothing; a missing file then returns
             ' Nothing.
@@ -111,7 +111,7 @@ End Class
 
 Public Class GetReport
     Public Shared Function Readfile(ReportSettingsTemp As ReportMgr, Filename as string)
-        Dim filePath As String = IO.Path.Combine(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings"), Filename)
+        Dim filePath As String = System.IO.Path.Combine(System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings"), Filename)
         If System.IO.File.Exists(filePath) Then
             Try
                 ' The runtime type of ReportSettingsTemp is used, so it must not be Nothing.

@@ -37,7 +37,7 @@ Partial Public Class MainStartup
         ' view to controller 1.
         setup = SetupInfo1
 
-        Dim currentMenu As SetupMenu
+        Dim currentMenu As MenuMgr
 
         Dim guiUnits As String
 

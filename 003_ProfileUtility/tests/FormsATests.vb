@@ -1,12 +1,10 @@
-Imports System.IO
-
 ''' <summary>
 ''' Keypad, login, profile viewer and historical trend: the rules these windows carry.
 ''' </summary>
 Public Class FormsATests
 
     ''' <summary>Shows the keypad, presses the keys and returns Display1 as it is when the keypad closes.</summary>
-    Private Shared Function TypeOnKeypad(Keys As String, Finish As Func(Of Keyboard1, Button)) As String
+    Private Shared Function TypeOnKeypad(Keys As String, Finish As System.Func(Of Keyboard1, Button)) As String
         Dim Keypad As New Keyboard1
         Dim Result As String = Nothing
         AddHandler Keypad.FormClosed, Sub() Result = Keypad.Display1.Text
@@ -33,13 +31,13 @@ Public Class FormsATests
 
     ''' <summary>Saves one user the way Security1's "Add User" does and empties the loaded list.</summary>
     Private Shared Sub SaveUser(UserName As String, Password As String, Role As String)
-        Dim FilePath As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
-        Directory.CreateDirectory(FilePath)
-        Dim Users As New DataTable(MainStartup.UserTable.TableName)
+        Dim FilePath As String = System.IO.Path.Combine(System.Environment.GetFolderPath(System.Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
+        System.IO.Directory.CreateDirectory(FilePath)
+        Dim Users As New System.Data.DataTable(If(MainStartup.UserTable.TableName <> "", MainStartup.UserTable.TableName, "Users"))
         For Each Col As String In {"FullName", "UserName", "Password", "Role", "CreateTime", "Pin"}
             Users.Columns.Add(Col)
         Next
-        Users.Rows.Add(New Object() {User.Encrypt("Test User"), User.Encrypt(UserName), User.Encrypt(Password), User.Encrypt(Role), User.Encrypt(DateTime.Now.ToLongDateString()), User.Encrypt("")})
+        Users.Rows.Add(New Object() {User.Encrypt("Test User"), User.Encrypt(UserName), User.Encrypt(Password), User.Encrypt(Role), User.Encrypt(Date.Now.ToLongDateString()), User.Encrypt("")})
         Users.WriteXmlSchema(FilePath & "\Users_sh.xml")
         Users.WriteXml(FilePath & "\Users_dt.xml")
         MainStartup.UserTable.Clear()
@@ -52,7 +50,7 @@ Public Class FormsATests
         SaveUser("operator1", "Good#Pass1", "Operator")
 
         Assert.Null(Login1.FindUser("operator1", "Wrong#Pass1", ""))
-        Dim LoginRow As DataRow = Login1.FindUser("operator1", "Good#Pass1", "")
+        Dim LoginRow As System.Data.DataRow = Login1.FindUser("operator1", "Good#Pass1", "")
         Assert.NotNull(LoginRow)
 
         Login1.LoginUser(LoginRow, "Good#Pass1")
@@ -99,8 +97,8 @@ Public Class FormsATests
 
     <Fact>
     Public Sub DataViewChartsTheNumericColumnsOfADataLog()
-        Dim FileName As String = Path.Combine(Path.GetTempPath(), "FormsATests_datalog.csv")
-        File.WriteAllLines(FileName, {"Date,Time,Zone 1 Process Value (F),Zone 1 Heat PWR %,Data_Log_Notes",
+        Dim FileName As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "FormsATests_datalog.csv")
+        System.IO.File.WriteAllLines(FileName, {"Date,Time,Zone 1 Process Value (F),Zone 1 Heat PWR %,Data_Log_Notes",
                                       "01152025,23:59:58,100.5,40,",
                                       "01152025,23:59:59,101.5,45,Note",
                                       "01162025,00:00:00,102.5,50,End of Datalog File"})

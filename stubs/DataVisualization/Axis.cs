@@ -341,6 +341,8 @@ namespace System.Windows.Forms.DataVisualization.Charting
         internal bool IsDateAxis, IsIndexedAxis, Shown;
         internal RectangleF PlotRect;
         internal bool HasLayout;
+        // Scroll bar parts of the last drawing (pixels).
+        internal RectangleF ScrollRect, TrackRect, ThumbRect, DecRect, IncRect, ResetRect;
 
         public Axis() : this(null, AxisName.X) { }
 
