@@ -527,4 +527,195 @@ Partial Public Class MainStartup
     Private Sub SensorLabelAlertsSetupToolStripMenuItem_Click(sender As Object, e As EventArgs)
         Setup.Show()
     End Sub
+
+    ''' <summary>
+    ''' The start. Reads the global settings (SettingsF4TM.XML) and each saved controller
+    ''' (SettingsF4T&lt;n&gt;.XML, DataLogSettings&lt;n&gt;.XML), opens each controller's Modbus control
+    ''' as saved (TCP/IP to its address, or its COM port and baud rate for a "Slave" address) and
+    ''' gives it a tab holding its panel, then fills the Network View grid. A panel starts polling
+    ''' itself (ChangeMain.Address, which ends in F4TEnable/EnableComs) when its tab is first shown,
+    ''' so the first controller's tab is selected. With no controller the menus take their
+    ''' first-run state, otherwise the logged-out state until a panel applies the login settings.
+    ''' </summary>
+    Private Sub MainStartup_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        VersionToolStripLabel.Text = "Version " & GlobalVariables.Version
+        Menus = GetMenuMgr.Readfile(Menus, "SettingsF4TM.XML")
+        InitSetupInfoData(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings"))
+        Dim FirstTab As TabPage = Nothing
+        For n As Integer = 1 To 50
+            If CBool(GetType(MainStartup).GetField("ControllerExists" & n).GetValue(Nothing)) Then
+                Dim SetupInfoTemp As SetupInfo = GetType(MainStartup).GetField("SetupInfo" & n).GetValue(Nothing)
+                Dim ComPort As AxMBAXPLib.AxMbaxp = CallByName(Me, "AxMbaxp" & n, CallType.Get)
+                Dim Address() As String = CStr(SetupInfoTemp.IPAddress).Split("."c)
+                If CStr(SetupInfoTemp.IPAddress).Contains("Slave") Then
+                    ComPort.Connection = CType(SetupInfoTemp.ComPort, MBAXPLib.enumConnection)
+                    ComPort.BaudRate = If(SetupInfoTemp.BaudRate = 19200, MBAXPLib.enumBaud.B19200, MBAXPLib.enumBaud.B9600)
+                ElseIf Address.Length = 4 Then
+                    ComPort.IPAddr1 = CShort(Address(0))
+                    ComPort.IPAddr2 = CShort(Address(1))
+                    ComPort.IPAddr3 = CShort(Address(2))
+                    ComPort.IPAddr4 = CShort(Address(3))
+                    ComPort.Connection = MBAXPLib.enumConnection.TCP_IP
+                End If
+                ComPort.LicenseKey("XXXX-XXXX-XXXX-XXXX-XXXX-XXXX")
+                ComPort.OpenConnection()
+                Dim StationTab As New TabPage(CStr(SetupInfoTemp.F4tName))
+                If SetupInfoTemp.F4ChannelNumber = 8 Then
+                    StationTab.Text = "Monitor Graph"
+                    StationTab.Controls.Add(Monitor1)
+                Else
+                    StationTab.Controls.Add(CType(GetType(MainStartup).GetField("ControlMain" & n).GetValue(Nothing), Main1))
+                End If
+                MainTab.TabPages.Add(StationTab)
+                If FirstTab Is Nothing Then FirstTab = StationTab
+            End If
+        Next
+        Populate.GridView()
+        If FirstTab Is Nothing Then
+            Display.FirstTimeMenus()
+        Else
+            Display.StartUpMenus()
+            MainTab.SelectedTab = FirstTab
+        End If
+        If Menus.ServerEnable = True Then mmqt_autostart()
+        ProgramTimer.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' Once a minute: with auto-logout on, a logged-in user with no recorded activity for
+    ''' Menus.AutoLogoutTime minutes is logged out (AddAudit and Login1 reset the count).
+    ''' </summary>
+    Private Sub ProgramTimer_Tick(sender As Object, e As EventArgs) Handles ProgramTimer.Tick
+        If UserLoggedInFlg = True And Menus.AutoLogoutCkBx = True Then
+            AutoLogoutTime = AutoLogoutTime + 1
+            If AutoLogoutTime >= Val(Menus.AutoLogoutTime) Then
+                LogoutMenuItem_Click(LogoutMenuItem, EventArgs.Empty)
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' A station's tab follows its "Communications Enabled" cell; as in AddNewRow.AddComOK the tab
+    ''' index is the row number plus one.
+    ''' </summary>
+    Private Sub DataGridView1_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellValueChanged
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex = Enabled.Index AndAlso e.RowIndex + 1 < MainTab.TabCount Then
+            MainTab.TabPages(e.RowIndex + 1).Enabled = CBool(DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value)
+        End If
+    End Sub
+
+    Private Sub AddF4TMenuItem_Click(sender As Object, e As EventArgs) Handles AddF4TMenuItem.Click
+        If RemoveFlag = False Then
+            Setup.Show()
+        Else
+            MessageBox.Show("Please restart ProcessView to add another Controller!")
+        End If
+    End Sub
+
+    Private Sub AddNewPMMenuItem_Click(sender As Object, e As EventArgs) Handles AddNewPMMenuItem.Click
+        If RemoveFlag = False Then
+            PM_Setup.Show()
+        Else
+            MessageBox.Show("Please restart ProcessView to add another Controller!")
+        End If
+    End Sub
+
+    Private Sub AddNewMCT4OnlineMenuItem_Click(sender As Object, e As EventArgs) Handles AddNewMCT4OnlineMenuItem.Click
+        If RemoveFlag = False Then
+            MCT4Setup.Show()
+        Else
+            MessageBox.Show("Please restart ProcessView to add another Controller!")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Edits the communication settings of the controller selected in the grid.
+    ''' </summary>
+    Private Sub CommsMenuItem_Click(sender As Object, e As EventArgs) Handles CommsMenuItem.Click
+        Comms.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Email/SMS notifications: the cellular (SMS) settings window.
+    ''' </summary>
+    Private Sub EmailMenuItem_Click(sender As Object, e As EventArgs) Handles EmailMenuItem.Click
+        Cell1.Show()
+    End Sub
+
+    ''' <summary>
+    ''' With no file chosen yet, the historical view asks for one when it opens.
+    ''' </summary>
+    Private Sub ViewDataFileToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ViewDataFileToolStripMenuItem.Click
+        DataFileNameTemp = ""
+        DataView1.Show()
+    End Sub
+
+    Private Sub RepairExistingDataFileToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RepairExistingDataFileToolStripMenuItem.Click
+        CSVRepairUtility.RepairCSVFile()
+    End Sub
+
+    Private Sub LoginMenuItem1_Click(sender As Object, e As EventArgs) Handles LoginMenuItem1.Click
+        Login1.Show()
+    End Sub
+
+    Private Sub LogoutMenuItem_Click(sender As Object, e As EventArgs) Handles LogoutMenuItem.Click
+        AddAudit.Controller(Nothing, "", "", "User Logged Out", Nothing, Nothing)
+        CurrentUser = ""
+        UserLoggedInFlg = False
+        UserLoggedOutFlg = True
+        UserLoginLbl.Text = "Current User: None"
+        Display.StartUpMenus()
+        SetMenu.StartupDisplays()
+        LogoutMenuItem.Enabled = False
+    End Sub
+
+    Private Sub SecurityMenuItem_Click(sender As Object, e As EventArgs) Handles SecurityMenuItem.Click
+        Security1.Show()
+    End Sub
+
+    ''' <summary>
+    ''' The off-line editor is the ProfileEditor titled "Profile Editor Main"; it asks for the
+    ''' controller type first.
+    ''' </summary>
+    Private Sub ProfileEditorMenuItem_Click(sender As Object, e As EventArgs) Handles ProfileEditorMenuItem.Click
+        ProfileEditor.Text = "Profile Editor Main"
+        ProfileEditor.Show()
+    End Sub
+
+    Private Sub WebServerMenuItem_Click(sender As Object, e As EventArgs) Handles WebServerMenuItem.Click
+        WebServer.Show()
+    End Sub
+
+    Private Sub HelpToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles HelpToolStripMenuItem1.Click
+        Help.ShowHelp(Me, HelpProvider1.HelpNamespace)
+    End Sub
+
+    Private Sub AboutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
+        MessageBox.Show("ProcessView" & vbCrLf & "Version " & GlobalVariables.Version, "About ProcessView")
+    End Sub
+
+    Private Sub RegistrationToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RegistrationToolStripMenuItem.Click
+        Upgrade.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Closes every controller connection, then the main window, which ends the program.
+    ''' </summary>
+    Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click
+        KillComs.Now()
+        Close()
+    End Sub
+
+    ''' <summary>
+    ''' Moves LastSerialComs to the controller after it in ComPortArray, the controllers chained on
+    ''' this serial port, wrapping to the first. StartingLabel is reread by the caller.
+    ''' </summary>
+    Public Shared Sub GotoNextControl(ByRef LastSerialComs As Integer, ComPortArray() As Integer, ByRef StartingLabel As Integer, SetupInfoTemp As SetupInfo)
+        Dim Position As Integer = Array.IndexOf(ComPortArray, LastSerialComs)
+        If Position >= 0 AndAlso Position < ComPortArray.Length - 1 AndAlso ComPortArray(Position + 1) <> 0 Then
+            LastSerialComs = ComPortArray(Position + 1)
+        Else
+            LastSerialComs = ComPortArray(0)
+        End If
+    End Sub
 End Class
