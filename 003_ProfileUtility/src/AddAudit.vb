@@ -206,7 +206,7 @@ Public Class AddAudit
             Save_csv.FileName = "Output.csv"
             Dim result As DialogResult = Save_csv.ShowDialog()
 
-            If (result = DialogResult.OK) Then
+            If (result = Windows.Forms.DialogResult.OK) Then
                 MessageBox.Show("Data will be exported and you will be notified when it is ready.")
             Else
                 Save_csv.Dispose()

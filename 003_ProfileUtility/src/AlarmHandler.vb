@@ -60,6 +60,14 @@ Partial Public Class AlarmHandler
         End If
     End Sub
 
+    Private Sub CheckLowAlarm(zone As ZoneState)
+        If zone.ProcessValue < zone.LowAlarm Then
+            HandleAlarmCondition(zone, False)
+        ElseIf zone.LowAlarmClearFlag Then
+            ClearAlarmCondition(zone, False)
+        End If
+    End Sub
+
     ''' <summary>
     ''' Runs on every check while the value stays past the limit, so the beep and the log message
     ''' repeat each time.

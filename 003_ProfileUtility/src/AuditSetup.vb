@@ -12,7 +12,7 @@ Public Class AuditSetup
             ' them, so keep both pairs in this order.
             Menus.FTPPW = Encrypt.PlainText(Menus.FTPPW)
             Menus.AuditPassword = Encrypt.PlainText(Menus.AuditPassword)
-            If Not SaveXML(SaveFilename, Menus, GetType(MenuMgr)) Then
+            If Not File1.SaveXML(SaveFilename, Menus, GetType(MenuMgr)) Then
                 MessageBox.Show("Save XML File Error")
             End If
             Menus.FTPPW = Decrypt.EncryptText(Menus.FTPPW)

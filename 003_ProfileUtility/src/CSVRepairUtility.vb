@@ -40,7 +40,7 @@ Public Class CSVRepairUtility
             End Try
 
             ' Show file dialog and get user selection
-            If openFileDialog.ShowDialog() = DialogResult.OK Then
+            If openFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 Dim selectedFile As String = openFileDialog.FileName
                 Dim originalFileInfo As New FileInfo(selectedFile)
 
@@ -226,7 +226,7 @@ Public Class CSVRepairUtility
                     $"'Data Log Ended': {hasDataLogEnded} {If(hasDataLogEnded, $"(line {dataLogEndedLineIndex + 1})", "")}{Environment.NewLine}" &
                     $"'End of Datalog File': {hasEndOfDatalogFile} {If(hasEndOfDatalogFile, $"(line {endOfDatalogFileLineIndex + 1})", "")}{Environment.NewLine}{Environment.NewLine}" &
                     "Do you want to repair the file anyway?",
-                    "Partial Markers Found", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
+                    "Partial Markers Found", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No Then
                             ' Answering No leaves no file written.
                             Return
                         End If

@@ -1,6 +1,6 @@
 Public Class CheckGraph
 
-    Public Shared Function Enabled(SetupGraph As Profile.SetupGraph) As Boolean
+    Public Shared Function Enabled(SetupGraph As SetupGraph) As Boolean
         Dim Check As Boolean = False
         ' And binds tighter than Or, so a pen counts only when checked and visible; any one of the
         ' six enables charting.

@@ -7,7 +7,7 @@ Public Class CheckProfile
     'indicating the Profile is change or not
     'Input: Filename
     Public Shared Function Change(ByRef OldProfileDate As String, ByRef NewProfileDate As String, _
-                                  RunStartTime As String, SetupInfoTemp As Profile.SetupInfo, FileName1 As String) As Boolean
+                                  RunStartTime As String, SetupInfoTemp As SetupInfo, FileName1 As String) As Boolean
         Dim Check As Boolean
         Dim FilePath1 As String = Path.Combine(Path.Combine(Environment.GetFolderPath( _
                                        Environment.SpecialFolder.CommonApplicationData), _
@@ -33,7 +33,7 @@ Public Class CheckProfile
         If File.Exists(FilePath1) Then
             Try
                 '======> SAVE the temporary info to the XML
-                File1.SaveXML(FilePath1, SetupInfoTemp, GetType(Profile.SetupInfo))
+                File1.SaveXML(FilePath1, SetupInfoTemp, GetType(SetupInfo))
             Catch
             End Try
         End If

@@ -110,6 +110,18 @@ Partial Public Class CheckforTCP
     End Sub
 
     ''' <summary>
+    ''' A controller with MaxFailures or more failures is skipped until FailureCooldownMinutes
+    ''' have passed since its last failure; then it is pinged again.
+    ''' </summary>
+    Private Shared Function ShouldSkipController(ipAddress As String) As Boolean
+        Dim failCount As Integer = 0
+        Dim lastFailure As DateTime
+        If Not FailureCount.TryGetValue(ipAddress, failCount) OrElse failCount < MaxFailures Then Return False
+        If Not LastFailureTime.TryGetValue(ipAddress, lastFailure) Then Return False
+        Return DateTime.Now - lastFailure < TimeSpan.FromMinutes(FailureCooldownMinutes)
+    End Function
+
+    ''' <summary>
     ''' The update delegate gets its own copy of the stored struct. If ConcurrentDictionary calls it
     ''' again under contention, it starts from the current stored value and does not count the ping
     ''' twice.

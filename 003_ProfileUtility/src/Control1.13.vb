@@ -78,7 +78,7 @@ Partial Public Class Control1
                             ' The setpoint series moves to the secondary axis only when the
                             ' read-back confirms the requested mode.
                             ControlMain.Chart1.Series("PID 3 Setpoint").YAxisType = AxisType.Secondary
-                            RightAxis(SetupInfoTemp, ControlMain)
+                            Check.RightAxis(SetupInfoTemp, ControlMain)
                         Case Else
                             CMode3Label.Text = "Error"
                     End Select
@@ -165,7 +165,7 @@ Partial Public Class Control1
                         Case 10
                             CMode4Label.Text = "Auto"
                             ControlMain.Chart1.Series("PID 4 Setpoint").YAxisType = AxisType.Secondary
-                            RightAxis(SetupInfoTemp, ControlMain)
+                            Check.RightAxis(SetupInfoTemp, ControlMain)
                         Case 54
                             CMode4Label.Text = "Manual"
                         Case 62

@@ -5,7 +5,7 @@ Public Class DataLogUserValue
 
     Private Sub BtnOK_Click(sender As Object, e As EventArgs) Handles BtnOK.Click
         ' Stored in the shared MainStartup value; setting DialogResult closes the modal dialog.
-        Main.MainStartup.UserValueText = UserTextTxBx.Text
+        MainStartup.UserValueText = UserTextTxBx.Text
         DialogResult = DialogResult.OK
     End Sub
 

@@ -30,6 +30,7 @@ Public Class FTPLogin
 
     Private folderPath As String = ""
     Private fullpath As String = ""
+    Private FTPPassword, FTPUserName, FTPSite, FTPPort As String
 
 
     Private Sub FTPLogin_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -79,7 +80,7 @@ Public Class FTPLogin
 
             ' A False result only shows a message. The decrypt steps still run, and the dialog
             ' still closes.
-            If SaveXML(fullpath, Menus, GetType(MenuMgr)) = False Then MessageBox.Show("Save XML File Error")
+            If File1.SaveXML(fullpath, Menus, GetType(MenuMgr)) = False Then MessageBox.Show("Save XML File Error")
 
             Menus.FTPPW = Decrypt.EncryptText(Menus.FTPPW)
 

@@ -118,7 +118,7 @@ Public Class File1
             "- File may be in use by another process or disk may be full.",
             "IO Error")
             Return False
-        Catch ex As Security.SecurityException
+        Catch ex As System.Security.SecurityException
             ShowDiagnosticMessage(
             $"Security error while writing file:{Environment.NewLine}" &
             $"- File: {fileName}{Environment.NewLine}" &

@@ -273,6 +273,14 @@ Partial Public Class GetProfileValues
         End Try
     End Function
 
+    Private Shared Function ValidateF4TCommunication(ComPort As AxMBAXPLib.AxMbaxp, SetupInfoTemp As SetupInfo, ControlMain As Main1, ByRef result As PollingResult) As Boolean
+        If Not WaitForComPortReady(ComPort, ControlMain, 0) Then
+            Return False
+        End If
+
+        Return ValidateUnitsReading(ComPort, SetupInfoTemp, ControlMain)
+    End Function
+
     ''' <summary>
     ''' This reads register 1328 once. A zero is taken as no reply and triggers one close, reopen
     ''' and repeat read. Only codes 15 and 30 change the units, but any non-zero value passes. A

@@ -1,4 +1,3 @@
-Imports Interop
 
 Partial Public Class MainStartup
     Inherits System.Windows.Forms.Form

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.Data.OleDb
-Imports Interop.MBAXPLib
+Imports MBAXPLib
 Imports System.Net.Mail
 Imports PdfSharp
 Imports PdfSharp.Pdf
@@ -39,6 +39,7 @@ Partial Public Class MainStartup
         Dim x As String = (Label + 1)
         ' This runs before any of the checks below, so it is called for every row, including rows
         ' that end in a warning or open nothing. SetupInfoTemp is read only after this call.
+        Dim ControlMain As Main1 = Nothing, ComPort As AxMBAXPLib.AxMbaxp = Nothing, SetupInfoTemp As SetupInfo = Nothing, Control As Control1 = Nothing, Alarm12 As Alarm1 = Nothing, Alarm22 As Alarm2 = Nothing, FileName As String = "", Tune As Tune = Nothing, DataLogSetup As DataLogSetup = Nothing, Limit As Limit = Nothing, ViewData As ViewData = Nothing, Profile1 As Profile1 = Nothing, SetupEdit As SetupEdit = Nothing, F4SetupEdit As F4SetupEdit = Nothing, SoftAlarms As SoftAlarms = Nothing, ProfileEditor As ProfileEditor = Nothing, SetupGraph As SetupGraph = Nothing, PMSetupEdit As PMSetupEdit = Nothing, DataLogSettingsTemp As DataLogSettings = Nothing, Variables As Variables = Nothing, Analog As Analog = Nothing, Database As Database = Nothing, ReportSettingsTemp As ReportMgr = Nothing, Tolerance As Tolerance = Nothing, PidSets As PidSets = Nothing
         SelectForm.Used(x, ControlMain, ComPort, SetupInfoTemp, Control, Alarm12, Alarm22, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
         ' A row labelled "Monitor Graph" never reaches an editor and always ends in the controller
         ' warning at the bottom.
@@ -784,6 +785,9 @@ Partial Public Class MainStartup
                             Case "4"
                                 IMCT4SetupEdit5.Text = "MCT4 Setup Edit 5"
                                 IMCT4SetupEdit5.Show()
+                            Case "5"
+                                IMCT4SetupEdit6.Text = "MCT4 Setup Edit 6"
+                                IMCT4SetupEdit6.Show()
                             Case "6"
                                 IMCT4SetupEdit7.Text = "MCT4 Setup Edit 7"
                                 IMCT4SetupEdit7.Show()

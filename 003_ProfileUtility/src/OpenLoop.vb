@@ -119,7 +119,7 @@ Public Class OpenLoop
                 If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = True
                 ' 59 is the value the enable handler writes when unchecked. Any other value read
                 ' here counts as enabled.
-                If ComPort.Register(Index:=0) = 59 Then
+                If ComPort.Register(0, 0) = 59 Then
                     OpenLoopEnableCkBx1.Checked = False
                     OpenLoopStatusLbl1.Text = "Open Loop Detect Disabled"
                     OpenLoopStatusLbl1.ForeColor = Color.Black
@@ -140,7 +140,7 @@ Public Class OpenLoop
                 ComPort.UpdateOnce(Tag:=0)
                 If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = True
                 ' The time is shown as a whole number of seconds.
-                LoopTimeTxBx1.Text = String.Format("{0:0}", ComPort.Register(Index:=0))
+                LoopTimeTxBx1.Text = String.Format("{0:0}", ComPort.Register(0, 0))
                 LoopTime1 = LoopTimeTxBx1.Text
 
                 ComPort.ReadHoldingRegisters(0, 1, CntrlLoopAddr1 + 4, Tag1:=2, Timeout:=500)   'read control settings 
@@ -148,7 +148,7 @@ Public Class OpenLoop
                 If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = True
                 ' The deviation is rounded to one decimal for display, so 2.35 shows as "2.4". The
                 ' save compares text, so an untouched box never writes back the rounded value.
-                LoopDevTxBx1.Text = String.Format("{0:0.0}", ComPort.Float(Index:=0))
+                LoopDevTxBx1.Text = String.Format("{0:0.0}", ComPort.Float(0, 0))
                 LoopDev1 = LoopDevTxBx1.Text
                 UnitLbl1.Text = SetupInfoTemp.Unit1
 
@@ -160,7 +160,7 @@ Public Class OpenLoop
                 ComPort.ReadHoldingRegisters(0, 1, CntrlLoopAddr2, Tag1:=1, Timeout:=500)   'read control settings 
                 ComPort.UpdateOnce(Tag:=0)
                 If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = True
-                If ComPort.Register(Index:=0) = 59 Then
+                If ComPort.Register(0, 0) = 59 Then
                     OpenLoopEnableCkBx2.Checked = False
                     OpenLoopStatusLbl2.Text = "Open Loop Detect Disabled"
                     OpenLoopStatusLbl2.ForeColor = Color.Black
@@ -175,13 +175,13 @@ Public Class OpenLoop
                 ComPort.ReadHoldingRegisters(0, 1, CntrlLoopAddr2 + 2, Tag1:=1, Timeout:=500)   'read control settings 
                 ComPort.UpdateOnce(Tag:=0)
                 If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = True
-                LoopTimeTxBx2.Text = String.Format("{0:0}", ComPort.Register(Index:=0))
+                LoopTimeTxBx2.Text = String.Format("{0:0}", ComPort.Register(0, 0))
                 LoopTime2 = LoopTimeTxBx2.Text
 
                 ComPort.ReadHoldingRegisters(0, 1, CntrlLoopAddr2 + 4, Tag1:=2, Timeout:=500)   'read control settings 
                 ComPort.UpdateOnce(Tag:=0)
                 If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = True
-                LoopDevTxBx2.Text = String.Format("{0:0.0}", ComPort.Float(Index:=0))
+                LoopDevTxBx2.Text = String.Format("{0:0.0}", ComPort.Float(0, 0))
                 LoopDev2 = LoopDevTxBx2.Text
                 UnitLbl2.Text = SetupInfoTemp.Unit2
 
@@ -191,7 +191,7 @@ Public Class OpenLoop
                 ComPort.ReadHoldingRegisters(0, 1, CntrlLoopAddr3, Tag1:=1, Timeout:=500)   'read control settings 
                 ComPort.UpdateOnce(Tag:=0)
                 If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = True
-                If ComPort.Register(Index:=0) = 59 Then
+                If ComPort.Register(0, 0) = 59 Then
                     OpenLoopEnableCkBx3.Checked = False
                     OpenLoopStatusLbl3.Text = "Open Loop Detect Disabled"
                     OpenLoopStatusLbl3.ForeColor = Color.Black
@@ -206,13 +206,13 @@ Public Class OpenLoop
                 ComPort.ReadHoldingRegisters(0, 1, CntrlLoopAddr3 + 2, Tag1:=1, Timeout:=500)   'read control settings 
                 ComPort.UpdateOnce(Tag:=0)
                 If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = True
-                LoopTimeTxBx3.Text = String.Format("{0:0}", ComPort.Register(Index:=0))
+                LoopTimeTxBx3.Text = String.Format("{0:0}", ComPort.Register(0, 0))
                 LoopTime3 = LoopTimeTxBx3.Text
 
                 ComPort.ReadHoldingRegisters(0, 1, CntrlLoopAddr3 + 4, Tag1:=2, Timeout:=500)   'read control settings 
                 ComPort.UpdateOnce(Tag:=0)
                 If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = True
-                LoopDevTxBx3.Text = String.Format("{0:0.0}", ComPort.Float(Index:=0))
+                LoopDevTxBx3.Text = String.Format("{0:0.0}", ComPort.Float(0, 0))
                 LoopDev3 = LoopDevTxBx3.Text
                 UnitLbl3.Text = SetupInfoTemp.Unit3
             End If
@@ -221,7 +221,7 @@ Public Class OpenLoop
                 ComPort.ReadHoldingRegisters(0, 1, CntrlLoopAddr4, Tag1:=1, Timeout:=500)   'read control settings 
                 ComPort.UpdateOnce(Tag:=0)
                 If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = True
-                If ComPort.Register(Index:=0) = 59 Then
+                If ComPort.Register(0, 0) = 59 Then
                     OpenLoopEnableCkBx4.Checked = False
                     OpenLoopStatusLbl4.Text = "Open Loop Detect Disabled"
                     OpenLoopStatusLbl4.ForeColor = Color.Black
@@ -236,13 +236,13 @@ Public Class OpenLoop
                 ComPort.ReadHoldingRegisters(0, 1, CntrlLoopAddr4 + 2, Tag1:=1, Timeout:=500)   'read control settings 
                 ComPort.UpdateOnce(Tag:=0)
                 If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = True
-                LoopTimeTxBx4.Text = String.Format("{0:0}", ComPort.Register(Index:=0))
+                LoopTimeTxBx4.Text = String.Format("{0:0}", ComPort.Register(0, 0))
                 LoopTime4 = LoopTimeTxBx4.Text
 
                 ComPort.ReadHoldingRegisters(0, 1, CntrlLoopAddr4 + 4, Tag1:=2, Timeout:=500)   'read control settings 
                 ComPort.UpdateOnce(Tag:=0)
                 If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = True
-                LoopDevTxBx4.Text = String.Format("{0:0.0}", ComPort.Float(Index:=0))
+                LoopDevTxBx4.Text = String.Format("{0:0.0}", ComPort.Float(0, 0))
                 LoopDev4 = LoopDevTxBx4.Text
                 UnitLbl4.Text = SetupInfoTemp.Unit4
             End If
@@ -265,7 +265,7 @@ Public Class OpenLoop
             ' count of 2. The value has to be placed in Float(0) after the slot is defined and
             ' before UpdateOnce runs it.
             ComPort.PresetMultipleRegisters(0, 1, CntrlLoopAddr1 + 4, 2, Timeout:=500)
-            ComPort.Float(Index:=0) = LoopDevTxBx1.Text
+            ComPort.Float(0, 0) = LoopDevTxBx1.Text
             ComPort.UpdateOnce(Tag:=0)
             If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = False
         End If
@@ -273,43 +273,43 @@ Public Class OpenLoop
             ComPort.PresetSingleRegister(0, 1, CntrlLoopAddr1 + 2, Timeout:=500)
             ' Validated accepts any Single, but CInt rounds to the nearest integer with ties to
             ' even. "2.5" is written as 2 and "3.5" as 4.
-            ComPort.Register(Index:=0) = CInt(LoopTimeTxBx1.Text)
+            ComPort.Register(0, 0) = CInt(LoopTimeTxBx1.Text)
             ComPort.UpdateOnce(Tag:=0)
             If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = False
         End If
         If (LoopDevTxBx2.Text <> LoopDev2) Then            'only write register on change
             ComPort.PresetMultipleRegisters(0, 1, CntrlLoopAddr2 + 4, 2, Timeout:=500)
-            ComPort.Float(Index:=0) = LoopDevTxBx2.Text
+            ComPort.Float(0, 0) = LoopDevTxBx2.Text
             ComPort.UpdateOnce(Tag:=0)
             If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = False
         End If
         If (LoopTimeTxBx2.Text <> LoopTime2) Then          'only write register on change
             ComPort.PresetSingleRegister(0, 1, CntrlLoopAddr2 + 2, Timeout:=500)
-            ComPort.Register(Index:=0) = CInt(LoopTimeTxBx2.Text)
+            ComPort.Register(0, 0) = CInt(LoopTimeTxBx2.Text)
             ComPort.UpdateOnce(Tag:=0)
             If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = False
         End If
         If (LoopDevTxBx3.Text <> LoopDev3) Then            'only write register on change
             ComPort.PresetMultipleRegisters(0, 1, CntrlLoopAddr3 + 4, 2, Timeout:=500)
-            ComPort.Float(Index:=0) = LoopDevTxBx3.Text
+            ComPort.Float(0, 0) = LoopDevTxBx3.Text
             ComPort.UpdateOnce(Tag:=0)
             If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = False
         End If
         If (LoopTimeTxBx3.Text <> LoopTime3) Then          'only write register on change
             ComPort.PresetSingleRegister(0, 1, CntrlLoopAddr3 + 2, Timeout:=500)
-            ComPort.Register(Index:=0) = CInt(LoopTimeTxBx3.Text)
+            ComPort.Register(0, 0) = CInt(LoopTimeTxBx3.Text)
             ComPort.UpdateOnce(Tag:=0)
             If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = False
         End If
         If (LoopDevTxBx4.Text <> LoopDev4) Then            'only write register on change
             ComPort.PresetMultipleRegisters(0, 1, CntrlLoopAddr4 + 4, 2, Timeout:=500)
-            ComPort.Float(Index:=0) = LoopDevTxBx4.Text
+            ComPort.Float(0, 0) = LoopDevTxBx4.Text
             ComPort.UpdateOnce(Tag:=0)
             If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = False
         End If
         If (LoopTimeTxBx4.Text <> LoopTime4) Then          'only write register on change
             ComPort.PresetSingleRegister(0, 1, CntrlLoopAddr4 + 2, Timeout:=500)
-            ComPort.Register(Index:=0) = CInt(LoopTimeTxBx4.Text)
+            ComPort.Register(0, 0) = CInt(LoopTimeTxBx4.Text)
             ComPort.UpdateOnce(Tag:=0)
             If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = False
         End If
@@ -347,7 +347,7 @@ Public Class OpenLoop
 
         ' The write goes to the loop's base address, where the enable value is held.
         ComPort.PresetSingleRegister(0, 1, CntrlLoopAddr1, Timeout:=500) 'write register
-        ComPort.Register(0) = sData
+        ComPort.Register(0, 0) = sData
         ComPort.UpdateOnce(Tag:=0)
 
         If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = False
@@ -362,7 +362,7 @@ Public Class OpenLoop
         Dim sData As Short = 0
         sData = 129
         ComPort.PresetSingleRegister(0, 1, CntrlLoopAddr1 + 8, Timeout:=500) 'write register
-        ComPort.Register(0) = sData
+        ComPort.Register(0, 0) = sData
         ComPort.UpdateOnce(Tag:=0)
 
         If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = False
@@ -392,7 +392,7 @@ Public Class OpenLoop
         End If
 
         ComPort.PresetSingleRegister(0, 1, CntrlLoopAddr2, Timeout:=500) 'write register
-        ComPort.Register(0) = sData
+        ComPort.Register(0, 0) = sData
         ComPort.UpdateOnce(Tag:=0)
 
         If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = False
@@ -410,7 +410,7 @@ Public Class OpenLoop
         End If
 
         ComPort.PresetSingleRegister(0, 1, CntrlLoopAddr3, Timeout:=500) 'write register
-        ComPort.Register(0) = sData
+        ComPort.Register(0, 0) = sData
         ComPort.UpdateOnce(Tag:=0)
 
         If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = False
@@ -428,7 +428,7 @@ Public Class OpenLoop
         End If
 
         ComPort.PresetSingleRegister(0, 1, CntrlLoopAddr4, Timeout:=500) 'write register
-        ComPort.Register(0) = sData
+        ComPort.Register(0, 0) = sData
         ComPort.UpdateOnce(Tag:=0)
 
         If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = False
@@ -543,7 +543,7 @@ Public Class OpenLoop
 
         sData = 129
         ComPort.PresetSingleRegister(0, 1, CntrlLoopAddr2 + 8, Timeout:=500) 'write register
-        ComPort.Register(0) = sData
+        ComPort.Register(0, 0) = sData
         ComPort.UpdateOnce(Tag:=0)
 
         If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = False
@@ -554,7 +554,7 @@ Public Class OpenLoop
 
         sData = 129
         ComPort.PresetSingleRegister(0, 1, CntrlLoopAddr3 + 8, Timeout:=500) 'write register
-        ComPort.Register(0) = sData
+        ComPort.Register(0, 0) = sData
         ComPort.UpdateOnce(Tag:=0)
 
         If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = False
@@ -565,7 +565,7 @@ Public Class OpenLoop
 
         sData = 129
         ComPort.PresetSingleRegister(0, 1, CntrlLoopAddr4 + 8, Timeout:=500) 'write register
-        ComPort.Register(0) = sData
+        ComPort.Register(0, 0) = sData
         ComPort.UpdateOnce(Tag:=0)
 
         If WaitFor.F4CommOK(ComPort) <> True Then ComFlag = False

@@ -152,6 +152,95 @@ Public Class PCDiagnostics
     End Sub
 
     ' ----------------------------------------------------------------
+    '  TIMER TICK (every 3 s)
+    ' ----------------------------------------------------------------
+    Private Sub PCSystemTimer_Tick(sender As Object, e As EventArgs)
+        Const cvMB As Double = 0.9765625 * 0.000001   ' same byte-to-MB conversion as Load
+        _tickCount += 1
+        Dim proc As System.Diagnostics.Process = System.Diagnostics.Process.GetCurrentProcess()
+
+        ' ---- System memory ----
+        Dim totalPhys As Double = My.Computer.Info.TotalPhysicalMemory * cvMB
+        Dim availPhys As Double = My.Computer.Info.AvailablePhysicalMemory * cvMB
+        Dim physFreePct As Double = If(totalPhys > 0, availPhys / totalPhys * 100, 0)
+        PhyMemLbl.Text = FormatMB(availPhys)
+        PerPhyLbl.Text = $"{physFreePct:N1} %"
+        ColorLabel(PerPhyLbl, physFreePct, 100 - PHYS_WARN, 100 - PHYS_CRIT, higherIsBad:=False)
+        SetProgressBar(PhysMemBar, CInt(100 - physFreePct))
+        Dim totalVirt As Double = My.Computer.Info.TotalVirtualMemory * cvMB
+        Dim availVirt As Double = My.Computer.Info.AvailableVirtualMemory * cvMB
+        Dim virtFreePct As Double = If(totalVirt > 0, availVirt / totalVirt * 100, 0)
+        VirtMemLbl.Text = FormatMB(availVirt)
+        PerVirtMemLbl.Text = $"{virtFreePct:N1} %"
+        SetProgressBar(VirtMemBar, CInt(100 - virtFreePct))
+
+        ' ---- CPU ----
+        Dim cpuPct As Double = pcCPU.NextValue()
+        CPUPercentLbl.Text = $"{cpuPct:N1} %"
+        ColorLabel(CPUPercentLbl, cpuPct, CPU_WARN, CPU_CRIT)
+        SetProgressBar(CPUBar, CInt(cpuPct))
+
+        ' ---- This process ----
+        Dim privateMB As Double = If(pcPrivateBytes IsNot Nothing, pcPrivateBytes.NextValue() * cvMB, 0)
+        If pcPrivateBytes IsNot Nothing Then
+            PrivateBytesLbl.Text = FormatMB(privateMB)
+            SetProgressBar(PrivBytesBar, CInt(If(totalPhys > 0, privateMB / totalPhys * 100, 0)))
+        End If
+        WorkingSetLbl.Text = FormatMB(proc.WorkingSet64 * cvMB)
+        PeakWSLbl.Text = FormatMB(proc.PeakWorkingSet64 * cvMB)
+        Dim heapMB As Double = GC.GetTotalMemory(False) * cvMB
+        _managedHeapPeakMB = Math.Max(_managedHeapPeakMB, heapMB)
+        ManagedHeapLbl.Text = FormatMB(heapMB)
+        SetProgressBar(ManagedHeapBar, CInt(If(_managedHeapPeakMB > 0, heapMB / _managedHeapPeakMB * 100, 0)))
+        Dim threads As Integer = proc.Threads.Count
+        Dim handles As Integer = proc.HandleCount
+        ThreadCntLbl.Text = threads.ToString()
+        HandleCnt.Text = handles.ToString()
+        UptimeLbl.Text = (DateTime.Now - proc.StartTime).ToString("d\.hh\:mm\:ss")
+
+        ' ---- GC collections since the form opened, and the Gen 2 rate per 60-s window ----
+        Dim gen2 As Integer = GC.CollectionCount(2)
+        If _baseGen0 = -1 Then
+            _baseGen0 = GC.CollectionCount(0) : _baseGen1 = GC.CollectionCount(1) : _baseGen2FormOpen = gen2
+        End If
+        GCGen0Lbl.Text = (GC.CollectionCount(0) - _baseGen0).ToString()
+        GCGen1Lbl.Text = (GC.CollectionCount(1) - _baseGen1).ToString()
+        GCGen2Lbl.Text = (gen2 - _baseGen2FormOpen).ToString()
+        If _lastRateCheckTime = DateTime.MinValue Then
+            _lastRateCheckTime = DateTime.Now : _gen2AtLastRateCheck = gen2
+        ElseIf (DateTime.Now - _lastRateCheckTime).TotalSeconds >= 60 Then
+            _gen2RatePerMin = (gen2 - _gen2AtLastRateCheck) / (DateTime.Now - _lastRateCheckTime).TotalMinutes
+            _lastRateCheckTime = DateTime.Now : _gen2AtLastRateCheck = gen2
+        End If
+        ColorLabel(GCGen2Lbl, _gen2RatePerMin, GEN2_RATE_WARN, GEN2_RATE_CRIT)
+
+        ' ---- Warmup, then baseline, then drift scoring ----
+        If Not _baselineCaptured Then
+            If _tickCount < WARMUP_TICKS Then
+                SetWarmupBanner(_tickCount)
+                Return
+            End If
+            _baselinePrivateMB = privateMB
+            _baselineThreads = threads
+            _baselineHandles = handles
+            _baselineCaptureTime = DateTime.Now
+            _baselineCaptured = True
+        End If
+        _peakPrivateMB = Math.Max(_peakPrivateMB, privateMB)
+        _minPrivateMB = Math.Min(_minPrivateMB, privateMB)
+        MaxPrivateLbl.Text = FormatMB(_peakPrivateMB)
+        MinPrivateLbl.Text = FormatMB(_minPrivateMB)
+        Dim pbDeltaMB As Double = privateMB - _baselinePrivateMB
+        DiffPrivateLbl.Text = FormatMB(pbDeltaMB)
+        ColorLabel(DiffPrivateLbl, pbDeltaMB, PB_DELTA_WARN, PB_DELTA_CRIT)
+        ColorLabel(ThreadCntLbl, threads - _baselineThreads, THREAD_DELTA_WARN, THREAD_DELTA_CRIT)
+        ColorLabel(HandleCnt, handles - _baselineHandles, HANDLE_DELTA_WARN, HANDLE_DELTA_CRIT)
+
+        UpdateHealthBanner(100 - physFreePct, cpuPct, pbDeltaMB, threads - _baselineThreads,
+                           handles - _baselineHandles, _gen2RatePerMin)
+    End Sub
+
+    ' ----------------------------------------------------------------
     '  WARMUP BANNER
     ' ----------------------------------------------------------------
     ''' <summary>

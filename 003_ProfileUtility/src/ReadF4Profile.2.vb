@@ -3,6 +3,9 @@ Imports AxMBAXPLib
 Partial Public Class ReadF4Profile
 
 #Region "ReadProfileName Vars"
+    Private Shared TempRslt As Integer   ' result code of a failed setup read
+    Private Shared CommPace As Integer = 0 ' > 0 pauses DelayBetweenPoll between characters
+    Private Const vbStx As String = ChrW(2)
 
 #End Region
 

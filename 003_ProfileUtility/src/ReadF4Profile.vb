@@ -1,4 +1,4 @@
-Imports WaitFor
+Imports Profile.Utility.WaitFor
 
 Partial Public Class ReadF4Profile
     '... read profiles ...'

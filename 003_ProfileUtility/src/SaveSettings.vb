@@ -18,7 +18,7 @@ Public Class SaveSettings
 
 
             SetupInfoTemp.F4tName = Setup.NameTxtBx.Text
-            SetupInfoTemp.SaveFlag = Version
+            SetupInfoTemp.SaveFlag = GlobalVariables.Version
             ' This is a provisional value. The communication branch near the end of this method
             ' always sets NetworkAddr again: to 1 for Ethernet, or to the parsed slave address for
             ' Modbus. If that parse throws, this 1 is what remains.
@@ -568,7 +568,7 @@ Public Class SaveSettings
     Public Shared Sub F4SaveSetupValues(ByVal SetupInfoTemp As SetupInfo, ByVal ControlMain As Main1)
         Try
             SetupInfoTemp.F4tName = F4Setup.F4NameTxtBx.Text 'save F4Setup name from F4Setup form in setup 1
-            SetupInfoTemp.SaveFlag = Version    'this is a debug flag to see if the save went through, holds current version
+            SetupInfoTemp.SaveFlag = GlobalVariables.Version    'this is a debug flag to see if the save went through, holds current version
             SetupInfoTemp.ProfileUnits4 = " "
             Dim i As Integer
             ' This needs a current row in the grid. With none selected, CurrentRow is Nothing, the
@@ -823,7 +823,7 @@ Public Class SaveSettings
     Public Shared Sub F4SaveSetupEditValues(ByVal SetupInfoTemp As SetupInfo, ByVal ControlMain As Main1, ByVal F4SetupEdit As F4SetupEdit)
         Try
             SetupInfoTemp.F4tName = F4SetupEdit.F4NameTxtBx.Text 'save F4Setup name from F4Setup form in setup 1
-            SetupInfoTemp.SaveFlag = Version    'this is a debug flag to see if the save went through, holds current version
+            SetupInfoTemp.SaveFlag = GlobalVariables.Version    'this is a debug flag to see if the save went through, holds current version
             Dim i As Integer
             ' Same precondition as in F4SaveSetupValues. With no current row, or a Nothing
             ' NetworkAddress cell, the save ends after the name, SaveFlag and ProfileUnits4.
@@ -951,7 +951,7 @@ Public Class SaveSettings
 
 
             SetupInfoTemp.F4tName = Setup.NameTxtBx.Text
-            SetupInfoTemp.SaveFlag = Version    'this is a debug flag to see if the save went through, holds current version
+            SetupInfoTemp.SaveFlag = GlobalVariables.Version    'this is a debug flag to see if the save went through, holds current version
             SetupInfoTemp.ProfileUsed = Setup.ProfileCkBx.Checked
             ' This is set first because the Modbus branch further down tests RuiUsed1 rather than
             ' the check box.
@@ -1282,7 +1282,7 @@ Public Class SaveSettings
         Try
 
             SetupInfoTemp.F4tName = Setup.PMNameTxtBx.Text
-            SetupInfoTemp.SaveFlag = Version    'this is a debug flag to see if the save went through, holds current version
+            SetupInfoTemp.SaveFlag = GlobalVariables.Version    'this is a debug flag to see if the save went through, holds current version
             SetupInfoTemp.EventText1 = Setup.EventText1.Text
             SetupInfoTemp.EventText2 = Setup.EventText2.Text
             SetupInfoTemp.OutButton1 = Setup.OutButton1.Text
@@ -1436,7 +1436,7 @@ Public Class SaveSettings
             SetupInfoTemp.F4tName = MCT4Setup.NameTxtBx.Text
             ' The selected index is stored as is, including -1 when no control type is chosen.
             SetupInfoTemp.MCT4Config = MCT4Setup.CtrlTypeCmBx.SelectedIndex
-            SetupInfoTemp.SaveFlag = Version    'this is a debug flag to see if the save went through, holds current version
+            SetupInfoTemp.SaveFlag = GlobalVariables.Version    'this is a debug flag to see if the save went through, holds current version
             ' This is a provisional value. The communication branch at the end replaces it, and it
             ' remains only in Ethernet mode or when the slave address fails to parse.
             SetupInfoTemp.NetworkAddr = 1 'Default network address is 1-comeback to this 7-11-08
@@ -1739,7 +1739,7 @@ Public Class SaveSettings
 
 
             SetupInfoTemp.F4tName = MCT4Setup.NameTxtBx.Text
-            SetupInfoTemp.SaveFlag = Version    'this is a debug flag to see if the save went through, holds current version
+            SetupInfoTemp.SaveFlag = GlobalVariables.Version    'this is a debug flag to see if the save went through, holds current version
             ' Unlike in MCT4SaveSetupValues, nothing later in this method replaces this 1, so it
             ' is the value saved.
             SetupInfoTemp.NetworkAddr = 1 'Default network address is 1-comeback to this 7-11-08

@@ -19,7 +19,7 @@ Public Class SaveSetupEdit
         Dim Temp3 As Integer = SetupInfoTemp.NetworkAddr
         Try
             ' Every save stamps the current Version, whatever the stored setup held before.
-            SetupInfoTemp.SaveFlag = Version
+            SetupInfoTemp.SaveFlag = GlobalVariables.Version
             SetupInfoTemp.ProfileUsed = Setup1.ProfileCkBx.Checked
             SetupInfoTemp.CASInnerName1 = Setup1.InnerTxBx1.Text
             SetupInfoTemp.CASInnerName2 = Setup1.InnerTxBx2.Text
@@ -203,7 +203,7 @@ Public Class SaveSetupEdit
     ''' </summary>
     Public Shared Sub PMSaveValues(SetupInfoTemp As SetupInfo, Setup1 As PMSetupEdit, ControlMain As Main1)
         Try
-            SetupInfoTemp.SaveFlag = Version
+            SetupInfoTemp.SaveFlag = GlobalVariables.Version
             SetupInfoTemp.ProfileUsed = Setup1.ProfileCkBx.Checked
             SetupInfoTemp.EventText1 = Setup1.EventText1.Text
             SetupInfoTemp.EventText2 = Setup1.EventText2.Text

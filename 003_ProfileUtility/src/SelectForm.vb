@@ -29,7 +29,7 @@ Public Class SelectForm
                     ' range, such as "9999999999", makes Integer.Parse throw OverflowException,
                     ' and nothing gets assigned. \d also matches non-ASCII decimal digits, which
                     ' Integer.Parse rejects with FormatException, with the same outcome.
-                    Setup = Integer.Parse(Text.RegularExpressions.Regex.Replace(FormText, "[^\d]", ""))
+                    Setup = Integer.Parse(System.Text.RegularExpressions.Regex.Replace(FormText, "[^\d]", ""))
 
                     ' Only 1 to 50 have a case. Any other number assigns nothing here, and the
                     ' port step below still runs against the SetupInfoTemp the caller passed. A

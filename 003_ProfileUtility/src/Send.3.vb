@@ -230,7 +230,7 @@ Partial Public Class Send
                 ' least 13 free steps, and exactly 12 is refused. If the flag is already False the
                 ' Else branch runs, so a failed read is reported with the not-enough-steps
                 ' message.
-                If (FirstBlankProfile > TT And F4CommGoodFlag = True) Or (Result = DialogResult.Yes And F4CommGoodFlag = True) Then
+                If (FirstBlankProfile > TT And F4CommGoodFlag = True) Or (Result = Windows.Forms.DialogResult.Yes And F4CommGoodFlag = True) Then
 
                     'Get the Temperature Scale Value of the F4 Controller
                     ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 606, 1, MainStartup.UpdateRate0)

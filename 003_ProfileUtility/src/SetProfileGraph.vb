@@ -3,7 +3,7 @@ Public Class SetProfileGraph
     ''' Resets the trend view on MainControl to its starting state: slider range, empty series,
     ''' start/stop labels and status.
     ''' </summary>
-    Public Shared Sub Parameters(ByVal MainControl As Profile.Forms.Main1)
+    Public Shared Sub Parameters(ByVal MainControl As Main1)
 
         ' Any exception, such as a series name missing from Chart1, ends the reset at that step
         ' and skips the remaining steps without notice.

@@ -625,7 +625,7 @@ Public Class ViewData
                         strEncryptFileName = System.IO.Path.GetFullPath(strDecryptedFileName)
                         bytKey = Key.CreateKey(MainStartup.AuditPassword)
                         bytIV = IVector.CreateIV(MainStartup.AuditPassword)
-                        EncryptOrDecryptFile(strFilePath, strEncryptFileName, bytKey, bytIV, CryptoAction.ActionDecrypt, ControlMain, False)
+                        Security.EncryptOrDecryptFile(strFilePath, strEncryptFileName, bytKey, bytIV, Security.CryptoAction.ActionDecrypt, ControlMain, False)
                         MainStartup.DataFileNameTemp = strTempFile.Replace("_csv.encrypt", ".csv")
 
                     End If
@@ -702,7 +702,7 @@ Public Class ViewData
                     strEncryptFileName = System.IO.Path.GetFullPath(strDecryptedFileName)
                     bytKey = Key.CreateKey(MainStartup.AuditPassword)
                     bytIHV = IVector.CreateIV(MainStartup.AuditPassword)
-                    EncryptOrDecryptFile(strFilePath, strEncryptFileName, bytKey, bytIHV, CryptoAction.ActionDecrypt, ControlMain, False)
+                    Security.EncryptOrDecryptFile(strFilePath, strEncryptFileName, bytKey, bytIHV, Security.CryptoAction.ActionDecrypt, ControlMain, False)
                     strName = strName.Replace("_csv.encrypt", ".csv")
                     ' The loaded table goes to ControlMain.DataLogTable and is bound directly to
                     ' the grid. This form's DataLogTable, which the sort and visibility handlers
@@ -839,7 +839,7 @@ Public Class ViewData
                     ' The key and IV are derived from MainStartup.AuditPassword, as in every
                     ' decrypt call in this form. A file encrypted here decrypts only under the
                     ' same password.
-                    EncryptOrDecryptFile(ControlMain.strFileToEncrypt, strFileToDecrypt, bytKey, bytIHV, CryptoAction.ActionEncrypt, ControlMain, True)
+                    Security.EncryptOrDecryptFile(ControlMain.strFileToEncrypt, strFileToDecrypt, bytKey, bytIHV, Security.CryptoAction.ActionEncrypt, ControlMain, True)
                     ' After encryption, notes are turned off, because they would be written to the
                     ' plain temporary copy.
                     Note1Btn.Enabled = False
@@ -878,7 +878,7 @@ Public Class ViewData
 
         bytKey = Key.CreateKey(MainStartup.AuditPassword)
         bytIHV = IVector.CreateIV(MainStartup.AuditPassword)
-        EncryptOrDecryptFile(strFilePath, strEncryptFileName, bytKey, bytIHV, CryptoAction.ActionDecrypt, ControlMain, False)
+        Security.EncryptOrDecryptFile(strFilePath, strEncryptFileName, bytKey, bytIHV, Security.CryptoAction.ActionDecrypt, ControlMain, False)
         MessageBox.Show("File decrypted and saved as CSV file")
     End Sub
 

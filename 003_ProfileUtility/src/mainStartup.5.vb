@@ -24,7 +24,7 @@ Partial Public Class MainStartup
         ' "Serial OK" on every ResultOk event, even one whose handle is 0 or whose processing
         ' later throws.
         ComStatusLbl13.Text = "Serial OK"
-        ComStatusLbl13.ForeColor = Drawing.Color.DarkGreen
+        ComStatusLbl13.ForeColor = System.Drawing.Color.DarkGreen
         ' The error flag is cleared on every ResultOk event, before any of the processing that
         ' follows.
         ComError13 = False

@@ -566,6 +566,7 @@ namespace System.Windows.Forms.DataVisualization.Charting
         private string _title = "";
 
         internal RectangleF Rect;
+        internal System.Collections.Generic.List<LegendEntry> Entries;
 
         public Legend() { Position = new ElementPosition { Parent = this }; }
         public Legend(string name) : this() { Name = name; }

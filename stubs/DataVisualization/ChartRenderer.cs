@@ -10,6 +10,13 @@ using System.Text.RegularExpressions;
 
 namespace System.Windows.Forms.DataVisualization.Charting
 {
+    internal sealed class LegendEntry
+    {
+        public Series Series;
+        public string Text;
+        public RectangleF Rect;
+    }
+
     internal sealed class ChartRenderer
     {
         private readonly Chart _chart;
@@ -17,15 +24,7 @@ namespace System.Windows.Forms.DataVisualization.Charting
         private Rectangle _bounds;
         private readonly Dictionary<Series, bool> _indexed = new Dictionary<Series, bool>();
         private readonly Dictionary<Series, Color> _colors = new Dictionary<Series, Color>();
-        private readonly Dictionary<Legend, List<LegendEntry>> _legendItems = new Dictionary<Legend, List<LegendEntry>>();
         private readonly Dictionary<Series, int> _seriesIndex = new Dictionary<Series, int>();
-
-        private sealed class LegendEntry
-        {
-            public Series Series;
-            public string Text;
-            public RectangleF Rect;
-        }
 
         private struct AxisLabel
         {
@@ -286,6 +285,7 @@ namespace System.Windows.Forms.DataVisualization.Charting
                 a.AreaRect = ar;
                 LayoutArea(a);
             }
+            foreach (var a in areas) foreach (var ax in a.Axes) LayoutScrollBar(ax);
             foreach (var an in _chart.Annotations) PlaceAnnotation(an);
 
             if (!draw) return;
@@ -392,7 +392,7 @@ namespace System.Windows.Forms.DataVisualization.Charting
         {
             l.Rect = RectangleF.Empty;
             var items = LegendEntries(l);
-            _legendItems[l] = items;
+            l.Entries = items;
             if (!l.Enabled || items.Count == 0) return;
 
             float lineH = l.Font.GetHeight() + 4;
@@ -447,7 +447,8 @@ namespace System.Windows.Forms.DataVisualization.Charting
 
         private void DrawLegend(Legend l)
         {
-            if (l.Rect.IsEmpty || !_legendItems.TryGetValue(l, out var items)) return;
+            var items = l.Entries;
+            if (l.Rect.IsEmpty || items == null) return;
             var r = l.Rect;
             if (!l.BackColor.IsEmpty) using (var b = new SolidBrush(l.BackColor)) _g.FillRectangle(b, r);
             if (!l.BorderColor.IsEmpty && l.BorderWidth > 0)
@@ -1103,9 +1104,11 @@ namespace System.Windows.Forms.DataVisualization.Charting
                         {
                             var state = _g.Save();
                             _g.TranslateTransform(px, outward > 0 ? pos + tick + 1 : pos - tick - 1);
-                            _g.RotateTransform(-ax.LabelStyle.Angle);
+                            // A positive angle turns the text clockwise and it starts at the tick; a
+                            // negative one turns it anticlockwise and it ends at the tick.
+                            _g.RotateTransform(ax.LabelStyle.Angle);
                             float w = sz.Width;
-                            _g.DrawString(l.Text, font, b, ax.LabelStyle.Angle > 0 ? -w : 0, outward > 0 ? 0 : -sz.Height);
+                            _g.DrawString(l.Text, font, b, ax.LabelStyle.Angle > 0 == outward > 0 ? 0 : -w, -sz.Height / 2);
                             _g.Restore(state);
                             labelBand = Math.Max(labelBand, (float)(Math.Abs(Math.Sin(ax.LabelStyle.Angle * Math.PI / 180)) * w + fontH));
                             continue;
@@ -1235,7 +1238,6 @@ namespace System.Windows.Forms.DataVisualization.Charting
 
         private void DrawScrollBar(Axis ax)
         {
-            LayoutScrollBar(ax);
             if (ax.ScrollRect.IsEmpty) return;
             var sb = ax.ScrollBar;
             using (var back = new SolidBrush(sb.BackColor)) _g.FillRectangle(back, ax.ScrollRect);
@@ -1604,9 +1606,8 @@ namespace System.Windows.Forms.DataVisualization.Charting
             foreach (var l in _chart.Legends)
             {
                 if (!l.Rect.Contains(pt)) continue;
-                if (_legendItems.Count == 0) LegendEntriesForHit();
-                if (want(ChartElementType.LegendItem) && _legendItems.TryGetValue(l, out var items))
-                    foreach (var it in items)
+                if (want(ChartElementType.LegendItem) && l.Entries != null)
+                    foreach (var it in l.Entries)
                         if (it.Rect.Contains(pt)) return new HitTestResult { ChartElementType = ChartElementType.LegendItem, Series = it.Series, Object = l };
                 if (want(ChartElementType.LegendArea)) return new HitTestResult { ChartElementType = ChartElementType.LegendArea, Object = l };
             }
@@ -1646,21 +1647,6 @@ namespace System.Windows.Forms.DataVisualization.Charting
                 return none;
             }
             return none;
-        }
-
-        private void LegendEntriesForHit()
-        {
-            foreach (var l in _chart.Legends) _legendItems[l] = new List<LegendEntry>();
-            // The entries' rectangles come from the last layout of the legend.
-            using (var bmp = new Bitmap(1, 1))
-            using (var g = Graphics.FromImage(bmp))
-            {
-                _g = g;
-                _bounds = new Rectangle(0, 0, Math.Max(1, _chart.Width), Math.Max(1, _chart.Height));
-                var rest = new RectangleF(4, 4, _bounds.Width - 8, _bounds.Height - 8);
-                foreach (var t in _chart.Titles) LayoutTitle(t, ref rest);
-                foreach (var l in _chart.Legends) LayoutLegend(l, ref rest);
-            }
         }
 
         private HitTestResult HitPoint(ChartArea area, PointF pt)

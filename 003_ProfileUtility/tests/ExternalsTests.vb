@@ -1,0 +1,133 @@
+Imports System.IO
+Imports System.Reflection
+
+''' <summary>
+''' The jobs that run through outside code: the ProcessView client (MQTT, broker: mosquitto on
+''' 127.0.0.1:1883, started by test.sh), the web server, the Excel export, and the Add-controller
+''' forms' local address list.
+''' </summary>
+Public Class ExternalsTests
+
+    ''' <summary>Runs the message loop (timers, Invoke) until Done holds or Seconds pass.</summary>
+    Private Shared Function Pump(Done As Func(Of Boolean), Seconds As Integer) As Boolean
+        Dim Until As Date = Now.AddSeconds(Seconds)
+        Do Until Done() OrElse Now > Until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Return Done()
+    End Function
+
+    Private Shared Function Find(Parent As Control, Match As Func(Of Control, Boolean)) As Control
+        If Match(Parent) Then Return Parent
+        For Each Child As Control In Parent.Controls
+            Dim Found = Find(Child, Match)
+            If Found IsNot Nothing Then Return Found
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>Answers the next save-file dialog with FileName, as a user typing it and pressing Save.</summary>
+    Private Shared Sub AnswerSaveDialog(FileName As String)
+        Dim Answer As New Timer With {.Interval = 300}
+        AddHandler Answer.Tick, Sub()
+                                    Dim Dialog = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.GetType().Name = "DialogForm")
+                                    If Dialog Is Nothing Then Return
+                                    Answer.Stop()
+                                    Find(Dialog, Function(c) TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown).Text = FileName
+                                    CType(Find(Dialog, Function(c) TypeOf c Is Button AndAlso c.Text.Replace("&", "") = "Save"), Button).PerformClick()
+                                End Sub
+        Answer.Start()
+    End Sub
+
+    Private Shared Function Main() As MainStartup
+        Return If(MainStartup.Instance, New MainStartup())
+    End Function
+
+    <Fact>
+    Public Sub MqttStopMessageStopsThatControllersRunningProfile()
+        Dim Form As MainStartup = Main()
+        MainStartup.Menus.ServerPort = 1883
+        Form.mmqt_start()
+        MainStartup.Connect("PV12345", "127.0.0.1", "", "").Wait()
+        Assert.True(MainStartup.mqClient.IsConnected)
+        Dim Panel As Main1 = MainStartup.ControlMain3
+        Panel.ProfileStatusValue1.Text = "Running"
+        Dim Clicked As Boolean = False
+        AddHandler Panel.ButtonStartProfile.Click, Sub() Clicked = True
+        ' Commands are taken only after a publish-timer tick with no message (the retained ones).
+        Assert.True(Pump(Function() MainStartup.FirstTime, 10))
+
+        Dim Remote = New MQTTnet.MqttFactory().CreateMqttClient()
+        Remote.ConnectAsync(New MQTTnet.Client.Options.MqttClientOptionsBuilder().WithTcpServer("127.0.0.1", 1883).Build()).Wait()
+        Remote.PublishAsync(New MQTTnet.MqttApplicationMessageBuilder().WithTopic("F4T/C3/Stop").WithPayload("True").Build()).Wait()
+
+        Assert.True(Pump(Function() Clicked, 10))
+        Assert.Equal(0, MainStartup.StopNumber)
+        Remote.DisconnectAsync().Wait()
+        Disconnect.MqttClient()
+        Assert.False(MainStartup.mqClient.IsConnected)
+    End Sub
+
+    <Fact>
+    Public Sub WebServerAnswersDataWithTheProcessValues()
+        Dim Form As MainStartup = Main()
+        Form.WebGridView2.Rows.Add("Oven 7", "150", "150", "149.5", "", "", "", "21.3")
+        ' The program's own (default) instance of the form, the one HostingAPI reads.
+        Dim WebServer As WebServer = Global.Profile.Utility.My.MyProject.Forms.WebServer
+        WebServer.Show()
+        WebServer.PortTxBx.Text = "18080"
+        WebServer.WebEnableChkBx.Checked = True
+        WebServer.ExitButton.PerformClick()
+        Try
+            Dim Page As Task(Of String) = New Net.WebClient().DownloadStringTaskAsync("http://127.0.0.1:18080/data")
+            Assert.True(Pump(Function() Page.IsCompleted, 10))
+            Assert.Contains("<td>Oven 7</td><td>150</td><td>150</td><td>149.5</td>", Page.Result)
+            Assert.Contains("Control Loop 1 - PV", Page.Result)
+        Finally
+            WebServer = Global.Profile.Utility.My.MyProject.Forms.WebServer
+            WebServer.Show()
+            WebServer.WebEnableChkBx.Checked = False
+            WebServer.ExitButton.PerformClick()
+        End Try
+        Assert.False(HostingAPI.WebEnabled)
+    End Sub
+
+    <Fact>
+    Public Sub ProfileEditorExcelExportWritesTheSteps()
+        Dim Editor As New ProfileEditor With {.Text = "Profile Editor Main"}
+        Dim Setup As New SetupInfo With {.PV1Name = "Temp"}
+        GetType(ProfileEditor).GetField("SetupInfoTemp", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Editor, Setup)
+        Editor.TempProfile = CType(GetType(ProfileEditor).GetMethod("GetProfile", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Editor, Nothing), DataTable)
+        For Each SP As Double In {100.0, 250.0}
+            Dim Row As DataRow = Editor.TempProfile.NewRow()
+            Row("ProfileName") = "Ramp1"
+            Row("StepType") = "Ramp Time"
+            Row("TargetSP1") = SP
+            Editor.TempProfile.Rows.Add(Row)
+        Next
+        Dim FileName As String = Path.Combine(Path.GetTempPath(), "ExternalsTests-profile.xlsx")
+        File.Delete(FileName)
+        AnswerSaveDialog(FileName)
+        GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Editor.ExcelExportBtn, {EventArgs.Empty})
+
+        Assert.True(File.Exists(FileName))
+        Using Book As New ClosedXML.Excel.XLWorkbook(FileName)
+            Dim Sheet = Book.Worksheet("Profile_Ramp1")
+            Assert.Equal("Ramp1 Profile Table", Sheet.Cell(1, 4).GetString())
+            Assert.Equal("Step Number", Sheet.Cell(3, 1).GetString())
+            Dim SPColumn = Sheet.Row(3).CellsUsed().First(Function(c) c.GetString() = "Temp Target Setpoint").Address.ColumnNumber
+            Assert.Equal(100.0, Sheet.Cell(4, SPColumn).GetDouble())
+            Assert.Equal(250.0, Sheet.Cell(5, SPColumn).GetDouble())
+            Assert.Equal(1, Sheet.Tables.Count())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AddControllerFormsListTheLocalAddresses()
+        Assert.Contains("127.0.0.1", New Setup().IParray)
+        Assert.Contains("127.0.0.1", New PM_Setup().LocalIPs())
+        Assert.Contains("127.0.0.1", New D4TSetup().LocalIPs())
+        Assert.Contains("127.0.0.1", New MCT4Setup().LocalIPs())
+    End Sub
+End Class
