@@ -28,7 +28,7 @@ Partial Public Class D4TSetup
         Dim RowCount1 As Short = MainStartup.DataGridView1.RowCount
 
 
-        Dim ReportSettings As ReportSet
+        Dim ReportSettings As ReportMgr
         Dim MonitorGraph As Boolean
         Dim rows As Short
         Dim FolderPath As String

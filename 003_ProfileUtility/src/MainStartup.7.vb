@@ -564,7 +564,10 @@ Partial Public Class MainStartup
                     StationTab.Text = "Monitor Graph"
                     StationTab.Controls.Add(Monitor1)
                 Else
-                    StationTab.Controls.Add(CType(GetType(MainStartup).GetField("ControlMain" & n).GetValue(Nothing), Main1))
+                    Dim Panel As Main1 = GetType(MainStartup).GetField("ControlMain" & n).GetValue(Nothing)
+                    ' SelectForm ties a panel to its station by the number in its name, as AddComm names it.
+                    Panel.Name = "ControlMain" & n
+                    StationTab.Controls.Add(Panel)
                 End If
                 MainTab.TabPages.Add(StationTab)
                 If FirstTab Is Nothing Then FirstTab = StationTab

@@ -174,6 +174,7 @@ Partial Class ProfileEditor
         Me.CurrentStepLbl = New Label() With {.Name = "CurrentStepLbl", .Location = New Point(548, 141), .Size = New Size(100, 20), .TabIndex = 109, .Text = "Current Step"}
         Me.Label4 = New Label() With {.Name = "Label4", .Location = New Point(8, 8), .Size = New Size(100, 20), .TabIndex = 110, .Text = "Step Type"}
         Me.StepTypeCmboBx = New ComboBox() With {.Name = "StepTypeCmboBx", .Location = New Point(114, 8), .Size = New Size(110, 24), .TabIndex = 111}
+        Me.StepTypeCmboBx.Items.AddRange(New Object() {"Ramp Time", "Wait For", "Ramp Rate", "Soak", "Jump", "End", "Instant Change", "Unused", "Autostart"})
         Me.TimeGrpBx = New GroupBox() With {.Name = "TimeGrpBx", .Location = New Point(466, 264), .Size = New Size(440, 90), .TabIndex = 112, .Text = "Time"}
         Me.SecTxBx = New TextBox() With {.Name = "SecTxBx", .Location = New Point(8, 24), .Size = New Size(100, 22), .TabIndex = 113}
         Me.Label7 = New Label() With {.Name = "Label7", .Location = New Point(114, 24), .Size = New Size(100, 20), .TabIndex = 114, .Text = "Seconds"}

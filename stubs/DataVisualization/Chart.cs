@@ -255,6 +255,8 @@ namespace System.Windows.Forms.DataVisualization.Charting
 
         protected override void OnMouseDown(MouseEventArgs e)
         {
+            // The chart takes the focus, so that its KeyDown handlers (Delete on a selected note) run.
+            if (CanFocus && !Focused) Focus();
             if (e.Button == MouseButtons.Left) MouseDownChart(e.Location);
             base.OnMouseDown(e);
         }
@@ -403,7 +405,7 @@ namespace System.Windows.Forms.DataVisualization.Charting
                 {
                     var args = new ViewEventArgs(ax, area, a, b - a, DateTimeIntervalType.Number);
                     AxisViewChanging?.Invoke(this, args);
-                    ax.ScaleView.Zoom(args.NewPosition, args.NewPosition + args.NewSize, DateTimeIntervalType.Number, true);
+                    ax.ScaleView.Zoom(args.NewPosition, args.NewSize, DateTimeIntervalType.Number, true);
                     cur.SelectionStart = double.NaN;
                     cur.SelectionEnd = double.NaN;
                     AxisViewChanged?.Invoke(this, args);

@@ -795,7 +795,7 @@ namespace System.Windows.Forms.DataVisualization.Charting
             if (raw <= 0 || double.IsNaN(raw) || double.IsInfinity(raw)) return 1;
             double mag = Math.Pow(10, Math.Floor(Math.Log10(raw)));
             double n = raw / mag;
-            double nice = n <= 1 ? 1 : n <= 2 ? 2 : n <= 5 ? 5 : 10;
+            double nice = n < 1.5 ? 1 : n < 3 ? 2 : n < 7 ? 5 : 10;
             return nice * mag;
         }
 

@@ -1,0 +1,108 @@
+Imports System.IO
+
+''' <summary>
+''' The start (MainStartup's Load) on the program's own main window, the default instance that
+''' My.Application shows: with a saved controller it builds the station's tab and grid row, and on
+''' a clean machine the menus stay in their first-run, logged-out state.
+''' </summary>
+Public Class StartupTests
+
+    Private Shared ReadOnly SettingsFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
+
+    ''' <summary>Removes every saved controller and the flags an earlier start left set.</summary>
+    Private Shared Sub ClearSavedControllers()
+        If Directory.Exists(SettingsFolder) Then
+            For Each Saved As String In Directory.GetFiles(SettingsFolder, "*.XML")
+                If Path.GetFileName(Saved).StartsWith("SettingsF4T") Or Path.GetFileName(Saved).StartsWith("DataLogSettings") Then File.Delete(Saved)
+            Next
+        End If
+        For n As Integer = 1 To 50
+            GetType(MainStartup).GetField("ControllerExists" & n).SetValue(Nothing, False)
+            GetType(MainStartup).GetField("SetupInfo" & n).SetValue(Nothing, New SetupInfo())
+        Next
+    End Sub
+
+    ''' <summary>Shows the program's main window, which runs its Load.</summary>
+    Private Shared Function StartProgram() As MainStartup
+        Dim Main As MainStartup = Global.Profile.Utility.My.MyProject.Forms.MainStartup
+        Main.Show()
+        Application.DoEvents()
+        Return Main
+    End Function
+
+    <Fact>
+    Public Sub StartWithSavedControllerBuildsItsTab()
+        ClearSavedControllers()
+        Directory.CreateDirectory(SettingsFolder)
+        Dim Saved As New SetupInfo()
+        Saved.SaveFlag = GlobalVariables.Version
+        Saved.F4tName = "Oven 1"
+        Saved.F4tNumber = 1
+        Saved.ComPort = 1
+        Saved.F4TRowNumber = 0
+        Saved.F4ChannelNumber = 0
+        Saved.NetworkAddr = 1
+        Saved.IPAddress = "127.0.0.1"
+        Saved.ComPortArray(0) = 1
+        Assert.True(File1.SaveXML(Path.Combine(SettingsFolder, "SettingsF4T1.XML"), Saved, GetType(SetupInfo)))
+
+        Dim Main As MainStartup = StartProgram()
+        Try
+            Assert.True(MainStartup.ControllerExists1)
+            Assert.Equal(2, Main.MainTab.TabCount)
+            Assert.Equal("Oven 1", Main.MainTab.TabPages(1).Text)
+            Assert.Same(MainStartup.ControlMain1, Main.MainTab.TabPages(1).Controls(0))
+            Assert.Same(Main.MainTab.TabPages(1), Main.MainTab.SelectedTab)
+            Assert.Equal("Oven 1", Main.DataGridView1.Rows(0).Cells("F4tName").Value)
+            Assert.Equal("127.0.0.1", Main.DataGridView1.Rows(0).Cells("NetworkAddress").Value)
+            Assert.Equal(CShort(127), Main.AxMbaxp1.IPAddr1)
+            Assert.Equal(CShort(1), Main.AxMbaxp1.IPAddr4)
+            ' Controllers exist but nobody is logged in: only Login (and Settings, File) stay enabled.
+            Assert.True(Main.LoginMenuItem1.Enabled)
+            Assert.False(Main.SecurityMenuItem.Enabled)
+            Assert.False(Main.AddF4TMenuItem.Enabled)
+            Assert.Equal("Current User: None", Main.UserLoginLbl.Text)
+        Finally
+            Main.Close()
+            ClearSavedControllers()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StartOnCleanMachineLeavesMenusLoggedOut()
+        ClearSavedControllers()
+        Dim Main As MainStartup = StartProgram()
+        Try
+            Assert.Equal(1, Main.MainTab.TabCount)
+            Assert.Equal("Current User: None", Main.UserLoginLbl.Text)
+            Assert.False(MainStartup.UserLoggedInFlg)
+            Assert.False(Main.LogoutMenuItem.Available)
+            Assert.False(Main.SecurityMenuItem.Available)
+            Assert.True(Main.AddF4TMenuItem.Available And Main.AddF4TMenuItem.Enabled)
+            Assert.True(Main.FileMenuItem.Enabled)
+            Assert.True(Main.ProgramTimer.Enabled)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LogoutReturnsToLoggedOutMenus()
+        ClearSavedControllers()
+        Dim Main As MainStartup = StartProgram()
+        Try
+            MainStartup.UserLoggedInFlg = True
+            Main.UserLoginLbl.Text = "Current User: tester"
+            Main.LogoutMenuItem.Enabled = True
+            Main.LogoutMenuItem.PerformClick()
+            Assert.False(MainStartup.UserLoggedInFlg)
+            Assert.True(MainStartup.UserLoggedOutFlg)
+            Assert.Equal("Current User: None", Main.UserLoginLbl.Text)
+            Assert.True(Main.LoginMenuItem1.Enabled)
+            Assert.False(Main.SecurityMenuItem.Enabled)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+End Class
