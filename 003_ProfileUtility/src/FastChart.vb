@@ -825,6 +825,62 @@ Partial Public Class FastChart
         End If
     End Sub
 
+    'Before the first zoom (a Y cursor selection or the wheel), keep the full Y range for ZoomOutBtn
+    Private Sub Chart1_MouseDown(sender As Object, e As MouseEventArgs)
+        If MaxYAxisValue = 0 And MinYAxisValue = 0 Then
+            MaxYAxisValue = Chart1.ChartAreas(0).AxisY.ScaleView.ViewMaximum
+            MinYAxisValue = Chart1.ChartAreas(0).AxisY.ScaleView.ViewMinimum
+        End If
+    End Sub
+
+    'After a selection zoom the left axis no longer scales itself
+    Private Sub Chart1_MouseUp(sender As Object, e As MouseEventArgs)
+        If Chart1.ChartAreas(0).AxisY.ScaleView.IsZoomed Then
+            LAutoScaleLbl.Text = "Left Auto Scale Off"
+            LAutoScaleLbl.ForeColor = Color.Black
+        End If
+    End Sub
+
+    'The wheel zooms the Y axis in (up) or out (down) by a quarter of the view, centred on the mouse
+    Private Sub Chart1_MouseWheel(sender As Object, e As MouseEventArgs)
+        Try
+            Dim currentMin As Double = Chart1.ChartAreas(0).AxisY.ScaleView.ViewMinimum
+            Dim currentMax As Double = Chart1.ChartAreas(0).AxisY.ScaleView.ViewMaximum
+            Dim currentRange As Double = currentMax - currentMin
+            Dim mouseYValue As Double = Chart1.ChartAreas(0).AxisY.PixelPositionToValue(e.Location.Y)
+            Dim zoomAmount As Double = currentRange * 0.25
+            If MaxReached = 0 Then
+                MaxReached = 1
+                If MaxYAxisValue = 0 And MinYAxisValue = 0 Then
+                    MaxYAxisValue = currentMax
+                    MinYAxisValue = currentMin
+                End If
+            End If
+            If e.Delta > 0 Then
+                If currentRange - 2 * zoomAmount <= 0.5 Then 'same limit as Chart1_MouseCaptureChanged
+                    MessageBox.Show("Maximum Zoom Reached")
+                    Exit Sub
+                End If
+                OldMaxy = mouseYValue + (currentRange / 2) - zoomAmount
+                OldMiny = mouseYValue - (currentRange / 2) + zoomAmount
+                Chart1.ChartAreas(0).AxisY.ScaleView.Zoomable = True
+                Chart1.ChartAreas(0).AxisY.ScaleView.Zoom(OldMiny, OldMaxy)
+                LAutoScaleLbl.Text = "Left Auto Scale Off"
+                LAutoScaleLbl.ForeColor = Color.Black
+            ElseIf e.Delta < 0 Then
+                Dim newMin As Double = mouseYValue - (currentRange / 2) - zoomAmount
+                Dim newMax As Double = mouseYValue + (currentRange / 2) + zoomAmount
+                If newMin <= MinYAxisValue Or newMax >= MaxYAxisValue Then
+                    ZoomOutBtn_Click(ZoomOutBtn, EventArgs.Empty) 'back to the full view
+                Else
+                    Chart1.ChartAreas(0).AxisY.ScaleView.Zoom(newMin, newMax)
+                End If
+            End If
+        Catch ex As Exception
+            MessageBox.Show("Please position cursor on graph to zoom in or out. Error: " & ex.Message)
+        End Try
+    End Sub
+
     'Procedure which determines maximum zoom value 
     Private Sub Chart1_MouseCaptureChanged(sender As Object, e As EventArgs) Handles Chart1.MouseCaptureChanged
         Dim max As Double = Chart1.ChartAreas(0).AxisY.ScaleView.ViewMaximum

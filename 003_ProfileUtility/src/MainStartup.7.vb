@@ -701,6 +701,33 @@ Partial Public Class MainStartup
         Upgrade.Show()
     End Sub
 
+    Private Sub AddNewD4TOnlineMenuItem_Click(sender As Object, e As EventArgs) Handles AddNewD4TOnlineMenuItem.Click
+        D4TSetup.Show()
+    End Sub
+
+    Private Sub EditD4TConfigurationMenuItem_Click(sender As Object, e As EventArgs) Handles EditD4TConfigurationMenuItem.Click
+        D4TSetupEdit.Show()
+    End Sub
+
+    Private Sub ViewAuditTrailMenuItem_Click(sender As Object, e As EventArgs) Handles ViewAuditTrailMenuItem.Click
+        AuditTrail.Show()
+    End Sub
+
+    Private Sub ExportAuditTrailMenuItem_Click(sender As Object, e As EventArgs) Handles ExportAuditTrailMenuItem.Click
+        AuditTrailHistory.Show()
+    End Sub
+
+    ''' <summary>
+    ''' The ProcessView client (MQTT broker settings) of this PC.
+    ''' </summary>
+    Private Sub RemotePCMenuItem_Click(sender As Object, e As EventArgs) Handles RemotePCMenuItem.Click
+        MqttSetup.Show()
+    End Sub
+
+    Private Sub SystemInformationMenuItem_Click(sender As Object, e As EventArgs) Handles SystemInformationMenuItem.Click
+        PCDiagnostics.Show()
+    End Sub
+
     ''' <summary>
     ''' Closes every controller connection, then the main window, which ends the program.
     ''' </summary>

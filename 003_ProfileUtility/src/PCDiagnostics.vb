@@ -193,9 +193,9 @@ Public Class PCDiagnostics
         ManagedHeapLbl.Text = FormatMB(heapMB)
         SetProgressBar(ManagedHeapBar, CInt(If(_managedHeapPeakMB > 0, heapMB / _managedHeapPeakMB * 100, 0)))
         Dim threads As Integer = proc.Threads.Count
-        Dim handles As Integer = proc.HandleCount
+        Dim handleCount As Integer = proc.HandleCount
         ThreadCntLbl.Text = threads.ToString()
-        HandleCnt.Text = handles.ToString()
+        HandleCnt.Text = handleCount.ToString()
         UptimeLbl.Text = (DateTime.Now - proc.StartTime).ToString("d\.hh\:mm\:ss")
 
         ' ---- GC collections since the form opened, and the Gen 2 rate per 60-s window ----
@@ -222,7 +222,7 @@ Public Class PCDiagnostics
             End If
             _baselinePrivateMB = privateMB
             _baselineThreads = threads
-            _baselineHandles = handles
+            _baselineHandles = handleCount
             _baselineCaptureTime = DateTime.Now
             _baselineCaptured = True
         End If
@@ -234,10 +234,10 @@ Public Class PCDiagnostics
         DiffPrivateLbl.Text = FormatMB(pbDeltaMB)
         ColorLabel(DiffPrivateLbl, pbDeltaMB, PB_DELTA_WARN, PB_DELTA_CRIT)
         ColorLabel(ThreadCntLbl, threads - _baselineThreads, THREAD_DELTA_WARN, THREAD_DELTA_CRIT)
-        ColorLabel(HandleCnt, handles - _baselineHandles, HANDLE_DELTA_WARN, HANDLE_DELTA_CRIT)
+        ColorLabel(HandleCnt, handleCount - _baselineHandles, HANDLE_DELTA_WARN, HANDLE_DELTA_CRIT)
 
         UpdateHealthBanner(100 - physFreePct, cpuPct, pbDeltaMB, threads - _baselineThreads,
-                           handles - _baselineHandles, _gen2RatePerMin)
+                           handleCount - _baselineHandles, _gen2RatePerMin)
     End Sub
 
     ' ----------------------------------------------------------------

@@ -7,7 +7,7 @@ Partial Public Class PidSets
 
 #Region " Form Functions "
 
-    Private Sub PidSets_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PidSets_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Try
 

@@ -82,10 +82,13 @@ Partial Class ProfileEditor
         Me.ProfileNameTxBx = New TextBox() With {.Name = "ProfileNameTxBx", .Location = New Point(8, 109), .Size = New Size(100, 22), .TabIndex = 17}
         Me.EndLbl2 = New Label() With {.Name = "EndLbl2", .Location = New Point(8, 52), .Size = New Size(100, 20), .TabIndex = 18, .Text = "End 2"}
         Me.EndCmboBx2 = New ComboBox() With {.Name = "EndCmboBx2", .Location = New Point(114, 52), .Size = New Size(110, 24), .TabIndex = 19}
+        Me.EndCmboBx2.Items.AddRange(New Object() {"User", "Hold", "Off"})
         Me.EndLbl3 = New Label() With {.Name = "EndLbl3", .Location = New Point(8, 80), .Size = New Size(100, 20), .TabIndex = 20, .Text = "End 3"}
         Me.EndCmboBx3 = New ComboBox() With {.Name = "EndCmboBx3", .Location = New Point(114, 80), .Size = New Size(110, 24), .TabIndex = 21}
+        Me.EndCmboBx3.Items.AddRange(New Object() {"User", "Hold", "Off"})
         Me.EndLbl4 = New Label() With {.Name = "EndLbl4", .Location = New Point(8, 108), .Size = New Size(100, 20), .TabIndex = 22, .Text = "End 4"}
         Me.EndCmboBx4 = New ComboBox() With {.Name = "EndCmboBx4", .Location = New Point(114, 108), .Size = New Size(110, 24), .TabIndex = 23}
+        Me.EndCmboBx4.Items.AddRange(New Object() {"User", "Hold", "Off"})
         Me.EndGrpBx = New GroupBox() With {.Name = "EndGrpBx", .Location = New Point(8, 104), .Size = New Size(460, 152), .TabIndex = 24, .Text = "End"}
         Me.JumpStepTxBx = New TextBox() With {.Name = "JumpStepTxBx", .Location = New Point(8, 24), .Size = New Size(100, 22), .TabIndex = 25}
         Me.WaitForGrpBx = New GroupBox() With {.Name = "WaitForGrpBx", .Location = New Point(476, 104), .Size = New Size(460, 152), .TabIndex = 26, .Text = "Wait For"}
@@ -137,11 +140,13 @@ Partial Class ProfileEditor
         Me.YearLbl = New Label() With {.Name = "YearLbl", .Location = New Point(336, 52), .Size = New Size(100, 20), .TabIndex = 72, .Text = "Year"}
         Me.DayLbl = New Label() With {.Name = "DayLbl", .Location = New Point(8, 82), .Size = New Size(100, 20), .TabIndex = 73, .Text = "Day"}
         Me.MonthCmboBx = New ComboBox() With {.Name = "MonthCmboBx", .Location = New Point(114, 82), .Size = New Size(110, 24), .TabIndex = 74}
+        Me.MonthCmboBx.Items.AddRange(New Object() {"January", "February", "March", "April", "May", "June", "July", "August", "September", "October", "November", "December"})
         Me.MonthLbl = New Label() With {.Name = "MonthLbl", .Location = New Point(230, 82), .Size = New Size(100, 20), .TabIndex = 75, .Text = "Month"}
         Me.DayDateLbl = New Label() With {.Name = "DayDateLbl", .Location = New Point(336, 82), .Size = New Size(100, 20), .TabIndex = 76, .Text = "Day Date"}
         Me.AutoYearTxBx = New TextBox() With {.Name = "AutoYearTxBx", .Location = New Point(8, 112), .Size = New Size(100, 22), .TabIndex = 77}
         Me.DOWLbl = New Label() With {.Name = "DOWLbl", .Location = New Point(114, 112), .Size = New Size(100, 20), .TabIndex = 78, .Text = "DOW"}
         Me.DayOfWeekCmboBx = New ComboBox() With {.Name = "DayOfWeekCmboBx", .Location = New Point(220, 112), .Size = New Size(110, 24), .TabIndex = 79}
+        Me.DayOfWeekCmboBx.Items.AddRange(New Object() {"Sunday", "Monday", "Tuesday", "Wednesday", "Thursday", "Friday", "Saturday"})
         Me.AutoDayTxBx = New TextBox() With {.Name = "AutoDayTxBx", .Location = New Point(336, 112), .Size = New Size(100, 22), .TabIndex = 80}
         Me.RampScaleLbl1 = New Label() With {.Name = "RampScaleLbl1", .Location = New Point(8, 24), .Size = New Size(100, 20), .TabIndex = 81, .Text = "Ramp Scale 1"}
         Me.RampScaleLbl2 = New Label() With {.Name = "RampScaleLbl2", .Location = New Point(220, 24), .Size = New Size(100, 20), .TabIndex = 82, .Text = "Ramp Scale 2"}
@@ -189,33 +194,45 @@ Partial Class ProfileEditor
         Me.EventOutGrpBx = New GroupBox() With {.Name = "EventOutGrpBx", .Location = New Point(466, 424), .Size = New Size(248, 264), .TabIndex = 123, .Text = "Event Out"}
         Me.EventOutLbl1 = New Label() With {.Name = "EventOutLbl1", .Location = New Point(8, 24), .Size = New Size(100, 20), .TabIndex = 124, .Text = "Event Out 1"}
         Me.GuarSoak1CmboBx = New ComboBox() With {.Name = "GuarSoak1CmboBx", .Location = New Point(326, 52), .Size = New Size(110, 24), .TabIndex = 125}
+        Me.GuarSoak1CmboBx.Items.AddRange(New Object() {"Off", "On"})
         Me.EventCmboBx8 = New ComboBox() With {.Name = "EventCmboBx8", .Location = New Point(114, 220), .Size = New Size(110, 24), .TabIndex = 126}
+        Me.EventCmboBx8.Items.AddRange(New Object() {"Off", "On", "Unchanged"})
         Me.EventOutLbl8 = New Label() With {.Name = "EventOutLbl8", .Location = New Point(8, 220), .Size = New Size(100, 20), .TabIndex = 127, .Text = "Event Out 8"}
         Me.EventCmboBx7 = New ComboBox() With {.Name = "EventCmboBx7", .Location = New Point(114, 192), .Size = New Size(110, 24), .TabIndex = 128}
+        Me.EventCmboBx7.Items.AddRange(New Object() {"Off", "On", "Unchanged"})
         Me.EventOutLbl7 = New Label() With {.Name = "EventOutLbl7", .Location = New Point(8, 192), .Size = New Size(100, 20), .TabIndex = 129, .Text = "Event Out 7"}
         Me.EventCmboBx6 = New ComboBox() With {.Name = "EventCmboBx6", .Location = New Point(114, 164), .Size = New Size(110, 24), .TabIndex = 130}
+        Me.EventCmboBx6.Items.AddRange(New Object() {"Off", "On", "Unchanged"})
         Me.EventOutLbl6 = New Label() With {.Name = "EventOutLbl6", .Location = New Point(8, 164), .Size = New Size(100, 20), .TabIndex = 131, .Text = "Event Out 6"}
         Me.EventCmboBx5 = New ComboBox() With {.Name = "EventCmboBx5", .Location = New Point(114, 136), .Size = New Size(110, 24), .TabIndex = 132}
+        Me.EventCmboBx5.Items.AddRange(New Object() {"Off", "On", "Unchanged"})
         Me.EventOutLbl5 = New Label() With {.Name = "EventOutLbl5", .Location = New Point(8, 136), .Size = New Size(100, 20), .TabIndex = 133, .Text = "Event Out 5"}
         Me.EventCmboBx4 = New ComboBox() With {.Name = "EventCmboBx4", .Location = New Point(114, 108), .Size = New Size(110, 24), .TabIndex = 134}
+        Me.EventCmboBx4.Items.AddRange(New Object() {"Off", "On", "Unchanged"})
         Me.EventOutLbl4 = New Label() With {.Name = "EventOutLbl4", .Location = New Point(8, 108), .Size = New Size(100, 20), .TabIndex = 135, .Text = "Event Out 4"}
         Me.EventCmboBx3 = New ComboBox() With {.Name = "EventCmboBx3", .Location = New Point(114, 80), .Size = New Size(110, 24), .TabIndex = 136}
+        Me.EventCmboBx3.Items.AddRange(New Object() {"Off", "On", "Unchanged"})
         Me.EventOutLbl3 = New Label() With {.Name = "EventOutLbl3", .Location = New Point(8, 80), .Size = New Size(100, 20), .TabIndex = 137, .Text = "Event Out 3"}
         Me.EventCmboBx2 = New ComboBox() With {.Name = "EventCmboBx2", .Location = New Point(114, 52), .Size = New Size(110, 24), .TabIndex = 138}
+        Me.EventCmboBx2.Items.AddRange(New Object() {"Off", "On", "Unchanged"})
         Me.EventOutLbl2 = New Label() With {.Name = "EventOutLbl2", .Location = New Point(8, 52), .Size = New Size(100, 20), .TabIndex = 139, .Text = "Event Out 2"}
         Me.EventCmboBx1 = New ComboBox() With {.Name = "EventCmboBx1", .Location = New Point(114, 24), .Size = New Size(110, 24), .TabIndex = 140}
+        Me.EventCmboBx1.Items.AddRange(New Object() {"Off", "On", "Unchanged"})
         Me.ControlGrpBx2 = New GroupBox() With {.Name = "ControlGrpBx2", .Location = New Point(722, 424), .Size = New Size(450, 120), .TabIndex = 141, .Text = "Control 2"}
         Me.GuarSoak2CmboBx = New ComboBox() With {.Name = "GuarSoak2CmboBx", .Location = New Point(220, 52), .Size = New Size(110, 24), .TabIndex = 142}
+        Me.GuarSoak2CmboBx.Items.AddRange(New Object() {"Off", "On"})
         Me.GSoakLbl2 = New Label() With {.Name = "GSoakLbl2", .Location = New Point(336, 52), .Size = New Size(100, 20), .TabIndex = 143, .Text = "GSoak 2"}
         Me.SP2TxBx = New TextBox() With {.Name = "SP2TxBx", .Location = New Point(8, 82), .Size = New Size(100, 22), .TabIndex = 144}
         Me.SP2Lbl = New Label() With {.Name = "SP2Lbl", .Location = New Point(114, 82), .Size = New Size(100, 20), .TabIndex = 145, .Text = "SP2"}
         Me.ControlGrpBx3 = New GroupBox() With {.Name = "ControlGrpBx3", .Location = New Point(8, 696), .Size = New Size(450, 120), .TabIndex = 146, .Text = "Control 3"}
         Me.GuarSoak3CmboBx = New ComboBox() With {.Name = "GuarSoak3CmboBx", .Location = New Point(220, 52), .Size = New Size(110, 24), .TabIndex = 147}
+        Me.GuarSoak3CmboBx.Items.AddRange(New Object() {"Off", "On"})
         Me.GSoakLbl3 = New Label() With {.Name = "GSoakLbl3", .Location = New Point(336, 52), .Size = New Size(100, 20), .TabIndex = 148, .Text = "GSoak 3"}
         Me.SP3TxBx = New TextBox() With {.Name = "SP3TxBx", .Location = New Point(8, 82), .Size = New Size(100, 22), .TabIndex = 149}
         Me.SP3Lbl = New Label() With {.Name = "SP3Lbl", .Location = New Point(114, 82), .Size = New Size(100, 20), .TabIndex = 150, .Text = "SP3"}
         Me.ControlGrpBx4 = New GroupBox() With {.Name = "ControlGrpBx4", .Location = New Point(466, 696), .Size = New Size(450, 120), .TabIndex = 151, .Text = "Control 4"}
         Me.GuarSoak4CmboBx = New ComboBox() With {.Name = "GuarSoak4CmboBx", .Location = New Point(220, 52), .Size = New Size(110, 24), .TabIndex = 152}
+        Me.GuarSoak4CmboBx.Items.AddRange(New Object() {"Off", "On"})
         Me.GSoakLbl4 = New Label() With {.Name = "GSoakLbl4", .Location = New Point(336, 52), .Size = New Size(100, 20), .TabIndex = 153, .Text = "GSoak 4"}
         Me.SP4TxBx = New TextBox() With {.Name = "SP4TxBx", .Location = New Point(8, 82), .Size = New Size(100, 22), .TabIndex = 154}
         Me.SP4Lbl = New Label() With {.Name = "SP4Lbl", .Location = New Point(114, 82), .Size = New Size(100, 20), .TabIndex = 155, .Text = "SP4"}
@@ -227,6 +244,7 @@ Partial Class ProfileEditor
         Me.JumpStepLbl = New Label() With {.Name = "JumpStepLbl", .Location = New Point(220, 52), .Size = New Size(100, 20), .TabIndex = 161, .Text = "Jump Step"}
         Me.EndLbl1 = New Label() With {.Name = "EndLbl1", .Location = New Point(8, 24), .Size = New Size(100, 20), .TabIndex = 162, .Text = "End 1"}
         Me.EndCmboBx1 = New ComboBox() With {.Name = "EndCmboBx1", .Location = New Point(114, 24), .Size = New Size(110, 24), .TabIndex = 163}
+        Me.EndCmboBx1.Items.AddRange(New Object() {"User", "Hold", "Off"})
         Me.SuspendLayout()
         Me.ControlGrpBx2.Controls.AddRange(New System.Windows.Forms.Control() {Me.RampRate2TxBx, Me.RampRatelbl2, Me.RampScaleLbl2, Me.GSDevLbl2, Me.GSEnableLbl2, Me.GSDevTxBx2, Me.GuarSoak2CmboBx, Me.GSoakLbl2, Me.SP2TxBx, Me.SP2Lbl})
         Me.ControlGrpBx3.Controls.AddRange(New System.Windows.Forms.Control() {Me.RampRate3TxBx, Me.RampRatelbl3, Me.RampScaleLbl3, Me.GSDevTxBx3, Me.GSDevLbl3, Me.GSEnableLbl3, Me.GuarSoak3CmboBx, Me.GSoakLbl3, Me.SP3TxBx, Me.SP3Lbl})

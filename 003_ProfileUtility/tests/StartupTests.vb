@@ -63,6 +63,8 @@ Public Class StartupTests
             Assert.False(Main.AddF4TMenuItem.Enabled)
             Assert.Equal("Current User: None", Main.UserLoginLbl.Text)
         Finally
+            ' The station's panel is shared; it is taken out before the window closes and disposes its tabs.
+            If Main.MainTab.TabCount > 1 Then Main.MainTab.TabPages(1).Controls.Clear()
             Main.Close()
             ClearSavedControllers()
         End Try
@@ -93,6 +95,7 @@ Public Class StartupTests
         Try
             MainStartup.UserLoggedInFlg = True
             Main.UserLoginLbl.Text = "Current User: tester"
+            Main.LogoutMenuItem.Visible = True
             Main.LogoutMenuItem.Enabled = True
             Main.LogoutMenuItem.PerformClick()
             Assert.False(MainStartup.UserLoggedInFlg)

@@ -1,0 +1,170 @@
+Imports System.Reflection
+
+''' <summary>
+''' The oven panel (Main1): trend samples, software zone alarms, batch checks, the visible
+''' duration and the station windows its menu opens.
+''' </summary>
+Public Class PanelTests
+
+    ''' <summary>Runs one of the panel's own private routines.</summary>
+    Private Shared Function Run(Panel As Main1, Method As String, ParamArray Args() As Object) As Object
+        Return GetType(Main1).GetMethod(Method, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Panel, Args)
+    End Function
+
+    <Fact>
+    Public Sub PolledValueLandsInTheTrendSeries()
+        Dim Panel As New Main1
+        Panel.AddDataPointToChart("Zone 1", 1, "72.5")
+        Panel.AddDataPointToChart("Zone 1", 2, "73")
+        Dim Points = Panel.Chart1.Series("Zone 1").Points
+        Assert.Equal(2, Points.Count)
+        Assert.Equal(2.0, Points(1).XValue)
+        Assert.Equal(73.0, Points(1).YValues(0))
+    End Sub
+
+    <Fact>
+    Public Sub PlaceholderReadingsAndAPausedTrendAddNoPoint()
+        Dim Panel As New Main1
+        Panel.AddDataPointToChart("Zone 1", 1, "----")
+        Panel.IsChartPaused = True
+        Panel.AddDataPointToChart("Zone 1", 2, "80")
+        Assert.Equal(0, Panel.Chart1.Series("Zone 1").Points.Count)
+    End Sub
+
+    <Fact>
+    Public Sub UndrawableValuesAreReplacedAndCounted()
+        Dim Panel As New Main1
+        Dim Before As Integer = Main1.InvalidChartValueCount
+        Assert.Equal(0.0, Panel.ValidateChartValue(Double.NaN, "Zone 1", 0))
+        Assert.Equal(0.0, Panel.ValidateChartValue(2000000.0, "Zone 1", 0))
+        Assert.Equal(-40.5, Panel.ValidateChartValue(-40.5, "Zone 1", 0))
+        Assert.Equal(Before + 2, Main1.InvalidChartValueCount)
+    End Sub
+
+    Private Shared Function AlarmPanel(PV As String) As Main1
+        Dim Panel As New Main1
+        Panel.SetupInfoTemp = New SetupInfo
+        Panel.SetupInfoTemp.AlarmHighCkBx1 = True
+        Panel.SetupInfoTemp.AlarmLowCkBx1 = True
+        Panel.SetupInfoTemp.AlarmHigh1 = "200"
+        Panel.SetupInfoTemp.AlarmLow1 = "100"
+        Panel.SetupInfoTemp.AudibleCkBx1 = False
+        Panel.SetupInfoTemp.ZoneName1 = "Oven"
+        Panel.ZonePV1 = PV
+        Return Panel
+    End Function
+
+    <Fact>
+    Public Sub ZoneAlarmTripsOnlyAboveItsHighLimit()
+        Dim Panel As Main1 = AlarmPanel("200")
+        Run(Panel, "CheckZoneAlarm1")
+        Assert.False(Panel.HighAlarmClearFlg1)
+
+        Panel.ZonePV1 = "200.1"
+        Run(Panel, "CheckZoneAlarm1")
+        Assert.True(Panel.HighAlarmClearFlg1)
+        Assert.True(Panel.LogHighAlarmFlg1)
+
+        Panel.ZonePV1 = "150"
+        Run(Panel, "CheckZoneAlarm1")
+        Assert.False(Panel.HighAlarmClearFlg1)
+    End Sub
+
+    <Fact>
+    Public Sub ZoneAlarmTripsBelowItsLowLimitAndClearsWhenBack()
+        Dim Panel As Main1 = AlarmPanel("99.9")
+        Run(Panel, "CheckZoneAlarm1")
+        Assert.True(Panel.LowAlarmClearFlg1)
+        Assert.True(Panel.LogLowAlarmFlg1)
+        Assert.False(Panel.HighAlarmClearFlg1)
+
+        Panel.ZonePV1 = "100"
+        Run(Panel, "CheckZoneAlarm1")
+        Assert.False(Panel.LowAlarmClearFlg1)
+        Assert.False(Panel.LogLowAlarmFlg1)
+    End Sub
+
+    <Fact>
+    Public Sub RunRefusedWhileARequiredBatchFieldIsBlank()
+        Dim Panel As New Main1
+        Panel.SetupInfoTemp = New SetupInfo
+        Dim Fields As New DataTable("BatchData")
+        Fields.Columns.Add("Batch Data") : Fields.Columns.Add("Enable 0", GetType(Boolean)) : Fields.Columns.Add("Required 0", GetType(Boolean))
+        Fields.Rows.Add("Operator", True, True)
+        Fields.Rows.Add("Lot", True, False)
+        Dim Writer As New IO.StringWriter
+        Fields.WriteXml(Writer, XmlWriteMode.WriteSchema)
+        Panel.SetupInfoTemp.BatchInputTable = Writer.ToString()
+
+        Dim Entered As New DataTable("Batch")
+        Entered.Columns.Add("Field") : Entered.Columns.Add("Value")
+        Entered.Rows.Add("Operator", "")
+        Entered.Rows.Add("Lot", "")
+        Writer = New IO.StringWriter
+        Entered.WriteXml(Writer, XmlWriteMode.WriteSchema)
+        Panel.SetupInfoTemp.BatchTable = Writer.ToString()
+        Assert.True(CBool(Run(Panel, "CheckBatch")))
+
+        Entered.Rows(0)(1) = "J. Smith"
+        Writer = New IO.StringWriter
+        Entered.WriteXml(Writer, XmlWriteMode.WriteSchema)
+        Panel.SetupInfoTemp.BatchTable = Writer.ToString()
+        Assert.False(CBool(Run(Panel, "CheckBatch")))
+    End Sub
+
+    <Fact>
+    Public Sub DurationShowsTheTimeTheVisibleSamplesCover()
+        Dim Panel As New Main1
+        Run(Panel, "UpdateDurationDisplay")
+        Assert.Equal("Viewable Area Duration (Time): No Data", Panel.DurationLabel.Text)
+
+        Dim Start As New DateTime(2024, 5, 1, 8, 0, 0)
+        Panel.DataPointTimes.AddRange({Start, Start.AddSeconds(45), Start.AddSeconds(90)})
+        Run(Panel, "UpdateDurationDisplay")
+        Assert.Equal("Viewable Area Duration (Time): 00:01:30", Panel.DurationLabel.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ControlModeTextDecidesThePlottedSetpoint()
+        Dim Panel As New Main1
+        Panel.ControlModeTxBx2.Text = "Manual"
+        Assert.Equal("Manual", Panel.ControlMode2)
+        Assert.Equal("", Panel.ControlMode1)
+    End Sub
+
+    <Fact>
+    Public Sub BatchModeAllowsForwardAndRewind()
+        Dim Panel As New Main1
+        Panel.SwitchGraphMode(1)
+        Assert.Equal(1, Panel.GraphMode)
+        Assert.True(Panel.ForwardButton.Enabled)
+        Panel.SwitchGraphMode(0)
+        Assert.Equal(0, Panel.GraphMode)
+        Assert.False(Panel.RewindButton.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub AxisStepSplitsTheRangeIntoNiceDivisions()
+        Dim Panel As New Main1
+        Dim Axis = Panel.Chart1.ChartAreas(0).AxisY
+        Axis.Minimum = 0 : Axis.Maximum = 100
+        Assert.Equal(10.0, Panel.CalculateSmartInterval(Axis, 1))
+        Axis.Maximum = 0.05
+        Assert.Equal(0.01, Panel.CalculateSmartInterval(Axis, 2), 6)
+        Assert.Equal(0.1, Panel.CalculateSmartInterval(Axis, 1), 6)
+    End Sub
+
+    <Fact>
+    Public Sub TuningMenuOpensThisStationsOwnWindow()
+        Dim Panel As New Main1 With {.Name = "ControlMain2"}
+        Panel.TuningMenuItem.PerformClick()
+        Try
+            Assert.True(Global.Profile.Utility.My.MyProject.Forms.Itune2.Visible)
+            Assert.Equal("Tuning 2", Global.Profile.Utility.My.MyProject.Forms.Itune2.Text)
+            Assert.IsAssignableFrom(Of Tune)(Global.Profile.Utility.My.MyProject.Forms.Itune2)
+        Finally
+            Global.Profile.Utility.My.MyProject.Forms.Itune2.Hide()
+        End Try
+    End Sub
+
+End Class
