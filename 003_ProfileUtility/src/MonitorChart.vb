@@ -2460,4 +2460,150 @@ Public Class MonitorChart
         e.Graphics.DrawString(MainStartup.MainTab.SelectedTab.Text & " Trend Chart" & "            Date: " &
                 Me.DateLabel.Text, font3, Brushes.Navy, 43, 10)
     End Sub
+    ''' <summary>
+    ''' Adds one reading to series "Monitor 1" to "Monitor 24", X as the OLE date of the reading.
+    ''' </summary>
+    Private Sub AddDataPointToChart(timestamp As DateTime, values() As Double)
+        For i As Integer = 0 To 23
+            Dim series As Series = Chart1.Series.FindByName("Monitor " & (i + 1).ToString())
+            If series IsNot Nothing Then
+                series.Points.AddXY(timestamp.ToOADate(), values(i))
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Continuous mode follows the newest reading: a zoomed X view is moved so its right edge is the
+    ''' last point, then the strip-line labels are redrawn. Nothing moves while the user scrolls,
+    ''' zooms or touched the scroll bar in the last 3 s, or while a call is still running.
+    ''' </summary>
+    Private Sub HandleContinuousModeSafe()
+        If isHandlingContinuousMode Then Return
+        If isUserScrolling OrElse isUserZooming OrElse userInteractingWithScrollBar OrElse (DateTime.Now - lastUserInteraction).TotalSeconds < 3 Then Return
+        isHandlingContinuousMode = True
+        Try
+            lastContinuousModeCall = DateTime.Now
+            Dim area As ChartArea = Chart1.ChartAreas(0)
+            Dim lastX As Double = Double.NaN
+            For Each series As Series In Chart1.Series
+                If series.Points.Count > 0 Then
+                    Dim x As Double = series.Points(series.Points.Count - 1).XValue
+                    If Double.IsNaN(lastX) OrElse x > lastX Then lastX = x
+                End If
+            Next
+            If Not Double.IsNaN(lastX) AndAlso Not Double.IsNaN(area.AxisX.ScaleView.Size) Then
+                Dim newPosition As Double = lastX - area.AxisX.ScaleView.Size
+                If newPosition <> lastWindowStartPosition Then
+                    area.AxisX.ScaleView.Position = newPosition
+                    lastWindowStartPosition = newPosition
+                    lastRollingWindowUpdate = DateTime.Now
+                End If
+            End If
+            AlwaysUseStripLineLabels()
+        Finally
+            isHandlingContinuousMode = False
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Removes points whose X or Y is NaN or infinite, which the chart cannot draw.
+    ''' </summary>
+    Private Sub RemoveCorruptedDataPoints()
+        Try
+            For Each series As Series In Chart1.Series
+                For i As Integer = series.Points.Count - 1 To 0 Step -1
+                    Dim point As DataPoint = series.Points(i)
+                    If Double.IsNaN(point.XValue) OrElse Double.IsInfinity(point.XValue) OrElse point.YValues.Length = 0 OrElse
+                       Double.IsNaN(point.YValues(0)) OrElse Double.IsInfinity(point.YValues(0)) Then
+                        series.Points.RemoveAt(i)
+                    End If
+                Next
+            Next
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Rewind and Forward pause the trend and move the X view one view width back or forward. With
+    ''' no zoom the view first becomes the newest half of the data.
+    ''' </summary>
+    Private Sub RewindButton_Click(sender As Object, e As EventArgs) Handles RewindButton.Click
+        MoveTimeView(-1)
+    End Sub
+
+    Private Sub ForwardButton_Click(sender As Object, e As EventArgs) Handles ForwardButton.Click
+        MoveTimeView(1)
+    End Sub
+
+    Private Sub MoveTimeView(direction As Integer)
+        Try
+            Dim area As ChartArea = Chart1.ChartAreas(0)
+            Dim minX As Double = Double.MaxValue
+            Dim maxX As Double = Double.MinValue
+            For Each series As Series In Chart1.Series
+                If series.Points.Count > 0 Then
+                    minX = Math.Min(minX, series.Points(0).XValue)
+                    maxX = Math.Max(maxX, series.Points(series.Points.Count - 1).XValue)
+                End If
+            Next
+            If minX >= maxX Then Exit Sub
+            PauseBtn_Click(PauseBtn, EventArgs.Empty)
+            If Double.IsNaN(area.AxisX.ScaleView.Size) Then
+                area.AxisX.ScaleView.Zoom(minX + (maxX - minX) / 2, maxX)
+            End If
+            Dim size As Double = area.AxisX.ScaleView.Size
+            Dim position As Double = area.AxisX.ScaleView.Position + direction * size
+            If direction < 0 AndAlso area.AxisX.ScaleView.Position <= minX Then
+                MessageBox.Show("Start of Chart Reached!")
+            ElseIf direction > 0 AndAlso area.AxisX.ScaleView.Position + size >= maxX Then
+                MessageBox.Show("End of Chart Reached!")
+            Else
+                area.AxisX.ScaleView.Position = Math.Max(minX, Math.Min(position, maxX - size))
+                AlwaysUseStripLineLabels()
+            End If
+        Catch
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The wheel zooms the Y axis around the cursor, a quarter of the range a notch, as FastChart's.
+    ''' </summary>
+    Private Sub Chart1_MouseWheel(sender As Object, e As MouseEventArgs) Handles Chart1.MouseWheel
+        Try
+            Dim currentMin As Double = Chart1.ChartAreas(0).AxisY.ScaleView.ViewMinimum
+            Dim currentMax As Double = Chart1.ChartAreas(0).AxisY.ScaleView.ViewMaximum
+            Dim currentRange As Double = currentMax - currentMin
+            Dim mouseYValue As Double = Chart1.ChartAreas(0).AxisY.PixelPositionToValue(e.Location.Y)
+            Dim zoomAmount As Double = currentRange * 0.25
+            If MaxReached = 0 Then
+                MaxReached = 1
+                If MaxYAxisValue2 = 0 And MinYAxisValue2 = 0 Then
+                    MaxYAxisValue2 = currentMax
+                    MinYAxisValue2 = currentMin
+                End If
+            End If
+            If e.Delta > 0 Then
+                If currentRange - 2 * zoomAmount <= 0.5 Then
+                    MessageBox.Show("Maximum Zoom Reached")
+                    Exit Sub
+                End If
+                OldMaxy = mouseYValue + (currentRange / 2) - zoomAmount
+                OldMiny = mouseYValue - (currentRange / 2) + zoomAmount
+                Chart1.ChartAreas(0).AxisY.ScaleView.Zoomable = True
+                Chart1.ChartAreas(0).AxisY.ScaleView.Zoom(OldMiny, OldMaxy)
+                LAutoScaleLbl.Text = "Left Auto Scale Off"
+                LAutoScaleLbl.ForeColor = Color.Black
+            ElseIf e.Delta < 0 Then
+                Dim newMin As Double = mouseYValue - (currentRange / 2) - zoomAmount
+                Dim newMax As Double = mouseYValue + (currentRange / 2) + zoomAmount
+                If newMin <= MinYAxisValue2 Or newMax >= MaxYAxisValue2 Then
+                    ZoomOutBtn_Click(ZoomOutBtn, EventArgs.Empty)
+                Else
+                    Chart1.ChartAreas(0).AxisY.ScaleView.Zoom(newMin, newMax)
+                End If
+            End If
+        Catch ex As Exception
+            MessageBox.Show("Please position cursor on graph to zoom in or out. Error: " & ex.Message)
+        End Try
+    End Sub
 End Class

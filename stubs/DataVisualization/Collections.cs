@@ -6,10 +6,9 @@ using System.Drawing;
 namespace System.Windows.Forms.DataVisualization.Charting
 {
     /// <summary>Base of every chart element: knows its owner so that a change repaints the chart.</summary>
-    public abstract class ChartElement : IDisposable
+    public abstract class ChartElement
     {
         internal object Parent;
-        public object Tag { get; set; }
 
         internal Chart Chart
         {
@@ -26,9 +25,6 @@ namespace System.Windows.Forms.DataVisualization.Charting
         }
 
         internal void Invalidate() { Chart?.InvalidateChart(); }
-
-        public virtual void Dispose() { }
-        public override string ToString() { return GetType().Name; }
     }
 
     public abstract class ChartNamedElement : ChartElement
@@ -39,23 +35,21 @@ namespace System.Windows.Forms.DataVisualization.Charting
             get { return _name; }
             set { _name = value ?? ""; Invalidate(); }
         }
-        public override string ToString() { return GetType().Name + "-" + Name; }
     }
 
     /// <summary>A collection whose items belong to an owner (chart, area, axis or series).</summary>
-    public class ChartElementCollection<T> : Collection<T>, IDisposable where T : ChartElement
+    public class ChartElementCollection<T> : Collection<T> where T : ChartElement
     {
         internal object Owner;
-        private int _suspend;
 
         internal ChartElementCollection(object owner) { Owner = owner; }
 
         internal Chart Chart => Owner as Chart ?? (Owner as ChartElement)?.Chart;
 
-        protected void Changed() { if (_suspend == 0) Chart?.InvalidateChart(); }
+        protected void Changed() { Chart?.InvalidateChart(); }
 
-        public void SuspendUpdates() { _suspend++; }
-        public void ResumeUpdates() { if (_suspend > 0) _suspend--; Changed(); }
+        /// <summary>Repaints the chart with the collection's current content.</summary>
+        public void ResumeUpdates() { Changed(); }
 
         protected override void InsertItem(int index, T item)
         {
@@ -88,7 +82,6 @@ namespace System.Windows.Forms.DataVisualization.Charting
             Changed();
         }
 
-        public void Dispose() { }
     }
 
     /// <summary>Collection of named elements, looked up by index or by name.</summary>
@@ -126,20 +119,18 @@ namespace System.Windows.Forms.DataVisualization.Charting
             return -1;
         }
 
-        public T FindByName(string name)
+        internal T FindByName(string name)
         {
             int i = IndexOf(name);
             return i < 0 ? null : this[i];
         }
 
-        public bool IsUniqueName(string name) { return IndexOf(name) < 0; }
-
-        public string NextUniqueName()
+        private string NextUniqueName()
         {
             for (int n = 1; ; n++)
             {
                 string s = NamePrefix + n;
-                if (IsUniqueName(s)) return s;
+                if (IndexOf(s) < 0) return s;
             }
         }
 
@@ -207,20 +198,11 @@ namespace System.Windows.Forms.DataVisualization.Charting
 
         public CustomLabel Add(double fromPosition, double toPosition, string text)
         {
-            var l = new CustomLabel(fromPosition, toPosition, text, 0, LabelMarkStyle.None);
-            Add(l);
-            return l;
-        }
-
-        public CustomLabel Add(double fromPosition, double toPosition, string text, int rowIndex, LabelMarkStyle markStyle)
-        {
-            var l = new CustomLabel(fromPosition, toPosition, text, rowIndex, markStyle);
+            var l = new CustomLabel { FromPosition = fromPosition, ToPosition = toPosition, Text = text };
             Add(l);
             return l;
         }
     }
-
-    public enum LabelMarkStyle { None, SideMark, LineSideMark, Box }
 
     /// <summary>Position of an element in percent of its container (the chart, or the chart area for InnerPlotPosition).</summary>
     public class ElementPosition : ChartElement
@@ -236,18 +218,12 @@ namespace System.Windows.Forms.DataVisualization.Charting
             _x = x; _y = y; _w = width; _h = height; _auto = false;
         }
 
-        public bool Auto
-        {
-            get { return _auto; }
-            set { _auto = value; Invalidate(); }
-        }
+        internal bool Auto => _auto;
 
         public float X { get { return _auto ? AutoRect.X : _x; } set { BeginSet(); _x = value; Invalidate(); } }
         public float Y { get { return _auto ? AutoRect.Y : _y; } set { BeginSet(); _y = value; Invalidate(); } }
         public float Width { get { return _auto ? AutoRect.Width : _w; } set { BeginSet(); _w = value; Invalidate(); } }
         public float Height { get { return _auto ? AutoRect.Height : _h; } set { BeginSet(); _h = value; Invalidate(); } }
-        public float Right => X + Width;
-        public float Bottom => Y + Height;
 
         // Setting one value turns automatic placement off; the others keep the last layout's values.
         private void BeginSet()
@@ -257,16 +233,11 @@ namespace System.Windows.Forms.DataVisualization.Charting
             _auto = false;
         }
 
-        public RectangleF ToRectangleF() { return new RectangleF(X, Y, Width, Height); }
+        internal RectangleF ToRectangleF() { return new RectangleF(X, Y, Width, Height); }
 
         internal void CopyFrom(ElementPosition p)
         {
             _x = p._x; _y = p._y; _w = p._w; _h = p._h; _auto = p._auto; AutoRect = p.AutoRect;
-        }
-
-        public override string ToString()
-        {
-            return _auto ? "Auto" : string.Format(Globalization.CultureInfo.InvariantCulture, "{0}, {1}, {2}, {3}", _x, _y, _w, _h);
         }
     }
 }
