@@ -156,21 +156,18 @@ namespace System.Windows.Forms.DataVisualization.Charting
     {
         internal SeriesCollection(Chart owner) : base(owner) { }
         internal override string NamePrefix => "Series";
-        public Series Add(string name) { var s = new Series(name); Add(s); return s; }
     }
 
     public class ChartAreaCollection : ChartNamedElementCollection<ChartArea>
     {
         internal ChartAreaCollection(Chart owner) : base(owner) { }
         internal override string NamePrefix => "ChartArea";
-        public ChartArea Add(string name) { var a = new ChartArea(name); Add(a); return a; }
     }
 
     public class LegendCollection : ChartNamedElementCollection<Legend>
     {
         internal LegendCollection(Chart owner) : base(owner) { }
         internal override string NamePrefix => "Legend";
-        public Legend Add(string name) { var l = new Legend(name); Add(l); return l; }
     }
 
     public class TitleCollection : ChartNamedElementCollection<Title>

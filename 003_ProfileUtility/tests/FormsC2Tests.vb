@@ -1,0 +1,108 @@
+Imports System.Reflection
+
+''' <summary>
+''' Profile editor steps and the F4T PID entry check, run through the forms' own handlers.
+''' </summary>
+Public Class FormsC2Tests
+
+    Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+
+    Private Shared Sub Raise(Target As Object, Handler As String, Args As EventArgs)
+        Target.GetType().GetMethod(Handler, Flags).Invoke(Target, New Object() {Target, Args})
+    End Sub
+
+    ''' <summary>An editor holding the steps Soak, End with the first one selected, as after a profile read.</summary>
+    Private Shared Function EditorWithTwoSteps() As ProfileEditor
+        Dim Editor As New ProfileEditor
+        Dim Table As System.Data.DataTable = CType(GetType(ProfileEditor).GetMethod("GetProfile", Flags).Invoke(Editor, Nothing), System.Data.DataTable)
+        For Each StepType In {"Soak", "End"}
+            Dim Row = Table.NewRow : Row("StepType") = StepType : Table.Rows.Add(Row)
+            Editor.StepLstBx.Items.Add(StepType)
+        Next
+        Editor.TempProfile = Table
+        GetType(ProfileEditor).GetField("IsLoaded", Flags).SetValue(Editor, True)
+        Editor.StepLstBx.SelectedIndex = 0
+        Return Editor
+    End Function
+
+    <Fact>
+    Public Sub InsertAfterPutsABlankStepAfterTheSelectedOne()
+        Dim Editor = EditorWithTwoSteps()
+        Raise(Editor, "InsertAfterBtn_Click", EventArgs.Empty)
+        Assert.Equal(3, Editor.TempProfile.Rows.Count)
+        Assert.Equal(1, Editor.StepLstBx.SelectedIndex)
+        Assert.Equal("Select Step Type", Editor.StepLstBx.Items(1).ToString)
+        Assert.True(Editor.TempProfile.Rows(1).IsNull("StepType"))
+        Assert.Equal("End", Editor.TempProfile.Rows(2)("StepType"))
+    End Sub
+
+    <Fact>
+    Public Sub InsertBeforePutsABlankStepBeforeTheSelectedOne()
+        Dim Editor = EditorWithTwoSteps()
+        Editor.StepLstBx.SelectedIndex = 1
+        Raise(Editor, "InsertBeforeBtn_Click", EventArgs.Empty)
+        Assert.Equal(3, Editor.StepLstBx.Items.Count)
+        Assert.Equal(1, Editor.StepLstBx.SelectedIndex)
+        Assert.Equal("End", Editor.StepLstBx.Items(2).ToString)
+        Assert.Equal("End", Editor.TempProfile.Rows(2)("StepType"))
+    End Sub
+
+    <Fact>
+    Public Sub DeleteStepRemovesTheSelectedStepFromListAndTable()
+        Dim Editor = EditorWithTwoSteps()
+        Raise(Editor, "DeleteStepBtn_Click", EventArgs.Empty)
+        Assert.Equal(1, Editor.TempProfile.Rows.Count)
+        Assert.Equal("End", Editor.TempProfile.Rows(0)("StepType"))
+        Assert.Equal("End", Editor.StepLstBx.Items(0).ToString)
+    End Sub
+
+    <Fact>
+    Public Sub SetpointAndTimeBoxesWriteTheSelectedStep()
+        Dim Editor = EditorWithTwoSteps()
+        Editor.StepLstBx.SelectedIndex = 1
+        Editor.SP1TxBx.Text = "125.5"
+        Editor.HourTxBx.Text = "2"
+        Assert.Equal(125.5, CDbl(Editor.TempProfile.Rows(1)("TargetSP1")))
+        Assert.Equal(2, CInt(Editor.TempProfile.Rows(1)("Hours")))
+        Assert.True(Editor.TempProfile.Rows(0).IsNull("TargetSP1"))
+    End Sub
+
+    <Fact>
+    Public Sub ExportedProfileImportsBackStepForStep()
+        Dim Editor = EditorWithTwoSteps()
+        Editor.TempProfile.TableName = "ProfileDataTable"
+        Editor.TempProfile.Rows(0)("TargetSP1") = 80.0
+        Dim Path = IO.Path.Combine(IO.Path.GetTempPath(), "formsc2-profile.xml")
+        Editor.TempProfile.WriteXml(Path, System.Data.XmlWriteMode.WriteSchema)
+        Dim Other As New ProfileEditor
+        Other.ImportProfileFile(Path)
+        Assert.Equal({"Soak", "End"}, Other.StepLstBx.Items.Cast(Of Object).Select(Function(i) i.ToString).ToArray())
+        Assert.Equal(80.0, CDbl(Other.TempProfile.Rows(0)("TargetSP1")))
+        Assert.True(Other.ImportFileFlag)
+    End Sub
+
+    <Fact>
+    Public Sub PidSetsRefusesAnOutOfRangeHeatBand()
+        Dim Sets As New PidSets
+        Dim Panel As New Main1
+        Panel.F4TPidSets1(0) = 5
+        GetType(PidSets).GetField("ControlMain", Flags).SetValue(Sets, Panel)
+        GetType(PidSets).GetField("IsLoaded", Flags).SetValue(Sets, True)
+        Sets.ZoneCmBx.Items.Add("Oven PID 1")
+        Sets.ZoneCmBx.SelectedIndex = 0
+        Sets.HPB1TxBx.Text = "10000"
+        Dim Answer As New Timer With {.Interval = 200}
+        AddHandler Answer.Tick, Sub()
+                                    For Each Open As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                        If Open.GetType().Name.Contains("MessageBox") Then Open.Close()
+                                    Next
+                                End Sub
+        Answer.Start()
+        Dim Args As New ComponentModel.CancelEventArgs
+        Raise(Sets, "HPB1TxBx_Validating", Args)
+        Answer.Stop()
+        Assert.True(Args.Cancel)
+        Assert.Equal(5.0, Panel.F4TPidSets1(0))
+    End Sub
+
+End Class
