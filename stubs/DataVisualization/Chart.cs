@@ -1,7 +1,6 @@
 // Stand-in replacement for Mono's unimplemented System.Windows.Forms.DataVisualization charting,
 // written for this program: the Chart control (data model, painting, mouse zoom/cursor/annotation
 // handling, hit testing, image export and printing).
-using System.Collections.Generic;
 using System.ComponentModel;
 using System.Drawing;
 using System.Drawing.Imaging;
@@ -17,18 +16,21 @@ namespace System.Windows.Forms.DataVisualization.Charting
         private int _initDepth;
         private bool _layoutDone;
         private ChartColorPalette _palette = ChartColorPalette.BrightPastel;
-        private Color _borderlineColor = Color.Black;
-        private int _borderlineWidth = 1;
+        private Color _borderlineColor = Color.Black, _backSecondaryColor = Color.Empty;
         private ChartDashStyle _borderlineDashStyle = ChartDashStyle.NotSet;
         private ToolTip _toolTip;
         private string _toolTipText = "";
 
         // Mouse interaction state.
+        private enum Drag { None, Move, Resize, Anchor, Select, Thumb }
+        private Drag _drag;
         private Annotation _dragAnnotation;
         private PointF _dragOffset;
+        private int _dragCorner;
         private ChartArea _selArea;
         private Axis _thumbAxis;
         private float _thumbGrab;
+        private TextBox _editor;
 
         public Chart()
         {
@@ -40,7 +42,6 @@ namespace System.Windows.Forms.DataVisualization.Charting
             Titles = new TitleCollection(this);
             Annotations = new AnnotationCollection(this);
             Printing = new PrintingManager(this);
-            BorderSkin = new BorderSkin();
         }
 
         protected override Size DefaultSize => new Size(300, 300);
@@ -51,35 +52,22 @@ namespace System.Windows.Forms.DataVisualization.Charting
         public TitleCollection Titles { get; }
         public AnnotationCollection Annotations { get; }
         public PrintingManager Printing { get; }
-        public BorderSkin BorderSkin { get; set; }
 
         [DefaultValue(typeof(Color), "White")]
         public override Color BackColor { get { return base.BackColor; } set { base.BackColor = value; } }
-        public Color BackSecondaryColor { get; set; } = Color.Empty;
-        public GradientStyle BackGradientStyle { get; set; }
-        public ChartHatchStyle BackHatchStyle { get; set; }
+        /// <summary>Second colour of a gradient background; the background is drawn plain here, so it is only kept.</summary>
+        public Color BackSecondaryColor { get { return _backSecondaryColor; } set { _backSecondaryColor = value; } }
+        /// <summary>Colours for series without their own; None and the default both use this chart's own set.</summary>
         public ChartColorPalette Palette { get { return _palette; } set { _palette = value; InvalidateChart(); } }
-        public Color[] PaletteCustomColors { get; set; } = new Color[0];
         public Color BorderlineColor { get { return _borderlineColor; } set { _borderlineColor = value; InvalidateChart(); } }
-        public int BorderlineWidth { get { return _borderlineWidth; } set { _borderlineWidth = value; InvalidateChart(); } }
+        /// <summary>A border is drawn once a style other than NotSet is chosen.</summary>
         public ChartDashStyle BorderlineDashStyle { get { return _borderlineDashStyle; } set { _borderlineDashStyle = value; InvalidateChart(); } }
         public AntiAliasingStyles AntiAliasing { get; set; } = AntiAliasingStyles.All;
-        public TextAntiAliasingQuality TextAntiAliasingQuality { get; set; } = TextAntiAliasingQuality.High;
+        /// <summary>True: an error while painting is swallowed instead of thrown.</summary>
         public bool SuppressExceptions { get; set; }
-        public bool IsSoftShadows { get; set; } = true;
 
-        public event EventHandler<ChartPaintEventArgs> PrePaint;
+        /// <summary>Raised after the chart has been painted on screen.</summary>
         public event EventHandler<ChartPaintEventArgs> PostPaint;
-        public event EventHandler Customize;
-        public event EventHandler<ViewEventArgs> AxisViewChanging;
-        public event EventHandler<ViewEventArgs> AxisViewChanged;
-        public event EventHandler<CursorEventArgs> SelectionRangeChanging;
-        public event EventHandler<CursorEventArgs> SelectionRangeChanged;
-        public event EventHandler<CursorEventArgs> CursorPositionChanging;
-        public event EventHandler<CursorEventArgs> CursorPositionChanged;
-        public event EventHandler<ScrollBarEventArgs> AxisScrollBarClicked;
-        public event EventHandler AnnotationSelectionChanged;
-        public event EventHandler AnnotationPositionChanged;
 
         public void BeginInit() { _initDepth++; }
 
@@ -93,30 +81,6 @@ namespace System.Windows.Forms.DataVisualization.Charting
         {
             if (_initDepth > 0 || IsDisposed || !IsHandleCreated) return;
             Invalidate();
-        }
-
-        /// <summary>Gives every series without its own colour one from the palette.</summary>
-        public void ApplyPaletteColors()
-        {
-            var colors = ChartRenderer.PaletteColors(this);
-            int i = 0;
-            foreach (var s in Series)
-            {
-                if (s.Color.IsEmpty) s.Color = colors[i % colors.Length];
-                i++;
-            }
-        }
-
-        /// <summary>Sets the axes back to automatic ranges and views.</summary>
-        public void ResetAutoValues()
-        {
-            foreach (var a in ChartAreas)
-                foreach (var ax in a.Axes)
-                {
-                    ax.Minimum = double.NaN;
-                    ax.Maximum = double.NaN;
-                    ax.ScaleView.ZoomReset(0);
-                }
         }
 
         // ---------------------------------------------------------------- painting
@@ -139,8 +103,9 @@ namespace System.Windows.Forms.DataVisualization.Charting
         {
             try
             {
-                Customize?.Invoke(this, EventArgs.Empty);
-                Draw(e.Graphics, ClientRectangle, true);
+                new ChartRenderer(this).Render(e.Graphics, ClientRectangle, true);
+                _layoutDone = true;
+                PostPaint?.Invoke(this, new ChartPaintEventArgs(this));
             }
             catch (Exception ex)
             {
@@ -150,20 +115,17 @@ namespace System.Windows.Forms.DataVisualization.Charting
             base.OnPaint(e);
         }
 
-        internal void Draw(Graphics g, Rectangle bounds, bool raiseEvents)
-        {
-            var r = new ChartRenderer(this);
-            if (raiseEvents) PrePaint?.Invoke(this, new ChartPaintEventArgs(this, this, g, bounds));
-            r.Render(g, bounds, true);
-            _layoutDone = true;
-            if (raiseEvents) PostPaint?.Invoke(this, new ChartPaintEventArgs(this, this, g, bounds));
-        }
-
         /// <summary>Draws the chart at a given size (export and printing), then restores the on-screen layout.</summary>
-        private void DrawDetached(Graphics g, Rectangle bounds)
+        internal void DrawDetached(Graphics g, Rectangle bounds)
         {
-            new ChartRenderer(this).Render(g, bounds, true);
-            LayoutNow();
+            try
+            {
+                new ChartRenderer(this).Render(g, bounds, true);
+            }
+            finally
+            {
+                LayoutNow();
+            }
         }
 
         protected override void OnResize(EventArgs e)
@@ -174,87 +136,42 @@ namespace System.Windows.Forms.DataVisualization.Charting
 
         // ---------------------------------------------------------------- image export
 
-        public void SaveImage(string imageFileName, ChartImageFormat format)
-        {
-            using (var fs = new FileStream(imageFileName, FileMode.Create, FileAccess.Write)) SaveImage(fs, format);
-        }
-
         public void SaveImage(Stream imageStream, ChartImageFormat format)
         {
-            switch (format)
-            {
-                case ChartImageFormat.Emf:
-                case ChartImageFormat.EmfDual:
-                case ChartImageFormat.EmfPlus:
-                    SaveEmf(imageStream);
-                    return;
-                case ChartImageFormat.Jpeg: SaveImage(imageStream, ImageFormat.Jpeg); return;
-                case ChartImageFormat.Png: SaveImage(imageStream, ImageFormat.Png); return;
-                case ChartImageFormat.Tiff: SaveImage(imageStream, ImageFormat.Tiff); return;
-                case ChartImageFormat.Gif: SaveImage(imageStream, ImageFormat.Gif); return;
-                default: SaveImage(imageStream, ImageFormat.Bmp); return;
-            }
-        }
-
-        public void SaveImage(string imageFileName, ImageFormat format)
-        {
-            using (var fs = new FileStream(imageFileName, FileMode.Create, FileAccess.Write)) SaveImage(fs, format);
-        }
-
-        public void SaveImage(Stream imageStream, ImageFormat format)
-        {
-            using (var bmp = RenderBitmap(Math.Max(1, Width), Math.Max(1, Height)))
-                bmp.Save(imageStream, format);
-        }
-
-        internal Bitmap RenderBitmap(int width, int height)
-        {
-            var bmp = new Bitmap(width, height, PixelFormat.Format32bppArgb);
-            using (var g = Graphics.FromImage(bmp)) DrawDetached(g, new Rectangle(0, 0, width, height));
-            return bmp;
-        }
-
-        /// <summary>
-        /// Writes an enhanced metafile. Mono's GDI+ cannot record metafiles, so the chart is drawn
-        /// into a bitmap at three times its size and stored in the metafile as one device-independent
-        /// bitmap record, stretched over the chart's frame.
-        /// </summary>
-        private void SaveEmf(Stream s)
-        {
             int w = Math.Max(1, Width), h = Math.Max(1, Height);
-            const int scale = 3;
-            using (var big = new Bitmap(w * scale, h * scale, PixelFormat.Format24bppRgb))
+            if (format == ChartImageFormat.Emf)
             {
-                using (var g = Graphics.FromImage(big))
+                // Mono's GDI+ cannot record metafiles, so the chart is drawn into a bitmap at three
+                // times its size and stored in the metafile as one bitmap record over its frame.
+                const int scale = 3;
+                using (var big = new Bitmap(w * scale, h * scale, PixelFormat.Format24bppRgb))
                 {
-                    g.ScaleTransform(scale, scale);
-                    DrawDetached(g, new Rectangle(0, 0, w, h));
+                    using (var g = Graphics.FromImage(big))
+                    {
+                        g.ScaleTransform(scale, scale);
+                        DrawDetached(g, new Rectangle(0, 0, w, h));
+                    }
+                    EmfWriter.Write(imageStream, big, w, h);
                 }
-                EmfWriter.Write(s, big, w, h);
+                return;
+            }
+            using (var bmp = new Bitmap(w, h, PixelFormat.Format24bppRgb))
+            {
+                using (var g = Graphics.FromImage(bmp)) DrawDetached(g, new Rectangle(0, 0, w, h));
+                bmp.Save(imageStream, ImageFormat.Bmp);
             }
         }
 
         // ---------------------------------------------------------------- hit testing
 
-        public HitTestResult HitTest(int x, int y) { return HitTest(x, y, false); }
-        public HitTestResult HitTest(int x, int y, bool ignoreTransparent) { return new ChartRenderer(this).HitTest(x, y, null); }
-        public HitTestResult HitTest(int x, int y, ChartElementType requestedElement) { return new ChartRenderer(this).HitTest(x, y, requestedElement); }
+        /// <summary>What lies at a pixel of the chart (data point, plotting area, legend item, title, annotation...).</summary>
+        public HitTestResult HitTest(int x, int y) { return new ChartRenderer(this).HitTest(x, y); }
 
-        public HitTestResult[] HitTest(int x, int y, bool ignoreTransparent, params ChartElementType[] requestedElements)
-        {
-            var list = new List<HitTestResult>();
-            foreach (var t in requestedElements)
-            {
-                var r = new ChartRenderer(this).HitTest(x, y, t);
-                if (r.ChartElementType != ChartElementType.Nothing) list.Add(r);
-            }
-            return list.ToArray();
-        }
-
-        // ---------------------------------------------------------------- mouse
+        // ---------------------------------------------------------------- mouse and keyboard
 
         protected override void OnMouseDown(MouseEventArgs e)
         {
+            EndEdit(true);
             // The chart takes the focus, so that its KeyDown handlers (Delete on a selected note) run.
             if (CanFocus && !Focused) Focus();
             if (e.Button == MouseButtons.Left) MouseDownChart(e.Location);
@@ -263,56 +180,80 @@ namespace System.Windows.Forms.DataVisualization.Charting
 
         protected override void OnMouseMove(MouseEventArgs e)
         {
-            MouseMoveChart(e);
+            MouseMoveChart(e.Location);
             base.OnMouseMove(e);
         }
 
         protected override void OnMouseUp(MouseEventArgs e)
         {
-            if (e.Button == MouseButtons.Left) MouseUpChart(e.Location);
+            if (e.Button == MouseButtons.Left) MouseUpChart();
             base.OnMouseUp(e);
+        }
+
+        protected override void OnMouseDoubleClick(MouseEventArgs e)
+        {
+            foreach (var a in Annotations)
+                if (a.IsSelected && a.AllowTextEditing && a is TextAnnotation ta && a.Box.Contains(e.Location)) { BeginEdit(ta); break; }
+            base.OnMouseDoubleClick(e);
+        }
+
+        private static RectangleF HandleRect(PointF c) { return new RectangleF(c.X - 4, c.Y - 4, 8, 8); }
+
+        private static PointF[] Corners(RectangleF r)
+        {
+            return new[] { new PointF(r.Left, r.Top), new PointF(r.Right, r.Top), new PointF(r.Left, r.Bottom), new PointF(r.Right, r.Bottom) };
         }
 
         private void MouseDownChart(Point pt)
         {
             EnsureLayout();
+            _drag = Drag.None;
+
             // Scroll bars first.
             foreach (var area in ChartAreas)
                 foreach (var ax in area.Axes)
                 {
                     if (!ax.ScrollBar.IsVisible || !ax.ScrollRect.Contains(pt)) continue;
-                    ScrollBarClick(area, ax, pt);
+                    ScrollBarClick(ax, pt);
                     return;
                 }
 
-            // Then annotations, topmost first.
+            // Handles of the selected notes: corners resize, the anchor point moves the anchor.
+            for (int i = Annotations.Count - 1; i >= 0; i--)
+            {
+                var a = Annotations[i];
+                if (!a.IsSelected) continue;
+                if (a.AllowResizing)
+                {
+                    var cs = Corners(a.Box);
+                    for (int k = 0; k < 4; k++)
+                        if (HandleRect(cs[k]).Contains(pt)) { StartDrag(Drag.Resize, a, pt); _dragCorner = k; return; }
+                }
+                if (a.AllowAnchorMoving && a.HasAnchorPixel && HandleRect(a.AnchorPixel).Contains(pt)) { StartDrag(Drag.Anchor, a, pt); return; }
+            }
+
+            // Then the notes themselves, topmost first.
             Annotation hit = null;
             for (int i = Annotations.Count - 1; i >= 0; i--)
             {
                 var a = Annotations[i];
-                if (a.Visible && (a.AllowSelecting || a.AllowMoving) && a.Box.Contains(pt)) { hit = a; break; }
+                if ((a.AllowSelecting || a.AllowMoving) && a.Box.Contains(pt)) { hit = a; break; }
             }
-            bool changed = false;
             foreach (var a in Annotations)
             {
                 bool sel = a == hit && a.AllowSelecting;
-                if (a.IsSelected != sel) { a.IsSelected = sel; changed = true; }
+                if (a.IsSelected != sel) a.IsSelected = sel;
             }
-            if (changed) AnnotationSelectionChanged?.Invoke(hit ?? (object)this, EventArgs.Empty);
             if (hit != null)
             {
-                if (hit.AllowMoving)
-                {
-                    _dragAnnotation = hit;
-                    _dragOffset = new PointF(pt.X - hit.Box.X, pt.Y - hit.Box.Y);
-                }
+                if (hit.AllowMoving) StartDrag(Drag.Move, hit, pt);
                 return;
             }
 
             // Then cursors and range selection in a plotting area.
             foreach (var area in ChartAreas)
             {
-                if (!area.Visible || !area.PlotRect.Contains(pt)) continue;
+                if (!area.PlotRect.Contains(pt)) continue;
                 bool any = false;
                 foreach (var cur in new[] { area.CursorX, area.CursorY })
                 {
@@ -325,163 +266,186 @@ namespace System.Windows.Forms.DataVisualization.Charting
                         cur.SelectionEnd = v;
                         any = true;
                     }
-                    if (cur.IsUserEnabled) SetCursorByUser(area, cur, v);
-                }
-                if (any) { _selArea = area; Capture = true; }
-                return;
-            }
-        }
-
-        private void SetCursorByUser(ChartArea area, Cursor cur, double v)
-        {
-            var args = new CursorEventArgs(area, cur.Axis, v);
-            CursorPositionChanging?.Invoke(this, args);
-            cur.Position = args.NewPosition;
-            CursorPositionChanged?.Invoke(this, args);
-        }
-
-        private void MouseMoveChart(MouseEventArgs e)
-        {
-            var pt = e.Location;
-            if (_dragAnnotation != null)
-            {
-                var a = _dragAnnotation;
-                a.X = (pt.X - _dragOffset.X) * 100.0 / Math.Max(1, Width);
-                a.Y = (pt.Y - _dragOffset.Y) * 100.0 / Math.Max(1, Height);
-                return;
-            }
-            if (_thumbAxis != null)
-            {
-                DragThumb(pt);
-                return;
-            }
-            if (_selArea != null)
-            {
-                var area = _selArea;
-                float cx = Math.Max(area.PlotRect.Left, Math.Min(area.PlotRect.Right, pt.X));
-                float cy = Math.Max(area.PlotRect.Top, Math.Min(area.PlotRect.Bottom, pt.Y));
-                foreach (var cur in new[] { area.CursorX, area.CursorY })
-                {
-                    var ax = cur.Axis;
-                    if (ax == null || !cur.IsUserSelectionEnabled) continue;
-                    double v = cur.Round(ax.PixelPositionToValue(cur.IsX ? cx : cy));
-                    var args = new CursorEventArgs(area, ax, cur.SelectionStart, v);
-                    SelectionRangeChanging?.Invoke(this, args);
-                    cur.SelectionEnd = args.NewSelectionEnd;
                     if (cur.IsUserEnabled) cur.Position = v;
                 }
+                if (any) { _selArea = area; _drag = Drag.Select; Capture = true; }
                 return;
+            }
+        }
+
+        private void StartDrag(Drag kind, Annotation a, Point pt)
+        {
+            _drag = kind;
+            _dragAnnotation = a;
+            _dragOffset = new PointF(pt.X - a.Box.X, pt.Y - a.Box.Y);
+            Capture = true;
+        }
+
+        private double PctX(float px) { return px * 100.0 / Math.Max(1, Width); }
+        private double PctY(float px) { return px * 100.0 / Math.Max(1, Height); }
+
+        private void MouseMoveChart(Point pt)
+        {
+            var a = _dragAnnotation;
+            switch (_drag)
+            {
+                case Drag.Move:
+                    a.X = PctX(pt.X - _dragOffset.X);
+                    a.Y = PctY(pt.Y - _dragOffset.Y);
+                    return;
+                case Drag.Resize:
+                    {
+                        var r = a.Box;
+                        float left = r.Left, top = r.Top, right = r.Right, bottom = r.Bottom;
+                        if (_dragCorner == 0 || _dragCorner == 2) left = Math.Min(pt.X, right - 8); else right = Math.Max(pt.X, left + 8);
+                        if (_dragCorner < 2) top = Math.Min(pt.Y, bottom - 8); else bottom = Math.Max(pt.Y, top + 8);
+                        a.X = PctX(left); a.Y = PctY(top); a.Width = PctX(right - left); a.Height = PctY(bottom - top);
+                        a.Box = RectangleF.FromLTRB(left, top, right, bottom);
+                        return;
+                    }
+                case Drag.Anchor:
+                    if (double.IsNaN(a.X) || double.IsNaN(a.Y)) { a.X = PctX(a.Box.X); a.Y = PctY(a.Box.Y); }
+                    a.AnchorDataPoint = null;
+                    a.AnchorX = PctX(pt.X);
+                    a.AnchorY = PctY(pt.Y);
+                    return;
+                case Drag.Thumb:
+                    DragThumb(pt);
+                    return;
+                case Drag.Select:
+                    {
+                        var area = _selArea;
+                        float cx = Math.Max(area.PlotRect.Left, Math.Min(area.PlotRect.Right, pt.X));
+                        float cy = Math.Max(area.PlotRect.Top, Math.Min(area.PlotRect.Bottom, pt.Y));
+                        foreach (var cur in new[] { area.CursorX, area.CursorY })
+                        {
+                            var ax = cur.Axis;
+                            if (ax == null || !cur.IsUserSelectionEnabled) continue;
+                            double v = cur.Round(ax.PixelPositionToValue(cur.IsX ? cx : cy));
+                            cur.SelectionEnd = v;
+                            if (cur.IsUserEnabled) cur.Position = v;
+                        }
+                        Invalidate();
+                        return;
+                    }
             }
             UpdateToolTip(pt);
         }
 
-        private void MouseUpChart(Point pt)
+        private void MouseUpChart()
         {
-            if (_dragAnnotation != null)
-            {
-                var a = _dragAnnotation;
-                _dragAnnotation = null;
-                AnnotationPositionChanged?.Invoke(a, EventArgs.Empty);
-                return;
-            }
-            if (_thumbAxis != null)
-            {
-                _thumbAxis = null;
-                Capture = false;
-                return;
-            }
-            if (_selArea == null) return;
+            var kind = _drag;
+            _drag = Drag.None;
+            _dragAnnotation = null;
+            _thumbAxis = null;
+            Capture = false;
+            if (kind != Drag.Select) return;
             var area = _selArea;
             _selArea = null;
-            Capture = false;
             foreach (var cur in new[] { area.CursorX, area.CursorY })
             {
                 var ax = cur.Axis;
                 if (ax == null || !cur.IsUserSelectionEnabled || double.IsNaN(cur.SelectionStart) || double.IsNaN(cur.SelectionEnd)) continue;
-                double a = Math.Min(cur.SelectionStart, cur.SelectionEnd), b = Math.Max(cur.SelectionStart, cur.SelectionEnd);
-                SelectionRangeChanged?.Invoke(this, new CursorEventArgs(area, ax, cur.SelectionStart, cur.SelectionEnd));
-                double pxA = ax.ValueToPixelPosition(a), pxB = ax.ValueToPixelPosition(b);
-                if (ax.ScaleView.Zoomable && Math.Abs(pxB - pxA) >= 3)
+                double lo = Math.Min(cur.SelectionStart, cur.SelectionEnd), hi = Math.Max(cur.SelectionStart, cur.SelectionEnd);
+                // A range of a few pixels or more zooms a zoomable axis; the selection then goes.
+                if (ax.ScaleView.Zoomable && Math.Abs(ax.ToPixel(hi) - ax.ToPixel(lo)) >= 3)
                 {
-                    var args = new ViewEventArgs(ax, area, a, b - a, DateTimeIntervalType.Number);
-                    AxisViewChanging?.Invoke(this, args);
-                    ax.ScaleView.Zoom(args.NewPosition, args.NewSize, DateTimeIntervalType.Number, true);
+                    ax.ScaleView.Zoom(lo, hi - lo, DateTimeIntervalType.Number, true);
                     cur.SelectionStart = double.NaN;
                     cur.SelectionEnd = double.NaN;
-                    AxisViewChanged?.Invoke(this, args);
                 }
             }
+            Invalidate();
         }
 
-        private void ScrollBarClick(ChartArea area, Axis ax, Point pt)
+        private void ScrollBarClick(Axis ax, Point pt)
         {
-            var sb = ax.ScrollBar;
-            ScrollBarButtonType type;
-            if (ax.ResetRect.Contains(pt)) type = ScrollBarButtonType.ZoomReset;
-            else if (ax.DecRect.Contains(pt)) type = ScrollBarButtonType.SmallDecrement;
-            else if (ax.IncRect.Contains(pt)) type = ScrollBarButtonType.SmallIncrement;
-            else if (ax.ThumbRect.Contains(pt)) type = ScrollBarButtonType.ThumbTracker;
+            if (ax.ResetRect.Contains(pt)) ax.ScaleView.ZoomReset(1);
+            else if (ax.DecRect.Contains(pt)) ax.ScaleView.Scroll(ScrollType.SmallDecrement);
+            else if (ax.IncRect.Contains(pt)) ax.ScaleView.Scroll(ScrollType.SmallIncrement);
+            else if (ax.ThumbRect.Contains(pt))
+            {
+                _drag = Drag.Thumb;
+                _thumbAxis = ax;
+                _thumbGrab = ax.IsVertical ? pt.Y - ax.ThumbRect.Top : pt.X - ax.ThumbRect.Left;
+                Capture = true;
+            }
             else
             {
                 bool before = ax.IsVertical ? pt.Y > ax.ThumbRect.Bottom : pt.X < ax.ThumbRect.Left;
-                type = before ? ScrollBarButtonType.LargeDecrement : ScrollBarButtonType.LargeIncrement;
+                ax.ScaleView.Scroll(before ? ScrollType.LargeDecrement : ScrollType.LargeIncrement);
             }
-            var args = new ScrollBarEventArgs(ax, area, type, pt.X, pt.Y);
-            AxisScrollBarClicked?.Invoke(this, args);
-            if (args.IsHandled) return;
-            switch (type)
-            {
-                case ScrollBarButtonType.ThumbTracker:
-                    _thumbAxis = ax;
-                    _thumbGrab = ax.IsVertical ? pt.Y - ax.ThumbRect.Top : pt.X - ax.ThumbRect.Left;
-                    Capture = true;
-                    return;
-                case ScrollBarButtonType.ZoomReset: ax.ScaleView.ZoomReset(1); break;
-                case ScrollBarButtonType.SmallDecrement: ax.ScaleView.Scroll(ScrollType.SmallDecrement); break;
-                case ScrollBarButtonType.SmallIncrement: ax.ScaleView.Scroll(ScrollType.SmallIncrement); break;
-                case ScrollBarButtonType.LargeDecrement: ax.ScaleView.Scroll(ScrollType.LargeDecrement); break;
-                case ScrollBarButtonType.LargeIncrement: ax.ScaleView.Scroll(ScrollType.LargeIncrement); break;
-            }
-            RaiseViewChanged(area, ax);
         }
 
         private void DragThumb(Point pt)
         {
             var ax = _thumbAxis;
             var track = ax.TrackRect;
-            double min = ax.Minimum, max = ax.Maximum, size = ax.ScaleView.SizeInAxisUnits;
+            double min = ax.Minimum, max = ax.Maximum;
             if (double.IsNaN(min) || double.IsNaN(max) || max <= min) return;
             float trackLen = ax.IsVertical ? track.Height : track.Width;
             float thumbLen = ax.IsVertical ? ax.ThumbRect.Height : ax.ThumbRect.Width;
             if (trackLen - thumbLen <= 0) return;
             double f = ax.IsVertical
-                ? 1 - (pt.Y - _thumbGrab - track.Top + thumbLen) / trackLen
+                ? (track.Bottom - (pt.Y - _thumbGrab) - thumbLen) / trackLen
                 : (pt.X - _thumbGrab - track.Left) / trackLen;
             ax.ScaleView.Position = min + f * (max - min);
             ax.ScaleView.Clamp();
-            RaiseViewChanged(ax.ChartArea, ax);
-        }
-
-        private void RaiseViewChanged(ChartArea area, Axis ax)
-        {
-            AxisViewChanged?.Invoke(this, new ViewEventArgs(ax, area, ax.ScaleView.Position, ax.ScaleView.Size, ax.ScaleView.SizeType));
         }
 
         private void UpdateToolTip(Point pt)
         {
+            string text = "";
             bool any = false;
             foreach (var s in Series) if (s.ToolTip.Length > 0) { any = true; break; }
-            string text = "";
+            foreach (var a in Annotations) if (a.ToolTip.Length > 0) { any = true; break; }
             if (any)
             {
                 var ht = HitTest(pt.X, pt.Y);
-                if (ht.ChartElementType == ChartElementType.DataPoint && ht.Series != null && ht.PointIndex >= 0)
+                if (ht.ChartElementType == ChartElementType.DataPoint)
                     text = ChartRenderer.ReplaceKeywords(ht.Series.Points[ht.PointIndex].ToolTip, ht.Series, ht.PointIndex);
+                else if (ht.ChartElementType == ChartElementType.Annotation)
+                    text = ((Annotation)ht.Object).ToolTip;
             }
             if (text == _toolTipText) return;
             _toolTipText = text;
             if (_toolTip == null) _toolTip = new ToolTip();
             _toolTip.SetToolTip(this, text);
+        }
+
+        // ---------------------------------------------------------------- text editing of notes
+
+        private void BeginEdit(TextAnnotation a)
+        {
+            EndEdit(true);
+            var r = Rectangle.Round(a.Box);
+            _editor = new TextBox
+            {
+                Multiline = a.IsMultiline,
+                Text = a.Text,
+                Font = a.Font,
+                Bounds = new Rectangle(r.X, r.Y, Math.Max(40, r.Width), Math.Max(20, r.Height)),
+                Tag = a
+            };
+            _editor.KeyDown += (s, e) =>
+            {
+                if (e.KeyCode == Keys.Escape) { EndEdit(false); e.Handled = true; }
+                else if (e.KeyCode == Keys.Enter && (!_editor.Multiline || e.Control)) { EndEdit(true); e.Handled = true; }
+            };
+            _editor.Leave += (s, e) => EndEdit(true);
+            Controls.Add(_editor);
+            _editor.Focus();
+            _editor.SelectAll();
+        }
+
+        private void EndEdit(bool keep)
+        {
+            var ed = _editor;
+            if (ed == null) return;
+            _editor = null;
+            if (keep) ((TextAnnotation)ed.Tag).Text = ed.Text;
+            Controls.Remove(ed);
+            ed.Dispose();
         }
 
         protected override void Dispose(bool disposing)
@@ -491,127 +455,30 @@ namespace System.Windows.Forms.DataVisualization.Charting
         }
     }
 
-    public class BorderSkin : ChartElement
-    {
-        public BorderSkinStyle SkinStyle { get; set; }
-        public Color BackColor { get; set; } = Color.Gray;
-        public Color BorderColor { get; set; } = Color.Black;
-        public Color PageColor { get; set; } = Color.White;
-    }
-
     public class HitTestResult
     {
-        public ChartElementType ChartElementType { get; set; } = ChartElementType.Nothing;
-        public Series Series { get; set; }
-        public int PointIndex { get; set; } = -1;
-        public object Object { get; set; }
-        public object SubObject { get; set; }
-        public ChartArea ChartArea { get; set; }
-        public Axis Axis { get; set; }
-    }
-
-    /// <summary>Drawing surface handed to PrePaint/PostPaint handlers, with the chart's relative (percent) coordinate helpers.</summary>
-    public class ChartGraphics
-    {
-        private readonly Chart _chart;
-        private readonly Rectangle _bounds;
-
-        internal ChartGraphics(Chart chart, Graphics g, Rectangle bounds) { _chart = chart; Graphics = g; _bounds = bounds; }
-
-        public Graphics Graphics { get; set; }
-
-        public PointF GetAbsolutePoint(PointF point) { return new PointF(_bounds.X + point.X * _bounds.Width / 100f, _bounds.Y + point.Y * _bounds.Height / 100f); }
-        public SizeF GetAbsoluteSize(SizeF size) { return new SizeF(size.Width * _bounds.Width / 100f, size.Height * _bounds.Height / 100f); }
-        public RectangleF GetAbsoluteRectangle(RectangleF rectangle) { return new RectangleF(GetAbsolutePoint(rectangle.Location), GetAbsoluteSize(rectangle.Size)); }
-        public PointF GetRelativePoint(PointF point) { return new PointF((point.X - _bounds.X) * 100f / Math.Max(1, _bounds.Width), (point.Y - _bounds.Y) * 100f / Math.Max(1, _bounds.Height)); }
-        public SizeF GetRelativeSize(SizeF size) { return new SizeF(size.Width * 100f / Math.Max(1, _bounds.Width), size.Height * 100f / Math.Max(1, _bounds.Height)); }
-        public RectangleF GetRelativeRectangle(RectangleF rectangle) { return new RectangleF(GetRelativePoint(rectangle.Location), GetRelativeSize(rectangle.Size)); }
-
-        /// <summary>Position (percent of the chart) of an axis value.</summary>
-        public double GetPositionFromAxis(string chartAreaName, AxisName axis, double axisValue)
-        {
-            var area = _chart.ChartAreas[chartAreaName];
-            var ax = axis == AxisName.X ? area.AxisX : axis == AxisName.Y ? area.AxisY : axis == AxisName.X2 ? area.AxisX2 : area.AxisY2;
-            return ax.ValueToPosition(axisValue);
-        }
+        public ChartElementType ChartElementType { get; internal set; } = ChartElementType.Nothing;
+        public Series Series { get; internal set; }
+        public int PointIndex { get; internal set; } = -1;
+        public object Object { get; internal set; }
     }
 
     public class ChartPaintEventArgs : EventArgs
     {
-        internal ChartPaintEventArgs(Chart chart, object element, Graphics g, Rectangle bounds)
-        {
-            Chart = chart;
-            ChartElement = element;
-            ChartGraphics = new ChartGraphics(chart, g, bounds);
-            Position = new ElementPosition(0, 0, 100, 100);
-        }
+        internal ChartPaintEventArgs(Chart chart) { Chart = chart; }
 
         public Chart Chart { get; }
-        public object ChartElement { get; }
-        public ChartGraphics ChartGraphics { get; }
-        public ElementPosition Position { get; }
     }
 
-    public class ViewEventArgs : EventArgs
-    {
-        public ViewEventArgs(Axis axis, double newPosition) : this(axis, axis?.ChartArea, newPosition, double.NaN, DateTimeIntervalType.Auto) { }
-        public ViewEventArgs(Axis axis, double newPosition, double newSize, DateTimeIntervalType newSizeType) : this(axis, axis?.ChartArea, newPosition, newSize, newSizeType) { }
-        internal ViewEventArgs(Axis axis, ChartArea area, double newPosition, double newSize, DateTimeIntervalType newSizeType)
-        {
-            Axis = axis; ChartArea = area; NewPosition = newPosition; NewSize = newSize; NewSizeType = newSizeType;
-        }
-
-        public Axis Axis { get; }
-        public ChartArea ChartArea { get; }
-        public double NewPosition { get; set; }
-        public double NewSize { get; set; }
-        public DateTimeIntervalType NewSizeType { get; set; }
-    }
-
-    public class CursorEventArgs : EventArgs
-    {
-        public CursorEventArgs(ChartArea chartArea, Axis axis, double newPosition)
-        {
-            ChartArea = chartArea; Axis = axis; NewPosition = newPosition; NewSelectionStart = double.NaN; NewSelectionEnd = double.NaN;
-        }
-
-        public CursorEventArgs(ChartArea chartArea, Axis axis, double newSelectionStart, double newSelectionEnd)
-        {
-            ChartArea = chartArea; Axis = axis; NewPosition = double.NaN; NewSelectionStart = newSelectionStart; NewSelectionEnd = newSelectionEnd;
-        }
-
-        public ChartArea ChartArea { get; }
-        public Axis Axis { get; }
-        public double NewPosition { get; set; }
-        public double NewSelectionStart { get; set; }
-        public double NewSelectionEnd { get; set; }
-    }
-
-    public enum ScrollBarButtonType { ThumbTracker, SmallDecrement, SmallIncrement, LargeDecrement, LargeIncrement, ZoomReset }
-
-    public class ScrollBarEventArgs : EventArgs
-    {
-        internal ScrollBarEventArgs(Axis axis, ChartArea area, ScrollBarButtonType type, int x, int y)
-        {
-            Axis = axis; ChartArea = area; ButtonType = type; MousePositionX = x; MousePositionY = y;
-        }
-
-        public Axis Axis { get; }
-        public ChartArea ChartArea { get; }
-        public ScrollBarButtonType ButtonType { get; }
-        public bool IsHandled { get; set; }
-        public int MousePositionX { get; }
-        public int MousePositionY { get; }
-    }
-
-    /// <summary>Prints the chart: a PrintDocument whose pages show the chart, with preview and page setup.</summary>
-    public class PrintingManager : IDisposable
+    /// <summary>Prints the chart: a PrintDocument whose pages show the chart, and its print preview.</summary>
+    public class PrintingManager
     {
         private readonly Chart _chart;
         private PrintDocument _doc;
 
         public PrintingManager(Chart chart) { _chart = chart; }
 
+        /// <summary>The document printed; the one made here draws the chart into each page's margins.</summary>
         public PrintDocument PrintDocument
         {
             get
@@ -634,23 +501,12 @@ namespace System.Windows.Forms.DataVisualization.Charting
             {
                 graphics.SetClip(position);
                 graphics.TranslateTransform(position.X, position.Y);
-                _chart.Draw(graphics, new Rectangle(0, 0, position.Width, position.Height), false);
+                _chart.DrawDetached(graphics, new Rectangle(0, 0, position.Width, position.Height));
             }
             finally
             {
                 graphics.Restore(state);
-                _chart.LayoutNow();
             }
-        }
-
-        public void Print(bool showPrintDialog)
-        {
-            if (showPrintDialog)
-            {
-                using (var dlg = new PrintDialog { Document = PrintDocument, UseEXDialog = true })
-                    if (dlg.ShowDialog(_chart.FindForm()) != DialogResult.OK) return;
-            }
-            PrintDocument.Print();
         }
 
         public void PrintPreview()
@@ -658,13 +514,5 @@ namespace System.Windows.Forms.DataVisualization.Charting
             using (var dlg = new PrintPreviewDialog { Document = PrintDocument })
                 dlg.ShowDialog(_chart.FindForm());
         }
-
-        public void PageSetup()
-        {
-            using (var dlg = new PageSetupDialog { Document = PrintDocument })
-                dlg.ShowDialog(_chart.FindForm());
-        }
-
-        public void Dispose() { _doc?.Dispose(); }
     }
 }

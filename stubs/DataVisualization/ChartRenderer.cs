@@ -19,12 +19,12 @@ namespace System.Windows.Forms.DataVisualization.Charting
 
     internal sealed class ChartRenderer
     {
+        private const float LegendMaxPercent = 50;
+
         private readonly Chart _chart;
         private Graphics _g;
         private Rectangle _bounds;
         private readonly Dictionary<Series, bool> _indexed = new Dictionary<Series, bool>();
-        private readonly Dictionary<Series, Color> _colors = new Dictionary<Series, Color>();
-        private readonly Dictionary<Series, int> _seriesIndex = new Dictionary<Series, int>();
 
         private struct AxisLabel
         {
@@ -35,60 +35,35 @@ namespace System.Windows.Forms.DataVisualization.Charting
 
         public ChartRenderer(Chart chart) { _chart = chart; }
 
-        // ================================================================ static helpers
+        // ================================================================ helpers
 
-        private static readonly Color[] DefaultPalette =
+        // Colours for series that have none of their own, in series order.
+        private static readonly Color[] Palette =
         {
             Color.RoyalBlue, Color.DarkOrange, Color.Firebrick, Color.Teal, Color.Gray, Color.Navy, Color.Goldenrod,
             Color.DeepSkyBlue, Color.Sienna, Color.MediumBlue, Color.OliveDrab, Color.SlateGray, Color.LightSalmon,
             Color.Chocolate, Color.SteelBlue, Color.DarkViolet
         };
 
-        private static readonly Color[] GrayPalette =
-        {
-            Color.FromArgb(64, 64, 64), Color.FromArgb(128, 128, 128), Color.FromArgb(32, 32, 32), Color.FromArgb(160, 160, 160),
-            Color.FromArgb(96, 96, 96), Color.FromArgb(192, 192, 192)
-        };
-
-        internal static Color[] PaletteColors(Chart c)
-        {
-            if (c.Palette == ChartColorPalette.None && c.PaletteCustomColors != null && c.PaletteCustomColors.Length > 0) return c.PaletteCustomColors;
-            if (c.Palette == ChartColorPalette.Grayscale) return GrayPalette;
-            return DefaultPalette;
-        }
-
         internal static Pen MakePen(Color color, float width, ChartDashStyle dash)
         {
             var p = new Pen(color, Math.Max(0.1f, width));
-            switch (dash)
-            {
-                case ChartDashStyle.Dash: p.DashStyle = DashStyle.Dash; break;
-                case ChartDashStyle.DashDot: p.DashStyle = DashStyle.DashDot; break;
-                case ChartDashStyle.DashDotDot: p.DashStyle = DashStyle.DashDotDot; break;
-                case ChartDashStyle.Dot: p.DashStyle = DashStyle.Dot; break;
-            }
+            if (dash == ChartDashStyle.Dash) p.DashStyle = DashStyle.Dash;
+            else if (dash == ChartDashStyle.Dot) p.DashStyle = DashStyle.Dot;
             return p;
         }
 
-        internal static StringFormat Format(ContentAlignment a)
+        private static StringFormat Format(ContentAlignment a)
         {
             var sf = new StringFormat();
-            switch (a)
-            {
-                case ContentAlignment.TopLeft: case ContentAlignment.MiddleLeft: case ContentAlignment.BottomLeft: sf.Alignment = StringAlignment.Near; break;
-                case ContentAlignment.TopRight: case ContentAlignment.MiddleRight: case ContentAlignment.BottomRight: sf.Alignment = StringAlignment.Far; break;
-                default: sf.Alignment = StringAlignment.Center; break;
-            }
-            switch (a)
-            {
-                case ContentAlignment.TopLeft: case ContentAlignment.TopCenter: case ContentAlignment.TopRight: sf.LineAlignment = StringAlignment.Near; break;
-                case ContentAlignment.BottomLeft: case ContentAlignment.BottomCenter: case ContentAlignment.BottomRight: sf.LineAlignment = StringAlignment.Far; break;
-                default: sf.LineAlignment = StringAlignment.Center; break;
-            }
+            int v = (int)a;
+            // ContentAlignment: 1,2,4 top row; 16,32,64 middle; 256,512,1024 bottom (left, centre, right).
+            sf.Alignment = (v & 0x111) != 0 ? StringAlignment.Near : (v & 0x444) != 0 ? StringAlignment.Far : StringAlignment.Center;
+            sf.LineAlignment = v < 16 ? StringAlignment.Near : v >= 256 ? StringAlignment.Far : StringAlignment.Center;
             return sf;
         }
 
-        private static readonly Regex Keyword = new Regex(@"#(VALY\d?|VALX|VAL|SERIESNAME|SER|LEGENDTEXT|AXISLABEL|INDEX|LABEL)(\{([^}]*)\})?", RegexOptions.Compiled);
+        private static readonly Regex Keyword = new Regex(@"#(VALY|VALX|VAL|SERIESNAME|SER|LEGENDTEXT|AXISLABEL|INDEX)(\{([^}]*)\})?", RegexOptions.Compiled);
 
         /// <summary>Replaces #VALY, #VALX, #SERIESNAME... (with an optional {format}) by the point's values.</summary>
         internal static string ReplaceKeywords(string text, Series s, int index)
@@ -97,22 +72,15 @@ namespace System.Windows.Forms.DataVisualization.Charting
             var p = index >= 0 && index < s.Points.Count ? s.Points[index] : null;
             return Keyword.Replace(text, m =>
             {
-                string key = m.Groups[1].Value, fmt = m.Groups[3].Value;
-                switch (key)
+                string fmt = m.Groups[3].Value;
+                switch (m.Groups[1].Value)
                 {
                     case "SERIESNAME": case "SER": return s.Name;
                     case "LEGENDTEXT": return s.LegendText.Length > 0 ? s.LegendText : s.Name;
                     case "INDEX": return index.ToString(CultureInfo.CurrentCulture);
                     case "AXISLABEL": return p?.AxisLabel ?? "";
-                    case "LABEL": return p?.Label ?? "";
-                    case "VALX":
-                        if (p == null) return "";
-                        return FormatValue(p.XValue, fmt, s.XIsDate, 0);
-                    default:
-                        if (p == null) return "";
-                        int n = key.Length > 4 ? key[4] - '1' : 0;
-                        if (n < 0 || n >= p.YValues.Length) n = 0;
-                        return FormatValue(p.YValues[n], fmt, s.YIsDate, 0);
+                    case "VALX": return p == null ? "" : FormatValue(p.XValue, fmt, s.XIsDate, 0);
+                    default: return p == null ? "" : FormatValue(p.YValues[0], fmt, s.YIsDate, 0);
                 }
             });
         }
@@ -126,7 +94,7 @@ namespace System.Windows.Forms.DataVisualization.Charting
                 {
                     if (v < -657434 || v > 2958465) return "";
                     var dt = DateTime.FromOADate(v);
-                    if (string.IsNullOrEmpty(fmt)) fmt = AutoDateFormat(interval);
+                    if (string.IsNullOrEmpty(fmt)) fmt = interval <= 0 ? "G" : interval * 86400 < 60 - 1e-6 ? "T" : interval < 1 - 1e-9 ? "t" : "d";
                     return fmt.Contains("{") ? string.Format(CultureInfo.CurrentCulture, fmt, dt) : dt.ToString(fmt, CultureInfo.CurrentCulture);
                 }
                 if (!string.IsNullOrEmpty(fmt))
@@ -144,19 +112,6 @@ namespace System.Windows.Forms.DataVisualization.Charting
                 return v.ToString(CultureInfo.CurrentCulture);
             }
         }
-
-        private static string AutoDateFormat(double intervalDays)
-        {
-            double sec = intervalDays * 86400;
-            if (intervalDays <= 0) return "G";
-            if (sec < 60 - 1e-6) return "T";
-            if (intervalDays < 1 - 1e-9) return "t";
-            if (intervalDays < 28) return "d";
-            if (intervalDays < 365) return "MMM yyyy";
-            return "yyyy";
-        }
-
-        // ================================================================ model helpers
 
         private ChartArea AreaOf(Series s)
         {
@@ -178,16 +133,8 @@ namespace System.Windows.Forms.DataVisualization.Charting
 
         private Color ColorOf(Series s)
         {
-            if (_colors.TryGetValue(s, out Color c)) return c;
-            c = s.Color;
-            if (c.IsEmpty)
-            {
-                var pal = PaletteColors(_chart);
-                int i = _seriesIndex.TryGetValue(s, out int k) ? k : 0;
-                c = pal[i % pal.Length];
-            }
-            _colors[s] = c;
-            return c;
+            var c = s.Color;
+            return c.IsEmpty ? Palette[Math.Max(0, _chart.Series.IndexOf(s)) % Palette.Length] : c;
         }
 
         private Color PointColor(Series s, DataPoint p)
@@ -198,43 +145,15 @@ namespace System.Windows.Forms.DataVisualization.Charting
 
         private double XOf(Series s, int i) { return Indexed(s) ? i + 1 : s.Points[i].XValue; }
 
-        private static Axis XAxisOf(Series s, ChartArea a) { return s.XAxisType == AxisType.Primary ? a.AxisX : a.AxisX2; }
         private static Axis YAxisOf(Series s, ChartArea a) { return s.YAxisType == AxisType.Primary ? a.AxisY : a.AxisY2; }
 
         private List<Series> SeriesOn(ChartArea area, Axis ax)
         {
             var list = new List<Series>();
+            if (ax.AxisName == AxisName.X2) return list;
             foreach (var s in _chart.Series)
-            {
-                if (!s.Enabled || AreaOf(s) != area) continue;
-                if ((ax.IsVertical ? YAxisOf(s, area) : XAxisOf(s, area)) == ax) list.Add(s);
-            }
+                if (s.Enabled && AreaOf(s) == area && (ax.AxisName == AxisName.X || YAxisOf(s, area) == ax)) list.Add(s);
             return list;
-        }
-
-        private bool AnySeriesUses(ChartArea area, Axis ax)
-        {
-            foreach (var s in _chart.Series)
-                if (s.Enabled && AreaOf(s) == area && (ax.IsVertical ? YAxisOf(s, area) : XAxisOf(s, area)) == ax) return true;
-            return false;
-        }
-
-        private void Prepare()
-        {
-            _indexed.Clear();
-            _colors.Clear();
-            _seriesIndex.Clear();
-            for (int i = 0; i < _chart.Series.Count; i++) _seriesIndex[_chart.Series[i]] = i;
-        }
-
-        private static double Px(Axis ax, double v)
-        {
-            double lo = ax.ViewMin, hi = ax.ViewMax;
-            if (double.IsNaN(lo) || double.IsNaN(hi) || hi == lo) return double.NaN;
-            double f = (v - lo) / (hi - lo);
-            if (ax.IsReversed) f = 1 - f;
-            var r = ax.PlotRect;
-            return ax.IsVertical ? r.Bottom - f * r.Height : r.Left + f * r.Width;
         }
 
         private static float Clamp(double v)
@@ -243,54 +162,52 @@ namespace System.Windows.Forms.DataVisualization.Charting
             return (float)Math.Max(-100000, Math.Min(100000, v));
         }
 
+        private static float Px(Axis ax, double v) { return Clamp(ax.ToPixel(v)); }
+
+        private static bool IsLine(SeriesChartType t) { return t == SeriesChartType.Line || t == SeriesChartType.FastLine; }
+
         // ================================================================ layout and drawing
 
         public void Render(Graphics g, Rectangle bounds, bool draw)
         {
             _g = g;
             _bounds = bounds;
-            Prepare();
 
             if (draw)
             {
                 g.SmoothingMode = SmoothingMode.None;
                 g.TextRenderingHint = (_chart.AntiAliasing & AntiAliasingStyles.Text) != 0 ? Drawing.Text.TextRenderingHint.AntiAlias : Drawing.Text.TextRenderingHint.SingleBitPerPixelGridFit;
-                FillBackground(bounds);
+                using (var br = new SolidBrush(_chart.BackColor)) g.FillRectangle(br, bounds);
+                if (_chart.BorderlineDashStyle != ChartDashStyle.NotSet && !_chart.BorderlineColor.IsEmpty)
+                    using (var p = MakePen(_chart.BorderlineColor, 1, _chart.BorderlineDashStyle))
+                        g.DrawRectangle(p, bounds.X, bounds.Y, bounds.Width - 1, bounds.Height - 1);
             }
 
             var rest = new RectangleF(bounds.X + 4, bounds.Y + 4, bounds.Width - 8, bounds.Height - 8);
-
             foreach (var t in _chart.Titles) LayoutTitle(t, ref rest);
             foreach (var l in _chart.Legends) LayoutLegend(l, ref rest);
 
-            var areas = new List<ChartArea>();
-            foreach (var a in _chart.ChartAreas) if (a.Visible) areas.Add(a);
-            int autoCount = 0;
-            foreach (var a in areas) if (a.Position.Auto) autoCount++;
-            int k = 0;
-            foreach (var a in areas)
+            int autoCount = 0, k = 0;
+            foreach (var a in _chart.ChartAreas) if (a.Position.Auto) autoCount++;
+            foreach (var a in _chart.ChartAreas)
             {
                 RectangleF ar;
                 if (a.Position.Auto)
                 {
+                    // Areas without a set position share the room left, one below the other.
                     float h = rest.Height / Math.Max(1, autoCount);
-                    ar = new RectangleF(rest.X, rest.Y + h * k, rest.Width, h);
-                    k++;
+                    ar = new RectangleF(rest.X, rest.Y + h * k++, rest.Width, h);
                     a.Position.AutoRect = ToPercent(ar, bounds);
                 }
-                else
-                {
-                    ar = FromPercent(a.Position.ToRectangleF(), bounds);
-                }
+                else ar = FromPercent(a.Position.ToRectangleF(), bounds);
                 a.AreaRect = ar;
                 LayoutArea(a);
+                foreach (var ax in a.Axes) LayoutScrollBar(ax);
             }
-            foreach (var a in areas) foreach (var ax in a.Axes) LayoutScrollBar(ax);
             foreach (var an in _chart.Annotations) PlaceAnnotation(an);
 
             if (!draw) return;
-
-            foreach (var a in areas) DrawArea(a);
+            foreach (var a in _chart.ChartAreas) DrawArea(a);
             foreach (var l in _chart.Legends) DrawLegend(l);
             foreach (var t in _chart.Titles) DrawTitle(t);
             DrawAnnotations();
@@ -307,116 +224,65 @@ namespace System.Windows.Forms.DataVisualization.Charting
             return new RectangleF(within.X + p.X * within.Width / 100f, within.Y + p.Y * within.Height / 100f, p.Width * within.Width / 100f, p.Height * within.Height / 100f);
         }
 
-        private void FillBackground(Rectangle b)
-        {
-            var c = _chart;
-            if (c.BackGradientStyle != GradientStyle.None && !c.BackSecondaryColor.IsEmpty && b.Width > 0 && b.Height > 0)
-            {
-                var mode = c.BackGradientStyle == GradientStyle.LeftRight ? LinearGradientMode.Horizontal : LinearGradientMode.Vertical;
-                using (var br = new LinearGradientBrush(b, c.BackColor, c.BackSecondaryColor, mode)) _g.FillRectangle(br, b);
-            }
-            else
-            {
-                using (var br = new SolidBrush(c.BackColor)) _g.FillRectangle(br, b);
-            }
-            if (c.BorderlineDashStyle != ChartDashStyle.NotSet && c.BorderlineWidth > 0 && !c.BorderlineColor.IsEmpty)
-            {
-                using (var p = MakePen(c.BorderlineColor, c.BorderlineWidth, c.BorderlineDashStyle))
-                {
-                    float half = c.BorderlineWidth / 2f;
-                    _g.DrawRectangle(p, b.X + half, b.Y + half, b.Width - c.BorderlineWidth, b.Height - c.BorderlineWidth);
-                }
-            }
-        }
-
-        // ---------------------------------------------------------------- titles
+        // ---------------------------------------------------------------- titles (docked at the top)
 
         private void LayoutTitle(Title t, ref RectangleF rest)
         {
             t.Rect = RectangleF.Empty;
-            if (!t.Visible || t.Text.Length == 0) return;
-            if (!t.Position.Auto) { t.Rect = FromPercent(t.Position.ToRectangleF(), _bounds); return; }
-            var sz = _g.MeasureString(t.Text, t.Font);
-            float th = sz.Height + 4;
-            switch (t.Docking)
-            {
-                case Docking.Top: t.Rect = new RectangleF(rest.X, rest.Y, rest.Width, th); rest.Y += th; rest.Height -= th; break;
-                case Docking.Bottom: t.Rect = new RectangleF(rest.X, rest.Bottom - th, rest.Width, th); rest.Height -= th; break;
-                case Docking.Left: t.Rect = new RectangleF(rest.X, rest.Y, th, rest.Height); rest.X += th; rest.Width -= th; break;
-                case Docking.Right: t.Rect = new RectangleF(rest.Right - th, rest.Y, th, rest.Height); rest.Width -= th; break;
-            }
+            if (t.Text.Length == 0) return;
+            float th = _g.MeasureString(t.Text, t.Font).Height + 4;
+            t.Rect = new RectangleF(rest.X, rest.Y, rest.Width, th);
+            rest.Y += th;
+            rest.Height -= th;
         }
 
         private void DrawTitle(Title t)
         {
             if (t.Rect.IsEmpty) return;
-            if (!t.BackColor.IsEmpty) using (var b = new SolidBrush(t.BackColor)) _g.FillRectangle(b, t.Rect);
             using (var b = new SolidBrush(t.ForeColor))
             using (var sf = Format(t.Alignment))
-            {
-                if (t.Docking == Docking.Left || t.Docking == Docking.Right)
-                    DrawRotated(t.Text, t.Font, b, t.Rect, t.Docking == Docking.Left ? -90 : 90);
-                else
-                    _g.DrawString(t.Text, t.Font, b, t.Rect, sf);
-            }
+                _g.DrawString(t.Text, t.Font, b, t.Rect, sf);
         }
 
-        private void DrawRotated(string text, Font font, Brush b, RectangleF r, float angle)
+        private void DrawRotated(string text, Font font, Brush b, PointF centre, float angle)
         {
             var state = _g.Save();
-            _g.TranslateTransform(r.X + r.Width / 2, r.Y + r.Height / 2);
+            _g.TranslateTransform(centre.X, centre.Y);
             _g.RotateTransform(angle);
             var sz = _g.MeasureString(text, font);
-            using (var sf = new StringFormat { Alignment = StringAlignment.Center, LineAlignment = StringAlignment.Center })
-                _g.DrawString(text, font, b, new RectangleF(-Math.Max(r.Height, sz.Width) / 2, -sz.Height / 2, Math.Max(r.Height, sz.Width), sz.Height), sf);
+            _g.DrawString(text, font, b, -sz.Width / 2, -sz.Height / 2);
             _g.Restore(state);
         }
 
         // ---------------------------------------------------------------- legends
-
-        private List<LegendEntry> LegendEntries(Legend l)
-        {
-            var list = new List<LegendEntry>();
-            foreach (var s in _chart.Series)
-            {
-                if (!s.Enabled || !s.IsVisibleInLegend || LegendOf(s) != l) continue;
-                string text = s.LegendText.Length > 0 ? ReplaceKeywords(s.LegendText, s, -1) : s.Name;
-                list.Add(new LegendEntry { Series = s, Text = text });
-            }
-            return list;
-        }
 
         private float SymbolWidth(Legend l) { return l.Font.GetHeight() * 2f; }
 
         private void LayoutLegend(Legend l, ref RectangleF rest)
         {
             l.Rect = RectangleF.Empty;
-            var items = LegendEntries(l);
+            var items = new List<LegendEntry>();
+            foreach (var s in _chart.Series)
+                if (s.Enabled && s.IsVisibleInLegend && LegendOf(s) == l)
+                    items.Add(new LegendEntry { Series = s, Text = s.LegendText.Length > 0 ? ReplaceKeywords(s.LegendText, s, -1) : s.Name });
             l.Entries = items;
-            if (!l.Enabled || items.Count == 0) return;
+            if (items.Count == 0) return;
 
             float lineH = l.Font.GetHeight() + 4;
-            float sym = SymbolWidth(l);
             float colW = 0;
-            foreach (var it in items) colW = Math.Max(colW, sym + 6 + _g.MeasureString(it.Text, l.Font).Width + 8);
+            foreach (var it in items) colW = Math.Max(colW, SymbolWidth(l) + 6 + _g.MeasureString(it.Text, l.Font).Width + 8);
             float titleH = l.Title.Length > 0 ? _g.MeasureString(l.Title, l.TitleFont).Height + 4 : 0;
-            bool horizontal = l.Docking == Docking.Top || l.Docking == Docking.Bottom;
 
             RectangleF r;
             int cols;
-            if (!l.Position.Auto)
+            if (l.Docking == Docking.Top || l.Docking == Docking.Bottom)
             {
-                r = FromPercent(l.Position.ToRectangleF(), _bounds);
-                cols = Math.Max(1, (int)((r.Width - 6) / Math.Max(1, colW)));
-            }
-            else if (horizontal)
-            {
+                // Items in rows of equal columns, as many rows as fit in half the chart's height.
                 float maxW = rest.Width - 10;
                 cols = Math.Max(1, Math.Min(items.Count, (int)(maxW / Math.Max(1, colW))));
                 colW = Math.Min(colW, maxW);
                 int rows = (items.Count + cols - 1) / cols;
-                float maxH = _bounds.Height * l.MaximumAutoSize / 100f;
-                while (rows > 1 && titleH + rows * lineH + 6 > maxH) rows--;
+                while (rows > 1 && titleH + rows * lineH + 6 > _bounds.Height * LegendMaxPercent / 100f) rows--;
                 float w = cols * colW + 6, h = titleH + rows * lineH + 6;
                 float x = l.Alignment == StringAlignment.Near ? rest.X : l.Alignment == StringAlignment.Far ? rest.Right - w : rest.X + (rest.Width - w) / 2;
                 float y = l.Docking == Docking.Top ? rest.Y : rest.Bottom - h;
@@ -427,8 +293,7 @@ namespace System.Windows.Forms.DataVisualization.Charting
             else
             {
                 cols = 1;
-                float maxW = _bounds.Width * l.MaximumAutoSize / 100f;
-                colW = Math.Min(colW, maxW);
+                colW = Math.Min(colW, _bounds.Width * LegendMaxPercent / 100f);
                 float w = colW + 6, h = Math.Min(rest.Height, titleH + items.Count * lineH + 6);
                 float y = l.Alignment == StringAlignment.Near ? rest.Y : l.Alignment == StringAlignment.Far ? rest.Bottom - h : rest.Y + (rest.Height - h) / 2;
                 float x = l.Docking == Docking.Left ? rest.X : rest.Right - w;
@@ -439,8 +304,7 @@ namespace System.Windows.Forms.DataVisualization.Charting
             l.Rect = r;
             for (int i = 0; i < items.Count; i++)
             {
-                int row = i / cols, col = i % cols;
-                var ir = new RectangleF(r.X + 3 + col * colW, r.Y + 3 + titleH + row * lineH, colW, lineH);
+                var ir = new RectangleF(r.X + 3 + (i % cols) * colW, r.Y + 3 + titleH + (i / cols) * lineH, colW, lineH);
                 items[i].Rect = ir.Bottom <= r.Bottom + 1 ? ir : RectangleF.Empty;
             }
         }
@@ -451,21 +315,12 @@ namespace System.Windows.Forms.DataVisualization.Charting
             if (l.Rect.IsEmpty || items == null) return;
             var r = l.Rect;
             if (!l.BackColor.IsEmpty) using (var b = new SolidBrush(l.BackColor)) _g.FillRectangle(b, r);
-            if (!l.BorderColor.IsEmpty && l.BorderWidth > 0)
-                using (var p = MakePen(l.BorderColor, l.BorderWidth, l.BorderDashStyle)) _g.DrawRectangle(p, r.X, r.Y, r.Width, r.Height);
+            if (!l.BorderColor.IsEmpty) using (var p = new Pen(l.BorderColor)) _g.DrawRectangle(p, r.X, r.Y, r.Width, r.Height);
             if (l.Title.Length > 0)
-            {
-                float th = _g.MeasureString(l.Title, l.TitleFont).Height + 4;
-                var tr = new RectangleF(r.X, r.Y + 2, r.Width, th);
-                if (!l.TitleBackColor.IsEmpty) using (var b = new SolidBrush(l.TitleBackColor)) _g.FillRectangle(b, tr);
-                using (var b = new SolidBrush(l.TitleForeColor))
-                using (var sf = new StringFormat { Alignment = l.TitleAlignment, LineAlignment = StringAlignment.Center })
-                    _g.DrawString(l.Title, l.TitleFont, b, tr, sf);
-            }
+                using (var sf = new StringFormat { Alignment = StringAlignment.Center })
+                    _g.DrawString(l.Title, l.TitleFont, Brushes.Black, new RectangleF(r.X, r.Y + 2, r.Width, r.Height), sf);
             float sym = SymbolWidth(l);
-            using (var tb = new SolidBrush(l.ForeColor))
             using (var sf = new StringFormat { LineAlignment = StringAlignment.Center, FormatFlags = StringFormatFlags.NoWrap, Trimming = StringTrimming.EllipsisCharacter })
-            {
                 foreach (var it in items)
                 {
                     if (it.Rect.IsEmpty) continue;
@@ -473,88 +328,55 @@ namespace System.Windows.Forms.DataVisualization.Charting
                     var color = ColorOf(s);
                     float cy = it.Rect.Y + it.Rect.Height / 2;
                     var symRect = new RectangleF(it.Rect.X + 2, it.Rect.Y + 3, sym, it.Rect.Height - 6);
-                    if (IsLineType(s.ChartType) || IsPointType(s.ChartType))
-                    {
-                        if (IsLineType(s.ChartType))
-                            using (var p = MakePen(color, Math.Min(Math.Max(1, s.BorderWidth), 4), s.BorderDashStyle)) _g.DrawLine(p, symRect.Left, cy, symRect.Right, cy);
-                        var ms = s.MarkerStyle != MarkerStyle.None ? s.MarkerStyle : IsPointType(s.ChartType) ? MarkerStyle.Circle : MarkerStyle.None;
-                        if (ms != MarkerStyle.None)
-                            DrawMarker(ms, symRect.X + symRect.Width / 2, cy, Math.Min(s.MarkerSize, (int)symRect.Height), s.MarkerColor.IsEmpty ? color : s.MarkerColor, s.MarkerBorderColor);
-                    }
+                    if (s.ChartType == SeriesChartType.Column)
+                        using (var b = new SolidBrush(color)) _g.FillRectangle(b, symRect);
                     else
                     {
-                        using (var b = new SolidBrush(color)) _g.FillRectangle(b, symRect);
-                        if (!s.BorderColor.IsEmpty) using (var p = new Pen(s.BorderColor)) _g.DrawRectangle(p, symRect.X, symRect.Y, symRect.Width, symRect.Height);
+                        if (IsLine(s.ChartType))
+                            using (var p = new Pen(color, Math.Min(Math.Max(1, s.BorderWidth), 4))) _g.DrawLine(p, symRect.Left, cy, symRect.Right, cy);
+                        if (s.MarkerStyle == MarkerStyle.Circle || s.ChartType == SeriesChartType.Point)
+                            DrawMarker(symRect.X + symRect.Width / 2, cy, Math.Min(s.MarkerSize, (int)symRect.Height), color);
                     }
-                    var textRect = new RectangleF(symRect.Right + 4, it.Rect.Y, it.Rect.Right - symRect.Right - 4, it.Rect.Height);
-                    _g.DrawString(it.Text, l.Font, tb, textRect, sf);
+                    _g.DrawString(it.Text, l.Font, Brushes.Black, new RectangleF(symRect.Right + 4, it.Rect.Y, it.Rect.Right - symRect.Right - 4, it.Rect.Height), sf);
                 }
-            }
         }
 
         // ---------------------------------------------------------------- areas and axes
 
-        private static bool IsLineType(SeriesChartType t)
-        {
-            return t == SeriesChartType.Line || t == SeriesChartType.FastLine || t == SeriesChartType.Spline || t == SeriesChartType.StepLine
-                || t == SeriesChartType.Radar || t == SeriesChartType.Polar || t == SeriesChartType.Kagi || t == SeriesChartType.ThreeLineBreak;
-        }
-
-        private static bool IsPointType(SeriesChartType t)
-        {
-            return t == SeriesChartType.Point || t == SeriesChartType.FastPoint || t == SeriesChartType.Bubble;
-        }
-
-        private static bool IsColumnType(SeriesChartType t)
-        {
-            return t == SeriesChartType.Column || t == SeriesChartType.StackedColumn || t == SeriesChartType.StackedColumn100 || t == SeriesChartType.RangeColumn
-                || t == SeriesChartType.Bar || t == SeriesChartType.StackedBar || t == SeriesChartType.StackedBar100 || t == SeriesChartType.RangeBar
-                || t == SeriesChartType.Pie || t == SeriesChartType.Doughnut || t == SeriesChartType.Funnel || t == SeriesChartType.Pyramid
-                || t == SeriesChartType.BoxPlot || t == SeriesChartType.Renko || t == SeriesChartType.PointAndFigure;
-        }
-
-        private static bool IsAreaType(SeriesChartType t)
-        {
-            return t == SeriesChartType.Area || t == SeriesChartType.SplineArea || t == SeriesChartType.StackedArea || t == SeriesChartType.StackedArea100
-                || t == SeriesChartType.Range || t == SeriesChartType.SplineRange;
-        }
-
         private bool IsShown(ChartArea area, Axis ax)
         {
             if (ax.Enabled == AxisEnabled.True) return true;
-            if (ax.Enabled == AxisEnabled.False) return false;
-            if (ax.IsSecondary) return AnySeriesUses(area, ax);
+            if (ax.Enabled == AxisEnabled.False || ax.AxisName == AxisName.X2) return false;
+            if (ax.AxisName == AxisName.X) return true;
             bool anySeries = false;
-            foreach (var s in _chart.Series) if (s.Enabled && AreaOf(s) == area) { anySeries = true; break; }
-            return !anySeries || AnySeriesUses(area, ax);
+            foreach (var s in _chart.Series)
+            {
+                if (!s.Enabled || AreaOf(s) != area) continue;
+                anySeries = true;
+                if (YAxisOf(s, area) == ax) return true;
+            }
+            // An unused primary Y axis still shows while no series is on.
+            return ax.AxisName == AxisName.Y && !anySeries;
         }
 
         private float TickLength(Axis ax, TickMark tm)
         {
-            if (!tm.Enabled || tm.TickMarkStyle == TickMarkStyle.None) return 0;
+            if (!tm.Enabled) return 0;
             return tm.Size / 100f * (ax.IsVertical ? _bounds.Width : _bounds.Height);
         }
 
-        private float OutsideTick(Axis ax)
-        {
-            float t = 0;
-            foreach (var tm in new[] { ax.MajorTickMark, ax.MinorTickMark })
-                if (tm.TickMarkStyle == TickMarkStyle.OutsideArea || tm.TickMarkStyle == TickMarkStyle.AcrossAxis) t = Math.Max(t, TickLength(ax, tm));
-            return t;
-        }
+        private float OutsideTick(Axis ax) { return Math.Max(TickLength(ax, ax.MajorTickMark), TickLength(ax, ax.MinorTickMark)); }
 
         private void LayoutArea(ChartArea area)
         {
             var ar = area.AreaRect;
-            var axes = new[] { area.AxisX, area.AxisY, area.AxisX2, area.AxisY2 };
-            foreach (var ax in axes)
+            foreach (var ax in area.Axes)
             {
-                ax.Parent = area;
                 ax.Shown = IsShown(area, ax);
                 ax.HasLayout = true;
             }
             // First pass: scales for an estimated plot size, to measure the labels.
-            foreach (var ax in axes) ComputeScale(area, ax, ax.IsVertical ? ar.Height * 0.8f : ar.Width * 0.8f);
+            foreach (var ax in area.Axes) ComputeScale(area, ax, ax.IsVertical ? ar.Height * 0.8f : ar.Width * 0.8f);
 
             RectangleF plot;
             if (area.InnerPlotPosition.Auto)
@@ -567,18 +389,14 @@ namespace System.Windows.Forms.DataVisualization.Charting
                 if (x.Shown) bottom += OutsideTick(x) + LabelExtent(x) + TitleExtent(x);
                 if (x2.Shown) top += OutsideTick(x2) + LabelExtent(x2) + TitleExtent(x2);
                 // Room for the half of the end labels that reaches past the plot.
-                float fontH = y.LabelStyle.Font.GetHeight();
-                if (!x2.Shown) top = Math.Max(top, fontH / 2 + pad);
+                if (!x2.Shown) top = Math.Max(top, y.LabelStyle.Font.GetHeight() / 2 + pad);
                 if (!y2.Shown && x.Shown) right = Math.Max(right, LastLabelHalfWidth(x) + pad);
                 plot = new RectangleF(ar.X + left, ar.Y + top, Math.Max(1, ar.Width - left - right), Math.Max(1, ar.Height - top - bottom));
                 area.InnerPlotPosition.AutoRect = ToPercent(plot, ar);
             }
-            else
-            {
-                plot = FromPercent(area.InnerPlotPosition.ToRectangleF(), ar);
-            }
+            else plot = FromPercent(area.InnerPlotPosition.ToRectangleF(), ar);
             area.PlotRect = plot;
-            foreach (var ax in axes)
+            foreach (var ax in area.Axes)
             {
                 ax.PlotRect = plot;
                 ComputeScale(area, ax, ax.IsVertical ? plot.Height : plot.Width);
@@ -590,18 +408,14 @@ namespace System.Windows.Forms.DataVisualization.Charting
             var labels = MakeLabels(ax);
             if (labels.Count == 0) return 0;
             var font = ax.LabelStyle.Font;
-            if (ax.IsVertical)
-            {
-                float w = 0;
-                foreach (var l in labels) w = Math.Max(w, _g.MeasureString(l.Text, font).Width);
-                return w + 2;
-            }
+            float w = 0;
+            foreach (var l in labels) w = Math.Max(w, _g.MeasureString(l.Text, font).Width);
+            if (ax.IsVertical) return w + 2;
             float h = font.GetHeight() + 2;
             if (ax.LabelStyle.Angle != 0)
             {
-                float w = 0;
-                foreach (var l in labels) w = Math.Max(w, _g.MeasureString(l.Text, font).Width);
-                h = (float)(Math.Abs(Math.Sin(ax.LabelStyle.Angle * Math.PI / 180)) * w + Math.Abs(Math.Cos(ax.LabelStyle.Angle * Math.PI / 180)) * h) + 2;
+                double rad = ax.LabelStyle.Angle * Math.PI / 180;
+                h = (float)(Math.Abs(Math.Sin(rad)) * w + Math.Abs(Math.Cos(rad)) * h) + 2;
             }
             return ax.LabelStyle.IsStaggered ? h * 2 : h;
         }
@@ -609,14 +423,12 @@ namespace System.Windows.Forms.DataVisualization.Charting
         private float LastLabelHalfWidth(Axis ax)
         {
             var labels = MakeLabels(ax);
-            if (labels.Count == 0) return 0;
-            return _g.MeasureString(labels[labels.Count - 1].Text, ax.LabelStyle.Font).Width / 2;
+            return labels.Count == 0 || ax.LabelStyle.Angle != 0 ? 0 : _g.MeasureString(labels[labels.Count - 1].Text, ax.LabelStyle.Font).Width / 2;
         }
 
         private float TitleExtent(Axis ax)
         {
-            if (ax.Title.Length == 0) return 0;
-            return _g.MeasureString(ax.Title, ax.TitleFont).Height + 2;
+            return ax.Title.Length == 0 ? 0 : _g.MeasureString(ax.Title, ax.TitleFont).Height + 2;
         }
 
         /// <summary>Works out the axis's automatic range and interval from the data of its series.</summary>
@@ -636,15 +448,7 @@ namespace System.Windows.Forms.DataVisualization.Charting
                 if (double.IsNaN(plo) || double.IsNaN(phi) || phi <= plo) { plo = 0; phi = 100; }
                 ax.AutoMin = plo;
                 ax.AutoMax = phi;
-                var pi = IntervalFor(ax, plo, phi, length);
-                ax.AutoInterval = pi.Item1;
-                ax.AutoIntervalType = pi.Item2;
-                if (ax.ScaleView.IsZoomed)
-                {
-                    pi = IntervalFor(ax, ax.ViewMin, ax.ViewMax, length);
-                    ax.AutoInterval = pi.Item1;
-                    ax.AutoIntervalType = pi.Item2;
-                }
+                SetIntervals(ax, plo, phi, length);
                 return;
             }
 
@@ -654,46 +458,32 @@ namespace System.Windows.Forms.DataVisualization.Charting
             foreach (var s in list)
             {
                 int n = s.Points.Count;
+                date |= vertical ? s.YIsDate : s.XIsDate;
                 if (!vertical)
                 {
-                    date |= s.XIsDate;
-                    bool idx = Indexed(s);
-                    if (!idx) indexedAll = false;
-                    if (n == 0) continue;
+                    if (!Indexed(s)) indexedAll = false;
                     maxCount = Math.Max(maxCount, n);
-                    if (idx) { dlo = Math.Min(dlo, 1); dhi = Math.Max(dhi, n); continue; }
-                    for (int i = 0; i < n; i++)
+                }
+                bool column = s.ChartType == SeriesChartType.Column;
+                for (int i = 0; i < n; i++)
+                {
+                    var p = s.Points[i];
+                    if (p.IsEmpty) continue;
+                    if (!vertical)
                     {
-                        var p = s.Points[i];
-                        if (p.IsEmpty) continue;
-                        double v = p.XValue;
+                        double v = XOf(s, i);
+                        if (v < dlo) dlo = v;
+                        if (v > dhi) dhi = v;
+                        continue;
+                    }
+                    foreach (double v in p.YValues)
+                    {
                         if (double.IsNaN(v) || double.IsInfinity(v)) continue;
                         if (v < dlo) dlo = v;
                         if (v > dhi) dhi = v;
                     }
-                }
-                else
-                {
-                    date |= s.YIsDate;
-                    for (int i = 0; i < n; i++)
-                    {
-                        var p = s.Points[i];
-                        if (p.IsEmpty) continue;
-                        var ys = p.YValues;
-                        int m = Math.Min(ys.Length, Math.Max(1, s.YValuesPerPoint));
-                        for (int j = 0; j < m; j++)
-                        {
-                            double v = ys[j];
-                            if (double.IsNaN(v) || double.IsInfinity(v)) continue;
-                            if (v < dlo) dlo = v;
-                            if (v > dhi) dhi = v;
-                        }
-                        if (IsColumnType(s.ChartType) || IsAreaType(s.ChartType))
-                        {
-                            if (0 < dlo) dlo = 0;
-                            if (0 > dhi) dhi = 0;
-                        }
-                    }
+                    // Columns stand on zero.
+                    if (column) { dlo = Math.Min(dlo, 0); dhi = Math.Max(dhi, 0); }
                 }
             }
             bool indexed = !vertical && indexedAll && maxCount > 0;
@@ -701,14 +491,11 @@ namespace System.Windows.Forms.DataVisualization.Charting
 
             if (indexed)
             {
+                // Points sit at 1..n; with the margin the axis reaches one step further on either side.
                 dlo = ax.IsMarginVisible ? 0 : 1;
                 dhi = ax.IsMarginVisible ? maxCount + 1 : maxCount;
             }
-            else if (!anyData)
-            {
-                dlo = 0;
-                dhi = 100;
-            }
+            else if (!anyData) { dlo = 0; dhi = 100; }
             else if (vertical && ax.IsStartedFromZero)
             {
                 if (dlo > 0) dlo = 0;
@@ -721,72 +508,62 @@ namespace System.Windows.Forms.DataVisualization.Charting
             if (autoHi) hi = dhi;
             if (hi <= lo)
             {
-                double pad = lo == 0 ? 1 : Math.Abs(lo) * 0.1;
-                if (date && anyData && dlo == dhi) pad = 1.0 / 1440;
+                double pad = date ? 1.0 / 1440 : lo == 0 ? 1 : Math.Abs(lo) * 0.1;
                 if (autoHi) hi = lo + pad;
                 else if (autoLo) lo = hi - pad;
                 else hi = lo + pad;
             }
 
-            var iv = IntervalFor(ax, lo, hi, length, date, indexed);
-            if (!date && !indexed && iv.Item1 > 0)
-            {
-                if (autoLo) lo = Math.Floor(lo / iv.Item1 + 1e-9) * iv.Item1;
-                if (autoHi) hi = Math.Ceiling(hi / iv.Item1 - 1e-9) * iv.Item1;
-                if (hi <= lo) hi = lo + iv.Item1;
-            }
-
             ax.IsDateAxis = date;
             ax.IsIndexedAxis = indexed;
+            // Automatic ends of a number axis are rounded out to whole intervals.
+            double iv = IntervalFor(ax, lo, hi, length).Item1;
+            if (!date && !indexed && iv > 0)
+            {
+                if (autoLo) lo = Math.Floor(lo / iv + 1e-9) * iv;
+                if (autoHi) hi = Math.Ceiling(hi / iv - 1e-9) * iv;
+                if (hi <= lo) hi = lo + iv;
+            }
             ax.AutoMin = lo;
             ax.AutoMax = hi;
+            SetIntervals(ax, lo, hi, length);
+        }
+
+        /// <summary>Interval of labels, grid and ticks, for the visible part of the axis.</summary>
+        private static void SetIntervals(Axis ax, double lo, double hi, float length)
+        {
+            var iv = ax.ScaleView.IsZoomed ? IntervalFor(ax, ax.ViewMin, ax.ViewMax, length) : IntervalFor(ax, lo, hi, length);
             ax.AutoInterval = iv.Item1;
             ax.AutoIntervalType = iv.Item2;
-            if (ax.ScaleView.IsZoomed)
-            {
-                iv = IntervalFor(ax, ax.ViewMin, ax.ViewMax, length, date, indexed);
-                ax.AutoInterval = iv.Item1;
-                ax.AutoIntervalType = iv.Item2;
-            }
         }
 
-        private Tuple<double, DateTimeIntervalType> IntervalFor(Axis ax, double lo, double hi, float length)
-        {
-            return IntervalFor(ax, lo, hi, length, ax.IsDateAxis, ax.IsIndexedAxis);
-        }
-
+        // Steps (seconds) tried for automatic date intervals.
         private static readonly double[] DateSteps =
         {
-            1, 2, 5, 10, 15, 30, 60, 120, 300, 600, 900, 1800, 3600, 7200, 10800, 21600, 43200,
-            86400, 172800, 604800, 1209600
+            1, 2, 5, 10, 15, 30, 60, 120, 300, 600, 900, 1800, 3600, 7200, 10800, 21600, 43200, 86400, 172800, 604800
         };
 
-        private static Tuple<double, DateTimeIntervalType> IntervalFor(Axis ax, double lo, double hi, float length, bool date, bool indexed)
+        private static Tuple<double, DateTimeIntervalType> IntervalFor(Axis ax, double lo, double hi, float length)
         {
             double span = hi - lo;
-            if (ax.Interval > 0 && !double.IsNaN(ax.Interval))
+            if (ax.Interval > 0)
             {
                 var t = ax.IntervalType;
-                double v = (t == DateTimeIntervalType.Auto || t == DateTimeIntervalType.Number || t == DateTimeIntervalType.NotSet) ? ax.Interval : ax.ToAxisUnits(ax.Interval, t);
-                return Tuple.Create(v, t == DateTimeIntervalType.Auto ? DateTimeIntervalType.Number : t);
+                return Tuple.Create(ax.ToAxisUnits(ax.Interval, t), t == DateTimeIntervalType.Auto ? DateTimeIntervalType.Number : t);
             }
             if (double.IsNaN(span) || span <= 0) return Tuple.Create(1.0, DateTimeIntervalType.Number);
-            double target = ax.IntervalAutoMode == IntervalAutoMode.VariableCount
-                ? Math.Max(2, length / (ax.IsVertical ? 40.0 : 90.0))
-                : 5;
-            if (date)
+            // About five intervals, or (VariableCount) as many as the axis length holds.
+            double target = ax.IntervalAutoMode == IntervalAutoMode.VariableCount ? Math.Max(2, length / (ax.IsVertical ? 40.0 : 90.0)) : 5;
+            if (ax.IsDateAxis)
             {
                 double sec = span * 86400;
                 foreach (double st in DateSteps)
                     if (sec / st <= target)
                         return Tuple.Create(st / 86400, st < 60 ? DateTimeIntervalType.Seconds : st < 3600 ? DateTimeIntervalType.Minutes : st < 86400 ? DateTimeIntervalType.Hours : DateTimeIntervalType.Days);
-                double months = span / 30.4375;
-                foreach (int m in new[] { 1, 2, 3, 6, 12 })
-                    if (months / m <= target) return Tuple.Create(m * 30.4375, m == 12 ? DateTimeIntervalType.Years : DateTimeIntervalType.Months);
-                return Tuple.Create(Nice(span / 365.25 / target) * 365.25, DateTimeIntervalType.Years);
+                return Tuple.Create(Nice(span / target), DateTimeIntervalType.Days);
             }
             double nice = Nice(span / target);
-            if (indexed) nice = Math.Max(1, Math.Round(nice));
+            if (ax.IsIndexedAxis) nice = Math.Max(1, Math.Round(nice));
             return Tuple.Create(nice, DateTimeIntervalType.Number);
         }
 
@@ -795,45 +572,26 @@ namespace System.Windows.Forms.DataVisualization.Charting
             if (raw <= 0 || double.IsNaN(raw) || double.IsInfinity(raw)) return 1;
             double mag = Math.Pow(10, Math.Floor(Math.Log10(raw)));
             double n = raw / mag;
-            double nice = n < 1.5 ? 1 : n < 3 ? 2 : n < 7 ? 5 : 10;
-            return nice * mag;
+            return (n < 1.5 ? 1 : n < 3 ? 2 : n < 7 ? 5 : 10) * mag;
         }
 
-        /// <summary>Interval of a grid, tick mark or label style: its own when set, else the axis's.</summary>
+        /// <summary>Interval of a grid, tick mark or label style: its own when set, else the axis's (a fifth of it for minor ones).</summary>
         private static double ElementInterval(Axis ax, double interval, DateTimeIntervalType type, bool minor)
         {
-            if (interval > 0 && !double.IsNaN(interval))
-            {
-                var t = type == DateTimeIntervalType.NotSet ? ax.IntervalType : type;
-                return (t == DateTimeIntervalType.Auto || t == DateTimeIntervalType.Number || t == DateTimeIntervalType.NotSet) ? interval : ax.ToAxisUnits(interval, t);
-            }
+            if (interval > 0)
+                return ax.ToAxisUnits(interval, type == DateTimeIntervalType.NotSet ? ax.IntervalType : type);
             return minor ? ax.AutoInterval / 5 : ax.AutoInterval;
         }
 
-        private static double ElementOffset(Axis ax, double offset)
-        {
-            if (!double.IsNaN(offset)) return offset;
-            return ax.IntervalOffset;
-        }
-
         /// <summary>Values from the view's start to its end at the given interval.</summary>
-        private static List<double> Steps(Axis ax, double interval, double offset, DateTimeIntervalType type)
+        private static List<double> Steps(Axis ax, double interval, double offset)
         {
             var list = new List<double>();
             double lo = ax.ViewMin, hi = ax.ViewMax;
+            if (double.IsNaN(offset)) offset = ax.IntervalOffset;
             if (double.IsNaN(lo) || double.IsNaN(hi) || hi <= lo || !(interval > 0)) return list;
             if ((hi - lo) / interval > 1000) interval = (hi - lo) / 1000;
             double eps = interval * 1e-7;
-            if (ax.IsDateAxis && (type == DateTimeIntervalType.Months || type == DateTimeIntervalType.Years) && lo > -657434 && hi < 2958465)
-            {
-                int months = Math.Max(1, (int)Math.Round(interval / 30.4375));
-                var d = DateTime.FromOADate(lo);
-                var cur = new DateTime(d.Year, d.Month, 1);
-                if (type == DateTimeIntervalType.Years) cur = new DateTime(d.Year, 1, 1);
-                for (int i = 0; i < 1000 && cur.ToOADate() <= hi + eps; i++, cur = cur.AddMonths(months))
-                    if (cur.ToOADate() >= lo - eps) list.Add(cur.ToOADate());
-                return list;
-            }
             double start = ax.IsIndexedAxis ? Math.Ceiling(lo - eps) : Math.Ceiling((lo - offset) / interval - 1e-7) * interval + offset;
             for (int i = 0; i <= 1000; i++)
             {
@@ -851,42 +609,39 @@ namespace System.Windows.Forms.DataVisualization.Charting
             if (!ax.Shown || !ls.Enabled) return list;
             double lo = ax.ViewMin, hi = ax.ViewMax;
             if (double.IsNaN(lo) || double.IsNaN(hi)) return list;
+            double tol = 1e-9 * Math.Abs(hi - lo);
 
             if (ax.CustomLabels.Count > 0)
             {
                 foreach (var cl in ax.CustomLabels)
                 {
                     double mid = (cl.FromPosition + cl.ToPosition) / 2;
-                    if (mid < lo - 1e-9 * Math.Abs(hi - lo) || mid > hi + 1e-9 * Math.Abs(hi - lo)) continue;
-                    list.Add(new AxisLabel { Value = mid, Text = cl.Text, Color = cl.ForeColor.IsEmpty ? ls.ForeColor : cl.ForeColor });
+                    if (mid >= lo - tol && mid <= hi + tol)
+                        list.Add(new AxisLabel { Value = mid, Text = cl.Text, Color = cl.ForeColor.IsEmpty ? ls.ForeColor : cl.ForeColor });
                 }
                 return list;
             }
 
-            if (!ax.IsVertical)
+            if (ax.AxisName == AxisName.X)
             {
-                // Axis labels of the points themselves, where they have any.
-                var area = ax.ChartArea;
-                bool any = false;
-                foreach (var s in SeriesOn(area, ax))
+                // The points' own axis labels (X given as text), where the series have any.
+                foreach (var s in SeriesOn(ax.ChartArea, ax))
                 {
+                    bool any = false;
                     for (int i = 0; i < s.Points.Count; i++)
                     {
                         string t = s.Points[i].AxisLabel;
                         if (t.Length == 0) continue;
                         any = true;
                         double x = XOf(s, i);
-                        if (x < lo || x > hi) continue;
-                        list.Add(new AxisLabel { Value = x, Text = ReplaceKeywords(t, s, i), Color = ls.ForeColor });
+                        if (x >= lo - tol && x <= hi + tol) list.Add(new AxisLabel { Value = x, Text = t, Color = ls.ForeColor });
                     }
-                    if (any) break;
+                    if (any) return list;
                 }
-                if (any) return list;
             }
 
             double interval = ElementInterval(ax, ls.Interval, ls.IntervalType, false);
-            var type = ls.IntervalType != DateTimeIntervalType.NotSet && ls.Interval > 0 ? ls.IntervalType : ax.AutoIntervalType;
-            foreach (double v in Steps(ax, interval, ElementOffset(ax, ls.IntervalOffset), type))
+            foreach (double v in Steps(ax, interval, ls.IntervalOffset))
             {
                 if (!ls.IsEndLabelVisible && (Math.Abs(v - lo) < interval * 1e-6 || Math.Abs(v - hi) < interval * 1e-6)) continue;
                 list.Add(new AxisLabel { Value = v, Text = FormatValue(v, ls.Format, ax.IsDateAxis, interval), Color = ls.ForeColor });
@@ -897,61 +652,35 @@ namespace System.Windows.Forms.DataVisualization.Charting
         private void DrawArea(ChartArea area)
         {
             var plot = area.PlotRect;
-            if (!area.BackColor.IsEmpty)
-            {
-                if (area.BackGradientStyle != GradientStyle.None && !area.BackSecondaryColor.IsEmpty && plot.Width > 0 && plot.Height > 0)
-                    using (var b = new LinearGradientBrush(plot, area.BackColor, area.BackSecondaryColor, area.BackGradientStyle == GradientStyle.LeftRight ? LinearGradientMode.Horizontal : LinearGradientMode.Vertical))
-                        _g.FillRectangle(b, plot);
-                else
-                    using (var b = new SolidBrush(area.BackColor)) _g.FillRectangle(b, plot);
-            }
+            if (!area.BackColor.IsEmpty) using (var b = new SolidBrush(area.BackColor)) _g.FillRectangle(b, plot);
 
-            var axes = new[] { area.AxisX, area.AxisY, area.AxisX2, area.AxisY2 };
             var clip = _g.Clip;
             _g.SetClip(plot);
-            foreach (var ax in axes) if (ax.Shown || !ax.IsSecondary) DrawInterlace(ax);
-            foreach (var ax in axes) if (ax.Shown) DrawGrid(ax, ax.MinorGrid, true);
-            foreach (var ax in axes) if (ax.Shown) DrawGrid(ax, ax.MajorGrid, false);
-            foreach (var ax in axes) DrawStripLines(ax);
-
+            foreach (var ax in area.Axes) if (ax.Shown) DrawGrid(ax, ax.MinorGrid);
+            foreach (var ax in area.Axes) if (ax.Shown) DrawGrid(ax, ax.MajorGrid);
+            foreach (var ax in area.Axes) DrawStripLines(ax);
             _g.SmoothingMode = (_chart.AntiAliasing & AntiAliasingStyles.Graphics) != 0 ? SmoothingMode.AntiAlias : SmoothingMode.None;
-            foreach (var s in _chart.Series) if (s.Enabled && AreaOf(s) == area) DrawSeries(area, s);
+            foreach (var s in _chart.Series) if (s.Enabled && AreaOf(s) == area && s.Points.Count > 0) DrawSeries(area, s);
             _g.SmoothingMode = SmoothingMode.None;
             _g.Clip = clip;
 
-            foreach (var ax in axes) if (ax.Shown) DrawAxis(ax);
+            foreach (var ax in area.Axes) if (ax.Shown) DrawAxis(ax);
             DrawCursor(area.CursorX);
             DrawCursor(area.CursorY);
-            foreach (var ax in axes) if (ax.Shown) DrawScrollBar(ax);
+            foreach (var ax in area.Axes) DrawScrollBar(ax);
             if (area.BorderDashStyle != ChartDashStyle.NotSet && area.BorderWidth > 0 && !area.BorderColor.IsEmpty)
                 using (var p = MakePen(area.BorderColor, area.BorderWidth, area.BorderDashStyle)) _g.DrawRectangle(p, plot.X, plot.Y, plot.Width, plot.Height);
         }
 
-        private void DrawInterlace(Axis ax)
-        {
-            if (!ax.IsInterlaced) return;
-            var color = ax.InterlacedColor.IsEmpty ? Color.FromArgb(40, Color.Gray) : ax.InterlacedColor;
-            var steps = Steps(ax, ax.AutoInterval, ax.IntervalOffset, ax.AutoIntervalType);
-            using (var b = new SolidBrush(color))
-                for (int i = 0; i + 1 < steps.Count; i += 2)
-                {
-                    float a = Clamp(Px(ax, steps[i])), c = Clamp(Px(ax, steps[i + 1]));
-                    var r = ax.PlotRect;
-                    if (ax.IsVertical) _g.FillRectangle(b, r.X, Math.Min(a, c), r.Width, Math.Abs(c - a));
-                    else _g.FillRectangle(b, Math.Min(a, c), r.Y, Math.Abs(c - a), r.Height);
-                }
-        }
-
-        private void DrawGrid(Axis ax, Grid grid, bool minor)
+        private void DrawGrid(Axis ax, Grid grid)
         {
             if (!grid.Enabled || grid.LineWidth <= 0 || grid.LineColor.IsEmpty) return;
-            double interval = ElementInterval(ax, grid.Interval, grid.IntervalType, minor);
+            double interval = ElementInterval(ax, grid.Interval, grid.IntervalType, grid.Minor);
             var r = ax.PlotRect;
             using (var p = MakePen(grid.LineColor, grid.LineWidth, grid.LineDashStyle))
-                foreach (double v in Steps(ax, interval, ElementOffset(ax, grid.IntervalOffset), ax.AutoIntervalType))
+                foreach (double v in Steps(ax, interval, grid.IntervalOffset))
                 {
-                    float px = Clamp(Px(ax, v));
-                    if (float.IsNaN(px)) continue;
+                    float px = Px(ax, v);
                     if (ax.IsVertical) _g.DrawLine(p, r.Left, px, r.Right, px);
                     else _g.DrawLine(p, px, r.Top, px, r.Bottom);
                 }
@@ -959,42 +688,27 @@ namespace System.Windows.Forms.DataVisualization.Charting
 
         private void DrawStripLines(Axis ax)
         {
-            if (ax.StripLines.Count == 0) return;
             var r = ax.PlotRect;
             foreach (var sl in ax.StripLines)
             {
-                double width = sl.StripWidthType == DateTimeIntervalType.Auto || sl.StripWidthType == DateTimeIntervalType.Number ? sl.StripWidth : ax.ToAxisUnits(sl.StripWidth, sl.StripWidthType);
-                double offset = sl.IntervalOffsetType == DateTimeIntervalType.Auto || sl.IntervalOffsetType == DateTimeIntervalType.Number ? sl.IntervalOffset : ax.ToAxisUnits(sl.IntervalOffset, sl.IntervalOffsetType);
                 var starts = new List<double>();
                 if (sl.Interval > 0)
                 {
-                    double iv = sl.IntervalType == DateTimeIntervalType.Auto || sl.IntervalType == DateTimeIntervalType.Number ? sl.Interval : ax.ToAxisUnits(sl.Interval, sl.IntervalType);
                     double lo = ax.ViewMin, hi = ax.ViewMax;
-                    if (double.IsNaN(lo) || double.IsNaN(hi) || iv <= 0) continue;
-                    if ((hi - lo) / iv > 1000) continue;
-                    double first = Math.Floor((lo - offset - width) / iv) * iv + offset;
-                    for (double v = first; v <= hi; v += iv) starts.Add(v);
+                    if (double.IsNaN(lo) || double.IsNaN(hi) || (hi - lo) / sl.Interval > 1000) continue;
+                    for (double v = Math.Floor((lo - sl.IntervalOffset - sl.StripWidth) / sl.Interval) * sl.Interval + sl.IntervalOffset; v <= hi; v += sl.Interval) starts.Add(v);
                 }
-                else starts.Add(offset);
+                else starts.Add(sl.IntervalOffset);
 
                 foreach (double st in starts)
                 {
-                    float a = Clamp(Px(ax, st)), b = Clamp(Px(ax, st + width));
+                    float a = Px(ax, st), b = Px(ax, st + sl.StripWidth);
                     if (float.IsNaN(a) || float.IsNaN(b)) continue;
-                    RectangleF sr = ax.IsVertical
+                    var sr = ax.IsVertical
                         ? new RectangleF(r.Left, Math.Min(a, b), r.Width, Math.Abs(b - a))
                         : new RectangleF(Math.Min(a, b), r.Top, Math.Abs(b - a), r.Height);
-                    if (width != 0 && !sl.BackColor.IsEmpty && sl.BackColor.A > 0)
+                    if (sl.StripWidth != 0 && !sl.BackColor.IsEmpty && sl.BackColor.A > 0)
                         using (var br = new SolidBrush(sl.BackColor)) _g.FillRectangle(br, sr);
-                    if (!sl.BorderColor.IsEmpty && sl.BorderWidth > 0)
-                        using (var p = MakePen(sl.BorderColor, sl.BorderWidth, sl.BorderDashStyle))
-                        {
-                            if (width == 0)
-                            {
-                                if (ax.IsVertical) _g.DrawLine(p, r.Left, a, r.Right, a); else _g.DrawLine(p, a, r.Top, a, r.Bottom);
-                            }
-                            else _g.DrawRectangle(p, sr.X, sr.Y, sr.Width, sr.Height);
-                        }
                     if (sl.Text.Length > 0) DrawStripText(ax, sl, sr);
                 }
             }
@@ -1006,11 +720,9 @@ namespace System.Windows.Forms.DataVisualization.Charting
             using (var b = new SolidBrush(sl.ForeColor))
             using (var sf = new StringFormat { Alignment = sl.TextAlignment, LineAlignment = sl.TextLineAlignment })
             {
-                bool rotated = sl.TextOrientation == TextOrientation.Rotated90 || sl.TextOrientation == TextOrientation.Rotated270
-                    || (sl.TextOrientation == TextOrientation.Auto && !ax.IsVertical);
-                if (!rotated)
+                if (sl.TextOrientation == TextOrientation.Horizontal || ax.IsVertical)
                 {
-                    // Horizontal text: a thin strip gets a box wide enough for its text, centred on it.
+                    // Horizontal text: a thin strip gets a box wide (or high) enough for the text, centred on it.
                     var tr = sr;
                     if (!ax.IsVertical && tr.Width < 200) tr = new RectangleF(tr.X + tr.Width / 2 - 100, r.Top, 200, r.Height);
                     if (ax.IsVertical && tr.Height < 40) tr = new RectangleF(r.Left, tr.Y + tr.Height / 2 - 20, r.Width, 40);
@@ -1018,11 +730,11 @@ namespace System.Windows.Forms.DataVisualization.Charting
                 }
                 else
                 {
+                    // Automatic orientation on a strip across the X axis: text along the strip, read upwards.
                     var state = _g.Save();
-                    float cx = sr.X + sr.Width / 2, cy = sr.Y + sr.Height / 2;
-                    _g.TranslateTransform(cx, cy);
-                    _g.RotateTransform(sl.TextOrientation == TextOrientation.Rotated90 ? 90 : 270);
-                    float len = ax.IsVertical ? sr.Width : sr.Height, thick = Math.Max(40, ax.IsVertical ? sr.Height : sr.Width);
+                    _g.TranslateTransform(sr.X + sr.Width / 2, sr.Y + sr.Height / 2);
+                    _g.RotateTransform(270);
+                    float len = sr.Height, thick = Math.Max(40, sr.Width);
                     _g.DrawString(sl.Text, sl.Font, b, new RectangleF(-len / 2, -thick / 2, len, thick), sf);
                     _g.Restore(state);
                 }
@@ -1033,155 +745,120 @@ namespace System.Windows.Forms.DataVisualization.Charting
         {
             var r = ax.PlotRect;
             float pos;
+            int outward;
             switch (ax.AxisName)
             {
-                case AxisName.X: pos = r.Bottom; break;
-                case AxisName.X2: pos = r.Top; break;
-                case AxisName.Y: pos = r.Left; break;
-                default: pos = r.Right; break;
+                case AxisName.X: pos = r.Bottom; outward = 1; break;
+                case AxisName.X2: pos = r.Top; outward = -1; break;
+                case AxisName.Y: pos = r.Left; outward = -1; break;
+                default: pos = r.Right; outward = 1; break;
             }
-            int outward = ax.AxisName == AxisName.X || ax.AxisName == AxisName.Y2 ? 1 : -1;
-            if (ax.AxisName == AxisName.Y2) outward = 1;
-            if (ax.AxisName == AxisName.Y) outward = -1;
 
-            // Tick marks.
             foreach (var tm in new[] { ax.MinorTickMark, ax.MajorTickMark })
             {
                 float len = TickLength(ax, tm);
                 if (len <= 0 || tm.LineColor.IsEmpty) continue;
-                float a, b;
-                switch (tm.TickMarkStyle)
-                {
-                    case TickMarkStyle.InsideArea: a = pos; b = pos - outward * len; break;
-                    case TickMarkStyle.AcrossAxis: a = pos - outward * len / 2; b = pos + outward * len / 2; break;
-                    default: a = pos; b = pos + outward * len; break;
-                }
-                double interval = ElementInterval(ax, tm.Interval, tm.IntervalType, tm.Minor);
+                float a = pos, b = pos + outward * len;
                 using (var p = MakePen(tm.LineColor, tm.LineWidth, tm.LineDashStyle))
-                    foreach (double v in Steps(ax, interval, ElementOffset(ax, tm.IntervalOffset), ax.AutoIntervalType))
+                    foreach (double v in Steps(ax, ElementInterval(ax, tm.Interval, tm.IntervalType, tm.Minor), tm.IntervalOffset))
                     {
-                        float px = Clamp(Px(ax, v));
-                        if (float.IsNaN(px)) continue;
+                        float px = Px(ax, v);
                         if (ax.IsVertical) _g.DrawLine(p, a, px, b, px); else _g.DrawLine(p, px, a, px, b);
                     }
             }
 
-            // Axis line.
             if (ax.LineWidth > 0 && !ax.LineColor.IsEmpty)
-                using (var p = MakePen(ax.LineColor, ax.LineWidth, ax.LineDashStyle))
+                using (var p = new Pen(ax.LineColor, ax.LineWidth))
                 {
                     if (ax.IsVertical) _g.DrawLine(p, pos, r.Top, pos, r.Bottom);
                     else _g.DrawLine(p, r.Left, pos, r.Right, pos);
                 }
 
-            // Labels.
             float tick = OutsideTick(ax);
-            var labels = MakeLabels(ax);
             var font = ax.LabelStyle.Font;
             float fontH = font.GetHeight();
-            float lastEdge = float.NegativeInfinity;
+            float lastEdge = float.NegativeInfinity, band = 0;
             int row = 0;
-            float labelBand = 0;
-            foreach (var l in labels)
+            foreach (var l in MakeLabels(ax))
             {
-                float px = Clamp(Px(ax, l.Value));
+                float px = Px(ax, l.Value);
                 if (float.IsNaN(px)) continue;
                 var sz = _g.MeasureString(l.Text, font);
-                using (var b = new SolidBrush(l.Color.IsEmpty ? ax.LabelStyle.ForeColor : l.Color))
+                using (var b = new SolidBrush(l.Color))
                 {
                     if (ax.IsVertical)
                     {
                         if (px < r.Top - 1 || px > r.Bottom + 1) continue;
-                        float x = outward < 0 ? pos - tick - 2 - sz.Width : pos + tick + 2;
-                        _g.DrawString(l.Text, font, b, x, px - sz.Height / 2);
-                        labelBand = Math.Max(labelBand, sz.Width + 2);
+                        _g.DrawString(l.Text, font, b, outward < 0 ? pos - tick - 2 - sz.Width : pos + tick + 2, px - sz.Height / 2);
+                        band = Math.Max(band, sz.Width + 2);
+                        continue;
                     }
-                    else
+                    if (px < r.Left - 1 || px > r.Right + 1) continue;
+                    int angle = ax.LabelStyle.Angle;
+                    if (angle != 0)
                     {
-                        if (px < r.Left - 1 || px > r.Right + 1) continue;
-                        float y0 = outward > 0 ? pos + tick + 1 : pos - tick - 1 - fontH;
-                        if (ax.LabelStyle.Angle != 0)
-                        {
-                            var state = _g.Save();
-                            _g.TranslateTransform(px, outward > 0 ? pos + tick + 1 : pos - tick - 1);
-                            // A positive angle turns the text clockwise and it starts at the tick; a
-                            // negative one turns it anticlockwise and it ends at the tick.
-                            _g.RotateTransform(ax.LabelStyle.Angle);
-                            float w = sz.Width;
-                            _g.DrawString(l.Text, font, b, ax.LabelStyle.Angle > 0 == outward > 0 ? 0 : -w, -sz.Height / 2);
-                            _g.Restore(state);
-                            labelBand = Math.Max(labelBand, (float)(Math.Abs(Math.Sin(ax.LabelStyle.Angle * Math.PI / 180)) * w + fontH));
-                            continue;
-                        }
-                        float left = px - sz.Width / 2;
-                        if (ax.LabelStyle.IsStaggered)
-                        {
-                            float y = y0 + outward * row * fontH;
-                            _g.DrawString(l.Text, font, b, left, y);
-                            row = 1 - row;
-                            labelBand = fontH * 2;
-                        }
-                        else
-                        {
-                            // A label that would overlap the one before it is left out.
-                            if (left < lastEdge + 2) continue;
-                            _g.DrawString(l.Text, font, b, left, y0);
-                            lastEdge = left + sz.Width;
-                            labelBand = fontH;
-                        }
+                        // A positive angle turns the text clockwise and it starts at the tick; a
+                        // negative one turns it anticlockwise and it ends at the tick.
+                        var state = _g.Save();
+                        _g.TranslateTransform(px, pos + outward * (tick + 1));
+                        _g.RotateTransform(angle);
+                        _g.DrawString(l.Text, font, b, angle > 0 == outward > 0 ? 0 : -sz.Width, -sz.Height / 2);
+                        _g.Restore(state);
+                        band = Math.Max(band, (float)(Math.Abs(Math.Sin(angle * Math.PI / 180)) * sz.Width + fontH));
+                        continue;
+                    }
+                    float left = px - sz.Width / 2;
+                    float y0 = outward > 0 ? pos + tick + 1 : pos - tick - 1 - fontH;
+                    if (ax.LabelStyle.IsStaggered)
+                    {
+                        _g.DrawString(l.Text, font, b, left, y0 + outward * row * fontH);
+                        row = 1 - row;
+                        band = fontH * 2;
+                    }
+                    else if (left >= lastEdge + 2)
+                    {
+                        // A label that would overlap the one before it is left out.
+                        _g.DrawString(l.Text, font, b, left, y0);
+                        lastEdge = left + sz.Width;
+                        band = fontH;
                     }
                 }
             }
 
-            // Title.
-            if (ax.Title.Length > 0)
+            if (ax.Title.Length == 0) return;
+            var tsz = _g.MeasureString(ax.Title, ax.TitleFont);
+            float off = tick + band + 4;
+            using (var b = new SolidBrush(ax.TitleForeColor))
             {
-                var tsz = _g.MeasureString(ax.Title, ax.TitleFont);
-                using (var b = new SolidBrush(ax.TitleForeColor))
-                {
-                    float off = tick + labelBand + 4;
-                    if (ax.IsVertical)
-                    {
-                        float cx = outward < 0 ? pos - off - tsz.Height / 2 : pos + off + tsz.Height / 2;
-                        float cy = ax.TitleAlignment == StringAlignment.Near ? r.Bottom - tsz.Width / 2 : ax.TitleAlignment == StringAlignment.Far ? r.Top + tsz.Width / 2 : r.Top + r.Height / 2;
-                        DrawRotated(ax.Title, ax.TitleFont, b, new RectangleF(cx - tsz.Height / 2, cy - tsz.Width / 2, tsz.Height, tsz.Width), outward < 0 ? -90 : 90);
-                    }
-                    else
-                    {
-                        float y = outward > 0 ? pos + off : pos - off - tsz.Height;
-                        float x = ax.TitleAlignment == StringAlignment.Near ? r.Left : ax.TitleAlignment == StringAlignment.Far ? r.Right - tsz.Width : r.Left + (r.Width - tsz.Width) / 2;
-                        _g.DrawString(ax.Title, ax.TitleFont, b, x, y);
-                    }
-                }
+                if (ax.IsVertical)
+                    DrawRotated(ax.Title, ax.TitleFont, b, new PointF(pos + outward * (off + tsz.Height / 2), r.Top + r.Height / 2), outward < 0 ? -90 : 90);
+                else
+                    _g.DrawString(ax.Title, ax.TitleFont, b, r.Left + (r.Width - tsz.Width) / 2, outward > 0 ? pos + off : pos - off - tsz.Height);
             }
         }
 
         private void DrawCursor(Cursor cur)
         {
             var ax = cur.Axis;
-            if (ax == null || !ax.HasLayout) return;
             var r = ax.PlotRect;
             if (!double.IsNaN(cur.SelectionStart) && !double.IsNaN(cur.SelectionEnd) && cur.SelectionStart != cur.SelectionEnd)
             {
-                float a = Clamp(Px(ax, cur.SelectionStart)), b = Clamp(Px(ax, cur.SelectionEnd));
+                float a = Px(ax, cur.SelectionStart), b = Px(ax, cur.SelectionEnd);
                 if (!float.IsNaN(a) && !float.IsNaN(b))
                 {
-                    RectangleF sr = cur.IsX
+                    var sr = cur.IsX
                         ? new RectangleF(Math.Min(a, b), r.Top, Math.Abs(b - a), r.Height)
                         : new RectangleF(r.Left, Math.Min(a, b), r.Width, Math.Abs(b - a));
                     sr.Intersect(r);
-                    using (var br = new SolidBrush(Color.FromArgb(120, cur.SelectionColor))) _g.FillRectangle(br, sr);
+                    using (var br = new SolidBrush(Color.FromArgb(120, Cursor.SelectionColor))) _g.FillRectangle(br, sr);
                 }
             }
-            if (!double.IsNaN(cur.Position) && cur.LineWidth > 0 && !cur.LineColor.IsEmpty)
+            if (double.IsNaN(cur.Position)) return;
+            float p = Px(ax, cur.Position);
+            using (var pen = MakePen(Cursor.LineColor, 1, cur.LineDashStyle))
             {
-                float p = Clamp(Px(ax, cur.Position));
-                if (float.IsNaN(p)) return;
-                using (var pen = MakePen(cur.LineColor, cur.LineWidth, cur.LineDashStyle))
-                {
-                    if (cur.IsX) { if (p >= r.Left && p <= r.Right) _g.DrawLine(pen, p, r.Top, p, r.Bottom); }
-                    else if (p >= r.Top && p <= r.Bottom) _g.DrawLine(pen, r.Left, p, r.Right, p);
-                }
+                if (cur.IsX) { if (p >= r.Left && p <= r.Right) _g.DrawLine(pen, p, r.Top, p, r.Bottom); }
+                else if (p >= r.Top && p <= r.Bottom) _g.DrawLine(pen, r.Left, p, r.Right, p);
             }
         }
 
@@ -1190,7 +867,7 @@ namespace System.Windows.Forms.DataVisualization.Charting
             ax.ScrollRect = ax.TrackRect = ax.ThumbRect = ax.DecRect = ax.IncRect = ax.ResetRect = RectangleF.Empty;
             if (!ax.Shown || !ax.ScrollBar.IsVisible) return;
             var r = ax.PlotRect;
-            float size = (float)Math.Max(6, ax.ScrollBar.Size);
+            const float size = AxisScrollBar.Size;
             RectangleF bar;
             switch (ax.AxisName)
             {
@@ -1223,14 +900,11 @@ namespace System.Windows.Forms.DataVisualization.Charting
                 }
             }
             ax.TrackRect = track;
-            double min = ax.Minimum, max = ax.Maximum;
-            double vlo = ax.ViewMin, vhi = ax.ViewMax;
-            double full = Math.Max(max, vhi) - Math.Min(min, vlo);
+            double lo = Math.Min(ax.Minimum, ax.ViewMin), full = Math.Max(ax.Maximum, ax.ViewMax) - lo;
             if (double.IsNaN(full) || full <= 0) return;
-            double start = (vlo - Math.Min(min, vlo)) / full, len = (vhi - vlo) / full;
             float trackLen = ax.IsVertical ? track.Height : track.Width;
-            float thumbLen = (float)Math.Max(8, len * trackLen);
-            float thumbStart = (float)(start * trackLen);
+            float thumbLen = (float)Math.Max(8, (ax.ViewMax - ax.ViewMin) / full * trackLen);
+            float thumbStart = (float)((ax.ViewMin - lo) / full * trackLen);
             ax.ThumbRect = ax.IsVertical
                 ? new RectangleF(track.X, track.Bottom - thumbStart - thumbLen, track.Width, thumbLen)
                 : new RectangleF(track.X + thumbStart, track.Y, thumbLen, track.Height);
@@ -1242,27 +916,23 @@ namespace System.Windows.Forms.DataVisualization.Charting
             var sb = ax.ScrollBar;
             using (var back = new SolidBrush(sb.BackColor)) _g.FillRectangle(back, ax.ScrollRect);
             using (var btn = new SolidBrush(sb.ButtonColor))
-            using (var line = new Pen(sb.LineColor))
             {
                 foreach (var br in new[] { ax.ThumbRect, ax.DecRect, ax.IncRect, ax.ResetRect })
                 {
                     if (br.IsEmpty) continue;
                     _g.FillRectangle(btn, br);
-                    _g.DrawRectangle(line, br.X, br.Y, br.Width, br.Height);
+                    _g.DrawRectangle(Pens.Black, br.X, br.Y, br.Width, br.Height);
                 }
-                DrawArrow(ax.DecRect, ax.IsVertical ? 2 : 3, line.Color);
-                DrawArrow(ax.IncRect, ax.IsVertical ? 0 : 1, line.Color);
-                if (!ax.ResetRect.IsEmpty)
-                {
-                    var rr = ax.ResetRect;
-                    _g.DrawLine(line, rr.X + 3, rr.Y + rr.Height / 2, rr.Right - 3, rr.Y + rr.Height / 2);
-                }
-                _g.DrawRectangle(line, ax.ScrollRect.X, ax.ScrollRect.Y, ax.ScrollRect.Width, ax.ScrollRect.Height);
+                DrawArrow(ax.DecRect, ax.IsVertical ? 2 : 3);
+                DrawArrow(ax.IncRect, ax.IsVertical ? 0 : 1);
+                var rr = ax.ResetRect;
+                if (!rr.IsEmpty) _g.DrawLine(Pens.Black, rr.X + 3, rr.Y + rr.Height / 2, rr.Right - 3, rr.Y + rr.Height / 2);
+                _g.DrawRectangle(Pens.Black, ax.ScrollRect.X, ax.ScrollRect.Y, ax.ScrollRect.Width, ax.ScrollRect.Height);
             }
         }
 
-        /// <summary>Small triangle in a button: 0 up, 1 right, 2 down, 3 left.</summary>
-        private void DrawArrow(RectangleF r, int dir, Color c)
+        /// <summary>Small triangle in a scroll button: 0 up, 1 right, 2 down, 3 left.</summary>
+        private void DrawArrow(RectangleF r, int dir)
         {
             if (r.IsEmpty) return;
             float cx = r.X + r.Width / 2, cy = r.Y + r.Height / 2, d = Math.Min(r.Width, r.Height) / 4;
@@ -1274,111 +944,70 @@ namespace System.Windows.Forms.DataVisualization.Charting
                 case 2: pts = new[] { new PointF(cx - d, cy - d / 2), new PointF(cx + d, cy - d / 2), new PointF(cx, cy + d / 2) }; break;
                 default: pts = new[] { new PointF(cx + d / 2, cy - d), new PointF(cx + d / 2, cy + d), new PointF(cx - d / 2, cy) }; break;
             }
-            using (var b = new SolidBrush(c)) _g.FillPolygon(b, pts);
+            _g.FillPolygon(Brushes.Black, pts);
         }
 
         // ---------------------------------------------------------------- series
 
         private PointF[] PixelPoints(ChartArea area, Series s)
         {
-            var ax = XAxisOf(s, area); var ay = YAxisOf(s, area);
+            var ax = area.AxisX; var ay = YAxisOf(s, area);
             int n = s.Points.Count;
             var pts = new PointF[n];
             for (int i = 0; i < n; i++)
             {
                 var p = s.Points[i];
-                if (p.IsEmpty || p.YValues.Length == 0) { pts[i] = new PointF(float.NaN, float.NaN); continue; }
-                pts[i] = new PointF(Clamp(Px(ax, XOf(s, i))), Clamp(Px(ay, p.YValues[0])));
+                pts[i] = p.IsEmpty ? new PointF(float.NaN, float.NaN) : new PointF(Px(ax, XOf(s, i)), Px(ay, p.YValues[0]));
             }
             return pts;
         }
 
         private void DrawSeries(ChartArea area, Series s)
         {
-            int n = s.Points.Count;
-            if (n == 0) return;
             var pts = PixelPoints(area, s);
-            var type = s.ChartType;
-            var color = ColorOf(s);
             var plot = area.PlotRect;
+            if (s.ChartType == SeriesChartType.Column) DrawColumns(area, s, pts);
+            else if (IsLine(s.ChartType)) DrawLines(s, pts, plot);
 
-            if (IsColumnType(type)) DrawColumns(area, s, pts);
-            else if (IsAreaType(type)) DrawAreaFill(area, s, pts, color);
-            else if (!IsPointType(type)) DrawLines(s, pts, type, plot);
-
-            var marker = s.MarkerStyle;
-            bool pointsOnly = IsPointType(type);
-            for (int i = 0; i < n; i++)
+            for (int i = 0; i < pts.Length; i++)
             {
                 var p = s.Points[i];
-                var ms = p.MarkerStyle;
-                if (ms == MarkerStyle.None && pointsOnly) ms = MarkerStyle.Circle;
-                if (ms == MarkerStyle.None || float.IsNaN(pts[i].X) || float.IsNaN(pts[i].Y)) continue;
-                if (pts[i].X < plot.Left - 20 || pts[i].X > plot.Right + 20) continue;
-                var mc = p.MarkerColor.IsEmpty ? PointColor(s, p) : p.MarkerColor;
-                DrawMarker(ms, pts[i].X, pts[i].Y, p.MarkerSize, mc, p.MarkerBorderColor);
-            }
-
-            for (int i = 0; i < n; i++)
-            {
-                var p = s.Points[i];
-                string text = p.Label.Length > 0 ? ReplaceKeywords(p.Label, s, i)
-                    : p.IsValueShownAsLabel ? FormatValue(p.YValues.Length > 0 ? p.YValues[0] : 0, p.LabelFormat, s.YIsDate, 0) : "";
-                if (text.Length == 0 || float.IsNaN(pts[i].X) || float.IsNaN(pts[i].Y)) continue;
-                var font = p.Font;
-                var sz = _g.MeasureString(text, font);
-                using (var b = new SolidBrush(p.LabelForeColor))
-                    _g.DrawString(text, font, b, pts[i].X - sz.Width / 2, pts[i].Y - sz.Height - Math.Max(2, p.MarkerSize / 2));
+                if (p.MarkerStyle == MarkerStyle.None && s.ChartType != SeriesChartType.Point) continue;
+                if (float.IsNaN(pts[i].X) || float.IsNaN(pts[i].Y) || pts[i].X < plot.Left - 20 || pts[i].X > plot.Right + 20) continue;
+                DrawMarker(pts[i].X, pts[i].Y, p.MarkerSize, PointColor(s, p));
             }
         }
 
-        private void DrawLines(Series s, PointF[] pts, SeriesChartType type, RectangleF plot)
+        private void DrawLines(Series s, PointF[] pts, RectangleF plot)
         {
-            int n = pts.Length;
-            bool perPointColor = type != SeriesChartType.FastLine;
-            var run = new List<PointF>();
-            Color runColor = Color.Empty;
+            // A Line series draws each segment in the colour of the point it leads to; FastLine uses the series colour.
+            bool perPoint = s.ChartType == SeriesChartType.Line;
             float width = Math.Max(1, s.BorderWidth);
-            var dash = s.BorderDashStyle;
             var baseColor = ColorOf(s);
+            var run = new List<PointF>();
+            Color runColor = baseColor;
 
             Action flush = () =>
             {
-                if (run.Count >= 2)
-                    using (var pen = MakePen(runColor, width, dash)) _g.DrawLines(pen, run.ToArray());
+                if (run.Count >= 2) using (var pen = new Pen(runColor, width)) _g.DrawLines(pen, run.ToArray());
                 run.Clear();
             };
 
             PointF prev = new PointF(float.NaN, float.NaN);
-            for (int i = 0; i < n; i++)
+            for (int i = 0; i < pts.Length; i++)
             {
                 var cur = pts[i];
+                var color = perPoint ? PointColor(s, s.Points[i]) : baseColor;
                 if (float.IsNaN(cur.X) || float.IsNaN(cur.Y)) { flush(); prev = cur; continue; }
-                if (float.IsNaN(prev.X))
+                bool skip = float.IsNaN(prev.X) || (prev.X < plot.Left && cur.X < plot.Left) || (prev.X > plot.Right && cur.X > plot.Right);
+                if (skip || color != runColor)
                 {
-                    run.Add(cur);
-                    runColor = perPointColor ? PointColor(s, s.Points[i]) : baseColor;
-                    prev = cur;
-                    continue;
-                }
-                // Segments wholly left or right of the plot are skipped.
-                if ((prev.X < plot.Left && cur.X < plot.Left) || (prev.X > plot.Right && cur.X > plot.Right))
-                {
+                    // A new run starts here (after a gap, off-plot segment or colour change).
+                    var last = run.Count > 0 && !skip ? run[run.Count - 1] : (PointF?)null;
                     flush();
-                    run.Add(cur);
-                    runColor = perPointColor ? PointColor(s, s.Points[i]) : baseColor;
-                    prev = cur;
-                    continue;
+                    if (last.HasValue) run.Add(last.Value);
+                    runColor = color;
                 }
-                var segColor = perPointColor ? PointColor(s, s.Points[i]) : baseColor;
-                if (segColor != runColor && run.Count > 0)
-                {
-                    var last = run[run.Count - 1];
-                    flush();
-                    run.Add(last);
-                }
-                runColor = segColor;
-                if (type == SeriesChartType.StepLine) run.Add(new PointF(cur.X, prev.Y));
                 run.Add(cur);
                 prev = cur;
             }
@@ -1387,103 +1016,31 @@ namespace System.Windows.Forms.DataVisualization.Charting
 
         private void DrawColumns(ChartArea area, Series s, PointF[] pts)
         {
-            var ax = XAxisOf(s, area); var ay = YAxisOf(s, area);
-            int n = pts.Length;
-            float spacing = float.MaxValue;
-            if (Indexed(s) || n < 2) spacing = (float)Math.Abs(Px(ax, 2) - Px(ax, 1));
-            else
+            var ax = area.AxisX; var ay = YAxisOf(s, area);
+            float w = Math.Max(1, Math.Abs(Px(ax, 2) - Px(ax, 1)) * 0.8f);
+            if (!Indexed(s))
             {
                 var xs = new List<float>();
                 foreach (var p in pts) if (!float.IsNaN(p.X)) xs.Add(p.X);
                 xs.Sort();
+                float spacing = float.MaxValue;
                 for (int i = 1; i < xs.Count; i++) if (xs[i] - xs[i - 1] > 0.01f) spacing = Math.Min(spacing, xs[i] - xs[i - 1]);
-                if (spacing == float.MaxValue) spacing = ax.PlotRect.Width / 10;
+                w = Math.Max(1, (spacing == float.MaxValue ? ax.PlotRect.Width / 10 : spacing) * 0.8f);
             }
-            if (float.IsNaN(spacing) || spacing <= 0) spacing = 10;
-            float w = Math.Max(1, spacing * 0.8f);
-            double baseValue = Math.Max(ay.ViewMin, Math.Min(ay.ViewMax, 0));
-            float y0 = Clamp(Px(ay, baseValue));
-            for (int i = 0; i < n; i++)
+            float y0 = Px(ay, Math.Max(ay.ViewMin, Math.Min(ay.ViewMax, 0)));
+            for (int i = 0; i < pts.Length; i++)
             {
                 var p = pts[i];
                 if (float.IsNaN(p.X) || float.IsNaN(p.Y)) continue;
-                var rect = new RectangleF(p.X - w / 2, Math.Min(p.Y, y0), w, Math.Abs(y0 - p.Y));
-                var dp = s.Points[i];
-                using (var b = new SolidBrush(PointColor(s, dp))) _g.FillRectangle(b, rect);
-                if (!dp.BorderColor.IsEmpty && dp.BorderWidth > 0)
-                    using (var pen = MakePen(dp.BorderColor, dp.BorderWidth, dp.BorderDashStyle)) _g.DrawRectangle(pen, rect.X, rect.Y, rect.Width, rect.Height);
+                using (var b = new SolidBrush(PointColor(s, s.Points[i])))
+                    _g.FillRectangle(b, p.X - w / 2, Math.Min(p.Y, y0), w, Math.Abs(y0 - p.Y));
             }
         }
 
-        private void DrawAreaFill(ChartArea area, Series s, PointF[] pts, Color color)
-        {
-            var ay = YAxisOf(s, area);
-            double baseValue = Math.Max(ay.ViewMin, Math.Min(ay.ViewMax, 0));
-            float y0 = Clamp(Px(ay, baseValue));
-            var poly = new List<PointF>();
-            Action flush = () =>
-            {
-                if (poly.Count >= 2)
-                {
-                    poly.Add(new PointF(poly[poly.Count - 1].X, y0));
-                    poly.Insert(0, new PointF(poly[0].X, y0));
-                    using (var b = new SolidBrush(color)) _g.FillPolygon(b, poly.ToArray());
-                }
-                poly.Clear();
-            };
-            foreach (var p in pts)
-            {
-                if (float.IsNaN(p.X) || float.IsNaN(p.Y)) { flush(); continue; }
-                poly.Add(p);
-            }
-            flush();
-        }
-
-        private void DrawMarker(MarkerStyle style, float x, float y, int size, Color fill, Color border)
+        private void DrawMarker(float x, float y, int size, Color fill)
         {
             float r = Math.Max(1, size) / 2f;
-            using (var b = new SolidBrush(fill))
-            using (var pen = border.IsEmpty ? null : new Pen(border))
-            {
-                switch (style)
-                {
-                    case MarkerStyle.Circle:
-                        _g.FillEllipse(b, x - r, y - r, 2 * r, 2 * r);
-                        if (pen != null) _g.DrawEllipse(pen, x - r, y - r, 2 * r, 2 * r);
-                        break;
-                    case MarkerStyle.Square:
-                        _g.FillRectangle(b, x - r, y - r, 2 * r, 2 * r);
-                        if (pen != null) _g.DrawRectangle(pen, x - r, y - r, 2 * r, 2 * r);
-                        break;
-                    case MarkerStyle.Cross:
-                        using (var cp = new Pen(fill, Math.Max(1, r / 2)))
-                        {
-                            _g.DrawLine(cp, x - r, y, x + r, y);
-                            _g.DrawLine(cp, x, y - r, x, y + r);
-                        }
-                        break;
-                    default:
-                        PointF[] pts;
-                        if (style == MarkerStyle.Diamond)
-                            pts = new[] { new PointF(x, y - r), new PointF(x + r, y), new PointF(x, y + r), new PointF(x - r, y) };
-                        else if (style == MarkerStyle.Triangle)
-                            pts = new[] { new PointF(x, y - r), new PointF(x + r, y + r), new PointF(x - r, y + r) };
-                        else
-                        {
-                            int tips = style == MarkerStyle.Star4 ? 4 : style == MarkerStyle.Star5 ? 5 : style == MarkerStyle.Star6 ? 6 : 10;
-                            pts = new PointF[tips * 2];
-                            for (int i = 0; i < tips * 2; i++)
-                            {
-                                double ang = -Math.PI / 2 + i * Math.PI / tips;
-                                float rr = i % 2 == 0 ? r : r * 0.45f;
-                                pts[i] = new PointF(x + (float)(rr * Math.Cos(ang)), y + (float)(rr * Math.Sin(ang)));
-                            }
-                        }
-                        _g.FillPolygon(b, pts);
-                        if (pen != null) _g.DrawPolygon(pen, pts);
-                        break;
-                }
-            }
+            using (var b = new SolidBrush(fill)) _g.FillEllipse(b, x - r, y - r, 2 * r, 2 * r);
         }
 
         // ---------------------------------------------------------------- annotations
@@ -1492,34 +1049,26 @@ namespace System.Windows.Forms.DataVisualization.Charting
         {
             float w = _bounds.Width, h = _bounds.Height;
             a.HasAnchorPixel = false;
-            PointF anchor = PointF.Empty;
             var dp = a.AnchorDataPoint;
             if (dp != null && dp.Series != null)
             {
                 var s = dp.Series;
                 var area = AreaOf(s);
                 int idx = s.Points.IndexOf(dp);
-                if (area != null && idx >= 0 && dp.YValues.Length > 0)
+                if (area != null && idx >= 0)
                 {
-                    double px = Px(XAxisOf(s, area), XOf(s, idx)), py = Px(YAxisOf(s, area), dp.YValues[0]);
-                    if (!double.IsNaN(px) && !double.IsNaN(py)) { anchor = new PointF(Clamp(px), Clamp(py)); a.HasAnchorPixel = true; }
+                    float px = Px(area.AxisX, XOf(s, idx)), py = Px(YAxisOf(s, area), dp.YValues[0]);
+                    if (!float.IsNaN(px) && !float.IsNaN(py)) { a.AnchorPixel = new PointF(px, py); a.HasAnchorPixel = true; }
                 }
             }
             else if (!double.IsNaN(a.AnchorX) && !double.IsNaN(a.AnchorY))
             {
-                double ax = a.AxisX != null ? Px(a.AxisX, a.AnchorX) : _bounds.X + a.AnchorX * w / 100;
-                double ay = a.AxisY != null ? Px(a.AxisY, a.AnchorY) : _bounds.Y + a.AnchorY * h / 100;
-                anchor = new PointF(Clamp(ax), Clamp(ay));
+                a.AnchorPixel = new PointF((float)(_bounds.X + a.AnchorX * w / 100), (float)(_bounds.Y + a.AnchorY * h / 100));
                 a.HasAnchorPixel = true;
             }
-            a.AnchorPixel = anchor;
 
             float bw, bh;
-            if (!double.IsNaN(a.Width) && !double.IsNaN(a.Height))
-            {
-                bw = (float)(a.Width * w / 100);
-                bh = (float)(a.Height * h / 100);
-            }
+            if (!double.IsNaN(a.Width) && !double.IsNaN(a.Height)) { bw = (float)(a.Width * w / 100); bh = (float)(a.Height * h / 100); }
             else
             {
                 string text = (a as TextAnnotation)?.Text ?? "";
@@ -1529,32 +1078,14 @@ namespace System.Windows.Forms.DataVisualization.Charting
             }
 
             float x, y;
-            if (!double.IsNaN(a.X) && !double.IsNaN(a.Y))
-            {
-                x = a.AxisX != null ? Clamp(Px(a.AxisX, a.X)) : (float)(_bounds.X + a.X * w / 100);
-                y = a.AxisY != null ? Clamp(Px(a.AxisY, a.Y)) : (float)(_bounds.Y + a.Y * h / 100);
-            }
+            if (!double.IsNaN(a.X) && !double.IsNaN(a.Y)) { x = (float)(_bounds.X + a.X * w / 100); y = (float)(_bounds.Y + a.Y * h / 100); }
             else if (a.HasAnchorPixel)
             {
-                float offX = (float)(a.AnchorOffsetX * w / 100), offY = (float)(a.AnchorOffsetY * h / 100);
-                switch (a.AnchorAlignment)
-                {
-                    case ContentAlignment.TopLeft: x = anchor.X + offX; y = anchor.Y + offY; break;
-                    case ContentAlignment.TopCenter: x = anchor.X - bw / 2; y = anchor.Y + offY; break;
-                    case ContentAlignment.TopRight: x = anchor.X - bw - offX; y = anchor.Y + offY; break;
-                    case ContentAlignment.MiddleLeft: x = anchor.X + offX; y = anchor.Y - bh / 2; break;
-                    case ContentAlignment.MiddleRight: x = anchor.X - bw - offX; y = anchor.Y - bh / 2; break;
-                    case ContentAlignment.MiddleCenter: x = anchor.X - bw / 2; y = anchor.Y - bh / 2; break;
-                    case ContentAlignment.BottomLeft: x = anchor.X + offX; y = anchor.Y - bh - offY; break;
-                    case ContentAlignment.BottomRight: x = anchor.X - bw - offX; y = anchor.Y - bh - offY; break;
-                    default: x = anchor.X - bw / 2; y = anchor.Y - bh - offY; break;
-                }
+                // Without a set place the note sits centred above its anchor.
+                x = a.AnchorPixel.X - bw / 2;
+                y = a.AnchorPixel.Y - bh - (float)(a.AnchorOffsetY * h / 100);
             }
-            else
-            {
-                x = _bounds.X;
-                y = _bounds.Y;
-            }
+            else { x = _bounds.X; y = _bounds.Y; }
             a.Box = new RectangleF(x, y, bw, bh);
         }
 
@@ -1562,93 +1093,62 @@ namespace System.Windows.Forms.DataVisualization.Charting
         {
             foreach (var a in _chart.Annotations)
             {
-                if (!a.Visible) continue;
-                var state = _g.Save();
-                if (a.ClipToChartArea != "NotSet" && a.ClipToChartArea.Length > 0)
-                {
-                    var area = _chart.ChartAreas.FindByName(a.ClipToChartArea);
-                    if (area != null) _g.SetClip(area.PlotRect);
-                }
                 _g.SmoothingMode = SmoothingMode.AntiAlias;
                 a.Draw(_g);
-                if (a.IsSelected)
+                _g.SmoothingMode = SmoothingMode.None;
+                if (!a.IsSelected) continue;
+                // Handles at the corners of a selected note (and at its anchor when that can be moved).
+                var r = a.Box;
+                var handles = new List<PointF> { new PointF(r.Left, r.Top), new PointF(r.Right, r.Top), new PointF(r.Left, r.Bottom), new PointF(r.Right, r.Bottom) };
+                if (a.AllowAnchorMoving && a.HasAnchorPixel) handles.Add(a.AnchorPixel);
+                foreach (var c in handles)
                 {
-                    var r = a.Box;
-                    using (var b = new SolidBrush(Color.White))
-                    using (var p = new Pen(Color.Black))
-                        foreach (var c in new[] { new PointF(r.Left, r.Top), new PointF(r.Right, r.Top), new PointF(r.Left, r.Bottom), new PointF(r.Right, r.Bottom) })
-                        {
-                            _g.FillRectangle(b, c.X - 3, c.Y - 3, 6, 6);
-                            _g.DrawRectangle(p, c.X - 3, c.Y - 3, 6, 6);
-                        }
+                    _g.FillRectangle(Brushes.White, c.X - 3, c.Y - 3, 6, 6);
+                    _g.DrawRectangle(Pens.Black, c.X - 3, c.Y - 3, 6, 6);
                 }
-                _g.Restore(state);
             }
         }
 
         // ================================================================ hit testing
 
-        public HitTestResult HitTest(int x, int y, ChartElementType? wanted)
+        public HitTestResult HitTest(int x, int y)
         {
             _chart.EnsureLayout();
-            Prepare();
             var pt = new PointF(x, y);
-            var none = new HitTestResult();
-            bool want(ChartElementType t) => wanted == null || wanted == t;
 
-            if (want(ChartElementType.Annotation))
-                for (int i = _chart.Annotations.Count - 1; i >= 0; i--)
-                {
-                    var a = _chart.Annotations[i];
-                    if (a.Visible && a.Box.Contains(pt)) return new HitTestResult { ChartElementType = ChartElementType.Annotation, Object = a };
-                }
+            for (int i = _chart.Annotations.Count - 1; i >= 0; i--)
+            {
+                var a = _chart.Annotations[i];
+                if (a.Box.Contains(pt)) return new HitTestResult { ChartElementType = ChartElementType.Annotation, Object = a };
+            }
 
             foreach (var l in _chart.Legends)
             {
                 if (!l.Rect.Contains(pt)) continue;
-                if (want(ChartElementType.LegendItem) && l.Entries != null)
-                    foreach (var it in l.Entries)
-                        if (it.Rect.Contains(pt)) return new HitTestResult { ChartElementType = ChartElementType.LegendItem, Series = it.Series, Object = l };
-                if (want(ChartElementType.LegendArea)) return new HitTestResult { ChartElementType = ChartElementType.LegendArea, Object = l };
+                foreach (var it in l.Entries)
+                    if (it.Rect.Contains(pt)) return new HitTestResult { ChartElementType = ChartElementType.LegendItem, Series = it.Series, Object = l };
+                return new HitTestResult { ChartElementType = ChartElementType.LegendArea, Object = l };
             }
 
-            if (want(ChartElementType.Title))
-                foreach (var t in _chart.Titles)
-                    if (t.Rect.Contains(pt)) return new HitTestResult { ChartElementType = ChartElementType.Title, Object = t };
+            foreach (var t in _chart.Titles)
+                if (t.Rect.Contains(pt)) return new HitTestResult { ChartElementType = ChartElementType.Title, Object = t };
 
             foreach (var area in _chart.ChartAreas)
             {
-                if (!area.Visible || !area.AreaRect.Contains(pt)) continue;
-                if (area.PlotRect.Contains(pt))
-                {
-                    if (want(ChartElementType.DataPoint))
-                    {
-                        var hit = HitPoint(area, pt);
-                        if (hit != null) return hit;
-                    }
-                    if (want(ChartElementType.PlottingArea)) return new HitTestResult { ChartElementType = ChartElementType.PlottingArea, ChartArea = area, Object = area };
-                    return none;
-                }
-                if (want(ChartElementType.AxisLabels) || want(ChartElementType.Axis))
-                {
-                    var r = area.PlotRect;
-                    Axis ax = null;
-                    if (pt.X < r.Left && pt.Y >= r.Top && pt.Y <= r.Bottom) ax = area.AxisY;
-                    else if (pt.X > r.Right && pt.Y >= r.Top && pt.Y <= r.Bottom) ax = area.AxisY2;
-                    else if (pt.Y > r.Bottom && pt.X >= r.Left && pt.X <= r.Right) ax = area.AxisX;
-                    else if (pt.Y < r.Top && pt.X >= r.Left && pt.X <= r.Right) ax = area.AxisX2;
-                    if (ax != null && ax.Shown)
-                    {
-                        float d = ax.IsVertical ? Math.Abs(pt.X - (ax.AxisName == AxisName.Y ? r.Left : r.Right)) : Math.Abs(pt.Y - (ax.AxisName == AxisName.X ? r.Bottom : r.Top));
-                        var type = d <= 3 ? ChartElementType.Axis : ChartElementType.AxisLabels;
-                        if (want(type)) return new HitTestResult { ChartElementType = type, Axis = ax, ChartArea = area, Object = ax };
-                    }
-                }
-                return none;
+                if (!area.AreaRect.Contains(pt)) continue;
+                var r = area.PlotRect;
+                if (r.Contains(pt)) return HitPoint(area, pt) ?? new HitTestResult { ChartElementType = ChartElementType.PlottingArea, Object = area };
+                Axis ax = null;
+                if (pt.Y >= r.Top && pt.Y <= r.Bottom) ax = pt.X < r.Left ? area.AxisY : area.AxisY2;
+                else if (pt.X >= r.Left && pt.X <= r.Right) ax = pt.Y > r.Bottom ? area.AxisX : area.AxisX2;
+                if (ax == null || !ax.Shown) break;
+                float d = ax.IsVertical ? Math.Abs(pt.X - (ax.AxisName == AxisName.Y ? r.Left : r.Right)) : Math.Abs(pt.Y - (ax.AxisName == AxisName.X ? r.Bottom : r.Top));
+                return new HitTestResult { ChartElementType = d <= 3 ? ChartElementType.Axis : ChartElementType.AxisLabels, Object = ax };
             }
-            return none;
+            return new HitTestResult();
         }
 
+        /// <summary>The data point at a pixel: within a few pixels of the point, or on a line next to it.</summary>
         private HitTestResult HitPoint(ChartArea area, PointF pt)
         {
             Series bestS = null;
@@ -1660,20 +1160,16 @@ namespace System.Windows.Forms.DataVisualization.Charting
             foreach (var s in series)
             {
                 var pts = PixelPoints(area, s);
-                double tol = Math.Max(5, s.MarkerSize / 2.0 + 2);
-                if (IsColumnType(s.ChartType))
+                if (s.ChartType == SeriesChartType.Column)
                 {
                     var ay = YAxisOf(s, area);
-                    float y0 = Clamp(Px(ay, Math.Max(ay.ViewMin, Math.Min(ay.ViewMax, 0))));
-                    float half = Math.Max(3, (float)Math.Abs(Px(XAxisOf(s, area), 2) - Px(XAxisOf(s, area), 1)) * 0.4f);
+                    float y0 = Px(ay, Math.Max(ay.ViewMin, Math.Min(ay.ViewMax, 0)));
+                    float half = Math.Max(3, Math.Abs(Px(area.AxisX, 2) - Px(area.AxisX, 1)) * 0.4f);
                     for (int i = 0; i < pts.Length; i++)
-                    {
-                        var p = pts[i];
-                        if (float.IsNaN(p.X)) continue;
-                        if (pt.X >= p.X - half && pt.X <= p.X + half && pt.Y >= Math.Min(p.Y, y0) && pt.Y <= Math.Max(p.Y, y0)) { bestD = 0; bestS = s; bestI = i; }
-                    }
+                        if (pt.X >= pts[i].X - half && pt.X <= pts[i].X + half && pt.Y >= Math.Min(pts[i].Y, y0) && pt.Y <= Math.Max(pts[i].Y, y0)) { bestD = 0; bestS = s; bestI = i; }
                     continue;
                 }
+                double tol = Math.Max(5, s.MarkerSize / 2.0 + 2);
                 for (int i = 0; i < pts.Length; i++)
                 {
                     var p = pts[i];
@@ -1683,11 +1179,9 @@ namespace System.Windows.Forms.DataVisualization.Charting
                 }
             }
             if (bestS == null)
-            {
-                // On a line between two points: the nearer of the two.
                 foreach (var s in series)
                 {
-                    if (IsPointType(s.ChartType) || IsColumnType(s.ChartType)) continue;
+                    if (!IsLine(s.ChartType)) continue;
                     var pts = PixelPoints(area, s);
                     double tol = Math.Max(3, s.BorderWidth / 2.0 + 2);
                     for (int i = 1; i < pts.Length; i++)
@@ -1702,17 +1196,8 @@ namespace System.Windows.Forms.DataVisualization.Charting
                         if (d <= tol && d < bestD) { bestD = d; bestS = s; bestI = t < 0.5 ? i - 1 : i; }
                     }
                 }
-            }
             if (bestS == null) return null;
-            return new HitTestResult
-            {
-                ChartElementType = ChartElementType.DataPoint,
-                Series = bestS,
-                PointIndex = bestI,
-                Object = bestS.Points[bestI],
-                ChartArea = area,
-                Axis = XAxisOf(bestS, area)
-            };
+            return new HitTestResult { ChartElementType = ChartElementType.DataPoint, Series = bestS, PointIndex = bestI, Object = bestS.Points[bestI] };
         }
     }
 }

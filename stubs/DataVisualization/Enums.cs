@@ -14,7 +14,7 @@ namespace System.Windows.Forms.DataVisualization.Charting
     public enum ChartColorPalette { None, BrightPastel }
     [Flags] public enum ScrollBarButtonStyles { None = 0, SmallScroll = 1, ResetZoom = 2, All = 3 }
     public enum ChartElementType { Nothing, Title, PlottingArea, Axis, AxisLabels, DataPoint, LegendArea, LegendItem, Annotation }
-    public enum ChartImageFormat { Jpeg, Png, Bmp, Emf }
+    public enum ChartImageFormat { Bmp, Emf }
     [Flags] public enum LabelAutoFitStyles { None = 0, IncreaseFont = 1, DecreaseFont = 2, StaggeredLabels = 4, LabelsAngleStep30 = 8 }
     public enum TextOrientation { Auto, Horizontal }
     [Flags] public enum AntiAliasingStyles { None = 0, Text = 1, Graphics = 2, All = 3 }
