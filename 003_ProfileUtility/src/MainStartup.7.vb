@@ -545,7 +545,7 @@ Partial Public Class MainStartup
         For n As Integer = 1 To 50
             If CBool(GetType(MainStartup).GetField("ControllerExists" & n).GetValue(Nothing)) Then
                 Dim SetupInfoTemp As SetupInfo = GetType(MainStartup).GetField("SetupInfo" & n).GetValue(Nothing)
-                Dim ComPort As AxMBAXPLib.AxMbaxp = CallByName(Me, "AxMbaxp" & n, CallType.Get)
+                Dim ComPort As AxMBAXPLib.AxMbaxp = NetworkTab.Controls("AxMbaxp" & n)
                 Dim Address() As String = CStr(SetupInfoTemp.IPAddress).Split("."c)
                 If CStr(SetupInfoTemp.IPAddress).Contains("Slave") Then
                     ComPort.Connection = CType(SetupInfoTemp.ComPort, MBAXPLib.enumConnection)

@@ -119,7 +119,7 @@ namespace System.Windows.Forms.DataVisualization.Charting
             return -1;
         }
 
-        internal T FindByName(string name)
+        public T FindByName(string name)
         {
             int i = IndexOf(name);
             return i < 0 ? null : this[i];

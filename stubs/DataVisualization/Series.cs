@@ -46,6 +46,9 @@ namespace System.Windows.Forms.DataVisualization.Charting
             set { _y = value ?? new double[] { 0 }; Invalidate(); }
         }
 
+        /// <summary>Any object the program keeps with the point.</summary>
+        public object Tag { get; set; }
+
         /// <summary>A point added with an empty (Nothing or DBNull) Y value; it is not drawn.</summary>
         internal bool IsEmpty;
 
