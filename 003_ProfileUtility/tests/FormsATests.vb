@@ -56,7 +56,7 @@ Public Class FormsATests
         Login1.LoginUser(LoginRow, "Good#Pass1")
         Assert.True(MainStartup.LoginFlag)
         Assert.Equal("operator1", MainStartup.CurrentUser)
-        Assert.Equal("Current User: operator1", MainStartup.UserLoginLbl.Text)
+        Assert.Equal("Current User: operator1", Global.Profile.Utility.My.MyProject.Forms.MainStartup.UserLoginLbl.Text)
     End Sub
 
     <Fact>
