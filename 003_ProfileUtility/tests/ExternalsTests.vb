@@ -41,7 +41,7 @@ Public Class ExternalsTests
     End Sub
 
     Private Shared Function Main() As MainStartup
-        Return If(MainStartup.Instance, New MainStartup())
+        Return Global.Profile.Utility.My.MyProject.Forms.MainStartup
     End Function
 
     <Fact>

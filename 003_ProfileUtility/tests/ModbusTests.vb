@@ -9,7 +9,7 @@ Public Class ModbusDeviceFixture
     Private ReadOnly Device As System.Diagnostics.Process
 
     Public Sub New()
-        Dim Dir As New System.IO.DirectoryInfo(System.AppDomain.CurrentDomain.BaseDirectory)
+        Dim Dir As New System.IO.DirectoryInfo(System.IO.Path.GetDirectoryName(GetType(ModbusDeviceFixture).Assembly.Location))
         Do Until Dir Is Nothing OrElse System.IO.File.Exists(System.IO.Path.Combine(Dir.FullName, "stubs", "device", "modbus_device.py"))
             Dir = Dir.Parent
         Loop
