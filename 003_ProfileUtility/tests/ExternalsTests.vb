@@ -82,6 +82,7 @@ Public Class ExternalsTests
         Try
             Dim Page As Task(Of String) = New Net.WebClient().DownloadStringTaskAsync("http://127.0.0.1:18080/data")
             Assert.True(Pump(Function() Page.IsCompleted, 10))
+            If Page.IsFaulted Then Console.WriteLine(New IO.StreamReader(CType(Page.Exception.InnerException, Net.WebException).Response.GetResponseStream()).ReadToEnd())
             Assert.Contains("<td>Oven 7</td><td>150</td><td>150</td><td>149.5</td>", Page.Result)
             Assert.Contains("Control Loop 1 - PV", Page.Result)
         Finally

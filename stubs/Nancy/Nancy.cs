@@ -1,7 +1,8 @@
 // Stand-in for Nancy 1.x and Nancy.Hosting.Self, which are not served: only the members ProfileUtility calls.
 // NancyHost listens with System.Net.HttpListener; each GET request builds a new instance of every NancyModule
 // subclass found in the loaded assemblies and runs the route registered for the path with Get["/path"] = ....
-// View[name, model] reads Views/<name> (or Views/<name>.vbhtml/.cshtml/.html) under the application folder and
+// View[name, model] reads Views/<name> (or Views/<name>.vbhtml/.cshtml/.html) under the application folder (the one
+// holding this Nancy.dll, also when a test runner hosts it) and
 // replaces each @Model.Property with the model's value: a DataTable becomes an HTML table, anything else
 // HTML-encoded text. No Razor code runs.
 using System;
@@ -47,7 +48,7 @@ namespace Nancy
         {
             get
             {
-                var folder = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Views");
+                var folder = Path.Combine(Path.GetDirectoryName(typeof(ViewRenderer).Assembly.Location), "Views");
                 var file = Extensions.Select(x => Path.Combine(folder, viewName + x)).FirstOrDefault(File.Exists)
                     ?? throw new FileNotFoundException($"View '{viewName}' was not found in {folder}.");
                 var html = Regex.Replace(File.ReadAllText(file), @"@Model\.(\w+)", m =>
