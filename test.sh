@@ -1,6 +1,8 @@
 #!/bin/bash
 # Builds every project and runs the xunit tests under Mono and Xvfb, with the stand-ins the tests talk to
 # (mosquitto on 127.0.0.1; the Modbus tests start the device stand-in themselves on 127.0.0.1:502).
+# Each test class runs in its own Mono process; a class whose process dies natively (Mono's own crash, no
+# results written) is run once more.
 set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build ProcessView.sln -v q -nologo
@@ -8,13 +10,30 @@ export MONO_IOMAP=all
 pids=()
 trap 'kill "${pids[@]}" 2>/dev/null || true' EXIT
 mosquitto -p 1883 >/dev/null 2>&1 & pids+=($!)
-sleep 2
+sleep 1
 RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 OUT=003_ProfileUtility/tests/bin/Debug/net48
-xvfb-run -a mono "$RUNNER" "$OUT/ProfileUtility.Tests.dll" -noappdomain -xml "$OUT/results.xml" || status=$?
-python3 - "$OUT/results.xml" <<'PY'
-import sys, xml.etree.ElementTree as ET
-a = ET.parse(sys.argv[1]).getroot().find('assembly')
-print(f"{a.get('passed')} passed, {a.get('failed')} failed, {a.get('skipped')} skipped")
+CLASSES=$(grep -l "<Fact" 003_ProfileUtility/tests/*.vb | xargs grep -h "^Public Class" | awk '{print $3}' | grep -v Fixture)
+rm -f "$OUT"/results-*.xml
+for c in $CLASSES; do
+  for try in 1 2; do
+    rm -f "$OUT/results-$c.xml"
+    xvfb-run -a mono "$RUNNER" "$OUT/ProfileUtility.Tests.dll" -noappdomain -class "Profile.Utility.Tests.$c" -xml "$OUT/results-$c.xml" || true
+    [ -s "$OUT/results-$c.xml" ] && break
+    echo "(the Mono process running $c ended without results; running it again)"
+  done
+done
+python3 - "$OUT" $CLASSES <<'PY'
+import sys, os, xml.etree.ElementTree as ET
+out, classes = sys.argv[1], sys.argv[2:]
+p = f = s = 0; missing = []
+for c in classes:
+    path = os.path.join(out, f"results-{c}.xml")
+    if not os.path.exists(path) or os.path.getsize(path) == 0:
+        missing.append(c); continue
+    a = ET.parse(path).getroot().find('assembly')
+    p += int(a.get('passed')); f += int(a.get('failed')); s += int(a.get('skipped'))
+if missing: print("no results for:", " ".join(missing))
+print(f"{p} passed, {f + len(missing)} failed, {s} skipped")
+sys.exit(1 if f or missing or p == 0 else 0)
 PY
-exit ${status:-0}

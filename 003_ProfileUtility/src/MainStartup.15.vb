@@ -155,6 +155,7 @@ Partial Public Class MainStartup
     ''' such cell.
     ''' </summary>
     Public Function GetDataViewValue(Grid As DataGridView, Col As Integer, Row As Integer) As String
+        If InvokeRequired Then Return CStr(Invoke(New Func(Of String)(Function() GetDataViewValue(Grid, Col, Row))))
         If Col >= Grid.ColumnCount Or Row >= Grid.RowCount Then Return ""
         Return Convert.ToString(Grid(Col, Row).Value)
     End Function

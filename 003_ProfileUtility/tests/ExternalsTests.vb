@@ -41,6 +41,8 @@ Public Class ExternalsTests
     End Sub
 
     Private Shared Function Main() As MainStartup
+        ' Earlier tests close the main window (ending a real run); the one built after it becomes the running one the web pages read.
+        GetType(MainStartup).GetField("_instance", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Global.Profile.Utility.My.MyProject.Forms.MainStartup)
         Return Global.Profile.Utility.My.MyProject.Forms.MainStartup
     End Function
 
@@ -82,7 +84,6 @@ Public Class ExternalsTests
         Try
             Dim Page As Task(Of String) = New Net.WebClient().DownloadStringTaskAsync("http://127.0.0.1:18080/data")
             Assert.True(Pump(Function() Page.IsCompleted, 10))
-            If Page.IsFaulted Then Console.WriteLine(New IO.StreamReader(CType(Page.Exception.InnerException, Net.WebException).Response.GetResponseStream()).ReadToEnd())
             Assert.Contains("<td>Oven 7</td><td>150</td><td>150</td><td>149.5</td>", Page.Result)
             Assert.Contains("Control Loop 1 - PV", Page.Result)
         Finally
@@ -96,8 +97,10 @@ Public Class ExternalsTests
 
     <Fact>
     Public Sub ProfileEditorExcelExportWritesTheSteps()
-        Dim Editor As New ProfileEditor With {.Text = "Profile Editor Main"}
-        Dim Setup As New SetupInfo With {.PV1Name = "Temp"}
+        ' The title carries the unit number, as Main1 sets it; the export picks unit 1's setup by it.
+        Dim Editor As New ProfileEditor With {.Text = "Profile Editor 1"}
+        Dim Setup As SetupInfo = MainStartup.SetupInfo1
+        Setup.PV1Name = "Temp"
         GetType(ProfileEditor).GetField("SetupInfoTemp", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Editor, Setup)
         Editor.TempProfile = CType(GetType(ProfileEditor).GetMethod("GetProfile", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Editor, Nothing), DataTable)
         For Each SP As Double In {100.0, 250.0}
