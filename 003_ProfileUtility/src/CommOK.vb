@@ -137,13 +137,12 @@ Public Class CommOK
             End If
 
             ' Connection.ToString gives the enum member name, and its digits become the COM number
-            ' shown in the label. The network branch ignores it, since UsePort4000 would give
-            ' "4000".
+            ' shown in the label. The network branch ignores it (TCP_IP holds no digits).
             Dim strComConnection As String = AxMbaxp.Connection.ToString
             Dim comCommand = FilterNumbers(strComConnection)
 
-            ' Each case shows its own label in dark green. The text is "<IPAddr4> OK" for a port
-            ' 4000 connection, otherwise the COM form. Cases 1 to 13 expect their label to exist;
+            ' Each case shows its own label in dark green. The text is "<IPAddr4> OK" for a TCP/IP
+            ' connection, otherwise the COM form. Cases 1 to 13 expect their label to exist;
             ' only 14 and 15 check for Nothing.
             Select Case AxMbaxpNo
                 Case "1"

@@ -1,8 +1,8 @@
 Imports AxMBAXPLib
 
 ''' <summary>
-''' Shared helper with one entry point, F4TValues, the F4T counterpart of D4TConfigure.D4TValues:
-''' it reads the controller's part number for the setup edit form.
+''' Shared helper for the F4T counterpart of D4TConfigure.D4TValues: it reads the controller's
+''' part number for the setup edit form (F4TValues) and for the add form (InitConfig).
 ''' </summary>
 Public Class Configure
     ''' <summary>
@@ -12,6 +12,15 @@ Public Class Configure
     ''' as it was.
     ''' </summary>
     Public Shared Sub F4TValues(ByVal SetupInfoTemp As SetupInfo, ByVal ControlMain As Main1, ByVal SetupEdit As SetupEdit, ByRef ComPort As AxMbaxp)
+        Dim Part As String = PartNumber(ComPort, SetupInfoTemp)
+        If Part <> "" Then SetupEdit.F4TConfig = Part.Substring(11, 1)
+        SetupEdit.F4TPartNumLbl.Text = Part
+    End Sub
+
+    ''' <summary>
+    ''' The part number read through ComPort (opened when closed), or "" when the read fails.
+    ''' </summary>
+    Public Shared Function PartNumber(ByRef ComPort As AxMbaxp, ByVal SetupInfoTemp As SetupInfo) As String
         Dim Part As String = ""
         If Not ComPort.IsConnected() Then
             ComPort.OpenConnection()
@@ -22,8 +31,7 @@ Public Class Configure
             For i = 0 To 14
                 Part = Part + Chr(ComPort.Register(0, i))
             Next i
-            SetupEdit.F4TConfig = Part.Substring(11, 1)
         End If
-        SetupEdit.F4TPartNumLbl.Text = Part
-    End Sub
+        Return Part
+    End Function
 End Class

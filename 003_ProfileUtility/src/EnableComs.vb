@@ -316,7 +316,7 @@ Public Class EnableComs
             'by doing it this way, we are always properly enabled, no matter what a file
             'has as a configuration.
             If SetupInfoTemp.F4ChannelNumber < 4 And SetupInfoTemp.F4ChannelNumber <> 0 Then
-                ' This only runs while a connection exists. With LocalNone, neither 233 nor 234 is
+                ' This only runs while a connection exists. Over TCP/IP, neither 233 nor 234 is
                 ' changed.
                 If ComPort.Connection <> MBAXPLib.enumConnection.TCP_IP Then
                     ' For channels below 4, 233 is enabled and 234 disabled. The block at 299 sets

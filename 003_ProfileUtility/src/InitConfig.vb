@@ -1,7 +1,7 @@
 ''' <summary>
 ''' F4T counterpart of D4TInitConfig and MCT4InitConfig, called when a new F4T's communications are
 ''' set up: reads the controller's part number (15 registers from address 16, one character each)
-''' through the station's port into the Setup form. Its twelfth character is the loop configuration
+''' through the station's port (Configure.PartNumber) into the Setup form. Its twelfth character is the loop configuration
 ''' code kept in Setup.F4TConfig, which SaveSettings, SetupExit2, Build, InitTune and F4TEnable read.
 ''' A failed read leaves F4TConfig as it was.
 ''' </summary>
@@ -15,18 +15,10 @@ Public Class InitConfig
         Dim DataLogSettings As DataLogSettings = Nothing, Variables As Variables = Nothing, Analog As Analog = Nothing
         Dim Database As Database = Nothing, ReportSettings As ReportMgr = Nothing, Tolerance As Tolerance = Nothing, PidSets As PidSets = Nothing
         Dim FileName As String = ""
-        Dim Part As String = ""
         SelectForm.Used(CStr(SetupInfoTemp.F4tNumber), ControlMain, ComPort, SetupInfoTemp, Control, Alarm1, Alarm2, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, Graph, PMSetupEdit, DataLogSettings, Variables, Analog, Database, ReportSettings, Tolerance, PidSets)
         If ComPort Is Nothing Then Exit Sub
-        If Not ComPort.IsConnected() Then ComPort.OpenConnection()
-        ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 16, 15, MainStartup.UpdateRate0)
-        ComPort.UpdateOnce(0)
-        If WaitFor.F4CommOK(ComPort) = True Then
-            For i = 0 To 14
-                Part = Part + Chr(ComPort.Register(0, i))
-            Next i
-            Setup.F4TConfig = Part.Substring(11, 1)
-        End If
+        Dim Part As String = Configure.PartNumber(ComPort, SetupInfoTemp)
+        If Part <> "" Then Setup.F4TConfig = Part.Substring(11, 1)
         Setup.F4TPartNumLbl.Text = Part
     End Sub
 End Class
