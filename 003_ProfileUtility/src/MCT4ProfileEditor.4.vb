@@ -99,12 +99,12 @@ Partial Public Class MCT4ProfileEditor
                                     "GuarSoakEnab1", "GuarSoakEnab2", "GuarSoakEnab3", "GuarSoakEnab4", "EventOut1", "EventOut2", "EventOut3", "EventOut4",
                                     "EventOut5", "EventOut6", "EventOut7", "EventOut8", "EventOut9", "EndStep1", "EndStep2", "EndStep3", "EndStep4",
                                     "WaitAnlg1", "WaitAnlg2", "WaitAnlg3", "WaitEvent1", "WaitEvent2", "WaitEvent3", "WaitEvent4", "AutoStart",
-                                    "AutoStartDAY", "AutoStartMONTH", "AutoStartYEAR", "AutoStartDOW", "HoldBack1", "HoldBack2", "HoldBack3", "RampUnit", "DwellUnit"}
+                                    "AutoStartDAY", "AutoStartMONTH", "AutoStartYEAR", "AutoStartDOW", "HoldBack1", "HoldBack2", "HoldBack3", "RampUnits", "DwellUnits"}
             tblProfile.Columns.Add(New DataColumn(Name, GetType(String)))
         Next
         For Each Name As String In {"GuarSoakDev1", "GuarSoakDev2", "GuarSoakDev3", "GuarSoakDev4", "Rate1", "Rate2", "Rate3", "Rate4",
                                     "TargetSP1", "TargetSP2", "TargetSP3", "TargetSP4", "WaitValue1", "WaitValue2", "WaitValue3", "WaitValue4",
-                                    "HoldBackLim1", "HoldBackLim2", "HoldBackLim3", "FinalSP1", "FinalSP2", "FinalSP3"}
+                                    "HoldBackLimitLoop1", "HoldBackLimitLoop2", "HoldBackLimitLoop3", "FinalSP1", "FinalSP2", "FinalSP3"}
             tblProfile.Columns.Add(New DataColumn(Name, GetType(Double)))
         Next
         For Each Name As String In {"Hours", "Minutes", "Seconds", "JumpStep", "JumpCount", "Ch1PIDSet", "Ch2PIDSet", "EndF4SP1", "EndF4SP2",

@@ -7,7 +7,7 @@ Partial Public Class MCT4ProfileEditor
     ''' </summary>
     Private Sub NumberTxBx_TextChanged(sender As Object, e As EventArgs) Handles SP1TxBx.TextChanged, SP2TxBx.TextChanged, SP3TxBx.TextChanged, FinalSPTxBx1.TextChanged, FinalSPTxBx2.TextChanged, FinalSPTxBx3.TextChanged, HoldBackLimTxBx1.TextChanged, HoldBackLimTxBx2.TextChanged, HoldBackLimTxBx3.TextChanged, HourTxBx.TextChanged, MinTxBx.TextChanged, SecTxBx.TextChanged, JumpStepTxBx.TextChanged, JumpCntTxBx.TextChanged
         Dim Boxes() As TextBox = {SP1TxBx, SP2TxBx, SP3TxBx, FinalSPTxBx1, FinalSPTxBx2, FinalSPTxBx3, HoldBackLimTxBx1, HoldBackLimTxBx2, HoldBackLimTxBx3, HourTxBx, MinTxBx, SecTxBx, JumpStepTxBx, JumpCntTxBx}
-        Dim Columns() As String = {"TargetSP1", "TargetSP2", "TargetSP3", "FinalSP1", "FinalSP2", "FinalSP3", "HoldBackLim1", "HoldBackLim2", "HoldBackLim3", "Hours", "Minutes", "Seconds", "JumpStep", "JumpCount"}
+        Dim Columns() As String = {"TargetSP1", "TargetSP2", "TargetSP3", "FinalSP1", "FinalSP2", "FinalSP3", "HoldBackLimitLoop1", "HoldBackLimitLoop2", "HoldBackLimitLoop3", "Hours", "Minutes", "Seconds", "JumpStep", "JumpCount"}
         Dim Box As TextBox = CType(sender, TextBox)
         Dim Column As String = Columns(Array.IndexOf(Boxes, Box))
         Dim Temp As Double
@@ -34,12 +34,12 @@ Partial Public Class MCT4ProfileEditor
     ''' Writes the chosen item of an event, hold-back or ramp/dwell unit combo into the selected
     ''' step's row.
     ''' </summary>
-    Private Sub StepCmboBx_SelectedIndexChanged(sender As Object, e As EventArgs) Handles EventCmboBx1.SelectedIndexChanged, EventCmboBx2.SelectedIndexChanged, EventCmboBx3.SelectedIndexChanged, EventCmboBx4.SelectedIndexChanged, EventCmboBx5.SelectedIndexChanged, EventCmboBx6.SelectedIndexChanged, HoldBackCmBx1.SelectedIndexChanged, HoldBackCmBx2.SelectedIndexChanged, HoldBackCmBx3.SelectedIndexChanged, RampUnitCmBx.SelectedIndexChanged, DwellUnitCmBx.SelectedIndexChanged
+    Private Sub StepCmboBx_SelectedIndexChanged(sender As Object, e As EventArgs) Handles EventCmboBx1.SelectedIndexChanged, EventCmboBx2.SelectedIndexChanged, EventCmboBx3.SelectedIndexChanged, EventCmboBx4.SelectedIndexChanged, EventCmboBx5.SelectedIndexChanged, EventCmboBx6.SelectedIndexChanged, EventCmboBx7.SelectedIndexChanged, EventCmboBx8.SelectedIndexChanged, EventCmboBx9.SelectedIndexChanged, HoldBackCmBx1.SelectedIndexChanged, HoldBackCmBx2.SelectedIndexChanged, HoldBackCmBx3.SelectedIndexChanged, RampUnitCmBx.SelectedIndexChanged, DwellUnitCmBx.SelectedIndexChanged
         If IsLoaded = True Then
             SetupInfoTempInit()
             Try
                 Dim Combo As ComboBox = CType(sender, ComboBox)
-                Dim Column As String = Combo.Name.Replace("EventCmboBx", "EventOut").Replace("HoldBackCmBx", "HoldBack").Replace("CmBx", "")
+                Dim Column As String = Combo.Name.Replace("EventCmboBx", "EventOut").Replace("HoldBackCmBx", "HoldBack").Replace("CmBx", "s")
                 If StepLstBx.SelectedIndex <> -1 And Combo.SelectedIndex <> -1 Then
                     TempProfile.Rows(StepLstBx.SelectedIndex)(Column) = Combo.SelectedItem.ToString
                 End If
@@ -80,13 +80,13 @@ Partial Public Class MCT4ProfileEditor
         Try
             Dim Row As DataRow = TempProfile.Rows(Index)
             Dim Boxes() As TextBox = {SP1TxBx, SP2TxBx, SP3TxBx, FinalSPTxBx1, FinalSPTxBx2, FinalSPTxBx3, HoldBackLimTxBx1, HoldBackLimTxBx2, HoldBackLimTxBx3, HourTxBx, MinTxBx, SecTxBx, JumpStepTxBx, JumpCntTxBx}
-            Dim Columns() As String = {"TargetSP1", "TargetSP2", "TargetSP3", "FinalSP1", "FinalSP2", "FinalSP3", "HoldBackLim1", "HoldBackLim2", "HoldBackLim3", "Hours", "Minutes", "Seconds", "JumpStep", "JumpCount"}
+            Dim Columns() As String = {"TargetSP1", "TargetSP2", "TargetSP3", "FinalSP1", "FinalSP2", "FinalSP3", "HoldBackLimitLoop1", "HoldBackLimitLoop2", "HoldBackLimitLoop3", "Hours", "Minutes", "Seconds", "JumpStep", "JumpCount"}
             For i As Integer = 0 To Boxes.Length - 1
                 Boxes(i).Text = If(Row.IsNull(Columns(i)), If(Columns(i).StartsWith("Jump"), "1", "0"), Row(Columns(i)).ToString)
             Next
             ' A combo box keeps its choice when the row holds nothing for it.
-            Dim Combos() As ComboBox = {StepTypeCmboBx, EventCmboBx1, EventCmboBx2, EventCmboBx3, EventCmboBx4, EventCmboBx5, EventCmboBx6, HoldBackCmBx1, HoldBackCmBx2, HoldBackCmBx3, RampUnitCmBx, DwellUnitCmBx}
-            Dim ComboColumns() As String = {"StepType", "EventOut1", "EventOut2", "EventOut3", "EventOut4", "EventOut5", "EventOut6", "HoldBack1", "HoldBack2", "HoldBack3", "RampUnit", "DwellUnit"}
+            Dim Combos() As ComboBox = {StepTypeCmboBx, EventCmboBx1, EventCmboBx2, EventCmboBx3, EventCmboBx4, EventCmboBx5, EventCmboBx6, EventCmboBx7, EventCmboBx8, EventCmboBx9, HoldBackCmBx1, HoldBackCmBx2, HoldBackCmBx3, RampUnitCmBx, DwellUnitCmBx}
+            Dim ComboColumns() As String = {"StepType", "EventOut1", "EventOut2", "EventOut3", "EventOut4", "EventOut5", "EventOut6", "EventOut7", "EventOut8", "EventOut9", "HoldBack1", "HoldBack2", "HoldBack3", "RampUnits", "DwellUnits"}
             For i As Integer = 0 To Combos.Length - 1
                 If Not Row.IsNull(ComboColumns(i)) AndAlso Combos(i).Items.Contains(Row(ComboColumns(i)).ToString) Then
                     Combos(i).SelectedItem = Row(ComboColumns(i)).ToString
@@ -220,5 +220,58 @@ Partial Public Class MCT4ProfileEditor
 
     Private Sub ReturnBtn_Click(sender As Object, e As EventArgs) Handles ReturnBtn.Click
         Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Shows this unit's profile viewer, as ProfileEditor's View Profile does.
+    ''' </summary>
+    Private Sub ViewProfileBtn_Click(sender As Object, e As EventArgs) Handles ViewProfileBtn.Click
+        Try
+            SetupInfoTempInit()
+            If Profile1 IsNot Nothing Then Profile1.Show()
+        Catch
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' On leaving the box the setpoint shows with two decimals, as ProfileEditor's end setpoints do.
+    ''' </summary>
+    Private Sub SP1TxBx_Validated(sender As Object, e As EventArgs) Handles SP1TxBx.Validated
+        If IsLoaded = True And StepLstBx.SelectedIndex <> -1 Then
+            Dim SetPoint As Double
+            If Double.TryParse(SP1TxBx.Text, SetPoint) Then
+                SP1TxBx.Text = FormatNumber(SetPoint, 2)
+            Else
+                MessageBox.Show("Not a valid number")
+                SP1TxBx.Text = "0"
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Downloads a profile file exported by the F4/F4T profile editor to the MCT4 and starts it,
+    ''' through F4ProgramManager.
+    ''' </summary>
+    Private Async Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        If _isDownloading Then Exit Sub
+        SetupInfoTempInit()
+        Try
+            OpenFD.Filter = "Profile Files (*.xml)|*.xml"
+            If OpenFD.ShowDialog <> DialogResult.OK Then Exit Sub
+            _isDownloading = True
+            UpdateStatus("Downloading " & IO.Path.GetFileName(OpenFD.FileName))
+            Dim Manager As New F4ProgramManager.ProgramDownloadManager(ModbusClientFactory.CreateModbusClient(ComPort, SetupInfoTemp))
+            If Await Manager.ProcessF4Program(OpenFD.FileName) Then
+                ProfileNameTxBx.Text = F4ProgramXmlConverter.LoadProgramFromF4Xml(OpenFD.FileName).ProgramName
+                UpdateMainFormProgramName()
+                UpdateStatus("Download completed")
+            Else
+                UpdateStatus("Download failed")
+            End If
+        Catch ex As Exception
+            UpdateStatus("Download failed: " & ex.Message)
+        Finally
+            _isDownloading = False
+        End Try
     End Sub
 End Class

@@ -87,16 +87,22 @@ Partial Class MCT4ProfileEditor
         Me.ImportBtn = New Button() With {.Name = "ImportBtn", .Location = New Point(694, 40), .Size = New Size(100, 26), .TabIndex = 24, .Text = "Import", .UseVisualStyleBackColor = True}
         Me.EventOutGrpBx = New GroupBox() With {.Name = "EventOutGrpBx", .Location = New Point(586, 42), .Size = New Size(480, 180), .TabIndex = 25, .Text = "Event Out"}
         Me.EventCmboBx6 = New ComboBox() With {.Name = "EventCmboBx6", .Location = New Point(240, 24), .Size = New Size(110, 24), .TabIndex = 26}
+        Me.EventCmboBx6.Items.AddRange(New Object() {"Off", "On"})
         Me.EventOutLbl6 = New Label() With {.Name = "EventOutLbl6", .Location = New Point(356, 24), .Size = New Size(100, 20), .TabIndex = 27, .Text = "Event Out 6"}
         Me.EventCmboBx5 = New ComboBox() With {.Name = "EventCmboBx5", .Location = New Point(8, 136), .Size = New Size(110, 24), .TabIndex = 28}
+        Me.EventCmboBx5.Items.AddRange(New Object() {"Off", "On"})
         Me.EventOutLbl5 = New Label() With {.Name = "EventOutLbl5", .Location = New Point(124, 136), .Size = New Size(100, 20), .TabIndex = 29, .Text = "Event Out 5"}
         Me.EventCmboBx4 = New ComboBox() With {.Name = "EventCmboBx4", .Location = New Point(8, 108), .Size = New Size(110, 24), .TabIndex = 30}
+        Me.EventCmboBx4.Items.AddRange(New Object() {"Off", "On"})
         Me.EventOutLbl4 = New Label() With {.Name = "EventOutLbl4", .Location = New Point(124, 108), .Size = New Size(100, 20), .TabIndex = 31, .Text = "Event Out 4"}
         Me.EventCmboBx3 = New ComboBox() With {.Name = "EventCmboBx3", .Location = New Point(8, 80), .Size = New Size(110, 24), .TabIndex = 32}
+        Me.EventCmboBx3.Items.AddRange(New Object() {"Off", "On"})
         Me.EventOutLbl3 = New Label() With {.Name = "EventOutLbl3", .Location = New Point(124, 80), .Size = New Size(100, 20), .TabIndex = 33, .Text = "Event Out 3"}
         Me.EventCmboBx2 = New ComboBox() With {.Name = "EventCmboBx2", .Location = New Point(8, 52), .Size = New Size(110, 24), .TabIndex = 34}
+        Me.EventCmboBx2.Items.AddRange(New Object() {"Off", "On"})
         Me.EventOutLbl2 = New Label() With {.Name = "EventOutLbl2", .Location = New Point(124, 52), .Size = New Size(100, 20), .TabIndex = 35, .Text = "Event Out 2"}
         Me.EventCmboBx1 = New ComboBox() With {.Name = "EventCmboBx1", .Location = New Point(8, 24), .Size = New Size(110, 24), .TabIndex = 36}
+        Me.EventCmboBx1.Items.AddRange(New Object() {"Off", "On"})
         Me.EventOutLbl1 = New Label() With {.Name = "EventOutLbl1", .Location = New Point(124, 24), .Size = New Size(100, 20), .TabIndex = 37, .Text = "Event Out 1"}
         Me.TimeGrpBx = New GroupBox() With {.Name = "TimeGrpBx", .Location = New Point(8, 230), .Size = New Size(440, 90), .TabIndex = 38, .Text = "Time"}
         Me.SecTxBx = New TextBox() With {.Name = "SecTxBx", .Location = New Point(8, 24), .Size = New Size(100, 22), .TabIndex = 39}
@@ -111,6 +117,7 @@ Partial Class MCT4ProfileEditor
         Me.JumpStepLbl = New Label() With {.Name = "JumpStepLbl", .Location = New Point(326, 24), .Size = New Size(100, 20), .TabIndex = 48, .Text = "Jump Step"}
         Me.HrLbl = New Label() With {.Name = "HrLbl", .Location = New Point(114, 52), .Size = New Size(100, 20), .TabIndex = 49, .Text = "Hr"}
         Me.StepTypeCmboBx = New ComboBox() With {.Name = "StepTypeCmboBx", .Location = New Point(8, 8), .Size = New Size(110, 24), .TabIndex = 50}
+        Me.StepTypeCmboBx.Items.AddRange(New Object() {"Ramp", "Soak", "Jump", "End"})
         Me.Label4 = New Label() With {.Name = "Label4", .Location = New Point(124, 8), .Size = New Size(100, 20), .TabIndex = 51, .Text = "Step Type"}
         Me.CurrentStepLbl = New Label() With {.Name = "CurrentStepLbl", .Location = New Point(800, 40), .Size = New Size(100, 20), .TabIndex = 52, .Text = "Current Step"}
         Me.OpenFD = New OpenFileDialog()
@@ -120,18 +127,22 @@ Partial Class MCT4ProfileEditor
         Me.HoldbackLimLbl1 = New Label() With {.Name = "HoldbackLimLbl1", .Location = New Point(114, 24), .Size = New Size(100, 20), .TabIndex = 55, .Text = "Holdback Lim 1"}
         Me.HoldBackLbl1 = New Label() With {.Name = "HoldBackLbl1", .Location = New Point(220, 24), .Size = New Size(100, 20), .TabIndex = 56, .Text = "Hold Back 1"}
         Me.HoldBackCmBx1 = New ComboBox() With {.Name = "HoldBackCmBx1", .Location = New Point(326, 24), .Size = New Size(110, 24), .TabIndex = 57}
+        Me.HoldBackCmBx1.Items.AddRange(New Object() {"Disabled", "Deviation Band"})
         Me.Label8 = New Label() With {.Name = "Label8", .Location = New Point(8, 54), .Size = New Size(100, 20), .TabIndex = 58, .Text = ""}
         Me.RampDwellGrpBx = New GroupBox() With {.Name = "RampDwellGrpBx", .Location = New Point(466, 328), .Size = New Size(460, 90), .TabIndex = 59, .Text = "Ramp Dwell"}
         Me.DwellUnitLbl = New Label() With {.Name = "DwellUnitLbl", .Location = New Point(8, 24), .Size = New Size(100, 20), .TabIndex = 60, .Text = "Dwell Unit"}
         Me.DwellUnitCmBx = New ComboBox() With {.Name = "DwellUnitCmBx", .Location = New Point(114, 24), .Size = New Size(110, 24), .TabIndex = 61}
+        Me.DwellUnitCmBx.Items.AddRange(New Object() {"HH:MM", "MM:SS"})
         Me.RampUnitLbl = New Label() With {.Name = "RampUnitLbl", .Location = New Point(230, 24), .Size = New Size(100, 20), .TabIndex = 62, .Text = "Ramp Unit"}
         Me.RampUnitCmBx = New ComboBox() With {.Name = "RampUnitCmBx", .Location = New Point(336, 24), .Size = New Size(110, 24), .TabIndex = 63}
+        Me.RampUnitCmBx.Items.AddRange(New Object() {"HH:MM", "MM:SS"})
         Me.Label14 = New Label() With {.Name = "Label14", .Location = New Point(8, 54), .Size = New Size(100, 20), .TabIndex = 64, .Text = ""}
         Me.HoldbackGrpBx2 = New GroupBox() With {.Name = "HoldbackGrpBx2", .Location = New Point(8, 426), .Size = New Size(450, 90), .TabIndex = 65, .Text = "Holdback 2"}
         Me.HoldBackLimTxBx2 = New TextBox() With {.Name = "HoldBackLimTxBx2", .Location = New Point(8, 24), .Size = New Size(100, 22), .TabIndex = 66}
         Me.HoldbackLimLbl2 = New Label() With {.Name = "HoldbackLimLbl2", .Location = New Point(114, 24), .Size = New Size(100, 20), .TabIndex = 67, .Text = "Holdback Lim 2"}
         Me.HoldBackLbl2 = New Label() With {.Name = "HoldBackLbl2", .Location = New Point(220, 24), .Size = New Size(100, 20), .TabIndex = 68, .Text = "Hold Back 2"}
         Me.HoldBackCmBx2 = New ComboBox() With {.Name = "HoldBackCmBx2", .Location = New Point(326, 24), .Size = New Size(110, 24), .TabIndex = 69}
+        Me.HoldBackCmBx2.Items.AddRange(New Object() {"Disabled", "Deviation Band"})
         Me.Label11 = New Label() With {.Name = "Label11", .Location = New Point(8, 54), .Size = New Size(100, 20), .TabIndex = 70, .Text = ""}
         Me.FinalSPGrpBx1 = New GroupBox() With {.Name = "FinalSPGrpBx1", .Location = New Point(466, 426), .Size = New Size(334, 62), .TabIndex = 71, .Text = "Final SP 1"}
         Me.FinalSPTxBx1 = New TextBox() With {.Name = "FinalSPTxBx1", .Location = New Point(8, 24), .Size = New Size(100, 22), .TabIndex = 72}
@@ -141,12 +152,15 @@ Partial Class MCT4ProfileEditor
         Me.FinalSPTxBx2 = New TextBox() With {.Name = "FinalSPTxBx2", .Location = New Point(8, 24), .Size = New Size(100, 22), .TabIndex = 76}
         Me.FinalSPLbl2 = New Label() With {.Name = "FinalSPLbl2", .Location = New Point(114, 24), .Size = New Size(100, 20), .TabIndex = 77, .Text = "Final SP 2"}
         Me.Label19 = New Label() With {.Name = "Label19", .Location = New Point(220, 24), .Size = New Size(100, 20), .TabIndex = 78, .Text = ""}
-        Me.Button1 = New Button() With {.Name = "Button1", .Location = New Point(906, 40), .Size = New Size(100, 26), .TabIndex = 79, .Text = "Button1", .UseVisualStyleBackColor = True}
+        Me.Button1 = New Button() With {.Name = "Button1", .Location = New Point(906, 40), .Size = New Size(100, 26), .TabIndex = 79, .Text = "Download F4 File", .UseVisualStyleBackColor = True}
         Me.EventCmboBx9 = New ComboBox() With {.Name = "EventCmboBx9", .Location = New Point(240, 108), .Size = New Size(110, 24), .TabIndex = 80}
+        Me.EventCmboBx9.Items.AddRange(New Object() {"Off", "On"})
         Me.EventOutLbl9 = New Label() With {.Name = "EventOutLbl9", .Location = New Point(356, 108), .Size = New Size(100, 20), .TabIndex = 81, .Text = "Event Out 9"}
         Me.EventCmboBx8 = New ComboBox() With {.Name = "EventCmboBx8", .Location = New Point(240, 80), .Size = New Size(110, 24), .TabIndex = 82}
+        Me.EventCmboBx8.Items.AddRange(New Object() {"Off", "On"})
         Me.EventOutLbl8 = New Label() With {.Name = "EventOutLbl8", .Location = New Point(356, 80), .Size = New Size(100, 20), .TabIndex = 83, .Text = "Event Out 8"}
         Me.EventCmboBx7 = New ComboBox() With {.Name = "EventCmboBx7", .Location = New Point(240, 52), .Size = New Size(110, 24), .TabIndex = 84}
+        Me.EventCmboBx7.Items.AddRange(New Object() {"Off", "On"})
         Me.EventOutLbl7 = New Label() With {.Name = "EventOutLbl7", .Location = New Point(356, 52), .Size = New Size(100, 20), .TabIndex = 85, .Text = "Event Out 7"}
         Me.ControlGrpBx3 = New GroupBox() With {.Name = "ControlGrpBx3", .Location = New Point(8, 524), .Size = New Size(228, 62), .TabIndex = 86, .Text = "Control 3"}
         Me.SP3TxBx = New TextBox() With {.Name = "SP3TxBx", .Location = New Point(8, 24), .Size = New Size(100, 22), .TabIndex = 87}
@@ -160,6 +174,7 @@ Partial Class MCT4ProfileEditor
         Me.HoldbackLimLbl3 = New Label() With {.Name = "HoldbackLimLbl3", .Location = New Point(114, 24), .Size = New Size(100, 20), .TabIndex = 95, .Text = "Holdback Lim 3"}
         Me.HoldBackLbl3 = New Label() With {.Name = "HoldBackLbl3", .Location = New Point(220, 24), .Size = New Size(100, 20), .TabIndex = 96, .Text = "Hold Back 3"}
         Me.HoldBackCmBx3 = New ComboBox() With {.Name = "HoldBackCmBx3", .Location = New Point(326, 24), .Size = New Size(110, 24), .TabIndex = 97}
+        Me.HoldBackCmBx3.Items.AddRange(New Object() {"Disabled", "Deviation Band"})
         Me.Label10 = New Label() With {.Name = "Label10", .Location = New Point(8, 54), .Size = New Size(100, 20), .TabIndex = 98, .Text = ""}
         Me.StatusLabel = New Label() With {.Name = "StatusLabel", .Location = New Point(1012, 40), .Size = New Size(100, 20), .TabIndex = 99, .Text = "Status"}
         Me.SuspendLayout()

@@ -258,7 +258,7 @@ Partial Public Class ProfileEditor
             SaveFD.Filter = "Profile Files (*.xml)|*.xml"
             SaveFD.FileName = ProfileNameTxBx.Text
             If SaveFD.ShowDialog = DialogResult.OK Then
-                If TempProfile.TableName = "" Then TempProfile.TableName = "ProfileDataTable"
+                TempProfile.TableName = "ProfileDataTable"
                 TempProfile.WriteXml(SaveFD.FileName, XmlWriteMode.WriteSchema)
                 FileLbl.Text = SaveFD.FileName
                 FileLbl.Visible = True

@@ -110,7 +110,7 @@ Partial Class ProfileEditor
         Me.WaitCondCmboBx2 = New ComboBox() With {.Name = "WaitCondCmboBx2", .Location = New Point(326, 52), .Size = New Size(110, 24), .TabIndex = 42}
         Me.WaitCondCmboBx1 = New ComboBox() With {.Name = "WaitCondCmboBx1", .Location = New Point(326, 24), .Size = New Size(110, 24), .TabIndex = 43}
         Me.ViewProfileBtn = New Button() With {.Name = "ViewProfileBtn", .Location = New Point(220, 109), .Size = New Size(100, 26), .TabIndex = 44, .Text = "View Profile", .UseVisualStyleBackColor = True}
-        Me.CreateProfileBtn = New Button() With {.Name = "CreateProfileBtn", .Location = New Point(326, 109), .Size = New Size(100, 26), .TabIndex = 45, .Text = "Create Profile", .UseVisualStyleBackColor = True}
+        Me.CreateProfileBtn = New Button() With {.Name = "CreateProfileBtn", .Location = New Point(326, 109), .Size = New Size(100, 26), .TabIndex = 45, .Text = "Create New Profile", .UseVisualStyleBackColor = True}
         Me.JumpProfileTxBx = New TextBox() With {.Name = "JumpProfileTxBx", .Location = New Point(114, 24), .Size = New Size(100, 22), .TabIndex = 46}
         Me.JumpProfileLbl = New Label() With {.Name = "JumpProfileLbl", .Location = New Point(220, 24), .Size = New Size(100, 20), .TabIndex = 47, .Text = "Jump Profile"}
         Me.EndSP2TxBx = New TextBox() With {.Name = "EndSP2TxBx", .Location = New Point(230, 52), .Size = New Size(100, 22), .TabIndex = 48}

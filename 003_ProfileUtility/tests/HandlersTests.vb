@@ -49,7 +49,7 @@ Public Class SetupGraphAndMCT4EditorHandlerTests
             Editor.SP1TxBx.Text = "250.5"
             Editor.HoldBackLimTxBx2.Text = "3"
             Assert.Equal(250.5, CDbl(Editor.TempProfile.Rows(1)("TargetSP1")))
-            Assert.Equal(3.0, CDbl(Editor.TempProfile.Rows(1)("HoldBackLim2")))
+            Assert.Equal(3.0, CDbl(Editor.TempProfile.Rows(1)("HoldBackLimitLoop2")))
             Assert.Equal(100.0, CDbl(Editor.TempProfile.Rows(0)("TargetSP1")))
 
             Editor.InsertBeforeBtn.PerformClick()

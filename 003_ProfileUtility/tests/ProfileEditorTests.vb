@@ -1,0 +1,137 @@
+Imports System.IO
+Imports System.Reflection
+
+''' <summary>
+''' The profile editors' files and programs: a profile made with Create New Profile saved and read
+''' back, the MCT4 editor's steps as the MCT4 program download reads them, and its Excel and XML files.
+''' </summary>
+Public Class ProfileEditorTests
+
+    Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+
+    Private Shared Function Find(Parent As Control, Match As Func(Of Control, Boolean)) As Control
+        For Each Child As Control In Parent.Controls
+            If Match(Child) Then Return Child
+            Dim Found = Find(Child, Match)
+            If Found IsNot Nothing Then Return Found
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>Types FileName into the next file dialog and presses its Save or Open button.</summary>
+    Private Shared Sub AnswerFileDialog(FileName As String, ButtonText As String)
+        Dim Answer As New Timer With {.Interval = 300}
+        AddHandler Answer.Tick, Sub()
+                                    Dim Dialog = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.GetType().Name = "DialogForm")
+                                    If Dialog Is Nothing Then Return
+                                    Answer.Stop()
+                                    Find(Dialog, Function(c) TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown).Text = FileName
+                                    CType(Find(Dialog, Function(c) TypeOf c Is Button AndAlso c.Text.Replace("&", "") = ButtonText), Button).PerformClick()
+                                End Sub
+        Answer.Start()
+    End Sub
+
+    Private Shared Sub Click(Target As Object, Handler As String)
+        Target.GetType().GetMethod(Handler, Flags).Invoke(Target, New Object() {Target, EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub CreatedProfileIsSavedAsAProfileFileThatReadsBack()
+        Dim Editor As New ProfileEditor With {.Text = "Profile Editor 1"}
+        Editor.TempProfile = CType(GetType(ProfileEditor).GetMethod("GetProfile", Flags).Invoke(Editor, Nothing), DataTable)
+        GetType(ProfileEditor).GetField("IsLoaded", Flags).SetValue(Editor, True)
+        Assert.Equal("Create New Profile", Editor.CreateProfileBtn.Text)
+        Click(Editor, "Button1_Click_2")
+        Editor.StepTypeCmboBx.SelectedItem = "Soak"
+        Editor.SP1TxBx.Text = "80"
+        Editor.MinTxBx.Text = "5"
+        Dim FileName As String = Path.Combine(Path.GetTempPath(), "ProfileEditorTests-created.xml")
+        File.Delete(FileName)
+        AnswerFileDialog(FileName, "Save")
+        Click(Editor, "ExportBtn_Click")
+
+        Dim Other As New ProfileEditor
+        Other.ImportProfileFile(FileName)
+        Assert.Equal({"Soak"}, Other.StepLstBx.Items.Cast(Of Object).Select(Function(i) i.ToString).ToArray())
+        Assert.Equal(80.0, CDbl(Other.TempProfile.Rows(0)("TargetSP1")))
+        Assert.Equal("NewProfile", Other.ProfileNameTxBx.Text)
+        ' The same file is what the MCT4 editor's "Download F4 File" reads.
+        Dim Program As AutomaticProgram = F4ProgramXmlConverter.LoadProgramFromF4Xml(FileName)
+        Assert.Equal(StepType.Soak, Program.Steps(0).StepType)
+        Assert.Equal(80, Program.Steps(0).RampTargetSetpointLoop1)
+        Assert.Equal(5, Program.Steps(0).DwellTime)
+    End Sub
+
+    <Fact>
+    Public Sub MCT4EditorStepsReachTheProgramWithTheirUnitsAndHoldback()
+        Dim Editor As New MCT4ProfileEditor With {.Text = "Profile Editor 1"}
+        Editor.Show()
+        Try
+            Editor.StepTypeCmboBx.SelectedItem = "Ramp"
+            Editor.RampUnitCmBx.SelectedItem = "MM:SS"
+            Editor.HoldBackLimTxBx1.Text = "5"
+            Editor.SP1TxBx.Text = "150"
+            Editor.MinTxBx.Text = "2"
+            Editor.SecTxBx.Text = "5"
+            Editor.EventCmboBx8.SelectedItem = "On"
+            Editor.InsertAfterBtn.PerformClick()
+            Editor.StepTypeCmboBx.SelectedItem = "End"
+            Assert.Equal({"Ramp", "End"}, Editor.StepLstBx.Items.Cast(Of Object).Select(Function(i) i.ToString).ToArray())
+
+            Dim Program As AutomaticProgram = DataTableProgramConverter.LoadProgramFromDataTable(Editor.TempProfile)
+            Assert.Equal(RampUnits.MinutesSeconds, Program.RampUnits)
+            Assert.Equal(5, Program.HoldbackLimitLoop1)
+            Assert.Equal(2, Program.Steps.Count)
+            Assert.Equal(205, Program.Steps(0).RampTime)
+            Assert.Equal(150, Program.Steps(0).RampTargetSetpointLoop1)
+            Assert.True(Program.Steps(0).Event8)
+            Assert.Equal(StepType.EndStep, Program.Steps(1).StepType)
+        Finally
+            Editor.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MCT4EditorExportsToExcelAndToAFileThatImportsBack()
+        MainStartup.SetupInfo1.PV1Name = "Temp"
+        Dim Editor As New MCT4ProfileEditor With {.Text = "Profile Editor 1"}
+        Editor.Show()
+        Try
+            Editor.ProfileNameTxBx.Text = "Bake"
+            Editor.StepTypeCmboBx.SelectedItem = "Soak"
+            Editor.SP1TxBx.Text = "120"
+            Editor.InsertAfterBtn.PerformClick()
+            Editor.StepTypeCmboBx.SelectedItem = "End"
+            Editor.TempProfile.Rows(0)("ProfileName") = "Bake"
+
+            Dim Book As String = Path.Combine(Path.GetTempPath(), "ProfileEditorTests-mct4.xlsx")
+            File.Delete(Book)
+            AnswerFileDialog(Book, "Save")
+            Editor.ExcelExportBtn.PerformClick()
+            Using Workbook As New ClosedXML.Excel.XLWorkbook(Book)
+                Dim Sheet = Workbook.Worksheet("Profile_Bake")
+                Assert.Equal("Step Number", Sheet.Cell(3, 1).GetString())
+                Dim TypeColumn = Sheet.Row(3).CellsUsed().First(Function(c) c.GetString() = "Step Type").Address.ColumnNumber
+                Dim SPColumn = Sheet.Row(3).CellsUsed().First(Function(c) c.GetString() = "Temp Target Setpoint").Address.ColumnNumber
+                Assert.Equal("Soak", Sheet.Cell(4, TypeColumn).GetString())
+                Assert.Equal(120.0, Sheet.Cell(4, SPColumn).GetDouble())
+                Assert.Equal("End", Sheet.Cell(5, TypeColumn).GetString())
+            End Using
+
+            Dim Saved As String = Path.Combine(Path.GetTempPath(), "ProfileEditorTests-mct4.xml")
+            File.Delete(Saved)
+            AnswerFileDialog(Saved, "Save")
+            Editor.ExportBtn.PerformClick()
+            Editor.CreateProfileBtn.PerformClick()
+            Assert.Equal(1, Editor.TempProfile.Rows.Count)
+            AnswerFileDialog(Saved, "Open")
+            Editor.ImportBtn.PerformClick()
+            Assert.Equal({"Soak", "End"}, Editor.StepLstBx.Items.Cast(Of Object).Select(Function(i) i.ToString).ToArray())
+            Assert.Equal("Bake", Editor.ProfileNameTxBx.Text)
+            Assert.Equal("120", Editor.SP1TxBx.Text)
+        Finally
+            Editor.Close()
+        End Try
+    End Sub
+
+End Class
