@@ -996,7 +996,7 @@ Partial Public Class Analog
         AddHandler ContextMenuStrip1.Items("EditMenu").Click, AddressOf EditModeBtn_Click
         AddHandler ContextMenuStrip1.Items("SaveMenu").Click, AddressOf Button1_Click_1
         AddHandler ContextMenuStrip1.Items("FontMenu").Click, AddressOf IncreaseBtn_Click
-        AddHandler ContextMenuStrip1.Items("StartUpMenu").Click, AddressOf Startup_Click_1
+        AddHandler ContextMenuStrip1.Items("StartupMenu").Click, AddressOf Startup_Click_1
 
         ' Both flags are cleared only after the menu wiring succeeds.
         isInitialLoad = False

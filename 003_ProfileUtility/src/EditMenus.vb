@@ -183,7 +183,7 @@ Public Class EditMenus
                 Alarm2 = IAlarm2_1
                 SetupGraph = ISetupGraph1
                 NewTab = MainStartup.F4T1
-                Tune = Itune11
+                Tune = Itune1
 
             Case 2
                 SetupInfoTemp = MainStartup.SetupInfo2

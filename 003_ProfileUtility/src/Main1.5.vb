@@ -324,7 +324,7 @@ Partial Public Class Main1
                 SetupGraph = My.Forms.ISetupGraph10
                 SetupGraph.Text = "Setup Graph 10"
             Case 11
-                SetupGraph = My.Forms.ISetupGraph1
+                SetupGraph = My.Forms.ISetupGraph11
                 SetupGraph.Text = "Setup Graph 11"
             Case 12
                 SetupGraph = My.Forms.ISetupGraph12

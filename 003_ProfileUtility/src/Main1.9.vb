@@ -124,6 +124,9 @@ Partial Public Class Main1
                 Case "ControlMain24"
                     IAlarm2_24.Text = "Alarm 24"
                     IAlarm2_24.Show()
+                Case "ControlMain25"
+                    IAlarm2_25.Text = "Alarm 25"
+                    IAlarm2_25.Show()
                 Case "ControlMain26"
                     IAlarm2_26.Text = "Alarm 26"
                     IAlarm2_26.Show()

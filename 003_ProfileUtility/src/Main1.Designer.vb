@@ -386,6 +386,8 @@ Partial Class Main1
         Legend1.Docking = System.Windows.Forms.DataVisualization.Charting.Docking.Top
         Legend1.Name = "Legend1"
         Me.Chart1.Legends.Add(Legend1)
+        Me.Chart1.Location = New System.Drawing.Point(3, 27)
+        Me.Chart1.Size = New System.Drawing.Size(920, 560)
         Me.Chart1.Name = "Chart1"
         Me.Chart1.Series.Add(New System.Windows.Forms.DataVisualization.Charting.Series With {.Name = "Zone 1", .ChartArea = "ChartArea1", .Legend = "Legend1", .ChartType = System.Windows.Forms.DataVisualization.Charting.SeriesChartType.FastLine, .BorderWidth = 2})
         Me.Chart1.Series.Add(New System.Windows.Forms.DataVisualization.Charting.Series With {.Name = "Zone 2", .ChartArea = "ChartArea1", .Legend = "Legend1", .ChartType = System.Windows.Forms.DataVisualization.Charting.SeriesChartType.FastLine, .BorderWidth = 2})
@@ -1645,8 +1647,8 @@ Partial Class Main1
         Me.ImageList1.ColorDepth = System.Windows.Forms.ColorDepth.Depth8Bit
         Me.ImageList1.ImageSize = New System.Drawing.Size(16, 16)
         Me.ImageList1.TransparentColor = System.Drawing.Color.Transparent
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.Controls.Add(Me.EventGrpBx)
         Me.Controls.Add(Me.ProfileGrpBx)
         Me.Controls.Add(Me.PIDHeatValue1)

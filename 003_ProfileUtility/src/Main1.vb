@@ -258,10 +258,10 @@ Partial Public Class Main1
 
     Public LimitTempAddr As Integer     'Current Temp
     Public LimitTempAddr2 As Integer     'Current Temp
-    Public ZoneTempAddr1 As Integer
-    Public ZoneTempAddr2 As Integer
-    Public ZoneTempAddr3 As Integer
-    Public ZoneTempAddr4 As Integer
+    Public ZoneTempAddr1 As Integer = 2820
+    Public ZoneTempAddr2 As Integer = 2980
+    Public ZoneTempAddr3 As Integer = 3140
+    Public ZoneTempAddr4 As Integer = 3300
     Public ZoneTempAddr5 As Integer
     Public ZoneTempAddr6 As Integer
     Public ZoneTempAddr7 As Integer

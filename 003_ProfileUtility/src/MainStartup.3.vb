@@ -23,7 +23,7 @@ Partial Public Class MainStartup
         Dim currentProcess = System.Diagnostics.Process.GetCurrentProcess()
 
         ' Define debug folder path
-        Dim debugFolderPath As String = "C:\ProgramData\ProcessView\Debug Files"
+        Dim debugFolderPath As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView", "Debug Files")
         ' One log per calendar day, named from the local date, e.g. ProcessViewCrashError_
         ' followed by eight digits for year, month and day. Cleanup parses the name in the same
         ' format.

@@ -1998,9 +1998,9 @@ Public Class MonitorChart
         gfx.DrawString(MainStartup.MainTab.SelectedTab.Text & " Trend Chart" & "                    Date: " &
                        Me.DateLabel.Text, font3, XBrushes.Navy, New XRect(20, 10, page.Width.Point, page.Height.Point), XStringFormats.TopLeft)
 
-        '     ************* RETRIEVE THE CHART OFF THE CLIPBOARD   *************
+        '     ************* RETRIEVE THE CHART (the image put on the clipboard; Mono's clipboard gives no image back)   *************
         Dim ximage As Image
-        ximage = My.Computer.Clipboard.GetImage
+        ximage = New Bitmap(stream)
         '      *************  PASTE THE CHART IMAGE INTO GFX   *************
         Dim png As New MemoryStream : ximage.Save(png, System.Drawing.Imaging.ImageFormat.Png)
         gfx.DrawImage(PdfSharp.Drawing.XImage.FromStream(png), 20, 105)
@@ -2013,8 +2013,12 @@ Public Class MonitorChart
         If (SaveFD.ShowDialog() = Windows.Forms.DialogResult.OK) Then
             Dim strFileName As String = SaveFD.FileName
             pdf.Save(strFileName)
-            ' Opens the saved file with the program Windows associates with .pdf.
-            Process.Start(strFileName)
+            ' Opens the saved file with the program Windows associates with .pdf. Mono has no such
+            ' association for a document (Win32Exception); the saved file is kept, as in BatchInfo.
+            Try
+                Process.Start(strFileName)
+            Catch ex As System.ComponentModel.Win32Exception
+            End Try
             SaveFD.Dispose()
         Else
             SaveFD.Dispose()

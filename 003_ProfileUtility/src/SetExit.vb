@@ -48,6 +48,27 @@ Partial Public Class SetExit
             End If
         Next
         ControlMain.EventGrpBx.Visible = AnyUsed
+
+        ' Each zone in use shows its name and process value on the panel, and each loop in use its
+        ' setpoint, current setpoint and heat output, as F4SetupExit does for the F4.
+        Dim ZoneButtons() As Object = {SetupInfoTemp.ZoneButton1, SetupInfoTemp.ZoneButton2, SetupInfoTemp.ZoneButton3, SetupInfoTemp.ZoneButton4}
+        Dim ZoneNames() As Object = {SetupInfoTemp.ZoneName1, SetupInfoTemp.ZoneName2, SetupInfoTemp.ZoneName3, SetupInfoTemp.ZoneName4}
+        Dim Loops() As Object = {SetupInfoTemp.Loop1, SetupInfoTemp.Loop2, SetupInfoTemp.Loop3, SetupInfoTemp.Loop4}
+        For i As Integer = 0 To 3
+            If ZoneButtons(i) = "YES" Then
+                Choose(i + 1, ControlMain.Zone1Lbl, ControlMain.Zone2Lbl, ControlMain.Zone3Lbl, ControlMain.Zone4Lbl).Text = ZoneNames(i)
+                Choose(i + 1, ControlMain.Zone1Lbl, ControlMain.Zone2Lbl, ControlMain.Zone3Lbl, ControlMain.Zone4Lbl).Visible = True
+                Choose(i + 1, ControlMain.ZoneValue1, ControlMain.ZoneValue2, ControlMain.ZoneValue3, ControlMain.ZoneValue4).Visible = True
+            End If
+            If Loops(i) = "YES" Then
+                For Each Shown As Control In Choose(i + 1, {ControlMain.SPLbl1, ControlMain.SPValue1, ControlMain.CurSPLbl1, ControlMain.CurSPValue1, ControlMain.PIDHeatLbl1, ControlMain.PIDHeatValue1},
+                                                          {ControlMain.SPLbl2, ControlMain.SPValue2, ControlMain.CurSPLbl2, ControlMain.CurSPValue2, ControlMain.PIDHeatLbl2, ControlMain.PIDHeatValue2},
+                                                          {ControlMain.SPLbl3, ControlMain.SPValue3, ControlMain.CurSPLbl3, ControlMain.CurSPValue3, ControlMain.PIDHeatLbl3, ControlMain.PIDHeatValue3},
+                                                          {ControlMain.SPLbl4, ControlMain.SPValue4, ControlMain.CurSPLbl4, ControlMain.CurSPValue4, ControlMain.PIDHeatLbl4, ControlMain.PIDHeatValue4})
+                    Shown.Visible = True
+                Next
+            End If
+        Next
     End Sub
 
 End Class

@@ -793,14 +793,14 @@ Public Class SetupEditExit
             If setupInfoTemp.ProfileUsed = False AndAlso setupInfoTemp.F4ChannelNumber = 0 Then
                 For i As Integer = 1 To 4
                     ' Loop{i} must hold a value; Init step 4 stores "" at worst. A Nothing value
-                    ' makes ToString throw. Each GetField must also find a public field, or
-                    ' SetValue throws. Either way the Catch skips the layout switch below.
+                    ' makes ToString throw, and the Catch skips the layout switch below. Each loop's
+                    ' setpoint and process-value controls show only when the loop is in use.
                     Dim loopYes As Boolean = (setupInfoTemp.GetType().GetProperty($"Loop{i}").GetValue(setupInfoTemp).ToString() = "YES")
-                    controlMain.GetType().GetField($"SP{i}Value").SetValue(controlMain, loopYes)
-                    controlMain.GetType().GetField($"SPLabel{i}").SetValue(controlMain, loopYes)
-                    controlMain.GetType().GetField($"SPBtn{i}").SetValue(controlMain, loopYes)
-                    controlMain.GetType().GetField($"PVValue{i}").SetValue(controlMain, loopYes)
-                    controlMain.GetType().GetField($"PVLabel{i}").SetValue(controlMain, loopYes)
+                    controlMain.Controls.Find($"SP{i}Value", True)(0).Visible = loopYes
+                    controlMain.Controls.Find($"SPLabel{i}", True)(0).Visible = loopYes
+                    controlMain.Controls.Find($"SPBtn{i}", True)(0).Visible = loopYes
+                    controlMain.Controls.Find($"PVValue{i}", True)(0).Visible = loopYes
+                    controlMain.Controls.Find($"PVLabel{i}", True)(0).Visible = loopYes
                 Next
 
                 controlMain.SetPointGrpBx.Visible = True

@@ -273,6 +273,24 @@ Partial Public Class SetupGraph
     End Sub
 
     ''' <summary>
+    ''' The panel fills the boxes from its setup right after the first Show (StartGraph.Trending);
+    ''' Shown comes after that, so only the user's own changes reach the chart and the setup.
+    ''' </summary>
+    Private Sub SetupGraph_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        IsLoaded = True
+    End Sub
+
+    ''' <summary>
+    ''' The panel closes its start-up window (Main1.PerformFinalUIUpdates) and Return closes it too,
+    ''' so the window its menu opens is a new instance: its pens are set from the station's setup,
+    ''' as StartGraph.Trending does for the first one.
+    ''' </summary>
+    Private Sub SetupGraph_Load(sender As Object, e As EventArgs) Handles Me.Load
+        SelectForm.Used(Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, Me, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
+        If ControlMain IsNot Nothing Then SetPen.Values(SetupInfoTemp, ControlMain, Me)
+    End Sub
+
+    ''' <summary>
     ''' Applies the form's choices to the trend chart, saves the setup and closes the form.
     ''' </summary>
     Private Sub ReturnBtn_Click(sender As Object, e As EventArgs) Handles ReturnBtn.Click

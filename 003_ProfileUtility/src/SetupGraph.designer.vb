@@ -132,6 +132,7 @@ Partial Class SetupGraph
         Me.LeftScaleCkBx = New CheckBox() With {.Name = "LeftScaleCkBx", .Location = New Point(124, 84), .Size = New Size(110, 22), .TabIndex = 70, .Text = "Left Scale"}
         Me.SampleBtn = New Button() With {.Name = "SampleBtn", .Location = New Point(124, 8), .Size = New Size(100, 26), .TabIndex = 71, .Text = "Sample", .UseVisualStyleBackColor = True}
         Me.UnitsCmboBx = New ComboBox() With {.Name = "UnitsCmboBx", .Location = New Point(230, 8), .Size = New Size(110, 24), .TabIndex = 72}
+        Me.UnitsCmboBx.Items.AddRange(New Object() {"Sec", "Min", "Hour"})
         Me.UnitsLbl = New Label() With {.Name = "UnitsLbl", .Location = New Point(346, 8), .Size = New Size(100, 20), .TabIndex = 73, .Text = "Units"}
         Me.SamRateValue = New Label() With {.Name = "SamRateValue", .Location = New Point(452, 8), .Size = New Size(100, 20), .TabIndex = 74, .Text = "Sam Rate Value"}
         Me.MaxTimeLbl = New Label() With {.Name = "MaxTimeLbl", .Location = New Point(558, 8), .Size = New Size(100, 20), .TabIndex = 75, .Text = "Max Time"}

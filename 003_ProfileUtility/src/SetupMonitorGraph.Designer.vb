@@ -148,6 +148,7 @@ Partial Class SetupMonitorGraph
         Me.MaxTimeLbl = New Label() With {.Name = "MaxTimeLbl", .Location = New Point(856, 8), .Size = New Size(100, 20), .TabIndex = 74, .Text = "Max Time"}
         Me.SampleBtn = New Button() With {.Name = "SampleBtn", .Location = New Point(962, 8), .Size = New Size(100, 26), .TabIndex = 75, .Text = "Sample", .UseVisualStyleBackColor = True}
         Me.UnitsCmboBx = New ComboBox() With {.Name = "UnitsCmboBx", .Location = New Point(1068, 8), .Size = New Size(110, 24), .TabIndex = 76}
+        Me.UnitsCmboBx.Items.AddRange(New Object() {"Sec", "Min", "Hour"})
         Me.UnitsLbl = New Label() With {.Name = "UnitsLbl", .Location = New Point(8, 40), .Size = New Size(100, 20), .TabIndex = 77, .Text = "Units"}
         Me.SamRateValue = New Label() With {.Name = "SamRateValue", .Location = New Point(114, 40), .Size = New Size(100, 20), .TabIndex = 78, .Text = "Sam Rate Value"}
         Me.GroupBox1 = New GroupBox() With {.Name = "GroupBox1", .Location = New Point(8, 176), .Size = New Size(470, 760), .TabIndex = 79, .Text = "Analog Inputs"}

@@ -46,6 +46,7 @@ Partial Class ViewData
         '
         'DataViewerDGV
         '
+        Me.DataViewerDGV.AllowUserToAddRows = False
         Me.DataViewerDGV.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.DisplayedCells
         Me.DataViewerDGV.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
         Me.DataViewerDGV.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize

@@ -3,8 +3,8 @@ Imports System.Reflection
 
 ''' <summary>
 ''' The jobs that run through outside code: the ProcessView client (MQTT, broker: mosquitto on
-''' 127.0.0.1:1883, started by test.sh), the web server, the Excel export, and the Add-controller
-''' forms' local address list.
+''' 127.0.0.1:1883, started by test.sh), the web server, the Excel export, the graph PDF (PDFsharp),
+''' the crash reporter, and the Add-controller forms' local address list.
 ''' </summary>
 Public Class ExternalsTests
 
@@ -125,6 +125,79 @@ Public Class ExternalsTests
             Assert.Equal(250.0, Sheet.Cell(5, SPColumn).GetDouble())
             Assert.Equal(1, Sheet.Tables.Count())
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ControlModeChangeIsPublishedToTheBroker()
+        Dim Form As MainStartup = Main()
+        MainStartup.Menus.ServerPort = 1883
+        Form.mmqt_start()
+        MainStartup.Connect("PV54321", "127.0.0.1", "", "").Wait()
+        Dim Received As New Concurrent.ConcurrentQueue(Of String)
+        Dim Remote = New MQTTnet.MqttFactory().CreateMqttClient()
+        Remote.UseApplicationMessageReceivedHandler(Sub(m) Received.Enqueue(m.ApplicationMessage.Topic & "=" & Text.Encoding.UTF8.GetString(m.ApplicationMessage.Payload)))
+        Remote.ConnectAsync(New MQTTnet.Client.Options.MqttClientOptionsBuilder().WithTcpServer("127.0.0.1", 1883).Build()).Wait()
+        Remote.SubscribeAsync("F4T/C1/CMode1").Wait()
+        ' The monolithic F4 path (channel number 20) writes the mode without waiting on the controller.
+        Dim Channel As Object = MainStartup.SetupInfo1.F4ChannelNumber
+        MainStartup.SetupInfo1.F4ChannelNumber = 20
+        MainStartup.SetupInfo1.F4tNumber = 1
+        Try
+            Dim Window As New Control1 With {.Text = "Static Setpoint 1"}
+            GetType(Control1).GetMethod("Auto1_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+            Assert.True(Pump(Function() Received.Contains("F4T/C1/CMode1=Auto"), 10))
+        Finally
+            MainStartup.SetupInfo1.F4ChannelNumber = Channel
+            Remote.DisconnectAsync().Wait()
+            Disconnect.MqttClient()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StoreGraphAsPdfWritesTheChartAndTheNotes()
+        Dim Panel As Main1 = MainStartup.ControlMain1
+        Panel.Name = "ControlMain1"
+        For i = 1 To 20
+            Panel.AddDataPointToChart("Zone 1", i, (50 + i).ToString())
+        Next
+        Panel.GraphPDFMenuItem.PerformClick()
+        Dim Batch As BatchInfo = Application.OpenForms.OfType(Of BatchInfo)().First()
+        Batch.UserNotesTxtBx.Text = "Door closed"
+        Dim FileName As String = Path.Combine(Path.GetTempPath(), "ExternalsTests-graph.pdf")
+        File.Delete(FileName)
+        AnswerSaveDialog(FileName)
+        Batch.ReturnBtn.PerformClick()
+
+        Dim Pdf As String = File.ReadAllText(FileName, Text.Encoding.GetEncoding(28591))
+        Assert.Contains("/Subtype/Image", Pdf)
+        Assert.Contains("/Width 950/Height 450", Pdf)
+        ' The page text sits in the page's (deflated) content stream, in the embedded DejaVu font.
+        Assert.Contains("DejaVu", Pdf)
+        Dim Stream = Text.RegularExpressions.Regex.Match(Pdf, "<</Length (\d+)/Filter/FlateDecode>>\s*stream\r?\n")
+        Dim Packed() As Byte = Text.Encoding.GetEncoding(28591).GetBytes(Pdf.Substring(Stream.Index + Stream.Length + 2, CInt(Stream.Groups(1).Value) - 2))
+        Dim Page As String = New StreamReader(New Compression.DeflateStream(New MemoryStream(Packed), Compression.CompressionMode.Decompress)).ReadToEnd()
+        Assert.Contains("/I0 Do", Page)
+        Assert.Contains("(User Notes:) Tj", Page)
+        Assert.Contains("(Door closed) Tj", Page)
+    End Sub
+
+    <Fact>
+    Public Sub CrashReportIsWrittenAndTheProgramCarriesOn()
+        Dim Closer As New Timer With {.Interval = 300}
+        Dim Shown As Boolean = False
+        AddHandler Closer.Tick, Sub()
+                                    Dim Box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text = "Operation Error")
+                                    If Box Is Nothing Then Return
+                                    Closer.Stop()
+                                    Shown = True
+                                    Box.Close()
+                                End Sub
+        Closer.Start()
+        Dim Log As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView", "Debug Files", $"ProcessViewCrashError_{DateTime.Now:yyyyMMdd}.log")
+        Dim Args As New ApplicationServices.UnhandledExceptionEventArgs(False, New InvalidOperationException("Crash report check"))
+        Call New MainStartup().MyHandler(Nothing, Args, True)
+        Assert.True(Shown)
+        Assert.Contains("Crash report check", File.ReadAllText(Log))
     End Sub
 
     <Fact>

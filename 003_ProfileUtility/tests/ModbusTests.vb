@@ -89,4 +89,46 @@ Public Class ModbusTests
         Assert.Equal(Chr(176) & "F", ControlMain.Units)
         ComPort.CloseConnection()
     End Sub
+
+    ''' <summary>
+    ''' The live-value job: an F4T saved at the device stand-in is loaded when the program starts,
+    ''' its link polls loop 1's process value (a float) and the station's panel shows it.
+    ''' </summary>
+    <Fact>
+    Public Sub SavedF4TShowsThePolledProcessValueOnItsPanel()
+        Dim Folder As String = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
+        System.IO.Directory.CreateDirectory(Folder)
+        Dim Saved As SetupInfo = F4TSetup()
+        Saved.SaveFlag = GlobalVariables.Version
+        Saved.F4tName = "Oven 1" : Saved.F4tNumber = 1 : Saved.ComPort = 1 : Saved.F4TRowNumber = 0 : Saved.ComPortArray(0) = 1
+        Saved.F4TConfig = "1" : Saved.Loop1 = "YES" : Saved.ZoneButton1 = "YES" : Saved.ZoneName1 = "Zone 1" : Saved.ZoneLoopComboBox1 = 0
+        Assert.True(File1.SaveXML(System.IO.Path.Combine(Folder, "SettingsF4T1.XML"), Saved, GetType(SetupInfo)))
+
+        ' The controller holds 72.5 in loop 1's process value, written as the program writes a float.
+        Dim ComPort As AxMBAXPLib.AxMbaxp = OpenPort(Saved)
+        ComPort.PresetMultipleRegisters(0, Saved.NetworkAddr, New Main1().ZoneTempAddr1, 2, MainStartup.UpdateRate0)
+        ComPort.Float(0, 0) = 72.5F
+        ComPort.UpdateOnce(0)
+        For i As Integer = 1 To 500
+            If Not ComPort.IsBusy(0) Then Exit For
+            System.Threading.Thread.Sleep(10)
+        Next
+        ComPort.CloseConnection()
+
+        Dim Main As MainStartup = Global.Profile.Utility.My.MyProject.Forms.MainStartup
+        Try
+            Main.Show()
+            Dim Deadline As DateTime = DateTime.Now.AddSeconds(30)
+            Do Until MainStartup.ControlMain1.ZoneValue1.Text.StartsWith("72.5") Or DateTime.Now > Deadline
+                Application.DoEvents()
+                System.Threading.Thread.Sleep(20)
+            Loop
+            Assert.StartsWith("72.5", MainStartup.ControlMain1.ZoneValue1.Text)
+        Finally
+            ' The station's panel is shared; it is taken out before the window closes and disposes its tabs.
+            If Main.MainTab.TabCount > 1 Then Main.MainTab.TabPages(1).Controls.Clear()
+            Main.Close()
+            System.IO.File.Delete(System.IO.Path.Combine(Folder, "SettingsF4T1.XML"))
+        End Try
+    End Sub
 End Class

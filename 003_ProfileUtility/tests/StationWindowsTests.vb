@@ -1,0 +1,99 @@
+Imports System.Reflection
+
+''' <summary>
+''' The windows a station panel opens from its menus: each station gets its own window, and the
+''' windows do their job once open.
+''' </summary>
+Public Class StationWindowsTests
+
+    Private Shared ReadOnly Forms As Global.Profile.Utility.My.MyProject.MyForms = Global.Profile.Utility.My.MyProject.Forms
+
+    <Fact>
+    Public Sub Station25AlarmsFiveToEightMenuOpensItsOwnWindow()
+        Dim Panel As New Main1 With {.Name = "ControlMain25"}
+        Panel.Alarms58MenuItem.PerformClick()
+        Try
+            Assert.True(Forms.IAlarm2_25.Visible)
+            Assert.Equal("Alarm 25", Forms.IAlarm2_25.Text)
+        Finally
+            Forms.IAlarm2_25.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Station2LimitMenuOpensLimit2NotLimit1()
+        Dim Panel As New Main1 With {.Name = "ControlMain2"}
+        Panel.LimitMenuItem.PerformClick()
+        Try
+            Assert.True(Forms.ILimit2.Visible)
+            Assert.Equal("Limit 2", Forms.ILimit2.Text)
+            Assert.Null(Application.OpenForms("ILimit1"))
+        Finally
+            Forms.ILimit2.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Station11PanelDrivesGraphSetup11()
+        Dim Panel As New Main1 With {.Name = "ControlMain11", .SetupInfoTemp = New SetupInfo With {.F4tNumber = 11}}
+        GetType(Main1).GetMethod("ConfigureSetupGraph", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Panel, Nothing)
+        Dim Graph = GetType(Main1).GetField("SetupGraph", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Panel)
+        Assert.Same(Forms.ISetupGraph11, Graph)
+        Assert.Equal("Setup Graph 11", Forms.ISetupGraph11.Text)
+    End Sub
+
+    <Fact>
+    Public Sub GraphSetupActsOnTheChartOnlyOnceShown()
+        Dim Chart = MainStartup.ControlMain1.Chart1
+        SetupGraph.IsLoaded = False
+        Dim Graph As New SetupGraph With {.Text = "Setup Graph 1"}
+        Try
+            Chart.Series("PID 1 Setpoint").Enabled = False
+            Graph.PenChkBx20.Checked = True
+            Assert.False(Chart.Series("PID 1 Setpoint").Enabled)
+            Graph.PenChkBx20.Checked = False
+            Graph.Show()
+            Application.DoEvents()
+            Graph.PenChkBx20.Checked = True
+            Assert.True(Chart.Series("PID 1 Setpoint").Enabled)
+        Finally
+            Graph.Close()
+            SetupGraph.IsLoaded = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ViewDataShowsTheRowsOfTheLog()
+        Dim Viewer As New ViewData With {.Text = "View Data 1"}
+        Viewer.DataLogTable.Columns.Add("Date")
+        Viewer.DataLogTable.Columns.Add("Time")
+        Viewer.DataLogTable.Columns.Add("Zone 1")
+        Viewer.DataLogTable.Rows.Add("01-02-2024", "10:00:00", "72.5")
+        Viewer.DataLogTable.Rows.Add("01-02-2024", "10:00:05", "73.0")
+        Try
+            Viewer.Show()
+            Application.DoEvents()
+            Assert.Equal(2, Viewer.DataViewerDGV.Rows.Count)
+            ' Newest first: the later reading heads the grid.
+            Assert.Equal("73.0", Viewer.DataViewerDGV.Rows(0).Cells("Zone 1").Value)
+        Finally
+            Viewer.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AnalogStartupMenuTogglesOpeningAtStart()
+        MainStartup.SetupInfo1.AnalogLoad = False
+        Dim Analog As New IAnalog1 With {.Text = "Analog Inputs 1"}
+        Try
+            Analog.Show()
+            Application.DoEvents()
+            Analog.ContextMenuStrip1.Items("StartupMenu").PerformClick()
+            Assert.True(CBool(MainStartup.SetupInfo1.AnalogLoad))
+        Finally
+            Analog.Close()
+            MainStartup.SetupInfo1.AnalogLoad = False
+        End Try
+    End Sub
+
+End Class
