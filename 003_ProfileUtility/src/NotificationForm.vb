@@ -105,7 +105,7 @@ Public Class NotificationForm
 
             'switch to mainform
             For Each f As Form In Application.OpenForms
-                If TypeOf f Is MainStartup Then
+                If TypeOf f Is MainForm Then
                     f.Activate()
                     Exit For
                 End If

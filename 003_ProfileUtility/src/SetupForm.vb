@@ -388,6 +388,10 @@ Public Class SetupForm
                 setupInfo.MonitorTempSP = txtSetpoint.Text
                 setupInfo.MonitorDev = txtDeviation.Text
                 setupInfo.MonitorAudible = chkAlarmEnabled.Checked
+                setupInfo.MonitorLabel1 = OpLbl.Text
+                setupInfo.MonitorLabel2 = JobLbl.Text
+                setupInfo.MonitorLabel3 = PartLbl.Text
+                setupInfo.MonitorLabel4 = SerialLbl.Text
             End If
         Catch ex As Exception
         End Try
