@@ -540,6 +540,7 @@ Partial Public Class MainStartup
     Private Sub MainStartup_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         VersionToolStripLabel.Text = "Version " & GlobalVariables.Version
         Menus = GetMenuMgr.Readfile(Menus, "SettingsF4TM.XML")
+        DisplayScalingMenuItem.Checked = Menus.DisplayScale
         InitSetupInfoData(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings"))
         Dim FirstTab As TabPage = Nothing
         For n As Integer = 1 To 50
@@ -605,6 +606,14 @@ Partial Public Class MainStartup
         If e.RowIndex >= 0 AndAlso e.ColumnIndex = Enabled.Index AndAlso e.RowIndex + 1 < MainTab.TabCount Then
             MainTab.TabPages(e.RowIndex + 1).Enabled = CBool(DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' MainTab is owner-drawn: each tab's caption is its page's Text, centred on the tab.
+    ''' </summary>
+    Private Sub MainTab_DrawItem(sender As Object, e As DrawItemEventArgs) Handles MainTab.DrawItem
+        Dim Centre As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
+        e.Graphics.DrawString(MainTab.TabPages(e.Index).Text, e.Font, Brushes.Black, e.Bounds, Centre)
     End Sub
 
     Private Sub AddF4TMenuItem_Click(sender As Object, e As EventArgs) Handles AddF4TMenuItem.Click
@@ -722,6 +731,16 @@ Partial Public Class MainStartup
     ''' </summary>
     Private Sub RemotePCMenuItem_Click(sender As Object, e As EventArgs) Handles RemotePCMenuItem.Click
         MqttSetup.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Turns on or off the scaling of the windows to this screen (Menus.DisplayScale, read by each
+    ''' window's Load) and keeps the choice in SettingsF4TM.XML.
+    ''' </summary>
+    Private Sub DisplayScalingMenuItem_Click(sender As Object, e As EventArgs) Handles DisplayScalingMenuItem.Click
+        Menus.DisplayScale = Not Menus.DisplayScale
+        DisplayScalingMenuItem.Checked = Menus.DisplayScale
+        File1.SaveXML(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings\SettingsF4TM.XML"), Menus, GetType(MenuMgr))
     End Sub
 
     Private Sub SystemInformationMenuItem_Click(sender As Object, e As EventArgs) Handles SystemInformationMenuItem.Click

@@ -66,8 +66,15 @@ Partial Public Class Security1
                     Dim FilePath As String
                     FilePath = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
                     MainStartup.UserTable.Clear()
-                    MainStartup.UserTable.ReadXmlSchema(FilePath & "\Users_sh.xml")
-                    MainStartup.UserTable.ReadXml(FilePath & "\Users_dt.xml")
+                    If File.Exists(FilePath & "\Users_sh.xml") Then
+                        MainStartup.UserTable.ReadXmlSchema(FilePath & "\Users_sh.xml")
+                        MainStartup.UserTable.ReadXml(FilePath & "\Users_dt.xml")
+                    ElseIf MainStartup.UserTable.Columns.Count = 0 Then
+                        ' The first user of this PC: the list starts with the columns the Security part reads.
+                        For Each Col As String In {"FullName", "UserName", "Password", "Role", "CreateTime", "Pin"}
+                            MainStartup.UserTable.Columns.Add(Col)
+                        Next
+                    End If
                     Dim IsDuplicate As Boolean = False
                     For Each dr1 As DataRow In MainStartup.UserTable.Rows
                         If UserNameTxBx.Text = User.Decrypt(dr1.Item("UserName").ToString) Then

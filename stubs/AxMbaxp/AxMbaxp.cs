@@ -222,7 +222,8 @@ namespace AxMBAXPLib
 
         public bool IsBusy(short Handle) { Request r; lock (requests) requests.TryGetValue(Handle, out r); return r != null && r.Busy; }
 
-        public short GetResult(short Handle) { Request r; lock (requests) requests.TryGetValue(Handle, out r); return r == null ? (short)23 : r.Result; }
+        // A handle never defined has no result of its own: it gives the state of the link (0 while connected).
+        public short GetResult(short Handle) { Request r; lock (requests) requests.TryGetValue(Handle, out r); return r == null ? (short)(IsConnected() ? 0 : 31) : r.Result; }
 
         public bool UpdateOnce(short Tag)
         {

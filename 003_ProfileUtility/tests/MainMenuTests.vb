@@ -1,0 +1,162 @@
+Imports System.Drawing
+Imports System.IO
+
+''' <summary>
+''' The main window's own jobs: its owner-drawn tab captions, the forms its menu items open,
+''' Display Scaling, the first user of the Security part and the registration form behind its check.
+''' </summary>
+Public Class MainMenuTests
+
+    Private Shared ReadOnly SettingsFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
+
+    ''' <summary>Answers every message box and file or selection dialog that opens while Action runs; returns their texts.</summary>
+    Private Shared Function Answering(Action As Action) As List(Of String)
+        Dim Texts As New List(Of String)
+        Dim Closer As New Timer With {.Interval = 300}
+        AddHandler Closer.Tick, Sub()
+                                    For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                        If F.Modal Or F.GetType().Name = "MessageBoxForm" Or F.GetType().Name.Contains("Dialog") Then
+                                            Dim Msg = F.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                            Texts.Add(If(Msg IsNot Nothing, CStr(Msg.GetValue(F)), F.Text))
+                                            F.Close()
+                                        End If
+                                    Next
+                                End Sub
+        Closer.Start()
+        Try
+            Action()
+            For i As Integer = 1 To 10
+                Application.DoEvents()
+                Threading.Thread.Sleep(30)
+            Next
+        Finally
+            Closer.Stop()
+        End Try
+        Return Texts
+    End Function
+
+    Private Shared Function ShownMain() As MainStartup
+        Dim Main As MainStartup = Global.Profile.Utility.My.MyProject.Forms.MainStartup
+        Main.Show()
+        Application.DoEvents()
+        Return Main
+    End Function
+
+    ''' <summary>Closes the main window; the stations' panels are shared, so they are taken out of their tabs first.</summary>
+    Private Shared Sub CloseMain(Main As MainStartup)
+        For t As Integer = Main.MainTab.TabCount - 1 To 1 Step -1
+            Main.MainTab.TabPages(t).Controls.Clear()
+        Next
+        Main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub MainTabDrawsEachTabsCaption()
+        Dim Main As MainStartup = ShownMain()
+        Try
+            Dim Bounds As Rectangle = Main.MainTab.GetTabRect(0)
+            Using Picture As New Bitmap(Bounds.Right + 1, Bounds.Bottom + 1), G As Graphics = Graphics.FromImage(Picture)
+                G.Clear(Color.White)
+                Dim OnDrawItem = GetType(TabControl).GetMethod("OnDrawItem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                OnDrawItem.Invoke(Main.MainTab, {New DrawItemEventArgs(G, Main.MainTab.Font, Bounds, 0, DrawItemState.None)})
+                Dim Inked As Integer = 0
+                For x As Integer = Bounds.Left To Bounds.Right - 1
+                    For y As Integer = Bounds.Top To Bounds.Bottom - 1
+                        If Picture.GetPixel(x, y).R < 128 Then Inked += 1
+                    Next
+                Next
+                Assert.Equal("Network View", Main.MainTab.TabPages(0).Text)
+                Assert.True(Inked > 20, "no caption drawn on the Network View tab")
+            End Using
+        Finally
+            CloseMain(Main)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MenuItemsOpenTheirForms()
+        Dim Main As MainStartup = ShownMain()
+        Dim Expected As New Dictionary(Of ToolStripMenuItem, String) From {
+            {Main.AddF4TMenuItem, "Setup"}, {Main.AddNewF4MenuItem, "F4Setup"}, {Main.AddNewPMMenuItem, "PM_Setup"},
+            {Main.AddNewMCT4OnlineMenuItem, "MCT4Setup"}, {Main.AddNewD4TOnlineMenuItem, "D4TSetup"},
+            {Main.EditD4TConfigurationMenuItem, "D4TSetupEdit"}, {Main.CommsMenuItem, "Comms"}, {Main.EmailMenuItem, "Cell1"},
+            {Main.LoginMenuItem1, "Login1"}, {Main.SecurityMenuItem, "Security1"}, {Main.WebServerMenuItem, "WebServer"},
+            {Main.ViewAuditTrailMenuItem, "AuditTrail"}, {Main.ExportAuditTrailMenuItem, "AuditTrailHistory"},
+            {Main.RemotePCMenuItem, "MqttSetup"}, {Main.RegistrationToolStripMenuItem, "Upgrade"},
+            {Main.SystemInformationMenuItem, "PCDiagnostics"}}
+        Try
+            For Each Pair In Expected
+                Dim Before = Application.OpenForms.Cast(Of Form).ToList()
+                Pair.Key.Available = True
+                Pair.Key.Enabled = True
+                Answering(Sub() Pair.Key.PerformClick())
+                Dim Opened = Application.OpenForms.Cast(Of Form).Where(Function(F) Not Before.Contains(F)).ToList()
+                Dim Form As Form = Opened.FirstOrDefault(Function(F) F.GetType().Name = Pair.Value)
+                Assert.True(Form IsNot Nothing, Pair.Key.Text & " opened no " & Pair.Value)
+                Assert.NotEqual("", Form.Text)
+                Assert.True(Form.Controls.Count > 0, Pair.Value & " has no controls")
+                ' Closing can ask something too (MCT4Setup warns of an empty name).
+                Answering(Sub() Opened.ForEach(Sub(F) F.Close()))
+            Next
+        Finally
+            CloseMain(Main)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DisplayScalingTogglesAndIsKept()
+        Dim Main As MainStartup = ShownMain()
+        Dim Before As Boolean = MainStartup.Menus.DisplayScale
+        Try
+            Main.DisplayScalingMenuItem.Available = True
+            Main.DisplayScalingMenuItem.Enabled = True
+            Main.DisplayScalingMenuItem.PerformClick()
+            Assert.Equal(Not Before, CBool(MainStartup.Menus.DisplayScale))
+            Assert.Equal(Not Before, Main.DisplayScalingMenuItem.Checked)
+            Assert.Equal(Not Before, CBool(GetMenuMgr.Readfile(New MenuMgr, "SettingsF4TM.XML").DisplayScale))
+            Main.DisplayScalingMenuItem.PerformClick()
+            Assert.Equal(Before, CBool(GetMenuMgr.Readfile(New MenuMgr, "SettingsF4TM.XML").DisplayScale))
+        Finally
+            CloseMain(Main)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FirstUserIsAddedOnACleanPCAndCanLogIn()
+        Directory.CreateDirectory(SettingsFolder)
+        File.Delete(Path.Combine(SettingsFolder, "Users_sh.xml"))
+        File.Delete(Path.Combine(SettingsFolder, "Users_dt.xml"))
+        MainStartup.UserTable = New DataTable("Users")
+        MainStartup.Menus.UserPINCkBx = False
+        Using Window As New Security1
+            Window.Show()
+            Window.FullNameTxBx.Text = "Super Visor"
+            Window.UserNameTxBx.Text = "super1"
+            Window.PWTxBx.Text = "Good#Pass1"
+            Window.ConfirmPWTxBx.Text = "Good#Pass1"
+            Window.RoleCmboBx.SelectedItem = "Supervisor"
+            Window.SecureTab.SelectedTab = CType(Window.SubmitBtn.Parent.Parent, TabPage)
+            Dim Messages = Answering(Sub() Window.SubmitBtn.PerformClick())
+            Assert.Contains("User Sucessfully Added!", Messages)
+        End Using
+        Assert.True(File.Exists(Path.Combine(SettingsFolder, "Users_sh.xml")))
+        MainStartup.UserTable = New DataTable("Users")
+        Dim LoginRow As DataRow = Login1.FindUser("super1", "Good#Pass1", "")
+        Assert.NotNull(LoginRow)
+        Assert.Equal("Supervisor", User.Decrypt(LoginRow.Item("Role").ToString))
+    End Sub
+
+    <Fact>
+    Public Sub RegistrationOpensUnregisteredAndRefusesACode()
+        Dim Upgrade As String = Global.Profile.Utility.My.Settings.Upgrade
+        Using Window As New Upgrade
+            Window.Show()
+            Assert.Equal("XX", Window.SNLbl.Text)
+            Window.UpgradeTxBx.Text = "123456"
+            Dim Messages = Answering(Sub() Window.SubBtn.PerformClick())
+            Assert.Contains(Messages, Function(m) m.StartsWith("Invalid Upgrade Code"))
+        End Using
+        Assert.Equal(Upgrade, Global.Profile.Utility.My.Settings.Upgrade)
+    End Sub
+
+End Class
