@@ -43,9 +43,10 @@ Partial Public Class Main1
     End Sub
 
     Private Sub SaveIPAddressForMonitoring()
-        ' Addresses that are empty or contain "Slave" are not added for monitoring.
+        ' Addresses that are empty or contain "Slave" are not added for monitoring. Stations that
+        ' share an address (one link, several network addresses) keep one entry.
         If Not String.IsNullOrEmpty(SetupInfoTemp.IPAddress) AndAlso Not SetupInfoTemp.IPAddress.Contains("Slave") Then
-            MainStartup.SavedIPs.Add(SetupInfoTemp.IPAddress, SetupInfoTemp.F4tName)
+            MainStartup.SavedIPs(SetupInfoTemp.IPAddress) = SetupInfoTemp.F4tName
         End If
     End Sub
 
@@ -483,14 +484,15 @@ Partial Public Class Main1
 
                 If currentProfile = 0 Then
                     currentProfile = 1
-                    ProfileCmBx.SelectedIndex = 0
+                    ' A controller with no profile names leaves the list empty, and nothing is selected.
+                    If ProfileCmBx.Items.Count > 0 Then ProfileCmBx.SelectedIndex = 0
                 Else
                     If ProfileCmBx.Items.Count > 0 Then
                         ' Same raw-number indexing as the PM path; an out-of-range value ends in
                         ' the Catch with CommError set.
                         ProfileCmBx.SelectedIndex = currentProfile
                     Else
-                        ProfileCmBx.SelectedIndex = 0
+                        ProfileCmBx.SelectedIndex = -1
                     End If
                 End If
             Else

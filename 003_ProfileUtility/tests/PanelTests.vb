@@ -167,4 +167,46 @@ Public Class PanelTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub TwoStationsOnOneAddressBothFinishLoading()
+        ' Two controllers behind one address (one link, two network addresses): the second panel's
+        ' start-up must not stop at the monitoring list, or its Static Setpoint window stays empty.
+        For Each Name As String In {"Oven A", "Oven B"}
+            Dim Panel As New Main1
+            Panel.SetupInfoTemp = New SetupInfo With {.IPAddress = "127.0.0.9", .F4tName = Name}
+            Run(Panel, "SaveIPAddressForMonitoring")
+        Next
+        Assert.Equal("Oven B", MainStartup.SavedIPs("127.0.0.9"))
+    End Sub
+
+    <Fact>
+    Public Sub GraphSetupOpenedFromTheMenuShowsTheSavedPens()
+        MainStartup.SetupInfo9 = New SetupInfo With {.F4tNumber = 9, .F4ChannelNumber = 0, .PenCkBx1 = True, .PenCkBx2 = False}
+        Dim Window As SetupGraph = Global.Profile.Utility.My.MyProject.Forms.ISetupGraph9
+        Window.Text = "Setup Graph 9"
+        Window.Show()
+        Try
+            Assert.True(Window.PenChkBx1.Checked)
+            Assert.False(Window.PenChkBx2.Checked)
+            Assert.True(MainStartup.ControlMain9.Chart1.Series("Zone 1").Enabled)
+        Finally
+            Window.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ShownValuesReachTheStationsWebRow()
+        Dim Grid As DataGridView = Global.Profile.Utility.My.MyProject.Forms.MainStartup.WebGridView2
+        Dim Row As Integer = Grid.Rows.Add("Oven 3", "", "", "", "", "", "", "")
+        Dim Panel As New Main1
+        Panel.SetupInfoTemp = New SetupInfo With {.F4TRowNumber = Row, .F4ChannelNumber = 0}
+        Panel.Isloaded = True
+        Panel.Zone1Lbl.Text = "Zone 1"
+        Panel.ZoneValue1.Text = "72.5 C"
+        Panel.SPLbl2.Text = "Setpoint 2"
+        Panel.SPValue2.Text = "150.0 C"
+        Assert.Equal("Zone 1=72.5 C", Grid.Rows(Row).Cells("PV1").Value)
+        Assert.Equal("Setpoint 2=150.0 C", Grid.Rows(Row).Cells("SP2").Value)
+    End Sub
+
 End Class
