@@ -27,15 +27,15 @@ Public Class ExternalsTests
         Return Nothing
     End Function
 
-    ''' <summary>Answers the next save-file dialog with FileName, as a user typing it and pressing Save.</summary>
-    Private Shared Sub AnswerSaveDialog(FileName As String)
+    ''' <summary>Types FileName into the next file dialog and presses its Save or Open button.</summary>
+    Friend Shared Sub AnswerFileDialog(FileName As String, ButtonText As String)
         Dim Answer As New Timer With {.Interval = 300}
         AddHandler Answer.Tick, Sub()
                                     Dim Dialog = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.GetType().Name = "DialogForm")
                                     If Dialog Is Nothing Then Return
                                     Answer.Stop()
                                     Find(Dialog, Function(c) TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown).Text = FileName
-                                    CType(Find(Dialog, Function(c) TypeOf c Is Button AndAlso c.Text.Replace("&", "") = "Save"), Button).PerformClick()
+                                    CType(Find(Dialog, Function(c) TypeOf c Is Button AndAlso c.Text.Replace("&", "") = ButtonText), Button).PerformClick()
                                 End Sub
         Answer.Start()
     End Sub
@@ -112,7 +112,7 @@ Public Class ExternalsTests
         Next
         Dim FileName As String = Path.Combine(Path.GetTempPath(), "ExternalsTests-profile.xlsx")
         File.Delete(FileName)
-        AnswerSaveDialog(FileName)
+        AnswerFileDialog(FileName, "Save")
         GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Editor.ExcelExportBtn, {EventArgs.Empty})
 
         Assert.True(File.Exists(FileName))
@@ -165,7 +165,7 @@ Public Class ExternalsTests
         Batch.UserNotesTxtBx.Text = "Door closed"
         Dim FileName As String = Path.Combine(Path.GetTempPath(), "ExternalsTests-graph.pdf")
         File.Delete(FileName)
-        AnswerSaveDialog(FileName)
+        AnswerFileDialog(FileName, "Save")
         Batch.ReturnBtn.PerformClick()
 
         Dim Pdf As String = File.ReadAllText(FileName, Text.Encoding.GetEncoding(28591))

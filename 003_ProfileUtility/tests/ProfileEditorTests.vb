@@ -9,28 +9,6 @@ Public Class ProfileEditorTests
 
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
 
-    Private Shared Function Find(Parent As Control, Match As Func(Of Control, Boolean)) As Control
-        For Each Child As Control In Parent.Controls
-            If Match(Child) Then Return Child
-            Dim Found = Find(Child, Match)
-            If Found IsNot Nothing Then Return Found
-        Next
-        Return Nothing
-    End Function
-
-    ''' <summary>Types FileName into the next file dialog and presses its Save or Open button.</summary>
-    Private Shared Sub AnswerFileDialog(FileName As String, ButtonText As String)
-        Dim Answer As New Timer With {.Interval = 300}
-        AddHandler Answer.Tick, Sub()
-                                    Dim Dialog = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.GetType().Name = "DialogForm")
-                                    If Dialog Is Nothing Then Return
-                                    Answer.Stop()
-                                    Find(Dialog, Function(c) TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown).Text = FileName
-                                    CType(Find(Dialog, Function(c) TypeOf c Is Button AndAlso c.Text.Replace("&", "") = ButtonText), Button).PerformClick()
-                                End Sub
-        Answer.Start()
-    End Sub
-
     Private Shared Sub Click(Target As Object, Handler As String)
         Target.GetType().GetMethod(Handler, Flags).Invoke(Target, New Object() {Target, EventArgs.Empty})
     End Sub
@@ -47,7 +25,7 @@ Public Class ProfileEditorTests
         Editor.MinTxBx.Text = "5"
         Dim FileName As String = Path.Combine(Path.GetTempPath(), "ProfileEditorTests-created.xml")
         File.Delete(FileName)
-        AnswerFileDialog(FileName, "Save")
+        ExternalsTests.AnswerFileDialog(FileName, "Save")
         Click(Editor, "ExportBtn_Click")
 
         Dim Other As New ProfileEditor
@@ -106,7 +84,7 @@ Public Class ProfileEditorTests
 
             Dim Book As String = Path.Combine(Path.GetTempPath(), "ProfileEditorTests-mct4.xlsx")
             File.Delete(Book)
-            AnswerFileDialog(Book, "Save")
+            ExternalsTests.AnswerFileDialog(Book, "Save")
             Editor.ExcelExportBtn.PerformClick()
             Using Workbook As New ClosedXML.Excel.XLWorkbook(Book)
                 Dim Sheet = Workbook.Worksheet("Profile_Bake")
@@ -120,11 +98,11 @@ Public Class ProfileEditorTests
 
             Dim Saved As String = Path.Combine(Path.GetTempPath(), "ProfileEditorTests-mct4.xml")
             File.Delete(Saved)
-            AnswerFileDialog(Saved, "Save")
+            ExternalsTests.AnswerFileDialog(Saved, "Save")
             Editor.ExportBtn.PerformClick()
             Editor.CreateProfileBtn.PerformClick()
             Assert.Equal(1, Editor.TempProfile.Rows.Count)
-            AnswerFileDialog(Saved, "Open")
+            ExternalsTests.AnswerFileDialog(Saved, "Open")
             Editor.ImportBtn.PerformClick()
             Assert.Equal({"Soak", "End"}, Editor.StepLstBx.Items.Cast(Of Object).Select(Function(i) i.ToString).ToArray())
             Assert.Equal("Bake", Editor.ProfileNameTxBx.Text)
