@@ -4,25 +4,25 @@ Public Class Communications
     ''' the Modbus link and saves. Setup is read when MCTFlag is False and Setup2 when it is True.
     ''' </summary>
     Public Shared Sub Init(ByRef FileName As String, ByRef SetupInfoTemp As SetupInfo, ByVal MCTFlag As Boolean, Optional Setup As Setup = Nothing, Optional Setup2 As MCT4Setup = Nothing)
-        Dim DataLogSetupConfig = My.Forms.IDataLogSetup1
+        Dim DataLogSetupConfig As DataLogSetup = My.Forms.IDataLogSetup1
         Dim Cnt As Short = 0
         Dim NewTab As TabPage 'dynamically create new tab
         NewTab = New TabPage
         Dim M As New MenuMgr
         Dim Mbax As New AxMBAXPLib.AxMbaxp
         Dim ControlMain = MainStartup.ControlMain1
-        Dim Control = My.Forms.IControl1
-        Dim Alarm = My.Forms.IAlarm1_1
-        Dim Alarm2 = My.Forms.IAlarm2_1
-        Dim LimitAlarms = My.Forms.ILimit1
-        Dim GraphSetup = My.Forms.ISetupGraph1
-        Dim Tuning = My.Forms.Itune1
-        Dim SoftAlarms = My.Forms.ISoftAlarms1
-        Dim ProfileEditorConfig = My.Forms.IProfileEditor1
-        Dim ViewDataConfig = My.Forms.IViewData1
-        Dim ProfileConfig = My.Forms.IProfile1_1
-        Dim F4SetupEditSettings = My.Forms.IF4SetupEdit1
-        Dim PMSetupEditSettings = My.Forms.IPMSetupEdit1
+        Dim Control As Control1 = My.Forms.IControl1
+        Dim Alarm As Alarm1 = My.Forms.IAlarm1_1
+        Dim Alarm2 As Alarm2 = My.Forms.IAlarm2_1
+        Dim LimitAlarms As Limit = My.Forms.ILimit1
+        Dim GraphSetup As SetupGraph = My.Forms.ISetupGraph1
+        Dim Tuning As Tune = My.Forms.Itune1
+        Dim SoftAlarms As SoftAlarms = My.Forms.ISoftAlarms1
+        Dim ProfileEditorConfig As ProfileEditor = My.Forms.IProfileEditor1
+        Dim ViewDataConfig As ViewData = My.Forms.IViewData1
+        Dim ProfileConfig As Profile1 = My.Forms.IProfile1_1
+        Dim F4SetupEditSettings As F4SetupEdit = My.Forms.IF4SetupEdit1
+        Dim PMSetupEditSettings As PMSetupEdit = My.Forms.IPMSetupEdit1
         Dim DataLogSettings = MainStartup.DataLogSettings1
         Dim VariablesConfig As Variables = My.Forms.IVariables1
         Dim TouchAnalogs As Analog
@@ -30,7 +30,7 @@ Public Class Communications
         Dim ReportConfig = MainStartup.ReportSettings1
         Dim TouchTolerance As Tolerance
         Dim TouchPidSets As PidSets
-        Dim SetupEditSettings = My.Forms.ISetupEdit1
+        Dim SetupEditSettings As SetupEdit = My.Forms.ISetupEdit1
 
 
         ' A blank name in the first row means that row is reused, so the slot is RowCount.

@@ -15,7 +15,11 @@ Partial Public Class EditReport
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The same setting as PDFSaveCkBx (Load sets both from ReportCkBx), so the two stay alike.
+    ''' </summary>
     Private Sub ReportSaveCkBx_CheckedChanged(sender As Object, e As EventArgs) Handles ReportSaveCkBx.CheckedChanged
+        PDFSaveCkBx.Checked = ReportSaveCkBx.Checked
         If ReportSettingsTemp IsNot Nothing Then ReportSettingsTemp.ReportCkBx = ReportSaveCkBx.Checked
     End Sub
 
@@ -52,7 +56,7 @@ Partial Public Class EditReport
                 Next
             Next
             ReportSettingsTemp.SummaryDataCkBx = SummaryDataCkBx.Checked
-            ReportSettingsTemp.ReportCkBx = PDFSaveCkBx.Checked Or ReportSaveCkBx.Checked
+            ReportSettingsTemp.ReportCkBx = PDFSaveCkBx.Checked
             ReportSettingsTemp.PDFReportFolder = ReportPathLbl.Text
             If Not File1.SaveXML(Path.Combine(folderPath, "ReportSettings" & SetupInfoTemp.F4tNumber & ".XML"), ReportSettingsTemp, GetType(ReportMgr)) Then
                 MessageBox.Show("Report Settings Save Error!")

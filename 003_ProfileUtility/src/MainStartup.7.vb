@@ -65,7 +65,11 @@ Partial Public Class MainStartup
             ' The loop bound is evaluated once, before the first removal. With 4 tabs it runs
             ' three times, removing indices 3, 2 and 1, and tab 0 always stays. With a single tab
             ' it does not run at all.
+            ' The stations' tabs (each holding its panel) are kept and put back before the grid is
+            ' refilled.
+            Dim StationTabs As New List(Of TabPage)
             For CounterI = 1 To MainTab.TabCount - 1
+                StationTabs.Insert(0, MainTab.TabPages(CounterJ))
                 MainTab.TabPages.Remove(MainTab.TabPages(CounterJ))
                 CounterJ = CounterJ - 1
             Next
@@ -489,6 +493,7 @@ Partial Public Class MainStartup
             End If
             ' The web grid is emptied here, immediately before Populate.GridView runs.
             WebGridView2.Rows.Clear()
+            MainTab.TabPages.AddRange(StationTabs.ToArray())
             Populate.GridView()
             ' A refresh started with AutoDetectFlag set shows no message box. Such a refresh
             ' clears the flag so the next manual refresh reports normally.

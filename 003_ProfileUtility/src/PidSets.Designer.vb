@@ -223,6 +223,13 @@ Partial Class PidSets
         Me.Label39 = New Label() With {.Name = "Label39", .Location = New Point(8, 76), .Size = New Size(100, 20), .TabIndex = 162, .Text = ""}
         Me.CrossOvrTypeCmBx = New ComboBox() With {.Name = "CrossOvrTypeCmBx", .Location = New Point(114, 76), .Size = New Size(110, 24), .TabIndex = 163}
         Me.SuspendLayout()
+        Me.PidSetCmBx1.Items.AddRange(New Object() {"Set 1", "Set 2", "Set 3", "Set 4", "Set 5"})
+        Me.PidSetCmBx2.Items.AddRange(New Object() {"Set 1", "Set 2", "Set 3", "Set 4", "Set 5"})
+        Me.PidSetCmBx3.Items.AddRange(New Object() {"Set 1", "Set 2", "Set 3", "Set 4", "Set 5"})
+        Me.PIDCmBx1T.Items.AddRange(New Object() {"Main", "Alt 1", "Alt 2", "Alt 3", "Alt 4"})
+        Me.PIDCmBx2T.Items.AddRange(New Object() {"Main", "Alt 1", "Alt 2", "Alt 3", "Alt 4"})
+        Me.PIDCmBx3T.Items.AddRange(New Object() {"Main", "Alt 1", "Alt 2", "Alt 3", "Alt 4"})
+        Me.CrossOvrTypeCmBx.Items.AddRange(New Object() {"Set Point", "Process Value"})
         Me.CascadeGrpBx.Controls.AddRange(New System.Windows.Forms.Control() {Me.Int3BTxBx, Me.CasIntBLbl, Me.PB3BTxBx, Me.CasPBBLbl, Me.His3ATxBx, Me.CasHisALbl, Me.DB3ATxBx, Me.CasDBALbl, Me.Der3ATxBx, Me.CasDerALbl, Me.Int3ATxBx, Me.CasIntALbl, Me.CascadeLbl, Me.PidSetCmBx3, Me.PB3ATxBx, Me.CasPBALbl, Me.His3BUnitLbl, Me.DB3BUnitLbl, Me.Der3BUnitLbl, Me.Int3BUnitLbl, Me.PB3BUnitLbl, Me.His3AUnitLbl, Me.DB3AUnitLbl, Me.Der3AUnitLbl, Me.Int3AUnitLbl, Me.PB3AUnitLbl, Me.His3BTxBx, Me.CasHisBLbl, Me.DB3BTxBx, Me.CasDBBLbl, Me.Der3BTxBx, Me.CasDerBLbl})
         Me.PIDSet1GrpBx.Controls.AddRange(New System.Windows.Forms.Control() {Me.His1AUnitLbl, Me.DB1AUnitLbl, Me.Der1AUnitLbl, Me.Int1AUnitLbl, Me.PB1AUnitLbl, Me.His1BUnitLbl, Me.DB1BUnitLbl, Me.Der1BUnitLbl, Me.Int1BUnitLbl, Me.PB1BUnitLbl, Me.PB1ALbl, Me.His1BTxBx, Me.Label6, Me.DB1BTxBx, Me.Label7, Me.Der1BTxBx, Me.Der1BLbl, Me.Int1BTxBx, Me.Int1BLbl, Me.PB1BTxBx, Me.PB1BLbl, Me.His1ATxBx, Me.Label5, Me.DB1ATxBx, Me.Label4, Me.Der1ATxBx, Me.Der1ALbl, Me.Int1ATxBx, Me.Int1ALbl, Me.PidSetLbl1, Me.PidSetCmBx1, Me.PB1ATxBx})
         Me.PIDSet2GrpBx.Controls.AddRange(New System.Windows.Forms.Control() {Me.His2BUnitLbl, Me.DB2BUnitLbl, Me.Der2BUnitLbl, Me.Int2BUnitLbl, Me.PB2BUnitLbl, Me.His2AUnitLbl, Me.DB2AUnitLbl, Me.Der2AUnitLbl, Me.Int2AUnitLbl, Me.PB2AUnitLbl, Me.His2BTxBx, Me.His2BLbl, Me.DB2BTxBx, Me.DB2BLbl, Me.Der2BTxBx, Me.Der2BLbl, Me.Int2BTxBx, Me.Int2BLbl, Me.PB2BTxBx, Me.PB2BLbl, Me.His2ATxBx, Me.His2ALbl, Me.DB2ATxBx, Me.DB2ALbl, Me.Der2ATxBx, Me.Der2ALbl, Me.Int2ATxBx, Me.Int2ALbl, Me.PidSetLbl2, Me.PidSetCmBx2, Me.PB2ATxBx, Me.PB2ALbl})

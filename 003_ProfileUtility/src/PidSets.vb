@@ -7,8 +7,8 @@ Partial Public Class PidSets
     Private components As System.ComponentModel.IContainer
 
     ''' <summary>
-    ''' Fields declared with Dim at class level are Private. None of these declarations uses New, so
-    ''' each holds Nothing until it is assigned.
+    ''' Fields declared with Dim at class level are Private. Only rs is made here (Load scales with
+    ''' it); the others hold Nothing until SelectForm.Used assigns them.
     ''' </summary>
     Dim ComPort As AxMBAXPLib.AxMbaxp
     Dim ControlMain As Main1
@@ -45,7 +45,7 @@ Partial Public Class PidSets
     Dim Database As Database
     Dim ReportSettingsTemp As ReportMgr
     Dim Tolerance As Tolerance
-    Dim rs As Resize
+    Dim rs As New Resize()
 
     ''' <summary>
     ''' IsLoaded starts as False, and nothing in these declarations changes it.

@@ -202,6 +202,7 @@ Partial Class Security1
         Me.ShowPWBtn.Name = "ShowPWBtn"
         Me.ShowPWBtn.Size = New System.Drawing.Size(68, 84)
         Me.ShowPWBtn.TabIndex = 14
+        Me.ShowPWBtn.Text = "Show"
         Me.ShowPWBtn.UseVisualStyleBackColor = False
         '
         'Label3
@@ -288,7 +289,7 @@ Partial Class Security1
         Me.RoleCmboBx.Location = New System.Drawing.Point(147, 287)
         Me.RoleCmboBx.Margin = New System.Windows.Forms.Padding(2)
         Me.RoleCmboBx.Name = "RoleCmboBx"
-        Me.RoleCmboBx.Size = New System.Drawing.Size(136, 34)
+        Me.RoleCmboBx.Size = New System.Drawing.Size(160, 34)
         Me.RoleCmboBx.TabIndex = 4
         '
         'PWLbl
@@ -838,7 +839,7 @@ Partial Class Security1
         '
         Me.AuditCommentCkBx.AutoSize = True
         Me.AuditCommentCkBx.Font = New System.Drawing.Font("Segoe UI Variable Display", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AuditCommentCkBx.Location = New System.Drawing.Point(335, 225)
+        Me.AuditCommentCkBx.Location = New System.Drawing.Point(315, 225)
         Me.AuditCommentCkBx.Margin = New System.Windows.Forms.Padding(2)
         Me.AuditCommentCkBx.Name = "AuditCommentCkBx"
         Me.AuditCommentCkBx.Size = New System.Drawing.Size(267, 30)
@@ -982,8 +983,8 @@ Partial Class Security1
         '
         'Security1
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 15.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.AutoScroll = True
         Me.ClientSize = New System.Drawing.Size(832, 718)
         Me.Controls.Add(Me.ReturnBtn)

@@ -497,8 +497,8 @@ Partial Public Class Setup
 
 
     Private Sub Out1Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutButton1.Click
-        ' Any text other than "Used", including the initial designer text, switches to "Used" on
-        ' the first click. The same rule applies to all eight buttons.
+        ' Any text other than "Used" switches to "Used" on the first click. The same rule applies to
+        ' all eight buttons.
         If OutButton1.Text = "Used" Then
             OutButton1.Text = "Not Used"
         Else

@@ -73,12 +73,12 @@ Partial Class Setup
         Me.IPLbl5 = New Label() With {.Name = "IPLbl5", .Location = New Point(8, 305), .Size = New Size(100, 20), .TabIndex = 1, .Text = "IP 5"}
         Me.IPLbl6 = New Label() With {.Name = "IPLbl6", .Location = New Point(8, 329), .Size = New Size(100, 20), .TabIndex = 2, .Text = "IP 6"}
         Me.ConfigPage = New TabPage() With {.Name = "ConfigPage", .Location = New Point(4, 25), .Size = New Size(778, 593), .TabIndex = 3, .Text = "Configuration", .UseVisualStyleBackColor = True}
-        Me.Label3 = New Label() With {.Name = "Label3", .Location = New Point(8, 8), .Size = New Size(100, 20), .TabIndex = 4, .Text = ""}
-        Me.Label11 = New Label() With {.Name = "Label11", .Location = New Point(114, 8), .Size = New Size(100, 20), .TabIndex = 5, .Text = ""}
-        Me.Label17 = New Label() With {.Name = "Label17", .Location = New Point(220, 8), .Size = New Size(100, 20), .TabIndex = 6, .Text = ""}
-        Me.Label26 = New Label() With {.Name = "Label26", .Location = New Point(326, 8), .Size = New Size(100, 20), .TabIndex = 7, .Text = ""}
-        Me.Label27 = New Label() With {.Name = "Label27", .Location = New Point(432, 8), .Size = New Size(100, 20), .TabIndex = 8, .Text = ""}
-        Me.Label28 = New Label() With {.Name = "Label28", .Location = New Point(538, 8), .Size = New Size(100, 20), .TabIndex = 9, .Text = ""}
+        Me.Label3 = New Label() With {.Name = "Label3", .Location = New Point(220, 8), .Size = New Size(100, 20), .TabIndex = 4, .Text = "F4T Slot #"}
+        Me.Label11 = New Label() With {.Name = "Label11", .Location = New Point(114, 8), .Size = New Size(100, 20), .TabIndex = 5, .Text = "Analog Input"}
+        Me.Label17 = New Label() With {.Name = "Label17", .Location = New Point(8, 8), .Size = New Size(100, 20), .TabIndex = 6, .Text = "Units"}
+        Me.Label26 = New Label() With {.Name = "Label26", .Location = New Point(558, 8), .Size = New Size(100, 20), .TabIndex = 7, .Text = "F4T Slot #"}
+        Me.Label27 = New Label() With {.Name = "Label27", .Location = New Point(452, 8), .Size = New Size(100, 20), .TabIndex = 8, .Text = "Analog Input"}
+        Me.Label28 = New Label() With {.Name = "Label28", .Location = New Point(346, 8), .Size = New Size(100, 20), .TabIndex = 9, .Text = "Units"}
         Me.Units64 = New TextBox() With {.Name = "Units64", .Location = New Point(346, 354), .Size = New Size(100, 22), .TabIndex = 10}
         Me.Units63 = New TextBox() With {.Name = "Units63", .Location = New Point(346, 328), .Size = New Size(100, 22), .TabIndex = 11}
         Me.Units62 = New TextBox() With {.Name = "Units62", .Location = New Point(346, 302), .Size = New Size(100, 22), .TabIndex = 12}
@@ -150,11 +150,12 @@ Partial Class Setup
         Me.SlotCkBx14 = New CheckBox() With {.Name = "SlotCkBx14", .Location = New Point(220, 146), .Size = New Size(110, 22), .TabIndex = 78, .Text = "Slot 14"}
         Me.SlotCkBx13 = New CheckBox() With {.Name = "SlotCkBx13", .Location = New Point(220, 120), .Size = New Size(110, 22), .TabIndex = 79, .Text = "Slot 13"}
         Me.SlotCkBx12 = New CheckBox() With {.Name = "SlotCkBx12", .Location = New Point(220, 94), .Size = New Size(110, 22), .TabIndex = 80, .Text = "Slot 12"}
-        Me.Label29 = New Label() With {.Name = "Label29", .Location = New Point(644, 8), .Size = New Size(100, 20), .TabIndex = 81, .Text = ""}
+        Me.Label29 = New Label() With {.Name = "Label29", .Location = New Point(346, 34), .AutoSize = True, .TabIndex = 81, .Text = " Enable or Disable Analog Inputs for Monitoring and Data Logging"}
         Me.SlotCkBx11 = New CheckBox() With {.Name = "SlotCkBx11", .Location = New Point(220, 68), .Size = New Size(110, 22), .TabIndex = 82, .Text = "Slot 11"}
         Me.Label30 = New Label() With {.Name = "Label30", .Location = New Point(8, 34), .Size = New Size(100, 20), .TabIndex = 83, .Text = ""}
         Me.ChamberLbl = New Label() With {.Name = "ChamberLbl", .Location = New Point(8, 8), .Size = New Size(100, 20), .TabIndex = 84, .Text = "Chamber"}
         Me.ChamberLstBx = New ListBox() With {.Name = "ChamberLstBx", .Location = New Point(114, 8), .Size = New Size(150, 95), .TabIndex = 85}
+        Me.ChamberLstBx.Items.AddRange(New Object() {"Generic", "Vaporizer (Humidity)", "Temperature / Trace Oxygen", "Humidity", "Single Loop with Humidity", "Temperature / Humidity"})
         Me.PVGpBx = New GroupBox() With {.Name = "PVGpBx", .Location = New Point(8, 387), .Size = New Size(440, 192), .TabIndex = 86, .Text = "PV"}
         Me.Label25 = New Label() With {.Name = "Label25", .Location = New Point(8, 24), .Size = New Size(100, 20), .TabIndex = 87, .Text = ""}
         Me.Label24 = New Label() With {.Name = "Label24", .Location = New Point(114, 24), .Size = New Size(100, 20), .TabIndex = 88, .Text = ""}
@@ -184,15 +185,15 @@ Partial Class Setup
         Me.LoopLbl2 = New Label() With {.Name = "LoopLbl2", .Location = New Point(114, 173), .Size = New Size(100, 20), .TabIndex = 112, .Text = "Loop 2"}
         Me.LoopLbl3 = New Label() With {.Name = "LoopLbl3", .Location = New Point(114, 203), .Size = New Size(100, 20), .TabIndex = 113, .Text = "Loop 3"}
         Me.LoopLbl4 = New Label() With {.Name = "LoopLbl4", .Location = New Point(114, 233), .Size = New Size(100, 20), .TabIndex = 114, .Text = "Loop 4"}
-        Me.CLPNamesLbl = New Label() With {.Name = "CLPNamesLbl", .Location = New Point(386, 8), .Size = New Size(100, 20), .TabIndex = 115, .Text = "CLPNames"}
+        Me.CLPNamesLbl = New Label() With {.Name = "CLPNamesLbl", .Location = New Point(386, 8), .Size = New Size(100, 20), .TabIndex = 115, .Text = "Loop Names"}
         Me.Label2 = New Label() With {.Name = "Label2", .Location = New Point(492, 8), .Size = New Size(100, 20), .TabIndex = 116, .Text = ""}
         Me.InnerTxBx2 = New TextBox() With {.Name = "InnerTxBx2", .Location = New Point(220, 173), .Size = New Size(100, 22), .TabIndex = 117}
         Me.InnerTxBx1 = New TextBox() With {.Name = "InnerTxBx1", .Location = New Point(220, 143), .Size = New Size(100, 22), .TabIndex = 118}
-        Me.LPBtn4 = New Button() With {.Name = "LPBtn4", .Location = New Point(326, 233), .Size = New Size(100, 26), .TabIndex = 119, .Text = "LP 4", .UseVisualStyleBackColor = True}
+        Me.LPBtn4 = New Button() With {.Name = "LPBtn4", .Location = New Point(326, 233), .Size = New Size(100, 26), .TabIndex = 119, .Text = "YES", .UseVisualStyleBackColor = True}
         Me.CntrlTxBx4 = New TextBox() With {.Name = "CntrlTxBx4", .Location = New Point(432, 233), .Size = New Size(100, 22), .TabIndex = 120}
-        Me.LPBtn3 = New Button() With {.Name = "LPBtn3", .Location = New Point(326, 203), .Size = New Size(100, 26), .TabIndex = 121, .Text = "LP 3", .UseVisualStyleBackColor = True}
-        Me.LPBtn2 = New Button() With {.Name = "LPBtn2", .Location = New Point(326, 173), .Size = New Size(100, 26), .TabIndex = 122, .Text = "LP 2", .UseVisualStyleBackColor = True}
-        Me.LPBtn1 = New Button() With {.Name = "LPBtn1", .Location = New Point(326, 143), .Size = New Size(100, 26), .TabIndex = 123, .Text = "LP 1", .UseVisualStyleBackColor = True}
+        Me.LPBtn3 = New Button() With {.Name = "LPBtn3", .Location = New Point(326, 203), .Size = New Size(100, 26), .TabIndex = 121, .Text = "YES", .UseVisualStyleBackColor = True}
+        Me.LPBtn2 = New Button() With {.Name = "LPBtn2", .Location = New Point(326, 173), .Size = New Size(100, 26), .TabIndex = 122, .Text = "YES", .UseVisualStyleBackColor = True}
+        Me.LPBtn1 = New Button() With {.Name = "LPBtn1", .Location = New Point(326, 143), .Size = New Size(100, 26), .TabIndex = 123, .Text = "YES", .UseVisualStyleBackColor = True}
         Me.F4TPartNumLbl = New Label() With {.Name = "F4TPartNumLbl", .Location = New Point(598, 8), .Size = New Size(100, 20), .TabIndex = 124, .Text = "F4 TPart Num"}
         Me.CntrlTxBx3 = New TextBox() With {.Name = "CntrlTxBx3", .Location = New Point(432, 203), .Size = New Size(100, 22), .TabIndex = 125}
         Me.CntrlTxBx2 = New TextBox() With {.Name = "CntrlTxBx2", .Location = New Point(432, 173), .Size = New Size(100, 22), .TabIndex = 126}
@@ -202,7 +203,7 @@ Partial Class Setup
         Me.LimitLbl2 = New Label() With {.Name = "LimitLbl2", .Location = New Point(114, 80), .Size = New Size(100, 20), .TabIndex = 130, .Text = "Limit 2"}
         Me.LimitTxBx1 = New TextBox() With {.Name = "LimitTxBx1", .Location = New Point(8, 54), .Size = New Size(100, 22), .TabIndex = 131}
         Me.LimitLbl1 = New Label() With {.Name = "LimitLbl1", .Location = New Point(114, 54), .Size = New Size(100, 20), .TabIndex = 132, .Text = "Limit 1"}
-        Me.Label16 = New Label() With {.Name = "Label16", .Location = New Point(8, 24), .Size = New Size(100, 20), .TabIndex = 133, .Text = ""}
+        Me.Label16 = New Label() With {.Name = "Label16", .Location = New Point(8, 24), .Size = New Size(100, 20), .TabIndex = 133, .Text = "Limit Name"}
         Me.InfoLbl1 = New Label() With {.Name = "InfoLbl1", .Location = New Point(8, 8), .Size = New Size(100, 20), .TabIndex = 134, .Text = "Info 1"}
         Me.IPLabelGrpBx = New GroupBox() With {.Name = "IPLabelGrpBx", .Location = New Point(8, 363), .Size = New Size(132, 214), .TabIndex = 135, .Text = "IPLabel"}
         Me.IPLbl1F = New Label() With {.Name = "IPLbl1F", .Location = New Point(8, 54), .Size = New Size(100, 20), .TabIndex = 136, .Text = "IP 1 F"}
@@ -226,10 +227,10 @@ Partial Class Setup
         Me.CntrlUnitLbl1 = New TextBox() With {.Name = "CntrlUnitLbl1", .Location = New Point(124, 273), .Size = New Size(100, 22), .TabIndex = 154}
         Me.CntrlUnitLbl4 = New TextBox() With {.Name = "CntrlUnitLbl4", .Location = New Point(124, 351), .Size = New Size(100, 22), .TabIndex = 155}
         Me.CntrlUnitLbl3 = New TextBox() With {.Name = "CntrlUnitLbl3", .Location = New Point(124, 325), .Size = New Size(100, 22), .TabIndex = 156}
-        Me.Label7 = New Label() With {.Name = "Label7", .Location = New Point(220, 109), .Size = New Size(100, 20), .TabIndex = 157, .Text = ""}
-        Me.Label6 = New Label() With {.Name = "Label6", .Location = New Point(326, 109), .Size = New Size(100, 20), .TabIndex = 158, .Text = ""}
+        Me.Label7 = New Label() With {.Name = "Label7", .Location = New Point(220, 109), .AutoSize = True, .TabIndex = 157, .Text = "Inner Loop Name"}
+        Me.Label6 = New Label() With {.Name = "Label6", .Location = New Point(326, 109), .AutoSize = True, .TabIndex = 158, .Text = "Control Loop Used"}
         Me.LoopLbl1 = New Label() With {.Name = "LoopLbl1", .Location = New Point(114, 143), .Size = New Size(100, 20), .TabIndex = 159, .Text = "Loop 1"}
-        Me.Label4 = New Label() With {.Name = "Label4", .Location = New Point(432, 109), .Size = New Size(100, 20), .TabIndex = 160, .Text = ""}
+        Me.Label4 = New Label() With {.Name = "Label4", .Location = New Point(432, 109), .Size = New Size(100, 20), .TabIndex = 160, .Text = "Loop Name"}
         Me.DigitalInTxBx4 = New TextBox() With {.Name = "DigitalInTxBx4", .Location = New Point(230, 351), .Size = New Size(100, 22), .TabIndex = 161}
         Me.DigitalInTxBx3 = New TextBox() With {.Name = "DigitalInTxBx3", .Location = New Point(230, 325), .Size = New Size(100, 22), .TabIndex = 162}
         Me.DigitalInTxBx2 = New TextBox() With {.Name = "DigitalInTxBx2", .Location = New Point(230, 299), .Size = New Size(100, 22), .TabIndex = 163}
@@ -240,18 +241,20 @@ Partial Class Setup
         Me.ProfileLbl3 = New Label() With {.Name = "ProfileLbl3", .Location = New Point(644, 203), .Size = New Size(100, 20), .TabIndex = 168, .Text = "Profile 3"}
         Me.AnalogScaleLbl = New Label() With {.Name = "AnalogScaleLbl", .Location = New Point(114, 34), .Size = New Size(100, 20), .TabIndex = 169, .Text = "Analog Scale"}
         Me.AnalogScaleCmBx = New ComboBox() With {.Name = "AnalogScaleCmBx", .Location = New Point(220, 34), .Size = New Size(110, 24), .TabIndex = 170}
-        Me.AnalogSclLbl = New Label() With {.Name = "AnalogSclLbl", .Location = New Point(538, 109), .Size = New Size(100, 20), .TabIndex = 171, .Text = "Analog Scl"}
+        Me.AnalogScaleCmBx.Items.AddRange(New Object() {"Whole", "Tenths", "Hundredths", "Thousandths"})
+        Me.AnalogSclLbl = New Label() With {.Name = "AnalogSclLbl", .Location = New Point(538, 109), .Size = New Size(100, 20), .TabIndex = 171, .Text = "Input Scale"}
         Me.InputScaleCmBx = New ComboBox() With {.Name = "InputScaleCmBx", .Location = New Point(644, 109), .Size = New Size(110, 24), .TabIndex = 172}
+        Me.InputScaleCmBx.Items.AddRange(New Object() {"Whole", "Tenths", "Hundredths", "Thousandths"})
         Me.SerialBtn = New Button() With {.Name = "SerialBtn", .Location = New Point(114, 8), .Size = New Size(100, 26), .TabIndex = 173, .Text = "Serial", .UseVisualStyleBackColor = True}
         Me.ComLbl = New Label() With {.Name = "ComLbl", .Location = New Point(220, 8), .Size = New Size(100, 20), .TabIndex = 174, .Text = "Com"}
-        Me.ReadOnlyCkBx12 = New CheckBox() With {.Name = "ReadOnlyCkBx12", .Location = New Point(8, 248), .Size = New Size(110, 22), .TabIndex = 175, .Text = "Read Only 12"}
-        Me.ReadOnlyCkBx9 = New CheckBox() With {.Name = "ReadOnlyCkBx9", .Location = New Point(8, 158), .Size = New Size(110, 22), .TabIndex = 176, .Text = "Read Only 9"}
-        Me.ReadOnlyCkBx8 = New CheckBox() With {.Name = "ReadOnlyCkBx8", .Location = New Point(8, 128), .Size = New Size(110, 22), .TabIndex = 177, .Text = "Read Only 8"}
-        Me.ReadOnlyCkBx11 = New CheckBox() With {.Name = "ReadOnlyCkBx11", .Location = New Point(8, 218), .Size = New Size(110, 22), .TabIndex = 178, .Text = "Read Only 11"}
-        Me.ReadOnlyCkBx10 = New CheckBox() With {.Name = "ReadOnlyCkBx10", .Location = New Point(8, 188), .Size = New Size(110, 22), .TabIndex = 179, .Text = "Read Only 10"}
-        Me.ReadOnlyCkBx7 = New CheckBox() With {.Name = "ReadOnlyCkBx7", .Location = New Point(8, 98), .Size = New Size(110, 22), .TabIndex = 180, .Text = "Read Only 7"}
-        Me.ReadOnlyCkBx6 = New CheckBox() With {.Name = "ReadOnlyCkBx6", .Location = New Point(8, 68), .Size = New Size(110, 22), .TabIndex = 181, .Text = "Read Only 6"}
-        Me.ReadOnlyCkBx5 = New CheckBox() With {.Name = "ReadOnlyCkBx5", .Location = New Point(8, 38), .Size = New Size(110, 22), .TabIndex = 182, .Text = "Read Only 5"}
+        Me.ReadOnlyCkBx12 = New CheckBox() With {.Name = "ReadOnlyCkBx12", .Location = New Point(8, 248), .Size = New Size(110, 22), .TabIndex = 175, .Text = "Read Only"}
+        Me.ReadOnlyCkBx9 = New CheckBox() With {.Name = "ReadOnlyCkBx9", .Location = New Point(8, 158), .Size = New Size(110, 22), .TabIndex = 176, .Text = "Read Only"}
+        Me.ReadOnlyCkBx8 = New CheckBox() With {.Name = "ReadOnlyCkBx8", .Location = New Point(8, 128), .Size = New Size(110, 22), .TabIndex = 177, .Text = "Read Only"}
+        Me.ReadOnlyCkBx11 = New CheckBox() With {.Name = "ReadOnlyCkBx11", .Location = New Point(8, 218), .Size = New Size(110, 22), .TabIndex = 178, .Text = "Read Only"}
+        Me.ReadOnlyCkBx10 = New CheckBox() With {.Name = "ReadOnlyCkBx10", .Location = New Point(8, 188), .Size = New Size(110, 22), .TabIndex = 179, .Text = "Read Only"}
+        Me.ReadOnlyCkBx7 = New CheckBox() With {.Name = "ReadOnlyCkBx7", .Location = New Point(8, 98), .Size = New Size(110, 22), .TabIndex = 180, .Text = "Read Only"}
+        Me.ReadOnlyCkBx6 = New CheckBox() With {.Name = "ReadOnlyCkBx6", .Location = New Point(8, 68), .Size = New Size(110, 22), .TabIndex = 181, .Text = "Read Only"}
+        Me.ReadOnlyCkBx5 = New CheckBox() With {.Name = "ReadOnlyCkBx5", .Location = New Point(8, 38), .Size = New Size(110, 22), .TabIndex = 182, .Text = "Read Only"}
         Me.Var8Lbl = New Label() With {.Name = "Var8Lbl", .Location = New Point(124, 128), .Size = New Size(100, 20), .TabIndex = 183, .Text = "Var 8"}
         Me.Var8Type = New Button() With {.Name = "Var8Type", .Location = New Point(230, 128), .Size = New Size(100, 26), .TabIndex = 184, .Text = "Var 8 Type", .UseVisualStyleBackColor = True}
         Me.Var7Lbl = New Label() With {.Name = "Var7Lbl", .Location = New Point(124, 98), .Size = New Size(100, 20), .TabIndex = 185, .Text = "Var 7"}
@@ -264,10 +267,10 @@ Partial Class Setup
         Me.VarText7 = New TextBox() With {.Name = "VarText7", .Location = New Point(336, 98), .Size = New Size(100, 22), .TabIndex = 192}
         Me.VarText6 = New TextBox() With {.Name = "VarText6", .Location = New Point(336, 68), .Size = New Size(100, 22), .TabIndex = 193}
         Me.VarText5 = New TextBox() With {.Name = "VarText5", .Location = New Point(336, 38), .Size = New Size(100, 22), .TabIndex = 194}
-        Me.VarButton8 = New Button() With {.Name = "VarButton8", .Location = New Point(442, 128), .Size = New Size(100, 26), .TabIndex = 195, .Text = "Var 8", .UseVisualStyleBackColor = True}
-        Me.VarButton7 = New Button() With {.Name = "VarButton7", .Location = New Point(442, 98), .Size = New Size(100, 26), .TabIndex = 196, .Text = "Var 7", .UseVisualStyleBackColor = True}
-        Me.VarButton6 = New Button() With {.Name = "VarButton6", .Location = New Point(442, 68), .Size = New Size(100, 26), .TabIndex = 197, .Text = "Var 6", .UseVisualStyleBackColor = True}
-        Me.VarButton5 = New Button() With {.Name = "VarButton5", .Location = New Point(442, 38), .Size = New Size(100, 26), .TabIndex = 198, .Text = "Var 5", .UseVisualStyleBackColor = True}
+        Me.VarButton8 = New Button() With {.Name = "VarButton8", .Location = New Point(442, 128), .Size = New Size(100, 26), .TabIndex = 195, .Text = "Not Used", .UseVisualStyleBackColor = True}
+        Me.VarButton7 = New Button() With {.Name = "VarButton7", .Location = New Point(442, 98), .Size = New Size(100, 26), .TabIndex = 196, .Text = "Not Used", .UseVisualStyleBackColor = True}
+        Me.VarButton6 = New Button() With {.Name = "VarButton6", .Location = New Point(442, 68), .Size = New Size(100, 26), .TabIndex = 197, .Text = "Not Used", .UseVisualStyleBackColor = True}
+        Me.VarButton5 = New Button() With {.Name = "VarButton5", .Location = New Point(442, 38), .Size = New Size(100, 26), .TabIndex = 198, .Text = "Not Used", .UseVisualStyleBackColor = True}
         Me.Var12Lbl = New Label() With {.Name = "Var12Lbl", .Location = New Point(124, 248), .Size = New Size(100, 20), .TabIndex = 199, .Text = "Var 12"}
         Me.Var12Type = New Button() With {.Name = "Var12Type", .Location = New Point(230, 248), .Size = New Size(100, 26), .TabIndex = 200, .Text = "Var 12 Type", .UseVisualStyleBackColor = True}
         Me.Var11Lbl = New Label() With {.Name = "Var11Lbl", .Location = New Point(124, 218), .Size = New Size(100, 20), .TabIndex = 201, .Text = "Var 11"}
@@ -281,10 +284,10 @@ Partial Class Setup
         Me.VarText11 = New TextBox() With {.Name = "VarText11", .Location = New Point(336, 218), .Size = New Size(100, 22), .TabIndex = 209}
         Me.VarText10 = New TextBox() With {.Name = "VarText10", .Location = New Point(336, 188), .Size = New Size(100, 22), .TabIndex = 210}
         Me.VarText9 = New TextBox() With {.Name = "VarText9", .Location = New Point(336, 158), .Size = New Size(100, 22), .TabIndex = 211}
-        Me.VarButton12 = New Button() With {.Name = "VarButton12", .Location = New Point(442, 248), .Size = New Size(100, 26), .TabIndex = 212, .Text = "Var 12", .UseVisualStyleBackColor = True}
-        Me.VarButton11 = New Button() With {.Name = "VarButton11", .Location = New Point(442, 218), .Size = New Size(100, 26), .TabIndex = 213, .Text = "Var 11", .UseVisualStyleBackColor = True}
-        Me.VarButton10 = New Button() With {.Name = "VarButton10", .Location = New Point(442, 188), .Size = New Size(100, 26), .TabIndex = 214, .Text = "Var 10", .UseVisualStyleBackColor = True}
-        Me.VarButton9 = New Button() With {.Name = "VarButton9", .Location = New Point(442, 158), .Size = New Size(100, 26), .TabIndex = 215, .Text = "Var 9", .UseVisualStyleBackColor = True}
+        Me.VarButton12 = New Button() With {.Name = "VarButton12", .Location = New Point(442, 248), .Size = New Size(100, 26), .TabIndex = 212, .Text = "Not Used", .UseVisualStyleBackColor = True}
+        Me.VarButton11 = New Button() With {.Name = "VarButton11", .Location = New Point(442, 218), .Size = New Size(100, 26), .TabIndex = 213, .Text = "Not Used", .UseVisualStyleBackColor = True}
+        Me.VarButton10 = New Button() With {.Name = "VarButton10", .Location = New Point(442, 188), .Size = New Size(100, 26), .TabIndex = 214, .Text = "Not Used", .UseVisualStyleBackColor = True}
+        Me.VarButton9 = New Button() With {.Name = "VarButton9", .Location = New Point(442, 158), .Size = New Size(100, 26), .TabIndex = 215, .Text = "Not Used", .UseVisualStyleBackColor = True}
         Me.Label5 = New Label() With {.Name = "Label5", .Location = New Point(114, 8), .Size = New Size(100, 20), .TabIndex = 216, .Text = ""}
         Me.SaveFD = New SaveFileDialog()
         Me.OpenFD = New OpenFileDialog()
@@ -300,29 +303,29 @@ Partial Class Setup
         Me.EventText3 = New TextBox() With {.Name = "EventText3", .Location = New Point(8, 98), .Size = New Size(100, 22), .TabIndex = 226}
         Me.EventText2 = New TextBox() With {.Name = "EventText2", .Location = New Point(8, 68), .Size = New Size(100, 22), .TabIndex = 227}
         Me.EventText1 = New TextBox() With {.Name = "EventText1", .Location = New Point(8, 38), .Size = New Size(100, 22), .TabIndex = 228}
-        Me.OutButton8 = New Button() With {.Name = "OutButton8", .Location = New Point(114, 248), .Size = New Size(100, 26), .TabIndex = 229, .Text = "Out 8", .UseVisualStyleBackColor = True}
-        Me.OutButton7 = New Button() With {.Name = "OutButton7", .Location = New Point(114, 218), .Size = New Size(100, 26), .TabIndex = 230, .Text = "Out 7", .UseVisualStyleBackColor = True}
-        Me.OutButton6 = New Button() With {.Name = "OutButton6", .Location = New Point(114, 188), .Size = New Size(100, 26), .TabIndex = 231, .Text = "Out 6", .UseVisualStyleBackColor = True}
-        Me.OutButton5 = New Button() With {.Name = "OutButton5", .Location = New Point(114, 158), .Size = New Size(100, 26), .TabIndex = 232, .Text = "Out 5", .UseVisualStyleBackColor = True}
-        Me.OutButton4 = New Button() With {.Name = "OutButton4", .Location = New Point(114, 128), .Size = New Size(100, 26), .TabIndex = 233, .Text = "Out 4", .UseVisualStyleBackColor = True}
-        Me.OutButton3 = New Button() With {.Name = "OutButton3", .Location = New Point(114, 98), .Size = New Size(100, 26), .TabIndex = 234, .Text = "Out 3", .UseVisualStyleBackColor = True}
-        Me.OutButton2 = New Button() With {.Name = "OutButton2", .Location = New Point(114, 68), .Size = New Size(100, 26), .TabIndex = 235, .Text = "Out 2", .UseVisualStyleBackColor = True}
-        Me.Label8 = New Label() With {.Name = "Label8", .Location = New Point(8, 8), .Size = New Size(100, 20), .TabIndex = 236, .Text = ""}
-        Me.OutButton1 = New Button() With {.Name = "OutButton1", .Location = New Point(114, 38), .Size = New Size(100, 26), .TabIndex = 237, .Text = "Out 1", .UseVisualStyleBackColor = True}
+        Me.OutButton8 = New Button() With {.Name = "OutButton8", .Location = New Point(114, 248), .Size = New Size(100, 26), .TabIndex = 229, .Text = "Used", .UseVisualStyleBackColor = True}
+        Me.OutButton7 = New Button() With {.Name = "OutButton7", .Location = New Point(114, 218), .Size = New Size(100, 26), .TabIndex = 230, .Text = "Used", .UseVisualStyleBackColor = True}
+        Me.OutButton6 = New Button() With {.Name = "OutButton6", .Location = New Point(114, 188), .Size = New Size(100, 26), .TabIndex = 231, .Text = "Used", .UseVisualStyleBackColor = True}
+        Me.OutButton5 = New Button() With {.Name = "OutButton5", .Location = New Point(114, 158), .Size = New Size(100, 26), .TabIndex = 232, .Text = "Used", .UseVisualStyleBackColor = True}
+        Me.OutButton4 = New Button() With {.Name = "OutButton4", .Location = New Point(114, 128), .Size = New Size(100, 26), .TabIndex = 233, .Text = "Used", .UseVisualStyleBackColor = True}
+        Me.OutButton3 = New Button() With {.Name = "OutButton3", .Location = New Point(114, 98), .Size = New Size(100, 26), .TabIndex = 234, .Text = "Used", .UseVisualStyleBackColor = True}
+        Me.OutButton2 = New Button() With {.Name = "OutButton2", .Location = New Point(114, 68), .Size = New Size(100, 26), .TabIndex = 235, .Text = "Used", .UseVisualStyleBackColor = True}
+        Me.Label8 = New Label() With {.Name = "Label8", .Location = New Point(8, 8), .AutoSize = True, .TabIndex = 236, .Text = "Event Output Name          Used            Read Only"}
+        Me.OutButton1 = New Button() With {.Name = "OutButton1", .Location = New Point(114, 38), .Size = New Size(100, 26), .TabIndex = 237, .Text = "Used", .UseVisualStyleBackColor = True}
         Me.AnalogInPage = New TabPage() With {.Name = "AnalogInPage", .Location = New Point(4, 25), .Size = New Size(778, 593), .TabIndex = 238, .Text = "Analog Inputs", .UseVisualStyleBackColor = True}
         Me.SetupTab = New TabControl() With {.Name = "SetupTab", .Location = New Point(8, 44), .Size = New Size(786, 622), .TabIndex = 239}
-        Me.ReadOnly8 = New CheckBox() With {.Name = "ReadOnly8", .Location = New Point(220, 248), .Size = New Size(110, 22), .TabIndex = 240, .Text = "Read Only 8"}
-        Me.ReadOnly7 = New CheckBox() With {.Name = "ReadOnly7", .Location = New Point(220, 218), .Size = New Size(110, 22), .TabIndex = 241, .Text = "Read Only 7"}
-        Me.ReadOnly6 = New CheckBox() With {.Name = "ReadOnly6", .Location = New Point(220, 188), .Size = New Size(110, 22), .TabIndex = 242, .Text = "Read Only 6"}
-        Me.ReadOnly5 = New CheckBox() With {.Name = "ReadOnly5", .Location = New Point(220, 158), .Size = New Size(110, 22), .TabIndex = 243, .Text = "Read Only 5"}
-        Me.ReadOnly4 = New CheckBox() With {.Name = "ReadOnly4", .Location = New Point(220, 128), .Size = New Size(110, 22), .TabIndex = 244, .Text = "Read Only 4"}
-        Me.ReadOnly3 = New CheckBox() With {.Name = "ReadOnly3", .Location = New Point(220, 98), .Size = New Size(110, 22), .TabIndex = 245, .Text = "Read Only 3"}
-        Me.ReadOnly2 = New CheckBox() With {.Name = "ReadOnly2", .Location = New Point(220, 68), .Size = New Size(110, 22), .TabIndex = 246, .Text = "Read Only 2"}
-        Me.ReadOnly1 = New CheckBox() With {.Name = "ReadOnly1", .Location = New Point(220, 38), .Size = New Size(110, 22), .TabIndex = 247, .Text = "Read Only 1"}
+        Me.ReadOnly8 = New CheckBox() With {.Name = "ReadOnly8", .Location = New Point(220, 248), .Size = New Size(110, 22), .TabIndex = 240, .Text = "Read Only"}
+        Me.ReadOnly7 = New CheckBox() With {.Name = "ReadOnly7", .Location = New Point(220, 218), .Size = New Size(110, 22), .TabIndex = 241, .Text = "Read Only"}
+        Me.ReadOnly6 = New CheckBox() With {.Name = "ReadOnly6", .Location = New Point(220, 188), .Size = New Size(110, 22), .TabIndex = 242, .Text = "Read Only"}
+        Me.ReadOnly5 = New CheckBox() With {.Name = "ReadOnly5", .Location = New Point(220, 158), .Size = New Size(110, 22), .TabIndex = 243, .Text = "Read Only"}
+        Me.ReadOnly4 = New CheckBox() With {.Name = "ReadOnly4", .Location = New Point(220, 128), .Size = New Size(110, 22), .TabIndex = 244, .Text = "Read Only"}
+        Me.ReadOnly3 = New CheckBox() With {.Name = "ReadOnly3", .Location = New Point(220, 98), .Size = New Size(110, 22), .TabIndex = 245, .Text = "Read Only"}
+        Me.ReadOnly2 = New CheckBox() With {.Name = "ReadOnly2", .Location = New Point(220, 68), .Size = New Size(110, 22), .TabIndex = 246, .Text = "Read Only"}
+        Me.ReadOnly1 = New CheckBox() With {.Name = "ReadOnly1", .Location = New Point(220, 38), .Size = New Size(110, 22), .TabIndex = 247, .Text = "Read Only"}
         Me.F4TScanTimer = New Timer(Me.components)
         Me.ToolTip1 = New ToolTip(Me.components)
         Me.IPAddrLbl = New Label() With {.Name = "IPAddrLbl", .Location = New Point(326, 8), .Size = New Size(100, 20), .TabIndex = 248, .Text = "IPAddr"}
-        Me.EditLbl = New Label() With {.Name = "EditLbl", .Location = New Point(432, 8), .Size = New Size(100, 20), .TabIndex = 249, .Text = "Edit"}
+        Me.EditLbl = New Label() With {.Name = "EditLbl", .Location = New Point(432, 8), .AutoSize = True, .TabIndex = 249, .Text = "Edit Name Below If Desired!"}
         Me.VariablesPage = New TabPage() With {.Name = "VariablesPage", .Location = New Point(4, 25), .Size = New Size(778, 593), .TabIndex = 250, .Text = "Variables", .UseVisualStyleBackColor = True}
         Me.Comms = New TabPage() With {.Name = "Comms", .Location = New Point(4, 25), .Size = New Size(778, 593), .TabIndex = 251, .Text = "Communications", .UseVisualStyleBackColor = True}
         Me.F4TInfoLbl = New Label() With {.Name = "F4TInfoLbl", .Location = New Point(326, 8), .Size = New Size(100, 20), .TabIndex = 252, .Text = "F4 TInfo"}
@@ -330,22 +333,22 @@ Partial Class Setup
         Me.Label1 = New Label() With {.Name = "Label1", .Location = New Point(638, 8), .Size = New Size(100, 20), .TabIndex = 254, .Text = ""}
         Me.IPAddressLstBx = New ListBox() With {.Name = "IPAddressLstBx", .Location = New Point(8, 40), .Size = New Size(150, 95), .TabIndex = 255}
         Me.ConnectLbl = New Label() With {.Name = "ConnectLbl", .Location = New Point(164, 40), .Size = New Size(100, 20), .TabIndex = 256, .Text = "Connect"}
-        Me.OrLbl = New Label() With {.Name = "OrLbl", .Location = New Point(270, 40), .Size = New Size(100, 20), .TabIndex = 257, .Text = "Or"}
+        Me.OrLbl = New Label() With {.Name = "OrLbl", .Location = New Point(270, 40), .Size = New Size(100, 20), .TabIndex = 257, .Text = "OR"}
         Me.ThumbsUpPxBx = New PictureBox() With {.Name = "ThumbsUpPxBx", .Location = New Point(376, 40), .Size = New Size(40, 40), .TabIndex = 258}
-        Me.ScanLbl1 = New Label() With {.Name = "ScanLbl1", .Location = New Point(422, 40), .Size = New Size(100, 20), .TabIndex = 259, .Text = "Scan 1"}
+        Me.ScanLbl1 = New Label() With {.Name = "ScanLbl1", .Location = New Point(422, 40), .AutoSize = True, .TabIndex = 259, .Text = "Discovering F4T's On Local Network..."}
         Me.IpInfoLbl = New Label() With {.Name = "IpInfoLbl", .Location = New Point(528, 40), .Size = New Size(100, 20), .TabIndex = 260, .Text = "Ip Info"}
         Me.ModbusRTUCkBx = New CheckBox() With {.Name = "ModbusRTUCkBx", .Location = New Point(634, 40), .Size = New Size(110, 22), .TabIndex = 261, .Text = "Modbus RTU"}
-        Me.CommsTitle = New Label() With {.Name = "CommsTitle", .Location = New Point(8, 141), .Size = New Size(100, 20), .TabIndex = 262, .Text = "Comms Title"}
+        Me.CommsTitle = New Label() With {.Name = "CommsTitle", .Location = New Point(8, 141), .AutoSize = True, .TabIndex = 262, .Text = "Configure Ethernet Communications"}
         Me.BaudRateCmboBx = New ComboBox() With {.Name = "BaudRateCmboBx", .Location = New Point(114, 141), .Size = New Size(110, 24), .TabIndex = 263}
-        Me.SerialTitleLbl = New Label() With {.Name = "SerialTitleLbl", .Location = New Point(230, 141), .Size = New Size(100, 20), .TabIndex = 264, .Text = "Serial Title"}
-        Me.PCComLbl = New Label() With {.Name = "PCComLbl", .Location = New Point(336, 141), .Size = New Size(100, 20), .TabIndex = 265, .Text = "PCCom"}
+        Me.SerialTitleLbl = New Label() With {.Name = "SerialTitleLbl", .Location = New Point(230, 141), .AutoSize = True, .TabIndex = 264, .Text = "Configure Serial Communications"}
+        Me.PCComLbl = New Label() With {.Name = "PCComLbl", .Location = New Point(336, 141), .AutoSize = True, .TabIndex = 265, .Text = "Select PC COM Port:"}
         Me.PortCmboBx = New ComboBox() With {.Name = "PortCmboBx", .Location = New Point(442, 141), .Size = New Size(110, 24), .TabIndex = 266}
-        Me.BaudRateLbl = New Label() With {.Name = "BaudRateLbl", .Location = New Point(558, 141), .Size = New Size(100, 20), .TabIndex = 267, .Text = "Baud Rate"}
+        Me.BaudRateLbl = New Label() With {.Name = "BaudRateLbl", .Location = New Point(558, 141), .Size = New Size(100, 20), .TabIndex = 267, .Text = "Select Baud Rate:"}
         Me.NetworkAddrBtn = New Button() With {.Name = "NetworkAddrBtn", .Location = New Point(664, 141), .Size = New Size(100, 26), .TabIndex = 268, .Text = "Network Addr", .UseVisualStyleBackColor = True}
         Me.NetworkAddr = New Label() With {.Name = "NetworkAddr", .Location = New Point(8, 173), .Size = New Size(100, 20), .TabIndex = 269, .Text = "Network Addr"}
         Me.InfoLbl = New Label() With {.Name = "InfoLbl", .Location = New Point(114, 173), .Size = New Size(100, 20), .TabIndex = 270, .Text = "Info"}
         Me.IPaddressBtn = New Button() With {.Name = "IPaddressBtn", .Location = New Point(220, 173), .Size = New Size(100, 26), .TabIndex = 271, .Text = "IPaddress", .UseVisualStyleBackColor = True}
-        Me.IPLabel0 = New Label() With {.Name = "IPLabel0", .Location = New Point(326, 173), .Size = New Size(100, 20), .TabIndex = 272, .Text = "IP 0"}
+        Me.IPLabel0 = New Label() With {.Name = "IPLabel0", .Location = New Point(326, 173), .AutoSize = True, .TabIndex = 272, .Text = "Current F4T " & ControlChars.NewLine & "IP Address to Add:"}
         Me.IPLabel = New Label() With {.Name = "IPLabel", .Location = New Point(432, 173), .Size = New Size(100, 20), .TabIndex = 273, .Text = "IP"}
         Me.IPLbl1 = New Label() With {.Name = "IPLbl1", .Location = New Point(8, 209), .Size = New Size(100, 20), .TabIndex = 274, .Text = "IP 1"}
         Me.IPlbl2 = New Label() With {.Name = "IPlbl2", .Location = New Point(8, 233), .Size = New Size(100, 20), .TabIndex = 275, .Text = "IP 2"}

@@ -792,10 +792,10 @@ Public Class SetupEditExit
         Try
             If setupInfoTemp.ProfileUsed = False AndAlso setupInfoTemp.F4ChannelNumber = 0 Then
                 For i As Integer = 1 To 4
-                    ' Loop{i} must hold a value; Init step 4 stores "" at worst. A Nothing value
-                    ' makes ToString throw, and the Catch skips the layout switch below. Each loop's
-                    ' setpoint and process-value controls show only when the loop is in use.
-                    Dim loopYes As Boolean = (setupInfoTemp.GetType().GetProperty($"Loop{i}").GetValue(setupInfoTemp).ToString() = "YES")
+                    ' Loop{i} is Nothing for a loop the Add form did not save; it counts as not
+                    ' in use. Each loop's setpoint and process-value controls show only when the
+                    ' loop is in use.
+                    Dim loopYes As Boolean = (CStr(setupInfoTemp.GetType().GetProperty($"Loop{i}").GetValue(setupInfoTemp)) = "YES")
                     controlMain.Controls.Find($"SP{i}Value", True)(0).Visible = loopYes
                     controlMain.Controls.Find($"SPLabel{i}", True)(0).Visible = loopYes
                     controlMain.Controls.Find($"SPBtn{i}", True)(0).Visible = loopYes

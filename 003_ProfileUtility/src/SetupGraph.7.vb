@@ -298,6 +298,7 @@ Partial Public Class SetupGraph
         If ControlMain IsNot Nothing Then
             UpdateGraph.Settings(SetupInfoTemp, Me, ControlMain)
             StoreSetupInfo.SaveValues(SetupInfoTemp, SetupInfoTemp.F4tNumber)
+            File1.SaveXML(System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings", FileName), SetupInfoTemp, GetType(SetupInfo))
         End If
         Me.Close()
     End Sub

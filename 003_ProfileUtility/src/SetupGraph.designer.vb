@@ -275,6 +275,14 @@ Partial Class SetupGraph
         Me.TrendModeBtn = New Button() With {.Name = "TrendModeBtn", .Location = New Point(432, 40), .Size = New Size(100, 26), .TabIndex = 207, .Text = "Trend Mode", .UseVisualStyleBackColor = True}
         Me.InfoLabel = New Label() With {.Name = "InfoLabel", .Location = New Point(538, 40), .Size = New Size(100, 20), .TabIndex = 208, .Text = "Info"}
         Me.SuspendLayout()
+        Me.AxisCmboBx9.Items.AddRange(New Object() {"Left", "Right"})
+        Me.AxisCmboBx10.Items.AddRange(New Object() {"Left", "Right"})
+        Me.AxisComboBox1.Items.AddRange(New Object() {"Left", "Right"})
+        Me.AxisComboBox2.Items.AddRange(New Object() {"Left", "Right"})
+        Me.AxisComboBox3.Items.AddRange(New Object() {"Left", "Right"})
+        Me.AxisComboBox4.Items.AddRange(New Object() {"Left", "Right"})
+        Me.AxisComboBox5.Items.AddRange(New Object() {"Left", "Right"})
+        Me.AxisComboBox6.Items.AddRange(New Object() {"Left", "Right"})
         Me.PIDGrpBx4.Controls.AddRange(New System.Windows.Forms.Control() {Me.PID4Heat, Me.PenColorBtn16, Me.PenChkBx16, Me.PID4Cool, Me.PenColorBtn15, Me.PenChkBx15})
         Me.ProfileSPGrpBx1.Controls.AddRange(New System.Windows.Forms.Control() {Me.CurSPColorBtn1, Me.CurrentSPCkBx1, Me.CurrentSP1, Me.Label9, Me.LowBandChkBx, Me.HighBandChkBx, Me.PenColorBtn20, Me.PenChkBx20, Me.SPLabel1, Me.PenColorBtn21, Me.PenChkBx21, Me.SPLabel2, Me.PenColorBtn22, Me.PenChkBx22, Me.SPLabel3, Me.PenColorBtn23, Me.PenChkBx23, Me.SPLabel4})
         Me.LimitGrpBx.Controls.AddRange(New System.Windows.Forms.Control() {Me.PenColorBtn18, Me.PenChkBx18, Me.Limit1Lbl, Me.PenColorBtn19, Me.PenChkBx19, Me.Limit2Lbl})

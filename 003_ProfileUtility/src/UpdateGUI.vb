@@ -55,12 +55,14 @@ Public Class UpdateGUI
                     If Zone <= 4 Then
                         Dim Shown As String = Text & " " & UnitOf(SetupInfoTemp, Zone)
                         Choose(Zone, ControlMain.ZoneValue1, ControlMain.ZoneValue2, ControlMain.ZoneValue3, ControlMain.ZoneValue4).Text = Shown
+                        Choose(Zone, ControlMain.PVValue1, ControlMain.PVValue2, ControlMain.PVValue3, ControlMain.PVValue4).Text = Shown
                         If Control IsNot Nothing Then Choose(Zone, Control.PV1, Control.PV2, Control.PV3, Control.PV4).Text = Shown
                     End If
                 Case 25, 26, 109, 110
                     Dim LoopNo As Integer = If(EventHandle < 100, EventHandle - 24, EventHandle - 106)
                     Dim Shown As String = FormatValue(ComPort, EventHandle, SetupInfoTemp, ControlMain, LoopNo) & " " & UnitOf(SetupInfoTemp, LoopNo)
                     Choose(LoopNo, ControlMain.SPValue1, ControlMain.SPValue2, ControlMain.SPValue3, ControlMain.SPValue4).Text = Shown
+                    Choose(LoopNo, ControlMain.SP1Value, ControlMain.SP2Value, ControlMain.SP3Value, ControlMain.SP4Value).Text = Shown
                     If Control IsNot Nothing Then Choose(LoopNo, Control.ClosedLoopSP1, Control.ClosedLoopSP2, Control.ClosedLoopSP3, Control.ClosedLoopSP4).Text = Shown
                 Case 92, 93, 94, 95
                     Dim LoopNo As Integer = EventHandle - 91

@@ -105,4 +105,21 @@ Public Class FormsC2Tests
         Assert.Equal(5.0, Panel.F4TPidSets1(0))
     End Sub
 
+    <Fact>
+    Public Sub Mct4SerialSetupTakesTheChosenBaudRate()
+        Dim Form As New MCT4Setup
+        Form.NetworkAddr.Text = "1"
+        Form.PortCmboBx.Items.Add("COM3")
+        Form.PortCmboBx.SelectedIndex = 0
+        Form.ModbusRTUCkBx.Checked = True
+        Dim Info As New SetupInfo
+        Dim Configure = GetType(MCT4Setup).GetMethod("ConfigureModbusRTUSettings", Flags)
+        Configure.Invoke(Form, New Object() {Info})
+        Assert.Equal(9600, CInt(Info.BaudRate))
+        Form.BaudRateCmboBx.SelectedItem = "19200"
+        Configure.Invoke(Form, New Object() {Info})
+        Assert.Equal(19200, CInt(Info.BaudRate))
+        Assert.Equal(3, CInt(Info.ComPort))
+    End Sub
+
 End Class

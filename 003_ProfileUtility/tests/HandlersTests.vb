@@ -64,3 +64,143 @@ Public Class SetupGraphAndMCT4EditorHandlerTests
         End Try
     End Sub
 End Class
+
+''' <summary>
+''' Station windows opened from station 1's panel menus: the options their boxes and buttons keep.
+''' </summary>
+Public Class StationSetupHandlerTests
+
+    Private Shared ReadOnly Forms As Global.Profile.Utility.My.MyProject.MyForms = Global.Profile.Utility.My.MyProject.Forms
+
+    ''' <summary>Closes any message box while the test runs.</summary>
+    Friend Shared Function BoxCloser() As Timer
+        Dim Closer As New Timer With {.Interval = 200}
+        AddHandler Closer.Tick, Sub()
+                                    For Each Open As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                        If Open.GetType().Name.Contains("MessageBox") Then Open.Close()
+                                    Next
+                                End Sub
+        Closer.Start()
+        Return Closer
+    End Function
+
+    <Fact>
+    Public Sub DataLogOptionsAreKeptInTheStationsLogSettings()
+        MainStartup.SetupInfo1.F4tNumber = 1
+        MainStartup.DataLogSettings1.PermissionCkBx = False
+        MainStartup.DataLogSettings1.PowerOnChkBx = False
+        Dim Closer = BoxCloser()
+        Try
+            Call New Main1 With {.Name = "ControlMain1"}.SetupDataLoggingMenuItem.PerformClick()
+            Forms.IDataLogSetup1.PermissionCkBx.Checked = True
+            Forms.IDataLogSetup1.PowerOnChkBx.Checked = True
+            Assert.True(CBool(MainStartup.DataLogSettings1.PermissionCkBx))
+            Assert.True(CBool(MainStartup.DataLogSettings1.PowerOnChkBx))
+            Forms.IDataLogSetup1.PowerOnChkBx.Checked = False
+            Assert.False(CBool(MainStartup.DataLogSettings1.PowerOnChkBx))
+        Finally
+            Forms.IDataLogSetup1.Close()
+            Closer.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UntickingTheReportsAutoSaveTurnsItOff()
+        MainStartup.SetupInfo1.F4tNumber = 1
+        MainStartup.ReportSettings1.ReportCkBx = True
+        Dim Closer = BoxCloser()
+        Try
+            Call New Main1 With {.Name = "ControlMain1"}.ConfigureReportMenuItem.PerformClick()
+            Assert.True(Forms.IEditReport1.PDFSaveCkBx.Checked)
+            Forms.IEditReport1.PDFSaveCkBx.Checked = False
+            Forms.IEditReport1.ReturnBtn.PerformClick()
+            Assert.False(CBool(MainStartup.ReportSettings1.ReportCkBx))
+        Finally
+            Closer.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub F4SetupBlankNameFallsBackAndEthernetShowsTheAddress()
+        Dim Setup As New F4Setup
+        Try
+            Setup.Show()
+            Setup.F4NameTxtBx.Text = "  "
+            GetType(F4Setup).GetMethod("F4NameTxtBx_Validated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Setup, {Setup.F4NameTxtBx, EventArgs.Empty})
+            Assert.Equal("F4 Name", Setup.F4NameTxtBx.Text)
+            Setup.ModbusRTUCkBx.Checked = False
+            Assert.True(Setup.IPaddressBtn.Visible)
+            Assert.False(Setup.NetworkAddrBtn.Visible)
+        Finally
+            Setup.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MonitorRewindAndForwardMoveTheViewByItsWidth()
+        Dim Host As New Form With {.Size = New System.Drawing.Size(1500, 900)}
+        Dim Monitor As New MonitorChart
+        Host.Controls.Add(Monitor)
+        Dim OnClick = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Try
+            Host.Show()
+            For i = 0 To 99 : Monitor.Chart1.Series(0).Points.AddXY(i, i) : Next
+            Dim View = Monitor.Chart1.ChartAreas(0).AxisX.ScaleView
+            ' Unzoomed, the view becomes the newest half of the data and moves one width back.
+            OnClick.Invoke(Monitor.RewindButton, {EventArgs.Empty})
+            Assert.Equal("Paused", Monitor.GraphStatLbl.Text)
+            Assert.Equal(49.5, View.Size)
+            Assert.Equal(0.0, View.Position)
+            OnClick.Invoke(Monitor.ForwardButton, {EventArgs.Empty})
+            Assert.Equal(49.5, View.Position)
+        Finally
+            Host.Close()
+        End Try
+    End Sub
+
+End Class
+
+''' <summary>
+''' The PID sets window of an F4T station on the device stand-in writes an entry to the controller.
+''' </summary>
+Public Class PidSetsHandlerTests
+    Implements IClassFixture(Of ModbusDeviceFixture)
+
+    <Fact>
+    Public Sub F4THeatBandEntryIsWrittenToTheController()
+        Dim Info = MainStartup.SetupInfo1
+        Info.F4tNumber = 1 : Info.NetworkAddr = 1 : Info.F4ChannelNumber = 0
+        Info.ZoneButton1 = "YES" : Info.ZoneName1 = "Zone 1" : Info.ZoneLoopComboBox1 = 0
+        Dim Port = Global.Profile.Utility.My.MyProject.Forms.MainStartup.AxMbaxp1
+        Port.IPAddr1 = 127 : Port.IPAddr2 = 0 : Port.IPAddr3 = 0 : Port.IPAddr4 = 1
+        Port.ConnectTimeout = 5000
+        Assert.True(Port.OpenConnection())
+        MainStartup.ControlMain1.Isloaded = True
+        Dim Sets = Global.Profile.Utility.My.MyProject.Forms.IPidSets1
+        ' Closing validates the box that has the focus; a message it shows is closed.
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            Call New Main1 With {.Name = "ControlMain1"}.PIDSetsMenuItem.PerformClick()
+            Assert.Equal("Zone 1 PID 1", Sets.ZoneCmBx.SelectedItem.ToString)
+            Sets.HPB1TxBx.Text = "11.5"
+            Dim Args As New ComponentModel.CancelEventArgs
+            GetType(PidSets).GetMethod("HPB1TxBx_Validating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Sets, {Sets.HPB1TxBx, Args})
+            Assert.False(Args.Cancel)
+            Assert.Equal(11.5, MainStartup.ControlMain1.F4TPidSets1(0))
+
+            ' Heat PB of loop 1's main set: the fourth float of the Int1Addr block.
+            Port.ReadHoldingRegisters(0, 1, MainStartup.ControlMain1.Int1Addr + 6, 2, MainStartup.UpdateRate0)
+            Port.UpdateOnce(0)
+            For i As Integer = 1 To 500
+                If Not Port.IsBusy(0) Then Exit For
+                System.Threading.Thread.Sleep(10)
+            Next
+            Assert.Equal(11.5F, Port.Float(0, 0))
+        Finally
+            Sets.Close()
+            Closer.Stop()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+End Class

@@ -104,6 +104,23 @@ Public Class MainMenuTests
     End Sub
 
     <Fact>
+    Public Sub RefreshNetworkGridKeepsTheStationTabs()
+        Dim Main As MainStartup = ShownMain()
+        Dim Station As New TabPage("Oven R")
+        Try
+            Main.MainTab.TabPages.Add(Station)
+            Main.MainTab.SelectedIndex = 0
+            Main.RefreshBtn.Visible = True
+            Dim Messages = Answering(Sub() Main.RefreshBtn.PerformClick())
+            Assert.Contains("Refresh Completed!", Messages)
+            Assert.Contains(Station, Main.MainTab.TabPages.Cast(Of TabPage))
+        Finally
+            Main.MainTab.TabPages.Remove(Station)
+            CloseMain(Main)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DisplayScalingTogglesAndIsKept()
         Dim Main As MainStartup = ShownMain()
         Dim Before As Boolean = MainStartup.Menus.DisplayScale

@@ -89,6 +89,30 @@ Public Class StartupTests
     End Sub
 
     <Fact>
+    Public Sub AddF4TFormLoadsWithItsLoopsUsedSoZoneOneIsShown()
+        ClearSavedControllers()
+        Dim Main As MainStartup = StartProgram()
+        Dim Form As Setup = Global.Profile.Utility.My.MyProject.Forms.Setup
+        Try
+            Form.Show()
+            Application.DoEvents()
+            ' Load runs to its end only when the scale boxes hold their items.
+            Assert.True(Form.IsLoaded)
+            Assert.Equal("Tenths", Form.InputScaleCmBx.Text)
+            ' A one-loop F4T (part number digit "1") saved without changes shows zone 1.
+            Dim Saved As New SetupInfo()
+            Form.F4TConfig = "1"
+            SetupExit2.Init(Saved, New Main1, Form)
+            Assert.Equal("YES", Saved.ZoneButton1)
+            Assert.Equal(CShort(0), Saved.ZoneLoopComboBox1)
+            Assert.Equal("NO", Saved.ZoneButton2)
+        Finally
+            Form.Close()
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LogoutReturnsToLoggedOutMenus()
         ClearSavedControllers()
         Dim Main As MainStartup = StartProgram()

@@ -177,14 +177,14 @@ namespace AxMBAXPLib
         public float get_Float(short Handle, short Index)
         {
             short[] b = Slot(Handle).Buffer;
-            return BitConverter.ToSingle(BitConverter.GetBytes((b[Index] & 0xFFFF) | ((b[Index + 1] & 0xFFFF) << 16)), 0);
+            return BitConverter.ToSingle(BitConverter.GetBytes((b[2 * Index] & 0xFFFF) | ((b[2 * Index + 1] & 0xFFFF) << 16)), 0);
         }
 
         public void set_Float(short Handle, short Index, float value)
         {
             short[] b = Slot(Handle).Buffer;
             int bits = BitConverter.ToInt32(BitConverter.GetBytes(value), 0);
-            b[Index] = (short)bits; b[Index + 1] = (short)(bits >> 16);
+            b[2 * Index] = (short)bits; b[2 * Index + 1] = (short)(bits >> 16);
         }
 
         public short get_Coil(short Handle, short Index) { return Slot(Handle).Buffer[Index]; }
@@ -192,7 +192,7 @@ namespace AxMBAXPLib
 
         /// <summary>Register(handle, index), read and written as a property with parameters.</summary>
         public RegisterValues Register { get { return new RegisterValues(this); } }
-        /// <summary>Float(handle, index): two registers, low word first.</summary>
+        /// <summary>Float(handle, index): the index-th float of the block, two registers, low word first.</summary>
         public FloatValues Float { get { return new FloatValues(this); } }
         /// <summary>Coil(handle, index): 0 or 1.</summary>
         public CoilValues Coil { get { return new CoilValues(this); } }
