@@ -288,6 +288,7 @@ Partial Class Main1
         CType(Me.DBLogInPxBx, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         Me.MenuStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AlarmsMenuItem, Me.ControlMenuItem, Me.ProfilesMenuItem, Me.GraphSetupMenuItem, Me.TuningMenuItem, Me.PIDSetsMenuItem, Me.RemoteControlMenuItem, Me.DataLogMenuItem, Me.AnalogInputsMenuItem, Me.UserInputMenuItem, Me.ArchiveMenuItem, Me.QAReportsMenuItem, Me.DatabaseMenuItem, Me.SoakTimerMenuItem, Me.DiagMenuItem, Me.FastGraphMenuItem})
+        Me.MenuStrip2.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.Flow
         Me.MenuStrip2.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip2.Name = "MenuStrip2"
         Me.MenuStrip2.Size = New System.Drawing.Size(1326, 24)
@@ -1649,6 +1650,7 @@ Partial Class Main1
         Me.ImageList1.TransparentColor = System.Drawing.Color.Transparent
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
+        Me.Controls.Add(Me.MenuStrip2)
         Me.Controls.Add(Me.EventGrpBx)
         Me.Controls.Add(Me.ProfileGrpBx)
         Me.Controls.Add(Me.PIDHeatValue1)
@@ -1743,7 +1745,6 @@ Partial Class Main1
         Me.Controls.Add(Me.ZoneValue3)
         Me.Controls.Add(Me.btnPopOut)
         Me.Controls.Add(Me.Chart1)
-        Me.Controls.Add(Me.MenuStrip2)
         Me.Name = "Main1"
         Me.Size = New System.Drawing.Size(1326, 869)
         Me.TrendControlGrpBx.ResumeLayout(False)
