@@ -32,6 +32,9 @@ Partial Public Class Setup
         Try
 
             If Not SetupInfoTemp Is Nothing Then
+                ' The name was checked when the focus left its box. Mono validates the box again
+                ' while the form closes, when the grid already holds this controller's own row.
+                NameTxtBx.CausesValidation = False
 
                 NewTableIndex = SetupInfoTemp.F4tNumber
                 MainStartup.FirstTimeFlag2 = 1
