@@ -91,13 +91,7 @@ Public Class FormsC2Tests
         Sets.ZoneCmBx.Items.Add("Oven PID 1")
         Sets.ZoneCmBx.SelectedIndex = 0
         Sets.HPB1TxBx.Text = "10000"
-        Dim Answer As New Timer With {.Interval = 200}
-        AddHandler Answer.Tick, Sub()
-                                    For Each Open As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                        If Open.GetType().Name.Contains("MessageBox") Then Open.Close()
-                                    Next
-                                End Sub
-        Answer.Start()
+        Dim Answer = StationSetupHandlerTests.BoxCloser()
         Dim Args As New ComponentModel.CancelEventArgs
         Raise(Sets, "HPB1TxBx_Validating", Args)
         Answer.Stop()
