@@ -5,8 +5,16 @@ Imports System.Reflection
 ''' windows do their job once open.
 ''' </summary>
 Public Class StationWindowsTests
+    Implements IDisposable
 
     Private Shared ReadOnly Forms As Global.Profile.Utility.My.MyProject.MyForms = Global.Profile.Utility.My.MyProject.Forms
+    Private ReadOnly StationFile As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings\SettingsF4T1.XML")
+    Private ReadOnly HadStationFile As Boolean = IO.File.Exists(StationFile)
+
+    ''' <summary>Closing graph setup and the analog startup menu save station 1's setup: a file a test made is removed.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not HadStationFile Then IO.File.Delete(StationFile)
+    End Sub
 
     <Fact>
     Public Sub Station25AlarmsFiveToEightMenuOpensItsOwnWindow()
