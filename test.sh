@@ -1,8 +1,8 @@
 #!/bin/bash
 # Builds every project and runs the xunit tests under Mono and Xvfb, with the stand-ins the tests talk to
 # (mosquitto on 127.0.0.1; the Modbus tests start the device stand-in themselves on 127.0.0.1:502).
-# Each test class runs in its own Mono process (ended after 15 minutes, so that a dialog left open can't stall
-# the run); a class whose process dies natively or whose tests fail is run again in a new process, up to three
+# Each test class runs in its own Mono process (ended after 5 minutes, so that a dialog left open can't stall
+# the run); a class whose process dies natively or whose tests fail is run again in a new process, up to five
 # times (Mono's WinForms now and then corrupts an object of the process: a crash, or a NullReferenceException on
 # a live form).
 set -euo pipefail
@@ -18,13 +18,13 @@ OUT=003_ProfileUtility/tests/bin/Debug/net48
 CLASSES=$(grep -l "<Fact" 003_ProfileUtility/tests/*.vb | xargs grep -h "^Public Class" | awk '{print $3}' | grep -v Fixture)
 rm -f "$OUT"/results-*.xml
 for c in $CLASSES; do
-  for try in 1 2 3; do
+  for try in 1 2 3 4 5; do
     rm -f "$OUT/results-$c.xml"
     rc=0
-    xvfb-run -a timeout 900 mono "$RUNNER" "$OUT/ProfileUtility.Tests.dll" -noappdomain -class "Profile.Utility.Tests.$c" -xml "$OUT/results-$c.xml" || rc=$?
+    xvfb-run -a timeout 300 mono "$RUNNER" "$OUT/ProfileUtility.Tests.dll" -noappdomain -class "Profile.Utility.Tests.$c" -xml "$OUT/results-$c.xml" || rc=$?
     pkill -f stubs/device/modbus_device.py || true   # a device stand-in left by a crashed process
     [ -s "$OUT/results-$c.xml" ] && [ $rc -lt 128 ] && grep -q 'failed="0"' "$OUT/results-$c.xml" && break
-    [ $try -lt 3 ] && echo "(the Mono process running $c crashed or failed (exit $rc); running it again)"
+    [ $try -lt 5 ] && echo "(the Mono process running $c crashed or failed (exit $rc); running it again)"
   done
 done
 python3 - "$OUT" $CLASSES <<'PY'

@@ -185,7 +185,8 @@ Partial Public Class Main1
     End Sub
 
     ''' <summary>
-    ''' X values are sample indices; the labels show the time each sample was taken, one per major
+    ''' X values are sample indices counted from 1 (sample x was taken at DataPointTimes(x - 1)); the
+    ''' labels show the time each sample was taken, one per major
     ''' tick across the visible range.
     ''' </summary>
     Private Sub UpdateXAxisLabels()
@@ -198,7 +199,7 @@ Partial Public Class Main1
                 .CustomLabels.Clear()
                 Dim x As Double = first
                 While x <= last
-                    Dim i As Integer = CInt(x)
+                    Dim i As Integer = CInt(x) - 1
                     If i >= 0 AndAlso i < DataPointTimes.Count Then
                         .CustomLabels.Add(x - step1 / 2, x + step1 / 2, DataPointTimes(i).ToString("HH:mm:ss"))
                     End If

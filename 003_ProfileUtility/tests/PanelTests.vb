@@ -125,6 +125,19 @@ Public Class PanelTests
     End Sub
 
     <Fact>
+    Public Sub AxisLabelShowsTheTimeOfTheSampleAtItsPosition()
+        Dim Panel As New Main1
+        Dim Start As New DateTime(2024, 5, 1, 8, 0, 0)
+        ' WriteGraphPoints counts samples from 1: the sample at x = 1 is the first time taken.
+        Panel.DataPointTimes.AddRange({Start, Start.AddSeconds(1), Start.AddSeconds(2)})
+        With Panel.Chart1.ChartAreas(0).AxisX
+            .Minimum = 0 : .Maximum = 2 : .MajorTickMark.Interval = 1
+            Run(Panel, "UpdateXAxisLabels")
+            Assert.Equal("08:00:00", .CustomLabels.First(Function(L) L.FromPosition < 1 AndAlso L.ToPosition > 1).Text)
+        End With
+    End Sub
+
+    <Fact>
     Public Sub ControlModeTextDecidesThePlottedSetpoint()
         Dim Panel As New Main1
         Panel.ControlModeTxBx2.Text = "Manual"
