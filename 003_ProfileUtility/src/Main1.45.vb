@@ -186,8 +186,7 @@ Partial Public Class Main1
 
     ''' <summary>
     ''' X values are sample indices counted from 1 (sample x was taken at DataPointTimes(x - 1)); the
-    ''' labels show the time each sample was taken, one per major
-    ''' tick across the visible range.
+    ''' labels show the time each sample was taken, one per major tick across the visible range.
     ''' </summary>
     Private Sub UpdateXAxisLabels()
         Try
