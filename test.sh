@@ -9,6 +9,9 @@ set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build ProcessView.sln -v q -nologo
 export MONO_IOMAP=all
+# A large nursery means fewer minor collections; with it the crashes above were not seen in 36 runs of ModbusTests
+# (6 in 46 without it).
+export MONO_GC_PARAMS=nursery-size=256m
 pids=()
 trap 'kill "${pids[@]}" 2>/dev/null || true' EXIT
 mosquitto -p 1883 >/dev/null 2>&1 & pids+=($!)
