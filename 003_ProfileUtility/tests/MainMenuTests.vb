@@ -106,10 +106,7 @@ Public Class MainMenuTests
     <Fact>
     Public Sub RefreshNetworkGridKeepsTheStationTabs()
         ' Refresh reads every saved station; this test starts with none.
-        Directory.CreateDirectory(SettingsFolder)
-        For n As Integer = 1 To 50
-            File.Delete(Path.Combine(SettingsFolder, $"SettingsF4T{n}.XML"))
-        Next
+        StartupTests.ClearSavedControllers()
         Dim Main As MainStartup = ShownMain()
         Dim Station As New TabPage("Oven R")
         Try

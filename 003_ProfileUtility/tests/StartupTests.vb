@@ -10,7 +10,7 @@ Public Class StartupTests
     Private Shared ReadOnly SettingsFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
 
     ''' <summary>Removes every saved controller and the flags an earlier start left set.</summary>
-    Private Shared Sub ClearSavedControllers()
+    Friend Shared Sub ClearSavedControllers()
         If Directory.Exists(SettingsFolder) Then
             For Each Saved As String In Directory.GetFiles(SettingsFolder, "*.XML")
                 If Path.GetFileName(Saved).StartsWith("SettingsF4T") Or Path.GetFileName(Saved).StartsWith("DataLogSettings") Then File.Delete(Saved)
