@@ -1,5 +1,3 @@
-Imports AxMBAXPLib
-
 ''' <summary>
 ''' Shared helper for the F4T counterpart of D4TConfigure.D4TValues: it reads the controller's
 ''' part number for the setup edit form (F4TValues) and for the add form (InitConfig).
@@ -11,7 +9,7 @@ Public Class Configure
     ''' which SetupExit2 and SaveSettings read. A failed read leaves the label empty and F4TConfig
     ''' as it was.
     ''' </summary>
-    Public Shared Sub F4TValues(ByVal SetupInfoTemp As SetupInfo, ByVal ControlMain As Main1, ByVal SetupEdit As SetupEdit, ByRef ComPort As AxMbaxp)
+    Public Shared Sub F4TValues(ByVal SetupInfoTemp As SetupInfo, ByVal ControlMain As Main1, ByVal SetupEdit As SetupEdit, ByRef ComPort As AxMBAXPLib.AxMbaxp)
         Dim Part As String = PartNumber(ComPort, SetupInfoTemp)
         If Part <> "" Then SetupEdit.F4TConfig = Part.Substring(11, 1)
         SetupEdit.F4TPartNumLbl.Text = Part
@@ -20,7 +18,7 @@ Public Class Configure
     ''' <summary>
     ''' The part number read through ComPort (opened when closed), or "" when the read fails.
     ''' </summary>
-    Public Shared Function PartNumber(ByRef ComPort As AxMbaxp, ByVal SetupInfoTemp As SetupInfo) As String
+    Public Shared Function PartNumber(ByRef ComPort As AxMBAXPLib.AxMbaxp, ByVal SetupInfoTemp As SetupInfo) As String
         Dim Part As String = ""
         If Not ComPort.IsConnected() Then
             ComPort.OpenConnection()

@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' Names the data-log file of a new log in the folder set in the data-logging setup:
 ''' "&lt;folder&gt;\&lt;date part&gt;.csv", or "_csv.encrypt" when encryption is on. A name the user typed

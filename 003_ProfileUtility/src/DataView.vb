@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Windows.Forms.DataVisualization.Charting
-
 ''' <summary>
 ''' Historical trend of a finished data log (shown as DataView1 from the data log viewer's "View
 ''' Graph"). The file is MainStartup.DataFileNameTemp, or one picked in a file dialog when none is
@@ -13,7 +10,7 @@ Imports System.Windows.Forms.DataVisualization.Charting
 Public Class DataView
 
     Public fullPath As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings\SettingsF4TM.XML")
-    Friend s1, s2, s3, s4, s5, s6, s7, s8, s9, s10, s11, s12, s13, s14, s15 As Series
+    Friend s1, s2, s3, s4, s5, s6, s7, s8, s9, s10, s11, s12, s13, s14, s15 As DataVisualization.Charting.Series
 
     Private Sub DataView_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
@@ -41,7 +38,7 @@ Public Class DataView
     Friend Function LoadFile(ByVal FileName As String) As Integer
         Dim NetworkError As Boolean = False
         Dim Table As DataTable = ReadData.GetCsvData(Path.GetDirectoryName(FileName), Path.GetFileName(FileName), NetworkError)
-        Dim AllSeries(14) As Series
+        Dim AllSeries(14) As DataVisualization.Charting.Series
         Dim Count As Integer = 0
         Dim Times As New List(Of Double)
         ' X is the time of day of each row; a time earlier than the row before means the log ran
@@ -62,12 +59,12 @@ Public Class DataView
         Chart1.Series.Clear()
         For Col As Integer = 2 To Table.Columns.Count - 1
             If Count > 14 Then Exit For
-            Dim Ser As New Series(Table.Columns(Col).ColumnName)
+            Dim Ser As New DataVisualization.Charting.Series(Table.Columns(Col).ColumnName)
             Ser.ChartArea = "ChartArea1"
             Ser.Legend = "Legend1"
-            Ser.ChartType = SeriesChartType.FastLine
-            Ser.XValueType = ChartValueType.DateTime
-            If Table.Columns(Col).ColumnName.Contains("PWR") Then Ser.YAxisType = AxisType.Secondary
+            Ser.ChartType = DataVisualization.Charting.SeriesChartType.FastLine
+            Ser.XValueType = DataVisualization.Charting.ChartValueType.DateTime
+            If Table.Columns(Col).ColumnName.Contains("PWR") Then Ser.YAxisType = DataVisualization.Charting.AxisType.Secondary
             For RowNum As Integer = 0 To Table.Rows.Count - 1
                 Dim Value As Double
                 If Not Double.IsNaN(Times(RowNum)) AndAlso Double.TryParse(Table.Rows(RowNum)(Col).ToString, Value) Then
@@ -87,17 +84,17 @@ Public Class DataView
         With Chart1.ChartAreas(0)
             .AxisY.Title = MainStartup.YAxisName
             If HasSecondaryYAxisSeries(Chart1) Then
-                .AxisY2.Enabled = AxisEnabled.True
+                .AxisY2.Enabled = DataVisualization.Charting.AxisEnabled.True
                 .AxisY2.Title = MainStartup.YAxisName2
             Else
-                .AxisY2.Enabled = AxisEnabled.False
+                .AxisY2.Enabled = DataVisualization.Charting.AxisEnabled.False
             End If
             ' A graph opened from a panel's data log keeps that panel's scales.
             If MainStartup.ManualDataView = True Then
                 Try
                     .AxisY.Maximum = MainStartup.Y1ScaleMax
                     .AxisY.Minimum = MainStartup.Y1ScaleMin
-                    If .AxisY2.Enabled = AxisEnabled.True Then
+                    If .AxisY2.Enabled = DataVisualization.Charting.AxisEnabled.True Then
                         .AxisY2.Maximum = MainStartup.Y2ScaleMax
                         .AxisY2.Minimum = MainStartup.Y2ScaleMin
                     End If
@@ -124,9 +121,9 @@ Public Class DataView
     ''' <summary>
     ''' True when a series of the chart is drawn on the right (secondary) axis.
     ''' </summary>
-    Public Function HasSecondaryYAxisSeries(chart As Chart) As Boolean
-        For Each s As Series In chart.Series
-            If s.YAxisType = AxisType.Secondary Then
+    Public Function HasSecondaryYAxisSeries(chart As DataVisualization.Charting.Chart) As Boolean
+        For Each s As DataVisualization.Charting.Series In chart.Series
+            If s.YAxisType = DataVisualization.Charting.AxisType.Secondary Then
                 Return True
             End If
         Next

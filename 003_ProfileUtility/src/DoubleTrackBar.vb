@@ -1,5 +1,3 @@
-Imports System.ComponentModel
-
 ''' <summary>
 ''' A track bar with two thumbs that select a range: ValueLeft is the start and ValueRight the end,
 ''' both within Minimum..Maximum. Main1 and FastChart use it to pick the visible part of a chart;

@@ -1,5 +1,3 @@
-Imports System.Net
-
 Partial Public Class F4Setup
     Inherits System.Windows.Forms.Form
 

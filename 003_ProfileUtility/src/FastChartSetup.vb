@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' Graph Setup of the fast chart: left Y axis limits (or auto scale, stored as "NaN"), sample
 ''' period, and the four pens (shown or not, color). Save writes them to the controller's

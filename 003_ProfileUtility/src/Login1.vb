@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' Login dialog of the Security part, shown from the Login menu and again by write jobs when
 ''' Menus.ReAuthenticationCkBx asks for re-authentication. The typed user name and password (and the

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Xml.Serialization
-
 ''' <summary>
 ''' Reads and writes MCT4 programs (AutomaticProgram with its steps) as XML files. The file holds
 ''' the program as XmlSerializer writes it: name, holdback limits, time units and one ProgramStep
@@ -18,7 +15,7 @@ Public Class MCT4ProgramXmlConverter
         End If
 
         Dim program As AutomaticProgram
-        Dim serializer As New XmlSerializer(GetType(AutomaticProgram))
+        Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(AutomaticProgram))
         Using reader As New StreamReader(xmlFilePath)
             program = CType(serializer.Deserialize(reader), AutomaticProgram)
         End Using
@@ -36,7 +33,7 @@ Public Class MCT4ProgramXmlConverter
     ''' Writes the program to the file, replacing it if it exists.
     ''' </summary>
     Public Shared Sub SaveProgramToXml(program As AutomaticProgram, xmlFilePath As String)
-        Dim serializer As New XmlSerializer(GetType(AutomaticProgram))
+        Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(AutomaticProgram))
         Using writer As New StreamWriter(xmlFilePath, False)
             serializer.Serialize(writer, program)
         End Using

@@ -1,7 +1,3 @@
-Imports System.IO
-Imports System.Net
-Imports System.Windows.Forms.DataVisualization.Charting
-
 Partial Public Class Main1
     Inherits System.Windows.Forms.UserControl
 
@@ -142,7 +138,7 @@ Partial Public Class Main1
     ''' </summary>
     Private Sub RemoveOldestDataPoint()
         Try
-            For Each s As Series In Chart1.Series
+            For Each s As DataVisualization.Charting.Series In Chart1.Series
                 If s.Points.Count > MaxPoints Then s.Points.RemoveAt(0)
             Next
             If DataPointTimes.Count > MaxPoints Then DataPointTimes.RemoveAt(0)
@@ -166,7 +162,7 @@ Partial Public Class Main1
     ''' Shows the tolerance-band traces that are switched on and, while a run is in progress, flags
     ''' a loop whose process value left its band (SP + BandLow .. SP + BandHigh).
     ''' </summary>
-    Private Sub UpdateToleranceBands(SeriesCount As Integer, chartAreas As ChartArea, profileStatus As String)
+    Private Sub UpdateToleranceBands(SeriesCount As Integer, chartAreas As DataVisualization.Charting.ChartArea, profileStatus As String)
         Try
             Chart1.Series("High Band").Enabled = CBool(SetupInfoTemp.BandHighCkBx) AndAlso CBool(SetupInfoTemp.PenCkBx17)
             Chart1.Series("Low Band").Enabled = CBool(SetupInfoTemp.BandLowCkBx) AndAlso CBool(SetupInfoTemp.PenCkBx17)
@@ -221,7 +217,7 @@ Partial Public Class Main1
     ''' A 1-2-5 step that splits the axis range into about ten divisions, never finer than the
     ''' display precision (10^-inputScale). 0 when the range is not known.
     ''' </summary>
-    Public Function CalculateSmartInterval(axis As Axis, inputScale As Integer) As Double
+    Public Function CalculateSmartInterval(axis As DataVisualization.Charting.Axis, inputScale As Integer) As Double
         Dim range As Double = axis.Maximum - axis.Minimum
         If Double.IsNaN(range) OrElse range <= 0 Then Return 0
         Dim raw As Double = range / 10
@@ -272,7 +268,7 @@ Partial Public Class Main1
         Return GetTimeDisplayForIndex(dataIndex)
     End Function
 
-    Private Sub UpdateTrackbarLabels(series As Series)
+    Private Sub UpdateTrackbarLabels(series As DataVisualization.Charting.Series)
         Try
             If series.Points.Count > 0 Then MaxTimeLbl.Text = "End: " & GetTimeDisplayForIndex(series.Points.Count - 1)
             UpdateTrackbarLabelsForCurrentState()
@@ -308,7 +304,7 @@ Partial Public Class Main1
                 DurationLabel.Text = "Viewable Area Duration (Time): No Data"
                 Exit Sub
             End If
-            Dim axis As Axis = Chart1.ChartAreas(0).AxisX
+            Dim axis As DataVisualization.Charting.Axis = Chart1.ChartAreas(0).AxisX
             Dim first As Double = If(axis.ScaleView.IsZoomed, axis.ScaleView.ViewMinimum, axis.Minimum)
             Dim last As Double = If(axis.ScaleView.IsZoomed, axis.ScaleView.ViewMaximum, axis.Maximum)
             Dim startIndex As Integer = If(Double.IsNaN(first), 0, Math.Max(0, CInt(first)))

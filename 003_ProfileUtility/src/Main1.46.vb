@@ -1,7 +1,3 @@
-Imports System.IO
-Imports System.Text.RegularExpressions
-Imports System.Windows.Forms.DataVisualization.Charting
-
 Partial Public Class Main1
     Inherits System.Windows.Forms.UserControl
 
@@ -230,7 +226,7 @@ Partial Public Class Main1
         Dim values() As Label = {ZoneValue1, CascadeInnerValueLbl1, ZoneValue2, CascadeInnerValueLbl2, ZoneValue3, ZoneValue4}
         For i As Integer = 0 To names.Length - 1
             Dim reading As Double
-            If names(i).Text = CStr(SetupInfoTemp.MonitorPV) AndAlso Double.TryParse(Regex.Replace(values(i).Text, "[^\d.-]", ""), reading) Then
+            If names(i).Text = CStr(SetupInfoTemp.MonitorPV) AndAlso Double.TryParse(System.Text.RegularExpressions.Regex.Replace(values(i).Text, "[^\d.-]", ""), reading) Then
                 ovenController.CurrentTemperature = reading
                 Exit For
             End If
@@ -461,8 +457,8 @@ Partial Public Class Main1
         If isProcessingMouseMove Then Exit Sub
         isProcessingMouseMove = True
         Try
-            Dim ht As HitTestResult = Chart1.HitTest(e.X, e.Y)
-            If ht IsNot Nothing AndAlso ht.ChartElementType = ChartElementType.DataPoint Then
+            Dim ht As DataVisualization.Charting.HitTestResult = Chart1.HitTest(e.X, e.Y)
+            If ht IsNot Nothing AndAlso ht.ChartElementType = DataVisualization.Charting.ChartElementType.DataPoint Then
                 SelectedDataPoint = ht.Series.Points(ht.PointIndex)
                 MouseValueX.Text = "Time: " & GetTimeDisplayForIndex(ht.PointIndex)
                 MouseValueY.Text = If(ht.Series.LegendText <> "", ht.Series.LegendText, ht.Series.Name) & ":  " & String.Format("{0:n1}", SelectedDataPoint.YValues(0))

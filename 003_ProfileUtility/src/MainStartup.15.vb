@@ -1,8 +1,3 @@
-Imports MQTTnet
-Imports MQTTnet.Client
-Imports MQTTnet.Client.Options
-Imports MQTTnet.Protocol
-
 ''' <summary>
 ''' The ProcessView client (MQTT) and the web server's data: the client that MqttSetup connects,
 ''' the timer that acts on the commands MessageRecieved stores, and the tables the web module
@@ -10,7 +5,7 @@ Imports MQTTnet.Protocol
 ''' </summary>
 Partial Public Class MainStartup
 
-    Public Shared mqClient As IMqttClient
+    Public Shared mqClient As MQTTnet.Client.IMqttClient
     Public Shared ClientID1 As String = ""
     Public Shared ServerEnableFlag As Boolean = False
     ''' <summary>
@@ -34,7 +29,7 @@ Partial Public Class MainStartup
     ''' </summary>
     Public Sub mmqt_start()
         If mqClient Is Nothing Then
-            mqClient = New MqttFactory().CreateMqttClient()
+            mqClient = New MQTTnet.MqttFactory().CreateMqttClient()
             mqClient.UseApplicationMessageReceivedHandler(AddressOf MessageRecieved)
         End If
         PublishTimer.Enabled = True
@@ -66,9 +61,9 @@ Partial Public Class MainStartup
     ''' </summary>
     Public Shared Async Function Connect(ClientId As String, Server As String, User As String, Password As String) As Task
         FirstTime = False
-        Dim Options = New MqttClientOptionsBuilder().WithClientId(ClientId).WithTcpServer(Server, CInt(Menus.ServerPort)).WithCredentials(User, Password).WithCleanSession().Build()
+        Dim Options = New MQTTnet.Client.Options.MqttClientOptionsBuilder().WithClientId(ClientId).WithTcpServer(Server, CInt(Menus.ServerPort)).WithCredentials(User, Password).WithCleanSession().Build()
         Await mqClient.ConnectAsync(Options).ConfigureAwait(False)
-        Await mqClient.SubscribeAsync("F4T/#", MqttQualityOfServiceLevel.AtLeastOnce).ConfigureAwait(False)
+        Await mqClient.SubscribeAsync("F4T/#", MQTTnet.Protocol.MqttQualityOfServiceLevel.AtLeastOnce).ConfigureAwait(False)
     End Function
 
     ''' <summary>

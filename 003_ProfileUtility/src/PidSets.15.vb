@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Partial Public Class PidSets
     Inherits System.Windows.Forms.Form
 

@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' The QA run report of one station (QA Reports > View Report, opened as IReportN with the title
 ''' "Report N" once a profile has run). It lists the report title, the run's profile, start and

@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' Batch information entry at the start of a run (Batch > Scanner/User Input, opened as
 ''' IScanInputN with the title "Scanner/User Input N"). The fields are those defined in Batch Setup

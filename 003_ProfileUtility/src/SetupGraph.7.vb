@@ -1,5 +1,3 @@
-Imports System.Windows.Forms.DataVisualization.Charting
-
 Partial Public Class SetupGraph
     Inherits System.Windows.Forms.Form
 
@@ -141,7 +139,7 @@ Partial Public Class SetupGraph
             Try
                 SelectForm.Used(Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, Me, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
                 If ControlMain Is Nothing = False Then
-                    Dim Axis As AxisType = If(AxisComboBox1.SelectedIndex = 0, AxisType.Primary, AxisType.Secondary)
+                    Dim Axis As DataVisualization.Charting.AxisType = If(AxisComboBox1.SelectedIndex = 0, DataVisualization.Charting.AxisType.Primary, DataVisualization.Charting.AxisType.Secondary)
                     ControlMain.Chart1.Series("Zone 1").YAxisType = Axis
                     Dim PID As Integer = 0
                     Select Case SetupInfoTemp.ZoneLoopComboBox1
@@ -158,11 +156,11 @@ Partial Public Class SetupGraph
                         ControlMain.Chart1.Series("PID " & PID & " Setpoint").YAxisType = Axis
                         ControlMain.Chart1.Series("PID " & PID & " Current SP").YAxisType = Axis
                     End If
-                    If Axis = AxisType.Secondary Then
+                    If Axis = DataVisualization.Charting.AxisType.Secondary Then
                         RightScaleCkBx.Visible = True
                         YRHmaxBtn.Visible = True
                         YRHminBtn.Visible = True
-                        ControlMain.Chart1.ChartAreas(0).AxisY2.Enabled = AxisEnabled.Auto
+                        ControlMain.Chart1.ChartAreas(0).AxisY2.Enabled = DataVisualization.Charting.AxisEnabled.Auto
                         ControlMain.RAutoScaleLbl.Visible = True
                     End If
                     SetupInfoTemp.AxisSelect1 = AxisComboBox1.SelectedIndex
@@ -227,7 +225,7 @@ Partial Public Class SetupGraph
         If Keyboard1.Display1.Text <> "" Then
             Dim Left As Boolean = sender Is YmaxBtn Or sender Is YminBtn
             Dim IsMax As Boolean = sender Is YmaxBtn Or sender Is YRHmaxBtn
-            Dim Axis As Axis = If(Left, ControlMain.Chart1.ChartAreas(0).AxisY, ControlMain.Chart1.ChartAreas(0).AxisY2)
+            Dim Axis As DataVisualization.Charting.Axis = If(Left, ControlMain.Chart1.ChartAreas(0).AxisY, ControlMain.Chart1.ChartAreas(0).AxisY2)
             Dim Value As Double = Convert.ToDouble(Keyboard1.Display1.Text)
             If (IsMax And Value > Axis.Minimum) Or (Not IsMax And Value < Axis.Maximum) Then
                 If IsMax Then Axis.Maximum = Value Else Axis.Minimum = Value

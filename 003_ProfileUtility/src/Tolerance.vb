@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' Tolerance band window of one controller ("Tolerance N", opened as IToleranceN). For each of the
 ''' two loops it sets the high and low band, as offsets from the setpoint (SetupInfo.BandHigh,

@@ -1,6 +1,4 @@
 Imports AxMBAXPLib
-Imports Profile.Utility.AddUser
-Imports Profile.Utility.AddAudit
 ''' <summary>
 ''' Operator screen for eight digital outputs and eight analog setpoints, channels 5 to 12. Every
 ''' write goes through slot 0 of ComPort and waits for it in a polling loop on the UI thread.
