@@ -19,13 +19,14 @@ sleep 1
 RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 OUT=003_ProfileUtility/tests/bin/Debug/net48
 CLASSES=$(grep -l "<Fact" 003_ProfileUtility/tests/*.vb | xargs grep -h "^Public Class" | awk '{print $3}' | grep -v Fixture)
-rm -f "$OUT"/results-*.xml
+rm -f "$OUT"/results-*.xml "$OUT/modbus_device.pid"
 for c in $CLASSES; do
   for try in 1 2 3 4 5; do
     rm -f "$OUT/results-$c.xml"
     rc=0
     xvfb-run -a timeout 300 mono "$RUNNER" "$OUT/ProfileUtility.Tests.dll" -noappdomain -class "Profile.Utility.Tests.$c" -xml "$OUT/results-$c.xml" || rc=$?
-    pkill -f stubs/device/modbus_device.py || true   # a device stand-in left by a crashed process
+    # A device stand-in left by a crashed process: ModbusDeviceFixture wrote its process id.
+    if [ -f "$OUT/modbus_device.pid" ]; then kill "$(cat "$OUT/modbus_device.pid")" 2>/dev/null || true; rm -f "$OUT/modbus_device.pid"; fi
     [ -s "$OUT/results-$c.xml" ] && [ $rc -lt 128 ] && grep -q 'failed="0"' "$OUT/results-$c.xml" && break
     [ $try -lt 5 ] && echo "(the Mono process running $c crashed or failed (exit $rc); running it again)"
   done

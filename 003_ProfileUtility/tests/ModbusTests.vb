@@ -7,6 +7,8 @@ Public Class ModbusDeviceFixture
     Implements System.IDisposable
 
     Private ReadOnly Device As System.Diagnostics.Process
+    ' test.sh ends the process named in this file when the test process dies before Dispose.
+    Private ReadOnly PidFile As String = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(GetType(ModbusDeviceFixture).Assembly.Location), "modbus_device.pid")
 
     Public Sub New()
         Dim Dir As New System.IO.DirectoryInfo(System.IO.Path.GetDirectoryName(GetType(ModbusDeviceFixture).Assembly.Location))
@@ -15,6 +17,7 @@ Public Class ModbusDeviceFixture
         Loop
         Dim Script As String = System.IO.Path.Combine(Dir.FullName, "stubs", "device", "modbus_device.py")
         Device = System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo("/usr/bin/python3", """" & Script & """ --port 502 --hr 1328=30") With {.UseShellExecute = False})
+        System.IO.File.WriteAllText(PidFile, CStr(Device.Id))
         ' Wait up to 10 s until the device takes connections.
         For i As Integer = 1 To 100
             Try
@@ -30,6 +33,7 @@ Public Class ModbusDeviceFixture
     Public Sub Dispose() Implements System.IDisposable.Dispose
         Device.Kill()
         Device.WaitForExit()
+        System.IO.File.Delete(PidFile)
     End Sub
 End Class
 
