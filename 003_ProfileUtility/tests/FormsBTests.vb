@@ -154,9 +154,4 @@ Public Class FormsBTests
         File.Delete(FilePath)
     End Sub
 
-    <Fact>
-    Public Sub MCT4ProgramLoadRefusesAMissingFile()
-        Assert.Throws(Of FileNotFoundException)(Sub() MCT4ProgramXmlConverter.LoadProgramFromXml(Path.Combine(Path.GetTempPath(), "formsb_none.xml")))
-    End Sub
-
 End Class

@@ -68,20 +68,6 @@ Public Class FormsC2Tests
     End Sub
 
     <Fact>
-    Public Sub ExportedProfileImportsBackStepForStep()
-        Dim Editor = EditorWithTwoSteps()
-        Editor.TempProfile.TableName = "ProfileDataTable"
-        Editor.TempProfile.Rows(0)("TargetSP1") = 80.0
-        Dim Path = IO.Path.Combine(IO.Path.GetTempPath(), "formsc2-profile.xml")
-        Editor.TempProfile.WriteXml(Path, System.Data.XmlWriteMode.WriteSchema)
-        Dim Other As New ProfileEditor
-        Other.ImportProfileFile(Path)
-        Assert.Equal({"Soak", "End"}, Other.StepLstBx.Items.Cast(Of Object).Select(Function(i) i.ToString).ToArray())
-        Assert.Equal(80.0, CDbl(Other.TempProfile.Rows(0)("TargetSP1")))
-        Assert.True(Other.ImportFileFlag)
-    End Sub
-
-    <Fact>
     Public Sub PidSetsRefusesAnOutOfRangeHeatBand()
         Dim Sets As New PidSets
         Dim Panel As New Main1

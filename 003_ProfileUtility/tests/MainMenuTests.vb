@@ -105,20 +105,21 @@ Public Class MainMenuTests
 
     <Fact>
     Public Sub RefreshNetworkGridKeepsTheStationTabs()
-        ' Refresh reads every saved station; this test starts with none.
+        ' The start builds the saved station's tab; Refresh reads every saved station again.
         StartupTests.ClearSavedControllers()
+        StartupTests.SaveController()
         Dim Main As MainStartup = ShownMain()
-        Dim Station As New TabPage("Oven R")
         Try
-            Main.MainTab.TabPages.Add(Station)
+            Dim Station As TabPage = Main.MainTab.TabPages(1)
             Main.MainTab.SelectedIndex = 0
             Main.RefreshBtn.Visible = True
             Dim Messages = Answering(Sub() Main.RefreshBtn.PerformClick())
             Assert.Contains("Refresh Completed!", Messages)
             Assert.Contains(Station, Main.MainTab.TabPages.Cast(Of TabPage))
+            Assert.Same(MainStartup.ControlMain1, Station.Controls(0))
         Finally
-            Main.MainTab.TabPages.Remove(Station)
             CloseMain(Main)
+            StartupTests.ClearSavedControllers()
         End Try
     End Sub
 

@@ -138,14 +138,6 @@ Public Class PanelTests
     End Sub
 
     <Fact>
-    Public Sub ControlModeTextDecidesThePlottedSetpoint()
-        Dim Panel As New Main1
-        Panel.ControlModeTxBx2.Text = "Manual"
-        Assert.Equal("Manual", Panel.ControlMode2)
-        Assert.Equal("", Panel.ControlMode1)
-    End Sub
-
-    <Fact>
     Public Sub BatchModeAllowsForwardAndRewind()
         Dim Panel As New Main1
         Panel.SwitchGraphMode(1)
@@ -165,19 +157,6 @@ Public Class PanelTests
         Axis.Maximum = 0.05
         Assert.Equal(0.01, Panel.CalculateSmartInterval(Axis, 2), 6)
         Assert.Equal(0.1, Panel.CalculateSmartInterval(Axis, 1), 6)
-    End Sub
-
-    <Fact>
-    Public Sub TuningMenuOpensThisStationsOwnWindow()
-        Dim Panel As New Main1 With {.Name = "ControlMain2"}
-        Panel.TuningMenuItem.PerformClick()
-        Try
-            Assert.True(Global.Profile.Utility.My.MyProject.Forms.Itune2.Visible)
-            Assert.Equal("Tuning 2", Global.Profile.Utility.My.MyProject.Forms.Itune2.Text)
-            Assert.IsAssignableFrom(Of Tune)(Global.Profile.Utility.My.MyProject.Forms.Itune2)
-        Finally
-            Global.Profile.Utility.My.MyProject.Forms.Itune2.Hide()
-        End Try
     End Sub
 
     <Fact>

@@ -30,9 +30,8 @@ Public Class StartupTests
         Return Main
     End Function
 
-    <Fact>
-    Public Sub StartWithSavedControllerBuildsItsTab()
-        ClearSavedControllers()
+    ''' <summary>Saves station 1, "Oven 1" at 127.0.0.1, as the setup file the start reads.</summary>
+    Friend Shared Sub SaveController()
         Directory.CreateDirectory(SettingsFolder)
         Dim Saved As New SetupInfo()
         Saved.SaveFlag = GlobalVariables.Version
@@ -45,7 +44,12 @@ Public Class StartupTests
         Saved.IPAddress = "127.0.0.1"
         Saved.ComPortArray(0) = 1
         Assert.True(File1.SaveXML(Path.Combine(SettingsFolder, "SettingsF4T1.XML"), Saved, GetType(SetupInfo)))
+    End Sub
 
+    <Fact>
+    Public Sub StartWithSavedControllerBuildsItsTab()
+        ClearSavedControllers()
+        SaveController()
         Dim Main As MainStartup = StartProgram()
         Try
             Assert.True(MainStartup.ControllerExists1)

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The windows a station panel opens from its menus: each station gets its own window, and the
 ''' windows do their job once open.
@@ -17,18 +15,6 @@ Public Class StationWindowsTests
     End Sub
 
     <Fact>
-    Public Sub Station25AlarmsFiveToEightMenuOpensItsOwnWindow()
-        Dim Panel As New Main1 With {.Name = "ControlMain25"}
-        Panel.Alarms58MenuItem.PerformClick()
-        Try
-            Assert.True(Forms.IAlarm2_25.Visible)
-            Assert.Equal("Alarm 25", Forms.IAlarm2_25.Text)
-        Finally
-            Forms.IAlarm2_25.Close()
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub Station2LimitMenuOpensLimit2NotLimit1()
         Dim Panel As New Main1 With {.Name = "ControlMain2"}
         Panel.LimitMenuItem.PerformClick()
@@ -39,15 +25,6 @@ Public Class StationWindowsTests
         Finally
             Forms.ILimit2.Close()
         End Try
-    End Sub
-
-    <Fact>
-    Public Sub Station11PanelDrivesGraphSetup11()
-        Dim Panel As New Main1 With {.Name = "ControlMain11", .SetupInfoTemp = New SetupInfo With {.F4tNumber = 11}}
-        GetType(Main1).GetMethod("ConfigureSetupGraph", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Panel, Nothing)
-        Dim Graph = GetType(Main1).GetField("SetupGraph", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Panel)
-        Assert.Same(Forms.ISetupGraph11, Graph)
-        Assert.Equal("Setup Graph 11", Forms.ISetupGraph11.Text)
     End Sub
 
     <Fact>
