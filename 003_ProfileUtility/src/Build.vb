@@ -241,10 +241,9 @@ Public Class Build
 
             ' Pad the row so it has as many fields as the header. For example, a 20-column header
             ' and a 15-field row give 20 - 15 - 1 = 4 commas, and the ",0" at 215 supplies the
-            ' last field. The count is taken from a copy with trailing commas trimmed; the builder
-            ' itself is not trimmed.
+            ' last field. Empty values at the end of the row are fields too and are counted.
             Dim headerColumns = ControlMain.HeaderRow.Split(","c)
-            Dim dataRowter = builder.ToString().TrimEnd(","c)
+            Dim dataRowter = builder.ToString()
             ' Split on an empty string still returns one element, so the empty case is handled
             ' here to give 0.
             Dim dataColumns = If(String.IsNullOrEmpty(dataRowter), 0, dataRowter.Split(","c).Length)
@@ -619,12 +618,13 @@ Public Class Build
                             headerDates(i) = headerDates(i).Replace("MDY", dateFmt)
                         End If
                         ' After the Clear at 475 the table has no rows, so each name is added to
-                        ' both tables. Two headers that clean up to the same name make Columns.Add
+                        ' both tables (StoreDataTable, the viewer's grid, under the header's own
+                        ' name, as a loaded file shows it). Two headers that clean up to the same name make Columns.Add
                         ' throw, and the exception is reported by the Catch at 509 with success
                         ' left False.
                         If ControlMain.SQLDataTable.Rows.Count = 0 Then
                             ControlMain.SQLDataTable.Columns.Add(headerDates(i), GetType(String))
-                            ControlMain.StoreDataTable.Columns.Add(headerDates(i), GetType(String))
+                            ControlMain.StoreDataTable.Columns.Add(ControlMain.HeaderRow.Split({","c}, StringSplitOptions.RemoveEmptyEntries)(i), GetType(String))
                         End If
                     Next
                 End If

@@ -179,7 +179,7 @@ Public Class ViewData
 
                 iDataTableColCnt = DataViewerDGV.ColumnCount
                 iDBcolCnt = ControlMain.SQLDataTable.Columns.Count
-                iCommentColPosition = DataViewerDGV.Columns.IndexOf(DataViewerDGV.Columns("Data_Log_Notes")) 'find position of comments column in datagridview
+                iCommentColPosition = DataViewerDGV.Columns.IndexOf(DataViewerDGV.Columns("* Data Log Notes")) 'find position of comments column in datagridview
                 Dim TempDir As String = My.Computer.FileSystem.CombinePath(My.Computer.FileSystem.SpecialDirectories.Temp, "DataLogTemp")
 
                 ' When encryption is on, notes go to the plain copy with the same file name in
@@ -201,15 +201,13 @@ Public Class ViewData
                 ' Spliting the DataRow before the note is added
                 Dim fields = ControlMain.DataRow.Split(","c)
                 ' Check if the insertion index is within the bounds of the fields array
-                If iCommentColPosition >= 0 AndAlso iCommentColPosition <= fields.Length Then
-                    ' Insert NoteTxtBx.Text at the target index
+                If iCommentColPosition >= 0 AndAlso iCommentColPosition < fields.Length Then
+                    ' Put NoteTxtBx.Text in the notes field
                     Dim updatedList As New List(Of String)(fields)
-                    ' The note is inserted as a new field at the index of the notes column, and
-                    ' fields at and after that index shift right. An index equal to the field
-                    ' count appends the note, so "a,b,c" with position 3 becomes "a,b,c,User Note:
-                    ' text". If the column is missing, IndexOf returns -1 and the message below is
-                    ' shown instead.
-                    updatedList.Insert(iCommentColPosition, "User Note: " & NoteTxtBx.Text)
+                    ' The note fills the row's field of the notes column, so the row keeps the
+                    ' header's field count. If the column is missing, IndexOf returns -1 and the
+                    ' message below is shown instead.
+                    updatedList(iCommentColPosition) = "User Note: " & NoteTxtBx.Text
 
                     ' Join the updated list back into a string
                     Dim updatedString As String = String.Join(",", updatedList)
@@ -566,7 +564,7 @@ Public Class ViewData
 
                 ' Search for the "End of Datalog File" marker in the DataGridView rows
                 For i As Integer = 0 To DataViewerDGV.Columns.Count - 1
-                    If DataViewerDGV.Columns(i).Name = "Data_Log_Notes" Then
+                    If DataViewerDGV.Columns(i).Name = "* Data Log Notes" Then
                         If DataViewerDGV.Rows(iEndRow - 1).Cells(i).Value IsNot DBNull.Value Then
                             iEndFlag = DataViewerDGV.Rows(iEndRow - 1).Cells(i).Value
                             Exit For

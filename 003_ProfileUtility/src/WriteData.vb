@@ -50,9 +50,10 @@ Public Class WriteData
                     End If
                 End If
 
+                ' Only a row as long as the header ends with the IsSummary value, which the file leaves out.
                 Dim dataArray As String() = dataStr.Split(","c)
                 Dim dataStrWithoutLastValue As String
-                If dataArray.Length > 1 Then
+                If dataArray.Length = headerStr.Split(","c).Length Then
                     dataStrWithoutLastValue = String.Join(",", dataArray.Take(dataArray.Length - 1))
                 Else
                     dataStrWithoutLastValue = dataStr
@@ -109,7 +110,7 @@ Public Class WriteData
                         ElseIf dataArrayWithoutLastValue.Length < targetCount Then
                             Dim oldLength As Integer = dataArrayWithoutLastValue.Length
                             Array.Resize(dataArrayWithoutLastValue, targetCount)
-                            For i = oldLength - 1 To targetCount - 2
+                            For i = oldLength To targetCount - 2
                                 dataArrayWithoutLastValue(i) = ""
                             Next
                             dataArrayWithoutLastValue(targetCount - 1) = lastValue
@@ -164,7 +165,7 @@ Public Class WriteData
                 Dim dataArray As String() = dataStr.Split(","c)
                 Dim dataStrWithoutLastValue As String
 
-                If dataArray.Length > 1 Then
+                If dataArray.Length = headerStr.Split(","c).Length Then
                     dataStrWithoutLastValue = String.Join(",", dataArray.Take(dataArray.Length - 1))
                 Else
 

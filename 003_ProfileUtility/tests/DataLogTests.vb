@@ -1,0 +1,48 @@
+Imports System.Reflection
+
+''' <summary>
+''' A data log started and ended from station 1's View Data window: the file it writes and the
+''' grid it shows.
+''' </summary>
+Public Class DataLogTests
+
+    Private Shared ReadOnly Forms As Global.Profile.Utility.My.MyProject.MyForms = Global.Profile.Utility.My.MyProject.Forms
+
+    <Fact>
+    Public Sub LoggedRowsHaveTheHeadersFieldsAndTheNotesColumn()
+        Dim Folder = IO.Path.Combine(IO.Path.GetTempPath(), "DataLogTests" & Guid.NewGuid().ToString("N"))
+        Dim Panel = MainStartup.ControlMain1
+        MainStartup.DataLogSettings1.DataFileFolderPath = Folder
+        MainStartup.DataLogSettings1.UserNameCkBx = True
+        MainStartup.DataLogSettings1.EncryptCkBx = False
+        MainStartup.DataLogSettings1.DateFormat = "MM/dd/yyyy"
+        Panel.Name = "ControlMain1"
+        Panel.EnableLbl.Text = "OFF"
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            Panel.ViewDataLogMenuItem.PerformClick()
+            Forms.IViewData1.StartDataLogBtn.PerformClick()
+            Dim Tick = GetType(Main1).GetMethod("DataTimer_Tick", BindingFlags.Instance Or BindingFlags.NonPublic)
+            Tick.Invoke(Panel, {Nothing, EventArgs.Empty})
+            Tick.Invoke(Panel, {Nothing, EventArgs.Empty})
+            Forms.IViewData1.EndDataLogBtn.PerformClick()
+
+            Dim Lines = IO.File.ReadAllLines(Panel.DataLogFile)
+            Dim Header = Lines(0).Split(","c)
+            Assert.Contains("* User Name", Header)
+            Assert.Equal(8, Lines.Length)
+            For Each Line In Lines
+                Assert.Equal(Header.Length, Line.Split(","c).Length)
+            Next
+            ConvertCSVto.Xml(Panel.DataLogFile, "Data Log", ","c, IO.Path.Combine(Folder, "log.xml"))
+            Dim Grid = Forms.IViewData1.DataViewerDGV
+            Assert.Contains(Grid.Rows.Cast(Of DataGridViewRow), Function(Row) "End of Datalog File".Equals(Row.Cells("* Data Log Notes").Value))
+        Finally
+            Panel.DataTimer.Enabled = False
+            Forms.IViewData1.Close()
+            Closer.Stop()
+            If IO.Directory.Exists(Folder) Then IO.Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
+End Class
