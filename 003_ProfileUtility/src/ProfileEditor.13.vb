@@ -37,21 +37,22 @@ Partial Public Class ProfileEditor
     End Sub
 
     Private Sub HourTxBx_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HourTxBx.TextChanged
-        TimeTextChanged(HourTxBx, "Hours")
+        TimeTextChanged(HourTxBx, "Hours", "InstHR")
     End Sub
 
     Private Sub MinTxBx_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinTxBx.TextChanged
-        TimeTextChanged(MinTxBx, "Minutes")
+        TimeTextChanged(MinTxBx, "Minutes", "InstMIN")
     End Sub
 
     Private Sub SecTxBx_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SecTxBx.TextChanged
-        TimeTextChanged(SecTxBx, "Seconds")
+        TimeTextChanged(SecTxBx, "Seconds", "InstSEC")
     End Sub
 
     ''' <summary>
-    ''' Writes the hour, minute or second box into the selected step's row. Empty text stores 0.
+    ''' Writes the hour, minute or second box into the selected step's row, in Column and in
+    ''' InstColumn, the one an Instant Change step is sent from. Empty text stores 0.
     ''' </summary>
-    Private Sub TimeTextChanged(ByVal Box As TextBox, ByVal Column As String)
+    Private Sub TimeTextChanged(ByVal Box As TextBox, ByVal Column As String, ByVal InstColumn As String)
         Dim Temp As Integer
         If IsLoaded = True Then
             SelectForm.Used(Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName, Tune, DataLogSetup,
@@ -63,11 +64,13 @@ Partial Public Class ProfileEditor
                     If Box.Text <> NoString Then
                         If Integer.TryParse(Box.Text, Temp) Then
                             TempProfile.Rows(StepLstBx.SelectedIndex)(Column) = Temp
+                            TempProfile.Rows(StepLstBx.SelectedIndex)(InstColumn) = Temp
                         Else
                             MessageBox.Show("Not a valid number")
                         End If
                     Else
                         TempProfile.Rows(StepLstBx.SelectedIndex)(Column) = 0
+                        TempProfile.Rows(StepLstBx.SelectedIndex)(InstColumn) = 0
                     End If
                 End If
             Catch
@@ -105,7 +108,8 @@ Partial Public Class ProfileEditor
 
     ''' <summary>
     ''' Shows the selected step's row in the editing controls. IsLoaded is cleared while the boxes
-    ''' are filled, so their handlers do not write back into the row.
+    ''' are filled, so their handlers do not write back into the row. A new step (no type yet)
+    ''' then takes the values its boxes show.
     ''' </summary>
     Private Sub StepLstBx_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StepLstBx.SelectedIndexChanged
         Dim Index As Integer = StepLstBx.SelectedIndex
@@ -163,6 +167,7 @@ Partial Public Class ProfileEditor
                     StepTypeCmboBx.SelectedIndex = -1
                 End If
             Next
+            If Row.IsNull("StepType") Then SaveTextBxValues(TempProfile)
             ShowStepControls(StepLstBx.SelectedItem.ToString)
         Catch
         End Try
@@ -312,11 +317,11 @@ Partial Public Class ProfileEditor
             Dim Boxes() As TextBox = {HourTxBx, MinTxBx, SecTxBx, SP1TxBx, SP2TxBx, SP3TxBx, SP4TxBx, RampRate1TxBx, RampRate2TxBx, RampRate3TxBx, RampRate4TxBx,
                                       JumpStepTxBx, JumpCntTxBx, JumpProfileTxBx, WaitValueTxBx1, WaitValueTxBx2, WaitValueTxBx3, WaitValueTxBx4,
                                       GSDevTxBx1, GSDevTxBx2, GSDevTxBx3, GSDevTxBx4, PID1TxBx, PID2TxBx, EndSP1TxBx, EndSP2TxBx,
-                                      AutoHourTxBx, AutoMinuteTxBx, AutoSecondTxBx, AutoDayTxBx, AutoYearTxBx}
+                                      AutoHourTxBx, AutoMinuteTxBx, AutoSecondTxBx, AutoDayTxBx, AutoYearTxBx, HourTxBx, MinTxBx, SecTxBx}
             Dim Columns() As String = {"Hours", "Minutes", "Seconds", "TargetSP1", "TargetSP2", "TargetSP3", "TargetSP4", "Rate1", "Rate2", "Rate3", "Rate4",
                                        "JumpStep", "JumpCount", "JumpProfile", "WaitValue1", "WaitValue2", "WaitValue3", "WaitValue4",
                                        "GuarSoakDev1", "GuarSoakDev2", "GuarSoakDev3", "GuarSoakDev4", "Ch1PIDSet", "Ch2PIDSet", "EndF4SP1", "EndF4SP2",
-                                       "AutoStartHR", "AutoStartMIN", "AutoStartSEC", "AutoStartDAY", "AutoStartYEAR"}
+                                       "AutoStartHR", "AutoStartMIN", "AutoStartSEC", "AutoStartDAY", "AutoStartYEAR", "InstHR", "InstMIN", "InstSEC"}
             Dim Temp As Double
             For i As Integer = 0 To Boxes.Length - 1
                 If TempProfile.Columns(Columns(i)).DataType Is GetType(String) Then

@@ -42,13 +42,14 @@ Partial Public Class ProfileEditor
                     End If
                     StepLstBx.Items.Clear()
                     StepLstBx.Items.Add("Select Step Type")
-                    StepLstBx.SelectedIndex = 0
 
                     TempProfile.Clear()
                     ' The single blank row matches the "Select Step Type" entry at index 0, so the
-                    ' TextChanged handlers have a row to write to.
+                    ' TextChanged handlers have a row to write to. It is selected once it exists,
+                    ' so it takes the values its boxes show.
                     Dim TempProfileRow As DataRow = TempProfile.NewRow
                     TempProfile.Rows.Add(TempProfileRow)
+                    StepLstBx.SelectedIndex = 0
                     'Format Controls for initial appearence
 
                     JumpGrpBx.Visible = False

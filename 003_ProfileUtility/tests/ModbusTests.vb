@@ -131,4 +131,53 @@ Public Class ModbusTests
             System.IO.File.Delete(System.IO.Path.Combine(Folder, "SettingsF4T1.XML"))
         End Try
     End Sub
+
+    ''' <summary>
+    ''' A profile made in an F4T station's editor with Create New Profile and Insert After, its
+    ''' steps' time boxes left as they show (0) or typed, is sent: each step's registers hold
+    ''' its type, time and setpoint (the Instant Change step's SP1).
+    ''' </summary>
+    <Fact>
+    Public Sub NewProfileStepsAreSentAsTheirBoxesShow()
+        Dim Info = MainStartup.SetupInfo1
+        Info.F4tNumber = 1 : Info.NetworkAddr = 1 : Info.F4ChannelNumber = 0
+        Dim Port = Global.Profile.Utility.My.MyProject.Forms.MainStartup.AxMbaxp1
+        Port.IPAddr1 = 127 : Port.IPAddr2 = 0 : Port.IPAddr3 = 0 : Port.IPAddr4 = 1
+        Port.ConnectTimeout = 5000
+        Assert.True(Port.OpenConnection())
+        Dim Editor = Global.Profile.Utility.My.MyProject.Forms.IProfileEditor1
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            Call New Main1 With {.Name = "ControlMain1", .SetupInfoTemp = Info}.ProfileEditorMenuItem.PerformClick()
+            Application.DoEvents()
+            Editor.CreateProfileBtn.PerformClick()
+            Editor.StepTypeCmboBx.SelectedItem = "Soak"
+            Editor.InsertAfterBtn.PerformClick()
+            Editor.StepTypeCmboBx.SelectedItem = "Instant Change"
+            Editor.MinTxBx.Text = "2"
+            Editor.SP1TxBx.Text = "80"
+            Editor.InsertAfterBtn.PerformClick()
+            Editor.StepTypeCmboBx.SelectedItem = "End"
+            Editor.SendF4Btn.PerformClick()
+
+            ' Step n's block starts at 19094 + (n - 1) * 170: type, then hours, minutes, seconds.
+            Dim Expected(,) As Integer = {{87, 0, 0, 0}, {1927, 0, 2, 0}, {27, 0, 0, 0}}
+            For StepIndex As Integer = 0 To 2
+                Port.ReadHoldingRegisters(0, 1, 19094 + StepIndex * 170, 8, MainStartup.UpdateRate0)
+                Port.UpdateOnce(0)
+                Assert.True(WaitFor.F4CommOK(Port))
+                For k As Integer = 0 To 3
+                    Assert.Equal(Expected(StepIndex, k), CInt(Port.Register(0, CShort(k * 2))))
+                Next
+            Next
+            Port.ReadHoldingRegisters(0, 1, 19114 + 170, 2, MainStartup.UpdateRate0)
+            Port.UpdateOnce(0)
+            Assert.True(WaitFor.F4CommOK(Port))
+            Assert.Equal(80.0F, Port.Float(0, 0))
+        Finally
+            Editor.Close()
+            Closer.Stop()
+            Port.CloseConnection()
+        End Try
+    End Sub
 End Class
