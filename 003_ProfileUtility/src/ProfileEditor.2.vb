@@ -120,6 +120,9 @@ Partial Public Class ProfileEditor
         ' none.
         Dim NewRow As DataRow = TempProfile.NewRow
         TempProfile.Rows.Add(NewRow)
+        ' Offline it is the first step, listed as Create New Profile lists it; InitializeUIState
+        ' selects it.
+        If OffLineEditorFlag Then StepLstBx.Items.Add("Select Step Type")
         TempProfile.TableName = "ProfileDataTable"
     End Sub
 
