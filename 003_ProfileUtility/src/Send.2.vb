@@ -1536,9 +1536,9 @@ Partial Public Class Send
                 Next
                 If formOpen Then
 
-                    ' After a new profile TempProfileSlotNumber is still 0, so the first entry is
-                    ' selected.
-                    Profile1.ProfileListBx.SelectedIndex = TempProfileSlotNumber
+                    ' The slot is 1-based and the list 0-based. A TempProfileSlotNumber still 0
+                    ' selects nothing.
+                    Profile1.ProfileListBx.SelectedIndex = TempProfileSlotNumber - 1
                 End If
                 ' Reached only when the whole send finished. On an exception the Catch runs
                 ' instead, and these controls keep their current state.
