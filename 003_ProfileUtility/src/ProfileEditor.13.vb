@@ -176,7 +176,8 @@ Partial Public Class ProfileEditor
 
     ''' <summary>
     ''' Shows the group boxes that a step of this type uses and hides the others. F4 and PM
-    ''' controllers have two loops; the F4T has four.
+    ''' controllers have two loops; the F4T has four. An F4T has no Autostart step: its Calendar
+    ''' Start boxes, which CalendarStartBtn sends, are shown with every step.
     ''' </summary>
     Private Sub ShowStepControls(ByVal StepType As String)
         Dim Loops As Integer = If(SetupInfoTemp IsNot Nothing AndAlso SetupInfoTemp.F4ChannelNumber = 0, 4, 2)
@@ -200,7 +201,7 @@ Partial Public Class ProfileEditor
         WaitForGrpBx.Visible = StepType.StartsWith("Wait")
         JumpGrpBx.Visible = StepType = "Jump"
         EndGrpBx.Visible = StepType = "End"
-        AutostartGpBx.Visible = StepType = "Autostart"
+        AutostartGpBx.Visible = StepType = "Autostart" Or (Loops > 2 And Not OffLineEditorFlag)
     End Sub
 
     Private Sub InsertAfterBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertAfterBtn.Click
