@@ -108,7 +108,8 @@ Partial Public Class ProfileEditor
 
     ''' <summary>
     ''' Shows the selected step's row in the editing controls. IsLoaded is cleared while the boxes
-    ''' are filled, so their handlers do not write back into the row. A new step (no type yet)
+    ''' are filled, so their handlers do not write back into the row. An Instant Change step read
+    ''' from the controller has its time in InstHR/InstMIN/InstSEC only. A new step (no type yet)
     ''' then takes the values its boxes show.
     ''' </summary>
     Private Sub StepLstBx_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StepLstBx.SelectedIndexChanged
@@ -122,9 +123,9 @@ Partial Public Class ProfileEditor
                            If Row.IsNull(Column) Then Return DefaultText
                            Return Row(Column).ToString
                        End Function
-            HourTxBx.Text = Cell("Hours", "0")
-            MinTxBx.Text = Cell("Minutes", "0")
-            SecTxBx.Text = Cell("Seconds", "0")
+            HourTxBx.Text = Cell("Hours", Cell("InstHR", "0"))
+            MinTxBx.Text = Cell("Minutes", Cell("InstMIN", "0"))
+            SecTxBx.Text = Cell("Seconds", Cell("InstSEC", "0"))
             SP1TxBx.Text = Cell("TargetSP1", "0")
             SP2TxBx.Text = Cell("TargetSP2", "0")
             SP3TxBx.Text = Cell("TargetSP3", "0")
@@ -177,7 +178,8 @@ Partial Public Class ProfileEditor
     ''' <summary>
     ''' Shows the group boxes that a step of this type uses and hides the others. F4 and PM
     ''' controllers have two loops; the F4T has four. An F4T has no Autostart step: its Calendar
-    ''' Start boxes, which CalendarStartBtn sends, are shown with every step.
+    ''' Start boxes, which CalendarStartBtn sends, are shown beside the steps that leave loops 3
+    ''' and 4's place free (End, Jump, a new step).
     ''' </summary>
     Private Sub ShowStepControls(ByVal StepType As String)
         Dim Loops As Integer = If(SetupInfoTemp IsNot Nothing AndAlso SetupInfoTemp.F4ChannelNumber = 0, 4, 2)
@@ -201,7 +203,7 @@ Partial Public Class ProfileEditor
         WaitForGrpBx.Visible = StepType.StartsWith("Wait")
         JumpGrpBx.Visible = StepType = "Jump"
         EndGrpBx.Visible = StepType = "End"
-        AutostartGpBx.Visible = StepType = "Autostart" Or (Loops > 2 And Not OffLineEditorFlag)
+        AutostartGpBx.Visible = StepType = "Autostart" Or (Loops > 2 And Not OffLineEditorFlag And Not Setpoints And Not StepType.StartsWith("Wait"))
     End Sub
 
     Private Sub InsertAfterBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertAfterBtn.Click

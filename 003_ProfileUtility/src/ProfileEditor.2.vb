@@ -533,9 +533,10 @@ Partial Public Class ProfileEditor
 
     Private Sub ConfigureCalendarAutostart()
         AutostartGpBx.Text = "Calendar Start"
-        ' The group is hidden here even though its title is set. The day-of-week controls are
-        ' shown for F4T.
+        ' The group is hidden here even though its title is set; ShowStepControls shows it in
+        ' loops 3 and 4's place. The day-of-week controls are shown for F4T.
         AutostartGpBx.Visible = False ' Initially hidden
+        AutostartGpBx.Left = ControlGrpBx3.Left
         DOWLbl.Visible = True
         DayOfWeekCmboBx.Visible = True
 
