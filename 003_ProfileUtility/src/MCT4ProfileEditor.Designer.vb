@@ -56,6 +56,7 @@ Partial Class MCT4ProfileEditor
     Friend WithEvents CurrentStepLbl As Label
     Friend WithEvents OpenFD As OpenFileDialog
     Friend WithEvents SaveFD As SaveFileDialog
+    Friend WithEvents TextBox1 As TextBox
 
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
@@ -162,6 +163,7 @@ Partial Class MCT4ProfileEditor
         Me.HoldBackCmBx3 = New System.Windows.Forms.ComboBox()
         Me.Label10 = New System.Windows.Forms.Label()
         Me.StatusLabel = New System.Windows.Forms.Label()
+        Me.TextBox1 = New System.Windows.Forms.TextBox()
         Me.ControlGrpBx2.SuspendLayout()
         Me.ControlGrpBx1.SuspendLayout()
         Me.Panel1.SuspendLayout()
@@ -1043,6 +1045,16 @@ Partial Class MCT4ProfileEditor
         Me.StatusLabel.TabIndex = 99
         Me.StatusLabel.Text = "Status"
         '
+        'TextBox1
+        '
+        Me.TextBox1.Location = New System.Drawing.Point(801, 286)
+        Me.TextBox1.Multiline = True
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.ReadOnly = True
+        Me.TextBox1.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.TextBox1.Size = New System.Drawing.Size(192, 89)
+        Me.TextBox1.TabIndex = 100
+        '
         'MCT4ProfileEditor
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
@@ -1076,6 +1088,7 @@ Partial Class MCT4ProfileEditor
         Me.Controls.Add(Me.ControlGrpBx3)
         Me.Controls.Add(Me.FinalSPGrpBx3)
         Me.Controls.Add(Me.HoldbackGrpBx3)
+        Me.Controls.Add(Me.TextBox1)
         Me.Controls.Add(Me.StatusLabel)
         Me.Font = New System.Drawing.Font("Segoe UI Variable Display", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Name = "MCT4ProfileEditor"
