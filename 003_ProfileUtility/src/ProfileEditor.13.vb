@@ -37,21 +37,22 @@ Partial Public Class ProfileEditor
     End Sub
 
     Private Sub HourTxBx_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HourTxBx.TextChanged
-        TimeTextChanged(HourTxBx, "Hours")
+        TimeTextChanged(HourTxBx, "Hours", "InstHR")
     End Sub
 
     Private Sub MinTxBx_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinTxBx.TextChanged
-        TimeTextChanged(MinTxBx, "Minutes")
+        TimeTextChanged(MinTxBx, "Minutes", "InstMIN")
     End Sub
 
     Private Sub SecTxBx_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SecTxBx.TextChanged
-        TimeTextChanged(SecTxBx, "Seconds")
+        TimeTextChanged(SecTxBx, "Seconds", "InstSEC")
     End Sub
 
     ''' <summary>
-    ''' Writes the hour, minute or second box into the selected step's row. Empty text stores 0.
+    ''' Writes the hour, minute or second box into the selected step's row, in Column and in
+    ''' InstColumn, the one an Instant Change step is sent from. Empty text stores 0.
     ''' </summary>
-    Private Sub TimeTextChanged(ByVal Box As TextBox, ByVal Column As String)
+    Private Sub TimeTextChanged(ByVal Box As TextBox, ByVal Column As String, ByVal InstColumn As String)
         Dim Temp As Integer
         If IsLoaded = True Then
             SelectForm.Used(Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName, Tune, DataLogSetup,
@@ -63,11 +64,13 @@ Partial Public Class ProfileEditor
                     If Box.Text <> NoString Then
                         If Integer.TryParse(Box.Text, Temp) Then
                             TempProfile.Rows(StepLstBx.SelectedIndex)(Column) = Temp
+                            TempProfile.Rows(StepLstBx.SelectedIndex)(InstColumn) = Temp
                         Else
                             MessageBox.Show("Not a valid number")
                         End If
                     Else
                         TempProfile.Rows(StepLstBx.SelectedIndex)(Column) = 0
+                        TempProfile.Rows(StepLstBx.SelectedIndex)(InstColumn) = 0
                     End If
                 End If
             Catch
@@ -105,7 +108,9 @@ Partial Public Class ProfileEditor
 
     ''' <summary>
     ''' Shows the selected step's row in the editing controls. IsLoaded is cleared while the boxes
-    ''' are filled, so their handlers do not write back into the row.
+    ''' are filled, so their handlers do not write back into the row. An Instant Change step read
+    ''' from the controller has its time in InstHR/InstMIN/InstSEC only. A new step (no type yet)
+    ''' then takes the values its boxes show.
     ''' </summary>
     Private Sub StepLstBx_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StepLstBx.SelectedIndexChanged
         Dim Index As Integer = StepLstBx.SelectedIndex
@@ -118,9 +123,9 @@ Partial Public Class ProfileEditor
                            If Row.IsNull(Column) Then Return DefaultText
                            Return Row(Column).ToString
                        End Function
-            HourTxBx.Text = Cell("Hours", "0")
-            MinTxBx.Text = Cell("Minutes", "0")
-            SecTxBx.Text = Cell("Seconds", "0")
+            HourTxBx.Text = Cell("Hours", Cell("InstHR", "0"))
+            MinTxBx.Text = Cell("Minutes", Cell("InstMIN", "0"))
+            SecTxBx.Text = Cell("Seconds", Cell("InstSEC", "0"))
             SP1TxBx.Text = Cell("TargetSP1", "0")
             SP2TxBx.Text = Cell("TargetSP2", "0")
             SP3TxBx.Text = Cell("TargetSP3", "0")
@@ -163,6 +168,7 @@ Partial Public Class ProfileEditor
                     StepTypeCmboBx.SelectedIndex = -1
                 End If
             Next
+            If Row.IsNull("StepType") Then SaveTextBxValues(TempProfile)
             ShowStepControls(StepLstBx.SelectedItem.ToString)
         Catch
         End Try
@@ -171,7 +177,9 @@ Partial Public Class ProfileEditor
 
     ''' <summary>
     ''' Shows the group boxes that a step of this type uses and hides the others. F4 and PM
-    ''' controllers have two loops; the F4T has four.
+    ''' controllers have two loops; the F4T has four. An F4T has no Autostart step: its Calendar
+    ''' Start boxes, which CalendarStartBtn sends, are shown beside the steps that leave loops 3
+    ''' and 4's place free (End, Jump, a new step).
     ''' </summary>
     Private Sub ShowStepControls(ByVal StepType As String)
         Dim Loops As Integer = If(SetupInfoTemp IsNot Nothing AndAlso SetupInfoTemp.F4ChannelNumber = 0, 4, 2)
@@ -195,7 +203,7 @@ Partial Public Class ProfileEditor
         WaitForGrpBx.Visible = StepType.StartsWith("Wait")
         JumpGrpBx.Visible = StepType = "Jump"
         EndGrpBx.Visible = StepType = "End"
-        AutostartGpBx.Visible = StepType = "Autostart"
+        AutostartGpBx.Visible = StepType = "Autostart" Or (Loops > 2 And Not OffLineEditorFlag And Not Setpoints And Not StepType.StartsWith("Wait"))
     End Sub
 
     Private Sub InsertAfterBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertAfterBtn.Click
@@ -312,11 +320,11 @@ Partial Public Class ProfileEditor
             Dim Boxes() As TextBox = {HourTxBx, MinTxBx, SecTxBx, SP1TxBx, SP2TxBx, SP3TxBx, SP4TxBx, RampRate1TxBx, RampRate2TxBx, RampRate3TxBx, RampRate4TxBx,
                                       JumpStepTxBx, JumpCntTxBx, JumpProfileTxBx, WaitValueTxBx1, WaitValueTxBx2, WaitValueTxBx3, WaitValueTxBx4,
                                       GSDevTxBx1, GSDevTxBx2, GSDevTxBx3, GSDevTxBx4, PID1TxBx, PID2TxBx, EndSP1TxBx, EndSP2TxBx,
-                                      AutoHourTxBx, AutoMinuteTxBx, AutoSecondTxBx, AutoDayTxBx, AutoYearTxBx}
+                                      AutoHourTxBx, AutoMinuteTxBx, AutoSecondTxBx, AutoDayTxBx, AutoYearTxBx, HourTxBx, MinTxBx, SecTxBx}
             Dim Columns() As String = {"Hours", "Minutes", "Seconds", "TargetSP1", "TargetSP2", "TargetSP3", "TargetSP4", "Rate1", "Rate2", "Rate3", "Rate4",
                                        "JumpStep", "JumpCount", "JumpProfile", "WaitValue1", "WaitValue2", "WaitValue3", "WaitValue4",
                                        "GuarSoakDev1", "GuarSoakDev2", "GuarSoakDev3", "GuarSoakDev4", "Ch1PIDSet", "Ch2PIDSet", "EndF4SP1", "EndF4SP2",
-                                       "AutoStartHR", "AutoStartMIN", "AutoStartSEC", "AutoStartDAY", "AutoStartYEAR"}
+                                       "AutoStartHR", "AutoStartMIN", "AutoStartSEC", "AutoStartDAY", "AutoStartYEAR", "InstHR", "InstMIN", "InstSEC"}
             Dim Temp As Double
             For i As Integer = 0 To Boxes.Length - 1
                 If TempProfile.Columns(Columns(i)).DataType Is GetType(String) Then

@@ -120,6 +120,9 @@ Partial Public Class ProfileEditor
         ' none.
         Dim NewRow As DataRow = TempProfile.NewRow
         TempProfile.Rows.Add(NewRow)
+        ' Offline it is the first step, listed as Create New Profile lists it; InitializeUIState
+        ' selects it.
+        If OffLineEditorFlag Then StepLstBx.Items.Add("Select Step Type")
         TempProfile.TableName = "ProfileDataTable"
     End Sub
 
@@ -530,9 +533,10 @@ Partial Public Class ProfileEditor
 
     Private Sub ConfigureCalendarAutostart()
         AutostartGpBx.Text = "Calendar Start"
-        ' The group is hidden here even though its title is set. The day-of-week controls are
-        ' shown for F4T.
+        ' The group is hidden here even though its title is set; ShowStepControls shows it in
+        ' loops 3 and 4's place. The day-of-week controls are shown for F4T.
         AutostartGpBx.Visible = False ' Initially hidden
+        AutostartGpBx.Left = ControlGrpBx3.Left
         DOWLbl.Visible = True
         DayOfWeekCmboBx.Visible = True
 
