@@ -85,8 +85,8 @@ Public Class AuditTrailHistory
                 End If
 
                 ' Load and export derive the key and IV the same way from the audit password.
-                AuditKey = Key.CreateKey(CType(MainStartup.Menus.AuditPassword, String))
-                AuditIV = IVector.CreateIV(MainStartup.Menus.AuditPassword)
+                AuditKey = Key.CreateKey(CType(MainStartup.AuditPassword, String))
+                AuditIV = IVector.CreateIV(MainStartup.AuditPassword)
                 Security.AuditEncryptOrDecryptFile(shortFileName, Path.GetFullPath(FullPath), AuditKey, AuditIV, Utility.Security.CryptoAction.ActionDecrypt, MainStartup.AuditfsInput, MainStartup.AuditfsOutput)
 
                 Dim lockStatus As Boolean = False
@@ -156,8 +156,8 @@ Public Class AuditTrailHistory
                 Directory.CreateDirectory(CSVFilePath)
             End If
 
-            AuditKey = Key.CreateKey(CType(MainStartup.Menus.AuditPassword, String))
-            AuditIV = IVector.CreateIV(MainStartup.Menus.AuditPassword)
+            AuditKey = Key.CreateKey(CType(MainStartup.AuditPassword, String))
+            AuditIV = IVector.CreateIV(MainStartup.AuditPassword)
             ' The decrypted text is written straight to the CSV path. There is no Try here, so a
             ' failure reaches the caller.
             Security.AuditEncryptOrDecryptFile(FullFileName, Path.GetFullPath(CSVFullFileName), AuditKey, AuditIV, Utility.Security.CryptoAction.ActionDecrypt, MainStartup.AuditfsInput, MainStartup.AuditfsOutput)

@@ -778,7 +778,7 @@ Public Class ViewData
                 End If
                 StartDataLogBtn.Enabled = False
                 EndDataLogBtn.Enabled = True
-                AddAudit.Controller(ControlMain, "", "", "Data Logging Started to File: " & vbCrLf & ControlMain.DataLogFile, SetupInfoTemp, DataLogSettingsTemp)
+                AddAudit.Controller(ControlMain, "", "", "Data Logging Started to File: " & ControlMain.DataLogFile, SetupInfoTemp, DataLogSettingsTemp)
             Else
                 MessageBox.Show("Datalog folder path not found, please select the Data Log Setup menu" & "and save settings before trying to start datalogging!")
             End If
