@@ -294,23 +294,6 @@ Partial Public Class Main1
         If sender Is ControlModeTxBx4 Then ControlMode4 = ControlModeTxBx4.Text
     End Sub
 
-    ''' <summary>
-    ''' The web page "/data" reads loops 1 and 2 from this controller's row of WebGridView2. The
-    ''' MCT4 fills it from its data model (OnDataModelPropertyChanged); for the other controllers
-    ''' each shown value goes there as "name=value" in the same way.
-    ''' </summary>
-    Private Sub ZoneValue1_TextChanged(sender As Object, e As EventArgs) Handles ZoneValue1.TextChanged, ZoneValue2.TextChanged, SPValue1.TextChanged, SPValue2.TextChanged
-        If Not Isloaded OrElse SetupInfoTemp.F4ChannelNumber = 20 Then Exit Sub
-        Try
-            Dim Row As DataGridViewRow = MainStartup.WebGridView2.Rows(SetupInfoTemp.F4TRowNumber)
-            If sender Is ZoneValue1 Then Row.Cells("PV1").Value = Zone1Lbl.Text & "=" & ZoneValue1.Text
-            If sender Is ZoneValue2 Then Row.Cells("PV2").Value = Zone2Lbl.Text & "=" & ZoneValue2.Text
-            If sender Is SPValue1 Then Row.Cells("SP1").Value = SPLbl1.Text & "=" & SPValue1.Text
-            If sender Is SPValue2 Then Row.Cells("SP2").Value = SPLbl2.Text & "=" & SPValue2.Text
-        Catch
-        End Try
-    End Sub
-
     Private Sub StepTypeValue1_TextChanged(sender As Object, e As EventArgs) Handles StepTypeValue1.TextChanged
         WaitEventLbl.Visible = (StepTypeValue1.Text = "Wait For")
     End Sub

@@ -57,6 +57,8 @@ Public Class UpdateGUI
                         Choose(Zone, ControlMain.ZoneValue1, ControlMain.ZoneValue2, ControlMain.ZoneValue3, ControlMain.ZoneValue4).Text = Shown
                         Choose(Zone, ControlMain.PVValue1, ControlMain.PVValue2, ControlMain.PVValue3, ControlMain.PVValue4).Text = Shown
                         If Control IsNot Nothing Then Choose(Zone, Control.PV1, Control.PV2, Control.PV3, Control.PV4).Text = Shown
+                        ' The web page "/data" reads loops 1 and 2 from the station's row of WebGridView2.
+                        If Zone <= 2 Then MainStartup.WebGridView2.Rows(SetupInfoTemp.F4TRowNumber).Cells("PV" & Zone).Value = Choose(Zone, ControlMain.Zone1Lbl, ControlMain.Zone2Lbl).Text & "=" & Shown
                     End If
                 Case 25, 26, 109, 110
                     Dim LoopNo As Integer = If(EventHandle < 100, EventHandle - 24, EventHandle - 106)
@@ -64,6 +66,7 @@ Public Class UpdateGUI
                     Choose(LoopNo, ControlMain.SPValue1, ControlMain.SPValue2, ControlMain.SPValue3, ControlMain.SPValue4).Text = Shown
                     Choose(LoopNo, ControlMain.SP1Value, ControlMain.SP2Value, ControlMain.SP3Value, ControlMain.SP4Value).Text = Shown
                     If Control IsNot Nothing Then Choose(LoopNo, Control.ClosedLoopSP1, Control.ClosedLoopSP2, Control.ClosedLoopSP3, Control.ClosedLoopSP4).Text = Shown
+                    If LoopNo <= 2 Then MainStartup.WebGridView2.Rows(SetupInfoTemp.F4TRowNumber).Cells("SP" & LoopNo).Value = Choose(LoopNo, ControlMain.SPLbl1, ControlMain.SPLbl2).Text & "=" & Shown
                 Case 92, 93, 94, 95
                     Dim LoopNo As Integer = EventHandle - 91
                     Choose(LoopNo, ControlMain.CurSPValue1, ControlMain.CurSPValue2, ControlMain.CurSPValue3, ControlMain.CurSPValue4).Text =

@@ -208,16 +208,21 @@ Public Class PanelTests
     End Sub
 
     <Fact>
-    Public Sub ShownValuesReachTheStationsWebRow()
+    Public Sub PolledValuesReachTheStationsWebRow()
         Dim Grid As DataGridView = Global.Profile.Utility.My.MyProject.Forms.MainStartup.WebGridView2
         Dim Row As Integer = Grid.Rows.Add("Oven 3", "", "", "", "", "", "", "")
+        ' A panel not loaded yet (its tab never opened), polling an F4T.
         Dim Panel As New Main1
-        Panel.SetupInfoTemp = New SetupInfo With {.F4TRowNumber = Row, .F4ChannelNumber = 0}
-        Panel.Isloaded = True
+        Dim Setup As New SetupInfo With {.F4TRowNumber = Row, .F4ChannelNumber = 0, .Unit1 = "C", .Unit2 = "C"}
         Panel.Zone1Lbl.Text = "Zone 1"
-        Panel.ZoneValue1.Text = "72.5 C"
         Panel.SPLbl2.Text = "Setpoint 2"
-        Panel.SPValue2.Text = "150.0 C"
+        Dim Port As New AxMBAXPLib.AxMbaxp()
+        Port.Float(1, 0) = 72.5F
+        Port.Float(26, 0) = 150.0F
+        Dim Finished As Integer = 0
+        For Each Handle As Integer In {1, 26}
+            UpdateGUI.UpdateDisplays(Port, Handle, Setup, Panel, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, 0, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Finished)
+        Next
         Assert.Equal("Zone 1=72.5 C", Grid.Rows(Row).Cells("PV1").Value)
         Assert.Equal("Setpoint 2=150.0 C", Grid.Rows(Row).Cells("SP2").Value)
     End Sub
