@@ -412,6 +412,19 @@ Public Class Cell1
                 Exit Sub
             End Try
         End If
+        ' Mono never raises SerialPort.DataReceived: there a reader thread hands what arrives to its handler.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            Dim Reader As New Thread(Sub()
+                                         Try
+                                             Do While SerialPort1.IsOpen
+                                                 If SerialPort1.BytesToRead > 0 Then SerialPort1_DataReceived(SerialPort1, Nothing)
+                                                 Thread.Sleep(50)
+                                             Loop
+                                         Catch
+                                         End Try
+                                     End Sub) With {.IsBackground = True}
+            Reader.Start()
+        End If
         btnConnect.ForeColor = Color.DarkGreen
         btnConnect.BackColor = Color.White
         btnConnect.Text = "Connected"

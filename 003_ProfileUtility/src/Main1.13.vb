@@ -481,6 +481,7 @@ Partial Public Class Main1
             ' Update UI for profile end
             GraphStatLbl.Text = "Profile End"
             GraphStatLbl.BackColor = Color.Yellow
+            If Cell1.ProfileButton.Text = "Text Profile End ON" Then GlobalVariables.SMSFlag = 3 : MainStartup.AlarmNumber = SetupInfoTemp.F4TRowNumber + 1
 
             ' Log profile completion if it was completed
             If DataTimer.Enabled = True Then

@@ -125,6 +125,7 @@ Partial Public Class Main1
             ' Matches are exact and case-sensitive, so "Alarm " needs its trailing space. The
             ' plain alarm string carries no high or low kind.
             If AlarmStatus1.Text = "High Process" Or AlarmStatus1.Text = "Low Process" Or AlarmStatus1.Text = "Alarm " Then
+                If Cell1.AlarmButton.Text = "Text Alarm ON" Then GlobalVariables.SMSFlag = 1 : MainStartup.AlarmNumber = SetupInfoTemp.F4TRowNumber + 1
 
                 ' Notes are written, and the batch panel hidden, only while DataTimer is enabled.
                 ' With it stopped, an alarm change leaves no note and the panel keeps its state.
@@ -166,6 +167,7 @@ Partial Public Class Main1
         Call SelectForm.Used(Me.Name, Me, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, Filename, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
         Try
             If AlarmStatus2.Text = "High Process" Or AlarmStatus2.Text = "Low Process" Or AlarmStatus2.Text = "Alarm " Then
+                If Cell1.AlarmButton.Text = "Text Alarm ON" Then GlobalVariables.SMSFlag = 2 : MainStartup.AlarmNumber = SetupInfoTemp.F4TRowNumber + 1
                 If DataTimer.Enabled Then
                     If AlarmStatus2.Text = "Alarm " Then
                         Call AddUser.Note(SetupInfoTemp.AlarmText2.Replace(ControlChars.Lf, ""), Me, ViewData, DataLogSetup, DataLogSettingsTemp)
@@ -195,6 +197,7 @@ Partial Public Class Main1
             ' The third indicator logs only "High Process" and "Low Process" as alarms. "Alarm "
             ' is not matched here.
             If AlarmStatus3.Text = "High Process" Or AlarmStatus3.Text = "Low Process" Then
+                If Cell1.AlarmButton.Text = "Text Alarm ON" Then GlobalVariables.SMSFlag = 1 : MainStartup.AlarmNumber = SetupInfoTemp.F4TRowNumber + 1
                 If Me.DataTimer.Enabled Then
 
                     Call AddUser.Note(SetupInfoTemp.AlarmText3.Replace(ControlChars.Lf, "") & " " & AlarmStatus3.Text & " Alarm", Me, ViewData, DataLogSetup, DataLogSettingsTemp)

@@ -250,6 +250,7 @@ Partial Public Class Main1
         Try
             Dim alarmText As String = CStr(CallByName(SetupInfoTemp, "AlarmText" & status.Name.Substring("AlarmStatus".Length), CallType.Get)).Replace(ControlChars.Lf, "")
             If status.Text = "High Process" Or status.Text = "Low Process" Or status.Text = "Alarm " Then
+                If Cell1.AlarmButton.Text = "Text Alarm ON" Then GlobalVariables.SMSFlag = 1 : MainStartup.AlarmNumber = SetupInfoTemp.F4TRowNumber + 1
                 If DataTimer.Enabled Then
                     If status.Text = "Alarm " Then
                         Call AddUser.Note(alarmText, Me, ViewData, DataLogSetup, DataLogSettingsTemp)
@@ -277,6 +278,7 @@ Partial Public Class Main1
             If status.Text = "Safe" Then
                 Call AddUser.Note(limitName & " Safe", Me, ViewData, DataLogSetup, DataLogSettingsTemp)
             Else
+                If Cell1.AlarmButton.Text = "Text Alarm ON" And status Is LimitStatus1 Then GlobalVariables.SMSFlag = 5 : MainStartup.AlarmNumber = SetupInfoTemp.F4TRowNumber + 1
                 Call AddUser.Note(limitName & " " & status.Text & " Limit Alarm", Me, ViewData, DataLogSetup, DataLogSettingsTemp)
             End If
         Catch
