@@ -179,4 +179,26 @@ Public Class MainMenuTests
         Assert.Equal(Upgrade, Global.Profile.Utility.My.Settings.Upgrade)
     End Sub
 
+    <Fact>
+    Public Sub AuditHistoryReadsTheProgramsOwnAuditFile()
+        MainStartup.Menus.AuditEnableCkBx = True
+        MainStartup.Menus.AuditCommentCkBx = False
+        Dim Description As String = "Setpoint changed " & Guid.NewGuid().ToString("N")
+        AddAudit.Controller(MainStartup.ControlMain1, "70", "80", Description, MainStartup.SetupInfo1, MainStartup.DataLogSettings1)
+        Dim AuditFile As String = Path.Combine(MainStartup.AuditFolderPath, MainStartup.AuditFileName).Replace("\", "/")
+        Dim Main As MainStartup = ShownMain()
+        Try
+            Main.ExportAuditTrailMenuItem.Available = True
+            Main.ExportAuditTrailMenuItem.Enabled = True
+            Main.ExportAuditTrailMenuItem.PerformClick()
+            Dim History As AuditTrailHistory = Global.Profile.Utility.My.MyProject.Forms.AuditTrailHistory
+            ExternalsTests.AnswerFileDialog(AuditFile, "Open")
+            History.LoadAuditBtn.PerformClick()
+            Assert.Contains(History.AuditHistoryGridView.Rows.Cast(Of DataGridViewRow), Function(Row) Description.Equals(Row.Cells(3).Value))
+            History.Close()
+        Finally
+            CloseMain(Main)
+        End Try
+    End Sub
+
 End Class

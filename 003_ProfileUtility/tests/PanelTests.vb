@@ -206,4 +206,31 @@ Public Class PanelTests
         Assert.Equal("Setpoint 2=150.0 C", Grid.Rows(Row).Cells("SP2").Value)
     End Sub
 
+    <Fact>
+    Public Sub NotedAlarmGivesTheAlarmTextOfItsStation()
+        Dim Cell As Cell1 = Global.Profile.Utility.My.MyProject.Forms.Cell1
+        ' Text Alarm ON (the window is not shown: its load would open the first serial port).
+        If Cell.AlarmButton.Text <> "Text Alarm ON" Then GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Cell.AlarmButton, {EventArgs.Empty})
+        Dim Grid As DataGridView = Global.Profile.Utility.My.MyProject.Forms.MainStartup.DataGridView1
+        Do While Grid.Rows.Count < 3
+            Grid.Rows.Add()
+        Loop
+        Grid.Rows(1).Cells("F4tName").Value = "Oven 2"
+        MainStartup.SetupInfo2.F4TRowNumber = 1
+        Dim Panel As Main1 = MainStartup.ControlMain2
+        Panel.Name = "ControlMain2"
+        GlobalVariables.SMSFlag = 0
+        Try
+            Panel.AlarmStatus1.Text = "Alarm "
+            Assert.Equal(1, GlobalVariables.SMSFlag)
+            Assert.Equal(2, MainStartup.AlarmNumber)
+            GetType(Cell1).GetMethod("Timer1_Tick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Cell, {Nothing, EventArgs.Empty})
+            Assert.Contains("ALM1:Alarm ", Cell1.MyMessage)
+            Assert.EndsWith("On Oven 2", Cell1.MyMessage)
+        Finally
+            GlobalVariables.SMSFlag = 0
+            Cell.Close()
+        End Try
+    End Sub
+
 End Class
