@@ -14,7 +14,7 @@ Public Class Validate
 
         For m = 0 To 49
 
-            FileName = FilePath & "\SettingsF4T" & SetupInfoTemp.ComPortArray(m).ToString() & ".xml"
+            FileName = FilePath & "\SettingsF4T" & SetupInfoTemp.ComPortArray(m).ToString() & ".XML"
 
             If Not File.Exists(FileName) Then
                 If (SetupInfoTemp.ComPortArray(m) <> 0) Then
