@@ -44,9 +44,11 @@ Partial Public Class Main1
 
     Private Sub SaveIPAddressForMonitoring()
         ' Addresses that are empty or contain "Slave" are not added for monitoring. Stations that
-        ' share an address (one link, several network addresses) keep one entry.
+        ' share an address (one link, several network addresses) keep one entry. The watch pings
+        ' the dotted address inside a text such as a legacy F4's "Server #: 127.0.0.1 .ID:1".
         If Not String.IsNullOrEmpty(SetupInfoTemp.IPAddress) AndAlso Not SetupInfoTemp.IPAddress.Contains("Slave") Then
-            MainStartup.SavedIPs(SetupInfoTemp.IPAddress) = SetupInfoTemp.F4tName
+            Dim IP As String = System.Text.RegularExpressions.Regex.Match(SetupInfoTemp.IPAddress, "\d+(\.\d+){3}").Value
+            MainStartup.SavedIPs(If(IP = "", SetupInfoTemp.IPAddress, IP)) = SetupInfoTemp.F4tName
         End If
     End Sub
 

@@ -552,7 +552,7 @@ Partial Public Class MainStartup
             If CBool(GetType(MainStartup).GetField("ControllerExists" & n).GetValue(Nothing)) Then
                 Dim SetupInfoTemp As SetupInfo = GetType(MainStartup).GetField("SetupInfo" & n).GetValue(Nothing)
                 Dim ComPort As AxMBAXPLib.AxMbaxp = NetworkTab.Controls("AxMbaxp" & n)
-                Dim Address() As String = CStr(SetupInfoTemp.IPAddress).Split("."c)
+                Dim Address() As String = System.Text.RegularExpressions.Regex.Match(CStr(SetupInfoTemp.IPAddress), "\d+(\.\d+){3}").Value.Split("."c)
                 If CStr(SetupInfoTemp.IPAddress).Contains("Slave") Then
                     ComPort.Connection = CType(SetupInfoTemp.ComPort, MBAXPLib.enumConnection)
                     ComPort.BaudRate = If(SetupInfoTemp.BaudRate = 19200, MBAXPLib.enumBaud.B19200, MBAXPLib.enumBaud.B9600)
