@@ -158,6 +158,8 @@ namespace AxMBAXPLib
         private bool Define(short handle, byte function, short slave, int address, int quantity, int updateRate)
         {
             Request r = Slot(handle);
+            // A repeating request keeps repeating, at the new rate when the definition gives another one.
+            lock (r) if (r.Timer != null && r.UpdateRate != updateRate) r.Timer.Change(Math.Max(updateRate, 1), Math.Max(updateRate, 1));
             r.Function = function; r.Slave = (byte)slave; r.Address = address; r.Quantity = quantity; r.UpdateRate = updateRate;
             return true;
         }
@@ -237,8 +239,8 @@ namespace AxMBAXPLib
             if (r == null) return false;
             lock (r)
             {
-                if (r.Timer != null) r.Timer.Dispose();
-                r.Timer = new System.Threading.Timer(_ => Enqueue(r), null, 0, Math.Max(r.UpdateRate, 1));
+                // A request already repeating is left as it is (UpdateEnable starts repeating, it does not restart it).
+                if (r.Timer == null) r.Timer = new System.Threading.Timer(_ => Enqueue(r), null, 0, Math.Max(r.UpdateRate, 1));
             }
             return true;
         }
