@@ -6,10 +6,10 @@ Public Class CommOK
     ''' <summary>
     ''' Handles one ResultOk event from a Modbus bridge instance. It may reopen the connection,
     ''' marks that instance's status label, processes the result and, once enough reads have
-    ''' completed, hands polling to the next controller. LastSerialComs, SerialComsFinished and
-    ''' EHandle are ByRef and carry this state from one event to the next.
+    ''' completed, hands polling to the next controller. ComError, LastSerialComs, SerialComsFinished
+    ''' and EHandle are ByRef and carry this state from one event to the next.
     ''' </summary>
-    Public Shared Sub Values(ByVal AxMbaxp As AxMBAXPLib.AxMbaxp, ByVal ComError As Boolean, ByRef LastSerialComs As Integer, ComPortArray() As Integer, ByRef SerialComsFinished As Integer, ByVal e As AxMBAXPLib._DMbaxpEvents_ResultOkEvent, ByVal ProfileTime As ProfileTimes, ByRef EHandle As Int16)
+    Public Shared Sub Values(ByVal AxMbaxp As AxMBAXPLib.AxMbaxp, ByRef ComError As Boolean, ByRef LastSerialComs As Integer, ComPortArray() As Integer, ByRef SerialComsFinished As Integer, ByVal e As AxMBAXPLib._DMbaxpEvents_ResultOkEvent, ByVal ProfileTime As ProfileTimes, ByRef EHandle As Int16)
 
         Dim f4c As Main1 = Nothing
         Dim SetupChanNumber As SetupInfo = Nothing
