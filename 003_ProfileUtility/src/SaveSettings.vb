@@ -817,8 +817,7 @@ Public Class SaveSettings
     ''' <summary>
     ''' Saves the F4SetupEdit screen. The parameter has the same name as its type, so inside this
     ''' method F4SetupEdit refers to the passed form. This path writes no chart colours, alarm
-    ''' limits, bands, axis ranges or axis selections, so those keep their stored values. InputScale
-    ''' and AnalogScale are read from F4Setup, not from the passed form.
+    ''' limits, bands, axis ranges or axis selections, so those keep their stored values.
     ''' </summary>
     Public Shared Sub F4SaveSetupEditValues(ByVal SetupInfoTemp As SetupInfo, ByVal ControlMain As Main1, ByVal F4SetupEdit As F4SetupEdit)
         Try
@@ -902,9 +901,9 @@ Public Class SaveSettings
             SetupInfoTemp.DigitalInTxBx2 = F4SetupEdit.DigitalInTxBx2.Text
             SetupInfoTemp.DigitalInTxBx3 = F4SetupEdit.DigitalInTxBx3.Text
             SetupInfoTemp.DigitalInTxBx4 = F4SetupEdit.DigitalInTxBx4.Text
-            SetupInfoTemp.InputScale = F4Setup.InputScaleCmBx.SelectedIndex
-            MainStartup.Menus.InputScale = F4Setup.InputScaleCmBx.SelectedIndex
-            SetupInfoTemp.AnalogScale = F4Setup.InputScaleCmBx.SelectedIndex
+            SetupInfoTemp.InputScale = F4SetupEdit.InputScaleCmBx.SelectedIndex
+            MainStartup.Menus.InputScale = F4SetupEdit.InputScaleCmBx.SelectedIndex
+            SetupInfoTemp.AnalogScale = F4SetupEdit.InputScaleCmBx.SelectedIndex
             ' The same caption rule applies here: only "Used" gives True, and anything else gives
             ' False.
             If F4SetupEdit.DigitalInBtn1.Text = "Used" Then
