@@ -36,6 +36,14 @@ Public Class UpdateGUI
                         Next
                     End If
                     Exit Sub
+                Case 224 To 231, 164, 181 To 183, 196, 169 To 179
+                    ' A D4T's monitors 1 to 24 (D4TReadMonitor's order), each a float, go to the Monitor
+                    ' Values window (ValueLbl11..14 for 1 to 4, ... ValueLbl61..64 for 21 to 24).
+                    If SetupInfoTemp.F4ChannelNumber = 8 Then
+                        Dim Monitor As Integer = Array.IndexOf(New Integer() {224, 225, 226, 227, 228, 229, 230, 231, 164, 181, 182, 183, 196, 169, 170, 171, 172, 173, 174, 175, 176, 177, 178, 179}, EventHandle)
+                        MonitorValues.Controls.Find("ValueLbl" & (Monitor \ 4 + 1) & (Monitor Mod 4 + 1), True)(0).Text = String.Format("{0:0.0}", ComPort.Float(EventHandle, 0))
+                        Exit Sub
+                    End If
             End Select
             ' MCT4 values reach the panel through the data model only.
             If SetupInfoTemp.F4ChannelNumber = 20 Then Exit Sub
