@@ -170,6 +170,17 @@ Partial Public Class CheckforTCP
                 Return
             End If
 
+            ' A station at this address that answers again while its link is closed after an error
+            ' (MbaxpErrorHandler) gets its link opened again; its next result then enables its
+            ' polling and clears its error (CommOK.Values).
+            If isOnline Then
+                For n As Integer = 1 To 50
+                    Dim Link As AxMBAXPLib.AxMbaxp = TryCast(MainStartup.NetworkTab.Controls("AxMbaxp" & n), AxMBAXPLib.AxMbaxp)
+                    If Link IsNot Nothing AndAlso CBool(GetType(MainStartup).GetField("ComError" & n).GetValue(Nothing)) AndAlso Not Link.IsConnected() AndAlso
+                       $"{Link.IPAddr1}.{Link.IPAddr2}.{Link.IPAddr3}.{Link.IPAddr4}" = ipAddress Then Link.OpenConnection()
+                Next
+            End If
+
             ' The loop starts at 1, so the first tab is never renamed or disabled. With a single
             ' tab the loop body does not run.
             For i As Integer = 1 To MainStartup.MainTab.TabPages.Count - 1
