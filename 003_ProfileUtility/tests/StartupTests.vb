@@ -70,6 +70,49 @@ Public Class StartupTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A restart with three saved controllers of different kinds (an F4T, a legacy F4 over Ethernet
+    ''' saved as "Server #: ip .ID:n", a PM), each in its own SettingsF4T&lt;n&gt;.XML as the add forms
+    ''' write them: every one gets its grid row and keeps its port array, and the F4's link is set
+    ''' to the address inside its text.
+    ''' </summary>
+    <Fact>
+    Public Sub RestartWithSeveralSavedControllersGivesEachItsRowAndLink()
+        ClearSavedControllers()
+        Directory.CreateDirectory(SettingsFolder)
+        Dim Kinds() As Integer = {0, 1, 10}
+        Dim Addresses() As String = {"127.0.0.1", "Server #: 127.0.0.1 .ID:1", "127.0.0.1"}
+        For k As Integer = 1 To 3
+            Dim Saved As New SetupInfo()
+            Saved.SaveFlag = GlobalVariables.Version
+            Saved.F4tName = "Oven " & k
+            Saved.F4tNumber = k : Saved.ComPort = k : Saved.ComPortNumber = k : Saved.F4TRowNumber = k - 1
+            Saved.F4ChannelNumber = Kinds(k - 1)
+            Saved.NetworkAddr = 1
+            Saved.IPAddress = Addresses(k - 1)
+            Saved.ComPortArray(0) = k
+            Assert.True(File1.SaveXML(Path.Combine(SettingsFolder, "SettingsF4T" & k & ".XML"), Saved, GetType(SetupInfo)))
+        Next
+
+        Dim Main As MainStartup = StartProgram()
+        Try
+            For k As Integer = 1 To 3
+                Assert.Equal("Oven " & k, Main.DataGridView1.Rows(k - 1).Cells("F4tName").Value)
+                Assert.Equal(k, GetSetupInfo.ReadFile(New SetupInfo(), "SettingsF4T" & k & ".XML").ComPortArray(0))
+            Next
+            Assert.Equal(4, Main.MainTab.TabCount)
+            Assert.Equal(CShort(127), Main.AxMbaxp2.IPAddr1)
+            Assert.Equal(CShort(1), Main.AxMbaxp2.IPAddr4)
+        Finally
+            ' The stations' panels are shared; they are taken out before the window closes and disposes its tabs.
+            For i As Integer = 1 To Main.MainTab.TabCount - 1
+                Main.MainTab.TabPages(i).Controls.Clear()
+            Next
+            Main.Close()
+            ClearSavedControllers()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub StartOnCleanMachineLeavesMenusLoggedOut()
         ClearSavedControllers()
