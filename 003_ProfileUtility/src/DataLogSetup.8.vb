@@ -88,8 +88,9 @@ Partial Public Class DataLogSetup
         If IsLoaded Then
             DataLogSettingsTemp.FTPChkBx = FTPChkBx.Checked
             If FTPChkBx.Checked Then
-                Dim FTP As New FTPLogin With {.Text = "FTP Login Information " & SetupInfoTemp.F4tNumber}
-                FTP.ShowDialog()
+                Using FTP As New FTPLogin With {.Text = "FTP Login Information " & SetupInfoTemp.F4tNumber}
+                    FTP.ShowDialog()
+                End Using
                 DataLogSettingsTemp.FTPChkBx = FTPChkBx.Checked
             End If
         End If
@@ -103,8 +104,9 @@ Partial Public Class DataLogSetup
         If IsLoaded Then
             EncrptEnable = EncryptCkBx.Checked
             If EncryptCkBx.Checked Then
-                Dim PW As New EncryptPW With {.Text = "Password " & SetupInfoTemp.F4tNumber}
-                PW.ShowDialog()
+                Using PW As New EncryptPW With {.Text = "Password " & SetupInfoTemp.F4tNumber}
+                    PW.ShowDialog()
+                End Using
                 EncryptCkBx.Checked = EncrptEnable
             End If
             DataLogSettingsTemp.EncryptCkBx = EncryptCkBx.Checked
