@@ -76,7 +76,8 @@ Public Class FTPLogin
 
             Menus.FTPUserName = FTPUserNameTxBx.Text
 
-            Menus.FTPSite = FTPSiteTxBx.Text
+            ' A port other than FTP's 21 goes with the site into the upload's address (site:port).
+            Menus.FTPSite = FTPSiteTxBx.Text & If(FTPPort <> "21" AndAlso FTPPort <> "" AndAlso Not FTPSiteTxBx.Text.EndsWith(":" & FTPPort), ":" & FTPPort, "")
 
             ' A False result only shows a message. The decrypt steps still run, and the dialog
             ' still closes.
