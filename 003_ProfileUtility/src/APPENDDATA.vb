@@ -12,7 +12,7 @@ Public Class AppendData
     Public Shared Sub Write(controlMain As Main1, setupInfoTemp As SetupInfo, viewData As ViewData, dataLogSetup As DataLogSetup, dataLogSettingsTemp As DataLogSettings)
         Try
             Dim tempFolderPath As String = IO.Path.Combine(IO.Path.GetTempPath(), "DataLogTemp")
-            If dataLogSetup.EncrptEnable Then
+            If dataLogSettingsTemp.EncryptCkBx Then
                 controlMain.FolderPath = IO.Path.GetFullPath(tempFolderPath)
                 controlMain.FullPath = IO.Path.Combine(controlMain.FolderPath, IO.Path.GetFileName(controlMain.DataLogFile))
             Else

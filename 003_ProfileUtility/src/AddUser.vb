@@ -18,7 +18,7 @@ Public Class AddUser
 
             ' With encryption on, the file path points into DataLogTemp under the system temp
             ' folder, using the same file name.
-            If dataLogSetup.EncrptEnable Then
+            If dataLogSettingsTemp.EncryptCkBx Then
                 folderPath = Path.GetFullPath(tempFolderPath)
                 fullPath = Path.Combine(folderPath, Path.GetFileName(controlMain.DataLogFile))
             Else

@@ -230,7 +230,7 @@ Public Class Build
 
             If DataLogSettingsTemp.LimitStatusCkBx1 Then AppendRawValue(builder, ControlMain.LimitStatus1?.Text, 95, flag)
             If DataLogSettingsTemp.LimitStatusCkBx2 Then AppendRawValue(builder, ControlMain.LimitStatus2?.Text, 96, flag)
-            If DataLogSettingsTemp.UserNameCkBx Then builder.Append(",").Append(MainStartup.UserName)
+            If DataLogSettingsTemp.UserNameCkBx Then builder.Append(",").Append(MainStartup.CurrentUser)
             ' Commas in the profile name become "_" so the name stays in one field. When nothing
             ' is selected, a single space is logged.
             If DataLogSettingsTemp.ActiveProfileCkBx AndAlso SetupInfoTemp.ProfileUsed Then builder.Append(",").Append(If(ControlMain.ProfileCmBx?.SelectedIndex <> -1, ControlMain.ProfileCmBx.SelectedItem.ToString.Replace(",", "_"), " "))
@@ -377,9 +377,9 @@ Public Class Build
                                      Limit As Limit, SetupInfoTemp As SetupInfo, DataLogSetup As DataLogSetup) As Boolean
         Dim success As Boolean = False
         Dim database As Database = Nothing
-        ' The builder starts from the header that ControlMain.HeaderRow holds on entry. Those
-        ' columns stay in front, and the whole result is written back to HeaderRow at 471.
-        Dim builder = New StringBuilder(ControlMain.HeaderRow, 1024)
+        ' Every new header starts with the date and time columns (a second log in the same run
+        ' starts anew), and the whole result is written back to HeaderRow at 471.
+        Dim builder = New StringBuilder("Date,Time", 1024)
         Databases.TryGetValue(ControlMain.Name, database)
 
 

@@ -206,7 +206,7 @@ Partial Public Class Main1
         Try
             SelectForm.Used(Me.Name, Me, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, Filename, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
             If Build.DataRow(Me, DataLogSettingsTemp, SetupInfoTemp, Limit, Analog) = 0 Then
-                If DataLogSetup.EncrptEnable Then
+                If DataLogSettingsTemp.EncryptCkBx Then
                     FolderPath = Path.GetFullPath(Path.Combine(Path.GetTempPath(), "DataLogTemp"))
                     FullPath = Path.Combine(FolderPath, Path.GetFileName(DataLogFile))
                 Else
@@ -215,6 +215,7 @@ Partial Public Class Main1
                 End If
                 FileName2 = Path.GetFileName(DataLogFile)
                 WriteData.CreateCSVfile(BackupPath, FullPath, HeaderRow, DataRow, DataLogSettingsTemp, StoreDataTable, ViewData, True, True, Nothing)
+                ReadData.CopyToDGV(StoreDataTable, ViewData)
             End If
         Catch ex As Exception
         End Try

@@ -1089,7 +1089,6 @@ Partial Public Class MainStartup
     Public Shared UserTable As New DataTable("Users")
     Public Shared CodeTable As New DataTable
     Public Shared AccessPW As String = ""
-    Public Shared UserName As String = ""
     Public Shared UserSignature As String = ""
     Public Shared UserNotes2 As String = ""
     Public Shared MeanofChange As String = ""
