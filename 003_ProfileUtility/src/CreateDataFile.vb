@@ -2,7 +2,7 @@ Imports System.IO
 
 ''' <summary>
 ''' Names the data-log file of a new log in the folder set in the data-logging setup:
-''' "&lt;folder&gt;\&lt;date part&gt;.csv", or "_csv.encrypt" when encryption is on. A name the user typed
+''' "&lt;folder&gt;\&lt;date part&gt;[_&lt;user text&gt;].csv", or "_csv.encrypt" when encryption is on. A name the user typed
 ''' for this run (PromptUserCkBx) is kept. The folder is created when missing; the file itself is
 ''' written with its header by the first row (WriteData.CreateCSVfile).
 ''' </summary>
@@ -15,9 +15,12 @@ Public Class CreateDataFile
             If Not Directory.Exists(folder) Then Directory.CreateDirectory(folder)
             If Not (DataLogSettingsTemp.PromptUserCkBx = True AndAlso ControlMain.DataLogFile <> "") Then
                 Dim extension As String = If(DataLogSettingsTemp.EncryptCkBx = True, "_csv.encrypt", ".csv")
-                ControlMain.DataLogFile = folder & "\" & GetDate.Values(DataLogSettingsTemp, ControlMain, SetupInfoTemp) & extension
+                Dim userText As String = If(DataLogSettingsTemp.UserValueChkBx = True AndAlso CStr(DataLogSettingsTemp.UserValueTxBx) <> "", "_" & DataLogSettingsTemp.UserValueTxBx, "")
+                ControlMain.DataLogFile = folder & "\" & GetDate.Values(DataLogSettingsTemp, ControlMain, SetupInfoTemp) & userText & extension
             End If
-            ControlMain.BackupPath = CStr(DataLogSettingsTemp.BackUpFile)
+            ' The backup setting names a folder; the backup copy takes the log's file name there.
+            Dim backupFolder As String = CStr(DataLogSettingsTemp.BackUpFile)
+            ControlMain.BackupPath = If(backupFolder = "" OrElse backupFolder = "None", backupFolder, backupFolder & "\" & Path.GetFileName(ControlMain.DataLogFile))
         Catch ex As Exception
             MessageBox.Show("Data Log File Error: " & ex.Message)
         End Try

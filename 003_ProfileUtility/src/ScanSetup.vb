@@ -80,8 +80,8 @@ Public Class ScanSetup
 
                 Me.BatchGV1.Rows.Add(New String() {"Load Operator:", False, False, "Parameter A1:", False, False, "Parameter B1:", False, False, "Parameter C1:", False, False, "Parameter D1:", False, False})
                 Me.BatchGV1.Rows.Add(New String() {"Unload Operator:", False, False, "Parameter  A2:", False, False, "Parameter B2:", False, False, "Parameter C2:", False, False, "Parameter D2:", False, False})
-                Me.BatchGV1.Rows.Add(New String() {"Product ID:", False, False, "Parameter  A3:", False, False, "Parameter B3:", False, False, "Parameter C3:", False, False, "Parameter D3:", False, False})
-                Me.BatchGV1.Rows.Add(New String() {"Batch ID", False, False, "Parameter  A4:", False, False, "Parameter B4:", False, False, "Parameter C4:", False, False, "Parameter D4:", False, False})
+                Me.BatchGV1.Rows.Add(New String() {"Batch ID", False, False, "Parameter  A3:", False, False, "Parameter B3:", False, False, "Parameter C3:", False, False, "Parameter D3:", False, False})
+                Me.BatchGV1.Rows.Add(New String() {"Product ID:", False, False, "Parameter  A4:", False, False, "Parameter B4:", False, False, "Parameter C4:", False, False, "Parameter D4:", False, False})
                 Me.BatchGV1.Rows.Add(New String() {"Parameter 2:", False, False, "Parameter  A5:", False, False, "Parameter B5:", False, False, "Parameter C5:", False, False, "Parameter D5:", False, False})
                 Me.BatchGV1.Rows.Add(New String() {"Parameter 3:", False, False, "Parameter  A6:", False, False, "Parameter B6:", False, False, "Parameter C6:", False, False, "Parameter D6:", False, False})
                 Me.BatchGV1.Rows.Add(New String() {"Parameter 4:", False, False, "Parameter  A7:", False, False, "Parameter B7:", False, False, "Parameter C7:", False, False, "Parameter D7:", False, False})
