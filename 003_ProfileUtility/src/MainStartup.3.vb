@@ -104,11 +104,11 @@ Partial Public Class MainStartup
             If exceptionCount = 0 Then
                 errorContent.AppendLine($"Target Site: {exceptionToLog.TargetSite?.ToString()}")
                 ' Passing True asks for file and line info. Without symbol files, the file is
-                ' blank and the line is 0.
+                ' blank and the line is 0. GetFrames gives Nothing when there are no frames (Mono).
                 Dim detailedTrace As New System.Diagnostics.StackTrace(exceptionToLog, True)
                 errorContent.AppendLine("Detailed Stack Trace:")
-                For Each frame In detailedTrace.GetFrames()
-                    errorContent.AppendLine($"  Method: {frame.GetMethod().Name}, File: {frame.GetFileName()}, Line: {frame.GetFileLineNumber()}")
+                For Each frame In If(detailedTrace.GetFrames(), Array.Empty(Of System.Diagnostics.StackFrame)())
+                    errorContent.AppendLine($"  Method: {frame.GetMethod()?.Name}, File: {frame.GetFileName()}, Line: {frame.GetFileLineNumber()}")
                 Next
             Else
                 errorContent.AppendLine($"Stack Trace[{exceptionCount}]: {exceptionToLog.StackTrace}")
