@@ -499,6 +499,10 @@ Partial Public Class Main1
             ' Handle FTP upload
             HandleFTPUpload()
 
+            ' The report PDF is written on the next chart tick when the automatic report is on
+            ConfigureAutoReportStatus()
+            ReportGoFlag = MainStartup.SavePDFFlag
+
             ' Handle graph mode specific actions
             HandleGraphModeActions(status)
 

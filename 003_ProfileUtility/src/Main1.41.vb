@@ -26,6 +26,10 @@ Partial Public Class Main1
         If ReportGoFlag = True Then
             ' The flag is cleared before the click, so each request produces one PDF.
             ReportGoFlag = False
+            ' The station's own report window ("Report N", as View Report opens it) writes the PDF.
+            ReportTemp = CType(CallByName(My.Forms, "IReport" & Me.Name.Replace("ControlMain", ""), CallType.Get), Report)
+            ReportTemp.Text = "Report " & Me.Name.Replace("ControlMain", "")
+            ReportTemp.Show()
             ReportTemp.PDFBtn.PerformClick()
         End If
     End Sub

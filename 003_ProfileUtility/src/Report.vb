@@ -74,10 +74,36 @@ Public Class Report
         For i As Integer = 1 To Count
             Dim Caption As String = Convert.ToString(CallByName(ReportSettingsTemp, Section & "Lbl" & i, CallType.Get))
             If Caption <> "" Then
-                Rows.Add({Caption, Convert.ToString(CallByName(ReportSettingsTemp, Section & "BLbl" & i, CallType.Get))})
+                Rows.Add({Caption, Convert.ToString(FilledValue(Caption, Convert.ToString(CallByName(ReportSettingsTemp, Section & "BLbl" & i, CallType.Get))))})
             End If
         Next
     End Sub
+
+    ''' <summary>
+    ''' The "Automatically Filled" value of a caption: the batch entry of that name (Scanner/User
+    ''' Input), else what the station holds under that name (run times, data file, recipe,
+    ''' operator, initial process values, notes); any other caption keeps its saved value.
+    ''' </summary>
+    Private Function FilledValue(Caption As String, Saved As String) As String
+        If ControlMain Is Nothing Then Return Saved
+        Dim Key As Func(Of Object, String) = Function(s) System.Text.RegularExpressions.Regex.Replace(Convert.ToString(s), "\s+", " ").Trim().TrimEnd(":"c).Trim()
+        For Each r As DataRow In ControlMain.BatchInfo.Rows
+            For c As Integer = 0 To ControlMain.BatchInfo.Columns.Count - 2 Step 4
+                If Key(r(c)) = Key(Caption) AndAlso Convert.ToString(r(c + 1)) <> "" Then Return Convert.ToString(r(c + 1))
+            Next
+        Next
+        Select Case Key(Caption)
+            Case "Run Start" : Return ControlMain.StartTimeValue.Text
+            Case "Run End" : Return ControlMain.StopTimeValue.Text
+            Case "Data File" : Return ControlMain.DataLogFile
+            Case "Recipe name" : Return ControlMain.ProfileCmBx.Text
+            Case "Load Operator", "Unload Operator" : Return MainStartup.CurrentUser
+            Case "Initial PV 1" : Return ControlMain.InitialPV1
+            Case "Initial PV 2" : Return ControlMain.InitialPV2
+            Case "User Notes" : Return ControlMain.UserNotes2
+        End Select
+        Return Saved
+    End Function
 
     Private Function ReportTitle() As String
         If ReportSettingsTemp Is Nothing Then Return Me.Text

@@ -45,4 +45,35 @@ Public Class DataLogTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ProfileEndWritesTheReportWithItsValuesFilled()
+        Dim Folder = IO.Path.Combine(IO.Path.GetTempPath(), "ReportTests" & Guid.NewGuid().ToString("N"))
+        Dim Panel = MainStartup.ControlMain1
+        Panel.Name = "ControlMain1"
+        Panel.DataLogFile = "Run7.csv"
+        MainStartup.SetupInfo1.F4tName = "Oven 1"
+        Panel.StartTimeValue.Text = "10:00:00"
+        MainStartup.ReportSettings1.ReportCkBx = True
+        MainStartup.ReportSettings1.PDFReportFolder = Folder
+        MainStartup.ReportSettings1.GILbl3 = "Data File:"
+        MainStartup.ReportSettings1.GILbl4 = "Run Start:"
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            Panel.Isloaded = True
+            Panel.ProfileStatusValue1.Text = "Running"
+            Panel.ProfileStatusValue1.Text = "Completed"
+            GetType(Main1).GetMethod("UpdateFormAndReport", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Panel, Nothing)
+            Assert.Single(IO.Directory.GetFiles(Folder, "*.pdf"))
+            Dim Rows = Forms.IReport1.ReportRows()
+            Assert.Contains(Rows, Function(Row) Row(0) = "Data File:" AndAlso Row(1) = "Run7.csv")
+            Assert.Contains(Rows, Function(Row) Row(0) = "Run Start:" AndAlso Row(1) = "10:00:00")
+        Finally
+            Panel.Isloaded = False
+            Forms.IReport1.Close()
+            Closer.Stop()
+            MainStartup.ReportSettings1.ReportCkBx = False
+            If IO.Directory.Exists(Folder) Then IO.Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
 End Class
