@@ -37,7 +37,6 @@ Public Class AppendData
                 WriteData.CreateCSVfile(controlMain.BackupPath, controlMain.FullPath, controlMain.HeaderRow, controlMain.DataRow,
                                         dataLogSettingsTemp, controlMain.StoreDataTable, viewData, True, True, Nothing)
             Next
-            controlMain.DataRow = ""
 
             viewData.DataLogTable = controlMain.StoreDataTable
             If viewData.IsHandleCreated Then
