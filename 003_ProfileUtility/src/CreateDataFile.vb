@@ -13,6 +13,8 @@ Public Class CreateDataFile
             Dim folder As String = CStr(DataLogSettingsTemp.DataFileFolderPath)
             If String.IsNullOrEmpty(folder) Then folder = DataLogSetup.DataLogPathLbl.Text
             If Not Directory.Exists(folder) Then Directory.CreateDirectory(folder)
+            ' An encrypted log is written as a plain copy in %TEMP%\DataLogTemp until it ends.
+            If DataLogSettingsTemp.EncryptCkBx = True Then Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "DataLogTemp"))
             If Not (DataLogSettingsTemp.PromptUserCkBx = True AndAlso ControlMain.DataLogFile <> "") Then
                 Dim extension As String = If(DataLogSettingsTemp.EncryptCkBx = True, "_csv.encrypt", ".csv")
                 Dim userText As String = If(DataLogSettingsTemp.UserValueChkBx = True AndAlso CStr(DataLogSettingsTemp.UserValueTxBx) <> "", "_" & DataLogSettingsTemp.UserValueTxBx, "")
@@ -20,6 +22,7 @@ Public Class CreateDataFile
             End If
             ' The backup setting names a folder; the backup copy takes the log's file name there.
             Dim backupFolder As String = CStr(DataLogSettingsTemp.BackUpFile)
+            If DataLogSettingsTemp.BackUpCkBx = True AndAlso backupFolder <> "" AndAlso backupFolder <> "None" Then Directory.CreateDirectory(backupFolder)
             ControlMain.BackupPath = If(backupFolder = "" OrElse backupFolder = "None", backupFolder, backupFolder & "\" & Path.GetFileName(ControlMain.DataLogFile))
         Catch ex As Exception
             MessageBox.Show("Data Log File Error: " & ex.Message)
