@@ -681,10 +681,9 @@ Public Class ViewData
 
                     DecryptBtn.Visible = True
                     'Find the folder path and filename of the encrypted file
-                    Dim strTempDir As String = My.Computer.FileSystem.GetParentPath(My.Computer.FileSystem.SpecialDirectories.Temp)
+                    Dim strTempDir As String = My.Computer.FileSystem.CombinePath(My.Computer.FileSystem.SpecialDirectories.Temp, "DataLogTemp")
                     Dim bytKey As Byte()
                     Dim bytIHV As Byte()
-                    strTempDir = strTempDir + "\Temp\DataLogTemp"
                     Dim strName As String = My.Computer.FileSystem.GetName(FilePath)
                     Dim strTempFile As String = My.Computer.FileSystem.CombinePath(strTempDir, strName)
                     ' The file is decrypted to %TEMP%\DataLogTemp under its name with
