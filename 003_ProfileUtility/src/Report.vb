@@ -94,7 +94,7 @@ Public Class Report
         Next
         Select Case Key(Caption)
             Case "Run Start" : Return ControlMain.StartTimeValue.Text
-            Case "Run End" : Return ControlMain.StopTimeValue.Text
+            Case "Run End" : Return ControlMain.RunEndTime
             Case "Data File" : Return ControlMain.DataLogFile
             Case "Recipe name" : Return ControlMain.ProfileCmBx.Text
             Case "Load Operator", "Unload Operator" : Return MainStartup.CurrentUser
