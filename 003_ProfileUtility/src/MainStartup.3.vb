@@ -104,7 +104,8 @@ Partial Public Class MainStartup
             If exceptionCount = 0 Then
                 errorContent.AppendLine($"Target Site: {exceptionToLog.TargetSite?.ToString()}")
                 ' Passing True asks for file and line info. Without symbol files, the file is
-                ' blank and the line is 0. GetFrames gives Nothing when there are no frames (Mono).
+                ' blank and the line is 0. GetFrames can give Nothing (no frames), and under Mono a
+                ' frame of a dynamic method has no method.
                 Dim detailedTrace As New System.Diagnostics.StackTrace(exceptionToLog, True)
                 errorContent.AppendLine("Detailed Stack Trace:")
                 For Each frame In If(detailedTrace.GetFrames(), Array.Empty(Of System.Diagnostics.StackFrame)())
