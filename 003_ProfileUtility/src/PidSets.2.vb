@@ -119,9 +119,9 @@ Partial Public Class PidSets
 
                     CheckLoop(ControlMain, ComPort, SetupInfoTemp, Me)
                     ReadF4TData1(ControlMain, ComPort, SetupInfoTemp, 0)
-                    ReadF4TData2(ControlMain, ComPort, SetupInfoTemp, 0)
-                    ReadF4TData3(ControlMain, ComPort, SetupInfoTemp, 0)
-                    ReadF4TData4(ControlMain, ComPort, SetupInfoTemp, 0)
+                    ReadF4TData2(ControlMain, ComPort, SetupInfoTemp, 1)
+                    ReadF4TData3(ControlMain, ComPort, SetupInfoTemp, 2)
+                    ReadF4TData4(ControlMain, ComPort, SetupInfoTemp, 3)
                     InitF4TDisplays(ControlMain, ComPort, SetupInfoTemp, Me)
                     ReadCasF4TData1(ControlMain, ComPort, SetupInfoTemp, 0)
                     InitF4TCascadeDisplays(ControlMain, ComPort, SetupInfoTemp, Me)
