@@ -9,6 +9,10 @@
 '''   92 to 95                loop 1 to 4 working setpoints (CurSPValue1..4),
 '''   29, 30, 107, 108        loop 1 to 4 heat output % (PIDHeatValue1..4, Control1.Power1..4),
 '''   19, 23                  loop 1 and 2 cool output % (PIDCoolValue1..2, Control1.CoolPower1..2),
+'''   122 to 157              Tune: PID blocks, cascade outer values, autotune setpoint and status,
+'''   52 to 55                alarm 5 to 8 states (panel, Alarm2),  31, 118  limit temperatures,
+'''   165 to 168              Open Loop detection states,  98 to 105  Variables 5 to 12,
+'''   200 to 223              Analog input values,
 '''   180                     the MCT4 block, copied to ControlMain.MCT4Data for MCT4ModbusProcessor,
 '''   232, 233, 234           the cycle markers: each one counts one finished pass in
 '''                           SerialComsFinished, which CommOK uses to move to the next controller.
@@ -78,11 +82,91 @@ Public Class UpdateGUI
                     Dim Shown As String = FormatPercent(ComPort, EventHandle, SetupInfoTemp) & "%"
                     Choose(LoopNo, ControlMain.PIDCoolValue1, ControlMain.PIDCoolValue2).Text = Shown
                     If Control IsNot Nothing Then Choose(LoopNo, Control.CoolPower1, Control.CoolPower2).Text = Shown
+                Case 122, 123, 124, 125
+                    ' Tune: a loop's PID block of floats, from IntAddr for an F4T (integral,
+                    ' derivative, dead band, heat and cool band) and from HeatPBAddr for a PM;
+                    ' channels 1 to 3 read registers of their own layout here.
+                    If Tune Is Nothing Or (SetupInfoTemp.F4ChannelNumber > 0 And SetupInfoTemp.F4ChannelNumber < 10) Then Exit Sub
+                    Dim LoopNo As Integer = EventHandle - 121
+                    Dim At() As Integer = If(SetupInfoTemp.F4ChannelNumber = 0, {0, 1, 2, 3, 5}, {2, 3, 4, 0, 1})
+                    Choose(LoopNo, Tune.IntLbl1, Tune.IntLbl2, Tune.IntLbl3, Tune.IntLbl4).Text = String.Format("{0:0}", ComPort.Float(EventHandle, At(0)))
+                    Choose(LoopNo, Tune.DerLbl1, Tune.DerLbl2, Tune.DerLbl3, Tune.DerLbl4).Text = String.Format("{0:0}", ComPort.Float(EventHandle, At(1)))
+                    Choose(LoopNo, Tune.DeadBandLbl1, Tune.DeadBandLbl2, Tune.DeadBandLbl3, Tune.DeadBandLbl4).Text = String.Format("{0:0}", ComPort.Float(EventHandle, At(2)))
+                    Choose(LoopNo, Tune.HeatPBLbl1, Tune.HeatPBLbl2, Tune.HeatPBLbl3, Tune.HeatPBLbl4).Text = String.Format("{0:0}", ComPort.Float(EventHandle, At(3)))
+                    Choose(LoopNo, Tune.CoolPBLbl1, Tune.CoolPBLbl2, Tune.CoolPBLbl3, Tune.CoolPBLbl4).Text = String.Format("{0:0}", ComPort.Float(EventHandle, At(4)))
+                Case 127, 131
+                    ' Tune: the cascade outer loop's heat and cool band, integral and derivative.
+                    If Tune Is Nothing Then Exit Sub
+                    Dim Outer() As Label = If(EventHandle = 127, {Tune.OuterHeatPBLbl1, Tune.OuterCoolPBLbl1, Tune.OuterIntLbl1, Tune.OuterDerLbl1}, {Tune.OuterHeatPBLbl2, Tune.OuterCoolLbl2, Tune.OuterIntLbl2, Tune.OuterDerLbl2})
+                    For i As Integer = 0 To 3
+                        Outer(i).Text = String.Format("{0:0}", ComPort.Float(EventHandle, i))
+                    Next
+                Case 154, 157
+                    ' Tune: the cascade outer dead band and range low and high.
+                    If Tune Is Nothing Then Exit Sub
+                    Dim Outer() As Label = If(EventHandle = 154, {Tune.OuterDBLbl1, Tune.RangeLowLbl1, Tune.RangeHighLbl1}, {Tune.OuterDBLbl2, Tune.RangeLowLbl2, Tune.RangeHighLbl2})
+                    For i As Integer = 0 To 2
+                        Outer(i).Text = String.Format("{0:0}", ComPort.Float(EventHandle, i))
+                    Next
+                Case 142, 143, 144, 145
+                    ' Tune: the autotune setpoint.
+                    If Tune Is Nothing Then Exit Sub
+                    Choose(EventHandle - 141, Tune.AutoTuneLbl1, Tune.AutoTuneLbl2, Tune.AutoTuneLbl3, Tune.AutoTuneLbl4).Text = String.Format("{0:0}", ComPort.Float(EventHandle, 0))
+                Case 150, 151, 152, 153
+                    ' Tune: the autotune status word as the controller gives it.
+                    If Tune Is Nothing Then Exit Sub
+                    Choose(EventHandle - 149, Tune.AutoStatusValue1, Tune.AutoStatusValue2, Tune.AutoStatusValue3, Tune.AutoStatusValue4).Text = CStr(ComPort.Register(EventHandle, 0))
+                Case 52, 53, 54, 55
+                    ' Alarms 5 to 8: the state word, on the panel and in the Alarms 5-8 window.
+                    Dim AlarmNo As Integer = EventHandle - 51
+                    ShowState(Choose(AlarmNo, ControlMain.AlarmStatus5, ControlMain.AlarmStatus6, ControlMain.AlarmStatus7, ControlMain.AlarmStatus8), ComPort.Register(EventHandle, 0))
+                    If Alarm2 IsNot Nothing Then ShowState(Choose(AlarmNo, Alarm2.AlarmStatus5, Alarm2.AlarmStatus6, Alarm2.AlarmStatus7, Alarm2.AlarmStatus8), ComPort.Register(EventHandle, 0))
+                Case 31, 118
+                    ' Limit: the limit's temperature, on the panel and in the Limit window.
+                    Dim Shown As String = FormatValue(ComPort, EventHandle, SetupInfoTemp, ControlMain, 1) & " " & UnitOf(SetupInfoTemp, 1)
+                    If EventHandle = 118 Then
+                        ControlMain.LimitValue2.Text = Shown
+                    Else
+                        ControlMain.LimitValue1.Text = Shown
+                        If Limit IsNot Nothing Then Limit.LimitTemp1.Text = Shown
+                    End If
+                Case 165, 166, 167, 168
+                    ' Open Loop: the detection state of loops 1 to 4.
+                    If OpenLoop Is Nothing Then Exit Sub
+                    ShowState(Choose(EventHandle - 164, OpenLoop.OpenLoopStatusLbl1, OpenLoop.OpenLoopStatusLbl2, OpenLoop.OpenLoopStatusLbl3, OpenLoop.OpenLoopStatusLbl4), ComPort.Register(EventHandle, 0))
+                Case 98 To 105
+                    ' Variables 5 to 12: the digital state (63 on, 62 off) and, two registers
+                    ' on, the analog value.
+                    If Variables Is Nothing Then Exit Sub
+                    Dim VarNo As String = CStr(EventHandle - 93)
+                    Dim VarBtn As Control = Variables.Controls.Find("VarBtn" & VarNo, True)(0)
+                    VarBtn.Text = If(ComPort.Register(EventHandle, 0) = 63, "ON", "OFF")
+                    VarBtn.ForeColor = If(VarBtn.Text = "ON", Color.ForestGreen, Color.Black)
+                    Variables.Controls.Find("AnalogLbl" & VarNo, True)(0).Text = ComPort.Float(EventHandle, 1).ToString()
+                Case 200 To 223
+                    ' Analog: input c of slot r comes as 200 + 4 (r - 1) + (c - 1).
+                    If Analog Is Nothing Then Exit Sub
+                    Dim Input As Integer = EventHandle - 200
+                    Analog.Controls.Find("AinValueLbl" & CStr(Input \ 4 + 1) & CStr(Input Mod 4 + 1), True)(0).Text = String.Format("{0:0.0}", ComPort.Float(EventHandle, 0))
             End Select
         Catch ex As Exception
             ' A result that cannot be shown leaves the previous value on screen; the next poll
             ' tries again.
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Shows a controller state word on a label with the texts and colours ProfileSerialGUI uses
+    ''' for alarm 1: 7 High Process, 8 Low Process, 61 Safe, 88 Start Up, 12 Blocked, 28 Error.
+    ''' </summary>
+    Private Shared Sub ShowState(Shown As Label, State As Integer)
+        Select Case State
+            Case 7, 8 : Shown.Text = If(State = 7, "High Process", "Low Process") : Shown.BackColor = Color.DarkRed : Shown.ForeColor = Color.White
+            Case 61 : Shown.Text = "Safe" : Shown.BackColor = Color.ForestGreen : Shown.ForeColor = Color.White
+            Case 88, 12 : Shown.Text = If(State = 88, "Start Up", "Blocked") : Shown.BackColor = Color.White : Shown.ForeColor = Color.Black
+            Case 28 : Shown.Text = "Error" : Shown.BackColor = Color.Red : Shown.ForeColor = Color.White
+            Case Else : Shown.Text = "Unknown" : Shown.BackColor = Color.White : Shown.ForeColor = Color.Black
+        End Select
     End Sub
 
     Private Shared Function UnitOf(SetupInfoTemp As SetupInfo, LoopNo As Integer) As String
