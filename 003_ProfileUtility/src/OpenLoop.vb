@@ -585,6 +585,13 @@ Public Class OpenLoop
         If SetupInfoTemp.Loop2 = "YES" Then OpenLoopGrpBx2.Visible = True Else OpenLoopGrpBx2.Visible = False
         If SetupInfoTemp.Loop3 = "YES" Then OpenLoopGrpBx3.Visible = True Else OpenLoopGrpBx3.Visible = False
         If SetupInfoTemp.Loop4 = "YES" Then OpenLoopGrpBx4.Visible = True Else OpenLoopGrpBx4.Visible = False
+        ' Mono validates every box while the form closes, hidden ones too: the empty boxes of
+        ' loops not in use take no part, so they show no "Incorrect Number format!".
+        For LoopNo As Integer = 1 To 4
+            For Each Box As Control In Choose(LoopNo, OpenLoopGrpBx1, OpenLoopGrpBx2, OpenLoopGrpBx3, OpenLoopGrpBx4).Controls
+                Box.CausesValidation = Choose(LoopNo, SetupInfoTemp.Loop1, SetupInfoTemp.Loop2, SetupInfoTemp.Loop3, SetupInfoTemp.Loop4) = "YES"
+            Next
+        Next
 
         ' Plain control loops start at 2762 and are spaced 160 apart (2922, 3082, 3242). Cascade
         ' loops start at 4024 and are spaced 200 apart (4224). Cascade loops take the first boxes,

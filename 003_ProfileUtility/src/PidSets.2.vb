@@ -115,6 +115,11 @@ Partial Public Class PidSets
                     PIDSet1GrpBx.Visible = False
                     PIDSet2GrpBx.Visible = False
                     CascadeGrpBx.Visible = False
+                    ' Mono validates every box while the form closes, hidden ones too: the empty
+                    ' legacy-F4 boxes of these groups take no part, so they can't stop the close.
+                    For Each Box As Control In PIDSet1GrpBx.Controls.Cast(Of Control).Concat(PIDSet2GrpBx.Controls.Cast(Of Control)).Concat(CascadeGrpBx.Controls.Cast(Of Control))
+                        Box.CausesValidation = False
+                    Next
 
 
                     CheckLoop(ControlMain, ComPort, SetupInfoTemp, Me)
