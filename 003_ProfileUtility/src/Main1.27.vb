@@ -163,22 +163,20 @@ Partial Public Class Main1
     End Sub
 
     ''' <summary>
-    ''' The indicator lookups run on the UI thread through SafeInvokeUI. A zone outside 1 to 8
-    ''' yields Nothing from the lookups.
+    ''' Shows or hides the zone's High Alarm or Low Alarm label on the Software Alarms window, on the
+    ''' UI thread through SafeInvokeUI. A zone outside 1 to 8 yields Nothing from the lookups.
     ''' </summary>
     Private Sub SetAlarmUIState(zoneNumber As Integer, isActive As Boolean,
                                 isHighAlarm As Boolean, isLowAlarm As Boolean)
         Try
             ' Use SafeInvokeUI for thread-safe UI updates
             SafeInvokeUI(Sub()
-                             ' Update alarm group box
-                             Dim alarmGroupBox = GetAlarmGroupBox(zoneNumber)
-
-                             ' Update specific alarm indicators
+                             ' The zone's High Alarm or Low Alarm label shows while the alarm lasts,
+                             ' as SoftAlarms shows it when the window opens.
                              If isHighAlarm Then
-                                 Dim highAlarmLabel = GetHighAlarmLabel(zoneNumber)
+                                 GetHighAlarmLabel(zoneNumber).Visible = isActive
                              Else
-                                 Dim lowAlarmLabel = GetLowAlarmLabel(zoneNumber)
+                                 GetLowAlarmLabel(zoneNumber).Visible = isActive
                              End If
                          End Sub)
         Catch ex As Exception
