@@ -105,6 +105,10 @@ Public Class Alarm1
             ' when AlarmUsed is False.
             If SetupInfoTemp.AlarmButton1 = "Used" Then AlarmGrpBx1.Visible = True
             If SetupInfoTemp.AlarmButton2 = "Used" Then AlarmGrpBx2.Visible = True
+            ' Each group carries its alarm's name (an F4T's are read at start by AlarmNames.ReadAll).
+            For n As Integer = 1 To 4
+                If CallByName(SetupInfoTemp, "AlarmText" & n, CallType.Get) IsNot Nothing Then Controls.Find("AlarmGrpBx" & n, True)(0).Text = CallByName(SetupInfoTemp, "AlarmText" & n, CallType.Get)
+            Next
         Catch
         End Try
     End Sub

@@ -100,6 +100,10 @@ Public Class Alarm2
             If SetupInfoTemp.AlarmUsed8 = True Then
                 GroupBox8.Visible = True
             End If
+            ' Each group carries its alarm's name (an F4T's are read at start by AlarmNames.ReadAll).
+            For n As Integer = 5 To 8
+                If CallByName(SetupInfoTemp, "AlarmText" & n, CallType.Get) IsNot Nothing Then Controls.Find("GroupBox" & n, True)(0).Text = CallByName(SetupInfoTemp, "AlarmText" & n, CallType.Get)
+            Next
         Catch
         End Try
 

@@ -150,6 +150,12 @@ Public Class AlarmNames
                 SetupInfoTemp.AlarmUsed6 = ControlMain.AlarmTypes(5)
                 SetupInfoTemp.AlarmUsed7 = ControlMain.AlarmTypes(6)
                 SetupInfoTemp.AlarmUsed8 = ControlMain.AlarmTypes(7)
+                ' The station menus offer Alarms 1-4 and 5-8 by AlarmButtonN = "Used", the caption
+                ' the F4 and PM setup forms save; an F4T's setup forms have no such buttons, its
+                ' alarms in use are the ones read here.
+                For n As Integer = 1 To 8
+                    CallByName(SetupInfoTemp, "AlarmButton" & n, CallType.Let, If(ControlMain.AlarmTypes(n - 1), "Used", "Not Used"))
+                Next
 
 
                 ' An empty name falls back to "Alarm N" for display. In Visual Basic, Nothing also
@@ -193,6 +199,11 @@ Public Class AlarmNames
                     SetupInfoTemp.AlarmText8 = "Alarm 8"
                 Else : SetupInfoTemp.AlarmText8 = SetupInfoTemp.AlarmName8
                 End If
+
+                ' The panel's alarm labels carry the names.
+                For n As Integer = 1 To 8
+                    ControlMain.Controls.Find("AlarmLbl" & n, True)(0).Text = CallByName(SetupInfoTemp, "AlarmText" & n, CallType.Get)
+                Next
 
             End If
 

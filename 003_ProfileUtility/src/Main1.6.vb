@@ -141,6 +141,9 @@ Partial Public Class Main1
         ' loaded.
         Try
             AlarmNames.ReadAll(ComPort, SetupInfoTemp, Me)
+            ' Polling was set up before the alarms in use were read: their states and setpoints
+            ' are polled from now on.
+            F4TEnable.Comms(SetupInfoTemp, ComPort)
 
         Catch ex As Exception
 

@@ -10,7 +10,8 @@
 '''   29, 30, 107, 108        loop 1 to 4 heat output % (PIDHeatValue1..4, Control1.Power1..4),
 '''   19, 23                  loop 1 and 2 cool output % (PIDCoolValue1..2, Control1.CoolPower1..2),
 '''   122 to 157              Tune: PID blocks, cascade outer values, autotune setpoint and status,
-'''   52 to 55                alarm 5 to 8 states (panel, Alarm2),  31, 118  limit temperatures,
+'''   42 to 49, 52 to 55      alarm 1 to 8 setpoints (Alarm1, Alarm2), alarm 5 to 8 states (panel,
+'''                           Alarm2),  31, 118  limit temperatures,
 '''   165 to 168              Open Loop detection states,  98 to 105  Variables 5 to 12,
 '''   200 to 223              Analog input values,
 '''   180                     the MCT4 block, copied to ControlMain.MCT4Data for MCT4ModbusProcessor,
@@ -116,6 +117,15 @@ Public Class UpdateGUI
                     ' Tune: the autotune status word as the controller gives it.
                     If Tune Is Nothing Then Exit Sub
                     Choose(EventHandle - 149, Tune.AutoStatusValue1, Tune.AutoStatusValue2, Tune.AutoStatusValue3, Tune.AutoStatusValue4).Text = CStr(ComPort.Register(EventHandle, 0))
+                Case 42 To 49
+                    ' Alarms 1 to 8: the high and low setpoints (floats), in the Alarms 1-4 and
+                    ' 5-8 windows; channels 1 to 3 hold them in single registers of their own.
+                    If SetupInfoTemp.F4ChannelNumber > 0 And SetupInfoTemp.F4ChannelNumber < 4 Then Exit Sub
+                    Dim AlarmNo As Integer = EventHandle - 41
+                    Dim Window As Form = If(AlarmNo < 5, CType(Alarm1, Form), Alarm2)
+                    If Window Is Nothing Then Exit Sub
+                    Window.Controls.Find("HighAlarmLabel" & AlarmNo, True)(0).Text = String.Format("{0:0.0}", ComPort.Float(EventHandle, 0))
+                    Window.Controls.Find("LowAlarmLabel" & AlarmNo, True)(0).Text = String.Format("{0:0.0}", ComPort.Float(EventHandle, 1))
                 Case 52, 53, 54, 55
                     ' Alarms 5 to 8: the state word, on the panel and in the Alarms 5-8 window.
                     Dim AlarmNo As Integer = EventHandle - 51
