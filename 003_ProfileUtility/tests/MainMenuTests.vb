@@ -10,7 +10,7 @@ Public Class MainMenuTests
     Private Shared ReadOnly SettingsFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
 
     ''' <summary>Answers every message box and file or selection dialog that opens while Action runs; returns their texts.</summary>
-    Private Shared Function Answering(Action As Action) As List(Of String)
+    Friend Shared Function Answering(Action As Action) As List(Of String)
         Dim Texts As New List(Of String)
         Dim Closer As New Timer With {.Interval = 300}
         AddHandler Closer.Tick, Sub()

@@ -1,0 +1,190 @@
+''' <summary>
+''' Station 1's loop and alarm windows on an F4T at the device stand-in: the values the program polls
+''' reach the windows' labels, the alarms in use open with their names, PID sets reads loop 2 at its
+''' own block, and the windows close with Return.
+''' </summary>
+Public Class LoopsAndAlarmsTests
+    Implements IClassFixture(Of ModbusDeviceFixture)
+
+    Private Shared ReadOnly Forms As Global.Profile.Utility.My.MyProject.MyForms = Global.Profile.Utility.My.MyProject.Forms
+
+    ''' <summary>Station 1 as a two-loop F4T at 127.0.0.1, on the program's own port, connected.</summary>
+    Private Shared Function Station() As AxMBAXPLib.AxMbaxp
+        Dim Info = MainStartup.SetupInfo1
+        Info.F4tNumber = 1 : Info.NetworkAddr = 1 : Info.F4ChannelNumber = 0 : Info.IPAddress = "127.0.0.1"
+        Info.F4TConfig = "2" : Info.Loop1 = "YES" : Info.Loop2 = "YES" : Info.ZoneName1 = "Zone 1" : Info.ZoneName2 = "Zone 2"
+        Info.ZoneButton1 = "YES" : Info.ZoneButton2 = "YES" : Info.ZoneLoopComboBox1 = 0 : Info.ZoneLoopComboBox2 = 0
+        MainStartup.ControlMain1.Isloaded = True
+        Dim Port = Forms.MainStartup.AxMbaxp1
+        Port.IPAddr1 = 127 : Port.IPAddr2 = 0 : Port.IPAddr3 = 0 : Port.IPAddr4 = 1
+        Port.ConnectTimeout = 5000
+        Assert.True(Port.OpenConnection())
+        Return Port
+    End Function
+
+    ''' <summary>Runs slot Handle once and waits for the answer.</summary>
+    Private Shared Sub Poll(Port As AxMBAXPLib.AxMbaxp, Handle As Integer)
+        Port.UpdateOnce(Handle)
+        For i As Integer = 1 To 500
+            If Not Port.IsBusy(Handle) Then Exit For
+            System.Threading.Thread.Sleep(10)
+        Next
+        Assert.Equal(0, CInt(Port.GetResult(Handle)))
+    End Sub
+
+    ''' <summary>Writes floats (two registers each) from Address on, as the program writes one.</summary>
+    Private Shared Sub WriteFloats(Port As AxMBAXPLib.AxMbaxp, Address As Integer, ParamArray Values() As Single)
+        Port.PresetMultipleRegisters(0, 1, Address, Values.Length * 2, MainStartup.UpdateRate0)
+        For i As Integer = 0 To Values.Length - 1
+            Port.Float(0, i) = Values(i)
+        Next
+        Poll(Port, 0)
+    End Sub
+
+    Private Shared Sub WriteRegister(Port As AxMBAXPLib.AxMbaxp, Address As Integer, Value As Short)
+        Port.PresetSingleRegister(0, 1, Address, MainStartup.UpdateRate0)
+        Port.Register(0, 0) = Value
+        Poll(Port, 0)
+    End Sub
+
+    ''' <summary>The program's polling defines the slots; each one's answer goes to UpdateGUI as the link's ResultOk passes it.</summary>
+    Private Shared Sub Show(Port As AxMBAXPLib.AxMbaxp, ParamArray Slots() As Integer)
+        ReadAllParameters.StartPolling(Port, MainStartup.SetupInfo1, MainStartup.ControlMain1)
+        For Each Handle As Integer In Slots
+            Poll(Port, Handle)
+            UpdateGUI.UpdateDisplays(Port, Handle, MainStartup.SetupInfo1, MainStartup.ControlMain1, Nothing, Forms.IAlarm1_1, Forms.IAlarm2_1, Forms.ILimit1, Nothing,
+                                     Forms.Itune1, 0, Nothing, Nothing, Nothing, Forms.IVariables1, Forms.IAnalog1, Forms.IOpenLoop1, 0)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub TuneOpenLoopAnalogAndVariablesShowThePolledValuesAndFollowTheDevice()
+        Dim Port = Station()
+        MainStartup.SetupInfo1.SlotCkBx11 = True
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            ' Loop 1's PID block: integral, derivative, dead band, heat band, -, cool band; autotune setpoint.
+            WriteFloats(Port, 2736, 11, 12, 13, 14, 0, 15)
+            WriteFloats(Port, 2752, 150)
+            WriteRegister(Port, 2768, 61)        ' loop 1's open loop state: safe
+            WriteFloats(Port, 27592, 33.5)       ' analog input 1 of slot 1
+            WriteRegister(Port, 15938, 63)       ' variable 5 on, its analog value two registers on
+            WriteFloats(Port, 15940, 4.5)
+            Show(Port, 122, 142, 165, 200, 98)
+            Assert.Equal({"11", "12", "13", "14", "15", "150"}, {Forms.Itune1.IntLbl1.Text, Forms.Itune1.DerLbl1.Text, Forms.Itune1.DeadBandLbl1.Text, Forms.Itune1.HeatPBLbl1.Text, Forms.Itune1.CoolPBLbl1.Text, Forms.Itune1.AutoTuneLbl1.Text})
+            Assert.Equal("Safe", Forms.IOpenLoop1.OpenLoopStatusLbl1.Text)
+            Assert.Equal("33.5", Forms.IAnalog1.AinValueLbl11.Text)
+            Assert.Equal({"ON", "4.5"}, {Forms.IVariables1.VarBtn5.Text, Forms.IVariables1.AnalogLbl5.Text})
+
+            ' A value changed on the device shows at the next poll.
+            WriteFloats(Port, 2742, 44)
+            WriteRegister(Port, 2768, 28)
+            Show(Port, 122, 165)
+            Assert.Equal("44", Forms.Itune1.HeatPBLbl1.Text)
+            Assert.Equal("Error", Forms.IOpenLoop1.OpenLoopStatusLbl1.Text)
+        Finally
+            Closer.Stop()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub F4TAlarmsInUseOpenWithTheirNamesStatesAndSetpoints()
+        Dim Port = Station()
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            ' Alarm 5 in use, named "Overtemp", high 150 and low 30, in high process state; alarm 6 off (62).
+            WriteRegister(Port, 1730, 0)
+            WriteRegister(Port, 1830, 62)
+            Port.PresetMultipleRegisters(0, 1, 52620 + 4 * 20, 9, MainStartup.UpdateRate0)
+            For i As Integer = 0 To 7
+                Port.Register(0, i) = AscW("Overtemp"(i))
+            Next
+            Port.Register(0, 8) = 0
+            Poll(Port, 0)
+            WriteFloats(Port, 1734, 150, 30)
+            WriteRegister(Port, 1756, 7)
+
+            AlarmNames.ReadAll(Port, MainStartup.SetupInfo1, MainStartup.ControlMain1)
+            Assert.Equal({"Used", "Not Used"}, {CStr(MainStartup.SetupInfo1.AlarmButton5), CStr(MainStartup.SetupInfo1.AlarmButton6)})
+            Assert.Equal("Overtemp", MainStartup.ControlMain1.AlarmLbl5.Text)
+
+            Dim Panel As New Main1 With {.Name = "ControlMain1"}
+            Display.Menus(MainStartup.SetupInfo1, Panel)
+            Assert.True(Panel.Alarms58MenuItem.Available)
+            Panel.Alarms58MenuItem.Enabled = True
+            Panel.Alarms58MenuItem.PerformClick()
+            Assert.True(Forms.IAlarm2_1.GroupBox5.Visible)
+            Assert.False(Forms.IAlarm2_1.GroupBox6.Visible)
+            Assert.Equal("Overtemp", Forms.IAlarm2_1.GroupBox5.Text)
+            Show(Port, 46, 52)
+            Assert.Equal({"150.0", "30.0"}, {Forms.IAlarm2_1.HighAlarmLabel5.Text, Forms.IAlarm2_1.LowAlarmLabel5.Text})
+            Assert.Equal("High Process", Forms.IAlarm2_1.AlarmStatus5.Text)
+            Assert.Equal("High Process", MainStartup.ControlMain1.AlarmStatus5.Text)
+            Forms.IAlarm2_1.ReturnBtn.PerformClick()
+            Assert.False(Forms.IAlarm2_1.Visible)
+        Finally
+            Closer.Stop()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PidSetsReadLoop2AtItsOwnBlockAndReturnCloses()
+        Dim Port = Station()
+        Dim Sets = Forms.IPidSets1
+        Try
+            ' Heat band of loop 2's main set: the fourth float of its Int1Addr block, 160 registers on.
+            WriteFloats(Port, MainStartup.ControlMain1.Int1Addr + 160 + 6, 24)
+            WriteFloats(Port, MainStartup.ControlMain1.Int1Addr + 6, 14)
+            Dim Messages = MainMenuTests.Answering(Sub() Call New Main1 With {.Name = "ControlMain1"}.PIDSetsMenuItem.PerformClick())
+            Assert.Equal(14.0, MainStartup.ControlMain1.F4TPidSets1(0))
+            Assert.Equal(24.0, MainStartup.ControlMain1.F4TPidSets2(0))
+            ' The hidden legacy-F4 boxes are empty; they no longer stop the close.
+            Messages = MainMenuTests.Answering(Sub() Sets.ReturnBtn.PerformClick())
+            Assert.Empty(Messages)
+            Assert.False(Sets.Visible)
+        Finally
+            If Not Sets.IsDisposed Then Sets.Dispose()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OpenLoopWithOneLoopInUseClosesWithoutNumberFormatMessages()
+        Dim Port = Station()
+        MainStartup.SetupInfo1.F4TConfig = "1" : MainStartup.SetupInfo1.Loop2 = "NO"
+        Try
+            WriteRegister(Port, 2764, 30)
+            Dim Messages = MainMenuTests.Answering(Sub() Call New Main1 With {.Name = "ControlMain1"}.OpenLoopDetectAlarmsMenuItem.PerformClick())
+            Assert.Equal("30", Forms.IOpenLoop1.LoopTimeTxBx1.Text)
+            Messages = MainMenuTests.Answering(Sub() Forms.IOpenLoop1.ReturnBtn.PerformClick())
+            Assert.DoesNotContain("Incorrect Number format!", Messages)
+            Assert.False(Forms.IOpenLoop1.Visible)
+        Finally
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SoftwareAlarmLabelShowsWhileTheZoneIsPastItsLimit()
+        Dim Info = MainStartup.SetupInfo1
+        Dim Panel = MainStartup.ControlMain1
+        Info.F4ChannelNumber = 0 : Info.F4TConfig = "1" : Info.AlarmHighCkBx1 = True : Info.AlarmHigh1 = "100" : Info.AlarmLow1 = "0"
+        Dim Tick = GetType(Main1).GetMethod("SafeAlarmTimerTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Panel.SoftwareAlarmsMenuItem.Enabled = True
+        Panel.SoftwareAlarmsMenuItem.PerformClick()
+        Try
+            Assert.False(Forms.ISoftAlarms1.HighAlmLbl1.Visible)
+            Panel.ZonePV1 = "150"
+            Tick.Invoke(Panel, Nothing)
+            Assert.True(Forms.ISoftAlarms1.HighAlmLbl1.Visible)
+            Panel.ZonePV1 = "50"
+            Tick.Invoke(Panel, Nothing)
+            Assert.False(Forms.ISoftAlarms1.HighAlmLbl1.Visible)
+        Finally
+            Forms.ISoftAlarms1.Close()
+        End Try
+    End Sub
+
+End Class
