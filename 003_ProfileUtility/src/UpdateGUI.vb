@@ -10,8 +10,8 @@
 '''   29, 30, 107, 108        loop 1 to 4 heat output % (PIDHeatValue1..4, Control1.Power1..4),
 '''   19, 23                  loop 1 and 2 cool output % (PIDCoolValue1..2, Control1.CoolPower1..2),
 '''   122 to 157              Tune: PID blocks, cascade outer values, autotune setpoint and status,
-'''   42 to 49, 52 to 55      alarm 1 to 8 setpoints (Alarm1, Alarm2), alarm 5 to 8 states (panel,
-'''                           Alarm2),  31, 118  limit temperatures,
+'''   42 to 49, 50 to 55      alarm 1 to 8 setpoints (Alarm1, Alarm2), alarm 3 to 8 states (panel,
+'''                           Alarm1, Alarm2),  31, 118  limit temperatures,
 '''   165 to 168              Open Loop detection states,  98 to 105  Variables 5 to 12,
 '''   200 to 223              Analog input values,
 '''   180                     the MCT4 block, copied to ControlMain.MCT4Data for MCT4ModbusProcessor,
@@ -126,11 +126,12 @@ Public Class UpdateGUI
                     If Window Is Nothing Then Exit Sub
                     Window.Controls.Find("HighAlarmLabel" & AlarmNo, True)(0).Text = String.Format("{0:0.0}", ComPort.Float(EventHandle, 0))
                     Window.Controls.Find("LowAlarmLabel" & AlarmNo, True)(0).Text = String.Format("{0:0.0}", ComPort.Float(EventHandle, 1))
-                Case 52, 53, 54, 55
-                    ' Alarms 5 to 8: the state word, on the panel and in the Alarms 5-8 window.
-                    Dim AlarmNo As Integer = EventHandle - 51
-                    ShowState(Choose(AlarmNo, ControlMain.AlarmStatus5, ControlMain.AlarmStatus6, ControlMain.AlarmStatus7, ControlMain.AlarmStatus8), ComPort.Register(EventHandle, 0))
-                    If Alarm2 IsNot Nothing Then ShowState(Choose(AlarmNo, Alarm2.AlarmStatus5, Alarm2.AlarmStatus6, Alarm2.AlarmStatus7, Alarm2.AlarmStatus8), ComPort.Register(EventHandle, 0))
+                Case 50 To 55
+                    ' Alarms 3 to 8: the state word, on the panel and in the Alarms 1-4 or 5-8 window.
+                    Dim AlarmNo As Integer = EventHandle - 47
+                    ShowState(ControlMain.Controls.Find("AlarmStatus" & AlarmNo, True)(0), ComPort.Register(EventHandle, 0))
+                    Dim Window As Form = If(AlarmNo < 5, CType(Alarm1, Form), Alarm2)
+                    If Window IsNot Nothing Then ShowState(Window.Controls.Find("AlarmStatus" & AlarmNo, True)(0), ComPort.Register(EventHandle, 0))
                 Case 31, 118
                     ' Limit: the limit's temperature, on the panel and in the Limit window.
                     Dim Shown As String = FormatValue(ComPort, EventHandle, SetupInfoTemp, ControlMain, 1) & " " & UnitOf(SetupInfoTemp, 1)
@@ -169,7 +170,7 @@ Public Class UpdateGUI
     ''' Shows a controller state word on a label with the texts and colours ProfileSerialGUI uses
     ''' for alarm 1: 7 High Process, 8 Low Process, 61 Safe, 88 Start Up, 12 Blocked, 28 Error.
     ''' </summary>
-    Private Shared Sub ShowState(Shown As Label, State As Integer)
+    Private Shared Sub ShowState(Shown As Control, State As Integer)
         Select Case State
             Case 7, 8 : Shown.Text = If(State = 7, "High Process", "Low Process") : Shown.BackColor = Color.DarkRed : Shown.ForeColor = Color.White
             Case 61 : Shown.Text = "Safe" : Shown.BackColor = Color.ForestGreen : Shown.ForeColor = Color.White
