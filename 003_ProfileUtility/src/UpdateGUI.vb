@@ -86,7 +86,7 @@ Public Class UpdateGUI
                 Case 122, 123, 124, 125
                     ' Tune: a loop's PID block of floats, from IntAddr for an F4T (integral,
                     ' derivative, dead band, heat and cool band) and from HeatPBAddr for a PM;
-                    ' channels 1 to 3 read registers of their own layout here.
+                    ' channels 1 to 9 lay this slot out otherwise (1 to 3 in single registers).
                     If Tune Is Nothing Or (SetupInfoTemp.F4ChannelNumber > 0 And SetupInfoTemp.F4ChannelNumber < 10) Then Exit Sub
                     Dim LoopNo As Integer = EventHandle - 121
                     Dim At() As Integer = If(SetupInfoTemp.F4ChannelNumber = 0, {0, 1, 2, 3, 5}, {2, 3, 4, 0, 1})
