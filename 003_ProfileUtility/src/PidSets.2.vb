@@ -115,13 +115,18 @@ Partial Public Class PidSets
                     PIDSet1GrpBx.Visible = False
                     PIDSet2GrpBx.Visible = False
                     CascadeGrpBx.Visible = False
+                    ' Mono validates every box while the form closes, hidden ones too: the empty
+                    ' legacy-F4 boxes of these groups take no part, so they can't stop the close.
+                    For Each Box As Control In PIDSet1GrpBx.Controls.Cast(Of Control).Concat(PIDSet2GrpBx.Controls.Cast(Of Control)).Concat(CascadeGrpBx.Controls.Cast(Of Control))
+                        Box.CausesValidation = False
+                    Next
 
 
                     CheckLoop(ControlMain, ComPort, SetupInfoTemp, Me)
                     ReadF4TData1(ControlMain, ComPort, SetupInfoTemp, 0)
-                    ReadF4TData2(ControlMain, ComPort, SetupInfoTemp, 0)
-                    ReadF4TData3(ControlMain, ComPort, SetupInfoTemp, 0)
-                    ReadF4TData4(ControlMain, ComPort, SetupInfoTemp, 0)
+                    ReadF4TData2(ControlMain, ComPort, SetupInfoTemp, 1)
+                    ReadF4TData3(ControlMain, ComPort, SetupInfoTemp, 2)
+                    ReadF4TData4(ControlMain, ComPort, SetupInfoTemp, 3)
                     InitF4TDisplays(ControlMain, ComPort, SetupInfoTemp, Me)
                     ReadCasF4TData1(ControlMain, ComPort, SetupInfoTemp, 0)
                     InitF4TCascadeDisplays(ControlMain, ComPort, SetupInfoTemp, Me)
