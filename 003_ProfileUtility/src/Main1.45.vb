@@ -384,17 +384,24 @@ Partial Public Class Main1
     End Sub
 
     ''' <summary>
-    ''' Sends the start command of the controller family: F4T (channel 0), F4 (1 to 3), PM (10).
+    ''' Sends the start command of the controller family through the station's own link, as PAUSE
+    ''' and RESUME send theirs: F4T (channel 0) the profile to 16558 and 1782 to 16562, F4 (1 to 3)
+    ''' the profile to 4000, 1 to 4001 and 5 to 4002, PM (10) the profile to 4340 and 77 to 4360.
+    ''' These are the values of F4TStart, F4Start and PMStart, the main window's start of a run
+    ''' given on the command line, which close the program afterwards.
     ''' </summary>
     Private Sub StartControllerProfile()
         AddAudit.Controller(Me, "NA", "NA", "Profile " & ProfileCmBx.SelectedItem.ToString.Trim & " Started", SetupInfoTemp, DataLogSettingsTemp)
+        Dim ProfileNum As Short = CShort(SelectedProfileNumber())
+        Dim Sent As Boolean = True
         If SetupInfoTemp.F4ChannelNumber = 0 Then
-            F4TStart.Profile(SetupInfoTemp, SelectedProfileNumber())
+            Sent = ji(16558, 1, {ProfileNum}) AndAlso ji(16562, 1, New Short() {1782})
         ElseIf SetupInfoTemp.F4ChannelNumber < 4 Then
-            F4Start.Profile(SetupInfoTemp, SelectedProfileNumber())
+            Sent = ji(4000, 1, {ProfileNum}) AndAlso ji(4001, 1, New Short() {1}) AndAlso ji(4002, 1, New Short() {5})
         ElseIf SetupInfoTemp.F4ChannelNumber > 9 And SetupInfoTemp.F4ChannelNumber < 11 Then
-            PMStart.Profile(SetupInfoTemp, SelectedProfileNumber())
+            Sent = ji(4340 + SetupInfoTemp.RuiOffset, 1, {ProfileNum}) AndAlso ji(4360 + SetupInfoTemp.RuiOffset, 1, New Short() {77})
         End If
+        If Not Sent Then MessageBox.Show("Profile Start Error")
         If DataTimer.Enabled = True Then
             AddUser.Note("Profile " & ProfileCmBx.SelectedItem.ToString.Trim & " Started by User", Me, ViewData, DataLogSetup, DataLogSettingsTemp)
         End If
@@ -426,7 +433,8 @@ Partial Public Class Main1
 
     ''' <summary>
     ''' STOP: asks first (not for a remote stop), re-authenticates, then sends the stop command of
-    ''' the controller family.
+    ''' the controller family through the station's own link, with the values of F4TStop, F4Stop
+    ''' and PMStop: F4T 148 to 16566, F4 1 to the terminate register, PM 148 to 4360.
     ''' </summary>
     Private Sub StopProfileSequence()
         If Not RemoteStopFlag AndAlso MainStartup.StopNumber = 0 Then
@@ -435,13 +443,15 @@ Partial Public Class Main1
         RemoteStopFlag = False
         If Not HandleAuthentication() Then Exit Sub
         AddAudit.Controller(Me, "NA", "NA", "Profile " & ProfileCmBx.Text.Trim & " Stopped", SetupInfoTemp, DataLogSettingsTemp)
+        Dim Sent As Boolean = True
         If SetupInfoTemp.F4ChannelNumber = 0 Then
-            F4TStop.Profile(SetupInfoTemp)
+            Sent = ji(16566, 1, New Short() {148})
         ElseIf SetupInfoTemp.F4ChannelNumber < 4 Then
-            F4Stop.Profile(SetupInfoTemp)
+            Sent = ji(Address.F4TerminateAddr, 1, New Short() {1})
         ElseIf SetupInfoTemp.F4ChannelNumber > 9 And SetupInfoTemp.F4ChannelNumber < 11 Then
-            PMStop.Profile(SetupInfoTemp)
+            Sent = ji(4360 + SetupInfoTemp.RuiOffset, 1, New Short() {148})
         End If
+        If Not Sent Then MessageBox.Show("Profile Stop Error")
         If DataTimer.Enabled = True Then
             AddUser.Note("Profile Stopped by User", Me, ViewData, DataLogSetup, DataLogSettingsTemp)
         End If

@@ -131,4 +131,59 @@ Public Class ModbusTests
             System.IO.File.Delete(System.IO.Path.Combine(Folder, "SettingsF4T1.XML"))
         End Try
     End Sub
+
+    ''' <summary>
+    ''' The panel's profile START and STOP on an F4T restored at start: START writes the picked
+    ''' profile (16558) and the start command (1782 to 16562), STOP 148 to 16566, through the
+    ''' station's own link, and the program's main window stays open.
+    ''' </summary>
+    <Fact>
+    Public Sub PanelProfileStartAndStopWriteTheControllerAndTheProgramStaysOpen()
+        StartupTests.ClearSavedControllers()
+        Dim Folder As String = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
+        System.IO.Directory.CreateDirectory(Folder)
+        Dim Saved As SetupInfo = F4TSetup()
+        Saved.SaveFlag = GlobalVariables.Version
+        Saved.F4tName = "Oven 1" : Saved.F4tNumber = 1 : Saved.ComPort = 1 : Saved.F4TRowNumber = 0 : Saved.ComPortArray(0) = 1
+        Saved.F4TConfig = "1" : Saved.Loop1 = "YES" : Saved.ProfileUsed = True
+        Assert.True(File1.SaveXML(System.IO.Path.Combine(Folder, "SettingsF4T1.XML"), Saved, GetType(SetupInfo)))
+
+        Dim Main As MainStartup = Global.Profile.Utility.My.MyProject.Forms.MainStartup
+        Dim ComPort As AxMBAXPLib.AxMbaxp = OpenPort(Saved)
+        Dim ReadBack = Function(Address As Integer) As Integer
+                           ComPort.ReadHoldingRegisters(0, Saved.NetworkAddr, Address, 1, MainStartup.UpdateRate0)
+                           ComPort.UpdateOnce(0)
+                           For i As Integer = 1 To 500
+                               If Not ComPort.IsBusy(0) Then Exit For
+                               System.Threading.Thread.Sleep(10)
+                           Next
+                           Return ComPort.Register(0, 0)
+                       End Function
+        Try
+            Main.Show()
+            Application.DoEvents()
+            Dim Panel As Main1 = MainStartup.ControlMain1
+            Panel.ProfileCmBx.Items.Add("2:SOAK")
+            Panel.ProfileCmBx.SelectedIndex = 0
+            Panel.ProfileStatusValue1.Text = "Idle"
+            ' Enabled as for a logged-in user with profile control (nobody is logged in here).
+            Panel.ButtonStartProfile.Enabled = True
+            Panel.ButtonStartProfile.PerformClick()
+            Assert.Equal(2, ReadBack(16558))
+            Assert.Equal(1782, ReadBack(16562))
+
+            Panel.ProfileStatusValue1.Text = "Running"
+            Panel.RemoteStopFlag = True
+            Panel.ButtonStartProfile.PerformClick()
+            Assert.Equal(148, ReadBack(16566))
+            Application.DoEvents()
+            Assert.False(Main.IsDisposed)
+            Assert.True(Main.Visible)
+        Finally
+            ComPort.CloseConnection()
+            If Main.MainTab.TabCount > 1 Then Main.MainTab.TabPages(1).Controls.Clear()
+            Main.Close()
+            StartupTests.ClearSavedControllers()
+        End Try
+    End Sub
 End Class
