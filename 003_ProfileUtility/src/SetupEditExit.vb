@@ -1038,7 +1038,7 @@ Public Class SetupEditExit
     ''' The chart is disabled only when all 24 pens and all four band boxes are off. AndAlso stops
     ''' at the first one that is on.
     ''' </summary>
-    Private Shared Sub CheckChartEnabled(setupInfoTemp As SetupInfo, controlMain As Main1)
+    Friend Shared Sub CheckChartEnabled(setupInfoTemp As SetupInfo, controlMain As Main1)
         ' Check if any pens are enabled else then disable chart
         Try
             ' Check for null references

@@ -283,11 +283,26 @@ Partial Public Class SetupGraph
     ''' <summary>
     ''' The panel closes its start-up window (Main1.PerformFinalUIUpdates) and Return closes it too,
     ''' so the window its menu opens is a new instance: its pens are set from the station's setup,
-    ''' as StartGraph.Trending does for the first one.
+    ''' as StartGraph.Trending does for the first one, and so is every other choice the handlers
+    ''' above save (IsLoaded, shared by all the windows, stays down until Shown so none acts).
     ''' </summary>
     Private Sub SetupGraph_Load(sender As Object, e As EventArgs) Handles Me.Load
         SelectForm.Used(Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, Me, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
-        If ControlMain IsNot Nothing Then SetPen.Values(SetupInfoTemp, ControlMain, Me)
+        If ControlMain IsNot Nothing Then
+            IsLoaded = False
+            SetPen.Values(SetupInfoTemp, ControlMain, Me)
+            AxisComboBox1.SelectedIndex = SetupInfoTemp.AxisSelect1 : AxisComboBox2.SelectedIndex = SetupInfoTemp.AxisSelect2 : AxisComboBox3.SelectedIndex = SetupInfoTemp.AxisSelect3
+            AxisComboBox4.SelectedIndex = SetupInfoTemp.AxisSelect4 : AxisComboBox5.SelectedIndex = SetupInfoTemp.AxisSelect5 : AxisComboBox6.SelectedIndex = SetupInfoTemp.AxisSelect6
+            AxisCmboBx9.SelectedIndex = SetupInfoTemp.AxisSelect9 : AxisCmboBx10.SelectedIndex = SetupInfoTemp.AxisSelect10
+            LeftAxisNameTxBx.Text = SetupInfoTemp.AxisTitleL : RightAxisNameTxBx.Text = SetupInfoTemp.AxisTitleR
+            LeftScaleCkBx.Checked = SetupInfoTemp.LAutoScale : RightScaleCkBx.Checked = SetupInfoTemp.RAutoScale
+            UnitsCmboBx.SelectedIndex = SetupInfoTemp.GraphSampleRate : SamRateValue.Text = SetupInfoTemp.SampleRateValue
+            BackColorBtn.BackColor = ConvertStringToColor.Convert(SetupInfoTemp.GraphBackColor) : GridLineBtn.BackColor = ConvertStringToColor.Convert(SetupInfoTemp.GridLineColor)
+            ' Its handler acts on the chart whenever the panel is loaded, so it is off while set.
+            RemoveHandler TrendRunCkBx.CheckedChanged, AddressOf TrendRunCkBx_CheckedChanged
+            TrendRunCkBx.Checked = Not SetupInfoTemp.TrendRunFlag
+            AddHandler TrendRunCkBx.CheckedChanged, AddressOf TrendRunCkBx_CheckedChanged
+        End If
     End Sub
 
     ''' <summary>
@@ -297,6 +312,8 @@ Partial Public Class SetupGraph
         SelectForm.Used(Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, Me, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
         If ControlMain IsNot Nothing Then
             UpdateGraph.Settings(SetupInfoTemp, Me, ControlMain)
+            ' The chart takes the mouse again once a pen is on (it is disabled while all are off).
+            SetupEditExit.CheckChartEnabled(SetupInfoTemp, ControlMain)
             StoreSetupInfo.SaveValues(SetupInfoTemp, SetupInfoTemp.F4tNumber)
             File1.SaveXML(System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings", FileName), SetupInfoTemp, GetType(SetupInfo))
         End If

@@ -296,7 +296,8 @@ Partial Class SetupGraph
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.ProfileSPGrpBx1, Me.ProfileSPGrpBx2, Me.AxisGrpBx, Me.PIDGrpBx4, Me.PIDGrpBx3, Me.PIDGrpBx2, Me.PIDGrpBx1, Me.SensorGrpBx, Me.LimitGrpBx, Me.TrendRunCkBx, Me.SampleBtn, Me.UnitsCmboBx, Me.UnitsLbl, Me.SamRateValue, Me.MaxTimeLbl, Me.CalcTimeLbl, Me.UnitLbl, Me.BackColorBtn, Me.BackColorLbl, Me.GridLineLbl, Me.GridLineBtn, Me.AnalogGrpBx, Me.ReturnBtn, Me.Label8, Me.TrendModeBtn, Me.InfoLabel})
         Me.AutoScaleDimensions = New SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = AutoScaleMode.Font
-        Me.ClientSize = New Size(1252, 1688)
+        Me.AutoScroll = True
+        Me.ClientSize = New Size(1270, 860)
         Me.Name = "SetupGraph"
         Me.StartPosition = FormStartPosition.CenterScreen
         Me.Text = "Graph Setup"
