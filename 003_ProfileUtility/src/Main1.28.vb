@@ -15,6 +15,12 @@ Partial Public Class Main1
     ''' </summary>
     Private Sub ResetToFullView()
         Try
+            ' With no zoom before, no range is stored (0..0): the saved left axis limits are the
+            ' full view ("NaN" for auto scale).
+            If MaxYAxisValue = 0 And MinYAxisValue = 0 Then
+                MaxYAxisValue = Convert.ToDouble(SetupInfoTemp.YaxisMaxL)
+                MinYAxisValue = Convert.ToDouble(SetupInfoTemp.YaxisMinL)
+            End If
             ' Reset the zoom (this should always work initially)
             Chart1.ChartAreas(0).AxisY.Maximum = MaxYAxisValue
             Chart1.ChartAreas(0).AxisY.Minimum = MinYAxisValue
