@@ -424,6 +424,25 @@ Partial Public Class GetProfileValues
 
 #Region "Data Reading Methods"
 
+    ''' <summary>
+    ''' The controller's identity (model, software, serial, date, PV types, sources and units), as
+    ''' the reads at connect take it, for the Diagnostics menu of a station restored at start,
+    ''' which never runs StartPolling.
+    ''' </summary>
+    Friend Shared Sub ReadIdentity(ComPort As AxMBAXPLib.AxMbaxp, SetupInfoTemp As SetupInfo, ControlMain As Main1)
+        Select Case SetupInfoTemp.F4ChannelNumber
+            Case 0
+                ReadF4TModelInformation(ComPort, SetupInfoTemp, ControlMain)
+                ReadF4TSoftwareVersion(ComPort, SetupInfoTemp, ControlMain)
+                ReadF4TProcessValues(ComPort, SetupInfoTemp, ControlMain)
+                ReadF4TProfileConfiguration(ComPort, SetupInfoTemp, ControlMain)
+            Case 1 To 3
+                ReadF4ControllerInformation(ComPort, SetupInfoTemp, ControlMain)
+            Case 9 To 11
+                ReadPMControllerInformation(ComPort, SetupInfoTemp, ControlMain)
+        End Select
+    End Sub
+
     Private Shared Sub ReadF4TModelInformation(ComPort As AxMBAXPLib.AxMbaxp, SetupInfoTemp As SetupInfo, ControlMain As Main1)
         ControlMain.ModelNumber = ""
         ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 16, 15, MainStartup.UpdateRate0)

@@ -260,6 +260,9 @@ Partial Public Class Main1
         Next
         ' Tells the Diagnostics window which panel opened it, by control name.
         MainStartup.ControlMainNum = Name
+        ' The identity is read from the controller here: only the add/edit forms read it at connect.
+        SelectForm.Used(Name, Me, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, Filename, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
+        GetProfileValues.ReadIdentity(ComPort, SetupInfoTemp, Me)
         ' Channel 0 selects ControlType 1, the only case that passes PV sources, types and units.
         If SetupInfoTemp.F4ChannelNumber = 0 Then
             MainStartup.ControlType = 1
