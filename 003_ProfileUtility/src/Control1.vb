@@ -62,7 +62,7 @@ Partial Public Class Control1
     ''' <summary>
     ''' This flag starts as False for every new instance of the form.
     ''' </summary>
-    Dim IsLoaded As Boolean = False
+    Friend IsLoaded As Boolean = False
     Dim TempSP As String = ""
     Dim TempPowerSP As String = ""
     Dim TempControlMode As String = ""

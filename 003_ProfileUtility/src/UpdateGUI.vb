@@ -73,11 +73,30 @@ Public Class UpdateGUI
                     Dim Shown As String = FormatPercent(ComPort, EventHandle, SetupInfoTemp) & "%"
                     Choose(LoopNo, ControlMain.PIDHeatValue1, ControlMain.PIDHeatValue2, ControlMain.PIDHeatValue3, ControlMain.PIDHeatValue4).Text = Shown
                     If Control IsNot Nothing Then Choose(LoopNo, Control.Power1, Control.Power2, Control.Power3, Control.Power4).Text = Shown
+                    If SetupInfoTemp.F4ChannelNumber = 0 Then
+                        ' An F4T's block goes on to the cool output % (CoolPowerNAddr), its second float.
+                        Dim Cool As String = String.Format("{0:0.0}", ComPort.Float(EventHandle, 1)) & "%"
+                        Choose(LoopNo, ControlMain.PIDCoolValue1, ControlMain.PIDCoolValue2, ControlMain.PIDCoolValue3, ControlMain.PIDCoolValue4).Text = Cool
+                        If Control IsNot Nothing Then Choose(LoopNo, Control.CoolPower1, Control.CoolPower2, Control.CoolPower3, Control.CoolPower4).Text = Cool
+                    End If
                 Case 19, 23
                     Dim LoopNo As Integer = If(EventHandle = 19, 1, 2)
                     Dim Shown As String = FormatPercent(ComPort, EventHandle, SetupInfoTemp) & "%"
                     Choose(LoopNo, ControlMain.PIDCoolValue1, ControlMain.PIDCoolValue2).Text = Shown
                     If Control IsNot Nothing Then Choose(LoopNo, Control.CoolPower1, Control.CoolPower2).Text = Shown
+                Case 84, 85, 86, 87
+                    If Control IsNot Nothing Then Choose(EventHandle - 83, Control.RampRateLbl1, Control.RampRateLbl2, Control.RampRateLbl3, Control.RampRateLbl4).Text = FormatValue(ComPort, EventHandle, SetupInfoTemp, ControlMain, EventHandle - 83)
+                Case 88, 89, 90, 91
+                    ' Ramp action (first register: 62, 88, 85, 13) and ramp scale (third: 39 hours,
+                    ' 57 minutes) in the Static Setpoint lists, with its guard down so nothing is
+                    ' written back.
+                    If Control IsNot Nothing Then
+                        Dim Loaded As Boolean = Control.IsLoaded
+                        Control.IsLoaded = False
+                        Choose(EventHandle - 87, Control.RampActionCmboBx1, Control.RampActionCmboBx2, Control.RampActionCmboBx3, Control.RampActionCmboBx4).SelectedIndex = Array.IndexOf(New Integer() {62, 88, 85, 13}, CInt(ComPort.Register(EventHandle, 0)))
+                        Choose(EventHandle - 87, Control.RampScaleCmboBx1, Control.RampScaleCmboBx2, Control.RampScaleCmboBx3, Control.RampScaleCmboBx4).SelectedIndex = Array.IndexOf(New Integer() {39, 57}, CInt(ComPort.Register(EventHandle, 2)))
+                        Control.IsLoaded = Loaded
+                    End If
             End Select
         Catch ex As Exception
             ' A result that cannot be shown leaves the previous value on screen; the next poll
