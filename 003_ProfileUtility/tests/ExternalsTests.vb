@@ -64,7 +64,10 @@ Public Class ExternalsTests
         Remote.ConnectAsync(New MQTTnet.Client.Options.MqttClientOptionsBuilder().WithTcpServer("127.0.0.1", 1883).Build()).Wait()
         Remote.PublishAsync(New MQTTnet.MqttApplicationMessageBuilder().WithTopic("F4T/C3/Stop").WithPayload("True").Build()).Wait()
 
+        ' Station 3 has no controller here, so the stop's write fails with a message box.
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
         Assert.True(Pump(Function() Clicked, 10))
+        Closer.Stop()
         Assert.Equal(0, MainStartup.StopNumber)
         Remote.DisconnectAsync().Wait()
         Disconnect.MqttClient()
