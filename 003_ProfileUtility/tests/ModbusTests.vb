@@ -37,7 +37,7 @@ Public Class ModbusTests
     Implements IClassFixture(Of ModbusDeviceFixture)
 
     ''' <summary>An F4T on the device stand-in, as the program's settings name it.</summary>
-    Private Shared Function F4TSetup() As SetupInfo
+    Friend Shared Function F4TSetup() As SetupInfo
         Dim SetupInfoTemp As New SetupInfo
         SetupInfoTemp.IPAddress = "127.0.0.1"
         SetupInfoTemp.NetworkAddr = 1
@@ -46,7 +46,7 @@ Public Class ModbusTests
     End Function
 
     ''' <summary>A port set up the way the program sets one from SetupInfo.IPAddress.</summary>
-    Private Shared Function OpenPort(SetupInfoTemp As SetupInfo) As AxMBAXPLib.AxMbaxp
+    Friend Shared Function OpenPort(SetupInfoTemp As SetupInfo) As AxMBAXPLib.AxMbaxp
         Dim ComPort As New AxMBAXPLib.AxMbaxp
         Dim IPParts() As String = SetupInfoTemp.IPAddress.ToString.Split("."c)
         ComPort.IPAddr1 = CShort(IPParts(0))
@@ -131,6 +131,14 @@ Public Class ModbusTests
             System.IO.File.Delete(System.IO.Path.Combine(Folder, "SettingsF4T1.XML"))
         End Try
     End Sub
+End Class
+
+''' <summary>
+''' The panel's profile run on the device stand-in, in a process of its own (test.sh runs each class
+''' alone): the station's panel is shared, and a run left on it would go on into the next start.
+''' </summary>
+Public Class PanelProfileRunTests
+    Implements IClassFixture(Of ModbusDeviceFixture)
 
     ''' <summary>
     ''' The panel's profile START and STOP on an F4T restored at start: START writes the picked
@@ -142,14 +150,14 @@ Public Class ModbusTests
         StartupTests.ClearSavedControllers()
         Dim Folder As String = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
         System.IO.Directory.CreateDirectory(Folder)
-        Dim Saved As SetupInfo = F4TSetup()
+        Dim Saved As SetupInfo = ModbusTests.F4TSetup()
         Saved.SaveFlag = GlobalVariables.Version
         Saved.F4tName = "Oven 1" : Saved.F4tNumber = 1 : Saved.ComPort = 1 : Saved.F4TRowNumber = 0 : Saved.ComPortArray(0) = 1
         Saved.F4TConfig = "1" : Saved.Loop1 = "YES" : Saved.ProfileUsed = True
         Assert.True(File1.SaveXML(System.IO.Path.Combine(Folder, "SettingsF4T1.XML"), Saved, GetType(SetupInfo)))
 
         Dim Main As MainStartup = Global.Profile.Utility.My.MyProject.Forms.MainStartup
-        Dim ComPort As AxMBAXPLib.AxMbaxp = OpenPort(Saved)
+        Dim ComPort As AxMBAXPLib.AxMbaxp = ModbusTests.OpenPort(Saved)
         Dim ReadBack = Function(Address As Integer) As Integer
                            ComPort.ReadHoldingRegisters(0, Saved.NetworkAddr, Address, 1, MainStartup.UpdateRate0)
                            ComPort.UpdateOnce(0)
@@ -180,6 +188,11 @@ Public Class ModbusTests
             Assert.False(Main.IsDisposed)
             Assert.True(Main.Visible)
         Finally
+            ' The station's panel is shared with the next start: its run ends as the controller reports
+            ' it, and the trend the start began stops.
+            MainStartup.ControlMain1.ProfileStatusValue1.Text = "Terminated"
+            MainStartup.ControlMain1.ChartTimer.Enabled = False
+            MainStartup.ControlMain1.ProfileCmBx.Items.Clear()
             ComPort.CloseConnection()
             If Main.MainTab.TabCount > 1 Then Main.MainTab.TabPages(1).Controls.Clear()
             Main.Close()
