@@ -2203,7 +2203,8 @@ Partial Class SetupGraph
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1252, 1688)
+        Me.AutoScroll = True
+        Me.ClientSize = New System.Drawing.Size(1270, 860)
         Me.Controls.Add(Me.ProfileSPGrpBx1)
         Me.Controls.Add(Me.ProfileSPGrpBx2)
         Me.Controls.Add(Me.AxisGrpBx)

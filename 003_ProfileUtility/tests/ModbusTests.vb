@@ -41,7 +41,7 @@ Public Class ModbusTests
     Implements IClassFixture(Of ModbusDeviceFixture)
 
     ''' <summary>An F4T on the device stand-in, as the program's settings name it.</summary>
-    Private Shared Function F4TSetup() As SetupInfo
+    Friend Shared Function F4TSetup() As SetupInfo
         Dim SetupInfoTemp As New SetupInfo
         SetupInfoTemp.IPAddress = "127.0.0.1"
         SetupInfoTemp.NetworkAddr = 1
@@ -50,7 +50,7 @@ Public Class ModbusTests
     End Function
 
     ''' <summary>A port set up the way the program sets one from SetupInfo.IPAddress.</summary>
-    Private Shared Function OpenPort(SetupInfoTemp As SetupInfo) As AxMBAXPLib.AxMbaxp
+    Friend Shared Function OpenPort(SetupInfoTemp As SetupInfo) As AxMBAXPLib.AxMbaxp
         Dim ComPort As New AxMBAXPLib.AxMbaxp
         Dim IPParts() As String = SetupInfoTemp.IPAddress.ToString.Split("."c)
         ComPort.IPAddr1 = CShort(IPParts(0))
@@ -182,6 +182,74 @@ Public Class ModbusTests
             Editor.Close()
             Closer.Stop()
             Port.CloseConnection()
+        End Try
+    End Sub
+End Class
+
+''' <summary>
+''' The panel's profile run on the device stand-in, in a process of its own (test.sh runs each class
+''' alone): the station's panel is shared, and a run left on it would go on into the next start.
+''' </summary>
+Public Class PanelProfileRunTests
+    Implements IClassFixture(Of ModbusDeviceFixture)
+
+    ''' <summary>
+    ''' The panel's profile START and STOP on an F4T restored at start: START writes the picked
+    ''' profile (16558) and the start command (1782 to 16562), STOP 148 to 16566, through the
+    ''' station's own link, and the program's main window stays open.
+    ''' </summary>
+    <Fact>
+    Public Sub PanelProfileStartAndStopWriteTheControllerAndTheProgramStaysOpen()
+        StartupTests.ClearSavedControllers()
+        Dim Folder As String = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
+        System.IO.Directory.CreateDirectory(Folder)
+        Dim Saved As SetupInfo = ModbusTests.F4TSetup()
+        Saved.SaveFlag = GlobalVariables.Version
+        Saved.F4tName = "Oven 1" : Saved.F4tNumber = 1 : Saved.ComPort = 1 : Saved.F4TRowNumber = 0 : Saved.ComPortArray(0) = 1
+        Saved.F4TConfig = "1" : Saved.Loop1 = "YES" : Saved.ProfileUsed = True
+        Assert.True(File1.SaveXML(System.IO.Path.Combine(Folder, "SettingsF4T1.XML"), Saved, GetType(SetupInfo)))
+
+        Dim Main As MainStartup = Global.Profile.Utility.My.MyProject.Forms.MainStartup
+        Dim ComPort As AxMBAXPLib.AxMbaxp = ModbusTests.OpenPort(Saved)
+        Dim ReadBack = Function(Address As Integer) As Integer
+                           ComPort.ReadHoldingRegisters(0, Saved.NetworkAddr, Address, 1, MainStartup.UpdateRate0)
+                           ComPort.UpdateOnce(0)
+                           For i As Integer = 1 To 500
+                               If Not ComPort.IsBusy(0) Then Exit For
+                               System.Threading.Thread.Sleep(10)
+                           Next
+                           Return ComPort.Register(0, 0)
+                       End Function
+        Try
+            Main.Show()
+            Application.DoEvents()
+            Dim Panel As Main1 = MainStartup.ControlMain1
+            Panel.ProfileCmBx.Items.Add("2:SOAK")
+            Panel.ProfileCmBx.SelectedIndex = 0
+            Panel.ProfileStatusValue1.Text = "Idle"
+            ' Enabled as for a logged-in user with profile control (nobody is logged in here).
+            Panel.ButtonStartProfile.Enabled = True
+            Panel.ButtonStartProfile.PerformClick()
+            Assert.Equal(2, ReadBack(16558))
+            Assert.Equal(1782, ReadBack(16562))
+
+            Panel.ProfileStatusValue1.Text = "Running"
+            Panel.RemoteStopFlag = True
+            Panel.ButtonStartProfile.PerformClick()
+            Assert.Equal(148, ReadBack(16566))
+            Application.DoEvents()
+            Assert.False(Main.IsDisposed)
+            Assert.True(Main.Visible)
+        Finally
+            ' The station's panel is shared with the next start: its run ends as the controller reports
+            ' it, and the trend the start began stops.
+            MainStartup.ControlMain1.ProfileStatusValue1.Text = "Terminated"
+            MainStartup.ControlMain1.ChartTimer.Enabled = False
+            MainStartup.ControlMain1.ProfileCmBx.Items.Clear()
+            ComPort.CloseConnection()
+            If Main.MainTab.TabCount > 1 Then Main.MainTab.TabPages(1).Controls.Clear()
+            Main.Close()
+            StartupTests.ClearSavedControllers()
         End Try
     End Sub
 End Class
