@@ -70,11 +70,8 @@ Public Class AuditTrailHistory
                 Dim AuditKey As System.Byte()
                 Dim AuditIV As System.Byte()
 
-                ' Parent of the temp folder plus "\Temp\": when the temp folder is itself named
-                ' Temp, this is that same folder. The decrypted copy keeps the encrypted file's
-                ' name.
-                Dim GetTempDirectory As String = My.Computer.FileSystem.GetParentPath(My.Computer.FileSystem.SpecialDirectories.Temp)
-                GetTempDirectory = GetTempDirectory & "\Temp\"
+                ' The decrypted copy goes to the temp folder and keeps the encrypted file's name.
+                Dim GetTempDirectory As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\"
                 Dim FileName As String = My.Computer.FileSystem.GetName(shortFileName)
                 Dim FullPath As String = My.Computer.FileSystem.CombinePath(GetTempDirectory, FileName)
 

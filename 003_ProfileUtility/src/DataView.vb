@@ -16,9 +16,9 @@ Public Class DataView
         Try
             Dim FileName As String = MainStartup.DataFileNameTemp
             ' An encrypted log is read from the decrypted copy the data log viewer makes in
-            ' Temp\DataLogTemp.
+            ' %TEMP%\DataLogTemp.
             If FileName <> "" And FileName.Contains("_csv.encrypt") Then
-                FileName = Path.Combine(My.Computer.FileSystem.GetParentPath(My.Computer.FileSystem.SpecialDirectories.Temp) & "\Temp\DataLogTemp", Path.GetFileName(FileName).Replace("_csv.encrypt", ".csv"))
+                FileName = Path.Combine(My.Computer.FileSystem.CombinePath(My.Computer.FileSystem.SpecialDirectories.Temp, "DataLogTemp"), Path.GetFileName(FileName).Replace("_csv.encrypt", ".csv"))
             End If
             If FileName = "" Or Not File.Exists(FileName) Then
                 If OpenFileDialog1.ShowDialog() = DialogResult.OK Then FileName = OpenFileDialog1.FileName

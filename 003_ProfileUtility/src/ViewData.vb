@@ -605,13 +605,9 @@ Public Class ViewData
                         Dim textFileLname As String = FileLbl.Text.ToString
 
                         ' Find the folder path and filename of the encrypted file
-                        Dim strTempDir As String = My.Computer.FileSystem.GetParentPath(My.Computer.FileSystem.SpecialDirectories.Temp)
+                        Dim strTempDir As String = My.Computer.FileSystem.CombinePath(My.Computer.FileSystem.SpecialDirectories.Temp, "DataLogTemp")
                         Dim bytKey As Byte()
                         Dim bytIV As Byte()
-                        ' The temp path is built as the parent of SpecialDirectories.Temp plus
-                        ' "\Temp\DataLogTemp". It is the same folder used elsewhere in this form
-                        ' only when the temp folder itself is named Temp.
-                        strTempDir = strTempDir + "\Temp\DataLogTemp"
                         Dim strName As String = My.Computer.FileSystem.GetName(textFileLname)
                         Dim strTempFile As String = My.Computer.FileSystem.CombinePath(strTempDir, strName)
                         Dim strDecryptedFileName As String = (strTempFile.Replace("_csv.encrypt", ".csv"))
