@@ -602,6 +602,9 @@ Partial Public Class SetupExit2
                     ControlMain.Chart1.Series(5).IsVisibleInLegend = False
                     ControlMain.Chart1.Series(5).Enabled = False
                 End If
+                ' Each zone put on the chart above is trended: its pen is on, and the panel's load
+                ' (SetupEditExit.SaveAdresses) shows its software alarm zone by that pen.
+                For Pen As Integer = 1 To 6 : CallByName(SetupInfoTemp, "PenCkBx" & Pen, CallType.Let, ControlMain.Chart1.Series(Pen - 1).Enabled) : Next
 
                 ' The names are cleared first, so a setpoint with no loop connected to it ends
                 ' with an empty title instead of keeping the previous setup's name.
