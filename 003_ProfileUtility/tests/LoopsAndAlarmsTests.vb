@@ -170,11 +170,16 @@ Public Class LoopsAndAlarmsTests
     Public Sub SoftwareAlarmLabelShowsWhileTheZoneIsPastItsLimit()
         Dim Info = MainStartup.SetupInfo1
         Dim Panel = MainStartup.ControlMain1
-        Info.F4ChannelNumber = 0 : Info.F4TConfig = "1" : Info.AlarmHighCkBx1 = True : Info.AlarmHigh1 = "100" : Info.AlarmLow1 = "0"
+        Dim Port = Station()
+        Info.F4TConfig = "1" : Info.AlarmHighCkBx1 = True : Info.AlarmHigh1 = "100" : Info.AlarmLow1 = "0" : Info.PenCkBx1 = False : Info.ProfileUsed = True
         Dim Tick = GetType(Main1).GetMethod("SafeAlarmTimerTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        ' The station as added (Add New F4T Online), then as its panel loads: zone 1 is in use.
+        SetupExit2.SaveAdresses(Info, Panel, Forms.IControl1, Forms.IAlarm1_1, Forms.IAlarm2_1, Forms.ISetupGraph1, Forms.Itune1, Forms.IDataLogSetup1, Forms.ISoftAlarms1, Port, Forms.IProfileEditor1, Forms.IProfile1_1, Forms.IVariables1)
+        SetupEditExit.SaveAdresses(Info, Panel, Forms.IControl1, Forms.IAlarm1_1, Forms.IAlarm2_1, Forms.ISetupGraph1, Forms.Itune1, Forms.IDataLogSetup1, Forms.ISoftAlarms1, Port, Forms.IProfileEditor1, Forms.IProfile1_1, Forms.IVariables1)
         Panel.SoftwareAlarmsMenuItem.Enabled = True
         Panel.SoftwareAlarmsMenuItem.PerformClick()
         Try
+            Assert.True(Forms.ISoftAlarms1.AlarmGrpBx1.Visible)
             Assert.False(Forms.ISoftAlarms1.HighAlmLbl1.Visible)
             Panel.ZonePV1 = "150"
             Tick.Invoke(Panel, Nothing)
@@ -184,6 +189,7 @@ Public Class LoopsAndAlarmsTests
             Assert.False(Forms.ISoftAlarms1.HighAlmLbl1.Visible)
         Finally
             Forms.ISoftAlarms1.Close()
+            Port.CloseConnection()
         End Try
     End Sub
 
