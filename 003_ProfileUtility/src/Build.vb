@@ -602,6 +602,8 @@ Public Class Build
                     ' columns than the CSV header. A field that is exactly one space is renamed
                     ' "Data" followed by its index.
                     Dim headerDates = ControlMain.HeaderRow.Split({","c}, StringSplitOptions.RemoveEmptyEntries)
+                    ' The header's own names, for the viewer's table; headerDates are cleaned up below.
+                    Dim headerNames = CType(headerDates.Clone(), String())
                     Dim dateFmt = DataLogSettingsTemp.DateFormat.Replace("/", "")
                     For i As Integer = 0 To headerDates.Length - 1
                         If headerDates(i) = " " Then
@@ -624,7 +626,7 @@ Public Class Build
                         ' left False.
                         If ControlMain.SQLDataTable.Rows.Count = 0 Then
                             ControlMain.SQLDataTable.Columns.Add(headerDates(i), GetType(String))
-                            ControlMain.StoreDataTable.Columns.Add(ControlMain.HeaderRow.Split({","c}, StringSplitOptions.RemoveEmptyEntries)(i), GetType(String))
+                            ControlMain.StoreDataTable.Columns.Add(headerNames(i), GetType(String))
                         End If
                     Next
                 End If

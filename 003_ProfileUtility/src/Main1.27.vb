@@ -184,24 +184,6 @@ Partial Public Class Main1
         End Try
     End Sub
 
-    Private Function GetAlarmGroupBox(zoneNumber As Integer) As GroupBox
-        Try
-            Select Case zoneNumber
-                Case 1 : Return SoftAlarms.AlarmGrpBx1
-                Case 2 : Return SoftAlarms.AlarmGrpBx2
-                Case 3 : Return SoftAlarms.AlarmGrpBx3
-                Case 4 : Return SoftAlarms.AlarmGrpBx4
-                Case 5 : Return SoftAlarms.AlarmGrpBx5
-                Case 6 : Return SoftAlarms.AlarmGrpBx6
-                Case 7 : Return SoftAlarms.AlarmGrpBx7
-                Case 8 : Return SoftAlarms.AlarmGrpBx8
-                Case Else : Return Nothing
-            End Select
-        Catch ex As Exception
-            Return Nothing
-        End Try
-    End Function
-
     Private Function GetHighAlarmLabel(zoneNumber As Integer) As Label
         Try
             Select Case zoneNumber
