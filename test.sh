@@ -13,13 +13,14 @@ export MONO_IOMAP=all
 # (6 in 46 without it).
 export MONO_GC_PARAMS=nursery-size=256m
 pids=()
-trap 'kill "${pids[@]}" 2>/dev/null || true' EXIT
+TESTHOME=$(mktemp -d)
+trap 'kill "${pids[@]}" 2>/dev/null || true; rm -rf "$TESTHOME"' EXIT
 mosquitto -p 1883 >/dev/null 2>&1 & pids+=($!)
 sleep 1
 RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 # Mono keeps the file dialogs' last folder in ~/.mono; a folder left there by another run makes a dialog stop on a
-# message box. The tests run with a HOME of their own, as on a new machine.
-export HOME=$(mktemp -d)
+# message box. The tests run with a HOME of their own, as on a new machine (removed on exit).
+export HOME=$TESTHOME
 OUT=003_ProfileUtility/tests/bin/Debug/net48
 CLASSES=$(grep -l "<Fact" 003_ProfileUtility/tests/*.vb | xargs grep -h "^Public Class" | awk '{print $3}' | grep -v Fixture)
 rm -f "$OUT"/results-*.xml "$OUT/modbus_device.pid"

@@ -171,18 +171,40 @@ Partial Public Class Main1
         Try
             ' Use SafeInvokeUI for thread-safe UI updates
             SafeInvokeUI(Sub()
-                             ' The zone's High Alarm or Low Alarm label shows while the alarm lasts,
-                             ' as SoftAlarms shows it when the window opens.
+                             ' Update alarm group box
+                             Dim alarmGroupBox = GetAlarmGroupBox(zoneNumber)
+
+                             ' Update specific alarm indicators
                              If isHighAlarm Then
-                                 GetHighAlarmLabel(zoneNumber).Visible = isActive
+                                 Dim highAlarmLabel = GetHighAlarmLabel(zoneNumber)
+                                 highAlarmLabel.Visible = isActive
                              Else
-                                 GetLowAlarmLabel(zoneNumber).Visible = isActive
+                                 Dim lowAlarmLabel = GetLowAlarmLabel(zoneNumber)
+                                 lowAlarmLabel.Visible = isActive
                              End If
                          End Sub)
         Catch ex As Exception
             ' Silent failure
         End Try
     End Sub
+
+    Private Function GetAlarmGroupBox(zoneNumber As Integer) As GroupBox
+        Try
+            Select Case zoneNumber
+                Case 1 : Return SoftAlarms.AlarmGrpBx1
+                Case 2 : Return SoftAlarms.AlarmGrpBx2
+                Case 3 : Return SoftAlarms.AlarmGrpBx3
+                Case 4 : Return SoftAlarms.AlarmGrpBx4
+                Case 5 : Return SoftAlarms.AlarmGrpBx5
+                Case 6 : Return SoftAlarms.AlarmGrpBx6
+                Case 7 : Return SoftAlarms.AlarmGrpBx7
+                Case 8 : Return SoftAlarms.AlarmGrpBx8
+                Case Else : Return Nothing
+            End Select
+        Catch ex As Exception
+            Return Nothing
+        End Try
+    End Function
 
     Private Function GetHighAlarmLabel(zoneNumber As Integer) As Label
         Try

@@ -1536,8 +1536,8 @@ Partial Public Class Send
                 Next
                 If formOpen Then
 
-                    ' The slot is 1-based and the list 0-based. A TempProfileSlotNumber still 0
-                    ' selects nothing.
+                    ' Selects the sent profile's slot in the open viewer (the slot is 1-based, the list
+                    ' 0-based); a new profile, whose TempProfileSlotNumber stays 0, selects nothing.
                     Profile1.ProfileListBx.SelectedIndex = TempProfileSlotNumber - 1
                 End If
                 ' Reached only when the whole send finished. On an exception the Catch runs

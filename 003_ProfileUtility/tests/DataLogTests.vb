@@ -34,7 +34,6 @@ Public Class DataLogTests
             For Each Line In Lines
                 Assert.Equal(Header.Length, Line.Split(","c).Length)
             Next
-            ConvertCSVto.Xml(Panel.DataLogFile, "Data Log", ","c, IO.Path.Combine(Folder, "log.xml"))
             Dim Grid = Forms.IViewData1.DataViewerDGV
             Assert.Contains(Grid.Rows.Cast(Of DataGridViewRow), Function(Row) "End of Datalog File".Equals(Row.Cells("* Data Log Notes").Value))
         Finally

@@ -41,8 +41,9 @@ print(f"modem: {port} -> {os.ttyname(slave)}; incoming texts: echo 'NUMBER TEXT'
 
 
 def allow_modem_lines():
-    """seccomp: ioctl TIOCMGET..TIOCMSET return 0 without running (x86_64)."""
-    f = [(0x20, 0, 0, 4), (0x15, 0, 6, 0xC000003E), (0x20, 0, 0, 0), (0x15, 0, 4, 16), (0x20, 0, 0, 24),
+    """seccomp: ioctl TIOCMGET..TIOCMSET return 0 without running (x86_64: ioctl 16; aarch64: ioctl 29)."""
+    f = [(0x20, 0, 0, 4), (0x15, 0, 2, 0xC000003E), (0x20, 0, 0, 0), (0x15, 3, 7, 16),
+         (0x15, 0, 6, 0xC00000B7), (0x20, 0, 0, 0), (0x15, 0, 4, 29), (0x20, 0, 0, 24),
          (0x35, 0, 2, 0x5415), (0x25, 1, 0, 0x5418), (0x06, 0, 0, 0x00050000), (0x06, 0, 0, 0x7FFF0000)]
     buf = ctypes.create_string_buffer(b"".join(struct.pack("HBBI", *i) for i in f))
     prog = struct.pack("HxxxxxxP", len(f), ctypes.addressof(buf))
