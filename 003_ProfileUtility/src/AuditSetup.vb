@@ -8,14 +8,12 @@ Public Class AuditSetup
         Menus.AuditEnableCkBx = AuditEnableCkBx.Checked
         Menus.AuditCommentCkBx = AuditCommentCkBx.Checked
         Try
-            ' Passwords are converted only for the file write; the lines after SaveXML restore
-            ' them, so keep both pairs in this order.
-            Menus.FTPPW = Encrypt.PlainText(Menus.FTPPW)
+            ' The audit password is converted only for the file write; the line after SaveXML
+            ' restores it. The FTP password is kept encrypted in memory and is written as it is.
             Menus.AuditPassword = Encrypt.PlainText(Menus.AuditPassword)
             If Not File1.SaveXML(SaveFilename, Menus, GetType(MenuMgr)) Then
                 MessageBox.Show("Save XML File Error")
             End If
-            Menus.FTPPW = Decrypt.EncryptText(Menus.FTPPW)
             Menus.AuditPassword = Decrypt.EncryptText(Menus.AuditPassword)
         Catch ex As Exception
             MessageBox.Show("Directory Create Error")

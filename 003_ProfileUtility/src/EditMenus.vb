@@ -361,10 +361,9 @@ Public Class EditMenus
     "ProcessView\Settings")
 
         If File1.SaveXML(Path.Combine(file, FName), MainStartup.Menus, GetType(MenuMgr)) Then
-            ' The encryption runs only after a successful save, so the file holds these two values
-            ' as they were before this step. If the save fails, neither value is changed and no
+            ' The decryption runs only after a successful save, so the file holds the audit
+            ' password as it was before this step. If the save fails, it is not changed and no
             ' message is shown.
-            MainStartup.Menus.FTPPW = Decrypt.EncryptText(MainStartup.Menus.FTPPW)
             MainStartup.Menus.AuditPassword = Decrypt.EncryptText(MainStartup.Menus.AuditPassword)
             MessageBox.Show("setup saved")
         End If

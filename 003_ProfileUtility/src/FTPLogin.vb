@@ -48,7 +48,7 @@ Public Class FTPLogin
         End If
 
         If Menus.FTPPW <> "" Then
-            FTPPasswordTxBx.Text = Menus.FTPPW
+            FTPPasswordTxBx.Text = Decrypt.EncryptText(Menus.FTPPW)
         End If
 
     End Sub
@@ -66,9 +66,9 @@ Public Class FTPLogin
             fullpath = System.IO.Path.Combine(folderPath, FileName)
 
 
-            ' Both passwords are encrypted only around the save, because the whole Menus object is
-            ' serialized. The file gets the encrypted form, and the decrypt calls below restore
-            ' plain text in memory.
+            ' The FTP password stays encrypted, in the file and in memory (it is decrypted where it
+            ' is used). The audit password is encrypted only around the save, because the whole
+            ' Menus object is serialized; the decrypt call below restores it in memory.
             Menus.FTPPW = FTPPasswordTxBx.Text
             Menus.FTPPW = Encrypt.PlainText(Menus.FTPPW)
 
@@ -79,11 +79,9 @@ Public Class FTPLogin
             ' A port other than FTP's 21 goes with the site into the upload's address (site:port).
             Menus.FTPSite = FTPSiteTxBx.Text & If(FTPPort <> "21" AndAlso FTPPort <> "" AndAlso Not FTPSiteTxBx.Text.EndsWith(":" & FTPPort), ":" & FTPPort, "")
 
-            ' A False result only shows a message. The decrypt steps still run, and the dialog
+            ' A False result only shows a message. The decrypt step still runs, and the dialog
             ' still closes.
             If File1.SaveXML(fullpath, Menus, GetType(MenuMgr)) = False Then MessageBox.Show("Save XML File Error")
-
-            Menus.FTPPW = Decrypt.EncryptText(Menus.FTPPW)
 
             Menus.AuditPassword = Decrypt.EncryptText(Menus.AuditPassword)
         Catch ex As Exception

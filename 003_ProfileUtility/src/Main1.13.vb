@@ -540,7 +540,7 @@ Partial Public Class Main1
                 ' Backslashes become forward slashes for the FTP path.
                 Dim ftpSite As String = MainStartup.Menus.FTPSite.Replace("\", "/")
                 Dim ftpUserName As String = MainStartup.Menus.FTPUserName
-                Dim ftpPassword As String = MainStartup.Menus.FTPPW
+                Dim ftpPassword As String = Decrypt.EncryptText(MainStartup.Menus.FTPPW)
 
                 Dim res = UploadFTPFiles(ftpSite, ftpUserName, ftpPassword, DataLogFile, False)
                 If Not res Then

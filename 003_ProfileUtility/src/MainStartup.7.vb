@@ -545,8 +545,6 @@ Partial Public Class MainStartup
     Private Sub MainStartup_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         VersionToolStripLabel.Text = "Version " & GlobalVariables.Version
         Menus = GetMenuMgr.Readfile(Menus, "SettingsF4TM.XML")
-        ' The file keeps the FTP password encrypted (FTPLogin); in memory it is plain, as after a save there.
-        If Menus.FTPPW <> "" Then Menus.FTPPW = Decrypt.EncryptText(Menus.FTPPW)
         DisplayScalingMenuItem.Checked = Menus.DisplayScale
         InitSetupInfoData(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings"))
         Dim FirstTab As TabPage = Nothing

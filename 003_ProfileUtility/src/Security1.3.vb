@@ -261,19 +261,16 @@ Partial Public Class Security1
             If Not System.IO.Directory.Exists(FilePath) Then
                 System.IO.Directory.CreateDirectory(FilePath)
             End If
-            ' The two password fields are converted just before serialization, so the file
-            ' receives the converted form. The conversion must stay directly before SaveXML and
-            ' paired with the reverse steps after it.
-            MainStartup.Menus.FTPPW = Encrypt.PlainText(CStr(MainStartup.Menus.FTPPW))
+            ' The audit password is converted just before serialization, so the file receives the
+            ' converted form (the FTP password is kept encrypted in memory). The conversion must
+            ' stay directly before SaveXML and paired with the reverse step after it.
             MainStartup.Menus.AuditPassword = Encrypt.PlainText(CStr(MainStartup.Menus.AuditPassword))
             ' SaveXML is given GetType(MenuMgr) to serialize Menus as that type. The message and
             ' the reverse conversion of the passwords run only when it returns True.
             If File1.SaveXML(FullPath, MainStartup.Menus, GetType(MenuMgr)) Then
                 MessageBox.Show("Operator Settings Saved")
-                ' This reverses the conversion done before the save, so Menus holds the passwords
-                ' in the form it had before the click. Both fields must be reversed together with
-                ' the pair above.
-                MainStartup.Menus.FTPPW = Decrypt.EncryptText(CStr(MainStartup.Menus.FTPPW))
+                ' This reverses the conversion done before the save, so Menus holds the password
+                ' in the form it had before the click.
                 MainStartup.Menus.AuditPassword = Decrypt.EncryptText(CStr(MainStartup.Menus.AuditPassword))
             End If
         End If
@@ -501,16 +498,14 @@ Partial Public Class Security1
                 System.IO.Directory.CreateDirectory(FilePath)
             End If
             ' The same paired conversion as the operator save applies here. The file gets the
-            ' converted passwords, and they are reversed only after a successful save.
-            MainStartup.Menus.FTPPW = Encrypt.PlainText(CStr(MainStartup.Menus.FTPPW))
+            ' converted audit password, and it is reversed only after a successful save.
             MainStartup.Menus.AuditPassword = Encrypt.PlainText(CStr(MainStartup.Menus.AuditPassword))
             ' This writes the full Menus object, including operator and supervisor flags as they
             ' stand in memory, not only the technician flags just read.
             If File1.SaveXML(FullPath, MainStartup.Menus, GetType(MenuMgr)) Then
                 MessageBox.Show("Technician Settings Saved")
-                ' This restores both passwords to their pre-save form. It must mirror the two
-                ' conversions directly above.
-                MainStartup.Menus.FTPPW = Decrypt.EncryptText(CStr(MainStartup.Menus.FTPPW))
+                ' This restores the audit password to its pre-save form. It must mirror the
+                ' conversion directly above.
                 MainStartup.Menus.AuditPassword = Decrypt.EncryptText(CStr(MainStartup.Menus.AuditPassword))
             End If
         End If
@@ -741,16 +736,14 @@ Partial Public Class Security1
             If Not System.IO.Directory.Exists(FilePath) Then
                 System.IO.Directory.CreateDirectory(FilePath)
             End If
-            ' The conversion of the two passwords has to happen before SaveXML so that the file
+            ' The conversion of the audit password has to happen before SaveXML so that the file
             ' holds the converted form.
-            MainStartup.Menus.FTPPW = Encrypt.PlainText(CStr(MainStartup.Menus.FTPPW))
             MainStartup.Menus.AuditPassword = Encrypt.PlainText(CStr(MainStartup.Menus.AuditPassword))
             ' Only a True result shows the confirmation and runs the reverse conversion below.
             If File1.SaveXML(FullPath, MainStartup.Menus, GetType(MenuMgr)) Then
                 MessageBox.Show("Supervisor Settings saved")
-                ' This reverses the pre-save conversion of both password fields. It has to stay
-                ' paired with the two lines before SaveXML.
-                MainStartup.Menus.FTPPW = Decrypt.EncryptText(CStr(MainStartup.Menus.FTPPW))
+                ' This reverses the pre-save conversion of the audit password. It has to stay
+                ' paired with the line before SaveXML.
                 MainStartup.Menus.AuditPassword = Decrypt.EncryptText(CStr(MainStartup.Menus.AuditPassword))
             End If
         End If

@@ -16,14 +16,12 @@ Partial Public Class Security1
         If Not Directory.Exists(FilePath) Then
             Directory.CreateDirectory(FilePath)
         End If
-        MainStartup.Menus.FTPPW = Encrypt.PlainText(MainStartup.Menus.FTPPW)
         MainStartup.Menus.AuditPassword = Encrypt.PlainText(MainStartup.Menus.AuditPassword)
         If File1.SaveXML(FullPath, MainStartup.Menus, GetType(MenuMgr)) Then
             MsgBox("Passwords Stored")
         Else
             MessageBox.Show("Password file not saved")
         End If
-        MainStartup.Menus.FTPPW = Decrypt.EncryptText(MainStartup.Menus.FTPPW)
         MainStartup.Menus.AuditPassword = Decrypt.EncryptText(MainStartup.Menus.AuditPassword)
     End Sub
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles ReturnBtn.Click
@@ -47,12 +45,10 @@ Partial Public Class Security1
         If Not Directory.Exists(FilePath) Then
             Directory.CreateDirectory(FilePath)
         End If
-        MainStartup.Menus.FTPPW = Encrypt.PlainText(MainStartup.Menus.FTPPW)
         MainStartup.Menus.AuditPassword = Encrypt.PlainText(MainStartup.Menus.AuditPassword)
         If (Not (File1.SaveXML(FullPath, MainStartup.Menus, GetType(MenuMgr)))) Then
             MessageBox.Show("Error Saving XML File")
         End If
-        MainStartup.Menus.FTPPW = Decrypt.EncryptText(MainStartup.Menus.FTPPW)
         MainStartup.Menus.AuditPassword = Decrypt.EncryptText(MainStartup.Menus.AuditPassword)
         Call Display.MainMenus()
         MessageBox.Show("Any changes to the permissions for roles will not be implemented until the current user is logged off!", "Permissions Change", MessageBoxButtons.OK, MessageBoxIcon.Information)
