@@ -521,6 +521,10 @@ Partial Public Class Main1
     Private Sub HandleDataLoggingShutdown()
         ' Logging counts as on if either the text or the green colour says so.
         If DataLogSettingsTemp.DataLogProfCkBx AndAlso (EnableLbl.Text.Contains("ON") OrElse EnableLbl.ForeColor = Color.Green) Then
+            ' The log ends as End Data Log ends it (timer stopped, end markers, encryption into
+            ' the log's file) before the upload and the report.
+            ViewData.FileLbl.Text = DataLogFile
+            If DataTimer.Enabled Then ViewData.EndDataLog(Me, SetupInfoTemp, DataLogSetup, DataLogSettingsTemp)
             EnableLbl.Text = "OFF"
             EnableLbl.ForeColor = Color.Gray
             EnableLbl.BackColor = Color.Transparent

@@ -112,9 +112,9 @@ Public Class ViewData
                 If DataLogSettingsTemp.EncryptCkBx = False Then
                     FileLbl.Text = System.IO.Path.GetFullPath(ControlMain.DataLogFile)
                 Else
-                    ' An encrypted log is shown by file name only, with ".csv" changed to
-                    ' "_csv.encrypt". For example, "Run1.csv" becomes "Run1_csv.encrypt".
-                    FileLbl.Text = System.IO.Path.GetFileName(ControlMain.DataLogFile).Replace(".csv", "_csv.encrypt")
+                    ' An encrypted log is shown with its folder, as when logging started: End Data
+                    ' Log writes the encrypted file there.
+                    FileLbl.Text = ControlMain.DataLogFile.Replace(".csv", "_csv.encrypt")
                 End If
             End If
 
@@ -781,6 +781,15 @@ Public Class ViewData
     End Sub
 
     Private Sub EndDataLogBtn_Click(sender As Object, e As EventArgs) Handles EndDataLogBtn.Click
+        EndDataLog(ControlMain, SetupInfoTemp, DataLogSetup, DataLogSettingsTemp)
+    End Sub
+
+    ''' <summary>
+    ''' Ends the log as End Data Log does. The panel also calls it at a profile's end when logging
+    ''' starts and stops with the profile, with its own objects, as this window may never have
+    ''' been opened.
+    ''' </summary>
+    Public Sub EndDataLog(ControlMain As Main1, SetupInfoTemp As SetupInfo, DataLogSetup As DataLogSetup, DataLogSettingsTemp As DataLogSettings)
         Try
             If ControlMain.DataTimer.Enabled = True Then
                 AddAudit.Controller(ControlMain, "", "", "Data Logging Disabled", SetupInfoTemp, DataLogSettingsTemp)

@@ -8,8 +8,8 @@ Public Class DataLogTests
 
     Private Shared ReadOnly Forms As Global.Profile.Utility.My.MyProject.MyForms = Global.Profile.Utility.My.MyProject.Forms
 
-    <Fact>
-    Public Sub LoggedRowsHaveTheHeadersFieldsAndTheNotesColumn()
+    ''' <summary>Starts station 1's log in a new folder from its View Data window, logs two rows and gives the folder.</summary>
+    Private Shared Function StartLogWithTwoRows() As String
         Dim Folder = IO.Path.Combine(IO.Path.GetTempPath(), "DataLogTests" & Guid.NewGuid().ToString("N"))
         Dim Panel = MainStartup.ControlMain1
         MainStartup.DataLogSettings1.DataFileFolderPath = Folder
@@ -18,13 +18,20 @@ Public Class DataLogTests
         MainStartup.DataLogSettings1.DateFormat = "MM/dd/yyyy"
         Panel.Name = "ControlMain1"
         Panel.EnableLbl.Text = "OFF"
+        Panel.ViewDataLogMenuItem.PerformClick()
+        Forms.IViewData1.StartDataLogBtn.PerformClick()
+        Dim Tick = GetType(Main1).GetMethod("DataTimer_Tick", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Tick.Invoke(Panel, {Nothing, EventArgs.Empty})
+        Tick.Invoke(Panel, {Nothing, EventArgs.Empty})
+        Return Folder
+    End Function
+
+    <Fact>
+    Public Sub LoggedRowsHaveTheHeadersFieldsAndTheNotesColumn()
+        Dim Panel = MainStartup.ControlMain1
         Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Dim Folder = StartLogWithTwoRows()
         Try
-            Panel.ViewDataLogMenuItem.PerformClick()
-            Forms.IViewData1.StartDataLogBtn.PerformClick()
-            Dim Tick = GetType(Main1).GetMethod("DataTimer_Tick", BindingFlags.Instance Or BindingFlags.NonPublic)
-            Tick.Invoke(Panel, {Nothing, EventArgs.Empty})
-            Tick.Invoke(Panel, {Nothing, EventArgs.Empty})
             Forms.IViewData1.EndDataLogBtn.PerformClick()
 
             Dim Lines = IO.File.ReadAllLines(Panel.DataLogFile)
@@ -40,6 +47,35 @@ Public Class DataLogTests
         Finally
             Panel.DataTimer.Enabled = False
             Forms.IViewData1.Close()
+            Closer.Stop()
+            If IO.Directory.Exists(Folder) Then IO.Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' With "Start/Stop with profile", the profile's end ends the log as End Data Log does: the
+    ''' timer stops and the end markers close the file.
+    ''' </summary>
+    <Fact>
+    Public Sub ProfileEndEndsALogStartedWithTheProfile()
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Dim Panel = MainStartup.ControlMain1
+        Dim Folder = StartLogWithTwoRows()
+        Try
+            Panel.Isloaded = True
+            Forms.IViewData1.Close()
+            Panel.ProfileStatusValue1.Text = "Running"
+            MainStartup.DataLogSettings1.DataLogProfCkBx = True
+            Panel.ProfileStatusValue1.Text = "Completed"
+
+            Assert.False(Panel.DataTimer.Enabled)
+            Dim Lines = IO.File.ReadAllLines(Panel.DataLogFile)
+            Assert.Contains("Data Log Ended", Lines(Lines.Length - 4))
+            Assert.Contains("End of Datalog File", Lines.Last())
+        Finally
+            Panel.Isloaded = False
+            MainStartup.DataLogSettings1.DataLogProfCkBx = False
+            Panel.DataTimer.Enabled = False
             Closer.Stop()
             If IO.Directory.Exists(Folder) Then IO.Directory.Delete(Folder, True)
         End Try
