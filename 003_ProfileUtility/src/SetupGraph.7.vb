@@ -10,43 +10,51 @@ Partial Public Class SetupGraph
             If Me.Text <> "Setup Graph" And Me.Text <> "" Then
                 SelectForm.Used(Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, Me, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
                 Dim Btn As Button = CType(sender, Button)
-                Dim Number As Integer = CInt(System.Text.RegularExpressions.Regex.Match(Btn.Name, "\d+$").Value)
-                Dim SeriesName As String
-                Dim ColorName As String
-                If Btn.Name.StartsWith("PenColorBtn") Then
-                    ColorName = "Color" & Number
-                    Select Case Number
-                        Case 1 To 6
-                            SeriesName = "Zone " & Number
-                        Case 9 To 16
-                            ' 9/10 are PID 1 heat/cool power, 11/12 PID 2, and so on.
-                            SeriesName = "PID " & ((Number - 7) \ 2) & If(Number Mod 2 = 1, " Heat PWR", " Cool PWR")
-                        Case 18, 19
-                            SeriesName = "Limit " & (Number - 17)
-                        Case Else
-                            SeriesName = "PID " & (Number - 19) & " Setpoint"
-                    End Select
-                ElseIf Btn Is CurSPColorBtn1 Then
-                    SeriesName = "Current Setpoint"
-                    ColorName = "Color17"
-                ElseIf Btn Is CurSPColorBtn2 Then
-                    SeriesName = "Current Setpoint 2"
-                    ColorName = "Color24"
-                ElseIf Btn.Name.StartsWith("CurSPBtn") Then
-                    SeriesName = "PID " & Number & " Current SP"
-                    ColorName = "Color" & (24 + Number)
-                Else
-                    SeriesName = "Analog " & Number
-                    ColorName = "AInColor" & Number
-                End If
+                Dim Names As String() = PenNames(Btn)
                 If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     Btn.BackColor = ColorDialog1.Color
-                    ControlMain.Chart1.Series(SeriesName).Color = ColorDialog1.Color
-                    CallByName(SetupInfoTemp, ColorName, CallType.Let, ColorToString.Convert(ColorDialog1.Color))
+                    ControlMain.Chart1.Series(Names(0)).Color = ColorDialog1.Color
+                    CallByName(SetupInfoTemp, Names(1), CallType.Let, ColorToString.Convert(ColorDialog1.Color))
                 End If
             End If
         End If
     End Sub
+
+    ''' <summary>
+    ''' The chart series a pen colour button draws and the setup property that stores its colour.
+    ''' </summary>
+    Private Function PenNames(Btn As Button) As String()
+        Dim Number As Integer = CInt(System.Text.RegularExpressions.Regex.Match(Btn.Name, "\d+$").Value)
+        Dim SeriesName As String
+        Dim ColorName As String
+        If Btn.Name.StartsWith("PenColorBtn") Then
+            ColorName = "Color" & Number
+            Select Case Number
+                Case 1 To 6
+                    SeriesName = "Zone " & Number
+                Case 9 To 16
+                    ' 9/10 are PID 1 heat/cool power, 11/12 PID 2, and so on.
+                    SeriesName = "PID " & ((Number - 7) \ 2) & If(Number Mod 2 = 1, " Heat PWR", " Cool PWR")
+                Case 18, 19
+                    SeriesName = "Limit " & (Number - 17)
+                Case Else
+                    SeriesName = "PID " & (Number - 19) & " Setpoint"
+            End Select
+        ElseIf Btn Is CurSPColorBtn1 Then
+            SeriesName = "Current Setpoint"
+            ColorName = "Color17"
+        ElseIf Btn Is CurSPColorBtn2 Then
+            SeriesName = "Current Setpoint 2"
+            ColorName = "Color24"
+        ElseIf Btn.Name.StartsWith("CurSPBtn") Then
+            SeriesName = "PID " & Number & " Current SP"
+            ColorName = "Color" & (24 + Number)
+        Else
+            SeriesName = "Analog " & Number
+            ColorName = "AInColor" & Number
+        End If
+        Return {SeriesName, ColorName}
+    End Function
 
     ''' <summary>
     ''' Shows or hides the analog input pen "Analog NN" and stores it as AinPenCkBxNN.
@@ -296,6 +304,9 @@ Partial Public Class SetupGraph
             LeftScaleCkBx.Checked = SetupInfoTemp.LAutoScale : RightScaleCkBx.Checked = SetupInfoTemp.RAutoScale
             UnitsCmboBx.SelectedIndex = SetupInfoTemp.GraphSampleRate : SamRateValue.Text = SetupInfoTemp.SampleRateValue
             BackColorBtn.BackColor = ConvertStringToColor.Convert(SetupInfoTemp.GraphBackColor) : GridLineBtn.BackColor = ConvertStringToColor.Convert(SetupInfoTemp.GridLineColor)
+            For Each Btn As Button In {PenColorBtn1, PenColorBtn2, PenColorBtn3, PenColorBtn4, PenColorBtn5, PenColorBtn6, PenColorBtn9, PenColorBtn10, PenColorBtn11, PenColorBtn12, PenColorBtn13, PenColorBtn14, PenColorBtn15, PenColorBtn16, PenColorBtn18, PenColorBtn19, PenColorBtn20, PenColorBtn21, PenColorBtn22, PenColorBtn23, CurSPColorBtn1, CurSPColorBtn2, CurSPBtn1, CurSPBtn2, CurSPBtn3, CurSPBtn4, AInBtn11, AinBtn12, AinBtn13, AInBtn14, AInBtn21, AInBtn22, AInBtn23, AInBtn24, AInBtn31, AInBtn32, AInBtn33, AInBtn34, AInBtn41, AInBtn42, AInBtn43, AInBtn44, AInBtn51, AInBtn52, AInBtn53, AInBtn54, AInBtn61, AInBtn62, AInBtn63, AInBtn64}
+                Btn.BackColor = ConvertStringToColor.Convert(CallByName(SetupInfoTemp, PenNames(Btn)(1), CallType.Get))
+            Next
             ' Its handler acts on the chart whenever the panel is loaded, so it is off while set.
             RemoveHandler TrendRunCkBx.CheckedChanged, AddressOf TrendRunCkBx_CheckedChanged
             TrendRunCkBx.Checked = Not SetupInfoTemp.TrendRunFlag
