@@ -219,6 +219,12 @@ Public Class StartGraph
             ControlMain.Chart1.Series("Analog 63").Color = ConvertStringToColor.Convert(SetupInfoTemp.AInColor63)
             ControlMain.Chart1.Series("Analog 64").Color = ConvertStringToColor.Convert(SetupInfoTemp.AInColor64)
 
+            ' The saved back and grid colours, on the areas Setup Graph's colour buttons set.
+            ControlMain.Chart1.ChartAreas(0).BackColor = ConvertStringToColor.Convert(SetupInfoTemp.GraphBackColor)
+            For Each Lines As Grid In {ControlMain.Chart1.ChartAreas(0).AxisY.MinorGrid, ControlMain.Chart1.ChartAreas(0).AxisX.MajorGrid, ControlMain.Chart1.ChartAreas(0).AxisY.MajorGrid, ControlMain.Chart1.ChartAreas(0).AxisY2.MajorGrid, ControlMain.Chart1.ChartAreas(0).AxisY2.MinorGrid}
+                Lines.LineColor = ConvertStringToColor.Convert(SetupInfoTemp.GridLineColor)
+            Next
+
             ' With a channel number set, the label colours depend on Cascade1Used. With a cascade,
             ' the inner-loop label takes Color2 and the second zone label moves to Color3.
             If SetupInfoTemp.F4ChannelNumber <> 0 Then
