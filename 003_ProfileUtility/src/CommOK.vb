@@ -399,7 +399,7 @@ Public Class CommOK
                                                                  SetupChanNumber.F4TRowNumber,
                                                                  ProfileTime,
                                                                  MainStartup.Alarm1,
-                                                                 f4c, Alarm, SetupChanNumber,
+                                                                 f4c, Alarm, Settings, SetupChanNumber,
                                                                  SerialComsFinished)
 
                             UpdateGUI.UpdateDisplays(axMbaxp1, e.handle, SetupChanNumber,

@@ -24,7 +24,7 @@ Public Class ProfileSerialGUI
     ''' SerialComsFinished is set True only when a polling cycle is complete; other calls leave it
     ''' as it was.
     ''' </summary>
-    Public Shared Sub UpdateProfileStatus(Profile1 As Profile1, CommPort As AxMBAXPLib.AxMbaxp, EventHandle As Short, RowNum As Short, ProfileTime1 As ProfileTimes, AlarmState As Alarm, ControlMain As Main1, AlarmForm1 As Alarm1, SetupInfoTemp As SetupInfo, ByRef SerialComsFinished As Boolean)
+    Public Shared Sub UpdateProfileStatus(Profile1 As Profile1, CommPort As AxMBAXPLib.AxMbaxp, EventHandle As Short, RowNum As Short, ProfileTime1 As ProfileTimes, AlarmState As Alarm, ControlMain As Main1, AlarmForm1 As Alarm1, Limit As Limit, SetupInfoTemp As SetupInfo, ByRef SerialComsFinished As Boolean)
 
         Dim Units As String
         Units = ControlMain.Units

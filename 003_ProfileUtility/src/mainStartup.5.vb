@@ -91,7 +91,7 @@ Partial Public Class MainStartup
                         ' The profile status update runs after the display refresh, with the same
                         ' handle and Unit. Profile1 and Alarm1 are passed here whichever unit is
                         ' selected.
-                        ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime1, Alarm1, ControlMain1, IAlarm1_1, SetupInfo1, SerialComsFinished1)
+                        ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime1, Alarm1, ControlMain1, IAlarm1_1, ILimit1, SetupInfo1, SerialComsFinished1)
                     End If
 
                 Case 2
@@ -103,7 +103,7 @@ Partial Public Class MainStartup
                                        IControl2, IAlarm1_2, IAlarm2_2, ILimit2, IProfile1_2, Itune2, Unit, ISetupGraph2,
                                        IDataLogSetup2, IProfileEditor2, IVariables2, IAnalog2, IOpenLoop2, SerialComsFinished2)
 
-                        ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime2, Alarm1, ControlMain2, IAlarm1_2, SetupInfo2, SerialComsFinished2)
+                        ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime2, Alarm1, ControlMain2, IAlarm1_2, ILimit2, SetupInfo2, SerialComsFinished2)
 
                     End If
 
@@ -116,7 +116,7 @@ Partial Public Class MainStartup
                                               IControl3, IAlarm1_3, IAlarm2_3, ILimit3, IProfile1_3, Itune3, Unit, ISetupGraph3,
                                               IDataLogSetup3, IProfileEditor3, IVariables3, IAnalog3, IOpenLoop3, SerialComsFinished3)
 
-                        ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime3, Alarm1, ControlMain3, IAlarm1_3, SetupInfo3, SerialComsFinished3)
+                        ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime3, Alarm1, ControlMain3, IAlarm1_3, ILimit3, SetupInfo3, SerialComsFinished3)
 
                     End If
 
@@ -130,7 +130,7 @@ Partial Public Class MainStartup
                                       IControl4, IAlarm1_4, IAlarm2_4, ILimit4, IProfile1_4, Itune4, Unit, ISetupGraph4,
                                       IDataLogSetup4, IProfileEditor4, IVariables4, IAnalog4, IOpenLoop4, SerialComsFinished4)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime4, Alarm1, ControlMain4, IAlarm1_4, SetupInfo4, SerialComsFinished4)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime4, Alarm1, ControlMain4, IAlarm1_4, ILimit4, SetupInfo4, SerialComsFinished4)
 
                 Case 5
 
@@ -140,7 +140,7 @@ Partial Public Class MainStartup
                                      IControl5, IAlarm1_5, IAlarm2_5, ILimit5, IProfile1_5, Itune5, Unit, ISetupGraph5,
                                      IDataLogSetup5, IProfileEditor5, IVariables5, IAnalog5, IOpenLoop5, SerialComsFinished5)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime5, Alarm1, ControlMain5, IAlarm1_5, SetupInfo5, SerialComsFinished5)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime5, Alarm1, ControlMain5, IAlarm1_5, ILimit5, SetupInfo5, SerialComsFinished5)
 
                 Case 6
 
@@ -150,7 +150,7 @@ Partial Public Class MainStartup
                                      IControl6, IAlarm1_6, IAlarm2_6, ILimit6, IProfile1_6, Itune6, Unit, ISetupGraph6,
                                      IDataLogSetup6, IProfileEditor6, IVariables6, IAnalog6, IOpenLoop6, SerialComsFinished6)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime6, Alarm1, ControlMain6, IAlarm1_6, SetupInfo6, SerialComsFinished6)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime6, Alarm1, ControlMain6, IAlarm1_6, ILimit6, SetupInfo6, SerialComsFinished6)
 
                 Case 7
 
@@ -160,7 +160,7 @@ Partial Public Class MainStartup
                                      IControl7, IAlarm1_7, IAlarm2_7, ILimit7, IProfile1_7, Itune7, Unit, ISetupGraph7,
                                      IDataLogSetup7, IProfileEditor7, IVariables7, IAnalog7, IOpenLoop7, SerialComsFinished7)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime7, Alarm1, ControlMain7, IAlarm1_7, SetupInfo7, SerialComsFinished7)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime7, Alarm1, ControlMain7, IAlarm1_7, ILimit7, SetupInfo7, SerialComsFinished7)
 
                 Case 8
 
@@ -170,7 +170,7 @@ Partial Public Class MainStartup
                                      IControl8, IAlarm1_8, IAlarm2_8, ILimit8, IProfile1_8, Itune8, Unit, ISetupGraph8,
                                      IDataLogSetup8, IProfileEditor8, IVariables8, IAnalog8, IOpenLoop8, SerialComsFinished8)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime8, Alarm1, ControlMain8, IAlarm1_8, SetupInfo8, SerialComsFinished8)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime8, Alarm1, ControlMain8, IAlarm1_8, ILimit8, SetupInfo8, SerialComsFinished8)
 
                 Case 9
 
@@ -180,7 +180,7 @@ Partial Public Class MainStartup
                                      IControl9, IAlarm1_9, IAlarm2_9, ILimit9, IProfile1_9, Itune9, Unit, ISetupGraph9,
                                      IDataLogSetup9, IProfileEditor9, IVariables9, IAnalog9, IOpenLoop9, SerialComsFinished9)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime9, Alarm1, ControlMain9, IAlarm1_9, SetupInfo9, SerialComsFinished9)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime9, Alarm1, ControlMain9, IAlarm1_9, ILimit9, SetupInfo9, SerialComsFinished9)
 
                 Case 10
 
@@ -190,7 +190,7 @@ Partial Public Class MainStartup
                                      IControl10, IAlarm1_10, IAlarm2_10, ILimit10, IProfile1_10, ITune10, Unit, ISetupGraph10,
                                      IDataLogSetup10, IProfileEditor10, IVariables10, IAnalog10, IOpenLoop10, SerialComsFinished10)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime10, Alarm1, ControlMain10, IAlarm1_10, SetupInfo10, SerialComsFinished10)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime10, Alarm1, ControlMain10, IAlarm1_10, ILimit10, SetupInfo10, SerialComsFinished10)
 
                 Case 11
 
@@ -200,7 +200,7 @@ Partial Public Class MainStartup
                                      IControl11, IAlarm1_11, IAlarm2_11, ILimit11, IProfile1_11, ITune11, Unit, ISetupGraph11,
                                      IDataLogSetup11, IProfileEditor11, IVariables11, IAnalog11, IOpenLoop11, SerialComsFinished11)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime11, Alarm1, ControlMain11, IAlarm1_11, SetupInfo11, SerialComsFinished11)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime11, Alarm1, ControlMain11, IAlarm1_11, ILimit11, SetupInfo11, SerialComsFinished11)
 
                 Case 12
 
@@ -210,7 +210,7 @@ Partial Public Class MainStartup
                                      IControl12, IAlarm1_12, IAlarm2_12, ILimit12, IProfile1_12, ITune12, Unit, ISetupGraph12,
                                      IDataLogSetup12, IProfileEditor12, IVariables12, IAnalog12, IOpenLoop12, SerialComsFinished12)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime12, Alarm1, ControlMain12, IAlarm1_12, SetupInfo12, SerialComsFinished12)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime12, Alarm1, ControlMain12, IAlarm1_12, ILimit12, SetupInfo12, SerialComsFinished12)
 
                 Case 13
 
@@ -220,7 +220,7 @@ Partial Public Class MainStartup
                                      IControl13, IAlarm1_13, IAlarm2_13, ILimit13, IProfile1_13, ITune13, Unit, ISetupGraph13,
                                      IDataLogSetup13, IProfileEditor13, IVariables13, IAnalog13, IOpenLoop13, SerialComsFinished13)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime13, Alarm1, ControlMain13, IAlarm1_13, SetupInfo13, SerialComsFinished13)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime13, Alarm1, ControlMain13, IAlarm1_13, ILimit13, SetupInfo13, SerialComsFinished13)
 
                 Case 14
 
@@ -230,7 +230,7 @@ Partial Public Class MainStartup
                                      IControl14, IAlarm1_14, IAlarm2_14, ILimit14, IProfile1_14, ITune14, Unit, ISetupGraph14,
                                      IDataLogSetup14, IProfileEditor14, IVariables14, IAnalog14, IOpenLoop14, SerialComsFinished14)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime14, Alarm1, ControlMain14, IAlarm1_14, SetupInfo14, SerialComsFinished14)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime14, Alarm1, ControlMain14, IAlarm1_14, ILimit14, SetupInfo14, SerialComsFinished14)
 
                 Case 15
 
@@ -240,7 +240,7 @@ Partial Public Class MainStartup
                                      IControl15, IAlarm1_15, IAlarm2_15, ILimit15, IProfile1_15, ITune15, Unit, ISetupGraph15,
                                      IDataLogSetup15, IProfileEditor15, IVariables15, IAnalog15, IOpenLoop15, SerialComsFinished15)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime15, Alarm1, ControlMain15, IAlarm1_15, SetupInfo15, SerialComsFinished15)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime15, Alarm1, ControlMain15, IAlarm1_15, ILimit15, SetupInfo15, SerialComsFinished15)
 
                 Case 16
 
@@ -250,7 +250,7 @@ Partial Public Class MainStartup
                                      IControl16, IAlarm1_16, IAlarm2_16, ILimit16, IProfile1_16, ITune16, Unit, ISetupGraph16,
                                      IDataLogSetup16, IProfileEditor16, IVariables16, IAnalog16, IOpenLoop16, SerialComsFinished16)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime16, Alarm1, ControlMain16, IAlarm1_16, SetupInfo16, SerialComsFinished16)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime16, Alarm1, ControlMain16, IAlarm1_16, ILimit16, SetupInfo16, SerialComsFinished16)
 
                 Case 17
 
@@ -260,7 +260,7 @@ Partial Public Class MainStartup
                                      IControl17, IAlarm1_17, IAlarm2_17, ILimit17, IProfile1_17, ITune17, Unit, ISetupGraph17,
                                      IDataLogSetup17, IProfileEditor17, IVariables17, IAnalog17, IOpenLoop17, SerialComsFinished17)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime17, Alarm1, ControlMain17, IAlarm1_17, SetupInfo17, SerialComsFinished17)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime17, Alarm1, ControlMain17, IAlarm1_17, ILimit17, SetupInfo17, SerialComsFinished17)
 
                 Case 18
 
@@ -270,7 +270,7 @@ Partial Public Class MainStartup
                                      IControl18, IAlarm1_18, IAlarm2_18, ILimit18, IProfile1_18, ITune18, Unit, ISetupGraph18,
                                      IDataLogSetup18, IProfileEditor18, IVariables18, IAnalog18, IOpenLoop18, SerialComsFinished18)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime18, Alarm1, ControlMain18, IAlarm1_18, SetupInfo18, SerialComsFinished18)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime18, Alarm1, ControlMain18, IAlarm1_18, ILimit18, SetupInfo18, SerialComsFinished18)
 
                 Case 19
 
@@ -280,7 +280,7 @@ Partial Public Class MainStartup
                                      IControl19, IAlarm1_19, IAlarm2_19, ILimit19, IProfile1_19, ITune19, Unit, ISetupGraph19,
                                      IDataLogSetup19, IProfileEditor19, IVariables19, IAnalog19, IOpenLoop19, SerialComsFinished19)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime19, Alarm1, ControlMain19, IAlarm1_19, SetupInfo19, SerialComsFinished19)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime19, Alarm1, ControlMain19, IAlarm1_19, ILimit19, SetupInfo19, SerialComsFinished19)
 
                 Case 20
 
@@ -290,7 +290,7 @@ Partial Public Class MainStartup
                                      IControl20, IAlarm1_20, IAlarm2_20, ILimit20, IProfile1_20, ITune20, Unit, ISetupGraph20,
                                      IDataLogSetup20, IProfileEditor20, IVariables20, IAnalog20, IOpenLoop20, SerialComsFinished20)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime20, Alarm1, ControlMain20, IAlarm1_20, SetupInfo20, SerialComsFinished20)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime20, Alarm1, ControlMain20, IAlarm1_20, ILimit20, SetupInfo20, SerialComsFinished20)
 
                 Case 21
 
@@ -300,7 +300,7 @@ Partial Public Class MainStartup
                                      IControl21, IAlarm1_21, IAlarm2_21, ILimit21, IProfile1_21, ITune21, Unit, ISetupGraph21,
                                      IDataLogSetup21, IProfileEditor21, IVariables21, IAnalog21, IOpenLoop20, SerialComsFinished21)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime21, Alarm1, ControlMain21, IAlarm1_21, SetupInfo21, SerialComsFinished21)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime21, Alarm1, ControlMain21, IAlarm1_21, ILimit21, SetupInfo21, SerialComsFinished21)
 
                 Case 22
 
@@ -310,7 +310,7 @@ Partial Public Class MainStartup
                                      IControl22, IAlarm1_22, IAlarm2_22, ILimit22, IProfile1_22, ITune22, Unit, ISetupGraph22,
                                      IDataLogSetup22, IProfileEditor22, IVariables22, IAnalog22, IOpenLoop20, SerialComsFinished22)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime22, Alarm1, ControlMain22, IAlarm1_22, SetupInfo22, SerialComsFinished22)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime22, Alarm1, ControlMain22, IAlarm1_22, ILimit22, SetupInfo22, SerialComsFinished22)
 
                 Case 23
 
@@ -320,7 +320,7 @@ Partial Public Class MainStartup
                                      IControl23, IAlarm1_23, IAlarm2_23, ILimit23, IProfile1_23, ITune23, Unit, ISetupGraph23,
                                      IDataLogSetup23, IProfileEditor23, IVariables23, IAnalog23, IOpenLoop20, SerialComsFinished23)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime23, Alarm1, ControlMain23, IAlarm1_23, SetupInfo23, SerialComsFinished23)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime23, Alarm1, ControlMain23, IAlarm1_23, ILimit23, SetupInfo23, SerialComsFinished23)
 
                 Case 24
 
@@ -330,7 +330,7 @@ Partial Public Class MainStartup
                                      IControl24, IAlarm1_24, IAlarm2_24, ILimit24, IProfile1_24, ITune24, Unit, ISetupGraph24,
                                      IDataLogSetup24, IProfileEditor24, IVariables24, IAnalog24, IOpenLoop20, SerialComsFinished24)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime24, Alarm1, ControlMain24, IAlarm1_24, SetupInfo24, SerialComsFinished24)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime24, Alarm1, ControlMain24, IAlarm1_24, ILimit24, SetupInfo24, SerialComsFinished24)
 
                 Case 25
 
@@ -340,7 +340,7 @@ Partial Public Class MainStartup
                                      IControl25, IAlarm1_25, IAlarm2_25, ILimit25, IProfile1_25, ITune25, Unit, ISetupGraph25,
                                      IDataLogSetup25, IProfileEditor25, IVariables25, IAnalog25, IOpenLoop20, SerialComsFinished25)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime25, Alarm1, ControlMain25, IAlarm1_25, SetupInfo25, SerialComsFinished25)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime25, Alarm1, ControlMain25, IAlarm1_25, ILimit25, SetupInfo25, SerialComsFinished25)
 
                 Case 26
 
@@ -350,7 +350,7 @@ Partial Public Class MainStartup
                                      IControl26, IAlarm1_26, IAlarm2_26, ILimit26, IProfile1_26, ITune26, Unit, ISetupGraph26,
                                      IDataLogSetup26, IProfileEditor26, IVariables26, IAnalog1, IOpenLoop20, SerialComsFinished26)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime26, Alarm1, ControlMain26, IAlarm1_26, SetupInfo26, SerialComsFinished26)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime26, Alarm1, ControlMain26, IAlarm1_26, ILimit26, SetupInfo26, SerialComsFinished26)
 
                 Case 27
 
@@ -360,7 +360,7 @@ Partial Public Class MainStartup
                                      IControl27, IAlarm1_27, IAlarm2_27, ILimit27, IProfile1_27, ITune27, Unit, ISetupGraph27,
                                      IDataLogSetup27, IProfileEditor27, IVariables27, IAnalog1, IOpenLoop20, SerialComsFinished27)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime27, Alarm1, ControlMain27, IAlarm1_27, SetupInfo27, SerialComsFinished27)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime27, Alarm1, ControlMain27, IAlarm1_27, ILimit27, SetupInfo27, SerialComsFinished27)
 
                 Case 28
 
@@ -370,7 +370,7 @@ Partial Public Class MainStartup
                                      IControl28, IAlarm1_28, IAlarm2_28, ILimit28, IProfile1_28, ITune28, Unit, ISetupGraph28,
                                      IDataLogSetup28, IProfileEditor28, IVariables28, IAnalog1, IOpenLoop20, SerialComsFinished28)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime28, Alarm1, ControlMain28, IAlarm1_28, SetupInfo28, SerialComsFinished28)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime28, Alarm1, ControlMain28, IAlarm1_28, ILimit28, SetupInfo28, SerialComsFinished28)
 
                 Case 29
 
@@ -380,7 +380,7 @@ Partial Public Class MainStartup
                                      IControl29, IAlarm1_29, IAlarm2_29, ILimit29, IProfile1_29, ITune29, Unit, ISetupGraph29,
                                      IDataLogSetup29, IProfileEditor29, IVariables29, IAnalog1, IOpenLoop20, SerialComsFinished29)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime29, Alarm1, ControlMain29, IAlarm1_29, SetupInfo29, SerialComsFinished29)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime29, Alarm1, ControlMain29, IAlarm1_29, ILimit29, SetupInfo29, SerialComsFinished29)
 
                 Case 30
 
@@ -390,7 +390,7 @@ Partial Public Class MainStartup
                                      IControl30, IAlarm1_30, IAlarm2_30, ILimit30, IProfile1_30, ITune30, Unit, ISetupGraph30,
                                      IDataLogSetup30, IProfileEditor30, IVariables30, IAnalog1, IOpenLoop20, SerialComsFinished30)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime30, Alarm1, ControlMain30, IAlarm1_30, SetupInfo30, SerialComsFinished30)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime30, Alarm1, ControlMain30, IAlarm1_30, ILimit30, SetupInfo30, SerialComsFinished30)
 
                 Case 31
 
@@ -400,7 +400,7 @@ Partial Public Class MainStartup
                                      IControl31, IAlarm1_31, IAlarm2_31, ILimit31, IProfile1_31, ITune31, Unit, ISetupGraph31,
                                      IDataLogSetup31, IProfileEditor31, IVariables31, IAnalog1, IOpenLoop20, SerialComsFinished31)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime31, Alarm1, ControlMain31, IAlarm1_31, SetupInfo31, SerialComsFinished31)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime31, Alarm1, ControlMain31, IAlarm1_31, ILimit31, SetupInfo31, SerialComsFinished31)
 
                 Case 32
 
@@ -410,7 +410,7 @@ Partial Public Class MainStartup
                                      IControl32, IAlarm1_32, IAlarm2_32, ILimit32, IProfile1_32, ITune32, Unit, ISetupGraph32,
                                      IDataLogSetup32, IProfileEditor32, IVariables32, IAnalog1, IOpenLoop20, SerialComsFinished32)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime32, Alarm1, ControlMain32, IAlarm1_32, SetupInfo32, SerialComsFinished32)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime32, Alarm1, ControlMain32, IAlarm1_32, ILimit32, SetupInfo32, SerialComsFinished32)
 
                 Case 33
 
@@ -420,7 +420,7 @@ Partial Public Class MainStartup
                                      IControl33, IAlarm1_33, IAlarm2_33, ILimit33, IProfile1_33, ITune33, Unit, ISetupGraph33,
                                      IDataLogSetup33, IProfileEditor33, IVariables33, IAnalog1, IOpenLoop20, SerialComsFinished33)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime33, Alarm1, ControlMain33, IAlarm1_33, SetupInfo33, SerialComsFinished33)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime33, Alarm1, ControlMain33, IAlarm1_33, ILimit33, SetupInfo33, SerialComsFinished33)
 
                 Case 34
 
@@ -430,7 +430,7 @@ Partial Public Class MainStartup
                                      IControl34, IAlarm1_34, IAlarm2_34, ILimit34, IProfile1_34, ITune34, Unit, ISetupGraph34,
                                      IDataLogSetup34, IProfileEditor34, IVariables34, IAnalog1, IOpenLoop20, SerialComsFinished34)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime34, Alarm1, ControlMain34, IAlarm1_34, SetupInfo34, SerialComsFinished34)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime34, Alarm1, ControlMain34, IAlarm1_34, ILimit34, SetupInfo34, SerialComsFinished34)
 
                 Case 35
 
@@ -440,7 +440,7 @@ Partial Public Class MainStartup
                                      IControl35, IAlarm1_35, IAlarm2_35, ILimit35, IProfile1_35, ITune35, Unit, ISetupGraph35,
                                      IDataLogSetup35, IProfileEditor35, IVariables35, IAnalog1, IOpenLoop20, SerialComsFinished35)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime35, Alarm1, ControlMain35, IAlarm1_35, SetupInfo35, SerialComsFinished35)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime35, Alarm1, ControlMain35, IAlarm1_35, ILimit35, SetupInfo35, SerialComsFinished35)
 
                 Case 36
 
@@ -450,7 +450,7 @@ Partial Public Class MainStartup
                                      IControl36, IAlarm1_36, IAlarm2_36, ILimit36, IProfile1_36, ITune36, Unit, ISetupGraph36,
                                      IDataLogSetup36, IProfileEditor36, IVariables36, IAnalog1, IOpenLoop20, SerialComsFinished36)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime36, Alarm1, ControlMain36, IAlarm1_36, SetupInfo36, SerialComsFinished36)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime36, Alarm1, ControlMain36, IAlarm1_36, ILimit36, SetupInfo36, SerialComsFinished36)
 
                 Case 37
 
@@ -460,7 +460,7 @@ Partial Public Class MainStartup
                                      IControl37, IAlarm1_37, IAlarm2_37, ILimit37, IProfile1_37, ITune37, Unit, ISetupGraph37,
                                      IDataLogSetup37, IProfileEditor37, IVariables37, IAnalog1, IOpenLoop20, SerialComsFinished37)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime37, Alarm1, ControlMain37, IAlarm1_37, SetupInfo37, SerialComsFinished37)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime37, Alarm1, ControlMain37, IAlarm1_37, ILimit37, SetupInfo37, SerialComsFinished37)
 
                 Case 38
 
@@ -470,7 +470,7 @@ Partial Public Class MainStartup
                                      IControl38, IAlarm1_38, IAlarm2_38, ILimit38, IProfile1_38, ITune38, Unit, ISetupGraph38,
                                      IDataLogSetup38, IProfileEditor38, IVariables38, IAnalog1, IOpenLoop20, SerialComsFinished38)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime38, Alarm1, ControlMain38, IAlarm1_38, SetupInfo38, SerialComsFinished38)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime38, Alarm1, ControlMain38, IAlarm1_38, ILimit38, SetupInfo38, SerialComsFinished38)
 
                 Case 39
 
@@ -480,7 +480,7 @@ Partial Public Class MainStartup
                                      IControl39, IAlarm1_39, IAlarm2_39, ILimit39, IProfile1_39, ITune39, Unit, ISetupGraph39,
                                      IDataLogSetup39, IProfileEditor39, IVariables39, IAnalog1, IOpenLoop20, SerialComsFinished39)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime39, Alarm1, ControlMain39, IAlarm1_39, SetupInfo39, SerialComsFinished39)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime39, Alarm1, ControlMain39, IAlarm1_39, ILimit39, SetupInfo39, SerialComsFinished39)
 
                 Case 40
 
@@ -490,7 +490,7 @@ Partial Public Class MainStartup
                                      IControl40, IAlarm1_40, IAlarm2_40, ILimit40, IProfile1_40, ITune40, Unit, ISetupGraph40,
                                      IDataLogSetup40, IProfileEditor40, IVariables40, IAnalog1, IOpenLoop20, SerialComsFinished40)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime40, Alarm1, ControlMain40, IAlarm1_40, SetupInfo40, SerialComsFinished40)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime40, Alarm1, ControlMain40, IAlarm1_40, ILimit40, SetupInfo40, SerialComsFinished40)
 
                 Case 41
 
@@ -500,7 +500,7 @@ Partial Public Class MainStartup
                                      IControl41, IAlarm1_41, IAlarm2_41, ILimit41, IProfile1_41, ITune41, Unit, ISetupGraph41,
                                      IDataLogSetup41, IProfileEditor41, IVariables41, IAnalog1, IOpenLoop20, SerialComsFinished41)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime41, Alarm1, ControlMain41, IAlarm1_41, SetupInfo41, SerialComsFinished41)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime41, Alarm1, ControlMain41, IAlarm1_41, ILimit41, SetupInfo41, SerialComsFinished41)
 
                 Case 42
 
@@ -510,7 +510,7 @@ Partial Public Class MainStartup
                                      IControl42, IAlarm1_42, IAlarm2_42, ILimit42, IProfile1_42, ITune42, Unit, ISetupGraph42,
                                      IDataLogSetup42, IProfileEditor42, IVariables42, IAnalog1, IOpenLoop20, SerialComsFinished42)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime42, Alarm1, ControlMain42, IAlarm1_42, SetupInfo42, SerialComsFinished42)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime42, Alarm1, ControlMain42, IAlarm1_42, ILimit42, SetupInfo42, SerialComsFinished42)
 
                 Case 43
 
@@ -520,7 +520,7 @@ Partial Public Class MainStartup
                                      IControl43, IAlarm1_43, IAlarm2_43, ILimit43, IProfile1_43, ITune43, Unit, ISetupGraph43,
                                      IDataLogSetup43, IProfileEditor43, IVariables43, IAnalog1, IOpenLoop20, SerialComsFinished43)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime43, Alarm1, ControlMain43, IAlarm1_43, SetupInfo43, SerialComsFinished43)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime43, Alarm1, ControlMain43, IAlarm1_43, ILimit43, SetupInfo43, SerialComsFinished43)
 
                 Case 44
 
@@ -530,7 +530,7 @@ Partial Public Class MainStartup
                                      IControl44, IAlarm1_44, IAlarm2_44, ILimit44, IProfile1_44, ITune44, Unit, ISetupGraph44,
                                      IDataLogSetup44, IProfileEditor44, IVariables44, IAnalog1, IOpenLoop20, SerialComsFinished44)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime44, Alarm1, ControlMain44, IAlarm1_44, SetupInfo44, SerialComsFinished44)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime44, Alarm1, ControlMain44, IAlarm1_44, ILimit44, SetupInfo44, SerialComsFinished44)
 
                 Case 45
 
@@ -540,7 +540,7 @@ Partial Public Class MainStartup
                                      IControl45, IAlarm1_45, IAlarm2_45, ILimit45, IProfile1_45, ITune45, Unit, ISetupGraph45,
                                      IDataLogSetup45, IProfileEditor45, IVariables45, IAnalog1, IOpenLoop20, SerialComsFinished45)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime45, Alarm1, ControlMain45, IAlarm1_45, SetupInfo45, SerialComsFinished45)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime45, Alarm1, ControlMain45, IAlarm1_45, ILimit45, SetupInfo45, SerialComsFinished45)
 
                 Case 46
 
@@ -550,7 +550,7 @@ Partial Public Class MainStartup
                                      IControl46, IAlarm1_46, IAlarm2_46, ILimit46, IProfile1_46, ITune46, Unit, ISetupGraph46,
                                      IDataLogSetup46, IProfileEditor46, IVariables46, IAnalog1, IOpenLoop20, SerialComsFinished46)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime46, Alarm1, ControlMain46, IAlarm1_46, SetupInfo46, SerialComsFinished46)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime46, Alarm1, ControlMain46, IAlarm1_46, ILimit46, SetupInfo46, SerialComsFinished46)
 
                 Case 47
 
@@ -560,7 +560,7 @@ Partial Public Class MainStartup
                                      IControl47, IAlarm1_47, IAlarm2_47, ILimit47, IProfile1_47, ITune47, Unit, ISetupGraph47,
                                      IDataLogSetup47, IProfileEditor47, IVariables47, IAnalog1, IOpenLoop20, SerialComsFinished47)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime47, Alarm1, ControlMain47, IAlarm1_47, SetupInfo47, SerialComsFinished47)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime47, Alarm1, ControlMain47, IAlarm1_47, ILimit47, SetupInfo47, SerialComsFinished47)
 
                 Case 48
 
@@ -570,7 +570,7 @@ Partial Public Class MainStartup
                                      IControl48, IAlarm1_48, IAlarm2_48, ILimit48, IProfile1_48, ITune48, Unit, ISetupGraph48,
                                      IDataLogSetup48, IProfileEditor48, IVariables48, IAnalog1, IOpenLoop20, SerialComsFinished48)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime48, Alarm1, ControlMain48, IAlarm1_48, SetupInfo48, SerialComsFinished48)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime48, Alarm1, ControlMain48, IAlarm1_48, ILimit48, SetupInfo48, SerialComsFinished48)
 
                 Case 49
 
@@ -580,7 +580,7 @@ Partial Public Class MainStartup
                                      IControl49, IAlarm1_49, IAlarm2_49, ILimit49, IProfile1_49, ITune49, Unit, ISetupGraph49,
                                      IDataLogSetup49, IProfileEditor49, IVariables49, IAnalog1, IOpenLoop20, SerialComsFinished49)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime49, Alarm1, ControlMain49, IAlarm1_49, SetupInfo49, SerialComsFinished49)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime49, Alarm1, ControlMain49, IAlarm1_49, ILimit49, SetupInfo49, SerialComsFinished49)
 
                 Case 50
 
@@ -592,7 +592,7 @@ Partial Public Class MainStartup
                                      IControl50, IAlarm1_50, IAlarm2_50, ILimit50, IProfile1_50, ITune50, Unit, ISetupGraph50,
                                      IDataLogSetup50, IProfileEditor50, IVariables50, IAnalog1, IOpenLoop20, SerialComsFinished50)
 
-                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime50, Alarm1, ControlMain50, IAlarm1_50, SetupInfo50, SerialComsFinished50)
+                    ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime50, Alarm1, ControlMain50, IAlarm1_50, ILimit50, SetupInfo50, SerialComsFinished50)
             End Select
 
             ' The advance to the next controller depends on SerialComsFinished1 alone. Whichever

@@ -89,6 +89,32 @@ Public Class LoopsAndAlarmsTests
     End Sub
 
     <Fact>
+    Public Sub PMLimitWindowStatusFollowsTheDeviceWhileOpen()
+        Dim Port = Station()
+        Dim Panel = MainStartup.ControlMain1
+        MainStartup.SetupInfo1.F4ChannelNumber = 10 : MainStartup.SetupInfo1.LimitButton1 = "YES"
+        Dim Grid As DataGridView = Forms.MainStartup.DataGridView1
+        If Grid.Rows.Count = 0 Then Grid.Rows.Add()
+        WriteRegister(Port, 901, 30)         ' the PM's units (°F), read as its polling is set up
+        PMReadAll.Parameters(Port, MainStartup.SetupInfo1, Panel)
+        Panel.LimitMenuItem.Enabled = True
+        Panel.LimitMenuItem.PerformClick()
+        Try
+            ' Each state written on the device reaches the open window at the next poll of its slot,
+            ' handed on as port 1's ResultOk hands it (MainStartup.AxMbaxp1_ResultOk).
+            For Each State In {New With {.Word = 51S, .Shown = "High Limit"}, New With {.Word = 61S, .Shown = "Safe"}}
+                WriteRegister(Port, Panel.LimitStatusAddr, State.Word)
+                Poll(Port, 16)
+                CommOK.Values(Port, MainStartup.ComError1, MainStartup.LastSerialComs1, MainStartup.ComPortArray1, MainStartup.SerialComsFinished1, New AxMBAXPLib._DMbaxpEvents_ResultOkEvent(16), MainStartup.ProfileTime1, MainStartup.Ehandle1)
+                Assert.Equal(State.Shown, Forms.ILimit1.LimitStatusLbl1.Text)
+            Next
+        Finally
+            Forms.ILimit1.Close()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub F4TAlarmsInUseOpenWithTheirNamesStatesAndSetpoints()
         Dim Port = Station()
         Dim Closer = StationSetupHandlerTests.BoxCloser()
