@@ -177,7 +177,7 @@ Public Class UpdateGUI
                     ' Analog: input c of slot r comes as 200 + 4 (r - 1) + (c - 1).
                     If Analog Is Nothing Then Exit Sub
                     Dim Input As Integer = EventHandle - 200
-                    Analog.Controls.Find("AinValueLbl" & CStr(Input \ 4 + 1) & CStr(Input Mod 4 + 1), True)(0).Text = String.Format("{0:0.0}", ComPort.Float(EventHandle, 0))
+                    Analog.Controls.Find("AinValueLbl" & CStr(Input \ 4 + 1) & CStr(Input Mod 4 + 1), True)(0).Text = ComPort.Float(EventHandle, 0).ToString("F" & SetupInfoTemp.AnalogScale)
                 Case 84, 85, 86, 87
                     If Control IsNot Nothing Then Choose(EventHandle - 83, Control.RampRateLbl1, Control.RampRateLbl2, Control.RampRateLbl3, Control.RampRateLbl4).Text = FormatValue(ComPort, EventHandle, SetupInfoTemp, ControlMain, EventHandle - 83)
                 Case 88, 89, 90, 91

@@ -60,7 +60,7 @@ Public Class LoopsAndAlarmsTests
     <Fact>
     Public Sub TuneOpenLoopAnalogAndVariablesShowThePolledValuesAndFollowTheDevice()
         Dim Port = Station()
-        MainStartup.SetupInfo1.SlotCkBx11 = True
+        MainStartup.SetupInfo1.SlotCkBx11 = True : MainStartup.SetupInfo1.AnalogScale = 1
         Dim Closer = StationSetupHandlerTests.BoxCloser()
         Try
             ' Loop 1's PID block: integral, derivative, dead band, heat band, -, cool band; autotune setpoint.
