@@ -18,10 +18,11 @@ Public Class CreateDataFile
                 Dim userText As String = If(DataLogSettingsTemp.UserValueChkBx = True AndAlso CStr(DataLogSettingsTemp.UserValueTxBx) <> "", "_" & DataLogSettingsTemp.UserValueTxBx, "")
                 ControlMain.DataLogFile = folder & "\" & GetDate.Values(DataLogSettingsTemp, ControlMain, SetupInfoTemp) & userText & extension
             End If
-            ' The backup setting names a folder; the backup copy takes the log's file name there.
+            ' The backup setting names a folder; the backup copy takes the log's file name there. The copy
+            ' is written in plain text row by row, so an encrypted log's copy is named ".csv".
             Dim backupFolder As String = CStr(DataLogSettingsTemp.BackUpFile)
             If DataLogSettingsTemp.BackUpCkBx = True AndAlso backupFolder <> "" AndAlso backupFolder <> "None" Then Directory.CreateDirectory(backupFolder)
-            ControlMain.BackupPath = If(backupFolder = "" OrElse backupFolder = "None", backupFolder, backupFolder & "\" & Path.GetFileName(ControlMain.DataLogFile))
+            ControlMain.BackupPath = If(backupFolder = "" OrElse backupFolder = "None", backupFolder, backupFolder & "\" & Path.GetFileName(ControlMain.DataLogFile).Replace("_csv.encrypt", ".csv"))
         Catch ex As Exception
             MessageBox.Show("Data Log File Error: " & ex.Message)
         End Try
