@@ -87,7 +87,7 @@ Partial Class DataView
         '
         'OpenFileDialog1
         '
-        Me.OpenFileDialog1.Filter = "Data Log Files (*.csv)|*.csv"
+        Me.OpenFileDialog1.Filter = "Data Log Files (*.csv)|*.csv|ENCRYPT Files (*.encrypt)|*.encrypt"
         Me.OpenFileDialog1.Title = "Select a Data Log File"
         '
         'DataView

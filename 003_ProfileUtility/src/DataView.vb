@@ -22,6 +22,13 @@ Public Class DataView
             End If
             If FileName = "" Or Not File.Exists(FileName) Then
                 If OpenFileDialog1.ShowDialog() = DialogResult.OK Then FileName = OpenFileDialog1.FileName
+                ' An encrypted log picked here is decrypted to %TEMP%\DataLogTemp with the key the
+                ' data log viewer's Load Data Log File uses, and that copy is read.
+                If FileName.Contains("_csv.encrypt") AndAlso File.Exists(FileName) Then
+                    Dim Decrypted As String = Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "DataLogTemp")).FullName, Path.GetFileName(FileName).Replace("_csv.encrypt", ".csv"))
+                    Security.AuditEncryptOrDecryptFile(FileName, Decrypted, Key.CreateKey(MainStartup.AuditPassword), IVector.CreateIV(MainStartup.AuditPassword), Security.CryptoAction.ActionDecrypt, MainStartup.AuditfsInput, MainStartup.AuditfsOutput)
+                    FileName = Decrypted
+                End If
             End If
             If File.Exists(FileName) Then
                 FileLbl.Text = FileName
