@@ -261,6 +261,8 @@ Partial Public Class Main1
     ''' </summary>
     ''' <param name="controllerStatus">The current status structure.</param>
     Private Sub HandleRunningStatus(ByVal controllerStatus As ControllerStatusInfo)
+        ' A new run (not a resume) starts its step summary anew.
+        If Not ProfileRunFlag Then Reset.SummaryDataTable(Me)
         ProfileRunFlag = True
         ' Update graph controls
         TrendControlGrpBx.Visible = True
@@ -459,6 +461,48 @@ Partial Public Class Main1
         PVOuterValue2 = 0
         PVError2 = 0
         PVData2 = 0
+    End Sub
+
+    ''' <summary>
+    ''' Adds the row just logged to its profile step's row of SummaryStepData (the report's "Profile
+    ''' Summary Data"): a new step number starts a new row. The step's process values of loop 1 and
+    ''' their errors against its current set point are kept in PVRawData and StepRawData,
+    ''' and the row holds their count, max, min, average and standard deviation, with the tolerance
+    ''' band and the step's start and last time. A row whose values are not numbers is left out.
+    ''' </summary>
+    Friend Sub AddStepData()
+        Dim PV, SP As Double
+        If Not Double.TryParse(System.Text.RegularExpressions.Regex.Replace(ZoneValue1.Text, "[^\d.-]", ""), PV) OrElse
+           Not Double.TryParse(System.Text.RegularExpressions.Regex.Replace(CurSPValue1.Text, "[^\d.-]", ""), SP) Then Exit Sub
+        If SummaryStepData.Rows.Count = 0 OrElse StepNumber.Text <> StepCurrentNum Then
+            StepCurrentNum = StepNumber.Text
+            StepCurrentType = StepTypeValue1.Text
+            StepStartTime = DateTime.Now
+            StepDataPts = 0
+            StepRawData = Nothing
+            PVRawData = Nothing
+            SummaryStepData.Rows.Add(CInt(Val(StepCurrentNum)), StepCurrentType)
+        End If
+        StepDataPts += 1
+        ReDim Preserve StepRawData(StepDataPts - 1)
+        ReDim Preserve PVRawData(StepDataPts - 1)
+        StepRawData(StepDataPts - 1) = PV - SP
+        PVRawData(StepDataPts - 1) = PV
+        Dim Row As DataRow = SummaryStepData.Rows(SummaryStepData.Rows.Count - 1)
+        Row("StepDataPts") = StepDataPts
+        Row("StepMaxError") = StepRawData.Max()
+        Row("StepMinError") = StepRawData.Min()
+        Row("StepAvgError") = StepRawData.Average()
+        Row("StepStdError") = StandardDeviation(StepRawData)
+        Row("TolHigh") = If(SetupInfoTemp.BandHigh, DBNull.Value)
+        Row("TolLow") = If(SetupInfoTemp.BandLow, DBNull.Value)
+        Row("MaxPVOuter") = PVRawData.Max()
+        Row("MinPVOuter") = PVRawData.Min()
+        Row("StartTime") = StepStartTime
+        Row("EndTime") = DateTime.Now
+        Row("PVStdDev") = StandardDeviation(PVRawData)
+        Row("TargetSP") = SP
+        Row("PVAvg") = PVRawData.Average()
     End Sub
 
     ''' <summary>

@@ -196,7 +196,8 @@ Partial Public Class Main1
 
     ''' <summary>
     ''' One data-log row per tick: Build.DataRow reads the panel, WriteData appends the row to the
-    ''' log (the plain copy in %TEMP%\DataLogTemp when the log is encrypted) and to the viewer.
+    ''' log (the plain copy in %TEMP%\DataLogTemp when the log is encrypted) and to the viewer. During
+    ''' a profile run, with the report's summary wanted, the row is added to its step's summary.
     ''' </summary>
     Private Sub DataTimer_Tick(sender As Object, e As EventArgs) Handles DataTimer.Tick
         Try
@@ -212,6 +213,7 @@ Partial Public Class Main1
                 FileName2 = Path.GetFileName(DataLogFile)
                 WriteData.CreateCSVfile(BackupPath, FullPath, HeaderRow, DataRow, DataLogSettingsTemp, StoreDataTable, ViewData, True, True, Nothing)
                 ReadData.CopyToDGV(StoreDataTable, ViewData)
+                If ReportSettingsTemp.SummaryDataCkBx = True AndAlso ProfileRunFlag Then AddStepData()
             End If
         Catch ex As Exception
         End Try

@@ -137,14 +137,20 @@ Public Class Report
                 Name = Name.Replace(c, "_"c)
             Next
             Dim PdfPath As String = Path.Combine(Folder, Name & "_" & DateTime.Now.ToString("yyyyMMdd_HHmmss") & ".pdf")
-            WritePdf(PdfPath, ReportTitle(), ReportRows())
+            Dim Summary As Boolean = ReportSettingsTemp IsNot Nothing AndAlso ReportSettingsTemp.SummaryDataCkBx = True AndAlso ControlMain IsNot Nothing
+            WritePdf(PdfPath, ReportTitle(), ReportRows(), If(Summary, ControlMain, Nothing))
             MessageBox.Show("Report saved to " & PdfPath)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
     End Sub
 
-    Public Shared Sub WritePdf(PdfPath As String, Title As String, Rows As List(Of String()))
+    ''' <summary>
+    ''' Writes the title and the caption/value rows; with a Panel ("Include Profile Summary Data and
+    ''' Graph" ticked) they are followed by its run's steps, one row each from the columns of
+    ''' Main1.SummaryStepData, and its trend chart.
+    ''' </summary>
+    Public Shared Sub WritePdf(PdfPath As String, Title As String, Rows As List(Of String()), Optional Panel As Main1 = Nothing)
         If PdfSharp.Fonts.GlobalFontSettings.FontResolver Is Nothing Then PdfSharp.Fonts.GlobalFontSettings.FontResolver = New DejaVuFontResolver()
         Dim document As New PdfSharp.Pdf.PdfDocument()
         document.Info.Title = Title
@@ -155,18 +161,48 @@ Public Class Report
         gfx.DrawString(Title, TitleFont, PdfSharp.Drawing.XBrushes.Navy, 40, 50)
         gfx.DrawString("Date: " & DateTime.Now.ToString(), TextFont, PdfSharp.Drawing.XBrushes.Black, 40, 70)
         Dim y As Double = 100
+        ' A new page starts when what comes next (Height high) does not fit on the current one.
+        Dim NextPageIfFull = Sub(Height As Double)
+                                 If y + Height > page.Height.Point - 50 Then
+                                     gfx.Dispose()
+                                     page = document.AddPage()
+                                     gfx = PdfSharp.Drawing.XGraphics.FromPdfPage(page)
+                                     y = 50
+                                 End If
+                             End Sub
         For Each r As String() In Rows
-            ' A new page starts when the current one is full.
-            If y > page.Height.Point - 50 Then
-                gfx.Dispose()
-                page = document.AddPage()
-                gfx = PdfSharp.Drawing.XGraphics.FromPdfPage(page)
-                y = 50
-            End If
+            NextPageIfFull(0)
             gfx.DrawString(r(0), TextFont, PdfSharp.Drawing.XBrushes.Black, 40, y)
             gfx.DrawString(r(1), TextFont, PdfSharp.Drawing.XBrushes.Black, 260, y)
             y += 18
         Next
+        If Panel IsNot Nothing Then
+            Dim Columns() As String = {"StepNumber", "StepType", "StepDataPts", "StepMaxError", "StepMinError", "StepAvgError", "StepStdError", "TolHigh", "TolLow", "MaxPVOuter", "MinPVOuter", "StartTime"}
+            Dim Captions() As String = {"Step", "Type", "Points", "Max Error", "Min Error", "Avg Error", "Std Dev", "Tol High", "Tol Low", "PV Max", "PV Min", "Start"}
+            Dim X() As Integer = {40, 68, 132, 166, 208, 250, 292, 334, 376, 418, 460, 502}
+            Dim SmallFont As New PdfSharp.Drawing.XFont("Arial", 8, PdfSharp.Drawing.XFontStyleEx.Regular)
+            NextPageIfFull(40)
+            gfx.DrawString("Profile Summary Data", TitleFont, PdfSharp.Drawing.XBrushes.Navy, 40, y + 10)
+            y += 30
+            For r As Integer = -1 To Panel.SummaryStepData.Rows.Count - 1
+                NextPageIfFull(0)
+                For c As Integer = 0 To Columns.Length - 1
+                    Dim Value As Object = If(r < 0, Captions(c), Panel.SummaryStepData.Rows(r)(Columns(c)))
+                    Dim Text As String = If(TypeOf Value Is Double, CDbl(Value).ToString("0.00"), If(TypeOf Value Is DateTime, CDate(Value).ToString("HH:mm:ss"), Value.ToString()))
+                    gfx.DrawString(Text, SmallFont, PdfSharp.Drawing.XBrushes.Black, X(c), y)
+                Next
+                y += 14
+            Next
+            Using Image As New MemoryStream()
+                Panel.Chart1.SaveImage(Image, DataVisualization.Charting.ChartImageFormat.Bmp)
+                Image.Position = 0
+                Dim Picture = PdfSharp.Drawing.XImage.FromStream(Image)
+                Dim Width As Double = page.Width.Point - 80
+                Dim Height As Double = Width * Picture.PixelHeight / Picture.PixelWidth
+                NextPageIfFull(Height + 20)
+                gfx.DrawImage(Picture, 40, y + 10, Width, Height)
+            End Using
+        End If
         gfx.Dispose()
         document.Save(PdfPath)
     End Sub

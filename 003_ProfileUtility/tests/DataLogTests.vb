@@ -12,16 +12,9 @@ Public Class DataLogTests
     Public Sub LoggedRowsHaveTheHeadersFieldsAndTheNotesColumn()
         Dim Folder = IO.Path.Combine(IO.Path.GetTempPath(), "DataLogTests" & Guid.NewGuid().ToString("N"))
         Dim Panel = MainStartup.ControlMain1
-        MainStartup.DataLogSettings1.DataFileFolderPath = Folder
-        MainStartup.DataLogSettings1.UserNameCkBx = True
-        MainStartup.DataLogSettings1.EncryptCkBx = False
-        MainStartup.DataLogSettings1.DateFormat = "MM/dd/yyyy"
-        Panel.Name = "ControlMain1"
-        Panel.EnableLbl.Text = "OFF"
         Dim Closer = StationSetupHandlerTests.BoxCloser()
         Try
-            Panel.ViewDataLogMenuItem.PerformClick()
-            Forms.IViewData1.StartDataLogBtn.PerformClick()
+            StartLog(Folder)
             Dim Tick = GetType(Main1).GetMethod("DataTimer_Tick", BindingFlags.Instance Or BindingFlags.NonPublic)
             Tick.Invoke(Panel, {Nothing, EventArgs.Empty})
             Tick.Invoke(Panel, {Nothing, EventArgs.Empty})
@@ -45,8 +38,63 @@ Public Class DataLogTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Starts a data log of station 1 into Folder from its View Data window, as a user does.
+    ''' </summary>
+    Private Shared Sub StartLog(Folder As String)
+        MainStartup.DataLogSettings1.DataFileFolderPath = Folder
+        MainStartup.DataLogSettings1.UserNameCkBx = True
+        MainStartup.DataLogSettings1.EncryptCkBx = False
+        MainStartup.DataLogSettings1.DateFormat = "MM/dd/yyyy"
+        MainStartup.ControlMain1.Name = "ControlMain1"
+        MainStartup.ControlMain1.EnableLbl.Text = "OFF"
+        MainStartup.ControlMain1.ViewDataLogMenuItem.PerformClick()
+        Forms.IViewData1.StartDataLogBtn.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub ProfileEndWritesTheReportWithItsValuesFilled()
+        Dim Rows = RunProfileToReport(Nothing)
+        Assert.Contains(Rows, Function(Row) Row(0) = "Data File:" AndAlso Row(1) = "Run7.csv")
+        Assert.Contains(Rows, Function(Row) Row(0) = "Run Start:" AndAlso Row(1) = "10:00:00")
+    End Sub
+
+    <Fact>
+    Public Sub ReportSummaryHasARowPerStepFromTheRowsLoggedInIt()
+        MainStartup.ReportSettings1.SummaryDataCkBx = True
+        MainStartup.SetupInfo1.BandHigh = "3"
+        Try
+            ' Step 1 logs PV 70 and 72 against set point 71, step 2 PV 80, 84 and 82 against 80.
+            RunProfileToReport(Sub(Panel)
+                                   ' The step table as the panel's load makes it.
+                                   GetType(Main1).GetMethod("InitializeDataStructures", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Panel, Nothing)
+                                   StartLog(MainStartup.ReportSettings1.PDFReportFolder)
+                                   Dim Tick = GetType(Main1).GetMethod("DataTimer_Tick", BindingFlags.Instance Or BindingFlags.NonPublic)
+                                   For Each Logged In {({"1", "Ramp Time", "70.0", "71.0"}), ({"1", "Ramp Time", "72.0", "71.0"}), ({"2", "Soak", "80.0", "80.0"}), ({"2", "Soak", "84.0", "80.0"}), ({"2", "Soak", "82.0", "80.0"})}
+                                       Panel.StepNumber.Text = Logged(0)
+                                       Panel.StepTypeValue1.Text = Logged(1)
+                                       Panel.ZoneValue1.Text = Logged(2)
+                                       Panel.CurSPValue1.Text = Logged(3)
+                                       Tick.Invoke(Panel, {Nothing, EventArgs.Empty})
+                                   Next
+                               End Sub)
+            Dim Cells = Function(R As DataRow) {R("StepNumber"), R("StepType"), R("StepDataPts"), R("StepMaxError"), R("StepMinError"), R("StepAvgError"), R("StepStdError"), R("TolHigh"), R("MaxPVOuter"), R("MinPVOuter")}
+            Dim Steps = MainStartup.ControlMain1.SummaryStepData.Rows
+            Assert.Equal(2, Steps.Count)
+            Assert.Equal({1, "Ramp Time", 2, 1.0, -1.0, 0.0, Math.Sqrt(2), 3.0, 72.0, 70.0}, Cells(Steps(0)))
+            Assert.Equal({2, "Soak", 3, 4.0, 0.0, 2.0, 2.0, 3.0, 84.0, 80.0}, Cells(Steps(1)))
+        Finally
+            MainStartup.ReportSettings1.SummaryDataCkBx = False
+            MainStartup.ControlMain1.DataTimer.Enabled = False
+            Forms.IViewData1.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Runs a profile on station 1 to its end (status Running, what During does, then Completed) and
+    ''' writes its report as the panel's next chart tick does; returns the report's rows.
+    ''' </summary>
+    Private Shared Function RunProfileToReport(During As Action(Of Main1)) As List(Of String())
         Dim Folder = IO.Path.Combine(IO.Path.GetTempPath(), "ReportTests" & Guid.NewGuid().ToString("N"))
         Dim Panel = MainStartup.ControlMain1
         Panel.Name = "ControlMain1"
@@ -61,12 +109,11 @@ Public Class DataLogTests
         Try
             Panel.Isloaded = True
             Panel.ProfileStatusValue1.Text = "Running"
+            If During IsNot Nothing Then During(Panel)
             Panel.ProfileStatusValue1.Text = "Completed"
             GetType(Main1).GetMethod("UpdateFormAndReport", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Panel, Nothing)
             Assert.Single(IO.Directory.GetFiles(Folder, "*.pdf"))
-            Dim Rows = Forms.IReport1.ReportRows()
-            Assert.Contains(Rows, Function(Row) Row(0) = "Data File:" AndAlso Row(1) = "Run7.csv")
-            Assert.Contains(Rows, Function(Row) Row(0) = "Run Start:" AndAlso Row(1) = "10:00:00")
+            Return Forms.IReport1.ReportRows()
         Finally
             Panel.Isloaded = False
             Forms.IReport1.Close()
@@ -74,6 +121,6 @@ Public Class DataLogTests
             MainStartup.ReportSettings1.ReportCkBx = False
             If IO.Directory.Exists(Folder) Then IO.Directory.Delete(Folder, True)
         End Try
-    End Sub
+    End Function
 
 End Class
