@@ -538,9 +538,10 @@ Partial Public Class MainStartup
     ''' (SettingsF4T&lt;n&gt;.XML, DataLogSettings&lt;n&gt;.XML), opens each controller's Modbus control
     ''' as saved (TCP/IP to its address, or its COM port and baud rate for a "Slave" address) and
     ''' gives it a tab holding its panel, then fills the Network View grid. A panel starts polling
-    ''' itself (ChangeMain.Address, which ends in F4TEnable/EnableComs) when its tab is first shown,
-    ''' so the first controller's tab is selected. With no controller the menus take their
-    ''' first-run state, otherwise the logged-out state until a panel applies the login settings.
+    ''' itself (ChangeMain.Address, which ends in F4TEnable/EnableComs) in its Load, which runs when
+    ''' it is first shown, so each station's tab is shown once and the first controller's tab is
+    ''' selected. With no controller the menus take their first-run state, otherwise the logged-out
+    ''' state until a panel applies the login settings.
     ''' </summary>
     Private Sub MainStartup_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         VersionToolStripLabel.Text = "Version " & GlobalVariables.Version
@@ -582,6 +583,11 @@ Partial Public Class MainStartup
             End If
         Next
         Populate.GridView()
+        ' Each station's panel is shown once, which runs its Load and so starts its polling; as its
+        ' Load checks, not the panel of a tab disabled because the station's link did not open.
+        For Each StationTab As TabPage In MainTab.TabPages
+            If TypeOf StationTab.Controls(0) Is Main1 And StationTab.Enabled Then StationTab.Show() : StationTab.Hide()
+        Next
         If FirstTab Is Nothing Then
             Display.FirstTimeMenus()
         Else

@@ -137,6 +137,45 @@ Public Class ModbusTests
     End Sub
 
     ''' <summary>
+    ''' A restart with two saved F4Ts (saved as StartupTests' restart test saves its stations): the
+    ''' start selects station 1's tab, and station 2 polls from the start too, so its panel holds
+    ''' the controller's loop 1 value without its tab being selected.
+    ''' </summary>
+    <Fact>
+    Public Sub RestartWithTwoSavedF4TsPollsTheSecondWithoutItsTab()
+        Dim ComPort As AxMBAXPLib.AxMbaxp = OpenPort(F4TSetup())
+        ComPort.PresetMultipleRegisters(0, 1, New Main1().ZoneTempAddr1, 2, MainStartup.UpdateRate0)
+        ComPort.Float(0, 0) = 61.5F
+        ComPort.UpdateOnce(0)
+        Assert.True(WaitFor.F4CommOK(ComPort))
+        ComPort.CloseConnection()
+        StartupTests.ClearSavedControllers()
+        For k As Integer = 1 To 2
+            Dim Saved As SetupInfo = F4TSetup()
+            Saved.SaveFlag = GlobalVariables.Version
+            Saved.F4tName = "Oven " & k : Saved.F4tNumber = k : Saved.ComPort = k : Saved.ComPortNumber = k : Saved.F4TRowNumber = k - 1 : Saved.ComPortArray(0) = k
+            Saved.F4TConfig = "1" : Saved.Loop1 = "YES" : Saved.ZoneButton1 = "YES" : Saved.ZoneName1 = "Zone 1" : Saved.ZoneLoopComboBox1 = 0
+            ' The bands the add form saves: the trend of a loaded panel parses them.
+            Saved.BandHigh = "5" : Saved.BandLow = "-5" : Saved.BandHigh2 = "5" : Saved.BandLow2 = "-5"
+            Assert.True(File1.SaveXML(System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings\SettingsF4T" & k & ".XML"), Saved, GetType(SetupInfo)))
+        Next
+
+        Dim Main As MainStartup = Global.Profile.Utility.My.MyProject.Forms.MainStartup
+        Main.Show()
+        Try
+            Dim Deadline As DateTime = DateTime.Now.AddSeconds(30)
+            Do Until MainStartup.ControlMain2.ZoneValue1.Text.StartsWith("61.5") Or DateTime.Now > Deadline : Application.DoEvents() : Loop
+            Assert.Same(Main.MainTab.TabPages(1), Main.MainTab.SelectedTab)
+            Assert.StartsWith("61.5", MainStartup.ControlMain2.ZoneValue1.Text)
+        Finally
+            ' The two panels are shared: they are taken out before the window disposes its tabs.
+            For i As Integer = 1 To 2 : Main.MainTab.TabPages(i).Controls.Clear() : Next
+            Main.Close()
+            StartupTests.ClearSavedControllers()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' A profile made in an F4T station's editor with Create New Profile and Insert After, its
     ''' steps' time boxes left as they show (0) or typed, is sent: each step's registers hold
     ''' its type, time and setpoint (the Instant Change step's SP1).
