@@ -1308,7 +1308,8 @@ Partial Public Class GetProfileValues
         Try
             Dim dataRow() As String = {"", "", "", "", "", "", "", "", ""}
             Dim NumRows As Integer = MainStartup.DataGridView1.Rows.Count()
-            Dim rowNumber As Short = 0
+            ' In edit mode (MonitorEdit) no row is added: the station keeps its own row.
+            Dim rowNumber As Short = SetupInfoTemp.F4TRowNumber
             Dim F4Online As Boolean = False
             Dim BusDeviceOnline As Boolean = True
             Dim GridValue As String = String.Empty
@@ -1414,7 +1415,7 @@ Partial Public Class GetProfileValues
                 ' block starts at 28026 + 220 = 28246.
                 Dim Offset As Integer = 110 'address block offset
                 Dim D4TRow As Integer = CInt(rowNumber)
-                ' This is the one-based number of the row just written.
+                ' The one-based number of the station's row: the station number SelectForm.Used takes.
                 MainStartup.D4TRowNumber = D4TRow + 1
                 ' All of these reads go to slave 1, not to the SetupInfoTemp.NetworkAddr used for
                 ' the units read above. The slot numbers are not contiguous: 224–231, 164,

@@ -539,9 +539,9 @@ Partial Public Class MainStartup
     ''' as saved (TCP/IP to its address, or its COM port and baud rate for a "Slave" address) and
     ''' gives it a tab holding its panel, then fills the Network View grid. A panel starts polling
     ''' itself (ChangeMain.Address, which ends in F4TEnable/EnableComs) in its Load, which runs when
-    ''' it is first shown, so each station's tab is shown once and the first controller's tab is
-    ''' selected. With no controller the menus take their first-run state, otherwise the logged-out
-    ''' state until a panel applies the login settings.
+    ''' it is first shown, so each station's tab is shown once (a D4T's monitor reads start as when
+    ''' it was added) and the first controller's tab is selected. With no controller the menus take
+    ''' their first-run state, otherwise the logged-out state until a panel applies the login settings.
     ''' </summary>
     Private Sub MainStartup_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         VersionToolStripLabel.Text = "Version " & GlobalVariables.Version
@@ -569,11 +569,14 @@ Partial Public Class MainStartup
                 ComPort.LicenseKey("XXXX-XXXX-XXXX-XXXX-XXXX-XXXX")
                 ComPort.OpenConnection()
                 Dim StationTab As New TabPage(CStr(SetupInfoTemp.F4tName))
+                Dim Panel As Main1 = GetType(MainStartup).GetField("ControlMain" & n).GetValue(Nothing)
                 If SetupInfoTemp.F4ChannelNumber = 8 Then
                     StationTab.Text = "Monitor Graph"
                     StationTab.Controls.Add(Monitor1)
+                    ' Its monitor reads start as when it was added, for the grid row Populate.GridView
+                    ' adds for it (MonitorEdit: D4TReadMonitor adds none).
+                    MonitorEdit = True : GetProfileValues.D4TReadMonitor(ComPort, Menus, Panel, SetupInfoTemp) : MonitorEdit = False
                 Else
-                    Dim Panel As Main1 = GetType(MainStartup).GetField("ControlMain" & n).GetValue(Nothing)
                     ' SelectForm ties a panel to its station by the number in its name, as AddComm names it.
                     Panel.Name = "ControlMain" & n
                     StationTab.Controls.Add(Panel)
