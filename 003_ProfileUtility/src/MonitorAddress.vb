@@ -86,6 +86,9 @@ Public Class MonitorAddress
         MenuMgrTemp.D4TEnable22 = D4TSetup.SensorCkBx22.Checked
         MenuMgrTemp.D4TEnable23 = D4TSetup.SensorCkBx23.Checked
         MenuMgrTemp.D4TEnable24 = D4TSetup.SensorCkBx24.Checked
+        ' Each monitor in use is trended: InitMonitor.Graph puts it on the chart by its enable flag,
+        ' and StartD4T.Graph then shows it by its pen (AinPenCkBx11 for monitor 1 ... 64 for 24).
+        For m As Integer = 0 To 23 : CallByName(MenuMgrTemp, "AinPenCkBx" & (m \ 4 + 1) & (m Mod 4 + 1), CallType.Let, CallByName(MenuMgrTemp, "D4TEnable" & (m + 1), CallType.Get)) : Next
 
         '  Monitor Values Color is Blue
         MenuMgrTemp.ColorM1 = profile.Utility.ColorToString.Convert(System.Drawing.Color.Blue)
