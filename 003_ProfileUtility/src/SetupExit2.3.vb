@@ -408,14 +408,17 @@ Partial Public Class SetupExit2
                     MainStartup.ProfileEditorMenuItem.Visible = False
                     ControlMain.Chart1.ChartAreas(0).AxisY2.Title = "Power %"
                     ' F4tNumber is used as a one-based grid row, so controller 1 writes row 0. A
-                    ' number with no matching row throws, and the inner Catch then skips the rest
-                    ' of the block.
-                    MainStartup.DataGridView1.Rows(SetupInfoTemp.F4tNumber - 1).Cells("ProfileStatus").Value = "NA"
-                    MainStartup.DataGridView1.Rows(SetupInfoTemp.F4tNumber - 1).Cells("CurrentStep").Value = "NA"
-                    MainStartup.DataGridView1.Rows(SetupInfoTemp.F4tNumber - 1).Cells("StepTime").Value = "NA"
-                    MainStartup.DataGridView1.Rows(SetupInfoTemp.F4tNumber - 1).Cells("ActiveProfile").Value = "NA"
-                    MainStartup.DataGridView1.Rows(SetupInfoTemp.F4tNumber - 1).Cells("TotalTime").Value = "NA"
-                    MainStartup.DataGridView1.Rows(SetupInfoTemp.F4tNumber - 1).Cells("StepNumber").Value = "NA"
+                    ' controller added after the first has no row yet here (its first poll adds it
+                    ' just after), so only a row that is there is written, and the zones, pens and PV
+                    ' names below are set either way.
+                    If SetupInfoTemp.F4tNumber <= MainStartup.DataGridView1.Rows.Count Then
+                        MainStartup.DataGridView1.Rows(SetupInfoTemp.F4tNumber - 1).Cells("ProfileStatus").Value = "NA"
+                        MainStartup.DataGridView1.Rows(SetupInfoTemp.F4tNumber - 1).Cells("CurrentStep").Value = "NA"
+                        MainStartup.DataGridView1.Rows(SetupInfoTemp.F4tNumber - 1).Cells("StepTime").Value = "NA"
+                        MainStartup.DataGridView1.Rows(SetupInfoTemp.F4tNumber - 1).Cells("ActiveProfile").Value = "NA"
+                        MainStartup.DataGridView1.Rows(SetupInfoTemp.F4tNumber - 1).Cells("TotalTime").Value = "NA"
+                        MainStartup.DataGridView1.Rows(SetupInfoTemp.F4tNumber - 1).Cells("StepNumber").Value = "NA"
+                    End If
 
                     ' The trend status label and trend group are laid out differently depending on
                     ' Win10Flag, and both values set together.

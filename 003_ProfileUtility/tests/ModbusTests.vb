@@ -148,8 +148,8 @@ Public Class ModbusTests
         ComPort.Float(0, 0) = 61.5F
         ComPort.UpdateOnce(0)
         Assert.True(WaitFor.F4CommOK(ComPort))
-        ComPort.CloseConnection()
         StartupTests.ClearSavedControllers()
+        Dim Forms = Global.Profile.Utility.My.MyProject.Forms
         For k As Integer = 1 To 2
             Dim Saved As SetupInfo = F4TSetup()
             Saved.SaveFlag = GlobalVariables.Version
@@ -157,8 +157,12 @@ Public Class ModbusTests
             Saved.F4TConfig = "1" : Saved.Loop1 = "YES" : Saved.ZoneButton1 = "YES" : Saved.ZoneName1 = "Zone 1" : Saved.ZoneLoopComboBox1 = 0
             ' The bands the add form saves: the trend of a loaded panel parses them.
             Saved.BandHigh = "5" : Saved.BandLow = "-5" : Saved.BandHigh2 = "5" : Saved.BandLow2 = "-5"
+            ' Station 2 saved as Add New F4T Online saves it, while the grid holds station 1's row only:
+            ' its zone in use is put on the chart with its pen on.
+            If k = 2 Then Forms.MainStartup.DataGridView1.Rows.Clear() : Forms.MainStartup.DataGridView1.Rows.Add() : SetupExit2.SaveAdresses(Saved, New Main1, Forms.IControl2, Forms.IAlarm1_2, Forms.IAlarm2_2, Forms.ISetupGraph2, Forms.Itune2, Forms.IDataLogSetup2, Forms.ISoftAlarms2, ComPort, Forms.IProfileEditor2, Forms.IProfile1_2, Forms.IVariables2)
             Assert.True(File1.SaveXML(System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings\SettingsF4T" & k & ".XML"), Saved, GetType(SetupInfo)))
         Next
+        ComPort.CloseConnection()
 
         Dim Main As MainStartup = Global.Profile.Utility.My.MyProject.Forms.MainStartup
         Main.Show()
@@ -167,6 +171,11 @@ Public Class ModbusTests
             Do Until MainStartup.ControlMain2.ZoneValue1.Text.StartsWith("61.5") Or DateTime.Now > Deadline : Application.DoEvents() : Loop
             Assert.Same(Main.MainTab.TabPages(1), Main.MainTab.SelectedTab)
             Assert.StartsWith("61.5", MainStartup.ControlMain2.ZoneValue1.Text)
+            ' Its tab opened, station 2's trend draws the polled value.
+            Main.MainTab.SelectedTab = Main.MainTab.TabPages(2)
+            Deadline = DateTime.Now.AddSeconds(10)
+            Do Until MainStartup.ControlMain2.Chart1.Series("Zone 1").Points.Count > 0 Or DateTime.Now > Deadline : Application.DoEvents() : Loop
+            Assert.Equal(61.5, MainStartup.ControlMain2.Chart1.Series("Zone 1").Points(0).YValues(0))
         Finally
             ' The two panels are shared: they are taken out before the window disposes its tabs.
             For i As Integer = 1 To 2 : Main.MainTab.TabPages(i).Controls.Clear() : Next
