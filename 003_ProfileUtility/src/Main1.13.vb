@@ -481,7 +481,9 @@ Partial Public Class Main1
             ' Update UI for profile end
             GraphStatLbl.Text = "Profile End"
             GraphStatLbl.BackColor = Color.Yellow
-            If Cell1.ProfileButton.Text = "Text Profile End ON" Then GlobalVariables.SMSFlag = 3 : MainStartup.AlarmNumber = SetupInfoTemp.F4TRowNumber + 1
+            ' The text and the report are asked for once, for a run seen here that ended (ProcessProfileCompletion
+            ' sets ProfileCompleted only while ProfileRunFlag is set), not for a station that shows an end state at start.
+            If ProfileCompleted > 0 AndAlso Cell1.ProfileButton.Text = "Text Profile End ON" Then GlobalVariables.SMSFlag = 3 : MainStartup.AlarmNumber = SetupInfoTemp.F4TRowNumber + 1
 
             ' Log profile completion if it was completed
             If DataTimer.Enabled = True Then
@@ -501,8 +503,7 @@ Partial Public Class Main1
             HandleFTPUpload()
 
             ' The report PDF is written on the next chart tick when the automatic report is on
-            ConfigureAutoReportStatus()
-            ReportGoFlag = MainStartup.SavePDFFlag
+            If ProfileCompleted > 0 Then ConfigureAutoReportStatus() : ReportGoFlag = MainStartup.SavePDFFlag : ProfileCompleted = 0
 
             ' Handle graph mode specific actions
             HandleGraphModeActions(status)

@@ -124,6 +124,28 @@ Public Class DataLogTests
         End Try
     End Sub
 
+    ''' <summary>A station that shows Completed from the start asks for no report and no profile-end text; a run's end does.</summary>
+    <Fact>
+    Public Sub CompletedAtStartAsksForNoReportOrTextButARunsEndDoes()
+        Dim Cell As Cell1 = Forms.Cell1
+        If Cell.ProfileButton.Text <> "Text Profile End ON" Then GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Cell.ProfileButton, {EventArgs.Empty})
+        Dim Panel = MainStartup.ControlMain1
+        MainStartup.ReportSettings1.ReportCkBx = True
+        GlobalVariables.SMSFlag = 0
+        Try
+            Panel.ProfileStatusValue1.Text = "----"
+            Panel.Isloaded = True
+            Panel.ProfileStatusValue1.Text = "Completed"
+            Assert.False(Panel.ReportGoFlag)
+            Assert.Equal(0, GlobalVariables.SMSFlag)
+            RunProfileToReport(Nothing)
+            Assert.Equal(3, GlobalVariables.SMSFlag)
+        Finally
+            GlobalVariables.SMSFlag = 0
+            Cell.Close()
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Runs a profile on station 1 to its end (status Running, what During does, then Completed) and
     ''' writes its report as the panel's next chart tick does; returns the report's rows.
