@@ -1101,11 +1101,20 @@ Partial Public Class MainStartup
     Public Shared AuditfsInput As FileStream
     Public Shared AuditfsOutput As FileStream
     Public Shared strFileToEncrypt As String = ""
-    ' Shared AES transforms of Encrypt.PlainText and Decrypt.EncryptText, keyed as User.Encrypt keys its own.
+    ' AES transforms of Encrypt.PlainText and Decrypt.EncryptText, keyed as User.Encrypt keys its own: a new one on
+    ' each use, so each message starts from the key's IV (a CBC transform kept across messages chains them under Mono).
     Private Shared ReadOnly SettingsKeyIV As Byte() = New Rfc2898DeriveBytes("ENCRYPTION_KEY_PLACEHOLDER", New Byte(12) {}).GetBytes(48)
     Public Shared enc As System.Text.Encoding = System.Text.Encoding.Unicode
-    Public Shared encryptor As ICryptoTransform = Aes.Create().CreateEncryptor(SettingsKeyIV.Take(32).ToArray(), SettingsKeyIV.Skip(32).ToArray())
-    Public Shared decryptor As ICryptoTransform = Aes.Create().CreateDecryptor(SettingsKeyIV.Take(32).ToArray(), SettingsKeyIV.Skip(32).ToArray())
+    Public Shared ReadOnly Property encryptor As ICryptoTransform
+        Get
+            Return Aes.Create().CreateEncryptor(SettingsKeyIV.Take(32).ToArray(), SettingsKeyIV.Skip(32).ToArray())
+        End Get
+    End Property
+    Public Shared ReadOnly Property decryptor As ICryptoTransform
+        Get
+            Return Aes.Create().CreateDecryptor(SettingsKeyIV.Take(32).ToArray(), SettingsKeyIV.Skip(32).ToArray())
+        End Get
+    End Property
     ' Controller set-up and panel state.
     Public Shared D4TDisplayUnits As Integer = 0
     Public Shared AlarmNumber As Integer = 0

@@ -157,4 +157,18 @@ Public Class DataLogTests
         End Try
     End Function
 
+    ''' <summary>The FTP password as FTP Login saves it decrypts right each time, not only the first time in a run.</summary>
+    <Fact>
+    Public Sub FTPPasswordSavedByFTPLoginDecryptsEachTime()
+        With Forms.FTPLogin
+            .Show()
+            .FTPSiteTxBx.Text = "127.0.0.1"
+            .FTPUserNameTxBx.Text = "user"
+            .FTPPasswordTxBx.Text = "ftpPass1"
+            .ReturnBtn.PerformClick()
+        End With
+        Assert.Equal("ftpPass1", Decrypt.EncryptText(MainStartup.Menus.FTPPW))
+        Assert.Equal("ftpPass1", Decrypt.EncryptText(MainStartup.Menus.FTPPW))
+    End Sub
+
 End Class
