@@ -60,7 +60,7 @@ Public Class LoopsAndAlarmsTests
     <Fact>
     Public Sub TuneOpenLoopAnalogAndVariablesShowThePolledValuesAndFollowTheDevice()
         Dim Port = Station()
-        MainStartup.SetupInfo1.SlotCkBx11 = True : MainStartup.SetupInfo1.AnalogScale = 1
+        MainStartup.SetupInfo1.SlotCkBx11 = True : MainStartup.SetupInfo1.AnalogScale = 2
         Dim Closer = StationSetupHandlerTests.BoxCloser()
         Try
             ' Loop 1's PID block: integral, derivative, dead band, heat band, -, cool band; autotune setpoint.
@@ -73,7 +73,7 @@ Public Class LoopsAndAlarmsTests
             Show(Port, 122, 142, 165, 200, 98)
             Assert.Equal({"11", "12", "13", "14", "15", "150"}, {Forms.Itune1.IntLbl1.Text, Forms.Itune1.DerLbl1.Text, Forms.Itune1.DeadBandLbl1.Text, Forms.Itune1.HeatPBLbl1.Text, Forms.Itune1.CoolPBLbl1.Text, Forms.Itune1.AutoTuneLbl1.Text})
             Assert.Equal("Safe", Forms.IOpenLoop1.OpenLoopStatusLbl1.Text)
-            Assert.Equal("33.5", Forms.IAnalog1.AinValueLbl11.Text)
+            Assert.Equal("33.50", Forms.IAnalog1.AinValueLbl11.Text)
             Assert.Equal({"ON", "4.5"}, {Forms.IVariables1.VarBtn5.Text, Forms.IVariables1.AnalogLbl5.Text})
 
             ' A value changed on the device shows at the next poll.
