@@ -390,10 +390,10 @@ Partial Public Class Main1
            EnableLbl.Text = " ON " Then
 
             ' Set timer interval based on units
-            Dim logIntervalValue As Double = DataLogSettingsTemp.LogIntervalValue
+            Dim logIntervalValue As Double = If(DataLogSettingsTemp.LogIntervalValue <> "", DataLogSettingsTemp.LogIntervalValue, 0)
             ' Examples: 2 minutes gives 120000 ms and 1.5 hours gives 5400000 ms. Seconds of 4 or
-            ' less leave the previous Interval in place. A zero in minutes or hours gives Interval
-            ' 0, which the Windows Forms Timer rejects.
+            ' less, an empty or never-set value counting as 0, leave the previous Interval in place.
+            ' A zero in minutes or hours gives Interval 0, which the Windows Forms Timer rejects.
             Select Case DataLogSettingsTemp.UnitsCmboBx
                 Case 0 ' seconds
                     If logIntervalValue > 4 Then

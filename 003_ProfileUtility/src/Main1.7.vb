@@ -74,7 +74,7 @@ Partial Public Class Main1
         End Try
     End Sub
     Private Sub ConfigureDataLogInterval()
-        If DataLogSettingsTemp.LogIntervalValue IsNot Nothing Then
+        If DataLogSettingsTemp.LogIntervalValue <> "" Then
             Dim value = CDbl(DataLogSettingsTemp.LogIntervalValue)
             Dim interval As Integer
             Select Case DataLogSettingsTemp.UnitsCmboBx

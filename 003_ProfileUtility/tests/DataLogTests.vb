@@ -158,3 +158,44 @@ Public Class DataLogTests
     End Function
 
 End Class
+
+''' <summary>
+''' A start on the device stand-in, in a process of its own (test.sh runs each class alone): the start
+''' loads station 1's shared panel and settings, which DataLogTests set up by hand.
+''' </summary>
+Public Class DataLogRestartTests
+    Implements IClassFixture(Of ModbusDeviceFixture)
+
+    ''' <summary>
+    ''' A station whose Data Log Setup was saved with the interval left empty finishes its Load at the
+    ''' next start (the empty interval keeps the timer's 5 s), so a profile-driven log starts at Running.
+    ''' </summary>
+    <Fact>
+    Public Sub RestartWithAnEmptyLogIntervalStartsTheLogWithTheProfile()
+        Dim Folder = IO.Path.Combine(IO.Path.GetTempPath(), "DataLogTests" & Guid.NewGuid().ToString("N"))
+        StartupTests.ClearSavedControllers()
+        StartupTests.SaveController()
+        Dim Saved As New DataLogSettings With {.LogIntervalValue = "", .DataLogProfCkBx = True, .DataFileFolderPath = Folder, .DateFormat = "MM/dd/yyyy"}
+        Assert.True(File1.SaveXML(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings\DataLogSettings1.XML"), Saved, GetType(DataLogSettings)))
+        Dim Main As MainStartup = Global.Profile.Utility.My.MyProject.Forms.MainStartup
+        Dim Panel = MainStartup.ControlMain1
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Main.Show()
+        Dim Deadline = DateTime.Now.AddSeconds(10)
+        Do Until Panel.Isloaded Or DateTime.Now > Deadline : Application.DoEvents() : Loop
+        Try
+            Panel.ProfileStatusValue1.Text = "Running"
+            Assert.True(Panel.DataTimer.Enabled)
+            Assert.Equal(5000, Panel.DataTimer.Interval)
+        Finally
+            Panel.DataTimer.Enabled = False : Panel.ChartTimer.Enabled = False : Panel.Isloaded = False
+            Closer.Stop()
+            MainStartup.DataLogSettings1.DataLogProfCkBx = False
+            If Main.MainTab.TabCount > 1 Then Main.MainTab.TabPages(1).Controls.Clear()
+            Main.Close()
+            StartupTests.ClearSavedControllers()
+            If IO.Directory.Exists(Folder) Then IO.Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
+End Class
