@@ -172,11 +172,13 @@ Partial Public Class CheckforTCP
 
             ' A station at this address that answers again while its link is closed after an error
             ' (MbaxpErrorHandler) gets its link opened again; its next result then enables its
-            ' polling and clears its error (CommOK.Values).
+            ' polling and clears its error (CommOK.Values). A station removed from the network
+            ' (its SetupInfo reset to a new one, without an address) keeps its link closed.
             If isOnline Then
                 For n As Integer = 1 To 50
                     Dim Link As AxMBAXPLib.AxMbaxp = TryCast(MainStartup.NetworkTab.Controls("AxMbaxp" & n), AxMBAXPLib.AxMbaxp)
                     If Link IsNot Nothing AndAlso CBool(GetType(MainStartup).GetField("ComError" & n).GetValue(Nothing)) AndAlso Not Link.IsConnected() AndAlso
+                       GetType(MainStartup).GetField("SetupInfo" & n).GetValue(Nothing).IPAddress IsNot Nothing AndAlso
                        $"{Link.IPAddr1}.{Link.IPAddr2}.{Link.IPAddr3}.{Link.IPAddr4}" = ipAddress Then Link.OpenConnection()
                 Next
             End If

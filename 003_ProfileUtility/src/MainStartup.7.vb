@@ -613,12 +613,15 @@ Partial Public Class MainStartup
     End Sub
 
     ''' <summary>
-    ''' A station's tab follows its "Communications Enabled" cell; as in AddNewRow.AddComOK the tab
-    ''' index is the row number plus one.
+    ''' A station's tab follows its "Communications Enabled" cell; the tab is found by the row's
+    ''' F4TName, as Remove Selected F4T/F4 or PM From Network finds it (after a removal rows and
+    ''' tabs no longer line up, and a blanked row names no tab).
     ''' </summary>
     Private Sub DataGridView1_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellValueChanged
-        If e.RowIndex >= 0 AndAlso e.ColumnIndex = Enabled.Index AndAlso e.RowIndex + 1 < MainTab.TabCount Then
-            MainTab.TabPages(e.RowIndex + 1).Enabled = CBool(DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value)
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex = Enabled.Index Then
+            For s = 1 To MainTab.TabCount - 1
+                If DataGridView1.Rows(e.RowIndex).Cells("F4TName").Value = MainTab.TabPages(s).Text Then MainTab.TabPages(s).Enabled = CBool(DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value)
+            Next
         End If
     End Sub
 

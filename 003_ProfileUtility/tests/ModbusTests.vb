@@ -185,6 +185,50 @@ Public Class ModbusTests
     End Sub
 
     ''' <summary>
+    ''' Three saved F4Ts, the middle one removed through Remove Selected F4T/F4 or PM From Network
+    ''' (answered Yes): when the watch (CheckforTCP) finds its address online its link stays
+    ''' closed, and the third station's tab stays enabled.
+    ''' </summary>
+    <Fact>
+    Public Sub RemovedStationsLinkStaysClosedAndTheNextTabEnabled()
+        StartupTests.ClearSavedControllers()
+        For k As Integer = 1 To 3
+            Dim Saved As SetupInfo = F4TSetup()
+            Saved.SaveFlag = GlobalVariables.Version
+            Saved.F4tName = "Oven " & k : Saved.F4tNumber = k : Saved.ComPort = k : Saved.ComPortNumber = k : Saved.F4TRowNumber = k - 1 : Saved.ComPortArray(0) = k
+            Assert.True(File1.SaveXML(System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings\SettingsF4T" & k & ".XML"), Saved, GetType(SetupInfo)))
+        Next
+        Dim Main As MainStartup = Global.Profile.Utility.My.MyProject.Forms.MainStartup
+        Main.Show()
+        Dim Yes As New Timer With {.Interval = 300}
+        AddHandler Yes.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(F) F.GetType().Name = "MessageBoxForm").ToList().ForEach(Sub(F) F.DialogResult = DialogResult.Yes)
+        Try
+            Dim Oven3 As TabPage = Main.MainTab.TabPages(3)
+            Main.DataGridView1.CurrentCell = Main.DataGridView1.Rows(1).Cells(0)
+            Yes.Start()
+            ' No user is logged in; the item is enabled as a logged-in user's menus have it.
+            Main.RemoveF4TMenuItem.Enabled = True
+            Main.RemoveF4TMenuItem.PerformClick()
+            ' Its scheduled reads fail on the closed link (ComError2), and the watch scans its address.
+            Dim Deadline As DateTime = DateTime.Now.AddSeconds(15)
+            Do Until DateTime.Now > Deadline Or Main.AxMbaxp2.IsConnected()
+                If MainStartup.ComError2 Then CheckforTCP.F4TsAsync(MainStartup.SavedIPs)
+                Application.DoEvents()
+            Loop
+            Assert.True(MainStartup.ComError2)
+            Assert.False(Main.AxMbaxp2.IsConnected())
+            Assert.True(Oven3.Enabled)
+        Finally
+            Yes.Stop()
+            For i As Integer = 1 To Main.MainTab.TabCount - 1 : Main.MainTab.TabPages(i).Controls.Clear() : Next
+            Main.Close()
+            StartupTests.ClearSavedControllers()
+            ' The shared panels loaded here load (and poll) no more: the next start gets fresh ones.
+            MainStartup.ControlMain1 = New Main1 : MainStartup.ControlMain3 = New Main1
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' A profile made in an F4T station's editor with Create New Profile and Insert After, its
     ''' steps' time boxes left as they show (0) or typed, is sent: each step's registers hold
     ''' its type, time and setpoint (the Instant Change step's SP1).
