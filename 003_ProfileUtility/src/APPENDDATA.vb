@@ -7,7 +7,8 @@ Public Class AppendData
     ''' and "End of Datalog File", with the text in the "* Data Log Notes" column. The rows go
     ''' through WriteData.CreateCSVfile, so they also reach the backup file and StoreDataTable, and
     ''' the viewer grid is refreshed. With encryption on, the plain copy in %TEMP%\DataLogTemp is
-    ''' written, as AddUser.Note does. Any exception ends the method silently.
+    ''' written, as AddUser.Note does. An error refreshing the grid is shown in a message box; any
+    ''' other exception ends the method silently.
     ''' </summary>
     Public Shared Sub Write(controlMain As Main1, setupInfoTemp As SetupInfo, viewData As ViewData, dataLogSetup As DataLogSetup, dataLogSettingsTemp As DataLogSettings)
         Try
@@ -181,6 +182,7 @@ Public Class AppendData
                 Next
             End With
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
             _isUpdatingGrid = False
         End Try
