@@ -109,7 +109,7 @@ Public Class AddAudit
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show("The audit record could not be saved. " + ex.Message)
         End Try
     End Sub
 
@@ -194,14 +194,14 @@ Public Class AddAudit
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show("The exit audit record could not be saved. " + ex.Message)
         End Try
     End Sub
 
     Public Shared Sub SaveToCSV(DGV As DataGridView)
+        Dim Save_csv As New SaveFileDialog
         Try
             Dim fileName As String = ""
-            Dim Save_csv As New SaveFileDialog
             Save_csv.Filter = "CSV (*.csv)|*.csv"
             Save_csv.FileName = "Output.csv"
             Dim result As DialogResult = Save_csv.ShowDialog()
@@ -233,7 +233,9 @@ Public Class AddAudit
 
             For i As Integer = 1 To DGV.RowCount
                 For j As Integer = 0 To columnCount - 1
-                    output(i) &= Convert.ToString(DGV.Rows(i - 1).Cells(j).Value) & ","
+                    Dim cellText As String = Convert.ToString(DGV.Rows(i - 1).Cells(j).Value)
+                    If cellText.Contains(",") Or cellText.Contains("""") Then cellText = """" & cellText.Replace("""", """""") & """"
+                    output(i) &= cellText & ","
                 Next
             Next
 
@@ -242,6 +244,8 @@ Public Class AddAudit
             MessageBox.Show("Your file was generated and its ready for use.")
             Save_csv.Dispose()
         Catch ex As Exception
+            MessageBox.Show("It wasn't possible to write the data to the disk." + ex.Message)
+            Save_csv.Dispose()
         End Try
 
     End Sub
