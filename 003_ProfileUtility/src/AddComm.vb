@@ -677,7 +677,7 @@ Public Class AddComm
                         RowNumber = 36
                         AddMainStartup = False
                         MainStartup.ControllerExists36 = True
-                        MainStartup.ControlMain3.Name = "ControlMain36"
+                        MainStartup.ControlMain36.Name = "ControlMain36"
                     End If
                 Else
                     RowNumber = 36
@@ -727,7 +727,7 @@ Public Class AddComm
                         RowNumber = 39
                         AddMainStartup = False
                         MainStartup.ControllerExists39 = True
-                        MainStartup.ControlMain3.Name = "ControlMain39"
+                        MainStartup.ControlMain39.Name = "ControlMain39"
                     End If
                 Else
                     RowNumber = 39
@@ -916,7 +916,7 @@ Public Class AddComm
                         RowNumber = 50
                         AddMainStartup = False
                         MainStartup.ControllerExists50 = True
-                        MainStartup.ControlMain4.Name = "ControlMain50"
+                        MainStartup.ControlMain50.Name = "ControlMain50"
                     End If
                 Else
                     RowNumber = 50
@@ -1619,7 +1619,7 @@ Public Class AddComm
                 Case 48
                     Dim F4T48 = MainStartup.F4T48
                     MainStartup.ControllerExists48 = True
-                    MainStartup.LastSerialComs14 = RowNumber
+                    MainStartup.LastSerialComs48 = RowNumber
                     SerialComNumber = 0
                     For SerialComNumber = 0 To MainStartup.ComPortArray48.Length - 1
                         If MainStartup.ComPortArray48(SerialComNumber) = RowNumber Then Exit For
@@ -1632,7 +1632,7 @@ Public Class AddComm
                 Case 49
                     Dim F4T49 = MainStartup.F4T49
                     MainStartup.ControllerExists49 = True
-                    MainStartup.LastSerialComs14 = RowNumber
+                    MainStartup.LastSerialComs49 = RowNumber
                     SerialComNumber = 0
                     For SerialComNumber = 0 To MainStartup.ComPortArray49.Length - 1
                         If MainStartup.ComPortArray49(SerialComNumber) = RowNumber Then Exit For
@@ -2314,7 +2314,7 @@ Public Class AddComm
                         RowNumber = 36
                         AddMainStartup = False
                         MainStartup.ControllerExists36 = True
-                        MainStartup.ControlMain3.Name = "ControlMain36"
+                        MainStartup.ControlMain36.Name = "ControlMain36"
                     End If
                 Else
                     ' No SettingsF4T36.XML, so slot 36 is claimed, with SetupInfoTemp holding what
@@ -2365,7 +2365,7 @@ Public Class AddComm
                         RowNumber = 39
                         AddMainStartup = False
                         MainStartup.ControllerExists39 = True
-                        MainStartup.ControlMain3.Name = "ControlMain39"
+                        MainStartup.ControlMain39.Name = "ControlMain39"
                     End If
                 Else
                     ' No SettingsF4T39.XML, so slot 39 is claimed, with SetupInfoTemp holding what
@@ -2554,7 +2554,7 @@ Public Class AddComm
                         RowNumber = 50
                         AddMainStartup = False
                         MainStartup.ControllerExists50 = True
-                        MainStartup.ControlMain4.Name = "ControlMain50"
+                        MainStartup.ControlMain50.Name = "ControlMain50"
                     End If
                 Else
                     ' No SettingsF4T50.XML, so slot 50 is claimed, with SetupInfoTemp holding what
@@ -3232,7 +3232,7 @@ Public Class AddComm
                 Case 48
                     Dim F4T48 = MainStartup.F4T48
                     MainStartup.ControllerExists48 = True
-                    MainStartup.LastSerialComs14 = RowNumber
+                    MainStartup.LastSerialComs48 = RowNumber
                     SerialComNumber = 0
                     For SerialComNumber = 0 To MainStartup.ComPortArray48.Length - 1
                         If MainStartup.ComPortArray48(SerialComNumber) = RowNumber Then Exit For
@@ -3245,7 +3245,7 @@ Public Class AddComm
                 Case 49
                     Dim F4T49 = MainStartup.F4T49
                     MainStartup.ControllerExists49 = True
-                    MainStartup.LastSerialComs14 = RowNumber
+                    MainStartup.LastSerialComs49 = RowNumber
                     SerialComNumber = 0
                     For SerialComNumber = 0 To MainStartup.ComPortArray49.Length - 1
                         If MainStartup.ComPortArray49(SerialComNumber) = RowNumber Then Exit For
