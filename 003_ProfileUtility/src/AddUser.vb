@@ -52,7 +52,7 @@ Public Class AddUser
                 Else
                     ' Pads to the header width. The notes index must be below that width.
                     Array.Resize(dataRowArray, expectedColumnCount)
-                    For i As Integer = dataRowArray.Length - 1 To dataLogNotesIndex - 1 Step -1
+                    For i As Integer = dataRowArray.Length - 1 To dataLogNotesIndex Step -1
                         dataRowArray(i) = ""
                     Next
                     dataRowArray(dataLogNotesIndex) = eventNoteString
