@@ -132,8 +132,8 @@ Public Class Alarm1
         ' the same text.
         TempValue = LowAlarmLabel1.Text
         ErrorFlag = Single.TryParse(Keyboard1.Display1.Text, AdjustValue)
-        ' Only an empty entry leaves before anything is sent to the controller.
-        If Keyboard1.Display1.Text = "" Then
+        ' Only an empty or unparsable entry leaves before anything is sent to the controller.
+        If Keyboard1.Display1.Text = "" Or ErrorFlag = False Then
             ' Disposing before leaving means the next access to Keyboard1 builds a new keypad.
             Keyboard1.Dispose()
             Exit Sub
@@ -193,9 +193,12 @@ Public Class Alarm1
         ElseIf SetupInfoTemp.F4ChannelNumber < 4 And SetupInfoTemp.F4ChannelNumber <> 0 Then
             ComPort.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, 302, MainStartup.UpdateRate0)
             ' The short register holds the value times F4AlarmDivisor1, rounded to a whole number.
-            ' If the divisor is 10, 12.34 is sent as 123 and reads back as 12.3. CShort throws
-            ' OverflowException when the product leaves -32768 to 32767, for example 4000 with a
-            ' divisor of 10, and this handler has no Try around it.
+            ' If the divisor is 10, 12.34 is sent as 123 and reads back as 12.3. A rounded product
+            ' outside -32768 to 32767, for example 4000 with a divisor of 10, is not sent.
+            If Not (Math.Round(AdjustValue * ControlMain.F4AlarmDivisor1) >= Short.MinValue And Math.Round(AdjustValue * ControlMain.F4AlarmDivisor1) <= Short.MaxValue) Then
+                Keyboard1.Dispose()
+                Exit Sub
+            End If
             ComPort.set_Register(0, 0, CShort(AdjustValue * ControlMain.F4AlarmDivisor1))
             ComPort.UpdateOnce(0)
             Dim TimeoutCtr As Integer = 0
@@ -259,10 +262,10 @@ Public Class Alarm1
                 Dim ReadValue As Double = ComPort.get_Float(0, 0)
                 LowAlarmLabel1.Text = String.Format("{0:0.0}", ComPort.get_Float(0, 0))
             End If
-            ' Records TempValue as the old value and the label text after the read-back as the new
-            ' one.
-            AddAudit.Controller(ControlMain, TempValue, LowAlarmLabel1.Text, "Change Low Alarm Setpoint " & SetupInfoTemp.AlarmText1, SetupInfoTemp, DataLogSettingsTemp)
         End If
+        ' Records TempValue as the old value and the label text after the read-back as the new
+        ' one.
+        AddAudit.Controller(ControlMain, TempValue, LowAlarmLabel1.Text, "Change Low Alarm Setpoint " & SetupInfoTemp.AlarmText1, SetupInfoTemp, DataLogSettingsTemp)
         Keyboard1.Dispose()
     End Sub
 
@@ -279,7 +282,7 @@ Public Class Alarm1
         Keyboard1.ShowDialog()
         TempValue = LowAlarmLabel2.Text
         ErrorFlag = Single.TryParse(Keyboard1.Display1.Text, AdjustValue)
-        If Keyboard1.Display1.Text = "" Then
+        If Keyboard1.Display1.Text = "" Or ErrorFlag = False Then
             Keyboard1.Dispose()
             Exit Sub
         End If
@@ -315,6 +318,10 @@ Public Class Alarm1
             End If
         ElseIf SetupInfoTemp.F4ChannelNumber < 4 And SetupInfoTemp.F4ChannelNumber <> 0 Then   'IF SETUP VALUES ARE SHORT (NOT FLOAT) THEN USES THIS
             ComPort.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, 321, MainStartup.UpdateRate0)
+            If Not (Math.Round(AdjustValue * ControlMain.F4AlarmDivisor2) >= Short.MinValue And Math.Round(AdjustValue * ControlMain.F4AlarmDivisor2) <= Short.MaxValue) Then
+                Keyboard1.Dispose()
+                Exit Sub
+            End If
             ComPort.set_Register(0, 0, CShort(AdjustValue * ControlMain.F4AlarmDivisor2))
             ComPort.UpdateOnce(0)
             Dim TimeoutCtr As Integer = 0
@@ -372,14 +379,14 @@ Public Class Alarm1
 
                 LowAlarmLabel2.Text = String.Format("{0:0.0}", ComPort.get_Float(0, 0))
             End If
-            AddAudit.Controller(ControlMain, TempValue, LowAlarmLabel2.Text, "Change Low Alarm Setpoint " & SetupInfoTemp.AlarmText2, SetupInfoTemp, DataLogSettingsTemp)
         End If
+        AddAudit.Controller(ControlMain, TempValue, LowAlarmLabel2.Text, "Change Low Alarm Setpoint " & SetupInfoTemp.AlarmText2, SetupInfoTemp, DataLogSettingsTemp)
         Keyboard1.Dispose()
     End Sub
 
     ''' <summary>
     ''' Low setpoint of alarm 3. It uses the float pair at 1536 for F4ChannelNumber 0 or at 2002
-    ''' above 9. There is no short-register branch, and Load hides this group for that layout.
+    ''' otherwise. There is no short-register branch, and Load hides this group for that layout.
     ''' </summary>
     Private Sub AlarmLow3_Click(sender As Object, e As EventArgs) Handles LowAlarm3.Click
         Dim ErrorFlag As Boolean
@@ -390,13 +397,13 @@ Public Class Alarm1
         Keyboard1.ShowDialog()
         TempValue = LowAlarmLabel3.Text
         ErrorFlag = Single.TryParse(Keyboard1.Display1.Text, AdjustValue)
-        If Keyboard1.Display1.Text = "" Then
+        If Keyboard1.Display1.Text = "" Or ErrorFlag = False Then
             Keyboard1.Dispose()
             Exit Sub
         End If
         If SetupInfoTemp.F4ChannelNumber = 0 Then
             ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, 1536, 2, MainStartup.UpdateRate0)
-        ElseIf SetupInfoTemp.F4ChannelNumber > 9 Then
+        Else
             ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, 2002, 2, 2002)
         End If
 
@@ -414,9 +421,9 @@ Public Class Alarm1
 
         If (ComPort.GetResult(0) = 0) Then
             If SetupInfoTemp.F4ChannelNumber = 0 Then
-                ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, 1536, 2, MainStartup.UpdateRate0)
-            ElseIf SetupInfoTemp.F4ChannelNumber > 9 Then
-                ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, 2002, 2, 2002)
+                ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 1536, 2, MainStartup.UpdateRate0)
+            Else
+                ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 2002, 2, 2002)
             End If
             ComPort.UpdateOnce(0)
             Dim TimeoutCtr1 As Integer = 0
@@ -437,7 +444,7 @@ Public Class Alarm1
 
     ''' <summary>
     ''' Low setpoint of alarm 4. It uses the float pair at 1636 for F4ChannelNumber 0 or at 2062
-    ''' above 9, with no short-register branch, as for alarm 3.
+    ''' otherwise, with no short-register branch, as for alarm 3.
     ''' </summary>
     Private Sub LowAlarm4_Click(sender As Object, e As EventArgs) Handles LowAlarm4.Click
         Dim ErrorFlag As Boolean
@@ -448,13 +455,13 @@ Public Class Alarm1
         Keyboard1.ShowDialog()
         TempValue = LowAlarmLabel4.Text
         ErrorFlag = Single.TryParse(Keyboard1.Display1.Text, AdjustValue)
-        If Keyboard1.Display1.Text = "" Then
+        If Keyboard1.Display1.Text = "" Or ErrorFlag = False Then
             Keyboard1.Dispose()
             Exit Sub
         End If
         If SetupInfoTemp.F4ChannelNumber = 0 Then
             ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, 1636, 2, MainStartup.UpdateRate0)
-        ElseIf SetupInfoTemp.F4ChannelNumber > 9 Then
+        Else
             ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, 2062, 2, 2002)
         End If
         ComPort.set_Float(0, 0, AdjustValue)
@@ -471,9 +478,9 @@ Public Class Alarm1
 
         If (ComPort.GetResult(0) = 0) Then
             If SetupInfoTemp.F4ChannelNumber = 0 Then
-                ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, 1636, 2, MainStartup.UpdateRate0)
-            ElseIf SetupInfoTemp.F4ChannelNumber > 9 Then
-                ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, 2062, 2, 2002)
+                ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 1636, 2, MainStartup.UpdateRate0)
+            Else
+                ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 2062, 2, 2002)
             End If
             ComPort.UpdateOnce(0)
             Dim TimeoutCtr1 As Integer = 0
@@ -506,7 +513,7 @@ Public Class Alarm1
         Dim JunkString As String = Keyboard1.Display1.Text
         TempValue = HighAlarmLabel1.Text
         ErrorFlag = Single.TryParse(JunkString, AdjustValue)
-        If Keyboard1.Display1.Text = "" Then
+        If Keyboard1.Display1.Text = "" Or ErrorFlag = False Then
             Keyboard1.Dispose()
             Exit Sub
         End If
@@ -545,6 +552,10 @@ Public Class Alarm1
             ComPort.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, 303, MainStartup.UpdateRate0)
             ' F4AlarmDivisor1 scales both setpoints of alarm 1, and F4AlarmDivisor2 scales both of
             ' alarm 2. The low and high values of one alarm must scale alike.
+            If Not (Math.Round(AdjustValue * ControlMain.F4AlarmDivisor1) >= Short.MinValue And Math.Round(AdjustValue * ControlMain.F4AlarmDivisor1) <= Short.MaxValue) Then
+                Keyboard1.Dispose()
+                Exit Sub
+            End If
             ComPort.set_Register(0, 0, CShort(AdjustValue * ControlMain.F4AlarmDivisor1))
             ComPort.UpdateOnce(0)
             Dim TimeoutCtr As Integer = 0
@@ -622,7 +633,7 @@ Public Class Alarm1
         Keyboard1.Display1.Text = ""
         Keyboard1.ShowDialog()
         ErrorFlag = Single.TryParse(Keyboard1.Display1.Text, AdjustValue)
-        If Keyboard1.Display1.Text = "" Then
+        If Keyboard1.Display1.Text = "" Or ErrorFlag = False Then
             Keyboard1.Dispose()
             Exit Sub
         End If
@@ -657,6 +668,10 @@ Public Class Alarm1
             End If
         ElseIf SetupInfoTemp.F4ChannelNumber < 4 And SetupInfoTemp.F4ChannelNumber <> 0 Then
             ComPort.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, 322, MainStartup.UpdateRate0)
+            If Not (Math.Round(AdjustValue * ControlMain.F4AlarmDivisor2) >= Short.MinValue And Math.Round(AdjustValue * ControlMain.F4AlarmDivisor2) <= Short.MaxValue) Then
+                Keyboard1.Dispose()
+                Exit Sub
+            End If
             ComPort.set_Register(0, 0, CShort(AdjustValue * ControlMain.F4AlarmDivisor2))
             ComPort.UpdateOnce(0)
             Dim TimeoutCtr As Integer = 0
@@ -713,14 +728,14 @@ Public Class Alarm1
 
                 HighAlarmLabel2.Text = String.Format("{0:0.0}", ComPort.get_Float(0, 0))
             End If
-            AddAudit.Controller(ControlMain, TempValue, HighAlarmLabel2.Text, "Change High Alarm Setpoint " & SetupInfoTemp.AlarmText2, SetupInfoTemp, DataLogSettingsTemp)
-            Keyboard1.Dispose()
         End If
+        AddAudit.Controller(ControlMain, TempValue, HighAlarmLabel2.Text, "Change High Alarm Setpoint " & SetupInfoTemp.AlarmText2, SetupInfoTemp, DataLogSettingsTemp)
+        Keyboard1.Dispose()
     End Sub
 
     ''' <summary>
     ''' High setpoint of alarm 3. It uses the float pair at 1534 for F4ChannelNumber 0 or at 2000
-    ''' plus RuiOffset above 9.
+    ''' plus RuiOffset otherwise.
     ''' </summary>
     Private Sub HighAlarm3_Click(sender As Object, e As EventArgs) Handles HighAlarm3.Click
         Dim ErrorFlag As Boolean
@@ -731,13 +746,13 @@ Public Class Alarm1
         Keyboard1.ShowDialog()
         TempValue = HighAlarmLabel3.Text
         ErrorFlag = Single.TryParse(Keyboard1.Display1.Text, AdjustValue)
-        If Keyboard1.Display1.Text = "" Then
+        If Keyboard1.Display1.Text = "" Or ErrorFlag = False Then
             Keyboard1.Dispose()
             Exit Sub
         End If
         If SetupInfoTemp.F4ChannelNumber = 0 Then
             ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, 1534, 2, MainStartup.UpdateRate0)
-        ElseIf SetupInfoTemp.F4ChannelNumber > 9 Then
+        Else
             ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, 2000 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
         End If
         ComPort.set_Float(0, 0, AdjustValue)
@@ -754,9 +769,9 @@ Public Class Alarm1
 
         If (ComPort.GetResult(0) = 0) Then
             If SetupInfoTemp.F4ChannelNumber = 0 Then
-                ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, 1534, 2, MainStartup.UpdateRate0)
-            ElseIf SetupInfoTemp.F4ChannelNumber > 9 Then
-                ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, 2000 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
+                ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 1534, 2, MainStartup.UpdateRate0)
+            Else
+                ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 2000 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
             End If
             ComPort.UpdateOnce(0)
             Dim TimeoutCtr1 As Integer = 0
@@ -777,7 +792,7 @@ Public Class Alarm1
 
     ''' <summary>
     ''' High setpoint of alarm 4. It uses the float pair at 1634 for F4ChannelNumber 0 or at 2060
-    ''' plus RuiOffset above 9.
+    ''' plus RuiOffset otherwise.
     ''' </summary>
     Private Sub HighAlarm4_Click(sender As Object, e As EventArgs) Handles HighAlarm4.Click
         Dim ErrorFlag As Boolean
@@ -788,14 +803,14 @@ Public Class Alarm1
         Keyboard1.ShowDialog()
         TempValue = HighAlarmLabel4.Text
         ErrorFlag = Single.TryParse(Keyboard1.Display1.Text, AdjustValue)
-        If Keyboard1.Display1.Text = "" Then
+        If Keyboard1.Display1.Text = "" Or ErrorFlag = False Then
             Keyboard1.Dispose()
             Exit Sub
         End If
 
         If SetupInfoTemp.F4ChannelNumber = 0 Then
             ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, 1634, 2, MainStartup.UpdateRate0)
-        ElseIf SetupInfoTemp.F4ChannelNumber > 9 Then
+        Else
             ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, 2060 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
         End If
         ComPort.set_Float(0, 0, AdjustValue)
@@ -812,9 +827,9 @@ Public Class Alarm1
 
         If (ComPort.GetResult(0) = 0) Then
             If SetupInfoTemp.F4ChannelNumber = 0 Then
-                ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, 1634, 2, MainStartup.UpdateRate0)
-            ElseIf SetupInfoTemp.F4ChannelNumber > 9 Then
-                ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, 2060 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
+                ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 1634, 2, MainStartup.UpdateRate0)
+            Else
+                ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 2060 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
             End If
             ComPort.UpdateOnce(0)
             Dim TimeoutCtr1 As Integer = 0
