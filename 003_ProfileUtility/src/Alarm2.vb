@@ -126,10 +126,9 @@ Public Class Alarm2
         ' The label text is captured as the previous value for the audit entry.
         TempValue = HighAlarmLabel5.Text
 
-        ' Text that does not parse is still not empty. TryParse then leaves SetpointFloat at 0,
-        ' and 0 is what gets written.
+        ' Text that does not parse is not sent, so a value is written only when it parses.
         Single.TryParse(Keyboard1.Display1.Text, SetpointFloat)
-        If Keyboard1.Display1.Text <> "" Then
+        If Keyboard1.Display1.Text <> "" AndAlso Single.TryParse(Keyboard1.Display1.Text, SetpointFloat) Then
             ' A Single takes two 16-bit registers, so the count is 2 and the float goes in at
             ' index 0.
             ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, (1734), 2, MainStartup.UpdateRate0)
@@ -150,10 +149,10 @@ Public Class Alarm2
             ' CommError is cleared only when the write finished before the limit.
             If Timeout < MainStartup.TimeoutCount Then ControlMain.CommError = False
 
+            ' The audit entry is written only when a value was sent, because it sits inside the
+            ' If.
+            AddAudit.Controller(ControlMain, TempValue, SetpointFloat.ToString(), "Change High Alarm Setpoint 5", SetupInfoTemp, DataLogSettingsTemp)
         End If
-        ' The audit entry is written whether or not a value was sent, because it sits outside the
-        ' If.
-        AddAudit.Controller(ControlMain, TempValue, HighAlarmLabel5.Text, "Change High Alarm Setpoint 5", SetupInfoTemp, DataLogSettingsTemp)
     End Sub
 
     ''' <summary>
@@ -201,7 +200,7 @@ Public Class Alarm2
         TempValue = LowAlarmLabel5.Text
 
         Single.TryParse(Keyboard1.Display1.Text, SetpointFloat)
-        If Keyboard1.Display1.Text <> "" Then
+        If Keyboard1.Display1.Text <> "" AndAlso Single.TryParse(Keyboard1.Display1.Text, SetpointFloat) Then
             ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, (1736), 2, MainStartup.UpdateRate0)
             ComPort.set_Float(0, 0, SetpointFloat)
             ComPort.UpdateOnce(0)
@@ -214,8 +213,8 @@ Public Class Alarm2
                 End If
             End While
             If Timeout < MainStartup.TimeoutCount Then ControlMain.CommError = False
+            AddAudit.Controller(ControlMain, TempValue, SetpointFloat.ToString(), "Change Low Alarm Setpoint 5", SetupInfoTemp, DataLogSettingsTemp)
         End If
-        AddAudit.Controller(ControlMain, TempValue, LowAlarmLabel5.Text, "Change Low Alarm Setpoint 5", SetupInfoTemp, DataLogSettingsTemp)
     End Sub
 
     ''' <summary>
@@ -233,7 +232,7 @@ Public Class Alarm2
         TempValue = LowAlarmLabel6.Text
 
         Single.TryParse(Keyboard1.Display1.Text, SetpointFloat)
-        If Keyboard1.Display1.Text <> "" Then
+        If Keyboard1.Display1.Text <> "" AndAlso Single.TryParse(Keyboard1.Display1.Text, SetpointFloat) Then
             ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, (1836), 2, MainStartup.UpdateRate0)
             ComPort.set_Float(0, 0, SetpointFloat)
             ComPort.UpdateOnce(0)
@@ -246,8 +245,8 @@ Public Class Alarm2
                 End If
             End While
             If Timeout < MainStartup.TimeoutCount Then ControlMain.CommError = False
+            AddAudit.Controller(ControlMain, TempValue, SetpointFloat.ToString(), "Change Low Alarm Setpoint 6", SetupInfoTemp, DataLogSettingsTemp)
         End If
-        AddAudit.Controller(ControlMain, TempValue, LowAlarmLabel6.Text, "Change Low Alarm Setpoint 6", SetupInfoTemp, DataLogSettingsTemp)
     End Sub
 
     ''' <summary>
@@ -264,7 +263,7 @@ Public Class Alarm2
         TempValue = LowAlarmLabel7.Text
 
         Single.TryParse(Keyboard1.Display1.Text, SetpointFloat)
-        If Keyboard1.Display1.Text <> "" Then
+        If Keyboard1.Display1.Text <> "" AndAlso Single.TryParse(Keyboard1.Display1.Text, SetpointFloat) Then
             ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, (1936), 2, MainStartup.UpdateRate0)
             ComPort.set_Float(0, 0, SetpointFloat)
             ComPort.UpdateOnce(0)
@@ -277,8 +276,8 @@ Public Class Alarm2
                 End If
             End While
             If Timeout < MainStartup.TimeoutCount Then ControlMain.CommError = False
+            AddAudit.Controller(ControlMain, TempValue, SetpointFloat.ToString(), "Change Low Alarm Setpoint 7", SetupInfoTemp, DataLogSettingsTemp)
         End If
-        AddAudit.Controller(ControlMain, TempValue, LowAlarmLabel7.Text, "Change Low Alarm Setpoint 7", SetupInfoTemp, DataLogSettingsTemp)
     End Sub
 
     ''' <summary>
@@ -295,7 +294,7 @@ Public Class Alarm2
         TempValue = LowAlarmLabel8.Text
 
         Single.TryParse(Keyboard1.Display1.Text, SetpointFloat)
-        If Keyboard1.Display1.Text <> "" Then
+        If Keyboard1.Display1.Text <> "" AndAlso Single.TryParse(Keyboard1.Display1.Text, SetpointFloat) Then
             ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, (2036), 2, MainStartup.UpdateRate0)
             ComPort.set_Float(0, 0, SetpointFloat)
             ComPort.UpdateOnce(0)
@@ -308,8 +307,8 @@ Public Class Alarm2
                 End If
             End While
             If Timeout < MainStartup.TimeoutCount Then ControlMain.CommError = False
+            AddAudit.Controller(ControlMain, TempValue, SetpointFloat.ToString(), "Change Low Alarm Setpoint 8", SetupInfoTemp, DataLogSettingsTemp)
         End If
-        AddAudit.Controller(ControlMain, TempValue, LowAlarmLabel8.Text, "Change Low Alarm Setpoint 8", SetupInfoTemp, DataLogSettingsTemp)
     End Sub
 
     ''' <summary>
@@ -326,7 +325,7 @@ Public Class Alarm2
         TempValue = HighAlarmLabel6.Text
 
         Single.TryParse(Keyboard1.Display1.Text, SetpointFloat)
-        If Keyboard1.Display1.Text <> "" Then
+        If Keyboard1.Display1.Text <> "" AndAlso Single.TryParse(Keyboard1.Display1.Text, SetpointFloat) Then
             ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, (1834), 2, MainStartup.UpdateRate0)
             ComPort.set_Float(0, 0, SetpointFloat)
             ComPort.UpdateOnce(0)
@@ -339,8 +338,8 @@ Public Class Alarm2
                 End If
             End While
             If Timeout < MainStartup.TimeoutCount Then ControlMain.CommError = False
+            AddAudit.Controller(ControlMain, TempValue, SetpointFloat.ToString(), "Change High Alarm Setpoint 6", SetupInfoTemp, DataLogSettingsTemp)
         End If
-        AddAudit.Controller(ControlMain, TempValue, HighAlarmLabel6.Text, "Change High Alarm Setpoint 6", SetupInfoTemp, DataLogSettingsTemp)
     End Sub
 
     ''' <summary>
@@ -357,7 +356,7 @@ Public Class Alarm2
         TempValue = HighAlarmLabel7.Text
 
         Single.TryParse(Keyboard1.Display1.Text, SetpointFloat)
-        If Keyboard1.Display1.Text <> "" Then
+        If Keyboard1.Display1.Text <> "" AndAlso Single.TryParse(Keyboard1.Display1.Text, SetpointFloat) Then
             ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, (1934), 2, MainStartup.UpdateRate0)
             ComPort.set_Float(0, 0, SetpointFloat)
             ComPort.UpdateOnce(0)
@@ -370,8 +369,8 @@ Public Class Alarm2
                 End If
             End While
             If Timeout < MainStartup.TimeoutCount Then ControlMain.CommError = False
+            AddAudit.Controller(ControlMain, TempValue, SetpointFloat.ToString(), "Change High Alarm Setpoint 7", SetupInfoTemp, DataLogSettingsTemp)
         End If
-        AddAudit.Controller(ControlMain, TempValue, HighAlarmLabel7.Text, "Change High Alarm Setpoint 7", SetupInfoTemp, DataLogSettingsTemp)
     End Sub
 
     ''' <summary>
@@ -388,7 +387,7 @@ Public Class Alarm2
         TempValue = HighAlarmLabel8.Text
 
         Single.TryParse(Keyboard1.Display1.Text, SetpointFloat)
-        If Keyboard1.Display1.Text <> "" Then
+        If Keyboard1.Display1.Text <> "" AndAlso Single.TryParse(Keyboard1.Display1.Text, SetpointFloat) Then
             ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, (2034), 2, MainStartup.UpdateRate0)
             ComPort.set_Float(0, 0, SetpointFloat)
             ComPort.UpdateOnce(0)
@@ -401,8 +400,8 @@ Public Class Alarm2
                 End If
             End While
             If Timeout < MainStartup.TimeoutCount Then ControlMain.CommError = False
+            AddAudit.Controller(ControlMain, TempValue, SetpointFloat.ToString(), "Change High Alarm Setpoint 8", SetupInfoTemp, DataLogSettingsTemp)
         End If
-        AddAudit.Controller(ControlMain, TempValue, HighAlarmLabel8.Text, "Change High Alarm Setpoint 8", SetupInfoTemp, DataLogSettingsTemp)
     End Sub
 
     ''' <summary>
