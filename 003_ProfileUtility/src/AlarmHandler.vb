@@ -124,7 +124,7 @@ Partial Public Class AlarmHandler
         ' Change Zone background colors
         zone.AlarmGroup.BackColor = SystemColors.Control
 
-        _alarmGraphic.Visible = True
+        _alarmGraphic.Visible = False
         ' Resetting IsSilenced lets the next trip of this zone beep again.
         zone.IsSilenced = False
 
