@@ -30,10 +30,10 @@ Partial Class Analog
             For Each lbl As Label In allLabels
                 If lbl.Visible Then
                     hasVisibleControls = True
-                    minX = Math.Min(minX, lbl.Left)
-                    minY = Math.Min(minY, lbl.Top)
-                    maxX = Math.Max(maxX, lbl.Left + lbl.Width)
-                    maxY = Math.Max(maxY, lbl.Top + lbl.Height)
+                    minX = Math.Min(minX, lbl.Left - Me.AutoScrollPosition.X)
+                    minY = Math.Min(minY, lbl.Top - Me.AutoScrollPosition.Y)
+                    maxX = Math.Max(maxX, lbl.Left - Me.AutoScrollPosition.X + lbl.Width)
+                    maxY = Math.Max(maxY, lbl.Top - Me.AutoScrollPosition.Y + lbl.Height)
                 End If
             Next
             
@@ -125,8 +125,8 @@ Partial Class Analog
                 ' CInt rounds to the nearest integer and sends halves to the even number. With
                 ' GridSize 20, an x of 35 gives 1.75, then 2, then 40. An x of 30 gives 1.5, then
                 ' 2, then 40. An x of 50 gives 2.5, then 2, then 40.
-                posX = CInt(e.X / CDbl(GridSize)) * GridSize
-                posY = CInt(e.Y / CDbl(GridSize)) * GridSize
+                posX = CInt((e.X + Me.HorizontalScroll.Value) / CDbl(GridSize)) * GridSize - Me.HorizontalScroll.Value
+                posY = CInt((e.Y + Me.VerticalScroll.Value) / CDbl(GridSize)) * GridSize - Me.VerticalScroll.Value
             Else
                 ' This is reached in the label-moving mode that is on while the grid is off. Here
                 ' the label follows the mouse pixel by pixel with no snapping.
