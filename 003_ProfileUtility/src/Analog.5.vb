@@ -152,7 +152,9 @@ Partial Public Class Analog
                     ' its original one.
                     Dim requiredY As Integer = previousLabel.Top + previousLabel.Height + 5
 
-                    If newY < requiredY Then
+                    Dim overlapsHorizontally As Boolean = newX < previousLabel.Left + previousLabel.Width AndAlso previousLabel.Left < newX + currentLabel.Width
+
+                    If overlapsHorizontally AndAlso newY < requiredY Then
                         newY = requiredY
                         movedCount += 1
                     End If
