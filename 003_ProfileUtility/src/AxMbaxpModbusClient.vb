@@ -197,7 +197,7 @@ Public Class AxMbaxpModbusClient
 
         Try
             ' Wait for operation to complete
-            While _axMbaxpControl.IsBusy(0) And busyCounter < maxWaitTime
+            While _axMbaxpControl.IsBusy(_handle) And busyCounter < maxWaitTime
                 busyCounter += 1
 
                 ' A timeout marks failure but does not return early, so the result code is still
@@ -210,7 +210,7 @@ Public Class AxMbaxpModbusClient
             End While
 
             ' Check result
-            result = _axMbaxpControl.GetResult(0)
+            result = _axMbaxpControl.GetResult(_handle)
             ' Any nonzero result code counts as failure, even when the busy wait ended in time.
             If result <> 0 Then
                 success = False
