@@ -111,6 +111,14 @@ Public Class BarcodeMap
                 End Using
                 ' Only the first table in the XML is used.
                 ProductTable = output.Tables(0)
+                ' Profiles listed beyond the saved columns get new columns of empty strings.
+                While ProductTable.Columns.Count < ProfileLstBx.Items.Count
+                    Dim col As Integer = ProductTable.Columns.Count
+                    ProductTable.Columns.Add()
+                    For J As Integer = 0 To ProductTable.Rows.Count - 1
+                        ProductTable.Rows(J)(col) = ""
+                    Next
+                End While
             Else
 
 
@@ -159,20 +167,29 @@ Public Class BarcodeMap
     End Sub
 
     ''' <summary>
-    ''' The new product goes to the row equal to its list position. This assumes the listed products
-    ''' of the profile fill rows 0 upward without gaps, and that no profile holds more products than
-    ''' the table has rows.
+    ''' The new product goes to the first free row in the column of the selected profile. When the
+    ''' column has no free row, nothing is added.
     ''' </summary>
     Private Sub AddBtn_Click(sender As Object, e As EventArgs) Handles AddBtn.Click
 
 
-        ProductLstBx.Items.Add(ProductNameTxBx.Text)
+        Dim index As Integer = -1
+        For J As Integer = 0 To ProductTable.Rows.Count - 1
+            If ProductTable.Rows(J)(ProfileLstBx.SelectedIndex).ToString = "" Then
+                index = J
+                Exit For
+            End If
+        Next
 
-        Dim index As Integer = ProductLstBx.Items.Count - 1
+        If index <> -1 Then
+            ProductLstBx.Items.Add(ProductNameTxBx.Text)
 
-        ProductTable.Rows(index)(ProfileLstBx.SelectedIndex) = ProductNameTxBx.Text
+            ProductTable.Rows(index)(ProfileLstBx.SelectedIndex) = ProductNameTxBx.Text
 
-        ProductNameTxBx.Text = ""
+            ProductNameTxBx.Text = ""
+        Else
+            MessageBox.Show("No free product slot for this profile.")
+        End If
 
 
     End Sub
@@ -206,7 +223,12 @@ Public Class BarcodeMap
 
         If ProductLstBx.SelectedIndex <> -1 Then
 
-            ProductTable.Rows(ProductLstBx.SelectedIndex)(ProfileLstBx.SelectedIndex) = ""
+            For J As Integer = 0 To ProductTable.Rows.Count - 1
+                If ProductTable.Rows(J)(ProfileLstBx.SelectedIndex).ToString = ProductLstBx.SelectedItem.ToString Then
+                    ProductTable.Rows(J)(ProfileLstBx.SelectedIndex) = ""
+                    Exit For
+                End If
+            Next
 
             ProductLstBx.Items.RemoveAt(ProductLstBx.SelectedIndex)
 
@@ -487,7 +509,7 @@ Public Class BarcodeMap
             MainStartup.Menus.Product37(K) = SetupInfoTemp.Product37(K)
             MainStartup.Menus.Product38(K) = SetupInfoTemp.Product38(K)
             MainStartup.Menus.Product39(K) = SetupInfoTemp.Product39(K)
-            MainStartup.Menus.Product39(K) = SetupInfoTemp.Product40(K)
+            MainStartup.Menus.Product40(K) = SetupInfoTemp.Product40(K)
         Next
         ''''''''''''''''''''''''''''''''''''''''''''''''''''
         ''''''Save the local setup xml file '''''''''''''''''
