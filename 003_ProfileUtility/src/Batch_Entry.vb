@@ -208,11 +208,11 @@ Public Class Batch_Entry
                 Dim moveIndex As Integer = 0
                 ' Only Nothing counts as a free target. A cell holding an empty or blank string is
                 ' treated as filled.
-                While moveIndex < rowCount AndAlso BatchEntryGV.Rows(moveIndex).Cells(columnIndex).Value IsNot Nothing
+                While moveIndex < targetRow AndAlso BatchEntryGV.Rows(moveIndex).Cells(columnIndex).Value IsNot Nothing
                     moveIndex += 1
                 End While
                 ' If an empty cell is found, move the data
-                If moveIndex < rowCount Then
+                If moveIndex < targetRow Then
                     BatchEntryGV.Rows(moveIndex).Cells(columnIndex).Value = value
                     BatchEntryGV.Rows(targetRow).Cells(columnIndex).Value = Nothing
                 End If
