@@ -44,7 +44,7 @@ Public Class Cell1
         '  Do Not block the main thread
         If Me.rtbReceived.InvokeRequired Then
             Dim x As New SetTextCallback(AddressOf ReceivedText)
-            Me.Invoke(x, New Object() {(text)})
+            Me.BeginInvoke(x, New Object() {(text)})
         Else
             Me.rtbReceived.Text &= [text]   '  add the text to the data view
             If rtbReceived.Text.Contains("REC") And (rtbReceived.Text.Contains("S1") Or rtbReceived.Text.Contains("s1") Or
@@ -100,10 +100,15 @@ Public Class Cell1
                 Flag8 = False
                 Dim PhoneNumberStart As String = "+"
                 Dim NumberLocation As Integer = InStr(10, rtbReceived.Text, PhoneNumberStart, CompareMethod.Text)
-                Incoming = Trim(rtbReceived.Text) ' Entire message 
-                Incoming = Strings.Left(rtbReceived.Text, NumberLocation + 11) '   Left directional parsing
-                Incoming = Microsoft.VisualBasic.Right(Incoming, 10) ' Right directional parsing
-                Incoming = System.Text.RegularExpressions.Regex.Replace(Incoming, "[^0-9]", "") ' Phone number digits only
+                If NumberLocation = 0 Then
+                    Flag3 = False
+                    Flag2 = True
+                Else
+                    Incoming = Trim(rtbReceived.Text) ' Entire message 
+                    Incoming = Strings.Left(rtbReceived.Text, NumberLocation + 11) '   Left directional parsing
+                    Incoming = Microsoft.VisualBasic.Right(Incoming, 10) ' Right directional parsing
+                    Incoming = System.Text.RegularExpressions.Regex.Replace(Incoming, "[^0-9]", "") ' Phone number digits only
+                End If
                 rtbReceived.Text = Nothing
             End If
             If rtbReceived.Text.Contains("CMGD") Then
@@ -238,13 +243,13 @@ Public Class Cell1
             End If
             Dim PartButtonStatus As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Setup1", "PartButton", Nothing)
             Dim DisplayPartTemp As String = ""
-            DisplayPartTemp = vbCrLf & "Part Temp=" & Microsoft.VisualBasic.Left(MainStartup.ControlMain1.ZoneValue3.Text, 4) & ScreenUnit 'pull blank screen if part data does not exist.
+            DisplayPartTemp = vbCrLf & "Part Temp=" & Microsoft.VisualBasic.Left(ControlMain.ZoneValue3.Text, 4) & ScreenUnit 'pull blank screen if part data does not exist.
             If PartButtonStatus = "NO" Then
                 DisplayPartTemp = ""
             End If
             Dim HumidityButtonStatus As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Setup1", "HumidityButton", Nothing)
             Dim DisplayHumidity As String = ""
-            DisplayHumidity = vbCrLf & "Humidity=" & Microsoft.VisualBasic.Left(MainStartup.ControlMain1.ZoneValue2.Text, 2) & "% RH"
+            DisplayHumidity = vbCrLf & "Humidity=" & Microsoft.VisualBasic.Left(ControlMain.ZoneValue2.Text, 2) & "% RH"
             If HumidityButtonStatus = "NO" Then
                 DisplayHumidity = ""
             End If
