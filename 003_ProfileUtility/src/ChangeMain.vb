@@ -126,8 +126,8 @@ Public Class ChangeMain
         ' An empty name text on the matching MainStartup field also skips scheduling, even when
         ' F4tNumber is in range.
         If Info <> "" Then
-            ' The empty Catch swallows any exception. If one call throws, every read after it in
-            ' this block is never scheduled, and nothing reports it. The second Try still runs,
+            ' The Catch reports any exception. If one call throws, every read after it in
+            ' this block is never scheduled. The second Try still runs,
             ' because it is a separate block.
             Try
                 ' Channel 0 reads two registers per zone temperature and includes zone 3. Channels
@@ -474,7 +474,9 @@ Public Class ChangeMain
                     ComPort.ReadHoldingRegisters(223, Temp, ControlMain.AnalogInAddr64, 2, MainStartup.UpdateRate1)
                 End If
 
-            Catch : End Try
+            Catch ex As Exception
+                MsgBox("Register polling setup was not completed: " & ex.Message, MsgBoxStyle.Exclamation)
+            End Try
             ' This is kept as its own Try so a failure in the long list above cannot stop the
             ' step, profile status and alarm reads from being scheduled.
             Try
@@ -533,7 +535,9 @@ Public Class ChangeMain
                 If SetupInfoTemp.F4ChannelNumber > 9 Then
                     ComPort.ReadHoldingRegisters(15, SetupInfoTemp.NetworkAddr, ControlMain.AlarmStatus2Addr + Offset, 1, MainStartup.UpdateRate8)
                 End If
-            Catch : End Try
+            Catch ex As Exception
+                MsgBox("Profile status, step and alarm polling setup was not completed: " & ex.Message, MsgBoxStyle.Exclamation)
+            End Try
         End If
         ' This step runs whether or not a controller name was found above, so a zero or unknown
         ' F4tNumber still reaches the enable calls. Channel values 1 to 3 take this branch. So do
