@@ -27,18 +27,25 @@ Public Class ChangePassword
     Private Sub SubmitBtn_Click(sender As Object, e As EventArgs) Handles SubmitBtn.Click
         DialogResult = DialogResult.Cancel
         If ValidatePassword(NewPWTxBx.Text, 8, 1, 1, 1, 1) Then
-            If NewPWTxBx.Text = ConfirmPWTxBx.Text And CurrentPinTxBx.Text = NewPinTxBx.Text Then
+            If NewPWTxBx.Text = ConfirmPWTxBx.Text And CurrentPinTxBx.Text = MainStartup.CurrentPIN Then
                 Dim SettingsDir As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
                 Dim today As DateTime = DateTime.Now
                 Dim CreatedTime As String = today.ToLongDateString()
                 MainStartup.NewPassword = NewPWTxBx.Text
+                Dim Updated As Boolean = False
                 For Each LoginRow As DataRow In MainStartup.UserTable.Rows
                     If (CurrentPWTxBx.Text = User.Decrypt(LoginRow.Item("Password").ToString())) And (MainStartup.CurrentUser = User.Decrypt(LoginRow.Item("UserName").ToString)) Then
                         LoginRow("Password") = User.Encrypt(ConfirmPWTxBx.Text).ToString()
                         LoginRow("CreateTime") = User.Encrypt(CreatedTime)
                         LoginRow("Pin") = User.Encrypt(NewPinTxBx.Text).ToString()
+                        Updated = True
                     End If
                 Next
+                If Not Updated Then
+                    MessageBox.Show("Current password is incorrect")
+                    Me.Close()
+                    Return
+                End If
                 MainStartup.UserTable.WriteXmlSchema(SettingsDir + "\Users_sh.xml")
                 MainStartup.UserTable.WriteXml(SettingsDir + "\Users_dt.xml")
                 If NewPinTxBx.Text = "" Then
@@ -97,7 +104,7 @@ Public Class ChangePassword
             ConfirmPWTxBx.UseSystemPasswordChar = False
             NewPWTxBx.UseSystemPasswordChar = False
         Else
-            NewPWTxBx.UseSystemPasswordChar = True
+            NewPinTxBx.UseSystemPasswordChar = True
             ShowPWBtn.BackColor = Color.Transparent
             ConfirmPWTxBx.UseSystemPasswordChar = True
             NewPWTxBx.UseSystemPasswordChar = True
