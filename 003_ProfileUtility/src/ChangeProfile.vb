@@ -87,6 +87,7 @@ Public Class ChangeProfile
             If SetupInfoTemp.F4ChannelNumber = 0 Then
                 ComPort.UpdateEnable(15)
                 ComPort.UpdateEnable(7)
+                ComPort.UpdateEnable(24)
             End If
             If SetupInfoTemp.F4ChannelNumber > 9 Then ComPort.UpdateEnable(15)
         Catch ex As Exception
