@@ -2,8 +2,8 @@ Imports System.Windows.Forms.DataVisualization.Charting
 
 Public Class Check
     Public Shared Sub RightAxis(SetupInfoTemp As SetupInfo, ControlMain As Main1)
-        ' Any exception is swallowed, so a failure partway through leaves the axis and label
-        ' changes made before it in place, and nothing reaches the caller.
+        ' Any exception is passed on to the caller, but a failure partway through leaves the axis
+        ' and label changes made before it in place.
         Try
             ' FoundR is only ever set True, so any single hit shows the axis and the order of the
             ' checks does not matter.
@@ -149,7 +149,7 @@ Public Class Check
             ControlMain.Chart1.Series("Zone 1").YAxisType = AxisType.Secondary
             ControlMain.Chart1.Series("Zone 1").YAxisType = AxisType.Primary
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
