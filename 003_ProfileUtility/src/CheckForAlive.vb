@@ -14,7 +14,7 @@ Public Class CheckForAlive
                 Dim timeoo As Integer = 500   'time out in milliseconds
                 Dim ByteSplit = ScanAddress.Split(".")
                 'create udp connection to port
-                Dim udpClient As New UdpClient(portNum)
+                Using udpClient As New UdpClient(portNum)
                 'broadcast IP is provided  (Ignoring the Subnet Mask)
                 Dim BroecastIp As String = ByteSplit(0) + "." + ByteSplit(1) + "." + ByteSplit(2) + ".255"
                 'create broadcast end point
@@ -84,6 +84,7 @@ Public Class CheckForAlive
 
                 Next
 
+                End Using
             End If
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
