@@ -16,6 +16,7 @@ Public Class CheckSingleSP
                 ComPort.ReadHoldingRegisters(0, SlaveAddress, ControlMain.CascadeSingleSPAddr1, 1, MainStartup.UpdateRate0)
                 ComPort.UpdateOnce(0)
                 Dim I = 0
+                Dim CommErrorOnEntry = ControlMain.CommError
                 ' TimeoutCount limits the number of passes, not elapsed time, because the loop
                 ' polls IsBusy with no delay. The loop is skipped entirely when CommError is
                 ' already True on entry.
@@ -30,17 +31,20 @@ Public Class CheckSingleSP
                     ControlMain.CommError = False
                 End If
                 ' Register(0, 0) is read even after a timeout, so it then holds whatever handle 0
-                ' last received. Only 62 and 63 are acted on. Any other value leaves SingleSP1 and
+                ' last received; it is acted on only when this read completed. Only 62 and 63 are
+                ' acted on. Any other value, or an incomplete read, leaves SingleSP1 and
                 ' the check box as they were, and the labels below follow that earlier state.
                 Dim CheckSingleSP = ComPort.Register(0, 0)
-                Select Case CheckSingleSP
-                    Case 62
-                        Control.SingleSPCkBx1.Checked = False
-                        ControlMain.SingleSP1 = False
-                    Case 63
-                        Control.SingleSPCkBx1.Checked = True
-                        ControlMain.SingleSP1 = True
-                End Select
+                If Not CommErrorOnEntry And I < MainStartup.TimeoutCount Then
+                    Select Case CheckSingleSP
+                        Case 62
+                            Control.SingleSPCkBx1.Checked = False
+                            ControlMain.SingleSP1 = False
+                        Case 63
+                            Control.SingleSPCkBx1.Checked = True
+                            ControlMain.SingleSP1 = True
+                    End Select
+                End If
                 If ControlMain.SingleSP1 = True Then
                     ControlMain.TargetSPLbl1.Text = ControlMain.CascadeSecInput1 & vbNewLine & "Profile Target SP"
                     ControlMain.CurrentSPLbl1.Text = ControlMain.CascadeSecInput1 & vbNewLine & "Profile Current SP"
@@ -253,6 +257,7 @@ Public Class CheckSingleSP
             ComPort.ReadHoldingRegisters(0, SlaveAddress, ControlMain.CascadeSingleSPAddr2, 1, MainStartup.UpdateRate0) 'single SP ppl2
             ComPort.UpdateOnce(0)
             Dim I = 0
+            Dim CommErrorOnEntry = ControlMain.CommError
             Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount And ControlMain.CommError = False
                 I += 1
                 If I = MainStartup.TimeoutCount Then
@@ -266,16 +271,18 @@ Public Class CheckSingleSP
                 ControlMain.CommError = False
             End If
             Dim CheckSingleSP = ComPort.Register(0, 0)
-            ' Only 62 and 63 change SingleSP2 and the check box. Any other value keeps the
-            ' previous state.
-            Select Case CheckSingleSP
-                Case 62
-                    Control.SingleSPCkBx2.Checked = False
-                    ControlMain.SingleSP2 = False
-                Case 63
-                    Control.SingleSPCkBx2.Checked = True
-                    ControlMain.SingleSP2 = True
-            End Select
+            ' Only 62 and 63 change SingleSP2 and the check box, and only when this read
+            ' completed. Any other value, or an incomplete read, keeps the previous state.
+            If Not CommErrorOnEntry And I < MainStartup.TimeoutCount Then
+                Select Case CheckSingleSP
+                    Case 62
+                        Control.SingleSPCkBx2.Checked = False
+                        ControlMain.SingleSP2 = False
+                    Case 63
+                        Control.SingleSPCkBx2.Checked = True
+                        ControlMain.SingleSP2 = True
+                End Select
+            End If
             If ControlMain.SingleSP2 = True Then
                 Try
                     ControlMain.Chart1.Series("PID 2 Current SP").LegendText = ControlMain.CascadeSecInput2 & " Current SP"
