@@ -535,6 +535,7 @@ Partial Public Class CheckforTCP
                     Dim completedTask = Await Task.WhenAny(pingTask, cancellationTask)
 
                     If completedTask Is cancellationTask Then
+                        cancellationToken.ThrowIfCancellationRequested()
                         ' Timeout fired before ping replied — move to next attempt
                         Log(LogLevel.Warning, $"{controllerName} ({ipAddress}) hard timeout after {PingTimeout}ms (attempt {attempt})")
                         DebugOut($"[PING HARD TIMEOUT] {controllerName} ({ipAddress}) — " &
