@@ -420,7 +420,7 @@ Public Class CommOK
                             ' EHandle holds the last handle that went through the processing path,
                             ' and the 232/233 check above compares against it. The advance test
                             ' below needs a second port entry (ComPortArray(1) > 0) and one of
-                            ' three cases: count 1 with channel 0, count 2 with any other channel,
+                            ' three cases: count 1 with channel 0, count 2 with any other channel up to 9,
                             ' or count 3 with a channel above 9. And binds tighter than Or, so the
                             ' last clause reads (channel > 9 And count = 3). ComPortArray needs at
                             ' least two elements here, or the index throws and the Catch below
@@ -441,7 +441,7 @@ Public Class CommOK
                             If ComPortArray(1) > 0 AndAlso ((SerialComsFinished = 1 And
                                                             SetupChanNumber.F4ChannelNumber = 0) _
                                  Or (SerialComsFinished = 2 And
-                                 SetupChanNumber.F4ChannelNumber <> 0) Or SetupChanNumber.F4ChannelNumber > 9 And
+                                 SetupChanNumber.F4ChannelNumber <> 0 And SetupChanNumber.F4ChannelNumber <= 9) Or SetupChanNumber.F4ChannelNumber > 9 And
                                  SerialComsFinished = 3) Then
 
                                 ' Channel 0 is shut down through F4TDisable, every other channel
