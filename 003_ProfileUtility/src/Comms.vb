@@ -67,6 +67,7 @@ Public Class Comms
                 IPLabel.Visible = False
                 Dim i As Integer
                 myPort = System.IO.Ports.SerialPort.GetPortNames()
+                PortCmboBx.Items.Clear()
                 ' With no ports, UBound is -1, the loop body never runs and i stays 0. With three
                 ' ports, i ends at 3, so i > 0 means at least one port was found.
                 For i = 0 To UBound(myPort, 1)
@@ -233,7 +234,7 @@ Public Class Comms
             Dim address As IPAddress = Nothing
             Dim isCorrect As Boolean
 
-            isCorrect = IPAddress.TryParse(Keyboard1.Display1.Text, address)
+            isCorrect = IPAddress.TryParse(Keyboard1.Display1.Text, address) AndAlso Keyboard1.Display1.Text.Split("."c).Length = 4
 
             If isCorrect = False Then
                 MsgBox("Invalid Address, Enter IP format as XXX.XXX.XXX.XXX")
@@ -253,7 +254,7 @@ Public Class Comms
         Keyboard1.ShowDialog()
         If Not Keyboard1.Display1.Text = "" Then
             Dim num As Integer
-            num = Integer.Parse(Keyboard1.Display1.Text)
+            Integer.TryParse(Keyboard1.Display1.Text, num)
             If num < 248 And num > 0 Then
                 NetworkAddr.Text = Keyboard1.Display1.Text
             Else
@@ -447,6 +448,7 @@ Public Class Comms
 
         If ComPort.GetLastError <> txt Then
             txt = ComPort.GetLastError()
+            MessageBox.Show("Connection could not be opened, error " & txt.ToString())
         End If
 
         ' Settings go under the common application data folder, which is shared by all users of
@@ -496,6 +498,7 @@ Public Class Comms
             CommsTitle.Text = "Configure Serial Communications"
             Dim i As Integer
             myPort = System.IO.Ports.SerialPort.GetPortNames()
+            PortCmboBx.Items.Clear()
             For i = 0 To UBound(myPort, 1)
                 PortCmboBx.Items.Add(myPort(i))
             Next
