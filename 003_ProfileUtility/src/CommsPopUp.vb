@@ -12,7 +12,7 @@ Public Class CommsPopUp
         'Pull in the DataTable into a DataGridView
         For Count = 0 To MainStartup.CommsDataTable.Rows.Count - 1
             ComLogDGV.Rows.Add() 'Add a new row
-            ComLogDGV.Rows(0).Cells("Status").Style.ForeColor = Color.Red
+            ComLogDGV.Rows(Count).Cells("Status").Style.ForeColor = Color.Red
             For Columns = 0 To MainStartup.CommsDataTable.Columns.Count - 1
 
                 If Columns = 1 Then
