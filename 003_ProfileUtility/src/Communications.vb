@@ -46,7 +46,7 @@ Public Class Communications
         If MCTFlag = False Then
             AddComm.ToArray(SetupInfoTemp, Cnt, Setup) 'adds new data to array
         Else
-            AddComm.ToMCT4Array(SetupInfoTemp, Cnt, MCT4Setup)
+            AddComm.ToMCT4Array(SetupInfoTemp, Cnt, Setup2)
         End If
 
         ' Cascade flags exist only on the standard setup form.
@@ -280,7 +280,13 @@ Public Class Communications
             ' no parity and 1 stop bit.
             If Mbax.IsConnected() = False Then
                 ' Index 0 selects 19200; every other index selects 9600.
-                If Setup.BaudRateCmboBx.SelectedIndex = 0 Then
+                Dim BaudIndex As Integer
+                If MCTFlag = False Then
+                    BaudIndex = Setup.BaudRateCmboBx.SelectedIndex
+                Else
+                    BaudIndex = Setup2.BaudRateCmboBx.SelectedIndex
+                End If
+                If BaudIndex = 0 Then
                     Mbax.BaudRate = MBAXPLib.enumBaud.B19200
                     SetupInfoTemp.BaudRate = 19200
                 Else
