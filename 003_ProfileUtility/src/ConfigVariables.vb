@@ -23,12 +23,12 @@ Public Class ConfigVariables
                 ' Digital slots show no unit label.
                 Variables.UnitLbl1.Visible = False
             Else
-                ' The analog branch leaves UnitLbl1 as it was, so its visibility comes from the
-                ' designer or an earlier call.
+                ' Analog slots show the unit label.
                 Variables.varbtn1.Visible = False
                 Variables.digitallbl1.Visible = False
                 Variables.AvarBtn1.Visible = True
                 Variables.analoglbl1.Visible = True
+                Variables.UnitLbl1.Visible = True
             End If
         Else
             ' An unused slot hides all five controls, unit label included.
@@ -52,6 +52,7 @@ Public Class ConfigVariables
                 Variables.digitallbl2.Visible = False
                 Variables.AvarBtn2.Visible = True
                 Variables.analoglbl2.Visible = True
+                Variables.UnitLbl2.Visible = True
             End If
         Else
             Variables.varbtn2.Visible = False
@@ -75,6 +76,7 @@ Public Class ConfigVariables
                 Variables.digitallbl3.Visible = False
                 Variables.AvarBtn3.Visible = True
                 Variables.analoglbl3.Visible = True
+                Variables.UnitLbl3.Visible = True
             End If
         Else
             Variables.varbtn3.Visible = False
@@ -97,6 +99,7 @@ Public Class ConfigVariables
                 Variables.digitallbl4.Visible = False
                 Variables.AvarBtn4.Visible = True
                 Variables.analoglbl4.Visible = True
+                Variables.UnitLbl4.Visible = True
             End If
         Else
             Variables.varbtn4.Visible = False
@@ -121,6 +124,7 @@ Public Class ConfigVariables
                 Variables.digitallbl5.Visible = False
                 Variables.AvarBtn5.Visible = True
                 Variables.analoglbl5.Visible = True
+                Variables.UnitLbl5.Visible = True
             End If
         Else
             Variables.varbtn5.Visible = False
@@ -144,6 +148,7 @@ Public Class ConfigVariables
                 Variables.digitallbl6.Visible = False
                 Variables.AvarBtn6.Visible = True
                 Variables.analoglbl6.Visible = True
+                Variables.UnitLbl6.Visible = True
             End If
         Else
             Variables.varbtn6.Visible = False
@@ -167,6 +172,7 @@ Public Class ConfigVariables
                 Variables.digitallbl7.Visible = False
                 Variables.AvarBtn7.Visible = True
                 Variables.analoglbl7.Visible = True
+                Variables.UnitLbl7.Visible = True
             End If
         Else
             Variables.varbtn7.Visible = False
@@ -191,6 +197,7 @@ Public Class ConfigVariables
                 Variables.digitallbl8.Visible = False
                 Variables.AvarBtn8.Visible = True
                 Variables.analoglbl8.Visible = True
+                Variables.UnitLbl8.Visible = True
             End If
         Else
             Variables.varbtn8.Visible = False
@@ -214,6 +221,7 @@ Public Class ConfigVariables
                 Variables.digitallbl9.Visible = False
                 Variables.AvarBtn9.Visible = True
                 Variables.analoglbl9.Visible = True
+                Variables.UnitLbl9.Visible = True
             End If
         Else
             Variables.varbtn9.Visible = False
@@ -237,6 +245,7 @@ Public Class ConfigVariables
                 Variables.digitallbl10.Visible = False
                 Variables.AvarBtn10.Visible = True
                 Variables.analoglbl10.Visible = True
+                Variables.UnitLbl10.Visible = True
             End If
         Else
             Variables.varbtn10.Visible = False
@@ -260,6 +269,7 @@ Public Class ConfigVariables
                 Variables.digitallbl11.Visible = False
                 Variables.AvarBtn11.Visible = True
                 Variables.analoglbl11.Visible = True
+                Variables.UnitLbl11.Visible = True
             End If
         Else
             Variables.varbtn11.Visible = False
@@ -283,6 +293,7 @@ Public Class ConfigVariables
                 Variables.digitallbl12.Visible = False
                 Variables.AvarBtn12.Visible = True
                 Variables.analoglbl12.Visible = True
+                Variables.UnitLbl12.Visible = True
             End If
         Else
             Variables.varbtn12.Visible = False
