@@ -36,6 +36,7 @@ Partial Public Class Control1
                 ' The label text is kept as the audit entry's old value, because the label is
                 ' overwritten by the read-back below.
                 TempControlMode = Cmode1Label.Text
+                Dim modeConfirmed As Boolean = (SetupInfoTemp.F4ChannelNumber = 20)
                 PowerSP1.Visible = True
                 ClosedLoopSP1.Visible = False
                 If SetupInfoTemp.F4ChannelNumber <> 20 Then
@@ -62,7 +63,7 @@ Partial Public Class Control1
                     End If
 
                     ' A failed write skips the read-back, the label update and the audit entry.
-                    ' The MQTT publish below still runs.
+                    ' The MQTT publish below is skipped too.
                     If ComPort.GetResult(0) = 0 Then
                         ' The same register that was written is read back, so the label shows what
                         ' the controller actually holds.
@@ -88,6 +89,7 @@ Partial Public Class Control1
                                 Cmode1Label.Text = "Auto"
                             Case 54
                                 Cmode1Label.Text = "Manual"
+                                modeConfirmed = True
                                 'Chart 
                                 ControlMain.Chart1.Series("PID 1 Setpoint").YAxisType = AxisType.Secondary
                                 ControlMain.Chart1.ChartAreas(0).AxisY2.Enabled = AxisEnabled.Auto
@@ -134,7 +136,7 @@ Partial Public Class Control1
                 ' branch it runs once more after the exchange above.
                 ComPort.UpdateOnce(0)
                 Login1.Dispose()
-                If MainStartup.mqClient IsNot Nothing Then
+                If MainStartup.mqClient IsNot Nothing AndAlso modeConfirmed Then
                     If MainStartup.mqClient.IsConnected Then
 
                         Dim strPayload As String
@@ -151,8 +153,8 @@ Partial Public Class Control1
                                         .WithRetainFlag(True) _
                                         .Build
 
-                        ' The payload is always "Man", whatever the read-back showed. Nothing is
-                        ' queued if the client is not connected.
+                        ' The payload is always "Man", sent only when the read-back showed Manual
+                        ' or on channel 20. Nothing is queued if the client is not connected.
                         Await MainStartup.mqClient.PublishAsync(appMsg)
                     End If
                 End If
@@ -181,6 +183,7 @@ Partial Public Class Control1
 
             If ((Login1.DialogResult = DialogResult.OK) And MainStartup.LoginFlag) Or (MainStartup.Menus.ReAuthenticationCkBx = False) Then
                 TempControlMode = Cmode2Label.Text
+                Dim modeConfirmed As Boolean = (SetupInfoTemp.F4ChannelNumber = 20)
                 PowerSP2.Visible = False
                 ClosedLoopSP2.Visible = True
 
@@ -224,6 +227,7 @@ Partial Public Class Control1
                         Select Case (ComPort.Register(0, 0))
                             Case 10
                                 Cmode2Label.Text = "Auto"
+                                modeConfirmed = True
                                 'Chart
                                 ControlMain.Chart1.Series("PID 2 Setpoint").YAxisType = AxisType.Secondary
                                 ' The right axis is only adjusted when the read-back confirms
@@ -267,12 +271,12 @@ Partial Public Class Control1
                 End If
                 ComPort.UpdateOnce(0)
                 Login1.Dispose()
-                If MainStartup.mqClient IsNot Nothing Then
+                If MainStartup.mqClient IsNot Nothing AndAlso modeConfirmed Then
                     If MainStartup.mqClient.IsConnected Then
 
                         Dim strPayload As String
                         Dim strTopic As String
-                        ' The payload is always "Auto", whatever the read-back showed.
+                        ' The payload is always "Auto", sent only when the read-back showed Auto or on channel 20.
                         strPayload = "Auto"
                         strTopic = "F4T/C" & SetupInfoTemp.F4tNumber.ToString & "/CMode2"
                         Dim appMsg = New MqttApplicationMessageBuilder() _
