@@ -36,6 +36,7 @@ Partial Public Class Control1
                 ' The mode text is captured before any write so the audit entry records the prior
                 ' mode as its old value.
                 TempControlMode = CMode3Label.Text
+                Dim modeSet As Boolean = False
 
                 ' The setpoint controls switch before the write, so they stay switched even if the
                 ' write fails.
@@ -49,10 +50,11 @@ Partial Public Class Control1
                     ' UpdateOnce starts the transfer. 10 is the code read back below as "Auto".
                     ComPort.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, ControlMain.Mode3Addr, MainStartup.UpdateRate0)
                     ComPort.Register(0, 0) = 10
+                    ControlMain.CommError = False
                     ComPort.UpdateOnce(0)
                     Dim T0 As Integer = 0
                     ' The timeout counts loop passes, not time, and the UI thread is held until
-                    ' the loop ends. An existing CommError ends the loop at once with T0 = 0.
+                    ' the loop ends. CommError is cleared first, so only this transfer can set it.
                     Do Until (ComPort.IsBusy(0) = False Or T0 >= MainStartup.TimeoutCount Or ControlMain.CommError = True)
                         T0 = T0 + 1
                         ' The message shows only once, because the loop exits as soon as T0
@@ -62,8 +64,7 @@ Partial Public Class Control1
                             ControlMain.CommError = True
                         End If
                     Loop
-                    ' Any run that ends before the count clears CommError, including an early exit
-                    ' caused by a stale error.
+                    ' Any run that ends before the count clears CommError.
                     If T0 < MainStartup.TimeoutCount Then ControlMain.CommError = False
 
                     ' Only a completed write is read back. Otherwise the label keeps its old text
@@ -102,14 +103,16 @@ Partial Public Class Control1
                             ' The new value logged is the label text, so a failed read-back is
                             ' audited as "Error".
                             If MainStartup.Menus.AuditEnableCkBx = True Then AddAudit.Controller(ControlMain, TempControlMode, CMode3Label.Text, "Change Control Mode " & SetupInfoTemp.ZoneName3, SetupInfoTemp, DataLogSettingsTemp)
+                            modeSet = T0 < MainStartup.TimeoutCount
                         Case Else
 
                             'End of command, but parameter programming failed
+                            MessageBox.Show("Control mode was not changed, the controller did not accept the write.")
 
                     End Select
                 Else
                     ' Channel 20 uses register 9 with a value derived from ManualStatus. For Auto,
-                    ' 4→0, 5→1, 6→2, 7→3, 1→0, and 0, 2 and 3 stay as they are. Other values leave
+                    ' 4→0, 5→1, 6→2, 7→3, and 0, 1, 2 and 3 stay as they are. Other values leave
                     ' Register(0,0) unchanged.
                     ComPort.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, 9, MainStartup.UpdateRate0)
 
@@ -117,7 +120,7 @@ Partial Public Class Control1
                         Case 0
                             ComPort.Register(0, 0) = 0
                         Case 1
-                            ComPort.Register(0, 0) = 0
+                            ComPort.Register(0, 0) = 1
                         Case 2
                             ComPort.Register(0, 0) = 2
                         Case 3
@@ -133,6 +136,22 @@ Partial Public Class Control1
                         Case Else
 
                     End Select
+                    ControlMain.CommError = False
+                    ComPort.UpdateOnce(0)
+                    Dim T2 As Integer = 0
+                    Do Until (ComPort.IsBusy(0) = False Or T2 >= MainStartup.TimeoutCount Or ControlMain.CommError = True)
+                        T2 = T2 + 1
+                        If T2 = MainStartup.TimeoutCount Then
+                            MessageBox.Show("69-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
+                            ControlMain.CommError = True
+                        End If
+                    Loop
+                    If T2 < MainStartup.TimeoutCount Then ControlMain.CommError = False
+                    If T2 < MainStartup.TimeoutCount AndAlso ComPort.GetResult(0) = MBAXPLib.MBAX_Results.eCOMPLETED Then
+                        modeSet = True
+                    Else
+                        MessageBox.Show("Control mode was not changed, the controller did not accept the write.")
+                    End If
                 End If
 
 
@@ -140,9 +159,8 @@ Partial Public Class Control1
                 ' was shown.
                 Login1.Dispose()
 
-                ' This publish runs whatever the write or read-back result was, and its payload is
-                ' fixed.
-                If Not MainStartup.mqClient Is Nothing Then
+                ' This publish runs only when the write completed, and its payload is fixed.
+                If modeSet AndAlso Not MainStartup.mqClient Is Nothing Then
                     If MainStartup.mqClient.IsConnected Then
                         Dim mValues As String = "Auto"
                         ' For example, F4tNumber 2 gives the topic "F4T/C2/CMode3".
@@ -180,6 +198,7 @@ Partial Public Class Control1
 
             If Login1.DialogResult = Windows.Forms.DialogResult.OK And MainStartup.LoginFlag = True Or MainStartup.Menus.ReAuthenticationCkBx = False Then
                 TempControlMode = CMode3Label.Text
+                Dim modeSet As Boolean = False
 
                 ' Manual mode shows the power setpoint instead of the closed-loop one.
                 PowerSP3.Visible = True
@@ -189,6 +208,7 @@ Partial Public Class Control1
                     ComPort.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, ControlMain.Mode3Addr, MainStartup.UpdateRate0)
                     ' 54 is the code read back as "Manual".
                     ComPort.Register(0, 0) = 54
+                    ControlMain.CommError = False
                     ComPort.UpdateOnce(0)
                     Dim T0 As Integer = 0
                     Do Until (ComPort.IsBusy(0) = False Or T0 >= MainStartup.TimeoutCount Or ControlMain.CommError = True)
@@ -235,9 +255,11 @@ Partial Public Class Control1
                             End Select
 
                             If MainStartup.Menus.AuditEnableCkBx = True Then AddAudit.Controller(ControlMain, TempControlMode, CMode3Label.Text, "Change Control Mode " & SetupInfoTemp.ZoneName3, SetupInfoTemp, DataLogSettingsTemp)
+                            modeSet = T0 < MainStartup.TimeoutCount
                         Case Else
 
                             'End of command, but parameter programming failed
+                            MessageBox.Show("Control mode was not changed, the controller did not accept the write.")
 
                     End Select
                 Else
@@ -265,11 +287,27 @@ Partial Public Class Control1
                         Case Else
 
                     End Select
+                    ControlMain.CommError = False
+                    ComPort.UpdateOnce(0)
+                    Dim T2 As Integer = 0
+                    Do Until (ComPort.IsBusy(0) = False Or T2 >= MainStartup.TimeoutCount Or ControlMain.CommError = True)
+                        T2 = T2 + 1
+                        If T2 = MainStartup.TimeoutCount Then
+                            MessageBox.Show("71-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
+                            ControlMain.CommError = True
+                        End If
+                    Loop
+                    If T2 < MainStartup.TimeoutCount Then ControlMain.CommError = False
+                    If T2 < MainStartup.TimeoutCount AndAlso ComPort.GetResult(0) = MBAXPLib.MBAX_Results.eCOMPLETED Then
+                        modeSet = True
+                    Else
+                        MessageBox.Show("Control mode was not changed, the controller did not accept the write.")
+                    End If
                 End If
 
                 Login1.Dispose()
 
-                If Not MainStartup.mqClient Is Nothing Then
+                If modeSet AndAlso Not MainStartup.mqClient Is Nothing Then
                     If MainStartup.mqClient.IsConnected Then
                         ' The payload "Man" differs from the label text "Manual".
                         Dim mValues As String = "Man"
