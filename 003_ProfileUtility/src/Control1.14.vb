@@ -22,9 +22,9 @@ Partial Public Class Control1
                 ' 62 is the same value the read-back below shows as "Off".
                 ComPort.Register(0, 0) = 62
                 ComPort.UpdateOnce(0)
+                ControlMain.CommError = False
                 Dim Count As Integer = 0
-                ' If CommError is already set, this loop runs zero times and the check below
-                ' clears the flag.
+                ' CommError is cleared first so this loop waits for the pending write.
                 While ComPort.IsBusy(0) And Count < MainStartup.TimeoutCount And Not ControlMain.CommError
                     Count += 1
                     If Count = MainStartup.TimeoutCount Then
@@ -74,8 +74,8 @@ Partial Public Class Control1
                 Login1.Dispose()
 
                 If MainStartup.mqClient IsNot Nothing Then
-                    If MainStartup.mqClient.IsConnected = True Then
-                        ' "Off" is published even when the write or read-back failed. The retain
+                    If MainStartup.mqClient.IsConnected = True And CMode4Label.Text = "Off" Then
+                        ' "Off" is published only when the controller reports Off. The retain
                         ' flag means new subscribers get this as the last mode.
                         Dim mqString As String = "Off"
                         Dim mqTopic As String = ("F4T/C" + SetupInfoTemp.F4tNumber.ToString + "/CMode4")
