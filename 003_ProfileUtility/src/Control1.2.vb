@@ -141,7 +141,7 @@ Partial Public Class Control1
                                 ClosedLoopSP2.Visible = True
                                 MonitorLbl2.Text = ControlMain.CascadeSecInput1
                             End If
-                            If SetupInfoTemp.ZoneLoopComboBox3 = 0 And SetupInfoTemp.ZoneButton1 = "NO" Then 'ContolLoop Loop
+                            If SetupInfoTemp.ZoneLoopComboBox3 = 0 And ControlGrpBx1.Visible = False Then 'ContolLoop Loop
                                 Loop1Temp.Text = SetupInfoTemp.ZoneName3
                                 ControlGrpBx1.Text = "Control Loop 1"
                                 ControlGrpBx1.Visible = True
@@ -591,13 +591,12 @@ Partial Public Class Control1
                         Dim check As Integer = 0
                         ' The limit counts polls, not time: nothing inside sleeps or pumps
                         ' messages, so how long TimeoutCount allows depends on how fast IsBusy
-                        ' returns. If CommError is already True on entry, the body never runs and
-                        ' check stays 0. The next line then clears the flag, and Register(0, 0) is
-                        ' decoded without waiting for this request.
-                        Do While ComPort.IsBusy(0) And check < MainStartup.TimeoutCount And ControlMain.CommError = False
+                        ' returns. The wait runs even when CommError is already True on entry, so
+                        ' the next line clears the flag only after this request has finished.
+                        Do While ComPort.IsBusy(0) And check < MainStartup.TimeoutCount
                             check = check + 1
                             ' The message shows once, on the pass where check reaches
-                            ' TimeoutCount. Setting CommError there also ends the loop. The
+                            ' TimeoutCount. Reaching that count also ends the loop. The
                             ' register below is still decoded, so a timed-out read shows whatever
                             ' slot 0 holds, which becomes Error unless it is 10, 54 or 62.
                             If check = MainStartup.TimeoutCount Then 'Port Error: breaks do Loop in IsBusy
@@ -627,7 +626,7 @@ Partial Public Class Control1
                         ComPort.ReadHoldingRegisters(0, NetworkAddress, ControlMain.Mode2ActiveAddr + SetupInfoTemp.RuiOffset, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
                         Dim check As Integer = 0
-                        Do While ComPort.IsBusy(0) And check < MainStartup.TimeoutCount And ControlMain.CommError = False
+                        Do While ComPort.IsBusy(0) And check < MainStartup.TimeoutCount
                             check = check + 1
                             If check = MainStartup.TimeoutCount Then 'Port Error: breaks do Loop in IsBusy
                                 MessageBox.Show("138-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -650,7 +649,7 @@ Partial Public Class Control1
                         ComPort.ReadHoldingRegisters(0, NetworkAddress, ControlMain.Mode3ActiveAddr, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
                         Dim check As Integer = 0
-                        Do While ComPort.IsBusy(0) And check < MainStartup.TimeoutCount And ControlMain.CommError = False
+                        Do While ComPort.IsBusy(0) And check < MainStartup.TimeoutCount
                             check = check + 1
                             If check = MainStartup.TimeoutCount Then 'Port Error: breaks do Loop in IsBusy
                                 MessageBox.Show("118-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC" & " Count:" & MainStartup.TimeoutCount.ToString _
@@ -674,7 +673,7 @@ Partial Public Class Control1
                         ComPort.ReadHoldingRegisters(0, NetworkAddress, ControlMain.Mode4ActiveAddr, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
                         Dim check As Integer = 0
-                        Do While ComPort.IsBusy(0) And check < MainStartup.TimeoutCount And ControlMain.CommError = False
+                        Do While ComPort.IsBusy(0) And check < MainStartup.TimeoutCount
                             check = check + 1
                             If check = MainStartup.TimeoutCount Then 'Port Error: breaks do Loop in IsBusy
                                 MessageBox.Show("119-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -785,7 +784,7 @@ Partial Public Class Control1
                         ComPort.ReadHoldingRegisters(0, NetworkAddress, ControlMain.Mode1Addr + SetupInfoTemp.RuiOffset, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
                         Dim check As Integer = 0
-                        Do While ComPort.IsBusy(0) And check < MainStartup.TimeoutCount And ControlMain.CommError = False
+                        Do While ComPort.IsBusy(0) And check < MainStartup.TimeoutCount
                             check = check + 1
                             If check = MainStartup.TimeoutCount Then 'Port Error: breaks do Loop in IsBusy
                                 MessageBox.Show("120-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -851,7 +850,7 @@ Partial Public Class Control1
                         ComPort.ReadHoldingRegisters(0, NetworkAddress, ControlMain.Mode2Addr + SetupInfoTemp.RuiOffset, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
                         Dim check As Integer = 0
-                        Do While ComPort.IsBusy(0) And check < MainStartup.TimeoutCount And ControlMain.CommError = False
+                        Do While ComPort.IsBusy(0) And check < MainStartup.TimeoutCount
                             check = check + 1
                             If check = MainStartup.TimeoutCount Then 'Port Error: breaks do Loop in IsBusy
                                 MessageBox.Show("56-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -1015,6 +1014,10 @@ Partial Public Class Control1
                             ControlGrpBx1.Visible = True
                             ClosedLoopSP1.Visible = True
                             ControlGrpBx1.Text = SetupInfoTemp.ZoneName1
+                            Auto2Btn.Visible = True
+                            Manual2Btn.Visible = True
+                            ControlModeLbl2.Visible = True
+                            Cmode2Label.Visible = True
                             Loop2Temp.Text = SetupInfoTemp.ZoneName3
                             ControlGrpBx2.Text = SetupInfoTemp.ZoneName3
                             SingleSPCkBx2.Visible = True
