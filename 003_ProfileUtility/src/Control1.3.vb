@@ -8,8 +8,8 @@ Partial Public Class Control1
     End Sub
 
     Private Sub SPButton1_Click(sender As Object, e As EventArgs) Handles SPBtn1.Click
-        ' Any exception ends the change silently. Because this Catch is empty, the dialogs may
-        ' then be left undisposed and no audit entry is made.
+        ' Any exception ends the change with a message. The Catch disposes the dialogs, and no
+        ' audit entry is made.
         Try
             SelectForm.Used(Me.Text, ControlMain, ComPort, SetupInfoTemp, Me, Alarm11, Alarm22, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
             If MainStartup.Menus.ReAuthenticationCkBx = True Then
@@ -28,13 +28,12 @@ Partial Public Class Control1
                 Keyboard1.ShowDialog()
 
                 Dim NewSP As Single
-                ' The TryParse result is not checked. Text that does not parse leaves NewSP at 0,
-                ' and only empty text is treated as a cancel below.
-                Single.TryParse(Keyboard1.Display1.Text, NewSP)
+                ' Text that does not parse is treated as a cancel below, the same as empty text.
+                Dim Parsed As Boolean = Single.TryParse(Keyboard1.Display1.Text, NewSP)
 
-                ' Empty keyboard text means the entry was cancelled, so nothing is written and
-                ' nothing is audited.
-                If Keyboard1.Display1.Text = "" Then
+                ' Empty or unparsable keyboard text means the entry was cancelled, so nothing is
+                ' written and nothing is audited.
+                If Keyboard1.Display1.Text = "" Or Not Parsed Then
                     ' Disposing the default form instance discards its state, and the next
                     ' reference creates a fresh keyboard.
                     Keyboard1.Dispose()
@@ -121,10 +120,10 @@ Partial Public Class Control1
                                 If ReadCounter < MainStartup.TimeoutCount Then
                                     ControlMain.CommError = False
                                 End If
-                                ' In manual mode the value is output power, so a percent sign is
-                                ' appended instead of the zone unit.
-                                ClosedLoopSP1.Text = String.Format("{0:0.0}", ComPort.Float(0, 0)) & " %"
-                                ControlMain.ControlSP1 = ClosedLoopSP1.Text
+                                ' In manual mode the value is output power, so it goes to the power
+                                ' label with a percent sign instead of the zone unit.
+                                PowerSP1.Text = String.Format("{0:0.0}", ComPort.Float(0, 0)) & " %"
+                                ControlMain.ControlSP1 = PowerSP1.Text
 
                             End If
                         End If
@@ -133,7 +132,7 @@ Partial Public Class Control1
                         ComPort.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, 300, MainStartup.UpdateRate0)
                         ' CShort rounds to the nearest whole number and throws OverflowException
                         ' outside -32768 to 32767. With F4Divisor1 of 10, an entry of 25.34 is
-                        ' written as 253. An overflow is swallowed by the Catch below, so nothing
+                        ' written as 253. An overflow is reported by the Catch below, so nothing
                         ' is written and no audit entry is made.
                         ComPort.Register(0, 0) = CShort(NewSP * ControlMain.F4Divisor1)
                         ComPort.UpdateOnce(0)
@@ -233,8 +232,8 @@ Partial Public Class Control1
                                 If ReadCounter < MainStartup.TimeoutCount Then
                                     ControlMain.CommError = False
                                 End If
-                                ClosedLoopSP1.Text = String.Format("{0:0.0}", ComPort.Float(0, 0)) & SetupInfoTemp.Unit1
-                                ControlMain.ControlSP1 = ClosedLoopSP1.Text
+                                PowerSP1.Text = String.Format("{0:0.0}", ComPort.Float(0, 0)) & " %"
+                                ControlMain.ControlSP1 = PowerSP1.Text
 
                             End If
                         End If
@@ -247,8 +246,7 @@ Partial Public Class Control1
 
                         If Cmode1Label.Text = "Auto" Or Auto1Btn.Text = "Off" Then
                             ' Register 36 takes the automatic setpoint and 37 the manual value.
-                            ' This branch does not read the value back, so the labels, and the new
-                            ' value sent to the audit, keep their old text.
+                            ' The same register is read back after the write.
                             ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, 36, 1, MainStartup.UpdateRate0)
                             ComPort.Register(0, 0) = CShort(NewSP)
                         Else
@@ -267,6 +265,32 @@ Partial Public Class Control1
                         End While
                         If WriteCounter < MainStartup.TimeoutCount Then
                             ControlMain.CommError = False
+                        End If
+                        If ComPort.GetResult(0) = 0 Then
+                            If Cmode1Label.Text = "Auto" Or Auto1Btn.Text = "Off" Then
+                                ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 36, 1, MainStartup.UpdateRate0)
+                            Else
+                                ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 37, 1, MainStartup.UpdateRate0)
+                            End If
+                            ComPort.UpdateOnce(0)
+                            Dim ReadCounter As Integer = 0
+                            While ComPort.IsBusy(0) And ReadCounter < MainStartup.TimeoutCount And Not ControlMain.CommError
+                                ReadCounter = ReadCounter + 1
+                                If ReadCounter = MainStartup.TimeoutCount Then
+                                    MessageBox.Show("89-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
+                                    ControlMain.CommError = True
+                                End If
+                            End While
+                            If ReadCounter < MainStartup.TimeoutCount Then
+                                ControlMain.CommError = False
+                            End If
+                            If Cmode1Label.Text = "Auto" Or Auto1Btn.Text = "Off" Then
+                                ClosedLoopSP1.Text = String.Format("{0:0.0}", ComPort.Register(0, 0) / (SetupInfoTemp.InputScale * 10)) & SetupInfoTemp.Unit1
+                                ControlMain.ControlSP1 = ClosedLoopSP1.Text
+                            Else
+                                PowerSP1.Text = String.Format("{0:0.0}", ComPort.Register(0, 0) / (SetupInfoTemp.InputScale * 10)) & " %"
+                                ControlMain.ControlSP1 = PowerSP1.Text
+                            End If
                         End If
                     End If
 
@@ -288,6 +312,9 @@ Partial Public Class Control1
                 Login1.Dispose()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Keyboard1.Dispose()
+            Login1.Dispose()
         End Try
 
     End Sub
