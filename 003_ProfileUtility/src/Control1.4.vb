@@ -11,7 +11,7 @@ Partial Public Class Control1
     Inherits System.Windows.Forms.Form
 
     Private Sub SPButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SPBtn2.Click
-        ' Any exception ends the handler with no message. A write already sent stays in the
+        ' Any exception ends the handler with a message. A write already sent stays in the
         ' controller, and no audit record is made.
         Try
             ' SelectForm.Used can change the form caption. It is saved here and put back right
@@ -36,11 +36,11 @@ Partial Public Class Control1
 
                 Dim value As Single
                 ' TryParse leaves value at 0 when the text is not a number.
-                Single.TryParse(Keyboard1.Display1.Text, value)
+                Dim parsed As Boolean = Single.TryParse(Keyboard1.Display1.Text, value)
 
                 ' An empty display means the keypad was closed without an entry. Nothing is
-                ' written and no audit record is made for this zone.
-                If Keyboard1.Display1.Text = "" Then
+                ' written and no audit record is made for this zone, nor when the text is not a number.
+                If Keyboard1.Display1.Text = "" Or Not parsed Then
                     ' Disposing the default form instance makes the next use of Keyboard1 create a
                     ' fresh one.
                     Keyboard1.Dispose()
@@ -126,8 +126,8 @@ Partial Public Class Control1
                             End If
 
                             If ComPort.GetResult(0) = 0 Then
-                                ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.ManualPwrAddr2 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
-                                ComPort.Float(0, 0) = value
+                                ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.ManualPwrAddr2 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
+                                ComPort.UpdateOnce(0)
                                 Timeout = 0
                                 While ComPort.IsBusy(0) And Timeout < MainStartup.TimeoutCount And Not ControlMain.CommError
                                     Timeout = Timeout + 1
@@ -140,10 +140,10 @@ Partial Public Class Control1
                                     ControlMain.CommError = False
                                 End If
 
-                                ' Manual power is shown with a percent sign in the setpoint label
+                                ' Manual power is shown with a percent sign in the power label
                                 ' and copied to ControlSP2.
-                                ClosedLoopSP2.Text = String.Format("{0:0.0}", ComPort.Float(0, 0)) & " %"
-                                ControlMain.ControlSP2 = ClosedLoopSP2.Text
+                                PowerSP2.Text = String.Format("{0:0.0}", ComPort.Float(0, 0)) & " %"
+                                ControlMain.ControlSP2 = PowerSP2.Text
                             End If
                         End If
                     ElseIf SetupInfoTemp.F4ChannelNumber < 4 And SetupInfoTemp.F4ChannelNumber <> 0 Then
@@ -152,7 +152,7 @@ Partial Public Class Control1
                         ComPort.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, 319, MainStartup.UpdateRate0)
                         ' The F4 register holds a scaled 16-bit integer. For example, 25.46 with
                         ' F4Divisor2 = 10 gives 254.6, which CShort rounds to 255. A product
-                        ' outside -32768..32767 throws, the empty Catch ends the handler, and
+                        ' outside -32768..32767 throws, the Catch ends the handler, and
                         ' nothing is written.
                         ComPort.Register(0, 0) = CShort(value * ControlMain.F4Divisor2)
                         ComPort.UpdateOnce(0)
@@ -190,7 +190,7 @@ Partial Public Class Control1
 
                     ElseIf SetupInfoTemp.F4ChannelNumber > 9 And SetupInfoTemp.F4ChannelNumber < 11 Then
                         ' This branch is reached only for F4ChannelNumber 10. It writes the same
-                        ' float registers as channel 0, but always shows Unit2.
+                        ' float registers as channel 0, but its setpoint always shows Unit2.
                         If Cmode2Label.Text = "Auto" Or Auto2Btn.Text = "Off" Then
                             ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.SetPoint2Addr + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
                             ComPort.Float(0, 0) = value
@@ -241,8 +241,8 @@ Partial Public Class Control1
                             End If
 
                             If ComPort.GetResult(0) = 0 Then
-                                ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.ManualPwrAddr2 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
-                                ComPort.Float(0, 0) = value
+                                ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.ManualPwrAddr2 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
+                                ComPort.UpdateOnce(0)
                                 Timeout = 0
                                 While ComPort.IsBusy(0) And Timeout < MainStartup.TimeoutCount And Not ControlMain.CommError
                                     Timeout = Timeout + 1
@@ -254,15 +254,14 @@ Partial Public Class Control1
                                 If Timeout < MainStartup.TimeoutCount Then
                                     ControlMain.CommError = False
                                 End If
-                                ClosedLoopSP2.Text = String.Format("{0:0.0}", ComPort.Float(0, 0)) & SetupInfoTemp.Unit2
-                                ControlMain.ControlSP2 = ClosedLoopSP2.Text
+                                PowerSP2.Text = String.Format("{0:0.0}", ComPort.Float(0, 0)) & " %"
+                                ControlMain.ControlSP2 = PowerSP2.Text
                             End If
                         End If
                     Else
                         ' This covers every channel number not handled above, including 4 to 9, 11
                         ' and up, and negative values. For example, with InputScale 1, an entry of
-                        ' 12.3 is sent as 123. This branch has no read-back, so the labels keep
-                        ' their old text.
+                        ' 12.3 is sent as 123. The same register is read back after the write.
                         value = value * (SetupInfoTemp.InputScale * 10)
 
                         If Cmode2Label.Text = "Auto" Or Auto2Btn.Text = "Off" Then
@@ -286,6 +285,32 @@ Partial Public Class Control1
                         If Timeout < MainStartup.TimeoutCount Then
                             ControlMain.CommError = False
                         End If
+                        If ComPort.GetResult(0) = 0 Then
+                            If Cmode2Label.Text = "Auto" Or Auto2Btn.Text = "Off" Then
+                                ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 41, 1, MainStartup.UpdateRate0)
+                            Else
+                                ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 42, 1, MainStartup.UpdateRate0)
+                            End If
+                            ComPort.UpdateOnce(0)
+                            Timeout = 0
+                            While ComPort.IsBusy(0) And Timeout < MainStartup.TimeoutCount And Not ControlMain.CommError
+                                Timeout = Timeout + 1
+                                If Timeout = MainStartup.TimeoutCount Then
+                                    MessageBox.Show("89-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
+                                    ControlMain.CommError = True
+                                End If
+                            End While
+                            If Timeout < MainStartup.TimeoutCount Then
+                                ControlMain.CommError = False
+                            End If
+                            If Cmode2Label.Text = "Auto" Or Auto2Btn.Text = "Off" Then
+                                ClosedLoopSP2.Text = String.Format("{0:0.0}", ComPort.Register(0, 0) / (SetupInfoTemp.InputScale * 10)) & SetupInfoTemp.Unit2
+                                ControlMain.ControlSP2 = ClosedLoopSP2.Text
+                            Else
+                                PowerSP2.Text = String.Format("{0:0.0}", ComPort.Register(0, 0) / (SetupInfoTemp.InputScale * 10)) & " %"
+                                ControlMain.ControlSP2 = PowerSP2.Text
+                            End If
+                        End If
                     End If
 
                     ' In Manual mode the power label is the one audited. Otherwise the setpoint
@@ -308,6 +333,7 @@ Partial Public Class Control1
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -332,9 +358,9 @@ Partial Public Class Control1
                 Keyboard1.ShowDialog()
 
                 Dim value As Single
-                Single.TryParse(Keyboard1.Display1.Text, value)
+                Dim parsed As Boolean = Single.TryParse(Keyboard1.Display1.Text, value)
 
-                If Keyboard1.Display1.Text = "" Then
+                If Keyboard1.Display1.Text = "" Or Not parsed Then
                     Keyboard1.Dispose()
                 Else
                     If CMode4Label.Text = "Auto" Or Auto4Btn.Text = "OFF" Then
@@ -408,15 +434,13 @@ Partial Public Class Control1
                             ControlMain.ControlSP4 = PowerSP4.Text
                         End If
                     End If
+                    ' This runs only when a value was entered on the keypad.
+                    If CMode4Label.Text = "Manual" Then
+                        AddAudit.Controller(ControlMain, TempPowerSP, PowerSP4.Text, "Change Setpoint " & SetupInfoTemp.ZoneName4, SetupInfoTemp, DataLogSettingsTemp)
+                    Else
+                        AddAudit.Controller(ControlMain, TempSP, ClosedLoopSP4.Text, "Change Setpoint " & SetupInfoTemp.ZoneName4, SetupInfoTemp, DataLogSettingsTemp)
+                    End If
                     Keyboard1.Dispose()
-                End If
-
-                ' This runs even when the keypad was left empty, so an audit record is written
-                ' with the old and new text the same.
-                If CMode4Label.Text = "Manual" Then
-                    AddAudit.Controller(ControlMain, TempPowerSP, PowerSP4.Text, "Change Setpoint " & SetupInfoTemp.ZoneName4, SetupInfoTemp, DataLogSettingsTemp)
-                Else
-                    AddAudit.Controller(ControlMain, TempSP, ClosedLoopSP4.Text, "Change Setpoint " & SetupInfoTemp.ZoneName4, SetupInfoTemp, DataLogSettingsTemp)
                 End If
 
                 Login1.Dispose()
@@ -426,6 +450,9 @@ Partial Public Class Control1
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Keyboard1.Dispose()
+            Login1.Dispose()
         End Try
 
     End Sub
