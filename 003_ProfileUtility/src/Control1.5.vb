@@ -23,11 +23,11 @@ Partial Public Class Control1
                 ' Added if statement to check result of keyboard entery and flag
                 Keyboard1.ShowDialog()
                 Dim Floatx As Single
-                ' If the text is not a number, Floatx becomes 0 and that 0 is what gets written.
-                Single.TryParse(Keyboard1.Display1.Text, Floatx)
+                ' If the text is not a number, nothing is written or read back.
+                Dim Parsed As Boolean = Single.TryParse(Keyboard1.Display1.Text, Floatx)
                 ' An empty keypad entry means the operator cancelled, so nothing is written or
                 ' read back.
-                If Keyboard1.Display1.Text = "" Then
+                If Keyboard1.Display1.Text = "" OrElse Not Parsed Then
                     Keyboard1.Dispose()
                 Else
                     ' Channel number 0 uses a 32-bit float spread over two registers. Any other
@@ -140,8 +140,7 @@ Partial Public Class Control1
 
                         End If
 
-                        ' This path sends without a read-back, so the labels are not refreshed
-                        ' here.
+                        ' The same register is read back after the write.
                         ComPort.UpdateOnce(0)
                         Dim j As Integer
                         While ComPort.IsBusy(0) = True And j < MainStartup.TimeoutCount And ControlMain.CommError = False
@@ -153,6 +152,32 @@ Partial Public Class Control1
                         End While
                         If j < MainStartup.TimeoutCount Then
                             ControlMain.CommError = False
+                        End If
+                        If ComPort.GetResult(0) = 0 Then
+                            If CMode3Label.Text = "Auto" Or Auto3Btn.Text = "Off" Then
+                                ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 46, 1, MainStartup.UpdateRate0)
+                            Else
+                                ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 47, 1, MainStartup.UpdateRate0)
+                            End If
+                            ComPort.UpdateOnce(0)
+                            Dim k As Integer
+                            While ComPort.IsBusy(0) = True And k < MainStartup.TimeoutCount And ControlMain.CommError = False
+                                k += 1
+                                If k = MainStartup.TimeoutCount Then
+                                    MessageBox.Show("89-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
+                                    ControlMain.CommError = True
+                                End If
+                            End While
+                            If k < MainStartup.TimeoutCount Then
+                                ControlMain.CommError = False
+                            End If
+                            If CMode3Label.Text = "Auto" Or Auto3Btn.Text = "Off" Then
+                                Me.ClosedLoopSP3.Text = String.Format("{0:0.0}", ComPort.Register(0, 0) / (SetupInfoTemp.InputScale * 10)) & SetupInfoTemp.Unit3
+                                ControlMain.ControlSP3 = Me.ClosedLoopSP3.Text
+                            Else
+                                Me.PowerSP3.Text = String.Format("{0:0.0}", ComPort.Register(0, 0) / (SetupInfoTemp.InputScale * 10)) & " %"
+                                ControlMain.ControlSP3 = Me.PowerSP3.Text
+                            End If
                         End If
                     End If
                     ' The audit records power values in Manual and setpoint values otherwise. The
@@ -166,13 +191,6 @@ Partial Public Class Control1
                     Keyboard1.Dispose()
                 End If
 
-                'Updates Audit Trail
-                If CMode3Label.Text = "Manual" Then
-                    AddAudit.Controller(ControlMain, TempPowerSP, PowerSP3.Text, "Change Setpoint " & SetupInfoTemp.ZoneName3, SetupInfoTemp, DataLogSettingsTemp)
-                Else
-                    AddAudit.Controller(ControlMain, TempSP, ClosedLoopSP3.Text, "Change Setpoint " & SetupInfoTemp.ZoneName3, SetupInfoTemp, DataLogSettingsTemp)
-                End If
-
                 Login1.Dispose()
             Else
                 MessageBox.Show("Invalid Login Attempt, Parameter will not be changed!")
@@ -180,7 +198,7 @@ Partial Public Class Control1
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
