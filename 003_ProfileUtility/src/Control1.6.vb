@@ -56,6 +56,12 @@ Partial Public Class Control1
 
                                     ComPort.UpdateOnce(0)
                                 Catch
+                                    MessageBox.Show("Communications Error, Parameter will not be changed!")
+                                    RemoveHandler SingleSPCkBx1.CheckedChanged, AddressOf SingleSPCkBx1_CheckedChanged
+                                    SingleSPCkBx1.Checked = False
+                                    AddHandler SingleSPCkBx1.CheckedChanged, AddressOf SingleSPCkBx1_CheckedChanged
+                                    Login1.Dispose()
+                                    Exit Sub
                                 End Try
                                 Dim q As Integer = 0
                                 ' This wait counts loop passes, not time. It stops when the port
@@ -87,6 +93,12 @@ Partial Public Class Control1
 
                                     ComPort.UpdateOnce(0)
                                 Catch
+                                    MessageBox.Show("Communications Error, Parameter will not be changed!")
+                                    RemoveHandler SingleSPCkBx1.CheckedChanged, AddressOf SingleSPCkBx1_CheckedChanged
+                                    SingleSPCkBx1.Checked = True
+                                    AddHandler SingleSPCkBx1.CheckedChanged, AddressOf SingleSPCkBx1_CheckedChanged
+                                    Login1.Dispose()
+                                    Exit Sub
                                 End Try
                                 Dim q As Integer = 0
                                 While ComPort.IsBusy(0) = True And q < MainStartup.TimeoutCount And ControlMain.CommError = False
@@ -117,15 +129,18 @@ Partial Public Class Control1
 
                             ' The checkbox and SingleSP1 follow the value read back, not the value
                             ' the user clicked. 62 clears both, 63 sets both, and any other value
-                            ' leaves both as they are. Assigning Checked a value different from
-                            ' its current one raises CheckedChanged again, which runs this handler
-                            ' from the top, including the login prompt.
+                            ' leaves both as they are. The handler is detached while Checked is
+                            ' assigned, so the assignment does not run this handler again.
                             Select Case ComPort.get_Register(0, 0)
                                 Case 62
+                                    RemoveHandler SingleSPCkBx1.CheckedChanged, AddressOf SingleSPCkBx1_CheckedChanged
                                     SingleSPCkBx1.Checked = False
+                                    AddHandler SingleSPCkBx1.CheckedChanged, AddressOf SingleSPCkBx1_CheckedChanged
                                     ControlMain.SingleSP1 = False
                                 Case 63
+                                    RemoveHandler SingleSPCkBx1.CheckedChanged, AddressOf SingleSPCkBx1_CheckedChanged
                                     SingleSPCkBx1.Checked = True
+                                    AddHandler SingleSPCkBx1.CheckedChanged, AddressOf SingleSPCkBx1_CheckedChanged
                                     ControlMain.SingleSP1 = True
                                 Case Else
 
@@ -190,7 +205,7 @@ Partial Public Class Control1
                             End While
                             If o < MainStartup.TimeoutCount Then
                                 ControlMain.CommError = False
-                                ControlMain.SingleSP1 = False
+                                ControlMain.SingleSP1 = SingleSPCkBx1.Checked
                             End If
 
                         End If
@@ -438,8 +453,11 @@ Partial Public Class Control1
                 Else
 
                     ' When the login fails or is cancelled, nothing is written and no audit is
-                    ' recorded, but the checkbox keeps the state the user clicked.
+                    ' recorded, and the checkbox is put back to its previous state.
                     MessageBox.Show("Invalid Login Attempt, Parameter will not be changed!")
+                    RemoveHandler SingleSPCkBx1.CheckedChanged, AddressOf SingleSPCkBx1_CheckedChanged
+                    SingleSPCkBx1.Checked = Not SingleSPCkBx1.Checked
+                    AddHandler SingleSPCkBx1.CheckedChanged, AddressOf SingleSPCkBx1_CheckedChanged
                     Login1.Dispose()
 
                 End If
