@@ -155,6 +155,9 @@ Partial Public Class Control1
                 Else
                     MessageBox.Show("Invalid Login Attempt, Parameter will not be changed!")
                     Login1.Dispose()
+                    RemoveHandler SingleSPCkBx2.CheckedChanged, AddressOf SingleSPCkBx2_CheckedChanged
+                    SingleSPCkBx2.Checked = Not SingleSPCkBx2.Checked
+                    AddHandler SingleSPCkBx2.CheckedChanged, AddressOf SingleSPCkBx2_CheckedChanged
                 End If
             End If
         Catch ex As Exception
@@ -199,6 +202,7 @@ SkipEvent:
                 Else
                     MessageBox.Show("Invalid Login Attempt, Parameter will not be changed!")
                     Login1.Dispose()
+                    Exit Sub
                 End If
 
                 If TempValue IsNot RampActionCmboBx1.SelectedItem.ToString And TempValue IsNot "" Then
@@ -430,6 +434,7 @@ SkipEvent:
                 Else
                     MessageBox.Show("Invalid Login Attempt, Parameter will not be changed!")
                     Login1.Dispose()
+                    Exit Sub
                 End If
 
                 If TempValue IsNot RampActionCmboBx3.SelectedItem.ToString And TempValue IsNot "" Then
@@ -474,6 +479,7 @@ SkipEvent:
                 Else
                     MessageBox.Show("Invalid Login Attempt, Parameter will not be changed!")
                     Login1.Dispose()
+                    Exit Sub
                 End If
 
                 If TempValue IsNot RampActionCmboBx4.SelectedItem.ToString And TempValue IsNot "" Then
