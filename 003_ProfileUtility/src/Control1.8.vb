@@ -45,6 +45,12 @@ Partial Public Class Control1
                     If WaitFor.F4CommOK(ComPort) = True Then
                     End If
 
+                    ' An empty TempValue means no earlier value was captured, so no audit entry is
+                    ' made.
+                    If Not TempValue Is RampActionCmboBx2.SelectedItem.ToString And Not TempValue Is "" Then
+                        AddAudit.Controller(ControlMain, TempValue, RampActionCmboBx2.SelectedItem.ToString, "Change Ramp Action " & SetupInfoTemp.ZoneName2, SetupInfoTemp, DataLogSettingsTemp)
+                    End If
+
                     ' Disposing the default Login1 instance means the next access creates a new
                     ' login form rather than reusing this one and its DialogResult.
                     Login1.Dispose()
@@ -52,13 +58,10 @@ Partial Public Class Control1
                     MessageBox.Show("Invalid Login Attempt, Parameter will not be changed!")
                     Login1.Dispose()
                 End If
-                ' An empty TempValue means no earlier value was captured, so no audit entry is
-                ' made.
-                If Not TempValue Is RampActionCmboBx2.SelectedItem.ToString And Not TempValue Is "" Then
-                    AddAudit.Controller(ControlMain, TempValue, RampActionCmboBx2.SelectedItem.ToString, "Change Ramp Action " & SetupInfoTemp.ZoneName2, SetupInfoTemp, DataLogSettingsTemp)
-                End If
             End If
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Login1.Dispose()
         End Try
     End Sub
     ''' <summary>
@@ -120,7 +123,7 @@ Partial Public Class Control1
                     End If
                     If WaitFor.F4CommOK(ComPort) = True Then
                     End If
-                    If Not TempValue Is RampRateLbl1.Text And Not TempValue Is "" Then
+                    If Double.TryParse(Keyboard1.Display1.Text, SetPoint) AndAlso CStr(TempValue) <> SetPoint.ToString AndAlso CStr(TempValue) <> "" Then
                         ' The new value is logged as the parsed number, not the typed text. For
                         ' example, "05.50" is recorded as "5.5".
                         AddAudit.Controller(ControlMain, TempValue, SetPoint.ToString, "Change Ramp Rate " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
@@ -135,7 +138,10 @@ Partial Public Class Control1
                 Login1.Dispose()
             End If
 
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Keyboard1.Dispose()
+            Login1.Dispose()
         End Try
     End Sub
 
@@ -166,7 +172,7 @@ Partial Public Class Control1
                     End If
                     If WaitFor.F4CommOK(ComPort) = True Then
                     End If
-                    If Not TempValue Is RampRateLbl2.Text And Not TempValue Is "" Then
+                    If Double.TryParse(Keyboard1.Display1.Text, SetPoint) AndAlso CStr(TempValue) <> SetPoint.ToString AndAlso CStr(TempValue) <> "" Then
                         AddAudit.Controller(ControlMain, TempValue, SetPoint.ToString, "Change Ramp Rate " & SetupInfoTemp.ZoneName2, SetupInfoTemp, DataLogSettingsTemp)
                     End If
                     Keyboard1.Dispose()
@@ -177,7 +183,10 @@ Partial Public Class Control1
                 Login1.Dispose()
             End If
 
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Keyboard1.Dispose()
+            Login1.Dispose()
         End Try
     End Sub
     ''' <summary>
@@ -207,7 +216,7 @@ Partial Public Class Control1
                     End If
                     If WaitFor.F4CommOK(ComPort) = True Then
                     End If
-                    If Not TempValue Is RampRateLbl3.Text And Not TempValue Is "" Then
+                    If Double.TryParse(Keyboard1.Display1.Text, SetPoint) AndAlso CStr(TempValue) <> SetPoint.ToString AndAlso CStr(TempValue) <> "" Then
                         AddAudit.Controller(ControlMain, TempValue, SetPoint.ToString, "Change Ramp Rate " & SetupInfoTemp.ZoneName3, SetupInfoTemp, DataLogSettingsTemp)
                     End If
                     Keyboard1.Dispose()
@@ -218,7 +227,10 @@ Partial Public Class Control1
                 Login1.Dispose()
             End If
 
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Keyboard1.Dispose()
+            Login1.Dispose()
         End Try
     End Sub
     ''' <summary>
@@ -248,7 +260,7 @@ Partial Public Class Control1
                     End If
                     If WaitFor.F4CommOK(ComPort) = True Then
                     End If
-                    If Not TempValue Is RampRateLbl4.Text And Not TempValue Is "" Then
+                    If Double.TryParse(Keyboard1.Display1.Text, SetPoint) AndAlso CStr(TempValue) <> SetPoint.ToString AndAlso CStr(TempValue) <> "" Then
                         AddAudit.Controller(ControlMain, TempValue, SetPoint.ToString, "Change Ramp Rate " & SetupInfoTemp.ZoneName4, SetupInfoTemp, DataLogSettingsTemp)
                     End If
                     Keyboard1.Dispose()
@@ -259,7 +271,10 @@ Partial Public Class Control1
                 Login1.Dispose()
             End If
 
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Keyboard1.Dispose()
+            Login1.Dispose()
         End Try
     End Sub
 End Class
