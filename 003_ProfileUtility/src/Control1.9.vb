@@ -31,6 +31,7 @@ Partial Public Class Control1
                 ' Captured before any write so the audit entry gets both the old and the new mode
                 ' text.
                 TempControlMode = Cmode1Label.Text
+                Dim AutoConfirmed As Boolean = (SetupInfoTemp.F4ChannelNumber = 20)
 
                 ' The setpoint controls are swapped before the write, so they change even if the
                 ' write later fails.
@@ -79,6 +80,7 @@ Partial Public Class Control1
                             ' "Error".
                             Case 10
                                 Cmode1Label.Text = "Auto"
+                                AutoConfirmed = True
                                 ControlMain.Chart1.Series("PID 1 Setpoint").YAxisType = DataVisualization.Charting.AxisType.Secondary
                                 Check.RightAxis(SetupInfoTemp, ControlMain)
                             Case 54
@@ -131,7 +133,7 @@ Partial Public Class Control1
                 ' showed.
                 Login1.Dispose()
 
-                If Not MainStartup.mqClient Is Nothing Then
+                If Not MainStartup.mqClient Is Nothing AndAlso AutoConfirmed Then
                     If MainStartup.mqClient.IsConnected Then
                         ' Make sure you are publishing to the intended terminal.
                         Dim message As String = "Auto"
@@ -147,8 +149,8 @@ Partial Public Class Control1
                       .WithRetainFlag(True) _
                       .Build()
 
-                        ' "Auto" is published whatever the read-back showed, also on the
-                        ' monolithic path.
+                        ' "Auto" is published only when the read-back showed Auto, or on the
+                        ' monolithic path, which has no read-back.
                         Await MainStartup.mqClient.PublishAsync(msg)
 
                     End If
@@ -239,7 +241,7 @@ Partial Public Class Control1
 
                 Login1.Dispose()
 
-                If Not MainStartup.mqClient Is Nothing Then
+                If Not MainStartup.mqClient Is Nothing AndAlso Cmode1Label.Text = "Off" Then
                     If MainStartup.mqClient.IsConnected Then
                         ' Make sure you are publishing to the intended terminal.
                         Dim message As String = "Off"
