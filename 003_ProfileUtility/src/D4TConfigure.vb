@@ -159,9 +159,9 @@ Public Class D4TConfigure
                         '  Get the Sensor Type
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 27614, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
-                        ' UnitsOfMeasure is not reset between inputs. If this check fails, the
-                        ' switch below uses the last value read successfully, or 0 if no read has
-                        ' succeeded yet.
+                        ' UnitsOfMeasure is set to 0 for each input. If this check fails, the
+                        ' switch below matches no case, so the box keeps its text.
+                        UnitsOfMeasure = 0
                         If WaitFor.F4CommOK(ComPort) = True Then
                             UnitsOfMeasure = ComPort.Register(0, 0)
                         End If
@@ -187,6 +187,7 @@ Public Class D4TConfigure
                     ' Page 1, input 5, units register 28054 = 27614 + 4 * 110.
                     If (i = 1) Then
                         SetupEdit.SensorCkBx5.Checked = True : SetupEdit.SensorCkBx5.Visible = True : SetupEdit.NameTxBx5.Visible = True : SetupEdit.UnitsTxBx5.Visible = True
+                        UnitsOfMeasure = 0
                         '  Get the Sensor Type
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 28054, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
@@ -210,6 +211,7 @@ Public Class D4TConfigure
                     ' Page 2, input 9, units register 28494 = 27614 + 8 * 110.
                     If (i = 2) Then
                         SetupEdit.SensorCkBx9.Checked = True : SetupEdit.SensorCkBx9.Visible = True : SetupEdit.NameTxBx9.Visible = True : SetupEdit.UnitsTxBx9.Visible = True
+                        UnitsOfMeasure = 0
                         '  Get the Sensor Type
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 28494, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
@@ -233,6 +235,7 @@ Public Class D4TConfigure
                     ' Page 3, input 13, units register 28934 = 27614 + 12 * 110.
                     If (i = 3) Then
                         SetupEdit.SensorCkBx13.Checked = True : SetupEdit.SensorCkBx13.Visible = True : SetupEdit.NameTxBx13.Visible = True : SetupEdit.UnitsTxBx13.Visible = True
+                        UnitsOfMeasure = 0
                         '  Get the Sensor Type
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 28934, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
@@ -256,6 +259,7 @@ Public Class D4TConfigure
                     ' Page 4, input 17, units register 29374 = 27614 + 16 * 110.
                     If (i = 4) Then
                         SetupEdit.SensorCkBx17.Checked = True : SetupEdit.SensorCkBx17.Visible = True : SetupEdit.NameTxBx17.Visible = True : SetupEdit.UnitsTxBx17.Visible = True
+                        UnitsOfMeasure = 0
                         '  Get the Sensor Type
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 29374, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
@@ -279,6 +283,7 @@ Public Class D4TConfigure
                     ' Page 5, input 21, units register 29814 = 27614 + 20 * 110.
                     If (i = 5) Then
                         SetupEdit.SensorCkBx21.Checked = True : SetupEdit.SensorCkBx21.Visible = True : SetupEdit.NameTxBx21.Visible = True : SetupEdit.UnitsTxBx21.Visible = True
+                        UnitsOfMeasure = 0
                         '  Get the Sensor Type
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 29814, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
@@ -308,6 +313,7 @@ Public Class D4TConfigure
                         SetupEdit.SensorCkBx3.Checked = True : SetupEdit.SensorCkBx3.Visible = True : SetupEdit.NameTxBx3.Visible = True
                         SetupEdit.SensorCkBx4.Checked = True : SetupEdit.SensorCkBx4.Visible = True : SetupEdit.NameTxBx4.Visible = True
                         SetupEdit.UnitsTxBx1.Visible = True : SetupEdit.UnitsTxBx2.Visible = True : SetupEdit.UnitsTxBx3.Visible = True : SetupEdit.UnitsTxBx4.Visible = True
+                        UnitsOfMeasure = 0
                         '  Get the Sensor Type
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 27614, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
@@ -327,6 +333,7 @@ Public Class D4TConfigure
                                 ' We should not get here
                         End Select
                         '  Get the Sensor Type
+                        UnitsOfMeasure = 0
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 27724, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
@@ -345,6 +352,7 @@ Public Class D4TConfigure
                                 ' We should not get here
                         End Select
                         '  Get the Sensor Type
+                        UnitsOfMeasure = 0
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 27834, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
@@ -363,6 +371,7 @@ Public Class D4TConfigure
                                 ' We should not get here
                         End Select
                         '  Get the Sensor Type
+                        UnitsOfMeasure = 0
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 27944, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
@@ -389,6 +398,7 @@ Public Class D4TConfigure
                         SetupEdit.SensorCkBx7.Checked = True : SetupEdit.SensorCkBx7.Visible = True : SetupEdit.NameTxBx7.Visible = True
                         SetupEdit.SensorCkBx8.Checked = True : SetupEdit.SensorCkBx8.Visible = True : SetupEdit.NameTxBx8.Visible = True
                         SetupEdit.UnitsTxBx5.Visible = True : SetupEdit.UnitsTxBx6.Visible = True : SetupEdit.UnitsTxBx7.Visible = True : SetupEdit.UnitsTxBx8.Visible = True
+                        UnitsOfMeasure = 0
                         '  Get the Sensor Type
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 28054, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
@@ -408,6 +418,7 @@ Public Class D4TConfigure
                                 ' We should not get here
                         End Select
                         '  Get the Sensor Type
+                        UnitsOfMeasure = 0
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 28164, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
@@ -426,6 +437,7 @@ Public Class D4TConfigure
                                 ' We should not get here
                         End Select
                         '  Get the Sensor Type
+                        UnitsOfMeasure = 0
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 28274, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
@@ -444,6 +456,7 @@ Public Class D4TConfigure
                                 ' We should not get here
                         End Select
                         '  Get the Sensor Type
+                        UnitsOfMeasure = 0
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 28384, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
@@ -470,6 +483,7 @@ Public Class D4TConfigure
                         SetupEdit.SensorCkBx11.Checked = True : SetupEdit.SensorCkBx11.Visible = True : SetupEdit.NameTxBx11.Visible = True
                         SetupEdit.SensorCkBx12.Checked = True : SetupEdit.SensorCkBx12.Visible = True : SetupEdit.NameTxBx12.Visible = True
                         SetupEdit.UnitsTxBx9.Visible = True : SetupEdit.UnitsTxBx10.Visible = True : SetupEdit.UnitsTxBx11.Visible = True : SetupEdit.UnitsTxBx12.Visible = True
+                        UnitsOfMeasure = 0
                         '  Get the Sensor Type
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 28494, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
@@ -489,6 +503,7 @@ Public Class D4TConfigure
                                 ' We should not get here
                         End Select
                         '  Get the Sensor Type
+                        UnitsOfMeasure = 0
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 28604, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
@@ -507,6 +522,7 @@ Public Class D4TConfigure
                                 ' We should not get here
                         End Select
                         '  Get the Sensor Type
+                        UnitsOfMeasure = 0
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 28714, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
@@ -525,6 +541,7 @@ Public Class D4TConfigure
                                 ' We should not get here
                         End Select
                         '  Get the Sensor Type
+                        UnitsOfMeasure = 0
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 28824, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
@@ -551,6 +568,7 @@ Public Class D4TConfigure
                         SetupEdit.SensorCkBx15.Checked = True : SetupEdit.SensorCkBx15.Visible = True : SetupEdit.NameTxBx15.Visible = True
                         SetupEdit.SensorCkBx16.Checked = True : SetupEdit.SensorCkBx16.Visible = True : SetupEdit.NameTxBx16.Visible = True
                         SetupEdit.UnitsTxBx13.Visible = True : SetupEdit.UnitsTxBx14.Visible = True : SetupEdit.UnitsTxBx15.Visible = True : SetupEdit.UnitsTxBx16.Visible = True
+                        UnitsOfMeasure = 0
                         '  Get the Sensor Type
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 28934, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
@@ -570,6 +588,7 @@ Public Class D4TConfigure
                                 ' We should not get here
                         End Select
                         '  Get the Sensor Type
+                        UnitsOfMeasure = 0
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 29044, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
@@ -588,6 +607,7 @@ Public Class D4TConfigure
                                 ' We should not get here
                         End Select
                         '  Get the Sensor Type
+                        UnitsOfMeasure = 0
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 29154, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
@@ -606,6 +626,7 @@ Public Class D4TConfigure
                                 ' We should not get here
                         End Select
                         '  Get the Sensor Type
+                        UnitsOfMeasure = 0
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 29264, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
@@ -632,6 +653,7 @@ Public Class D4TConfigure
                         SetupEdit.SensorCkBx19.Checked = True : SetupEdit.SensorCkBx19.Visible = True : SetupEdit.NameTxBx19.Visible = True
                         SetupEdit.SensorCkBx20.Checked = True : SetupEdit.SensorCkBx20.Visible = True : SetupEdit.NameTxBx20.Visible = True
                         SetupEdit.UnitsTxBx17.Visible = True : SetupEdit.UnitsTxBx18.Visible = True : SetupEdit.UnitsTxBx19.Visible = True : SetupEdit.UnitsTxBx20.Visible = True
+                        UnitsOfMeasure = 0
 
                         '  Get the Sensor Type
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 29374, 1, MainStartup.UpdateRate0)
@@ -652,6 +674,7 @@ Public Class D4TConfigure
                                 ' We should not get here
                         End Select
                         '  Get the Sensor Type
+                        UnitsOfMeasure = 0
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 29484, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
@@ -670,6 +693,7 @@ Public Class D4TConfigure
                                 ' We should not get here
                         End Select
                         '  Get the Sensor Type
+                        UnitsOfMeasure = 0
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 29594, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
@@ -688,6 +712,7 @@ Public Class D4TConfigure
                                 ' We should not get here
                         End Select
                         '  Get the Sensor Type
+                        UnitsOfMeasure = 0
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 29704, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
@@ -714,6 +739,7 @@ Public Class D4TConfigure
                         SetupEdit.SensorCkBx23.Checked = True : SetupEdit.SensorCkBx23.Visible = True : SetupEdit.NameTxBx23.Visible = True
                         SetupEdit.SensorCkBx24.Checked = True : SetupEdit.SensorCkBx24.Visible = True : SetupEdit.NameTxBx24.Visible = True
                         SetupEdit.UnitsTxBx21.Visible = True : SetupEdit.UnitsTxBx22.Visible = True : SetupEdit.UnitsTxBx23.Visible = True : SetupEdit.UnitsTxBx24.Visible = True
+                        UnitsOfMeasure = 0
                         '  Get the Sensor Type
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 29814, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
@@ -733,6 +759,7 @@ Public Class D4TConfigure
                                 ' We should not get here
                         End Select
                         '  Get the Sensor Type
+                        UnitsOfMeasure = 0
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 29924, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
@@ -751,6 +778,7 @@ Public Class D4TConfigure
                                 ' We should not get here
                         End Select
                         '  Get the Sensor Type
+                        UnitsOfMeasure = 0
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 30034, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
@@ -769,6 +797,7 @@ Public Class D4TConfigure
                                 ' We should not get here
                         End Select
                         '  Get the Sensor Type
+                        UnitsOfMeasure = 0
                         ComPort.ReadHoldingRegisters(0, FunctionNumber, 30144, 1, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
