@@ -15,12 +15,13 @@ Public Class D4TScanIP
     ''' message box showing the exception.
     ''' </summary>
     Shared Sub Adresses(ScanAddress As String)
+        Dim senderClient As System.Net.Sockets.UdpClient = Nothing
         Try
             Dim Timeout As Integer = 500
             Dim ScanOct() As String
             ScanOct = ScanAddress.Split(".")
             'This client is the sending mechanism to broadcast your auto-scan request
-            Dim senderClient As System.Net.Sockets.UdpClient = New System.Net.Sockets.UdpClient(44819)
+            senderClient = New System.Net.Sockets.UdpClient(44819)
             Dim broadcastAddress As String = ScanOct(0) & "." & ScanOct(1) & "." & ScanOct(2) & ".255"
             Dim sendend As IPEndPoint = New IPEndPoint(IPAddress.Parse(broadcastAddress), 44819)
             senderClient.Client.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.Broadcast, 1)
@@ -56,13 +57,14 @@ Public Class D4TScanIP
                     column1 = 0
 
                 Catch ex As SocketException
-                    ' A timeout is the normal end of the scan. Any other error leaves this row
-                    ' empty, and the listing below stops at the first empty row.
+                    ' A timeout is the normal end of the scan. Any other error shows one message
+                    ' and ends the receiving, so the replies already read are listed below.
                     If ex.SocketErrorCode = SocketError.TimedOut Then
                         Exit For
                     Else
                         D4TSetup.D4TScanTimer.Enabled = False
                         MessageBox.Show("There was a problem polling the F4T network: " & ex.Message)
+                        Exit For
                     End If
                 End Try
             Next
@@ -119,6 +121,10 @@ Public Class D4TScanIP
             senderClient.Close()
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
+        Finally
+            If senderClient IsNot Nothing Then
+                senderClient.Close()
+            End If
         End Try
     End Sub
 End Class
