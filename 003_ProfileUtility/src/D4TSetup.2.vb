@@ -121,7 +121,8 @@ Partial Public Class D4TSetup
             ' Only set when loading reaches this point.
             Me.IsLoaded = True
         Catch ex As Exception
-
+            MessageBox.Show("Exception 1: " & ex.Message)
+            MessageBox.Show("Stack Trace 1: " & vbCrLf & ex.StackTrace)
         End Try
     End Sub
 
