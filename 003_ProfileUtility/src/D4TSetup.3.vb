@@ -187,7 +187,7 @@ Partial Public Class D4TSetup
             End If
             If FileExistsFlag = False AndAlso System.IO.File.Exists(ApplicationSettingsDir + "\SettingsF4T37.XML") = False Then
                 NewId = 37
-
+                FileExistsFlag = True
             End If
             If FileExistsFlag = False AndAlso System.IO.File.Exists(ApplicationSettingsDir + "\SettingsF4T38.XML") = False Then
                 NewId = 38
@@ -636,7 +636,20 @@ Partial Public Class D4TSetup
                         cn = My.Computer.Name
                         IPNoteLbl.Text = cn & Chr(13) & Chr(10) & "List of IP Addresses" & Chr(13) & Chr(10) & "on this PC:"
 
-                        CheckF4TConnection(ComPort, Keyboard1.Display1.Text)
+                        Dim DupFound As Boolean = False
+                        For j As Integer = 0 To (MainStartup.DataGridView1.Rows.Count - 1)
+                            If Keyboard1.Display1.Text = MainStartup.DataGridView1.Rows(j).Cells("NetworkAddress").Value.ToString Then
+                                DupFound = True
+                                Exit For
+                            End If
+                        Next
+                        If DupFound Then
+                            If ListBoxFlag = False Then
+                                MessageBox.Show("Duplicate IP Address Selected that is already installed!  Select a different one!")
+                            End If
+                        Else
+                            CheckF4TConnection(ComPort, Keyboard1.Display1.Text)
+                        End If
                         IPAddressLstBx.Visible = False
                     Catch
 
