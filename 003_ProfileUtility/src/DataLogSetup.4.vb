@@ -267,6 +267,7 @@ Partial Public Class DataLogSetup
                 End Select
             End If
 
+            DateLbl.Text = ""
             If FileListView.Items(0).Checked = True Then
                 DateLbl.Text = dateonetemp
             End If
@@ -307,10 +308,11 @@ Partial Public Class DataLogSetup
 
             ' The controller name and ".csv" close the preview whether or not the Controller Name
             ' part is checked.
-            DateLbl.Text = DateLbl.Text & SetupInfoTemp.F4tName & ".csv"
             ' The user value is added only when the box is checked and the text is not empty.
             If UserValueChkbx.Checked = True And UserValueTxBx.Text <> "" Then
                 DateLbl.Text = DateLbl.Text & SetupInfoTemp.F4tName & "_" & UserValueTxBx.Text & ".csv"
+            Else
+                DateLbl.Text = DateLbl.Text & SetupInfoTemp.F4tName & ".csv"
             End If
 
         Catch ex As Exception
