@@ -57,9 +57,8 @@ Partial Public Class DataLogSetup
                             End If
                             ' This keeps the text after the first colon of the selected profile.
                             ' If nothing is selected, ActiveProfile may still be empty. If the
-                            ' item has no colon, index 1 does not exist. Either way the exception
-                            ' skips every later step, so DateLbl keeps its previous text.
-                            ActiveProfile = ActiveProfile.Split(":"c)(1)
+                            ' item has no colon, its text is used as it stands.
+                            ActiveProfile = If(ActiveProfile.IndexOf(":"c) >= 0, ActiveProfile.Split(":"c)(1), ActiveProfile)
                             Month1 = ActiveProfile & "_"
                     End Select
                 End If
@@ -88,7 +87,7 @@ Partial Public Class DataLogSetup
                             If ControlMain.ProfileCmBx.SelectedIndex <> -1 Then
                                 ActiveProfile = ControlMain.ProfileCmBx.SelectedItem.ToString()
                             End If
-                            ActiveProfile = ActiveProfile.Split(":"c)(1)
+                            ActiveProfile = If(ActiveProfile.IndexOf(":"c) >= 0, ActiveProfile.Split(":"c)(1), ActiveProfile)
                             Month2 = ActiveProfile & "_"
                     End Select
                 End If
@@ -114,7 +113,7 @@ Partial Public Class DataLogSetup
                             If ControlMain.ProfileCmBx.SelectedIndex <> -1 Then
                                 ActiveProfile = ControlMain.ProfileCmBx.SelectedItem.ToString()
                             End If
-                            ActiveProfile = ActiveProfile.Split(":"c)(1)
+                            ActiveProfile = If(ActiveProfile.IndexOf(":"c) >= 0, ActiveProfile.Split(":"c)(1), ActiveProfile)
                             Month3 = ActiveProfile & "_"
                     End Select
                 End If
@@ -140,7 +139,7 @@ Partial Public Class DataLogSetup
                             If ControlMain.ProfileCmBx.SelectedIndex <> -1 Then
                                 ActiveProfile = ControlMain.ProfileCmBx.SelectedItem.ToString()
                             End If
-                            ActiveProfile = ActiveProfile.Split(":"c)(1)
+                            ActiveProfile = If(ActiveProfile.IndexOf(":"c) >= 0, ActiveProfile.Split(":"c)(1), ActiveProfile)
                             Month4 = ActiveProfile & "_"
                     End Select
                 End If
@@ -166,7 +165,7 @@ Partial Public Class DataLogSetup
                             If ControlMain.ProfileCmBx.SelectedIndex <> -1 Then
                                 ActiveProfile = ControlMain.ProfileCmBx.SelectedItem.ToString()
                             End If
-                            ActiveProfile = ActiveProfile.Split(":"c)(1)
+                            ActiveProfile = If(ActiveProfile.IndexOf(":"c) >= 0, ActiveProfile.Split(":"c)(1), ActiveProfile)
                             Month5 = ActiveProfile & "_"
                     End Select
                 End If
@@ -192,7 +191,7 @@ Partial Public Class DataLogSetup
                             If ControlMain.ProfileCmBx.SelectedIndex <> -1 Then
                                 ActiveProfile = ControlMain.ProfileCmBx.SelectedItem.ToString()
                             End If
-                            ActiveProfile = ActiveProfile.Split(":"c)(1)
+                            ActiveProfile = If(ActiveProfile.IndexOf(":"c) >= 0, ActiveProfile.Split(":"c)(1), ActiveProfile)
                             Month6 = ActiveProfile & "_"
                     End Select
                 End If
@@ -218,7 +217,7 @@ Partial Public Class DataLogSetup
                             If ControlMain.ProfileCmBx.SelectedIndex <> -1 Then
                                 ActiveProfile = ControlMain.ProfileCmBx.SelectedItem.ToString()
                             End If
-                            ActiveProfile = ActiveProfile.Split(":"c)(1)
+                            ActiveProfile = If(ActiveProfile.IndexOf(":"c) >= 0, ActiveProfile.Split(":"c)(1), ActiveProfile)
                             Month7 = ActiveProfile & "_"
                     End Select
                 End If
@@ -244,7 +243,7 @@ Partial Public Class DataLogSetup
                             If ControlMain.ProfileCmBx.SelectedIndex <> -1 Then
                                 ActiveProfile = ControlMain.ProfileCmBx.SelectedItem.ToString()
                             End If
-                            ActiveProfile = ActiveProfile.Split(":"c)(1)
+                            ActiveProfile = If(ActiveProfile.IndexOf(":"c) >= 0, ActiveProfile.Split(":"c)(1), ActiveProfile)
                             Month8 = ActiveProfile & "_"
                     End Select
                 End If
@@ -270,7 +269,7 @@ Partial Public Class DataLogSetup
                             If ControlMain.ProfileCmBx.SelectedIndex <> -1 Then
                                 ActiveProfile = ControlMain.ProfileCmBx.SelectedItem.ToString()
                             End If
-                            ActiveProfile = ActiveProfile.Split(":"c)(1)
+                            ActiveProfile = If(ActiveProfile.IndexOf(":"c) >= 0, ActiveProfile.Split(":"c)(1), ActiveProfile)
                             Month9 = ActiveProfile & "_"
                     End Select
                 End If
