@@ -273,6 +273,8 @@ Partial Public Class DataLogSetup
             ' from slot 0's part.
             If FileListView.Items(0).Checked Then
                 DateLbl.Text = dateString
+            Else
+                DateLbl.Text = ""
             End If
             ' Example: Year, Month, Day ticked in slots 0, 1 and 2 give "yyyy-" then "MM-" then
             ' "dd_", which is "yyyy-MM-dd_" before the ending.
@@ -303,11 +305,12 @@ Partial Public Class DataLogSetup
             End If
 
             ' Every preview ends in the controller name and ".csv", whatever is ticked.
-            DateLbl.Text = DateLbl.Text & SetupInfoTemp.F4tName & ".csv"
             ' The user value is added only when its box is ticked and the text is not empty. Both
             ' conditions are checked, because "And" does not short-circuit.
             If UserValueChkbx.Checked = True And Not UserValueTxBx.Text = "" Then
                 DateLbl.Text = DateLbl.Text & SetupInfoTemp.F4tName & "_" & UserValueTxBx.Text & ".csv"
+            Else
+                DateLbl.Text = DateLbl.Text & SetupInfoTemp.F4tName & ".csv"
             End If
 
         Catch
