@@ -28,7 +28,7 @@ Public Class DataTableProgramConverter
         ' Determine unit types from the data (if available)
         If dataTable.Columns.Contains("RampUnits") AndAlso Not firstRow("RampUnits") Is DBNull.Value Then
             ' Unit text is compared case-insensitively, so "hh:mm" matches. Unrecognized text
-            ' falls back to MinutesSeconds, but a missing or null column falls back to
+            ' and a missing or null column both fall back to
             ' HoursMinutes.
             Dim rampUnitsText As String = firstRow("RampUnits").ToString().ToUpper()
             If rampUnitsText = "HH:MM" Then
@@ -36,7 +36,7 @@ Public Class DataTableProgramConverter
             ElseIf rampUnitsText = "MM:SS" Then
                 program.RampUnits = RampUnits.MinutesSeconds
             Else
-                program.RampUnits = RampUnits.MinutesSeconds ' Default
+                program.RampUnits = RampUnits.HoursMinutes ' Default
             End If
         Else
             program.RampUnits = RampUnits.HoursMinutes ' Default
@@ -49,7 +49,7 @@ Public Class DataTableProgramConverter
             ElseIf dwellUnitsText = "MM:SS" Then
                 program.DwellUnits = DwellUnits.MinutesSeconds
             Else
-                program.DwellUnits = DwellUnits.MinutesSeconds ' Default
+                program.DwellUnits = DwellUnits.HoursMinutes ' Default
             End If
         Else
             program.DwellUnits = DwellUnits.HoursMinutes ' Default
