@@ -105,6 +105,7 @@ Public Class Database
             Dim csb1 As String
             If DataNameTxBx.Text <> "" Then ' test for blank database name which will assign insert into Master Db
                 csb1 = GetConnectionString(DatabaseName)
+                If conn IsNot Nothing Then conn.Dispose()
                 conn = New SqlConnection(CStr(csb1))
                 Try
                     conn.Open() ' test connection to server
@@ -134,11 +135,11 @@ Public Class Database
     End Sub
     Private Sub UpLoadBtn_Click(sender As Object, e As EventArgs) Handles UpLoadBtn.Click
         dtResults = ControlMain.SQLDataTable
-        If dtResults.Rows.Count > 1 Then
+        If dtResults.Rows.Count > 0 Then
             Select Case DatabaseTypeCmBx.SelectedIndex ' MS SQL Local File
                 Case 0
                     Try
-                        If conn.State = ConnectionState.Open Then 'Connect to the local sql system or create the database
+                        If conn IsNot Nothing AndAlso conn.State = ConnectionState.Open Then 'Connect to the local sql system or create the database
                             If CheckDatabaseExists(conn, DataNameTxBx.Text) = False Then
                                 DatabaseCopy.Show()
                                 Try ' a DB didn't exist so Create it
@@ -211,7 +212,7 @@ Public Class Database
 
 
                                 For Each column In dtResults.Columns
-                                    bulkCopy.ColumnMappings.Add(column.ToString, column.ToString)
+                                    bulkCopy.ColumnMappings.Add(column.ToString, column.ToString.Replace("_%", "").Replace("*_", ""))
                                 Next
                                 AddHandler bulkCopy.SqlRowsCopied, AddressOf OnSqlRowsCopied ' event allowing to track the progress
 
@@ -244,6 +245,7 @@ Public Class Database
                         End If
 
                     Catch ex As Exception
+                        MessageBox.Show(ex.Message)
                     End Try
                 Case 1 ' MS Access Local File write out table into database
                     Try
@@ -387,7 +389,7 @@ Public Class Database
                             End Try
 
                             Dim conStr As String = GetConnectionString2(DatabaseName)
-                            Dim conn2 As New SqlConnection(conStr)
+                            Using conn2 As New SqlConnection(conStr)
                             Try
                                 conn2.Open()
                             Catch ex As Exception
@@ -441,7 +443,7 @@ Public Class Database
 
 
                                 For Each column In dtResults.Columns
-                                    bulkCopy.ColumnMappings.Add(column.ToString, column.ToString)
+                                    bulkCopy.ColumnMappings.Add(column.ToString, column.ToString.Replace("_%", "").Replace("*_", ""))
                                 Next
                                 AddHandler bulkCopy.SqlRowsCopied, AddressOf OnSqlRowsCopied ' event allowing to track the progress
                                 bulkCopy.DestinationTableName = "dbo." & QuoteIdentifier(FileName)
@@ -456,6 +458,7 @@ Public Class Database
 
                             End Using
                             conn2.Close()
+                            End Using
                         Else
                             MessageBox.Show("Please Connect to Cloud Service first!")
                         End If
@@ -498,26 +501,22 @@ Public Class Database
         Return csbResult
     End Function
     Private Function GetConnectionString2(DatabaseName As String) As String
-        Dim conStr As String
+        Dim conStr As New SqlConnectionStringBuilder
         If ServerTxBx.Text.Contains("amazonaws.com") = True Then
-            conStr = "Data Source=" & ServerTxBx.Text & ",1433;" &
-                "TrustServerCertificate=True;" &
-                "Connection Timeout=300;" &
-                "User ID=" & UsernameTxtBx.Text & ";" &
-                "Password=" & PasswordTxtBx.Text & ";" &
-                "Initial Catalog=" & DatabaseName & ";"
+            conStr.DataSource = ServerTxBx.Text & ",1433"
+            conStr.TrustServerCertificate = True
         Else
-            conStr = "Server = tcp:" & ServerTxBx.Text & ", 1433;" &
-                "Persist Security Info=False;" &
-                "MultipleActiveResultSets=False;" &
-                "Encrypt=True;" &
-                "TrustServerCertificate=False;" &
-                "Connection Timeout=300;" &
-                "User ID=" & UsernameTxtBx.Text & ";" &
-                "Password=" & PasswordTxtBx.Text & ";" &
-                "Initial Catalog=" & DatabaseName & ";"
+            conStr.DataSource = "tcp:" & ServerTxBx.Text & ", 1433"
+            conStr.PersistSecurityInfo = False
+            conStr.MultipleActiveResultSets = False
+            conStr.Encrypt = True
+            conStr.TrustServerCertificate = False
         End If
-        Return conStr
+        conStr.ConnectTimeout = 300
+        conStr.UserID = UsernameTxtBx.Text
+        conStr.Password = PasswordTxtBx.Text
+        conStr.InitialCatalog = DatabaseName
+        Return conStr.ConnectionString
     End Function
     Private Sub OnSqlRowsCopied(ByVal sender As Object, ByVal args As SqlRowsCopiedEventArgs)
     End Sub
@@ -548,7 +547,9 @@ Public Class Database
     Private Sub DataNameTxBx_TextChanged(sender As Object, e As EventArgs) Handles DataNameTxBx.TextChanged
         ' *** Changes case to lower case for MS SQL database table
         If Isloaded = True Then
+            Dim caret As Integer = DataNameTxBx.SelectionStart
             DataNameTxBx.Text = DataNameTxBx.Text.ToLower
+            DataNameTxBx.SelectionStart = caret
             DatabaseName = DataNameTxBx.Text
             SetupInfoTemp.DatabaseName = DataNameTxBx.Text
         End If
