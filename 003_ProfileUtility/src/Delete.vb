@@ -230,9 +230,12 @@ Public Class Delete
             SettingsFolder = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
             SettingsFilePath = System.IO.Path.Combine(SettingsFolder, FileName)
 
-            If System.IO.File.Exists(SettingsFilePath) Then
-                System.IO.File.Delete(SettingsFilePath)
-            End If
+            Try
+                If System.IO.File.Exists(SettingsFilePath) Then
+                    System.IO.File.Delete(SettingsFilePath)
+                End If
+            Catch
+            End Try
 
             Select Case (RowNum)
                 Case 0
