@@ -59,12 +59,12 @@ Public Class DigitalSignature
         Dim SettingsFolder As String = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
         Dim doc As XmlDocument = New XmlDocument()
         doc.PreserveWhitespace = True
-        doc.Load(SettingsFolder + "\April 24 140613 Chamber 1_csv_signed.Xml")
+        doc.Load("C:\April 13 114318 Chamber 1_csv_signed.xml")
         Dim signedXml As SignedXml = New SignedXml(doc)
         Dim nodeList As XmlNodeList = doc.GetElementsByTagName("Signature", "http://www.w3.org/2000/09/xmldsig#")
-        signedXml.LoadXml(CType(nodeList(0), XmlElement))
-        If (signedXml.CheckSignature()) Then
-            Dim element = XDocument.Load(SettingsFolder + "\April 24 140613 Chamber 1_csv_signed.Xml")
+        If nodeList.Count > 0 Then signedXml.LoadXml(CType(nodeList(0), XmlElement))
+        If (nodeList.Count > 0 AndAlso signedXml.CheckSignature()) Then
+            Dim element = XDocument.Load("C:\April 13 114318 Chamber 1_csv_signed.xml")
             Dim simpleNodes = From node In element.Descendants()
                               Where Not node.HasElements
 
