@@ -98,9 +98,9 @@ Public Class DisableComs
             If SetupInfoTemp.AlarmUsed6 = True Then ComPort.UpdateDisable(53) : ComPort.UpdateDisable(47)
             If SetupInfoTemp.AlarmUsed7 = True Then ComPort.UpdateDisable(54) : ComPort.UpdateDisable(48)
             If SetupInfoTemp.AlarmUsed8 = True Then ComPort.UpdateDisable(55) : ComPort.UpdateDisable(49)
-            ' The bound is "< 9", so 4 to 8 disable channel 162 but 9 does not. For example, 9
-            ' gets neither this nor any above-9 block.
-            If SetupInfoTemp.F4ChannelNumber <> 0 And SetupInfoTemp.F4ChannelNumber < 9 Then
+            ' The bound is "<= 9", so 4 to 9 disable channel 162. Numbers above 9 do not get
+            ' this block.
+            If SetupInfoTemp.F4ChannelNumber <> 0 And SetupInfoTemp.F4ChannelNumber <= 9 Then
                 ComPort.UpdateDisable(162)
             End If
             If SetupInfoTemp.F4ChannelNumber = 0 And SetupInfoTemp.CascadeUsed1 = True Then '            Script which starts at R5 Channel 216
