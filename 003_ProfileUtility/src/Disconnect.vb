@@ -11,7 +11,7 @@ Public Class Disconnect
 
             If MainStartup.mqClient IsNot Nothing Then
                 If MainStartup.mqClient.IsConnected Then
-                    MainStartup.mqClient.DisconnectAsync().ConfigureAwait(False)
+                    MainStartup.mqClient.DisconnectAsync().ConfigureAwait(False).GetAwaiter().GetResult()
                     MainStartup.Menus.ServerEnable = False
                     MainStartup.ServerEnableFlag = False
                 End If
