@@ -311,7 +311,7 @@ Public Class Display
             ' stop the rest. A missing parent key makes the string indexer return Nothing, and the
             ' .Nodes call on it then throws into this Catch.
             Try
-                If Security1.DetailTreeVw.Nodes.ContainsKey("SoftwareAlarms") Then
+                If Security1.DetailTreeVw.Nodes("Alarms").Nodes.ContainsKey("SoftwareAlarms") Then
                     Security1.DetailTreeVw.Nodes("Alarms").Nodes("SoftwareAlarms").Remove()
                 End If
             Catch
@@ -323,7 +323,7 @@ Public Class Display
 
         Else
             Try
-                If Security1.DetailTreeVw.Nodes.ContainsKey("Alarms14") Then
+                If Security1.DetailTreeVw.Nodes("Alarms").Nodes.ContainsKey("Alarms14") Then
                     Security1.DetailTreeVw.Nodes("Alarms").Nodes("Alarms14").Remove()
                 End If
             Catch
@@ -337,8 +337,8 @@ Public Class Display
 
         Else
             Try
-                If Security1.DetailTreeVw.Nodes.ContainsKey("SoakAdd") Then
-                    Security1.DetailTreeVw.Nodes("SoakTimer").Nodes("SoakAdd").Remove()
+                If Security1.DetailTreeVw.Nodes("SoakTimer ").Nodes.ContainsKey("SoakAdd") Then
+                    Security1.DetailTreeVw.Nodes("SoakTimer ").Nodes("SoakAdd").Remove()
                 End If
             Catch
             End Try
@@ -349,8 +349,8 @@ Public Class Display
 
         Else
             Try
-                If Security1.DetailTreeVw.Nodes.ContainsKey("SoakSet") Then
-                    Security1.DetailTreeVw.Nodes("SoakTimer").Nodes("SoakSet").Remove()
+                If Security1.DetailTreeVw.Nodes("SoakTimer ").Nodes.ContainsKey("SoakSet") Then
+                    Security1.DetailTreeVw.Nodes("SoakTimer ").Nodes("SoakSet").Remove()
                 End If
             Catch
             End Try
@@ -359,7 +359,7 @@ Public Class Display
             SetupInfoTemp.AlarmsNode = True
         Else
             Try
-                If Security1.DetailTreeVw.Nodes.ContainsKey("Limit1") Then
+                If Security1.DetailTreeVw.Nodes("Alarms").Nodes.ContainsKey("Limit1") Then
                     Security1.DetailTreeVw.Nodes("Alarms").Nodes("Limit1").Remove()
                 End If
             Catch
@@ -370,7 +370,7 @@ Public Class Display
             SetupInfoTemp.AlarmsNode = True
         Else
             Try
-                If Security1.DetailTreeVw.Nodes.ContainsKey("OpenLoop") Then
+                If Security1.DetailTreeVw.Nodes("Alarms").Nodes.ContainsKey("OpenLoop") Then
                     Security1.DetailTreeVw.Nodes("Alarms").Nodes("OpenLoop").Remove()
                 End If
             Catch
@@ -463,7 +463,7 @@ Public Class Display
         If SetupInfoTemp.TolNode = True Then
         Else
             Try
-                If Security1.DetailTreeVw.Nodes.ContainsKey("Tolerance") Then
+                If Security1.DetailTreeVw.Nodes("Report").Nodes.ContainsKey("Tolerance") Then
                     Security1.DetailTreeVw.Nodes("Report").Nodes("Tolerance").Remove()
                 End If
             Catch
@@ -477,7 +477,7 @@ Public Class Display
 
         Else
             Try
-                If Security1.DetailTreeVw.Nodes.ContainsKey("DataSetup") Then
+                If Security1.DetailTreeVw.Nodes("DataLog").Nodes.ContainsKey("DataSetup") Then
                     Security1.DetailTreeVw.Nodes("DataLog").Nodes("DataSetup").Remove()
                 End If
             Catch
@@ -488,7 +488,7 @@ Public Class Display
 
         Else
             Try
-                If Security1.DetailTreeVw.Nodes.ContainsKey("ViewData") Then
+                If Security1.DetailTreeVw.Nodes("DataLog").Nodes.ContainsKey("ViewData") Then
                     Security1.DetailTreeVw.Nodes("DataLog").Nodes("ViewData").Remove()
                 End If
             Catch
@@ -1228,10 +1228,10 @@ Public Class Display
         Catch
         End Try
         Try
-            If MainStartup.Menus.SupF4Btn = True Then
+            If MainStartup.Menus.SupPMBtn = True Then
                 MainStartup.AddNewPMMenuItem.Enabled = True
             End If
-            If MainStartup.Menus.SupF4Btn = False Then
+            If MainStartup.Menus.SupPMBtn = False Then
                 MainStartup.AddNewPMMenuItem.Enabled = False
             End If
         Catch
