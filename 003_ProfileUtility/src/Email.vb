@@ -170,7 +170,9 @@ Public Class Email
                         Try
 
 
-                            SendEmail2(BodyText, toEmailAddress(s), ToReciepents(s))
+                            If SendEmail2(BodyText, toEmailAddress(s), ToReciepents(s)) = False Then
+                                Send = False
+                            End If
                         Catch ex As Exception
                             MessageBox.Show("Email Error sending to Name:" + ToReciepents(s) + "Email Address: " + toEmailAddress(s) + ": " & ex.Message)
                             Send = False
