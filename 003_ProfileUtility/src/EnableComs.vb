@@ -107,6 +107,7 @@ Public Class EnableComs
                     ComPort.UpdateEnable(213) 'Alarm 42
                 End If
                 If SetupInfoTemp.SlotCkBx43 = True Then
+                    ComPort.UpdateEnable(214) 'Alarm 43
                 End If
                 If SetupInfoTemp.SlotCkBx44 = True Then
                     ComPort.UpdateEnable(215) 'Alarm 44
