@@ -158,9 +158,8 @@ Public Class EnableDataLog
 
         If WaitFor.F4CommOK(F4Mbaxp) = True Then F4status = CInt(F4Mbaxp.Register(0, 0))
 
-        ' And binds tighter than Or, so status 149 passes whatever the label says, while
-        ' status 2 passes only when the label reads "OFF".
-        If F4status = 149 Or F4status = 2 And ControlMain.EnableLbl.Text = "OFF" Then
+        ' Status 149 or status 2 passes only when the label reads "OFF".
+        If (F4status = 149 Or F4status = 2) And ControlMain.EnableLbl.Text = "OFF" Then
             ' Kept as the shown name when the name read throws, or when no branch below
             ' assigns one.
             Dim Temp As String = "Active Profile"
@@ -240,6 +239,7 @@ Public Class EnableDataLog
                             ' Assigned only when no profile is loaded, so otherwise Temp keeps
                             ' its default text.
                             Temp = F4ProfileName0 + F4ProfileName1 + F4ProfileName2 + F4ProfileName3 + F4ProfileName4 + F4ProfileName5 + F4ProfileName6 + F4ProfileName7 + F4ProfileName8 + F4ProfileName9
+                            Temp = Temp.Replace(vbNullChar, "")
                         End If
                     Catch
                     End Try
