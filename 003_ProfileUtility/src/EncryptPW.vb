@@ -21,7 +21,7 @@ Public Class EncryptPW
 
         ' The designer fills the box with the word "Password". Submitting without editing stores
         ' that word as the password.
-        If Password.Text IsNot "" Then
+        If Password.Text <> "" Then
             ' The title must equal one of these strings exactly. A title that matches no case
             ' leaves both fields as they were.
             Select Case Me.Text
@@ -86,7 +86,7 @@ Public Class EncryptPW
                     ControlMain = ControlMain20
                     DataLogSetup = IDataLogSetup20
                 Case "Password 21"
-                    ControlMain = ControlMain2
+                    ControlMain = ControlMain21
                     DataLogSetup = IDataLogSetup21
                 Case "Password 22"
                     ControlMain = ControlMain22
@@ -255,7 +255,7 @@ Public Class EncryptPW
                 ControlMain = ControlMain20
                 DataLogSetup = IDataLogSetup20
             Case "Password 21"
-                ControlMain = ControlMain2
+                ControlMain = ControlMain21
                 DataLogSetup = IDataLogSetup21
             Case "Password 22"
                 ControlMain = ControlMain22
