@@ -89,13 +89,18 @@ Public Class ExampleXMLUsage
         Dim xmlManager As New ProgramXmlManager(modbusClient)
 
         ' Create and save a sample program (for demonstration)
-        Await CreateAndSaveSampleProgram("sample_program.xml")
+        Try
+            Await CreateAndSaveSampleProgram("sample_program.xml")
+        Catch ex As Exception
+            Console.WriteLine("Failed to load and download program.")
+            Return
+        End Try
 
         ' Now load and download it
         Dim success = Await xmlManager.LoadAndDownloadProgramAsync("sample_program.xml")
 
-        ' CreateAndSaveSampleProgram swallows its own errors, so the download still runs after a
-        ' failed save and may read an older file at the same relative path.
+        ' CreateAndSaveSampleProgram prints and rethrows its errors, so a failed save ends the
+        ' example above and the download runs only after a successful save.
         If success Then
             Console.WriteLine("Program loaded and downloaded successfully!")
         Else
@@ -130,6 +135,7 @@ Public Class ExampleXMLUsage
 
         Catch ex As Exception
             Console.WriteLine($"Error creating sample program: {ex.Message}")
+            Throw
         End Try
     End Function
 End Class
