@@ -76,9 +76,11 @@ Public Class F4SetStatic
             DecimalSep = AxMbaxpIn.Register(0, 0)
         End If
 
-        ' A read error is only reported; the setpoint is still written afterwards.
-        If AxMbaxpIn.GetResult(0) <> 0 Then
+        ' A read error or timeout is reported and the setpoint is not written.
+        If SetpointOK = False Or AxMbaxpIn.GetResult(0) <> 0 Then
             MessageBox.Show("Communication Error While Reading Divisor, Error:" & AxMbaxpIn.GetResult(0).ToString)
+            MainStartup.Close()
+            Exit Sub
         End If
 
         ' Values outside 0 to 3 leave Divisor at 0, so the value sent becomes 0.
