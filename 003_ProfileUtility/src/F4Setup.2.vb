@@ -5,8 +5,8 @@ Partial Public Class F4Setup
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Runs once when the form opens. Any exception in the first Try block is swallowed, so every
-    ''' default set after the failing line is silently skipped.
+    ''' Runs once when the form opens. Any exception in the first Try block is shown to the user,
+    ''' and every default set after the failing line is skipped.
     ''' </summary>
     Private Sub F4Setup_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim ch As String
@@ -112,7 +112,9 @@ Partial Public Class F4Setup
             AlarmButton2.Text = "Not Used"
 
 
-        Catch
+        Catch ex1 As Exception
+            MessageBox.Show("Exception 1: " & ex1.Message)
+            MessageBox.Show("Stack Trace 1: " & vbCrLf & ex1.StackTrace)
         End Try
 
         ' Errors from here on are shown to the user instead of being swallowed.
