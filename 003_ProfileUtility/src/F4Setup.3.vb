@@ -609,7 +609,7 @@ Partial Class F4Setup
                     F4tNumberX = 36
                     FreeSpotFound = False
                     MainStartup.ControllerExists36 = True
-                    MainStartup.ControlMain3.Name = "ControlMain36"
+                    MainStartup.ControlMain36.Name = "ControlMain36"
                 End If
             Else
                 F4tNumberX = 36
@@ -658,7 +658,7 @@ Partial Class F4Setup
                     F4tNumberX = 39
                     FreeSpotFound = False
                     MainStartup.ControllerExists39 = True
-                    MainStartup.ControlMain3.Name = "ControlMain39"
+                    MainStartup.ControlMain39.Name = "ControlMain39"
                 End If
             Else
                 F4tNumberX = 39
@@ -839,7 +839,7 @@ Partial Class F4Setup
                     F4tNumberX = 50
                     FreeSpotFound = False
                     MainStartup.ControllerExists50 = True
-                    MainStartup.ControlMain4.Name = "ControlMain50"
+                    MainStartup.ControlMain50.Name = "ControlMain50"
                 End If
             Else
                 F4tNumberX = 50
@@ -879,6 +879,9 @@ Partial Class F4Setup
         Else
             ' IPLabel must hold four dot-separated parts; index 3 is the fourth part. Text with
             ' fewer parts throws IndexOutOfRangeException here, outside any Try.
+            If IPLabel.Text = "" Then
+                IPLabel.Text = "000.000.000.000"
+            End If
             CurrentIParray = IPLabel.Text.Split(".")
             NewPortNumber = Duplicate.IPCheck(CurrentIParray(3))
             If NewPortNumber <> False Then
@@ -1426,6 +1429,7 @@ Partial Class F4Setup
                 Array.Copy(MainStartup.ComPortArray45, SetupInfoTemp.ComPortArray, SetupInfoTemp.ComPortArray.Length)
 
             Case 46
+                NewTab = MainStartup.F4T46
                 MainStartup.ControllerExists46 = True
                 MainStartup.LastSerialComs46 = F4tNumberX
                 For M = 0 To MainStartup.ComPortArray46.Length - 1
@@ -1449,7 +1453,7 @@ Partial Class F4Setup
             Case 48
                 NewTab = MainStartup.F4T48
                 MainStartup.ControllerExists48 = True
-                MainStartup.LastSerialComs14 = F4tNumberX
+                MainStartup.LastSerialComs48 = F4tNumberX
                 For M = 0 To MainStartup.ComPortArray48.Length - 1
                     If MainStartup.ComPortArray48(M) = 0 Then
                         MainStartup.ComPortArray48(M) = F4tNumberX
@@ -1460,7 +1464,7 @@ Partial Class F4Setup
             Case 49
                 NewTab = MainStartup.F4T49
                 MainStartup.ControllerExists49 = True
-                MainStartup.LastSerialComs14 = F4tNumberX
+                MainStartup.LastSerialComs49 = F4tNumberX
                 For M = 0 To MainStartup.ComPortArray49.Length - 1
                     If MainStartup.ComPortArray49(M) = 0 Then
                         MainStartup.ComPortArray49(M) = F4tNumberX
@@ -1542,10 +1546,11 @@ Partial Class F4Setup
 
 
         ' Only sensor 1 assigns the channel count; sensors 2 and 3 add to it. With sensor 1 set to
-        ' YES, YES, NO gives 2 channels. With sensor 1 not YES, the count builds on whatever value
-        ' F4ChannelNumber already held.
+        ' YES, YES, NO gives 2 channels. With sensor 1 not YES, the count starts from 0.
         If SensorPresentBtn1.Text = "YES" Then
             SetupInfoTemp.F4ChannelNumber = 1
+        Else
+            SetupInfoTemp.F4ChannelNumber = 0
         End If
 
         If SensorPresentBtn2.Text = "YES" Then
@@ -1805,9 +1810,9 @@ Partial Class F4Setup
             End Try
             Try
                 ' The tab index used here is the slot number itself. For slot 3, the tab at index
-                ' 3 is removed, which is the fourth tab. This matches the new controller's tab
-                ' only when the tabs sit in slot order after one leading tab.
-                If MainStartup.MainTab.TabPages.Count > F4tNumberX Then
+                ' 3 is removed, which is the fourth tab, but only when it holds the new
+                ' controller's display.
+                If MainStartup.MainTab.TabPages.Count > F4tNumberX AndAlso MainStartup.MainTab.TabPages(F4tNumberX).Controls.Contains(ControlMain) Then
                     MainStartup.MainTab.TabPages.RemoveAt(F4tNumberX)
                 End If
             Catch
