@@ -454,7 +454,7 @@ Public Class F4SetupExit
                 TimeCount = TimeCount + 1
                 If TimeCount = MainStartup.TimeoutCount Then
                     MessageBox.Show("199-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
-
+                    ControlMain.CommError = True
                 End If
             Loop
             If (TimeCount < MainStartup.TimeoutCount) Then ControlMain.CommError = False
@@ -481,7 +481,7 @@ Public Class F4SetupExit
                 TimeCount = TimeCount + 1
                 If TimeCount = MainStartup.TimeoutCount Then
                     MessageBox.Show("200-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
-                    ControlMain.CommError = False
+                    ControlMain.CommError = True
                 End If
             Loop
             If (TimeCount < MainStartup.TimeoutCount) Then ControlMain.CommError = False
@@ -1297,7 +1297,7 @@ Public Class F4SetupExit
                 DataLogSetup.AlarmHighCkBx2.Visible = True
                 DataLogSetup.AlarmLowCkBx2.Visible = True
                 DataLogSetup.AlarmStatCkBx2.Visible = True
-                DataLogSetup.AlarmGrpBx1.Visible = True
+                DataLogSetup.AlarmGrpBx2.Visible = True
             End If
             If SetupInfoTemp.AlarmButton1 = "Not Used" And SetupInfoTemp.AlarmButton2 = "Not Used" Then
                 ControlMain.AlarmGrpBx.Visible = False
