@@ -46,7 +46,15 @@ Public Class F4Start
             End If
         End While
         If TimeOutTemp < MainStartup.TimeoutCount Then ' if commerror, wouldnt want to clear the commerror code if function performed correctly
-            LocalControlLoop.GetResult(0)
+            ModbusErr = LocalControlLoop.GetResult(0)
+            If (ModbusErr <> 0) And (ModbusErr <> 23) Then
+                MessageBox.Show("Cant set profile number")
+                MainStartup.Close()
+                Exit Sub
+            End If
+        Else
+            MainStartup.Close()
+            Exit Sub
         End If
         Dim TimeOutNow As Long = TimeOutTemp
 
@@ -69,7 +77,12 @@ Public Class F4Start
         Dim TimeOutNow1 As Long = TimeOutTemp
 
         If TimeOutTemp < MainStartup.TimeoutCount Then ' if commerror, wouldnt want to clear the commerror code if function performed correctly
-            LocalControlLoop.GetResult(0)
+            ModbusErr = LocalControlLoop.GetResult(0)
+            If (ModbusErr <> 0) And (ModbusErr <> 23) Then
+                MessageBox.Show("Cant start profile")
+                MainStartup.Close()
+                Exit Sub
+            End If
         End If
         ' Register 4000 gets the profile number before 4001 and 4002 are written.
         LocalControlLoop.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, 4002, CType(MainStartup.UpdateRate0, Integer))
