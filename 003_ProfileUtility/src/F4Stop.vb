@@ -34,6 +34,9 @@ Public Class F4Stop
         If Counter < MainStartup.TimeoutCount Then
             Dim result As Int16 = 0
             result = Axp1.GetResult(0)
+            If result <> 0 And result <> 23 Then
+                MessageBox.Show("Error " & result.ToString() & " while sending profile stop command")
+            End If
         End If
         MainStartup.Close()
     End Sub
