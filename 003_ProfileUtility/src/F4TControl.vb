@@ -16,8 +16,8 @@ Public Class F4TControl
         Else
             Axp1 = MainStartup.AxMbaxp1
             If SetupInfoTemp.IPAddress = "" Then SetupInfoTemp.IPAddress = "192.168.0.222"
-            ' A parse failure or fewer than four parts is swallowed, keeping any octets already
-            ' set.
+            ' A parse failure or fewer than four parts is reported and the mode is not
+            ' sent.
             Dim IPAddressOctet() As String = SetupInfoTemp.IPAddress.ToString.Split(".")
             Try
                 Axp1.IPAddr1 = Short.Parse(IPAddressOctet(0))
@@ -26,6 +26,9 @@ Public Class F4TControl
                 Axp1.IPAddr4 = Short.Parse(IPAddressOctet(3))
                 Axp1.ConnectTimeout = 5000
             Catch
+                MessageBox.Show("Invalid Ethernet IP Address: " & SetupInfoTemp.IPAddress.ToString)
+                MainStartup.Close()
+                Exit Sub
             End Try
         End If
         If (MainStartup.LicenseFlag = False) Then
