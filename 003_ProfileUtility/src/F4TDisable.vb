@@ -14,8 +14,8 @@ Public Class F4TDisable
 	''' parameters are sent on every call that gets that far. Nothing here enables an index again.
 	''' </summary>
 	Public Shared Sub Comms(ByVal SetupInfoTemp As SetupInfo, ByVal ComPort As AxMBAXPLib.AxMbaxp)
-		' An exception from any call ends the sub at that call and is discarded. Every disable
-		' after it is then skipped with no sign to the caller, including the always-off lists at
+		' An exception from any call ends the sub at that call and is passed on to the caller.
+		' Every disable after it is then skipped, including the always-off lists at
 		' the end.
 		Try
 			' Only "1" to "4", "6" to "9" and "A" to "C" are handled. Any other value, such as
@@ -608,6 +608,7 @@ Public Class F4TDisable
 			ComPort.UpdateDisable(15) 'Scaling AI1
 			ComPort.UpdateDisable(7) 'Offsets
 		Catch ex As Exception
+			Throw
 
 		End Try
 	End Sub
