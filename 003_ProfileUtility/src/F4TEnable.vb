@@ -7,7 +7,7 @@ Public Class F4TEnable
     Public Shared Sub Comms(ByVal SetupInfoTemp As SetupInfo, ByVal ComPort As AxMBAXPLib.AxMbaxp)
 
         ' Everything runs inside one Try, so any exception stops the sequence at the failing call.
-        ' Entries after that call are not enabled, and the caller is not told. A Nothing
+        ' Entries after that call are not enabled, and the exception is passed on to the caller. A Nothing
         ' SetupInfoTemp or ComPort fails on the first member access, so nothing at all is enabled.
         Try
 
@@ -633,6 +633,7 @@ Public Class F4TEnable
             End If
 
         Catch ex As Exception
+            Throw
         End Try
 
 
