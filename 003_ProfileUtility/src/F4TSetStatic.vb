@@ -32,8 +32,8 @@ Public Class F4TSetStatic
             End If
             'Setup the communications parameters
             Dim theadd() As String = (SetupInfoTemp.IPAddress.ToString.Split("."c))
-            ' Parse errors are swallowed, so a malformed address keeps whatever IP fields were
-            ' already set.
+            ' Parse errors are rethrown, so a malformed address stops before any connection is
+            ' opened.
             Try
                 'Setting the static IP address
                 MBAX.IPAddr1 = CShort(Integer.Parse(theadd(0)))
@@ -42,6 +42,7 @@ Public Class F4TSetStatic
                 MBAX.IPAddr4 = CShort(Integer.Parse(theadd(3)))
                 MBAX.ConnectTimeout = 5000
             Catch
+                Throw
             End Try
         End If
 
