@@ -39,6 +39,7 @@ Public Class F4TStart
                 MBAX.IPAddr4 = CShort(Integer.Parse(theadd(3)))
                 MBAX.ConnectTimeout = 5000
             Catch
+                Throw
             End Try
         End If
 
@@ -70,9 +71,15 @@ Public Class F4TStart
 
             End If
         End While
+        Dim firstResult = MBAX.GetResult(0)
+        If firstResult <> 0 And firstResult <> 23 Then
+            MessageBox.Show("Cant set profile number")
+            MainStartup.Close()
+            Exit Sub
+        End If
 
-        ' B is not reset before the second wait, so both waits share one TimeoutCount. If the
-        ' first wait used it up, the second loop is skipped.
+        ' B is reset before the second wait, so each wait has its own TimeoutCount.
+        B = 0
         MBAX.PresetSingleRegister(0, CShort(SetupInfoTemp.NetworkAddr), 16562, MainStartup.UpdateRate0) '16514 -  F4T
         MBAX.Register(0, 0) = CShort(1782)
         'The write command to update the data
@@ -85,7 +92,7 @@ Public Class F4TStart
                 MessageBox.Show("47-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
             End If
         End While
-        ' Only the second write's result is checked.
+        ' Check the second write's result.
         Dim result = MBAX.GetResult(0)
         If result <> 0 And result <> 23 Then
             MessageBox.Show("Cant set to step 1")
