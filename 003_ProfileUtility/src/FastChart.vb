@@ -605,8 +605,9 @@ Partial Public Class FastChart
             Try
                 SelectForm.Used(ControlNumber.ToString, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
                 If Chart1.ChartAreas(0).AxisX.Maximum <= ControlMain.Chart3Accumulator Then
-                    Chart1.ChartAreas(0).AxisX.Minimum = Chart1.ChartAreas(0).AxisX.Minimum + 100
-                    Chart1.ChartAreas(0).AxisX.Maximum = Chart1.ChartAreas(0).AxisX.Maximum + 100
+                    Dim stepDays As Double = TimeSpan.FromMilliseconds(Convert.ToDouble(SetupInfoTemp.FastSampleRateValue) * 100).TotalDays
+                    Chart1.ChartAreas(0).AxisX.Minimum = Chart1.ChartAreas(0).AxisX.Minimum + stepDays
+                    Chart1.ChartAreas(0).AxisX.Maximum = Chart1.ChartAreas(0).AxisX.Maximum + stepDays
                     PauseBtn.Visible = False
                     PlayBtn.Visible = True
                 End If
@@ -620,9 +621,10 @@ Partial Public Class FastChart
         If Isloaded = True Then
             Try
                 SelectForm.Used(ControlNumber.ToString, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
-                If Chart1.ChartAreas(0).AxisX.Minimum > 0 Then
-                    Chart1.ChartAreas(0).AxisX.Minimum = Chart1.ChartAreas(0).AxisX.Minimum - 100
-                    Chart1.ChartAreas(0).AxisX.Maximum = Chart1.ChartAreas(0).AxisX.Maximum - 100
+                If Chart1.Series(0).Points.Count > 0 AndAlso Chart1.ChartAreas(0).AxisX.Minimum > Chart1.Series(0).Points(0).XValue Then
+                    Dim stepDays As Double = TimeSpan.FromMilliseconds(Convert.ToDouble(SetupInfoTemp.FastSampleRateValue) * 100).TotalDays
+                    Chart1.ChartAreas(0).AxisX.Minimum = Chart1.ChartAreas(0).AxisX.Minimum - stepDays
+                    Chart1.ChartAreas(0).AxisX.Maximum = Chart1.ChartAreas(0).AxisX.Maximum - stepDays
                     PauseBtn.Visible = False
                     PlayBtn.Visible = True
                 Else
@@ -785,14 +787,14 @@ Partial Public Class FastChart
         ' selected.
         If FontDialog1.ShowDialog() <> DialogResult.Cancel Then
 
-            ' The choice is written to MainStartup.Menus inside the loop. With no annotations on
-            ' the chart, Menus keeps the old font, but the file is still saved below.
+            ' The choice is written to MainStartup.Menus whether or not annotations are on
+            ' the chart, and the file is saved below.
+            MainStartup.Menus.AnnoFont = fc.ConvertToString(FontDialog1.Font)
+            MainStartup.Menus.AnnoColor = FontDialog1.Color.ToArgb().ToString
             For Each note As Annotation In Chart1.Annotations
 
                 note.Font = FontDialog1.Font
                 note.ForeColor = FontDialog1.Color
-                MainStartup.Menus.AnnoFont = fc.ConvertToString(FontDialog1.Font)
-                MainStartup.Menus.AnnoColor = FontDialog1.Color.ToArgb().ToString
 
             Next
 
@@ -800,6 +802,7 @@ Partial Public Class FastChart
         Else
 
             FontDialog1.Dispose()
+            Exit Sub
         End If
 
         Dim Path As String
