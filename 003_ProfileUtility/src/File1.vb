@@ -62,7 +62,8 @@ Public Class File1
         ' UTF-8 without a byte order mark.
         Try
             ' Create XmlWriter with Using to ensure proper disposal
-            Using writerDeclared As XmlWriter = XmlWriter.Create(fileName, settings)
+            Dim buffer As New MemoryStream()
+            Using writerDeclared As XmlWriter = XmlWriter.Create(buffer, settings)
                 ' Only serializer and XML errors are handled here; other exception types go to the
                 ' outer handlers. Returning from these Catch blocks still disposes the writer.
                 Try
@@ -86,6 +87,7 @@ Public Class File1
                     Return False
                 End Try
             End Using
+            File.WriteAllBytes(fileName, buffer.ToArray())
 
             ' Verify file exists and isn't empty
             If Not File.Exists(fileName) Then
@@ -94,7 +96,7 @@ Public Class File1
             End If
 
             Dim writtenFile As New FileInfo(fileName)
-            ' XmlWriter.Create truncates an existing file, so a length of zero means this call
+            ' File.WriteAllBytes replaces an existing file, so a length of zero means this call
             ' wrote nothing, not that old content was left.
             If writtenFile.Length = 0 Then
                 ShowDiagnosticMessage("File was created but contains no data.", "File Content Error")
@@ -195,14 +197,17 @@ Public Class File1
             End If
 
             ' Check disk space
-            Dim drive As New DriveInfo(Path.GetPathRoot(fileName))
+            Dim rootPath As String = Path.GetPathRoot(Path.GetFullPath(fileName))
             ' The limit is 1024 * 1024 = 1,048,576 bytes. The message shows MB to two decimals,
-            ' e.g. 524,288 free bytes shows 0.50MB. A relative path or network share root is not
-            ' accepted by DriveInfo and ends in the outer handler.
-            If drive.AvailableFreeSpace < 1024 * 1024 Then ' Less than 1MB
-                Return (False, $"Insufficient disk space:{Environment.NewLine}" &
-                        $"- Drive: {drive.Name}{Environment.NewLine}" &
-                        $"- Available Space: {(drive.AvailableFreeSpace / 1024 / 1024):N2}MB")
+            ' e.g. 524,288 free bytes shows 0.50MB. A relative path is resolved to its full path;
+            ' a network share root is not accepted by DriveInfo, so the check is skipped there.
+            If Not rootPath.StartsWith("\\") Then
+                Dim drive As New DriveInfo(rootPath)
+                If drive.AvailableFreeSpace < 1024 * 1024 Then ' Less than 1MB
+                    Return (False, $"Insufficient disk space:{Environment.NewLine}" &
+                            $"- Drive: {drive.Name}{Environment.NewLine}" &
+                            $"- Available Space: {(drive.AvailableFreeSpace / 1024 / 1024):N2}MB")
+                End If
             End If
 
             ' If file exists, check if it's not locked
@@ -277,14 +282,15 @@ Public Class File1
 
     ' Enhanced permission check helper
     Public Shared Function CheckFilePermissions(filePath As String) As (Boolean, String)
-        ' Result is True when some Allow rule grants Write to a matching identity. Deny rules
-        ' appear in the report but do not change the result.
+        ' Result is True when some Allow rule grants Write to a matching identity and no Deny
+        ' rule for a matching identity denies any Write right.
         Try
             ' Get the access control list (ACL) for the file
             Dim acl = System.IO.File.GetAccessControl(filePath).GetAccessRules(True, True,
                                                                                 GetType(System.Security.Principal.NTAccount))
             Dim currentUser = Environment.UserName
             Dim hasWriteAccess = False
+            Dim hasWriteDeny = False
             Dim details As New List(Of String)()
 
             ' Build a detailed report of permissions
@@ -301,9 +307,17 @@ Public Class File1
                 details.Add(ruleInfo)
 
                 ' Check for relevant permissions
-                If rule.IdentityReference.Value.Contains(currentUser) OrElse
+                Dim identityName = rule.IdentityReference.Value
+                If String.Equals(identityName, currentUser, StringComparison.OrdinalIgnoreCase) OrElse
+               identityName.EndsWith("\" & currentUser, StringComparison.OrdinalIgnoreCase) OrElse
                rule.IdentityReference.Value.Contains("Users") OrElse
                rule.IdentityReference.Value.Contains("Everyone") Then
+
+                    If rule.AccessControlType = System.Security.AccessControl.AccessControlType.Deny AndAlso
+                   (rule.FileSystemRights And System.Security.AccessControl.FileSystemRights.Write) <> 0 Then
+                        hasWriteDeny = True
+                        report.AppendLine("Write access denied through: " & rule.IdentityReference.Value)
+                    End If
 
                     ' HasFlag(Write) needs all the Write bits (WriteData, AppendData,
                     ' WriteAttributes, WriteExtendedAttributes). Modify and FullControl contain
@@ -321,7 +335,7 @@ Public Class File1
             ' The details list holds every rule, not only the matching ones.
             report.AppendLine(String.Join(Environment.NewLine & "---" & Environment.NewLine, details))
 
-            Return (hasWriteAccess, report.ToString())
+            Return (hasWriteAccess AndAlso Not hasWriteDeny, report.ToString())
         Catch ex As Exception
             Return (False, $"Error analyzing file permissions:{Environment.NewLine}" &
                     $"- File: {filePath}{Environment.NewLine}" &
