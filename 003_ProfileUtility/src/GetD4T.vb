@@ -20,8 +20,8 @@ Public Class GetD4T
 
 
         Dim IpAdd() As String
-        ' An address without four dot-separated numbers is reported, but the method keeps going
-        ' with whatever address the control already holds.
+        ' An address without four dot-separated numbers is reported, and the method returns
+        ' without connecting or reading.
         IpAdd = D4TSetup.IPLabel.Text.Split(".")
         Try
             ComPort.IPAddr1 = Integer.Parse(IpAdd(0))
@@ -32,6 +32,7 @@ Public Class GetD4T
             ComPort.Connection = MBAXPLib.enumConnection.TCP_IP
         Catch
             MessageBox.Show("IPAddress was entered in the wrong format XXX.XXX.XXX.XXX")
+            Exit Sub
         End Try
 
         ComPort.IsConnected() 'Added to make sure we are connected before we read the register
