@@ -11,9 +11,12 @@ Public Class GetDataLogSettings
 
         If IO.File.Exists(FilePath) Then
             Dim reader = New Xml.Serialization.XmlSerializer(DataLogSettingsTemp.GetType)
-            Dim FileOpen As New IO.FileStream(FilePath, IO.FileMode.Open)
-            DataLogSettingsTemp = CType(reader.Deserialize(FileOpen), DataLogSettings)
-            FileOpen.Close()
+            Dim FileOpen As New IO.FileStream(FilePath, IO.FileMode.Open, IO.FileAccess.Read)
+            Try
+                DataLogSettingsTemp = CType(reader.Deserialize(FileOpen), DataLogSettings)
+            Finally
+                FileOpen.Close()
+            End Try
         End If
         Return DataLogSettingsTemp
     End Function
