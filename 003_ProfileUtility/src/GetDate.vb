@@ -52,7 +52,7 @@ Public Class GetDate
                         Date1 = Date_Time.ToString("ss") + "_"
 
                     Case "Batch ID"
-                        If ControlMain.BatchInfo.Rows.Count > 0 Then
+                        If ControlMain.BatchInfo.Rows.Count > 2 Then
                             ' Reads the cell in the third row, second column of BatchInfo as text.
                             Date1 = ControlMain.BatchInfo.Rows(2).Item(1).ToString + "_"
                         End If
@@ -61,7 +61,9 @@ Public Class GetDate
                         ' replacement.
                         Date1 = SetupInfoTemp.F4tName & "_"
                     Case "Active Profile"
-                        Date1 = ControlMain.ProfileCmBx.SelectedItem & "_"
+                        If ControlMain.ProfileCmBx.SelectedIndex <> -1 Then
+                            Date1 = ControlMain.ProfileCmBx.SelectedItem.ToString.Replace(":", "_") + "_"
+                        End If
                 End Select
 
                 Select Case DataLogSettingsTemp.ListBx2
@@ -82,9 +84,10 @@ Public Class GetDate
                         Date2 = Date_Time.ToString("mm") + "-"
 
                     Case "Seconds"
+                        Date2 = Date_Time.ToString("ss") + "_"
 
                     Case "Batch ID"
-                        If ControlMain.BatchInfo.Rows.Count > 0 Then
+                        If ControlMain.BatchInfo.Rows.Count > 2 Then
                             Date2 = ControlMain.BatchInfo.Rows(2).Item(1).ToString + "_"
                         End If
 
@@ -94,7 +97,9 @@ Public Class GetDate
                     Case "Active Profile"
                         ' Colons are not allowed in Windows file names, so any ":" in the profile
                         ' name becomes "_".
-                        Date2 = ControlMain.ProfileCmBx.SelectedItem.ToString.Replace(":", "_") + "_"
+                        If ControlMain.ProfileCmBx.SelectedIndex <> -1 Then
+                            Date2 = ControlMain.ProfileCmBx.SelectedItem.ToString.Replace(":", "_") + "_"
+                        End If
                 End Select
 
                 Select Case DataLogSettingsTemp.ListBx3
@@ -119,7 +124,7 @@ Public Class GetDate
                         Date3 = Date_Time.ToString("ss") + "_"
 
                     Case "Batch ID"
-                        If ControlMain.BatchInfo.Rows.Count > 0 Then
+                        If ControlMain.BatchInfo.Rows.Count > 2 Then
                             Date3 = ControlMain.BatchInfo.Rows(2).Item(1).ToString + "_"
                         End If
 
@@ -127,7 +132,9 @@ Public Class GetDate
                         Date3 = SetupInfoTemp.F4tName & "_"
 
                     Case "Active Profile"
-                        Date3 = ControlMain.ProfileCmBx.SelectedItem.ToString.Replace(":", "_") + "_"
+                        If ControlMain.ProfileCmBx.SelectedIndex <> -1 Then
+                            Date3 = ControlMain.ProfileCmBx.SelectedItem.ToString.Replace(":", "_") + "_"
+                        End If
                 End Select
 
                 Select Case DataLogSettingsTemp.ListBx4
@@ -151,7 +158,7 @@ Public Class GetDate
                         Date4 = Date_Time.ToString("ss") + "_"
 
                     Case "Batch ID"
-                        If ControlMain.BatchInfo.Rows.Count > 0 Then
+                        If ControlMain.BatchInfo.Rows.Count > 2 Then
                             Date4 = ControlMain.BatchInfo.Rows(2).Item(1).ToString + "_"
                         End If
 
@@ -159,7 +166,9 @@ Public Class GetDate
                         Date4 = SetupInfoTemp.F4tName & "_"
 
                     Case "Active Profile"
-                        Date4 = ControlMain.ProfileCmBx.SelectedItem.ToString.Replace(":", "_") + "_"
+                        If ControlMain.ProfileCmBx.SelectedIndex <> -1 Then
+                            Date4 = ControlMain.ProfileCmBx.SelectedItem.ToString.Replace(":", "_") + "_"
+                        End If
                 End Select
 
                 Select Case DataLogSettingsTemp.ListBx5
@@ -183,7 +192,7 @@ Public Class GetDate
                         Date5 = Date_Time.ToString("ss") + "_"
 
                     Case "Batch ID"
-                        If ControlMain.BatchInfo.Rows.Count > 0 Then
+                        If ControlMain.BatchInfo.Rows.Count > 2 Then
                             Date5 = ControlMain.BatchInfo.Rows(2).Item(1).ToString + "_"
                         End If
 
@@ -191,7 +200,9 @@ Public Class GetDate
                         Date5 = SetupInfoTemp.F4tName & "_"
 
                     Case "Active Profile"
-                        Date5 = ControlMain.ProfileCmBx.SelectedItem.ToString.Replace(":", "_") + "_"
+                        If ControlMain.ProfileCmBx.SelectedIndex <> -1 Then
+                            Date5 = ControlMain.ProfileCmBx.SelectedItem.ToString.Replace(":", "_") + "_"
+                        End If
 
                 End Select
 
@@ -216,7 +227,7 @@ Public Class GetDate
                         Date6 = Date_Time.ToString("ss") + "_"
 
                     Case "Batch ID"
-                        If ControlMain.BatchInfo.Rows.Count > 0 Then
+                        If ControlMain.BatchInfo.Rows.Count > 2 Then
                             Date6 = ControlMain.BatchInfo.Rows(2).Item(1).ToString + "_"
                         End If
 
@@ -224,7 +235,9 @@ Public Class GetDate
                         Date6 = SetupInfoTemp.F4tName & "_"
 
                     Case "Active Profile"
-                        Date6 = ControlMain.ProfileCmBx.SelectedItem.ToString.Replace(":", "_") + "_"
+                        If ControlMain.ProfileCmBx.SelectedIndex <> -1 Then
+                            Date6 = ControlMain.ProfileCmBx.SelectedItem.ToString.Replace(":", "_") + "_"
+                        End If
 
                 End Select
 
@@ -249,7 +262,7 @@ Public Class GetDate
                         Date7 = Date_Time.ToString("ss") + "_"
 
                     Case "Batch ID"
-                        If ControlMain.BatchInfo.Rows.Count > 0 Then
+                        If ControlMain.BatchInfo.Rows.Count > 2 Then
                             Date7 = ControlMain.BatchInfo.Rows(2).Item(1).ToString + "_"
                         End If
 
@@ -257,7 +270,9 @@ Public Class GetDate
                         Date7 = SetupInfoTemp.F4tName & "_"
 
                     Case "Active Profile"
-                        Date7 = ControlMain.ProfileCmBx.SelectedItem.ToString.Replace(":", "_") + "_"
+                        If ControlMain.ProfileCmBx.SelectedIndex <> -1 Then
+                            Date7 = ControlMain.ProfileCmBx.SelectedItem.ToString.Replace(":", "_") + "_"
+                        End If
 
                 End Select
 
@@ -282,7 +297,7 @@ Public Class GetDate
                         Date8 = Date_Time.ToString("ss") + "_"
 
                     Case "Batch ID"
-                        If ControlMain.BatchInfo.Rows.Count > 0 Then
+                        If ControlMain.BatchInfo.Rows.Count > 2 Then
                             Date8 = ControlMain.BatchInfo.Rows(2).Item(1).ToString + "_"
                         End If
 
@@ -318,7 +333,7 @@ Public Class GetDate
                         Date9 = Date_Time.ToString("ss") + "_"
 
                     Case "Batch ID"
-                        If ControlMain.BatchInfo.Rows.Count > 0 Then
+                        If ControlMain.BatchInfo.Rows.Count > 2 Then
                             Date9 = ControlMain.BatchInfo.Rows(2).Item(1).ToString + "_"
                         End If
 
