@@ -55,10 +55,9 @@ Partial Public Class Main1
             ' old value.
             TempValue = SP1Value.Text
 
-            Single.TryParse(Keyboard1.Display1.Text, newSP)
-            ' Only empty text cancels. The check follows the parse, and it returns before any
+            ' Empty text, or text that is not a number, cancels. It returns before any
             ' register is written or any audit entry is made.
-            If Keyboard1.Display1.Text = "" Then
+            If Not Single.TryParse(Keyboard1.Display1.Text, newSP) Then
                 Keyboard1.Dispose()
                 Exit Sub
             End If
@@ -301,8 +300,7 @@ Partial Public Class Main1
             ' The offset is read once. The channel-0 path adds this copy to both addresses, while
             ' the last path reads SetupInfoTemp.RuiOffset directly.
             RuiOffset = SetupInfoTemp.RuiOffset
-            Single.TryParse(Keyboard1.Display1.Text, newSP)
-            If Keyboard1.Display1.Text = "" Then
+            If Not Single.TryParse(Keyboard1.Display1.Text, newSP) Then
                 Keyboard1.Dispose()
                 Exit Sub
             End If
