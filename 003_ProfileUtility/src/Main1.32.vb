@@ -20,10 +20,8 @@ Partial Public Class Main1
             ' TempValue is the SP3 label text at the time of entry, passed to the audit as the
             ' prior value.
             TempValue = SP3Value.Text
-            ' If the keypad text is not a number, TryParse leaves sp3 at 0, and 0 is the value
-            ' written below; only an empty entry skips the write.
-            Single.TryParse(Keyboard1.Display1.Text, sp3)
-            If Keyboard1.Display1.Text = "" Then
+            ' An empty entry, or one that is not a number, skips the write.
+            If Not Single.TryParse(Keyboard1.Display1.Text, sp3) Then
                 Keyboard1.Dispose()
             Else
                 ' Auto mode, or the auto button showing "Off", writes the closed-loop setpoint.
@@ -136,10 +134,8 @@ Partial Public Class Main1
             Keyboard1.Display1.Text = ""
             Keyboard1.ShowDialog()
             TempValue = SP4Value.Text
-            ' On a non-numeric entry sp4 stays 0 and is written; only an empty entry skips the
-            ' write.
-            Single.TryParse(Keyboard1.Display1.Text, sp4)
-            If Keyboard1.Display1.Text = "" Then
+            ' An empty entry, or one that is not a number, skips the write.
+            If Not Single.TryParse(Keyboard1.Display1.Text, sp4) Then
                 Keyboard1.Dispose()
             Else
                 ' Auto mode, or the auto button showing "Off", writes SetPoint4Addr. Otherwise
