@@ -127,10 +127,10 @@ Partial Public Class Control1
                 ComPort.UpdateOnce(0)
                 ' Login1 is disposed on both the accepted and rejected paths.
                 Login1.Dispose()
-                If MainStartup.mqClient IsNot Nothing Then
+                If MainStartup.mqClient IsNot Nothing AndAlso (Cmode2Label.Text = "Manual" Or SetupInfoTemp.F4ChannelNumber = 20) Then
                     If MainStartup.mqClient.IsConnected Then
-                        ' "Man" is published whenever the client is connected, whatever the
-                        ' read-back showed.
+                        ' "Man" is published only when the read-back showed Manual, or on the
+                        ' monolithic path, which has no read-back.
                         Dim payload = "Man"
                         ' With F4tNumber 3 the topic is "F4T/C3/CMode2".
                         Dim topic As String = $"F4T/C{SetupInfoTemp.F4tNumber.ToString()}/CMode2"
@@ -232,10 +232,9 @@ Partial Public Class Control1
                 End If
 
                 Login1.Dispose()
-                If MainStartup.mqClient IsNot Nothing Then
+                If MainStartup.mqClient IsNot Nothing AndAlso Cmode2Label.Text = "Off" Then
                     If MainStartup.mqClient.IsConnected Then
-                        ' "Off" is published whenever the client is connected, whatever the
-                        ' read-back showed.
+                        ' "Off" is published only when the read-back showed Off.
                         Dim payload = "Off"
                         Dim topic As String = $"F4T/C{SetupInfoTemp.F4tNumber.ToString()}/CMode2"
                         Dim message = New MqttApplicationMessageBuilder() _
