@@ -90,7 +90,7 @@ Partial Public Class Control1
                 Login1.Dispose()
 
                 'MQTT code
-                If MainStartup.mqClient IsNot Nothing Then
+                If MainStartup.mqClient IsNot Nothing AndAlso CMode3Label.Text = "Off" Then
                     If MainStartup.mqClient.IsConnected Then
 
                         Dim msg = "Off"
@@ -180,7 +180,7 @@ Partial Public Class Control1
                 Login1.Dispose()
 
                 'MQTT code
-                If MainStartup.mqClient IsNot Nothing Then
+                If MainStartup.mqClient IsNot Nothing AndAlso CMode4Label.Text = "Auto" Then
                     If MainStartup.mqClient.IsConnected Then
 
                         Dim msg = "Auto"
@@ -265,7 +265,7 @@ Partial Public Class Control1
                 Login1.Dispose()
 
                 'MQTT code
-                If MainStartup.mqClient IsNot Nothing Then
+                If MainStartup.mqClient IsNot Nothing AndAlso CMode4Label.Text = "Manual" Then
                     If MainStartup.mqClient.IsConnected Then
 
                         ' The payload is "Man", not the label text "Manual". Subscribers must
