@@ -116,7 +116,7 @@ Public Class MqttSetup
                 Dim result = MessageBox.Show("The ProcessView Client is currently connected to the server, are you sure you want to disconnect?", "caption", MessageBoxButtons.YesNoCancel)
                 ' Only Yes disconnects; No and Cancel change nothing.
                 If (result = DialogResult.Yes) Then
-                    MainStartup.mqClient.DisconnectAsync().ConfigureAwait(False)
+                    MainStartup.mqClient.DisconnectAsync().ConfigureAwait(False).GetAwaiter().GetResult()
                     MessageBox.Show("ProcessView Client has been disconnected!")
                     ' This clears ServerEnable in Menus only; it reaches the file on the next
                     ' Return.
