@@ -641,7 +641,7 @@ Partial Public Class PM_Setup
                     Controllernumber = 36
                     ControllerExists = False
                     MainStartup.ControllerExists36 = True
-                    MainStartup.ControlMain3.Name = "ControlMain36"
+                    MainStartup.ControlMain36.Name = "ControlMain36"
                     NewTab = MainStartup.F4T36
                 End If
             Else
@@ -692,7 +692,7 @@ Partial Public Class PM_Setup
                     Controllernumber = 39
                     ControllerExists = False
                     MainStartup.ControllerExists39 = True
-                    MainStartup.ControlMain3.Name = "ControlMain39"
+                    MainStartup.ControlMain39.Name = "ControlMain39"
                     NewTab = MainStartup.F4T39
                 End If
             Else
@@ -881,7 +881,7 @@ Partial Public Class PM_Setup
                     Controllernumber = 50
                     ControllerExists = False
                     MainStartup.ControllerExists50 = True
-                    MainStartup.ControlMain4.Name = "ControlMain50"
+                    MainStartup.ControlMain50.Name = "ControlMain50"
                     NewTab = MainStartup.F4T50
                 End If
             Else
@@ -1410,7 +1410,7 @@ Partial Public Class PM_Setup
                 Array.Copy(MainStartup.ComPortArray47, SetupInfoTemp.ComPortArray, SetupInfoTemp.ComPortArray.Length)
             Case 48
                 MainStartup.ControllerExists48 = True
-                MainStartup.LastSerialComs14 = Controllernumber
+                MainStartup.LastSerialComs48 = Controllernumber
                 For j = 0 To MainStartup.ComPortArray48.Length - 1
                     If MainStartup.ComPortArray48(j) = 0 Then
                         MainStartup.ComPortArray48(j) = Controllernumber
@@ -1420,7 +1420,7 @@ Partial Public Class PM_Setup
                 Array.Copy(MainStartup.ComPortArray48, SetupInfoTemp.ComPortArray, SetupInfoTemp.ComPortArray.Length)
             Case 49
                 MainStartup.ControllerExists49 = True
-                MainStartup.LastSerialComs14 = Controllernumber
+                MainStartup.LastSerialComs49 = Controllernumber
                 For j = 0 To MainStartup.ComPortArray49.Length - 1
                     If MainStartup.ComPortArray49(j) = 0 Then
                         MainStartup.ComPortArray49(j) = Controllernumber
