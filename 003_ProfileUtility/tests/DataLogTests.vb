@@ -57,6 +57,25 @@ Public Class DataLogTests
         End Try
     End Sub
 
+    ''' <summary>A note on a logged row one field short of the notes column keeps the row's last value.</summary>
+    <Fact>
+    Public Sub EventNoteOnAShortRowKeepsItsLastValue()
+        Dim Panel As New Main1
+        Panel.DataLogFile = IO.Path.Combine(IO.Path.GetTempPath(), "DataLogTests" & Guid.NewGuid().ToString("N") & ".csv")
+        Panel.HeaderRow = "Date,Time,PV1,* Data Log Notes,IsSummary"
+        For Each Name In {"Date", "Time", "PV1", "Data_Log_Notes"}
+            Panel.SQLDataTable.Columns.Add(Name, GetType(String))
+        Next
+        Panel.DataRow = "01012026,10:00:00,72.5"
+        Panel.DataTimer.Enabled = True
+        Try
+            AddUser.Note("Door opened", Panel, Forms.IViewData1, Forms.IDataLogSetup1, MainStartup.DataLogSettings1)
+            Assert.Equal("01012026,10:00:00,72.5,Event Note: Door opened,0", Panel.DataRow)
+        Finally
+            Panel.DataTimer.Enabled = False
+        End Try
+    End Sub
+
     ''' <summary>
     ''' With "Start/Stop with profile", the profile's end ends the log as End Data Log does: the
     ''' timer stops and the end markers close the file.
