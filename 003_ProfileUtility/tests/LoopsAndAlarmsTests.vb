@@ -219,4 +219,32 @@ Public Class LoopsAndAlarmsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AlarmSetpointEntryThatIsNoNumberWritesNothing()
+        Dim Port = Station()
+        Dim Alarms = Forms.IAlarm1_1
+        MainStartup.SetupInfo1.AlarmUsed1 = True
+        ' The keypad comes back with a lone minus sign, entered with Enter.
+        Dim Keys As New Timer With {.Interval = 100}
+        AddHandler Keys.Tick, Sub()
+                                  For Each Pad As Keyboard1 In Application.OpenForms.OfType(Of Keyboard1)().ToArray()
+                                      Pad.Display1.Text = "-"
+                                      Pad.EnterBtn.PerformClick()
+                                  Next
+                              End Sub
+        Try
+            WriteFloats(Port, 1336, 30)
+            Alarms.Text = "Alarm 1"
+            Alarms.Show()
+            Keys.Start()
+            Alarms.LowAlarm1.PerformClick()
+            Port.ReadHoldingRegisters(0, 1, 1336, 2, MainStartup.UpdateRate0)
+            Poll(Port, 0)
+            Assert.Equal(30.0F, Port.Float(0, 0))
+        Finally
+            Keys.Stop()
+            Alarms.Close()
+            Port.CloseConnection()
+        End Try
+    End Sub
 End Class
