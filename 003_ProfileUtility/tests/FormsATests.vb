@@ -76,6 +76,23 @@ Public Class FormsATests
     End Sub
 
     <Fact>
+    Public Sub ChangePasswordSavesANewPin()
+        SaveUser("pinuser1", "Good#Pass1", "Operator")
+        Login1.LoadUsers()
+        MainStartup.UserTable.Rows(0)("Pin") = User.Encrypt("1111")
+        MainStartup.CurrentUser = "pinuser1" : MainStartup.CurrentPassword = "Good#Pass1" : MainStartup.CurrentPIN = "1111"
+        MainStartup.Menus.AuditEnableCkBx = False
+        Using Window As New ChangePassword
+            Window.Show()
+            Window.NewPWTxBx.Text = "Next#Pass2" : Window.ConfirmPWTxBx.Text = "Next#Pass2" : Window.NewPinTxBx.Text = "2222"
+            Assert.Contains("New Password and PIN Saved!", MainMenuTests.Answering(Sub() Window.SubmitBtn.PerformClick()))
+        End Using
+        MainStartup.Menus.UserPINCkBx = True
+        Assert.NotNull(Login1.FindUser("pinuser1", "Next#Pass2", "2222"))
+        MainStartup.Menus.UserPINCkBx = False
+    End Sub
+
+    <Fact>
     Public Sub ProfileViewerStartsReadingTheChosenPMProfile()
         MainStartup.SetupInfo1.F4ChannelNumber = 10
         Dim Viewer As New Profile1
