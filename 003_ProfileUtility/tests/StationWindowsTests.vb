@@ -81,4 +81,33 @@ Public Class StationWindowsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub BarcodeMapAddAfterADeleteKeepsTheOtherProducts()
+        Dim Names = MainStartup.ControlMain1.ProfileNameArray
+        Dim Saved = CType(Names.Clone(), String())
+        For I As Integer = 0 To Names.Length - 1
+            Names(I) = ""
+        Next
+        Names(0) = "Bake" : Names(1) = "Cure"
+        MainStartup.SetupInfo1.ProductTable = Nothing
+        Dim Map As New BarcodeMap With {.Text = "Barcode Map Setup 1"}
+        Try
+            Map.Show()
+            For Each Product As String In {"A", "B", "C"}
+                Map.ProductNameTxBx.Text = Product
+                Map.AddBtn.PerformClick()
+            Next
+            Map.ProductLstBx.SelectedIndex = 0
+            Map.DeleteBtn.PerformClick()
+            Map.ProductNameTxBx.Text = "D"
+            Map.AddBtn.PerformClick()
+            ' Choosing the profile again lists its products from the table.
+            Map.ProfileLstBx.SelectedIndex = 1
+            Map.ProfileLstBx.SelectedIndex = 0
+            Assert.Equal({"D", "B", "C"}, Map.ProductLstBx.Items.Cast(Of String)().ToArray())
+        Finally
+            Map.Close()
+            Array.Copy(Saved, Names, Saved.Length)
+        End Try
+    End Sub
 End Class
