@@ -233,4 +233,19 @@ Public Class PanelTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub StatusTextAskedForStation2GivesStation2sPartTemperature()
+        Dim Cell As Cell1 = Global.Profile.Utility.My.MyProject.Forms.Cell1
+        GlobalVariables.SMSFlag = 0
+        MainStartup.ControlMain1.ZoneValue3.Text = "11.1"
+        MainStartup.ControlMain2.ZoneValue3.Text = "55.5" : MainStartup.ControlMain2.Units0 = "15"
+        Try
+            GetType(Cell1).GetMethod("ReceivedText", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Cell, {"+CMGR: ""REC UNREAD"",""+15551234567"",,""26/12/17,03:00:00+00""" & vbCrLf & "S2" & vbCrLf})
+            GetType(Cell1).GetMethod("Timer1_Tick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Cell, {Nothing, EventArgs.Empty})
+            Assert.Contains("Part Temp=55.5", Cell1.MyMessage)
+        Finally
+            GlobalVariables.SMSFlag = 0
+            Cell.Close()
+        End Try
+    End Sub
 End Class
