@@ -276,6 +276,40 @@ Public Class ModbusTests
             Port.CloseConnection()
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Auto for loop 3 of an MCT4 station (channel 20) writes register 9 on the controller: the
+    ''' manual status with loop 3's bit (4) cleared, 5 giving 1.
+    ''' </summary>
+    <Fact>
+    Public Sub Mct4AutoOnLoop3IsWrittenToTheController()
+        Dim Info = MainStartup.SetupInfo1
+        Dim Channel As Integer = Info.F4ChannelNumber
+        Info.F4tNumber = 1 : Info.NetworkAddr = 1 : Info.F4ChannelNumber = 20
+        Dim Port = Global.Profile.Utility.My.MyProject.Forms.MainStartup.AxMbaxp1
+        Port.IPAddr1 = 127 : Port.IPAddr2 = 0 : Port.IPAddr3 = 0 : Port.IPAddr4 = 1
+        Port.ConnectTimeout = 5000
+        Assert.True(Port.OpenConnection())
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            Port.PresetSingleRegister(0, 1, 9, MainStartup.UpdateRate0)
+            Port.Register(0, 0) = 5
+            Port.UpdateOnce(0)
+            Assert.True(WaitFor.F4CommOK(Port))
+            MainStartup.ControlMain1.ManualStatus = 5
+            Dim Window As New Control1 With {.Text = "Static Setpoint 1"}
+            GetType(Control1).GetMethod("Auto3Btn_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+
+            Port.ReadHoldingRegisters(0, 1, 9, 1, MainStartup.UpdateRate0)
+            Port.UpdateOnce(0)
+            Assert.True(WaitFor.F4CommOK(Port))
+            Assert.Equal(1, CInt(Port.Register(0, 0)))
+        Finally
+            Closer.Stop()
+            Port.CloseConnection()
+            Info.F4ChannelNumber = Channel
+        End Try
+    End Sub
 End Class
 
 ''' <summary>
