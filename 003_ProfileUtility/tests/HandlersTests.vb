@@ -158,6 +158,27 @@ Public Class StationSetupHandlerTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub CommsNetworkAddressTakesADecimalAsOutOfRange()
+        Dim Window As New Comms
+        Dim Typer As New Timer With {.Interval = 100}
+        AddHandler Typer.Tick, Sub()
+                                   If Not Forms.Keyboard1.Visible Then Return
+                                   Typer.Stop()
+                                   Forms.Keyboard1.Display1.Text = "1.5"
+                                   Forms.Keyboard1.EnterBtn.PerformClick()
+                               End Sub
+        Dim Closer = BoxCloser()
+        Try
+            Typer.Start()
+            GetType(Comms).GetMethod("NetworkAddrBtn_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+            Assert.Equal("1", Window.NetworkAddr.Text)
+        Finally
+            Typer.Stop()
+            Closer.Stop()
+        End Try
+    End Sub
+
 End Class
 
 ''' <summary>
