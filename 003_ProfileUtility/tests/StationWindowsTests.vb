@@ -110,4 +110,27 @@ Public Class StationWindowsTests
             Array.Copy(Saved, Names, Saved.Length)
         End Try
     End Sub
+
+    ''' <summary>An MCT4 station set up as a loop and a cascade (3) shows loop 2's Auto and Manual in its Static Setpoint window.</summary>
+    <Fact>
+    Public Sub Mct4LoopAndCascadeShowsLoop2sModeButtons()
+        Dim Info = MainStartup.SetupInfo1
+        Dim Channel As Integer = Info.F4ChannelNumber
+        Info.F4ChannelNumber = 20 : Info.MCT4Config = 3
+        Dim Loaded As Boolean = MainStartup.ControlMain1.Isloaded
+        MainStartup.ControlMain1.Isloaded = True
+        Dim Window As New Control1 With {.Text = "Static Setpoint 1"}
+        Try
+            Window.Show()
+            Application.DoEvents()
+            Assert.True(Window.ControlGrpBx2.Visible)
+            Assert.True(Window.Auto2Btn.Visible)
+            Assert.True(Window.Manual2Btn.Visible)
+        Finally
+            Window.Close()
+            Info.F4ChannelNumber = Channel
+            MainStartup.ControlMain1.Isloaded = Loaded
+        End Try
+    End Sub
+
 End Class
