@@ -247,4 +247,61 @@ Public Class LoopsAndAlarmsTests
             Port.CloseConnection()
         End Try
     End Sub
+
+    ''' <summary>Presses Keys, then Enter, on the next keypad the program opens.</summary>
+    Private Shared Sub AnswerKeypad(Keys As String)
+        Dim Answer As New Timer With {.Interval = 200}
+        AddHandler Answer.Tick, Sub()
+                                    Dim Pad = Application.OpenForms.OfType(Of Keyboard1)().FirstOrDefault()
+                                    If Pad Is Nothing OrElse Not Pad.Visible Then Return
+                                    Answer.Stop()
+                                    For Each Key As Char In Keys
+                                        CType(Pad.Controls.OfType(Of Button)().First(Function(b) b.Text = Key.ToString), Button).PerformClick()
+                                    Next
+                                    Pad.EnterBtn.PerformClick()
+                                End Sub
+        Answer.Start()
+    End Sub
+
+    <Fact>
+    Public Sub StaticSetpointEntryWithoutANumberLeavesTheControllersSetpoint()
+        Dim Port = Station()
+        Dim Address As Integer = MainStartup.ControlMain1.SetPoint1Addr
+        WriteFloats(Port, Address, 150)
+        Dim Window As New Control1 With {.Text = "Static Setpoint 1"}
+        Window.Cmode1Label.Text = "Auto"
+        Dim Click = GetType(Control1).GetMethod("SPButton1_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Try
+            ' Only the point key: no number was entered, so nothing is written.
+            AnswerKeypad(".")
+            Click.Invoke(Window, {Nothing, EventArgs.Empty})
+            Port.ReadHoldingRegisters(0, 1, Address, 2, MainStartup.UpdateRate0)
+            Poll(Port, 0)
+            Assert.Equal(150.0F, Port.Float(0, 0))
+            AnswerKeypad("72.5")
+            Click.Invoke(Window, {Nothing, EventArgs.Empty})
+            Assert.StartsWith("72.5", Window.ClosedLoopSP1.Text)
+        Finally
+            Window.Dispose()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StaticSetpointManualPowerShowsInThePowerLabel()
+        Dim Port = Station()
+        Dim Window As New Control1 With {.Text = "Static Setpoint 1"}
+        Window.Cmode2Label.Text = "Manual"
+        Window.ClosedLoopSP2.Text = "150.0"
+        Try
+            AnswerKeypad("40")
+            GetType(Control1).GetMethod("SPButton2_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+            Assert.Equal("40.0 %", Window.PowerSP2.Text)
+            Assert.Equal("150.0", Window.ClosedLoopSP2.Text)
+        Finally
+            Window.Dispose()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
 End Class
