@@ -212,4 +212,17 @@ Public Class ExternalsTests
         Assert.Contains("127.0.0.1", New D4TSetup().LocalIPs())
         Assert.Contains("127.0.0.1", New MCT4Setup().LocalIPs())
     End Sub
+
+    ''' <summary>A D4T scan of a listed address that is not IPv4 closes the scan's UDP socket, so the next scan can bind the port.</summary>
+    <Fact>
+    Public Sub D4TScanOfAnIPv6AddressFreesTheScanPort()
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            D4TScanIP.Adresses("::1")
+        Finally
+            Closer.Stop()
+        End Try
+        ' No socket holds the port any more (44819 is AF13 in /proc/net/udp).
+        Assert.DoesNotContain(":AF13 ", File.ReadAllText("/proc/net/udp") & File.ReadAllText("/proc/net/udp6"))
+    End Sub
 End Class
