@@ -104,6 +104,38 @@ Public Class StationSetupHandlerTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The file-name preview is built anew each time: with no profile chosen (the list holds "Active
+    ''' Profile") and by the list's Up and Down buttons with the first part unticked.
+    ''' </summary>
+    <Fact>
+    Public Sub DataLogFileNamePreviewIsBuiltAnewEachTime()
+        MainStartup.SetupInfo1.F4tNumber = 1
+        MainStartup.SetupInfo1.F4tName = "Oven 1"
+        MainStartup.ControlMain1.ProfileCmBx.SelectedIndex = -1
+        Dim Closer = BoxCloser()
+        Try
+            Call New Main1 With {.Name = "ControlMain1"}.SetupDataLoggingMenuItem.PerformClick()
+            Dim Setup = Forms.IDataLogSetup1
+            ' No batch is loaded, so the Batch ID part, which needs one, is taken out of the list.
+            For Each Item As ListViewItem In Setup.FileListView.Items
+                If Item.Text = "Batch ID" Then Item.Text = "Seconds"
+                Item.Checked = False
+            Next
+            Setup.UserValueChkbx.Checked = True
+            Setup.UserValueTxBx.Text = "Run"
+            Assert.Equal("_Run.csv", Setup.DateLbl.Text)
+            ' PerformClick needs the buttons on screen, so their handlers are called.
+            For Each Handler In {"UpBtn_Click", "UpBtn_Click", "DownBtn_Click"}
+                GetType(DataLogSetup).GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Setup, {Setup, EventArgs.Empty})
+                Assert.Equal("Oven 1_Run.csv", Setup.DateLbl.Text)
+            Next
+        Finally
+            Forms.IDataLogSetup1.Close()
+            Closer.Stop()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub UntickingTheReportsAutoSaveTurnsItOff()
         MainStartup.SetupInfo1.F4tNumber = 1
