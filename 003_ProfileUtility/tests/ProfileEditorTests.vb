@@ -69,6 +69,19 @@ Public Class ProfileEditorTests
         End Try
     End Sub
 
+    ''' <summary>A ramp whose unit cell is blank is packed as hours:minutes, and the program says so too.</summary>
+    <Fact>
+    Public Sub BlankRampUnitsGiveAnHoursMinutesProgram()
+        Dim Table As New DataTable()
+        For Each Name In {"StepType", "Hours", "Minutes", "RampUnits"}
+            Table.Columns.Add(Name)
+        Next
+        Table.Rows.Add("Ramp", "1", "20", "")
+        Dim Program As AutomaticProgram = DataTableProgramConverter.LoadProgramFromDataTable(Table)
+        Assert.Equal(120, Program.Steps(0).RampTime)
+        Assert.Equal(RampUnits.HoursMinutes, Program.RampUnits)
+    End Sub
+
     <Fact>
     Public Sub MCT4EditorExportsToExcelAndToAFileThatImportsBack()
         MainStartup.SetupInfo1.PV1Name = "Temp"
