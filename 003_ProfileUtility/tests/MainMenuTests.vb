@@ -201,4 +201,34 @@ Public Class MainMenuTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub SecurityTreeDropsTheSubFeaturesAStationLacks()
+        ' A fresh tree: the start and the refresh prune the shared one for the saved stations.
+        Global.Profile.Utility.My.MyProject.Forms.Security1 = Nothing
+        Dim Security As Security1 = Global.Profile.Utility.My.MyProject.Forms.Security1
+        Try
+            Display.SecurityMenus(New SetupInfo With {.Alarms14Node = True, .SoakSetNode = True})
+            Assert.True(Security.DetailTreeVw.Nodes("Alarms").Nodes.ContainsKey("Alarms14"))
+            Assert.False(Security.DetailTreeVw.Nodes("Alarms").Nodes.ContainsKey("SoftwareAlarms"))
+            Assert.True(Security.DetailTreeVw.Nodes("SoakTimer ").Nodes.ContainsKey("SoakSet"))
+            Assert.False(Security.DetailTreeVw.Nodes("SoakTimer ").Nodes.ContainsKey("SoakAdd"))
+        Finally
+            Security.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SupervisorWithoutThePMRightCannotAddAPM()
+        Dim PM As Boolean = MainStartup.Menus.SupPMBtn, F4 As Boolean = MainStartup.Menus.SupF4Btn
+        MainStartup.Menus.SupPMBtn = False
+        MainStartup.Menus.SupF4Btn = True
+        Try
+            Display.StartUpSupMenus()
+            Assert.False(Global.Profile.Utility.My.MyProject.Forms.MainStartup.AddNewPMMenuItem.Enabled)
+        Finally
+            MainStartup.Menus.SupPMBtn = PM
+            MainStartup.Menus.SupF4Btn = F4
+        End Try
+    End Sub
+
 End Class
