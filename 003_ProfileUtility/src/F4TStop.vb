@@ -36,6 +36,7 @@ Public Class F4TStop
                 MBAX.IPAddr4 = CShort(Integer.Parse(theadd(3)))
                 MBAX.ConnectTimeout = 5000
             Catch
+                Throw
             End Try
         End If
 
