@@ -32,8 +32,7 @@ Public Class PMStart
             ax = MainStartup.AxMbaxp1
             If SetupInfoTemp.IPAddress = "" Then SetupInfoTemp.IPAddress = "192.168.0.222"
             Dim IPArray() As String = SetupInfoTemp.IPAddress.ToString.Split(".")
-            ' Octets parsed before a bad or missing part are kept, later ones keep their earlier
-            ' values, and no error is raised.
+            ' A bad or missing part is passed on to the caller before any connection is opened.
             Try
                 ax.IPAddr1 = Integer.Parse(IPArray(0))
                 ax.IPAddr2 = Integer.Parse(IPArray(1))
@@ -41,7 +40,7 @@ Public Class PMStart
                 ax.IPAddr4 = Integer.Parse(IPArray(3))
                 ax.ConnectTimeout = 5000
             Catch
-
+                Throw
             End Try
         End If
 
