@@ -34,7 +34,7 @@ Public Class PMStop
                 ax.IPAddr4 = Integer.Parse(IPArray(3))
                 ax.ConnectTimeout = 5000
             Catch
-
+                Throw
             End Try
         End If
 
