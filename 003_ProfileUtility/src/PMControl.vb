@@ -35,8 +35,8 @@ Public Class PMControl
 
             End If
             PartsStr = SetupInfoTemp.IPAddress.ToString.Split(".")
-            ' A non-numeric part or fewer than four parts is caught silently, and the parts not
-            ' yet set keep their prior values.
+            ' A non-numeric part or fewer than four parts is passed on to the caller before any
+            ' connection is opened.
             Try
                 AxMbaxp.IPAddr1 = Integer.Parse(PartsStr(0))
                 AxMbaxp.IPAddr2 = Integer.Parse(PartsStr(1))
@@ -44,6 +44,7 @@ Public Class PMControl
                 AxMbaxp.IPAddr4 = Integer.Parse(PartsStr(3))
                 AxMbaxp.ConnectTimeout = 5000
             Catch
+                Throw
             End Try
         End If
         ' The key is passed only on the first call; later calls skip it.
