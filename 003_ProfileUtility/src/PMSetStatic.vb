@@ -56,6 +56,7 @@ Public Class PMSetStatic
                 AxMbaxp1.IPAddr4 = CShort(Integer.Parse(values(3)))
                 AxMbaxp1.ConnectTimeout = 5000
             Catch
+                Throw
             End Try
 
         End If
