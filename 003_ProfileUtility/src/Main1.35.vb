@@ -324,17 +324,17 @@ myLabel:    Chart1.Annotations.Remove(annToDelete)
         End If
 
         If FontDialog1.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
-            ' The choice is written into Menus only inside this loop, so with no notes on the
-            ' chart it is neither applied nor stored, and the save below writes Menus unchanged.
+            ' The choice is stored in Menus whether or not notes are on the chart.
+            Menus.AnnoFont = fontConverter.ConvertToString(FontDialog1.Font)
+            Menus.AnnoColor = FontDialog1.Color.ToArgb.ToString
             For Each ann As DataVisualization.Charting.Annotation In Chart1.Annotations
                 ann.Font = FontDialog1.Font
                 ann.ForeColor = FontDialog1.Color
-                Menus.AnnoFont = fontConverter.ConvertToString(FontDialog1.Font)
-                Menus.AnnoColor = FontDialog1.Color.ToArgb.ToString
             Next
             FontDialog1.Dispose()
         Else
             FontDialog1.Dispose()
+            Exit Sub
         End If
         ' Save Font Selection
         Dim directoryPath = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
@@ -346,8 +346,7 @@ myLabel:    Chart1.Annotations.Remove(annToDelete)
         If Directory.Exists(directoryPath) = False Then
             Directory.CreateDirectory(directoryPath)
         End If
-        ' This save also runs after Cancel. The confirmation appears only when SaveXML returns
-        ' True; otherwise nothing is reported.
+        ' The confirmation appears only when SaveXML returns True; otherwise nothing is reported.
         If File1.SaveXML(file, Menus, GetType(MenuMgr)) = True Then
             MessageBox.Show("Annotate Font Settings Updated!")
         End If
