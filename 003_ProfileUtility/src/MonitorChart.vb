@@ -2080,9 +2080,8 @@ Public Class MonitorChart
     End Sub
 
     ''' <summary>
-    ''' AnnoFont and AnnoColor are written inside the loop. With no annotations on the chart, the
-    ''' chosen font is therefore not kept. The settings file is still written every time the dialog
-    ''' closes, Cancel included.
+    ''' AnnoFont and AnnoColor are stored whether or not annotations are on the chart. The settings
+    ''' file is written when the dialog closes with a choice, not on Cancel.
     ''' </summary>
     Private Sub AnnFontBtn_Click(sender As Object, e As EventArgs) Handles AnnFontBtn.Click
         '**********************DESIGN CHARACTERISTICS DIALOG BOX****************************************
@@ -2099,16 +2098,17 @@ Public Class MonitorChart
         End If
 
         If FontDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.Cancel Then
+            MainStartup.Menus.AnnoFont = CStr(converter.ConvertToString(FontDialog1.Font))
+            MainStartup.Menus.AnnoColor = CStr(FontDialog1.Color.ToArgb().ToString())
             For Each annotation As Annotation In Chart1.Annotations
                 ' Apply same Font to all annotations Globally
                 annotation.Font = FontDialog1.Font
                 annotation.ForeColor = FontDialog1.Color
-                MainStartup.Menus.AnnoFont = CStr(converter.ConvertToString(FontDialog1.Font))
-                MainStartup.Menus.AnnoColor = CStr(FontDialog1.Color.ToArgb().ToString())
             Next
             FontDialog1.Dispose()
         Else
             FontDialog1.Dispose()
+            Exit Sub
         End If
 
         Dim SettingsF4TMDirectoryPath As String = Path.Combine(
