@@ -86,9 +86,12 @@ Public Class GetMenuMgr
             ' The serializer type comes from the runtime type of MenuMgrTemp, so it must not be
             ' Nothing.
             Dim serializer As New XmlSerializer(MenuMgrTemp.GetType)
-            Dim Stream As New FileStream(FilePath, FileMode.Open)
-            MenuMgrTemp = CType(serializer.Deserialize(Stream), MenuMgr)
-            Stream.Close()
+            Dim Stream As New FileStream(FilePath, FileMode.Open, FileAccess.Read)
+            Try
+                MenuMgrTemp = CType(serializer.Deserialize(Stream), MenuMgr)
+            Finally
+                Stream.Close()
+            End Try
         End If
         Return MenuMgrTemp
     End Function
@@ -101,9 +104,12 @@ Public Class GetPasswordMgr
             ' The type is fixed here, so MenuMgrTemp may be Nothing; a missing file then returns
             ' Nothing.
             Dim serializer As New XmlSerializer(GetType(MenuMgr))
-            Dim Stream As New FileStream(FilePath, FileMode.Open)
-            MenuMgrTemp = CType(serializer.Deserialize(Stream), MenuMgr)
-            Stream.Close()
+            Dim Stream As New FileStream(FilePath, FileMode.Open, FileAccess.Read)
+            Try
+                MenuMgrTemp = CType(serializer.Deserialize(Stream), MenuMgr)
+            Finally
+                Stream.Close()
+            End Try
         End If
         Return MenuMgrTemp
     End Function
@@ -116,11 +122,14 @@ Public Class GetReport
             Try
                 ' The runtime type of ReportSettingsTemp is used, so it must not be Nothing.
                 Dim Serializer As New XmlSerializer(ReportSettingsTemp.GetType)
-                Dim Stream As New FileStream(filePath, FileMode.Open)
+                Dim Stream As New FileStream(filePath, FileMode.Open, FileAccess.Read)
                 ' The argument is replaced only after a full deserialize. On any error the message
                 ' is shown and the argument is returned as it was passed.
-                ReportSettingsTemp = CType(Serializer.Deserialize(Stream), ReportMgr)
-                Stream.Close()
+                Try
+                    ReportSettingsTemp = CType(Serializer.Deserialize(Stream), ReportMgr)
+                Finally
+                    Stream.Close()
+                End Try
             Catch ex As Exception
                 MessageBox.Show(ex.ToString)
             End Try
