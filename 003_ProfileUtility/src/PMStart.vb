@@ -74,7 +74,10 @@ Public Class PMStart
         ax.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, 4340, MainStartup.UpdateRate0)
         ax.Register(0, 0) = Profile4x
         ax.UpdateOnce(0)
-        If WaitFor.F4CommOK(ax) = True Then
+        If WaitFor.F4CommOK(ax) = False Then
+            MessageBox.Show("Cant set profile number")
+            MainStartup.Close()
+            Exit Sub
         End If
         ax.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, 4360, MainStartup.UpdateRate0) 'F4-STRT
         ax.Register(0, 0) = 77 ' Start Step 1
