@@ -212,6 +212,20 @@ Public Class DataLogTests
         Assert.Equal("ftpPass1", Decrypt.EncryptText(MainStartup.Menus.FTPPW))
     End Sub
 
+    ''' <summary>Seconds chosen for the log file's name in slot 2 are in the name, so two logs started in one minute get two files.</summary>
+    <Fact>
+    Public Sub FileNameStampHasTheSecondsChosenInSlot2()
+        Dim Settings As New DataLogSettings With {.ListBx1 = "Minutes", .ListCkBx1 = True, .ListBx2 = "Seconds", .ListCkBx2 = True}
+        Assert.Matches("^\d\d-\d\d_$", CStr(GetDate.Values(Settings, New Main1, New SetupInfo)))
+    End Sub
+
+    ''' <summary>The active profile as a part of the log file's name, with no profile selected, leaves that part out, not the whole name.</summary>
+    <Fact>
+    Public Sub FileNameStampWithNoProfileSelectedKeepsItsOtherParts()
+        Dim Settings As New DataLogSettings With {.ListBx1 = "Controller Name", .ListCkBx1 = True, .ListBx2 = "Active Profile", .ListCkBx2 = True}
+        Assert.Equal("Oven 1_", CStr(GetDate.Values(Settings, New Main1, New SetupInfo With {.F4tName = "Oven 1"})))
+    End Sub
+
 End Class
 
 ''' <summary>
