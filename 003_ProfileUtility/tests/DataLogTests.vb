@@ -226,6 +226,21 @@ Public Class DataLogTests
         Assert.Equal("Oven 1_", CStr(GetDate.Values(Settings, New Main1, New SetupInfo With {.F4tName = "Oven 1"})))
     End Sub
 
+    ''' <summary>A station's data-log settings file that doesn't parse is not left open, and so locked, by the failed read.</summary>
+    <Fact>
+    Public Sub UnreadableLogSettingsFileIsNotLeftLocked()
+        Dim Saved = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings\DataLogSettings49.XML")
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(Saved))
+        IO.File.WriteAllText(Saved, "<DataLogSettings><DateFormat>")
+        Try
+            Assert.ThrowsAny(Of Exception)(Sub() GetDataLogSettings.Readfile(New DataLogSettings, "DataLogSettings49.XML"))
+            Using Stream As New IO.FileStream(Saved, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None)
+            End Using
+        Finally
+            IO.File.Delete(Saved)
+        End Try
+    End Sub
+
 End Class
 
 ''' <summary>
