@@ -179,4 +179,33 @@ Public Class StartupTests
         End Try
     End Sub
 
+    ''' <summary>Settings whose serialization fails partway, as with a member that can't be written.</summary>
+    Public Class HalfWritable
+        Public Property F4tName As String = "Oven 2"
+        Public Property Broken As String
+            Get
+                Throw New NotSupportedException()
+            End Get
+            Set(value As String)
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>A save that fails partway leaves the saved controller's file as it was.</summary>
+    <Fact>
+    Public Sub FailedSaveKeepsTheFileItWouldReplace()
+        ClearSavedControllers()
+        SaveController()
+        Dim Saved As String = Path.Combine(SettingsFolder, "SettingsF4T1.XML")
+        Dim Before As String = File.ReadAllText(Saved)
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            Assert.False(File1.SaveXML(Saved, New HalfWritable, GetType(HalfWritable)))
+            Assert.Equal(Before, File.ReadAllText(Saved))
+        Finally
+            Closer.Stop()
+            ClearSavedControllers()
+        End Try
+    End Sub
+
 End Class
