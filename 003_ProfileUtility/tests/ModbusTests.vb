@@ -81,6 +81,33 @@ Public Class ModbusTests
         ComPort.CloseConnection()
     End Sub
 
+    ''' <summary>A setpoint for a controller saved with a malformed address reaches no controller, not the one the link had before.</summary>
+    <Fact>
+    Public Sub F4TSetpointWithAMalformedAddressIsNotSentToTheLastController()
+        Dim SetupInfoTemp As SetupInfo = F4TSetup()
+        F4TSetStatic.Setpoint(SetupInfoTemp, "1", "42.5")
+        Dim Malformed As SetupInfo = F4TSetup()
+        Malformed.IPAddress = "127.0.0"
+        ' The link's address is still the last controller's.
+        Dim Link As AxMBAXPLib.AxMbaxp = Global.Profile.Utility.My.MyProject.Forms.MainStartup.AxMbaxp1
+        Link.IPAddr1 = 127 : Link.IPAddr2 = 0 : Link.IPAddr3 = 0 : Link.IPAddr4 = 1
+
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Assert.ThrowsAny(Of Exception)(Sub() F4TSetStatic.Setpoint(Malformed, "1", "99"))
+        Closer.Stop()
+
+        Dim ComPort As AxMBAXPLib.AxMbaxp = OpenPort(SetupInfoTemp)
+        ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, New Main1().SetPoint1Addr, 2, MainStartup.UpdateRate0)
+        ComPort.UpdateOnce(0)
+        For i As Integer = 1 To 500
+            If Not ComPort.IsBusy(0) Then Exit For
+            System.Threading.Thread.Sleep(10)
+        Next
+        Assert.Equal(42.5F, ComPort.Float(0, 0))
+        ComPort.CloseConnection()
+        Link.CloseConnection()
+    End Sub
+
     <Fact>
     Public Sub F4TUnitsAreReadFromTheController()
         Dim SetupInfoTemp As SetupInfo = F4TSetup()
