@@ -32,8 +32,7 @@ Public Class PMStart
             ax = MainStartup.AxMbaxp1
             If SetupInfoTemp.IPAddress = "" Then SetupInfoTemp.IPAddress = "192.168.0.222"
             Dim IPArray() As String = SetupInfoTemp.IPAddress.ToString.Split(".")
-            ' Octets parsed before a bad or missing part are kept, later ones keep their earlier
-            ' values, and no error is raised.
+            ' A bad or missing part is passed on to the caller before any connection is opened.
             Try
                 ax.IPAddr1 = Integer.Parse(IPArray(0))
                 ax.IPAddr2 = Integer.Parse(IPArray(1))
@@ -41,7 +40,7 @@ Public Class PMStart
                 ax.IPAddr4 = Integer.Parse(IPArray(3))
                 ax.ConnectTimeout = 5000
             Catch
-
+                Throw
             End Try
         End If
 
@@ -75,7 +74,10 @@ Public Class PMStart
         ax.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, 4340, MainStartup.UpdateRate0)
         ax.Register(0, 0) = Profile4x
         ax.UpdateOnce(0)
-        If WaitFor.F4CommOK(ax) = True Then
+        If WaitFor.F4CommOK(ax) = False Then
+            MessageBox.Show("Cant set profile number")
+            MainStartup.Close()
+            Exit Sub
         End If
         ax.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, 4360, MainStartup.UpdateRate0) 'F4-STRT
         ax.Register(0, 0) = 77 ' Start Step 1

@@ -57,6 +57,25 @@ Public Class DataLogTests
         End Try
     End Sub
 
+    ''' <summary>A note on a logged row one field short of the notes column keeps the row's last value.</summary>
+    <Fact>
+    Public Sub EventNoteOnAShortRowKeepsItsLastValue()
+        Dim Panel As New Main1
+        Panel.DataLogFile = IO.Path.Combine(IO.Path.GetTempPath(), "DataLogTests" & Guid.NewGuid().ToString("N") & ".csv")
+        Panel.HeaderRow = "Date,Time,PV1,* Data Log Notes,IsSummary"
+        For Each Name In {"Date", "Time", "PV1", "Data_Log_Notes"}
+            Panel.SQLDataTable.Columns.Add(Name, GetType(String))
+        Next
+        Panel.DataRow = "01012026,10:00:00,72.5"
+        Panel.DataTimer.Enabled = True
+        Try
+            AddUser.Note("Door opened", Panel, Forms.IViewData1, Forms.IDataLogSetup1, MainStartup.DataLogSettings1)
+            Assert.Equal("01012026,10:00:00,72.5,Event Note: Door opened,0", Panel.DataRow)
+        Finally
+            Panel.DataTimer.Enabled = False
+        End Try
+    End Sub
+
     ''' <summary>
     ''' With "Start/Stop with profile", the profile's end ends the log as End Data Log does: the
     ''' timer stops and the end markers close the file.
@@ -191,6 +210,35 @@ Public Class DataLogTests
         End With
         Assert.Equal("ftpPass1", Decrypt.EncryptText(MainStartup.Menus.FTPPW))
         Assert.Equal("ftpPass1", Decrypt.EncryptText(MainStartup.Menus.FTPPW))
+    End Sub
+
+    ''' <summary>Seconds chosen for the log file's name in slot 2 are in the name, so two logs started in one minute get two files.</summary>
+    <Fact>
+    Public Sub FileNameStampHasTheSecondsChosenInSlot2()
+        Dim Settings As New DataLogSettings With {.ListBx1 = "Minutes", .ListCkBx1 = True, .ListBx2 = "Seconds", .ListCkBx2 = True}
+        Assert.Matches("^\d\d-\d\d_$", CStr(GetDate.Values(Settings, New Main1, New SetupInfo)))
+    End Sub
+
+    ''' <summary>The active profile as a part of the log file's name, with no profile selected, leaves that part out, not the whole name.</summary>
+    <Fact>
+    Public Sub FileNameStampWithNoProfileSelectedKeepsItsOtherParts()
+        Dim Settings As New DataLogSettings With {.ListBx1 = "Controller Name", .ListCkBx1 = True, .ListBx2 = "Active Profile", .ListCkBx2 = True}
+        Assert.Equal("Oven 1_", CStr(GetDate.Values(Settings, New Main1, New SetupInfo With {.F4tName = "Oven 1"})))
+    End Sub
+
+    ''' <summary>A station's data-log settings file that doesn't parse is not left open, and so locked, by the failed read.</summary>
+    <Fact>
+    Public Sub UnreadableLogSettingsFileIsNotLeftLocked()
+        Dim Saved = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings\DataLogSettings49.XML")
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(Saved))
+        IO.File.WriteAllText(Saved, "<DataLogSettings><DateFormat>")
+        Try
+            Assert.ThrowsAny(Of Exception)(Sub() GetDataLogSettings.Readfile(New DataLogSettings, "DataLogSettings49.XML"))
+            Using Stream As New IO.FileStream(Saved, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None)
+            End Using
+        Finally
+            IO.File.Delete(Saved)
+        End Try
     End Sub
 
 End Class

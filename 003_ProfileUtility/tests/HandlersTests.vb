@@ -104,6 +104,38 @@ Public Class StationSetupHandlerTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The file-name preview is built anew each time: with no profile chosen (the list holds "Active
+    ''' Profile") and by the list's Up and Down buttons with the first part unticked.
+    ''' </summary>
+    <Fact>
+    Public Sub DataLogFileNamePreviewIsBuiltAnewEachTime()
+        MainStartup.SetupInfo1.F4tNumber = 1
+        MainStartup.SetupInfo1.F4tName = "Oven 1"
+        MainStartup.ControlMain1.ProfileCmBx.SelectedIndex = -1
+        Dim Closer = BoxCloser()
+        Try
+            Call New Main1 With {.Name = "ControlMain1"}.SetupDataLoggingMenuItem.PerformClick()
+            Dim Setup = Forms.IDataLogSetup1
+            ' No batch is loaded, so the Batch ID part, which needs one, is taken out of the list.
+            For Each Item As ListViewItem In Setup.FileListView.Items
+                If Item.Text = "Batch ID" Then Item.Text = "Seconds"
+                Item.Checked = False
+            Next
+            Setup.UserValueChkbx.Checked = True
+            Setup.UserValueTxBx.Text = "Run"
+            Assert.Equal("_Run.csv", Setup.DateLbl.Text)
+            ' PerformClick needs the buttons on screen, so their handlers are called.
+            For Each Handler In {"UpBtn_Click", "UpBtn_Click", "DownBtn_Click"}
+                GetType(DataLogSetup).GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Setup, {Setup, EventArgs.Empty})
+                Assert.Equal("Oven 1_Run.csv", Setup.DateLbl.Text)
+            Next
+        Finally
+            Forms.IDataLogSetup1.Close()
+            Closer.Stop()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub UntickingTheReportsAutoSaveTurnsItOff()
         MainStartup.SetupInfo1.F4tNumber = 1
@@ -155,6 +187,27 @@ Public Class StationSetupHandlerTests
             Assert.Equal(49.5, View.Position)
         Finally
             Host.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CommsNetworkAddressTakesADecimalAsOutOfRange()
+        Dim Window As New Comms
+        Dim Typer As New Timer With {.Interval = 100}
+        AddHandler Typer.Tick, Sub()
+                                   If Not Forms.Keyboard1.Visible Then Return
+                                   Typer.Stop()
+                                   Forms.Keyboard1.Display1.Text = "1.5"
+                                   Forms.Keyboard1.EnterBtn.PerformClick()
+                               End Sub
+        Dim Closer = BoxCloser()
+        Try
+            Typer.Start()
+            GetType(Comms).GetMethod("NetworkAddrBtn_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+            Assert.Equal("1", Window.NetworkAddr.Text)
+        Finally
+            Typer.Stop()
+            Closer.Stop()
         End Try
     End Sub
 

@@ -81,6 +81,33 @@ Public Class ModbusTests
         ComPort.CloseConnection()
     End Sub
 
+    ''' <summary>A setpoint for a controller saved with a malformed address reaches no controller, not the one the link had before.</summary>
+    <Fact>
+    Public Sub F4TSetpointWithAMalformedAddressIsNotSentToTheLastController()
+        Dim SetupInfoTemp As SetupInfo = F4TSetup()
+        F4TSetStatic.Setpoint(SetupInfoTemp, "1", "42.5")
+        Dim Malformed As SetupInfo = F4TSetup()
+        Malformed.IPAddress = "127.0.0"
+        ' The link's address is still the last controller's.
+        Dim Link As AxMBAXPLib.AxMbaxp = Global.Profile.Utility.My.MyProject.Forms.MainStartup.AxMbaxp1
+        Link.IPAddr1 = 127 : Link.IPAddr2 = 0 : Link.IPAddr3 = 0 : Link.IPAddr4 = 1
+
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Assert.ThrowsAny(Of Exception)(Sub() F4TSetStatic.Setpoint(Malformed, "1", "99"))
+        Closer.Stop()
+
+        Dim ComPort As AxMBAXPLib.AxMbaxp = OpenPort(SetupInfoTemp)
+        ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, New Main1().SetPoint1Addr, 2, MainStartup.UpdateRate0)
+        ComPort.UpdateOnce(0)
+        For i As Integer = 1 To 500
+            If Not ComPort.IsBusy(0) Then Exit For
+            System.Threading.Thread.Sleep(10)
+        Next
+        Assert.Equal(42.5F, ComPort.Float(0, 0))
+        ComPort.CloseConnection()
+        Link.CloseConnection()
+    End Sub
+
     <Fact>
     Public Sub F4TUnitsAreReadFromTheController()
         Dim SetupInfoTemp As SetupInfo = F4TSetup()
@@ -274,6 +301,40 @@ Public Class ModbusTests
             Editor.Close()
             Closer.Stop()
             Port.CloseConnection()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Auto for loop 3 of an MCT4 station (channel 20) writes register 9 on the controller: the
+    ''' manual status with loop 3's bit (4) cleared, 5 giving 1.
+    ''' </summary>
+    <Fact>
+    Public Sub Mct4AutoOnLoop3IsWrittenToTheController()
+        Dim Info = MainStartup.SetupInfo1
+        Dim Channel As Integer = Info.F4ChannelNumber
+        Info.F4tNumber = 1 : Info.NetworkAddr = 1 : Info.F4ChannelNumber = 20
+        Dim Port = Global.Profile.Utility.My.MyProject.Forms.MainStartup.AxMbaxp1
+        Port.IPAddr1 = 127 : Port.IPAddr2 = 0 : Port.IPAddr3 = 0 : Port.IPAddr4 = 1
+        Port.ConnectTimeout = 5000
+        Assert.True(Port.OpenConnection())
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            Port.PresetSingleRegister(0, 1, 9, MainStartup.UpdateRate0)
+            Port.Register(0, 0) = 5
+            Port.UpdateOnce(0)
+            Assert.True(WaitFor.F4CommOK(Port))
+            MainStartup.ControlMain1.ManualStatus = 5
+            Dim Window As New Control1 With {.Text = "Static Setpoint 1"}
+            GetType(Control1).GetMethod("Auto3Btn_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+
+            Port.ReadHoldingRegisters(0, 1, 9, 1, MainStartup.UpdateRate0)
+            Port.UpdateOnce(0)
+            Assert.True(WaitFor.F4CommOK(Port))
+            Assert.Equal(1, CInt(Port.Register(0, 0)))
+        Finally
+            Closer.Stop()
+            Port.CloseConnection()
+            Info.F4ChannelNumber = Channel
         End Try
     End Sub
 End Class
