@@ -250,7 +250,11 @@ Public Class ModbusTests
             For i As Integer = 1 To Main.MainTab.TabCount - 1 : Main.MainTab.TabPages(i).Controls.Clear() : Next
             Main.Close()
             StartupTests.ClearSavedControllers()
-            ' The shared panels loaded here load (and poll) no more: the next start gets fresh ones.
+            ' The shared panels loaded here load (and poll) no more: the next start gets fresh ones. Their
+            ' timers are stopped first, as MainStartup's Remove does, so that they don't tick on into the next test.
+            For Each Panel As Main1 In {MainStartup.ControlMain1, MainStartup.ControlMain3}
+                Panel.ArrayTimer.Enabled = False : Panel.DataTimer.Enabled = False : Panel.ChartTimer.Enabled = False : Panel.AlarmTimer.Enabled = False
+            Next
             MainStartup.ControlMain1 = New Main1 : MainStartup.ControlMain3 = New Main1
         End Try
     End Sub
