@@ -178,8 +178,8 @@ Public Class GetF4Profile
                             ' WaitVar3Col hold the second to fourth.
                             ControlMain.F4StepsAll(ProfileStep, Event1Col) = CStr((ComPort.Register(0, 0)))
                             ControlMain.F4StepsAll(ProfileStep, WaitVar1Col) = CStr((ComPort.Register(0, 1)))
-                            ControlMain.F4StepsAll(ProfileStep, WaitVar2Col) = CStr((ComPort.Register(0, 3)))
-                            ControlMain.F4StepsAll(ProfileStep, WaitVar3Col) = CStr((ComPort.Register(0, 4)))
+                            ControlMain.F4StepsAll(ProfileStep, WaitVar2Col) = CStr((ComPort.Register(0, 2)))
+                            ControlMain.F4StepsAll(ProfileStep, WaitVar3Col) = CStr((ComPort.Register(0, 3)))
 
                         Case "2"
                             '---------------------------------------------------------------
@@ -218,8 +218,8 @@ Public Class GetF4Profile
                             End If
                             ControlMain.F4StepsAll(ProfileStep, Event1Col) = CStr((ComPort.Register(0, 0)))
                             ControlMain.F4StepsAll(ProfileStep, WaitVar1Col) = CStr((ComPort.Register(0, 1)))
-                            ControlMain.F4StepsAll(ProfileStep, WaitVar2Col) = CStr((ComPort.Register(0, 3)))
-                            ControlMain.F4StepsAll(ProfileStep, WaitVar3Col) = CStr((ComPort.Register(0, 4)))
+                            ControlMain.F4StepsAll(ProfileStep, WaitVar2Col) = CStr((ComPort.Register(0, 2)))
+                            ControlMain.F4StepsAll(ProfileStep, WaitVar3Col) = CStr((ComPort.Register(0, 3)))
                         Case "3"
                             '---------------------------------------------------------------
                             ' Read Soak Step
@@ -247,8 +247,8 @@ Public Class GetF4Profile
                             End If
                             ControlMain.F4StepsAll(ProfileStep, Event1Col) = CStr((ComPort.Register(0, 0)))
                             ControlMain.F4StepsAll(ProfileStep, WaitVar1Col) = CStr((ComPort.Register(0, 1)))
-                            ControlMain.F4StepsAll(ProfileStep, WaitVar2Col) = CStr((ComPort.Register(0, 3)))
-                            ControlMain.F4StepsAll(ProfileStep, WaitVar3Col) = CStr((ComPort.Register(0, 4)))
+                            ControlMain.F4StepsAll(ProfileStep, WaitVar2Col) = CStr((ComPort.Register(0, 2)))
+                            ControlMain.F4StepsAll(ProfileStep, WaitVar3Col) = CStr((ComPort.Register(0, 3)))
 
                         Case "4"
                             '---------------------------------------------------------------
@@ -736,9 +736,9 @@ Public Class GetF4Profile
                     End If
 
                     If ControlMain.ShowGraphFlag = True Then
-                        ControlMain.F4StepsAll(ProfileStep, Temp1Col) = "" + String.Format("{0}", ComPort.Register(0, Temp1Col) / ControlMain.F4Divisor1) + ""
+                        ControlMain.F4StepsAll(ProfileStep, Temp1Col) = "" + String.Format("{0}", ComPort.Register(0, 0) / ControlMain.F4Divisor1) + ""
                         ControlMain.F4LastTempRead = (ComPort.Register(0, 0) / ControlMain.F4Divisor1)
-                        ControlMain.F4StepsAll(ProfileStep, Temp2Col) = "" + String.Format("{0}", ComPort.Register(0, Temp2Col) / ControlMain.F4Divisor2) + ""
+                        ControlMain.F4StepsAll(ProfileStep, Temp2Col) = "" + String.Format("{0}", ComPort.Register(0, 1) / ControlMain.F4Divisor2) + ""
                         ControlMain.F4LastTempRead2 = (ComPort.Register(0, 1) / ControlMain.F4Divisor2)
                     End If
 
