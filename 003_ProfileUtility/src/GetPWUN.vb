@@ -13,20 +13,21 @@ Public Class GetPWUN
         ' the value's first character. For example, "Password=abc;" gives 0 + 10 = 10, which
         ' GetChar reads as "a".
         n = ConnectionString.IndexOf("Password")
+        If n < 0 Then Return ""
 
         ' Add to the index value to get to the beginning of the Password
         n = n + 10
 
-        c = GetChar(ConnectionString, n)
+        c = CharAt(ConnectionString, n)
+        If c = ";"c Then Return ""
         sb.Append(c)
         n = n + 1   ' Increment to the next character in the string
-        c = GetChar(ConnectionString, n)
-        ' Reading stops at ";" or at absolute position 500. With no ";" before the end of the
-        ' string, GetChar throws.
+        c = CharAt(ConnectionString, n)
+        ' Reading stops at ";", at the end of the string, or at absolute position 500.
         While c <> ";" And (n < 500)   ' Get chars until the semi-colen (error trap allows only 500 characters to be processed)
             sb.Append(c)
             n = n + 1   ' Increment to the next character in the string
-            c = GetChar(ConnectionString, n)
+            c = CharAt(ConnectionString, n)
         End While
 
         Pword = sb.ToString
@@ -42,18 +43,20 @@ Public Class GetPWUN
         ' "User ID=" is 8 characters, so the 0-based index plus 9 is the value's 1-based start.
         ' For example, "User ID=sa;" gives 9, which is "s".
         n = ConnectionString.IndexOf("User ID")
+        If n < 0 Then Return ""
 
         ' Add to the index value to get to the beginning of the User ID
         n = n + 9
 
-        c = GetChar(ConnectionString, n)
+        c = CharAt(ConnectionString, n)
+        If c = ";"c Then Return ""
         sb.Append(c)
         n = n + 1   ' Increment to the next character in the string
-        c = GetChar(ConnectionString, n)
+        c = CharAt(ConnectionString, n)
         While c <> ";" And (n < 500)   ' Get chars until the semi-colen (error trap allows only 500 characters to be processed)
             sb.Append(c)
             n = n + 1   ' Increment to the next character in the string
-            c = GetChar(ConnectionString, n)
+            c = CharAt(ConnectionString, n)
         End While
 
         Uname = sb.ToString
@@ -94,5 +97,11 @@ Public Class GetPWUN
 
         DBname = sb.ToString
 
+    End Function
+
+    ' Returns the 1-based character at n, or ";" once past the end of the string
+    Private Shared Function CharAt(ByVal s As String, ByVal n As Integer) As Char
+        If n > s.Length Then Return ";"c
+        Return GetChar(s, n)
     End Function
 End Class
