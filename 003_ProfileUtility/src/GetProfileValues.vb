@@ -32,6 +32,8 @@ Partial Public Class GetProfileValues
             End If
 
             If Not SetupControllerCommunication(ComPort, SetupInfoTemp, ControlMain, ControlForm, SetupGraph, DataLogSetup, ProfileEditor, result) Then
+                result.CommunicationOK = False
+                UpdateUserInterface(SetupInfoTemp, ControllerExists, result)
                 Return False
             End If
 
@@ -106,11 +108,13 @@ Partial Public Class GetProfileValues
                                         Try
                                             ' Controllers 1 to 12 read F4tName from the
                                             ' MainStartup field named SetupInfo<n> by reflection.
-                                            ' Controllers 13 to 50 use SetupInfo1's name. A
+                                            ' Controllers 13 to 50 keep the name in the row. A
                                             ' missing field makes GetField return Nothing, the
                                             ' call throws, and the Catch skips the remaining steps
                                             ' for that controller.
-                                            MainStartup.DataGridView1.Rows(controllerNumber - 1).Cells("F4tName").Value = If(controllerNumber <= 12, MainStartup.GetType().GetField(String.Format("SetupInfo{0}", controllerNumber)).GetValue(MainStartup).F4tName, MainStartup.SetupInfo1.F4tName)
+                                            If controllerNumber <= 12 Then
+                                                MainStartup.DataGridView1.Rows(controllerNumber - 1).Cells("F4tName").Value = MainStartup.GetType().GetField(String.Format("SetupInfo{0}", controllerNumber)).GetValue(MainStartup).F4tName
+                                            End If
                                             MainStartup.DataGridView1.Rows(controllerNumber - 1).Cells("NetworkAddress").Value = "Off Line"
                                             ' Because this field is found by name at run time,
                                             ' renaming the ControllerExists<n> fields stops this
@@ -132,9 +136,8 @@ Partial Public Class GetProfileValues
         result.AlreadyConnected = ComPort.IsConnected()
 
         ' When not yet connected, a one-register probe of slave 1, register 0 is queued on slot 0
-        ' and run once. If the probe answers, the function returns here with the result of the
-        ' non-zero test, before result.CommunicationOK is set. StartPolling then skips the polling
-        ' setup and returns False. A zero register also returns False, with no message. Only a
+        ' and run once. If the probe answers with a non-zero register, the function goes on to the
+        ' error check below. A zero register returns False, with no message. Only a
         ' failed probe falls through to reopen the connection.
         If Not ComPort.IsConnected() Then
             ' Initial Communication Setup
@@ -143,7 +146,9 @@ Partial Public Class GetProfileValues
             ComPort.UpdateOnce(0)
 
             If WaitFor.F4CommOK(ComPort) Then
-                Return ComPort.get_Register(0, 0) <> 0
+                If ComPort.get_Register(0, 0) = 0 Then
+                    Return False
+                End If
             Else
                 ComPort.get_Register(0, 0)
                 ComPort.LicenseKey("YOUR-MBAXP-LICENSE-KEY")
@@ -512,8 +517,8 @@ Partial Public Class GetProfileValues
     End Sub
 
     Private Shared Sub ReadF4TEventConfiguration(ComPort As AxMBAXPLib.AxMbaxp, SetupInfoTemp As SetupInfo, ControlMain As Main1)
-        ' Unlike the other F4T reads, this one always addresses slave 1 and uses UpdateRate1.
-        ComPort.ReadHoldingRegisters(0, 1, 16544, 8, MainStartup.UpdateRate1)
+        ' Unlike the other F4T reads, this one uses UpdateRate1.
+        ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 16544, 8, MainStartup.UpdateRate1)
         ComPort.UpdateOnce(0)
 
         If WaitFor.F4CommOK(ComPort) Then
@@ -1115,15 +1120,15 @@ Partial Public Class GetProfileValues
             End If
 
             ErrorCode = ComPort.GetLastError()
-            ' Offline marking writes row 0, not rowNumber.
+            ' A failed connection is marked offline on rowNumber.
             If ErrorCode <> 0 And ErrorCode <> 34 Then
                 F4Online = False
 
                 ' Update DataGridView cells based on the error code
-                MainStartup.DataGridView1.Rows(0).Cells("F4tName").Value = MainStartup.Menus.MonitorTabName
-                MainStartup.DataGridView1.Rows(0).Cells("NetworkAddress").Value = "Off Line"
-                MainStartup.DataGridView1.Rows(0).Cells("NetworkAddress").Style.ForeColor = Color.Red
-                MainStartup.DataGridView1.Rows(0).Cells("Enabled").Value = False
+                MainStartup.DataGridView1.Rows(rowNumber).Cells("F4tName").Value = MainStartup.Menus.MonitorTabName
+                MainStartup.DataGridView1.Rows(rowNumber).Cells("NetworkAddress").Value = "Off Line"
+                MainStartup.DataGridView1.Rows(rowNumber).Cells("NetworkAddress").Style.ForeColor = Color.Red
+                MainStartup.DataGridView1.Rows(rowNumber).Cells("Enabled").Value = False
             Else
                 F4Online = True
 
@@ -1323,7 +1328,7 @@ Partial Public Class GetProfileValues
                 ComPort.OpenConnection()
             End If
 
-            Dim ErrorCode As Integer = 0
+            Dim ErrorCode As Integer = ComPort.GetLastError()
             If ErrorCode <> 0 And ErrorCode <> 34 Then
                 F4Online = False
                 MainStartup.DataGridView1.Rows(rowNumber).Cells("F4tName").Value = MainStartup.Menus.MonitorTabName
