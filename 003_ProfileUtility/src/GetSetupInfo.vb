@@ -81,13 +81,7 @@ Public Class GetSetupInfo
 
             ' Check file permissions
             Dim checkAttempt As (Boolean, String) = CheckFilePermissions(fileName)
-            ' A failed ACL check is not final. MakeFileWritable returns True when the file is not
-            ' read-only, so the open attempt below then decides.
-            If Not checkAttempt.Item1 Then
-                If Not MakeFileWritable(fileName) Then
-                    Return (False, "Insufficient permissions and unable to modify" & $":{Environment.NewLine}{checkAttempt.Item2}")
-                End If
-            End If
+            ' A failed ACL check is not final; the open attempt below then decides.
 
             ' Try to open the existing file to verify read access
             Try
@@ -145,7 +139,10 @@ Public Class GetSetupInfo
                 ' Deny rules get their own pass before any Allow rule, because a Windows Deny
                 ' entry overrides an Allow. The first Deny covering Read or FullControl ends the
                 ' check.
-                If rule.AccessControlType() = AccessControlType.Deny Then
+                If rule.AccessControlType() = AccessControlType.Deny AndAlso
+                   (rule.IdentityReference.Value.Contains(currentUser) OrElse
+                    rule.IdentityReference.Value.Contains("Users") OrElse
+                    rule.IdentityReference.Value.Contains("Everyone")) Then
                     If rule.FileSystemRights.HasFlag(FileSystemRights.Read) OrElse
                    rule.FileSystemRights.HasFlag(FileSystemRights.FullControl) Then
                         permissionReport.AppendLine($"Deny rule found for: {rule.IdentityReference}")
