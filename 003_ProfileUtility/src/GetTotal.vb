@@ -33,6 +33,8 @@ Public Class GetTotal
                 ComPort.UpdateOnce(0)
                 If WaitFor.F4CommOK(ComPort) = True Then
                     CurrentProfile = ComPort.Register(0, 0)
+                Else
+                    Return MySeconds
                 End If
 
                 ComPort.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, (8888 + 10000), MainStartup.UpdateRate0)
@@ -51,6 +53,7 @@ Public Class GetTotal
                 ' Walks zero-based step indices from the current step to the last one; no pass
                 ' runs when CurrentStep exceeds StepNumberVar.
                 For i As Integer = CurrentStep - 1 To StepNumberVar - 1
+                    TimeVar = 0
                     ' Step registers are 170 apart, so step index 2 reads 19440.
                     ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 19100 + (i * 170), 01, MainStartup.UpdateRate0)
                     ComPort.UpdateOnce(0)
