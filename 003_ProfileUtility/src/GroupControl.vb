@@ -39,12 +39,13 @@ Public Class GroupControl
             ScanInputCkBx5.Text = MainStartup.ScanInputLbl5
         End If
         ' The saved states override the designer default, where every box starts checked. Only
-        ' boxes 1 to 5 are loaded here.
+        ' boxes 1 to 6 are loaded here.
         ScanInputCkBx1.Checked = MainStartup.Menus.ScanInputCkBx1
         ScanInputCkBx2.Checked = MainStartup.Menus.ScanInputCkBx2
         ScanInputCkBx3.Checked = MainStartup.Menus.ScanInputCkBx3
         ScanInputCkBx4.Checked = MainStartup.Menus.ScanInputCkBx4
         ScanInputCkBx5.Checked = MainStartup.Menus.ScanInputCkBx5
+        ScanInputCkBx6.Checked = MainStartup.Menus.ScanInputCkBx6
         ' The saved group is loaded after the controller list, so both lists are filled before the
         ' form is shown.
         FillGroupList()
@@ -110,11 +111,12 @@ Public Class GroupControl
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles RemoveBtn.Click
         If GroupLstBx.SelectedIndex <> -1 Then
-            GroupLstBx.Items.RemoveAt(GroupLstBx.SelectedIndex)
+            Dim RemovedIndex As Integer = GroupLstBx.SelectedIndex
+            GroupLstBx.Items.RemoveAt(RemovedIndex)
             ' This slot change affects only the in-memory settings. On exit, ReturnBtn_Click
             ' clears and rebuilds all 25 slots from the list order, so the list contents are what
             ' persist.
-            Select Case GroupLstBx.SelectedIndex
+            Select Case RemovedIndex
                 Case 0
                     MainStartup.Menus.ControlGroup1 = ""
                 Case 1
