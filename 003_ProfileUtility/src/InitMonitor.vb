@@ -267,7 +267,7 @@ Public Class InitMonitor
         If MainStartup.Menus.MYaxisMinL IsNot Nothing Then
             MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY.Minimum = Convert.ToDouble(MainStartup.Menus.MYaxisMinL)
         Else
-            MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY.Minimum = Convert.ToDouble("NaN")
+            MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY.Minimum = Double.NaN
         End If
         If MainStartup.Menus.MYaxisMaxL IsNot Nothing Then
             MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY.Maximum = Convert.ToDouble(MainStartup.Menus.MYaxisMaxL)
