@@ -431,6 +431,11 @@ Public Class InitSetup
                     ' The re-read record must also have an IPAddress. Otherwise its slot is
                     ' not refreshed and nothing is saved.
                     If SetupInfoTemp.IPAddress IsNot Nothing Then
+                        ' This runs before the slot copy below, so the MainStartup slot and the
+                        ' record both get the compacted list. The stored list always becomes
+                        ' 50 entries, zero-padded. If RemoveDuplicates fails it returns
+                        ' Nothing; the slot copy below then throws and nothing is saved.
+                        SetupInfoTemp.ComPortArray = RemoveDuplicates(SetupInfoTemp.ComPortArray)
                         ' This refreshes only the port list and first port. ControllerExists
                         ' and SetupInfo keep what the first pass set.
                         Select Case SetupInfoTemp.F4tNumber
@@ -585,17 +590,12 @@ Public Class InitSetup
                                 Array.Copy(SetupInfoTemp.ComPortArray, MainStartup.ComPortArray50, MainStartup.ComPortArray50.Length)
                                 MainStartup.LastSerialComs50 = MainStartup.ComPortArray50(0)
                         End Select
-                        ' This runs after the slot copy above. The MainStartup slot therefore
-                        ' keeps the list as read, duplicates included, while the record gets
-                        ' the compacted list. The stored list always becomes 50 entries,
-                        ' zero-padded. If RemoveDuplicates fails it returns Nothing, and that
-                        ' is stored and saved.
-                        SetupInfoTemp.ComPortArray = RemoveDuplicates(SetupInfoTemp.ComPortArray)
-                        ' SetupInfoPath was built from the F4TNumber argument, so the record
-                        ' read from the F4tNumber file is written under the argument's name.
-                        ' The result is not checked, so a failed save here shows no message,
-                        ' unlike the first save.
-                        File1.SaveXML(SetupInfoPath, SetupInfoTemp, GetType(SetupInfo))
+                        ' The record read from the F4tNumber file is written back to that same
+                        ' file, in the folder of SetupInfoPath. A failed save shows a message,
+                        ' like the first save.
+                        If File1.SaveXML(Path.Combine(Path.GetDirectoryName(SetupInfoPath), "SettingsF4T" & SetupInfoTemp.F4tNumber & ".XML"), SetupInfoTemp, GetType(SetupInfo)) = False Then
+                            MessageBox.Show("File Save Error!")
+                        End If
                         ' This reads the argument's file again, so the ByRef caller receives
                         ' the record as it now stands on disk.
                         SetupInfoTemp = GetSetupInfo.ReadFile(SetupInfoTemp, "SettingsF4T" + F4TNumber + ".XML")
