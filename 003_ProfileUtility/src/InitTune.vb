@@ -60,12 +60,12 @@ Public Class InitTune
                 Tune.PIDGrpBx2.Visible = True
                 Tune.DeadBandBtn2.Text = "Dead Band"
             End If
-            If SetupInfoTemp.ZoneLoopComboBox2 = 1 Then
-                Tune.PIDGrpBx1.Text = "Cascade Loop 1"
-                Tune.OuterPIDGrpBx1.Visible = True
-                Tune.InnerPIDGrpBx1.Text = ControlMain.CascadeSecInput1 & " Inner PID Loop"
-                Tune.PIDGrpBx1.Visible = True
-                Tune.CascadeRangeGrpBx1.Visible = True
+            If SetupInfoTemp.ZoneButton2 = "YES" AndAlso SetupInfoTemp.ZoneLoopComboBox2 = 1 Then
+                Tune.PIDGrpBx2.Text = "Cascade Loop 2"
+                Tune.OuterPIDGrpBx2.Visible = True
+                Tune.InnerPIDGrpBx2.Text = ControlMain.CascadeSecInput2 & " Inner PID Loop"
+                Tune.PIDGrpBx2.Visible = True
+                Tune.CascadeRangeGrpBx2.Visible = True
                 Tune.DeadBandBtn2.Text = "Outer Dead Band"
             End If
         End If
@@ -108,7 +108,8 @@ Public Class InitTune
             ' "6" to "C" give the cascade mixes named on each case. "5" and any other value fall
             ' to Case Else, which leaves every panel hidden. These titles are built from zone
             ' names. So they match the exact-text tests in the reads below only if a zone name
-            ' happens to make them so.
+            ' happens to make them so, except that the loop 1 read also accepts a title ending
+            ' in " Control Loop".
             Select Case SetupInfoTemp.F4TConfig
                 Case "1" '1 Control Loop
 
@@ -416,7 +417,7 @@ SecondForm:
         ' Everything from here is driven by the Visible and Text values set above. A panel's title
         ' decides which register address is requested for it.
         If Tune.PIDGrpBx1.Visible = True Then
-            If Tune.PIDGrpBx1.Text = "Control Loop 1" Then
+            If Tune.PIDGrpBx1.Text = "Control Loop 1" OrElse Tune.PIDGrpBx1.Text.EndsWith(" Control Loop", StringComparison.Ordinal) Then
                 ' One register is requested into slot 0. All four loops share slot 0, so each
                 ' result must be copied out before the next request overwrites it.
                 ComPort.ReadHoldingRegisters(0, NetworkAddr, ControlMain.ControlActionAddr1, 1, 500)
@@ -441,9 +442,11 @@ SecondForm:
                 End If
             End While
             Dim tmp1 As Short
-            ' Slot 0 is read whether the wait finished or timed out. After a timeout, tmp1 holds
-            ' whatever the slot contained.
-            tmp1 = ComPort.Register(0, 0)
+            ' Slot 0 is read only when no communication error is set. Otherwise tmp1 stays 0,
+            ' which matches no status below, so the Enabled states are left as they are.
+            If Not ControlMain.CommError Then
+                tmp1 = ComPort.Register(0, 0)
+            End If
             'STATUS
             '20-PID, 36-ON OFF, 62-Disabled, 13 -Auto Tune
 
