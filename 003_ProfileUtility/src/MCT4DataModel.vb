@@ -1360,6 +1360,8 @@ Public Class MCT4DataModel
         ' the same.
         OnPropertyChanged(NameOf(Loop2OperationalStatusRegister))
         OnPropertyChanged(NameOf(Loop3OperationalStatusRegister))
+        OnPropertyChanged(NameOf(Loop2OperationalStatus))
+        OnPropertyChanged(NameOf(Loop3OperationalStatus))
         OnPropertyChanged(NameOf(AlarmStatus))
         OnPropertyChanged(NameOf(Loop1StatusText))
         OnPropertyChanged(NameOf(Loop2StatusText))
@@ -1448,101 +1450,101 @@ Public Class MCT4DataModel
     Friend Sub SetAlarm1Active(value As Boolean)
         ' Colour notifications follow only when SetProperty reports a change, so setting the same
         ' state again raises nothing.
-        If SetProperty(_alarm1Active, value) Then
+        If SetProperty(_alarm1Active, value, NameOf(Alarm1Active)) Then
             OnPropertyChanged(NameOf(Alarm1BackgroundColor))
             OnPropertyChanged(NameOf(Alarm1ForeColor))
         End If
     End Sub
 
     Friend Sub SetAlarm2Active(value As Boolean)
-        If SetProperty(_alarm2Active, value) Then
+        If SetProperty(_alarm2Active, value, NameOf(Alarm2Active)) Then
             OnPropertyChanged(NameOf(Alarm2BackgroundColor))
             OnPropertyChanged(NameOf(Alarm2ForeColor))
         End If
     End Sub
     Friend Sub SetAlarm3Active(value As Boolean)
-        If SetProperty(_alarm3Active, value) Then
+        If SetProperty(_alarm3Active, value, NameOf(Alarm3Active)) Then
             OnPropertyChanged(NameOf(Alarm3BackgroundColor))
             OnPropertyChanged(NameOf(Alarm3ForeColor))
         End If
     End Sub
     Friend Sub SetAlarm4Active(value As Boolean)
-        If SetProperty(_alarm4Active, value) Then
+        If SetProperty(_alarm4Active, value, NameOf(Alarm4Active)) Then
             OnPropertyChanged(NameOf(Alarm4BackgroundColor))
             OnPropertyChanged(NameOf(Alarm4ForeColor))
         End If
     End Sub
 
     Friend Sub SetAlarm5Active(value As Boolean)
-        If SetProperty(_alarm5Active, value) Then
+        If SetProperty(_alarm5Active, value, NameOf(Alarm5Active)) Then
             OnPropertyChanged(NameOf(Alarm5BackgroundColor))
             OnPropertyChanged(NameOf(Alarm5ForeColor))
         End If
     End Sub
 
     Friend Sub SetAlarm6Active(value As Boolean)
-        If SetProperty(_alarm6Active, value) Then
+        If SetProperty(_alarm6Active, value, NameOf(Alarm6Active)) Then
             OnPropertyChanged(NameOf(Alarm6BackgroundColor))
             OnPropertyChanged(NameOf(Alarm6ForeColor))
         End If
     End Sub
 
     Friend Sub SetAlarm7Active(value As Boolean)
-        If SetProperty(_alarm7Active, value) Then
+        If SetProperty(_alarm7Active, value, NameOf(Alarm7Active)) Then
             OnPropertyChanged(NameOf(Alarm7BackgroundColor))
             OnPropertyChanged(NameOf(Alarm7ForeColor))
         End If
     End Sub
 
     Friend Sub SetAlarm8Active(value As Boolean)
-        If SetProperty(_alarm8Active, value) Then
+        If SetProperty(_alarm8Active, value, NameOf(Alarm8Active)) Then
             OnPropertyChanged(NameOf(Alarm8BackgroundColor))
             OnPropertyChanged(NameOf(Alarm8ForeColor))
         End If
     End Sub
     Friend Sub SetEvent1Active(value As Boolean)
         ' Event1ForeColor is announced only when the state actually changes.
-        If SetProperty(_event1Active, value) Then
+        If SetProperty(_event1Active, value, NameOf(Event1Active)) Then
             OnPropertyChanged(NameOf(Event1ForeColor))
         End If
     End Sub
 
     Friend Sub SetEvent2Active(value As Boolean)
-        If SetProperty(_event2Active, value) Then
+        If SetProperty(_event2Active, value, NameOf(Event2Active)) Then
             OnPropertyChanged(NameOf(Event2ForeColor))
         End If
     End Sub
     Friend Sub SetEvent3Active(value As Boolean)
-        If SetProperty(_event3Active, value) Then
+        If SetProperty(_event3Active, value, NameOf(Event3Active)) Then
             OnPropertyChanged(NameOf(Event3ForeColor))
         End If
     End Sub
     Friend Sub SetEvent4Active(value As Boolean)
-        If SetProperty(_event4Active, value) Then
+        If SetProperty(_event4Active, value, NameOf(Event4Active)) Then
             OnPropertyChanged(NameOf(Event4ForeColor))
         End If
     End Sub
 
     Friend Sub SetEvent5Active(value As Boolean)
-        If SetProperty(_event5Active, value) Then
+        If SetProperty(_event5Active, value, NameOf(Event5Active)) Then
             OnPropertyChanged(NameOf(Event5ForeColor))
         End If
     End Sub
 
     Friend Sub SetEvent6Active(value As Boolean)
-        If SetProperty(_event6Active, value) Then
+        If SetProperty(_event6Active, value, NameOf(Event6Active)) Then
             OnPropertyChanged(NameOf(Event6ForeColor))
         End If
     End Sub
 
     Friend Sub SetEvent7Active(value As Boolean)
-        If SetProperty(_event7Active, value) Then
+        If SetProperty(_event7Active, value, NameOf(Event7Active)) Then
             OnPropertyChanged(NameOf(Event7ForeColor))
         End If
     End Sub
 
     Friend Sub SetEvent8Active(value As Boolean)
-        If SetProperty(_event8Active, value) Then
+        If SetProperty(_event8Active, value, NameOf(Event8Active)) Then
             OnPropertyChanged(NameOf(Event8ForeColor))
         End If
     End Sub
