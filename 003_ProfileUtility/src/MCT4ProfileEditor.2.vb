@@ -17,6 +17,7 @@ Partial Public Class MCT4ProfileEditor
             InitializeProfileList()
             FinalizeInitialization()
         Catch ex As Exception
+            MessageBox.Show(ex.ToString(), Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
