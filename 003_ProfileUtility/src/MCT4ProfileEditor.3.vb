@@ -7,15 +7,16 @@ Partial Public Class MCT4ProfileEditor
         Dim indexoflastpv As Integer
         Dim ProfileName As String
         Dim xlfilename As String
+        Dim xlapp As Microsoft.Office.Interop.Excel.Application = Nothing
+        Dim xlwb As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Dim xlws As Microsoft.Office.Interop.Excel.Worksheet = Nothing
         Try
             ' Works on a copy so the renames and removals never touch TempProfile.
             ExcelCopy = TempProfile.Copy
             indexoflastpv = 0
             ProfileName = " "
 
-            Dim xlapp As New Microsoft.Office.Interop.Excel.Application
-            Dim xlwb As Microsoft.Office.Interop.Excel.Workbook
-            Dim xlws As Microsoft.Office.Interop.Excel.Worksheet
+            xlapp = New Microsoft.Office.Interop.Excel.Application
             xlwb = xlapp.Workbooks.Add
             xlws = xlwb.Sheets(1)
 
@@ -40,9 +41,9 @@ Partial Public Class MCT4ProfileEditor
             ' A profile with no rows throws here.
             ProfileName = ExcelCopy.Rows(0)("ProfileName").ToString
 
-            ' Replaces / : * ? [ ] < > | with underscores so the name can be used in the sheet
+            ' Replaces \ / : * ? [ ] < > | with underscores so the name can be used in the sheet
             ' name.
-            Dim ExcelPrName As String = System.Text.RegularExpressions.Regex.Replace(ProfileName, "[\/\:\*\?\[\]\<\>\|]", "_")
+            Dim ExcelPrName As String = System.Text.RegularExpressions.Regex.Replace(ProfileName, "[\\\/\:\*\?\[\]\<\>\|]", "_")
 
 
             ' Step Number goes to ordinal 0 so it is the first sheet column. It is filled in after
@@ -50,8 +51,8 @@ Partial Public Class MCT4ProfileEditor
             ExcelCopy.Columns.Add("Step Number")
             ExcelCopy.Columns("Step Number").SetOrdinal(0)
             ' Every column named here and below must exist in the copy. Remove and the name
-            ' lookups throw on an unknown name, and the bare Catch then ends the export with
-            ' nothing saved and no message.
+            ' lookups throw on an unknown name, and the Catch then ends the export with
+            ' nothing saved and shows the error message.
             ExcelCopy.Columns.Remove("Password")
             ExcelCopy.Columns.Remove("LogData")
             ExcelCopy.Columns.Remove("ProfileName")
@@ -163,6 +164,7 @@ Partial Public Class MCT4ProfileEditor
                 ExcelCopy.Columns.Remove("WaitValue1")
                 ExcelCopy.Columns.Remove("EndStep1")
                 ExcelCopy.Columns.Remove("WaitAnlg1")
+                ExcelCopy.Columns.Remove("WaitAnlgValue1")
             End If
             If SetupInfoTemp.PV2Name <> "" Then
                 ExcelCopy.Columns("GuarSoakDev2").ColumnName = SetupInfoTemp.PV2Name & " Garanteed Soak Deviation"
@@ -183,6 +185,7 @@ Partial Public Class MCT4ProfileEditor
                 ExcelCopy.Columns.Remove("WaitValue2")
                 ExcelCopy.Columns.Remove("EndStep2")
                 ExcelCopy.Columns.Remove("WaitAnlg2")
+                ExcelCopy.Columns.Remove("WaitAnlgValue2")
             End If
             If SetupInfoTemp.PV3Name <> "" Then
                 ExcelCopy.Columns("GuarSoakDev3").ColumnName = SetupInfoTemp.PV3Name & " Garanteed Soak Deviation"
@@ -203,6 +206,7 @@ Partial Public Class MCT4ProfileEditor
                 ExcelCopy.Columns.Remove("WaitValue3")
                 ExcelCopy.Columns.Remove("EndStep3")
                 ExcelCopy.Columns.Remove("WaitAnlg3")
+                ExcelCopy.Columns.Remove("WaitAnlgValue3")
             End If
             If SetupInfoTemp.PV4Name <> "" Then
                 ExcelCopy.Columns("GuarSoakDev4").ColumnName = SetupInfoTemp.PV4Name & " Garanteed Soak Deviation"
@@ -263,22 +267,36 @@ Partial Public Class MCT4ProfileEditor
             ' xlYes marks the first row of the range (row 3) as the table headers.
             xlws.ListObjects.Add(Microsoft.Office.Interop.Excel.XlListObjectSourceType.xlSrcRange, rng, , Microsoft.Office.Interop.Excel.XlYesNoGuess.xlYes)
 
-            ' Any extension other than ".xlsx" is saved in the 97-2003 format, matching the .xls
-            ' filter entry.
-            If IO.Path.GetExtension(xlfilename) = ".xlsx" Then
+            ' Any extension other than ".xlsx" (in any letter case) is saved in the 97-2003
+            ' format, matching the .xls filter entry.
+            If String.Equals(IO.Path.GetExtension(xlfilename), ".xlsx", StringComparison.OrdinalIgnoreCase) Then
                 xlwb.SaveAs(xlfilename)
             Else
                 xlwb.SaveAs(xlfilename, FileFormat:=Microsoft.Office.Interop.Excel.XlFileFormat.xlExcel8)
             End If
 
             ' Close the workbook before quitting Excel, then release each COM reference so the
-            ' Excel process can exit.
+            ' Excel process can exit. ReleaseComObject throws on an object that is not a COM
+            ' object, so only COM objects are released.
             xlwb.Close()
             xlapp.Quit()
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(xlws)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(xlwb)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(xlapp)
-        Catch
+            If System.Runtime.InteropServices.Marshal.IsComObject(xlws) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlws)
+            If System.Runtime.InteropServices.Marshal.IsComObject(xlwb) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlwb)
+            If System.Runtime.InteropServices.Marshal.IsComObject(xlapp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlapp)
+        Catch ex As Exception
+            ' Close and release whatever Excel objects were created so no hidden instance remains.
+            Try
+                If xlwb IsNot Nothing Then xlwb.Close(False)
+            Catch
+            End Try
+            Try
+                If xlapp IsNot Nothing Then xlapp.Quit()
+            Catch
+            End Try
+            If xlws IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(xlws) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlws)
+            If xlwb IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(xlwb) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlwb)
+            If xlapp IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(xlapp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlapp)
+            MessageBox.Show("Excel export failed: " & ex.Message)
         End Try
 
     End Sub
