@@ -67,9 +67,9 @@ Public Class MCT4Set
         ControlMain.SPBtn3.Visible = False
         ControlMain.SPValue4.Visible = False
         ControlMain.SPLbl4.Visible = False
-        ControlMain.SP1Value.Visible = False
-        ControlMain.SPLabel1.Visible = False
-        ControlMain.SPBtn1.Visible = False
+        ControlMain.SP4Value.Visible = False
+        ControlMain.SPLabel4.Visible = False
+        ControlMain.SPBtn4.Visible = False
         ControlMain.PIDHeatLbl1.Visible = False
         ControlMain.PIDHeatLbl2.Visible = False
         ControlMain.PIDHeatLbl3.Visible = False
@@ -290,8 +290,8 @@ Public Class MCT4Set
                 ProfileEditor.ControlGrpBx1.Text = SetupInfoTemp.ZoneName1 & " " & "Control Loop 1"
                 ControlMain.ProfileUnits1 = SetupInfoTemp.Unit1
             ' Cascade keeps the outer loop on the loop-1 controls under ZoneName1. The inner loop
-            ' appears as CASInnerName1 through Monitor1, ZoneInnerCkBx1 and the "Zone 2" series,
-            ' while CascadeInner1 is titled ZoneName2. Control1.ControlGrpBx1 and the profile
+            ' appears as CASInnerName1 through Monitor1, CascadeInner1, ZoneInnerCkBx1 and the
+            ' "Zone 2" series. Control1.ControlGrpBx1 and the profile
             ' editor loop boxes are not shown again here.
             Case Is = 1 ' Cascade Lop
                 ' SetupInfoTemp is passed ByVal, so this overwrite of Unit1 reaches the caller
@@ -318,7 +318,7 @@ Public Class MCT4Set
                 ControlMain.SPLbl1.Text = SetupInfoTemp.ZoneName1 & " Target SP"
                 ControlMain.CurSPLbl1.Text = SetupInfoTemp.ZoneName1 & " Current SP"
                 ControlMain.PIDHeatLbl1.Text = SetupInfoTemp.ZoneName1 & " Power"
-                ControlMain.CascadeInner1.Text = SetupInfoTemp.ZoneName2
+                ControlMain.CascadeInner1.Text = SetupInfoTemp.CASInnerName1
                 DataLogSetup.ControlGrpBx1.Text = SetupInfoTemp.ZoneName1
                 DataLogSetup.ControlGrpBx1.Visible = True
                 DataLogSetup.ZoneOuterCkBx1.Visible = True
@@ -498,7 +498,7 @@ Public Class MCT4Set
                 ControlMain.ZoneValue3.Visible = False
 
                 ControlMain.Zone3Lbl.Visible = False
-                Control1.Monitor2.Text = SetupInfoTemp.CASInnerName2
+                Control1.MonitorLbl2.Text = SetupInfoTemp.CASInnerName2
                 Control1.MonitorLbl2.Visible = True
                 Control1.Monitor2.Visible = True
                 Control1.SingleSPCkBx2.Visible = True
@@ -719,11 +719,11 @@ Public Class MCT4Set
             ControlMain.AlarmLbl8.Visible = True
             ControlMain.AlarmLbl8.Text = SetupInfoTemp.AlarmName8
         End If
-        ' AlarmGrpBx is shown when any alarm is flagged, but it is not hidden here when none are,
-        ' so it keeps its previous visibility.
+        ' AlarmGrpBx is shown when any alarm is flagged and hidden when none are.
         If SetupInfoTemp.AlarmUsed1 = True Or SetupInfoTemp.AlarmUsed2 = True Or SetupInfoTemp.AlarmUsed3 = True Or SetupInfoTemp.AlarmUsed4 = True Or SetupInfoTemp.AlarmUsed5 = True Or SetupInfoTemp.AlarmUsed6 = True Or SetupInfoTemp.AlarmUsed7 = True Or SetupInfoTemp.AlarmUsed8 = True Then
             ControlMain.AlarmGrpBx.Visible = True
-
+        Else
+            ControlMain.AlarmGrpBx.Visible = False
         End If
         ' Event text is copied for all eight outputs whether used or not; visibility is set below.
         ControlMain.EventText1.Text = SetupInfoTemp.EventText1
