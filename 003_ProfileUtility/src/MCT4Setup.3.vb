@@ -15,7 +15,7 @@ Partial Public Class MCT4Setup
             ' An adapter's IPAddress can list IPv6 as well as IPv4 addresses.
             For Each ip In adapter.IPAddress
                 IPstring = CStr(ip)
-                If (ips.IndexOf(IPstring) < 0) Then
+                If (("," & ips & ",").IndexOf("," & IPstring & ",") < 0) Then
                     If (ips <> "") Then ips &= ","
                     ips &= IPstring
                 End If
@@ -33,7 +33,7 @@ Partial Public Class MCT4Setup
         Dim allowed = IPLabel.Text.Split(".")
 
         For x = 0 To 2
-            If thisArray(x) = allowed(x) Then
+            If x < allowed.Length AndAlso thisArray(x) = allowed(x) Then
                 flag1 = True
             Else
                 flag1 = False
