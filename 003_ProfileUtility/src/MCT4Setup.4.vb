@@ -12,8 +12,8 @@ Partial Public Class MCT4Setup
         Dim SetupMenu As New MenuMgr
         Dim SetupPath As String = System.IO.Path.Combine(System.Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
 
-        ' Anything not caught inside ends in the outer Catch with no message, and Close is
-        ' skipped, so the form stays open.
+        ' Anything not caught inside ends in the outer Catch, which shows its message, and Close
+        ' is skipped, so the form stays open.
         Try
             ' With no setup loaded nothing is saved and the form just closes.
             If Not SetupInfoTemp Is Nothing Then
@@ -271,7 +271,9 @@ Partial Public Class MCT4Setup
 
                                     Text = "SettingsF4T" & SetupInfoTemp.ComPortNumber & ".XML"
                                     SettingsFile = Path.Combine(SettingsPath, Text)
-                                    File1.SaveXML(SettingsFile, SetupInfoTemp, GetType(SetupInfo))
+                                    If Not File1.SaveXML(SettingsFile, SetupInfoTemp, GetType(SetupInfo)) Then
+                                        MessageBox.Show("Save XML File Error " & SettingsFile)
+                                    End If
 
                                 End If
                             Catch e36 As Exception
@@ -335,7 +337,7 @@ Partial Public Class MCT4Setup
             End If
             Me.Close()
         Catch ex As Exception
-
+            MessageBox.Show(ReadException(ex))
 
         End Try
 
