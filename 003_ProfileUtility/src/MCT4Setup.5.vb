@@ -337,10 +337,10 @@ Partial Public Class MCT4Setup
                 Else
                     'If the address is valid, assign it to the IP address parts
                     Dim IPParts() As String = Keyboard1.Display1.Text.Split("."c)
-                    ' Same partial-write rule as the other IP handler: an address with fewer than
-                    ' four dotted parts sets the leading octets, then throws before the label,
-                    ' TempIPAddress and the connection check are reached.
+                    ' An address without exactly four dotted parts is rejected before any octet is
+                    ' written, so the label, TempIPAddress and the connection check are not reached.
                     Try
+                        If IPParts.Length <> 4 Then Throw New FormatException()
 
                         ComPort.IPAddr1 = IPParts(0)
 
@@ -398,7 +398,8 @@ Partial Public Class MCT4Setup
         ' An empty entry, such as a cancelled keyboard, leaves the current address unchanged.
         If Keyboard1.Display1.Text <> "" Then
             'Validate network address (must be 1-247 for Modbus)
-            Dim NetworkAddress As Integer = Integer.Parse(Keyboard1.Display1.Text)
+            Dim NetworkAddress As Integer
+            Integer.TryParse(Keyboard1.Display1.Text, NetworkAddress)
             ' Modbus slave addresses run from 1 to 247. 0 is the broadcast address and 248 to 255
             ' are reserved.
             If NetworkAddress < 248 And NetworkAddress > 0 Then
@@ -534,7 +535,7 @@ Partial Public Class MCT4Setup
         WriteToLog($"Attempting to ping IP: {ipAddress}")
 
         Try
-            Dim ping As New Ping()
+            Using ping As New Ping()
             ' Ping.Send uses its default timeout of 5 seconds, so an unreachable unit blocks the
             ' UI thread for that long.
             Dim reply As PingReply = ping.Send(ipAddress)
@@ -550,6 +551,7 @@ Partial Public Class MCT4Setup
                 WriteToLog($"Ping failed with status: {reply.Status}")
                 Return False
             End If
+            End Using
 
         Catch ex As Exception
             WriteToLog($"Ping error: {ex.Message}")
