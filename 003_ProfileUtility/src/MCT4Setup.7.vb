@@ -401,7 +401,8 @@ Partial Public Class MCT4Setup
                     Exit Sub
                 End If
             End If
-        Catch
+        Catch ex As Exception
+            WriteToLog($"F4T scan tick error: {ex.GetType().FullName}: {ex.Message}")
         End Try
 
     End Sub
@@ -431,8 +432,8 @@ Partial Public Class MCT4Setup
             ComPort.ReadHoldingRegisters(ComPort.Register(0, 0), 1, 71, 1, 25)
             ComPort.UpdateOnce(0)
             ' On a failed read Units keeps its old value and the label is still written from it.
-            ' For the first loop that value is 0, which shows °C. For the later loops it is the
-            ' value from the loop before.
+            ' For the first loop that value is 0, which shows °C. The later loops reset Units to
+            ' -1 first, so a failed read leaves their label as it was.
             If WaitFor.F4CommOK(ComPort) Then
                 Units = ComPort.Register(0, 0)
             End If
@@ -448,6 +449,7 @@ Partial Public Class MCT4Setup
                 CntrlUnitLbl1.Text = "PRC"
             End If
 
+            Units = -1
             ComPort.ReadHoldingRegisters(ComPort.Register(0, 0), 1, 72, 1, 25)
             ComPort.UpdateOnce(0)
             If WaitFor.F4CommOK(ComPort) Then
@@ -463,6 +465,7 @@ Partial Public Class MCT4Setup
                 CntrlUnitLbl2.Text = "PRC"
             End If
 
+            Units = -1
             ComPort.ReadHoldingRegisters(ComPort.Register(0, 0), 1, 73, 1, 25)
             ComPort.UpdateOnce(0)
             If WaitFor.F4CommOK(ComPort) Then
@@ -537,10 +540,13 @@ Partial Public Class MCT4Setup
     Private Sub SerialBtn_Click(sender As Object, e As EventArgs) Handles SerialBtn.Click
 
 
-        ' A non-empty Modbus address is the only input check. Convert.ToInt16 below throws
-        ' FormatException on non-numeric text and OverflowException outside -32768 to 32767, and
-        ' nothing here catches either.
-        If Not NetworkAddr.Text = "" Then
+        ' The Modbus address must be non-empty and parse as an Int16, the same rule that
+        ' Convert.ToInt16 below applies, and a COM port must be selected before anything is saved.
+        If Not NetworkAddr.Text = "" AndAlso Short.TryParse(NetworkAddr.Text, Nothing) Then
+            If PortCmboBx.SelectedItem Is Nothing Then
+                MessageBox.Show("Please select a COM port")
+                Exit Sub
+            End If
             Dim ComDeviceNumber As String = ""
             Dim IntComDeviceNumber As Integer = 0
             Dim LastConnection As Short
@@ -563,7 +569,7 @@ Partial Public Class MCT4Setup
             'Find and set COM port
             ComDeviceNumber = PortCmboBx.SelectedItem.ToString.Replace("COM", "")
             ' ComDeviceNumber above is the combo text with "COM" removed, so "COM3" becomes "3".
-            ' With no selection, SelectedItem is Nothing and ToString throws.
+            ' A missing selection is handled at the start of this handler.
             SetupInfoTemp.ComType = True 'Default for F4
             IntComDeviceNumber = Duplicate.PortCheck(ComDeviceNumber)
             If IntComDeviceNumber <> 0 Then
