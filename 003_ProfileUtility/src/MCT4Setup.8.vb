@@ -144,6 +144,10 @@ Partial Public Class MCT4Setup
             ' This configuration uses all three loop slots, so there is no slot left for a limit.
             ' LimitCkBx_CheckedChanged rejects the limit for cases 3 and 4 for that reason.
             Case 3 'one loop plus cascade
+                If LimitCkBx.Checked Then
+                    MessageBox.Show("Limit is not available for this configuration")
+                    LimitCkBx.Checked = False
+                End If
                 CntrlTxBx1.Visible = True
                 CntrlTxBx2.Visible = True
                 CntrlTxBx3.Visible = True
@@ -170,6 +174,10 @@ Partial Public Class MCT4Setup
                 ReadOnly6.Visible = True
 
             Case 4 'Three loop control
+                If LimitCkBx.Checked Then
+                    MessageBox.Show("Limit is not available for this configuration")
+                    LimitCkBx.Checked = False
+                End If
                 CntrlTxBx1.Visible = True
                 CntrlTxBx2.Visible = True
                 CntrlTxBx3.Visible = True
@@ -221,6 +229,7 @@ Partial Public Class MCT4Setup
                     LoopLbl3.Visible = False
                     CntrlTxBx1.Text = "Loop 1"
                     CntrlTxBx2.Text = "Limit"
+                    LoopLbl2.Text = "Limit"
 
                 Case 1
                     CntrlTxBx1.Visible = True
@@ -235,6 +244,7 @@ Partial Public Class MCT4Setup
                     CntrlTxBx1.Text = "Cascade Primary Loop"
                     CntrlTxBx2.Text = "Cascade Secondary Loop"
                     CntrlTxBx3.Text = "Limit"
+                    LoopLbl3.Text = "Limit"
 
                 Case 2
                     CntrlTxBx1.Visible = True
@@ -249,6 +259,7 @@ Partial Public Class MCT4Setup
                     CntrlTxBx1.Text = "Loop 1"
                     CntrlTxBx2.Text = "Loop 2"
                     CntrlTxBx3.Text = "Limit"
+                    LoopLbl3.Text = "Limit"
 
                 Case 3
                     MessageBox.Show("Limit is not available for this configuration")
