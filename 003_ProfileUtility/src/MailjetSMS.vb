@@ -39,6 +39,9 @@ Public Class MailjetSMS
             ' PostAsync throws only on transport failure. An error status from the service arrives
             ' here as an ordinary response.
             Dim responseBody = Await response.Content.ReadAsStringAsync()
+            If Not response.IsSuccessStatusCode Then
+                Throw New HttpRequestException($"SMS send returned status {CInt(response.StatusCode)}: {responseBody}")
+            End If
 
         End Using
     End Function
