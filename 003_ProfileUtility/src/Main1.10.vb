@@ -9,8 +9,8 @@ Partial Public Class Main1
     ''' mapping.
     ''' </summary>
     Private Sub OverTemperatureLimitMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles LimitMenuItem.Click
-        ' Any exception from setting a title or showing a window is caught and dropped. The user
-        ' sees nothing, and the menu click just appears to do nothing.
+        ' Any exception from setting a title or showing a window is caught and its message is
+        ' shown to the user.
         Try
             ' The match is on the whole Name string. A panel whose Name is not one of
             ' "ControlMain1" through "ControlMain50" falls through every case and opens no window.
@@ -174,7 +174,7 @@ Partial Public Class Main1
                     ILimit50.Show()
             End Select
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
