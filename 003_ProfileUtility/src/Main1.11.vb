@@ -6,8 +6,8 @@ Partial Public Class Main1
     ''' its Name, so renaming it in the designer cuts its menu off from its window.
     ''' </summary>
     Private Sub ControlMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ControlMenuItem.Click
-        ' Any exception raised while titling or showing the window is caught and discarded. A
-        ' failure leaves the click with no visible effect and no message.
+        ' Any exception raised while titling or showing the window is caught and its message is
+        ' shown to the user.
         Try
             ' Name must be "ControlMain" followed by 1 to 50 with no padding. "ControlMain07" or
             ' "ControlMain51" matches no Case, and nothing opens. The number picks both the window
@@ -171,6 +171,7 @@ Partial Public Class Main1
                     IControl50.Show()
             End Select
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
 
         End Try
     End Sub
