@@ -33,16 +33,15 @@ Partial Public Class Main1
                         Login1.ShowDialog()     'Need this line to render dialog box
                     End If
                     ' Or evaluates every operand, so Login1.DialogResult is read even when the
-                    ' dialog was not shown. LastRunState = 1 lets the pause go ahead whatever the
-                    ' login result and also skips the "Running" text test below.
-                    If (Login1.DialogResult = Windows.Forms.DialogResult.OK And MainStartup.LoginFlag) Or MainStartup.Menus.ReAuthenticationCkBx = False Or LastRunState = 1 Then
+                    ' dialog was not shown. LastRunState = 1 skips the "Running" text test below.
+                    If (Login1.DialogResult = Windows.Forms.DialogResult.OK And MainStartup.LoginFlag) Or MainStartup.Menus.ReAuthenticationCkBx = False Then
                         ' Send Stop command
                         If ProfileStatusValue1.Text = "Running" Or LastRunState = 1 Then
-                            ' The audit entry is written before the command is sent, so it stays
-                            ' even if the controller write fails. With no profile selected,
-                            ' SelectedItem is Nothing, and the exception ends the handler silently
-                            ' in the empty Catch.
-                            AddAudit.Controller(Me, "NA", "NA", "Profile " & ProfileCmBx.SelectedItem.ToString.Trim & " Paused", SetupInfoTemp, DataLogSettingsTemp)
+                            ' The profile name is read before the command is sent; the audit entry
+                            ' is written only after the controller write succeeds. With no profile
+                            ' selected, SelectedItem is Nothing, and the exception ends the handler
+                            ' in the Catch.
+                            Dim PausedProfileName As String = ProfileCmBx.SelectedItem.ToString.Trim
                             ' Channel routing: 0 writes 146 to 16566; 1–3 write 1 to F4HoldAddr;
                             ' only 10 falls in the next range and writes 146 to 4360 + RuiOffset;
                             ' every other number, including 4–9 and 11 and up, takes the PM610
@@ -62,13 +61,15 @@ Partial Public Class Main1
                             End If
                             ComPort.UpdateOnce(0)
 
-                            ' A failed exchange only shows a message; the user note below is still
-                            ' added.
+                            ' A failed exchange only shows a message; the audit entry and user
+                            ' note are added only on success.
                             If WaitFor.F4CommOK(ComPort) <> True Then
                                 MessageBox.Show("Profile Pause Error")
-                            End If
-                            If DataTimer.Enabled = True Then
-                                AddUser.Note("Profile Paused by User", Me, ViewData, DataLogSetup, DataLogSettingsTemp)
+                            Else
+                                AddAudit.Controller(Me, "NA", "NA", "Profile " & PausedProfileName & " Paused", SetupInfoTemp, DataLogSettingsTemp)
+                                If DataTimer.Enabled = True Then
+                                    AddUser.Note("Profile Paused by User", Me, ViewData, DataLogSetup, DataLogSettingsTemp)
+                                End If
                             End If
                         Else
                             MessageBox.Show("Profile is not currently running, Pause action aborted")
@@ -134,7 +135,8 @@ Partial Public Class Main1
                     Login1.Dispose()
                 End If
             End If
-        Catch
+        Catch ex As Exception
+            MessageBox.Show("Error processing profile pause/resume: " & ex.Message)
         End Try
     End Sub
 
@@ -589,7 +591,6 @@ Partial Public Class Main1
                 ' Axis Minimum and Maximum stay NaN while the chart auto-scales, so the X range is
                 ' rebuilt from the point count. For example, 250 points gives 0 to 260.
                 Dim index As Integer = Find.ActiveSeries(SetupInfoTemp, Me, SetupGraph)
-                If index = -1 Then Return
 
                 If index <> -1 AndAlso Chart1.Series(index).Points.Count > 0 Then
                     ' Use available data points to set a reasonable range
@@ -599,7 +600,6 @@ Partial Public Class Main1
                     ' Fallback to default range
                     xMin = 0
                     xMax = 100
-                    Return
                 End If
             End If
 
