@@ -436,11 +436,11 @@ Partial Public Class Main1
     ''' </summary>
     Private Sub ResetProfileDisplayColors()
         ' Reset profile display between the profile adjustment windows and this form.
-        Dim SetProfileNm As String = ""
+        Dim SetProfileNm As String = NameOf(Profile1)
         Dim NmExists As Boolean = False
 
         For Each ProfileForm As Form In Application.OpenForms
-            If ProfileForm.Text = SetProfileNm Then
+            If ProfileForm.Name = SetProfileNm Then
                 NmExists = True
                 Exit For
             End If
