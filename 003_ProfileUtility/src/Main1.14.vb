@@ -142,7 +142,7 @@ Partial Public Class Main1
 
                         ' Configure labels using the same interval
                         .LabelStyle.Interval = scaledMajorInterval
-                        .LabelStyle.Format = "mm\:ss"
+                        .LabelStyle.Format = ""
                         .LabelStyle.IntervalOffset = 0
                         .LabelStyle.IntervalType = DateTimeIntervalType.Number
 
@@ -206,7 +206,7 @@ Partial Public Class Main1
                 .LabelStyle.IntervalType = DateTimeIntervalType.Number
                 .LabelStyle.IsEndLabelVisible = True
                 .LabelStyle.IsStaggered = False
-                .LabelStyle.Font = New Font("Microsoft Sans Serif", 8, FontStyle.Regular)
+                If .LabelStyle.Font Is Nothing OrElse .LabelStyle.Font.OriginalFontName <> "Microsoft Sans Serif" OrElse .LabelStyle.Font.SizeInPoints <> 8 OrElse .LabelStyle.Font.Style <> FontStyle.Regular Then .LabelStyle.Font = New Font("Microsoft Sans Serif", 8, FontStyle.Regular)
                 ' Autofit is off and both autofit font limits are 8, so labels stay at the 8 pt
                 ' font set above and are neither shrunk nor wrapped.
                 .IsLabelAutoFit = False
@@ -530,7 +530,7 @@ Partial Public Class Main1
             ' no retry or message, with the button already toggled.
             If iResult <> 0 Then
                 If iResult = 10 Then 'If it failed, try once more
-                    ComPort.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, Event1Addr + SetupInfoTemp.RuiOffset, MainStartup.UpdateRate0)
+                    ComPort.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, If(SetupInfoTemp.F4ChannelNumber = 0 Or (SetupInfoTemp.F4ChannelNumber > 9 And SetupInfoTemp.F4ChannelNumber < 11), Event1Addr + SetupInfoTemp.RuiOffset, Event1Addr), MainStartup.UpdateRate0)
                     ComPort.UpdateOnce(0)
                     iTimerCounts = 0
                     Do While ComPort.IsBusy(0) And iTimerCounts < MainStartup.TimeoutCount And Me.CommError = False
