@@ -201,9 +201,8 @@ Partial Public Class Main1
                 If Me.DataTimer.Enabled Then
 
                     Call AddUser.Note(SetupInfoTemp.AlarmText3.Replace(ControlChars.Lf, "") & " " & AlarmStatus3.Text & " Alarm", Me, ViewData, DataLogSetup, DataLogSettingsTemp)
+                    BatchGrpBx.Visible = False
                 End If
-            Else
-                BatchGrpBx.Visible = False
             End If
         Catch
 
