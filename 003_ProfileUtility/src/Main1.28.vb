@@ -22,12 +22,14 @@ Partial Public Class Main1
                 MinYAxisValue = Convert.ToDouble(SetupInfoTemp.YaxisMinL)
             End If
             ' Reset the zoom (this should always work initially)
-            Chart1.ChartAreas(0).AxisY.Maximum = MaxYAxisValue
-            Chart1.ChartAreas(0).AxisY.Minimum = MinYAxisValue
-            Chart1.ChartAreas(0).AxisY.ScaleView.Zoomable = True
-            ' The stored Y range is used here, before it is cleared at the end of the method.
-            ' Moving the clearing earlier would zoom to 0..0.
-            Chart1.ChartAreas(0).AxisY.ScaleView.Zoom(MinYAxisValue, MaxYAxisValue)
+            If MaxYAxisValue <> 0 OrElse MinYAxisValue <> 0 Then
+                Chart1.ChartAreas(0).AxisY.Maximum = MaxYAxisValue
+                Chart1.ChartAreas(0).AxisY.Minimum = MinYAxisValue
+                Chart1.ChartAreas(0).AxisY.ScaleView.Zoomable = True
+                ' The stored Y range is used here, before it is cleared at the end of the method.
+                ' Moving the clearing earlier would zoom to 0..0.
+                Chart1.ChartAreas(0).AxisY.ScaleView.Zoom(MinYAxisValue, MaxYAxisValue)
+            End If
 
             ' Reset X-axis zoom
             If Chart1.Series.Count > 0 Then
