@@ -168,7 +168,7 @@ Partial Public Class Main1
     Friend CommErrorCount As Integer = 0
     Friend OpenLoopAddr1 As Integer = 2768
     Friend OpenLoopAddr2 As Integer = 2928
-    Friend OpenLoopAddr3 As Integer = 3038
+    Friend OpenLoopAddr3 As Integer = 3088
     Friend OpenLoopAddr4 As Integer = 3248
     Friend OpenLoopAlarm1 As Boolean = False
     Friend OpenLoopAlarm2 As Boolean = False
