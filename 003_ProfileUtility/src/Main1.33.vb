@@ -378,7 +378,9 @@ Partial Public Class Main1
 
             End If
 
-        Catch
+        Catch ex As Exception
+            F4ProfileLoaded = False
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
