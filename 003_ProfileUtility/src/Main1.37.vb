@@ -60,6 +60,7 @@ Partial Public Class Main1
                         ' In live mode the axis scrolls only after the current time has passed its
                         ' maximum. The maximum then moves to two seconds past now.
                         If (DateTemp.ToOADate > FastChart.Chart1.ChartAreas(0).AxisX.Maximum) Then
+                            Dim OldMaximum As Double = FastChart.Chart1.ChartAreas(0).AxisX.Maximum
                             FastChart.Chart1.ChartAreas(0).AxisX.Maximum = DateTemp.ToOADate
                             FastChart.Chart1.ChartAreas(0).AxisX.Maximum = DateTemp.AddMilliseconds(2000).ToOADate
                             Dim TempMaxChats As Integer = 0
@@ -78,10 +79,10 @@ Partial Public Class Main1
                                 FastChart.LeftValueLbl.Text = DateTime.FromOADate(LeftValue.XValue).ToString("HH:mm:ss")
                                 FastChart.LeftValueLbl.Left = SliderPosition + DoubleTrackBar1.Left - 26
                             End If
-                            ' Moves the minimum forward by the same two seconds as the maximum so
+                            ' Moves the minimum forward by the same amount as the maximum so
                             ' the visible span keeps its width. The two shifts must stay equal or
                             ' the window will widen or narrow on every scroll.
-                            FastChart.Chart1.ChartAreas(0).AxisX.Minimum = DateTime.FromOADate(FastChart.Chart1.ChartAreas(0).AxisX.Minimum).AddMilliseconds(2000).ToOADate
+                            FastChart.Chart1.ChartAreas(0).AxisX.Minimum = FastChart.Chart1.ChartAreas(0).AxisX.Minimum + (FastChart.Chart1.ChartAreas(0).AxisX.Maximum - OldMaximum)
                         End If
                     End If
                 Catch
