@@ -23,7 +23,7 @@ Partial Public Class Main1
 #Region "Form and Control Initialization"
 
     ''' <summary>
-    ''' An exception in any step ends the load with no message, and the steps after it do not run.
+    ''' An exception in any step ends the load with an error message, and the steps after it do not run.
     ''' </summary>
     Private Sub Main1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
@@ -204,6 +204,7 @@ Partial Public Class Main1
             Isloaded = True
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Load Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
