@@ -34,59 +34,59 @@ Partial Public Class Main1
             ' All series in this sample use this one x value, which keeps the series aligned with
             ' each other and with DataPointTimes.
             Dim dataPointIndexLoc As Integer = DataPointIndex
-            ' If CDbl cannot convert a value, the exception goes to the empty Catch and every
-            ' later series in this sample is skipped. DataPointIndex and the timestamp have
-            ' already advanced by then. Because And does not short-circuit, both sides are always
+            ' If CDbl cannot convert a value, only that series is left out of this sample and
+            ' the later series, trimming, axis and duration steps still run. Because And does
+            ' not short-circuit, both sides are always
             ' evaluated. If ZonePV1 is numeric, comparing with Nothing means comparing with zero,
             ' so a reading of exactly 0 is not plotted. If it is a String, an empty string is
             ' skipped like Nothing.
             If SetupInfoTemp.PenCkBx1 = True And ZonePV1 <> Nothing Then
-                AddNumericDataPointToChart("Zone 1", dataPointIndexLoc, CDbl(ZonePV1))
+                AddNumericPenPoint("Zone 1", dataPointIndexLoc, ZonePV1)
             End If
             If SetupInfoTemp.PenCkBx2 = True And ZonePV2 <> Nothing Then
-                AddNumericDataPointToChart("Zone 2", dataPointIndexLoc, CDbl(ZonePV2))
+                AddNumericPenPoint("Zone 2", dataPointIndexLoc, ZonePV2)
             End If
             If SetupInfoTemp.PenCkBx3 = True And ZonePV3 <> Nothing Then
-                AddNumericDataPointToChart("Zone 3", dataPointIndexLoc, CDbl(ZonePV3))
+                AddNumericPenPoint("Zone 3", dataPointIndexLoc, ZonePV3)
             End If
             If SetupInfoTemp.PenCkBx4 = True And ZonePV4 <> Nothing Then
-                AddNumericDataPointToChart("Zone 4", dataPointIndexLoc, CDbl(ZonePV4))
+                AddNumericPenPoint("Zone 4", dataPointIndexLoc, ZonePV4)
             End If
             If SetupInfoTemp.PenCkBx5 = True And ZonePV5 <> Nothing Then
-                AddNumericDataPointToChart("Zone 5", dataPointIndexLoc, CDbl(ZonePV5))
+                AddNumericPenPoint("Zone 5", dataPointIndexLoc, ZonePV5)
             End If
             If SetupInfoTemp.PenCkBx6 = True And ZonePV6 <> Nothing Then
-                AddNumericDataPointToChart("Zone 6", dataPointIndexLoc, CDbl(ZonePV6))
+                AddNumericPenPoint("Zone 6", dataPointIndexLoc, ZonePV6)
             End If
             If SetupInfoTemp.PenCkBx9 = True And TempHeatPwr <> Nothing Then
-                AddNumericDataPointToChart("PID 1 Heat PWR", dataPointIndexLoc, CDbl(TempHeatPwr))
+                AddNumericPenPoint("PID 1 Heat PWR", dataPointIndexLoc, TempHeatPwr)
             End If
             If SetupInfoTemp.PenCkBx10 = True And TempCoolPwr <> Nothing Then
-                AddNumericDataPointToChart("PID 1 Cool PWR", dataPointIndexLoc, CDbl(TempCoolPwr))
+                AddNumericPenPoint("PID 1 Cool PWR", dataPointIndexLoc, TempCoolPwr)
             End If
             If SetupInfoTemp.PenCkBx11 = True And HumHeatPwr <> Nothing Then
-                AddNumericDataPointToChart("PID 2 Heat PWR", dataPointIndexLoc, CDbl(HumHeatPwr))
+                AddNumericPenPoint("PID 2 Heat PWR", dataPointIndexLoc, HumHeatPwr)
             End If
             If SetupInfoTemp.PenCkBx12 = True And HumCoolPwr <> Nothing Then
-                AddNumericDataPointToChart("PID 2 Cool PWR", dataPointIndexLoc, CDbl(HumCoolPwr))
+                AddNumericPenPoint("PID 2 Cool PWR", dataPointIndexLoc, HumCoolPwr)
             End If
             If SetupInfoTemp.PenCkBx13 = True And Pwr3 <> Nothing Then
-                AddNumericDataPointToChart("PID 3 Heat PWR", dataPointIndexLoc, CDbl(Pwr3))
+                AddNumericPenPoint("PID 3 Heat PWR", dataPointIndexLoc, Pwr3)
             End If
             If SetupInfoTemp.PenCkBx14 = True And CoolPwr3 <> Nothing Then
-                AddNumericDataPointToChart("PID 3 Cool PWR", dataPointIndexLoc, CDbl(CoolPwr3))
+                AddNumericPenPoint("PID 3 Cool PWR", dataPointIndexLoc, CoolPwr3)
             End If
             If SetupInfoTemp.PenCkBx15 = True And Pwr4 <> Nothing Then
-                AddNumericDataPointToChart("PID 4 Heat PWR", dataPointIndexLoc, CDbl(Pwr4))
+                AddNumericPenPoint("PID 4 Heat PWR", dataPointIndexLoc, Pwr4)
             End If
             If SetupInfoTemp.PenCkBx16 = True And CoolPwr4 <> Nothing Then
-                AddNumericDataPointToChart("PID 4 Cool PWR", dataPointIndexLoc, CDbl(CoolPwr4))
+                AddNumericPenPoint("PID 4 Cool PWR", dataPointIndexLoc, CoolPwr4)
             End If
             If SetupInfoTemp.PenCkBx18 = True And Limit1 <> Nothing Then
-                AddNumericDataPointToChart("Limit 1", dataPointIndexLoc, CDbl(Limit1))
+                AddNumericPenPoint("Limit 1", dataPointIndexLoc, Limit1)
             End If
             If SetupInfoTemp.PenCkBx19 = True And Limit2 <> Nothing Then
-                AddNumericDataPointToChart("Limit 2", dataPointIndexLoc, CDbl(Limit2))
+                AddNumericPenPoint("Limit 2", dataPointIndexLoc, Limit2)
             End If
             ' AndAlso stops before Contains when Setpoint1 is Nothing, so Contains is never called
             ' on a null string. Text containing "Off" means the loop is off and no point is drawn.
@@ -98,10 +98,10 @@ Partial Public Class Main1
                 AddDataPointToChart("PID 2 Setpoint", dataPointIndexLoc, Setpoint2.ToString)
             End If
             If SetupInfoTemp.PenCkBx22 = True And Setpoint3 <> Nothing Then
-                AddNumericDataPointToChart("PID 3 Setpoint", dataPointIndexLoc, CDbl(Setpoint3))
+                AddNumericPenPoint("PID 3 Setpoint", dataPointIndexLoc, Setpoint3)
             End If
             If SetupInfoTemp.PenCkBx23 = True And Setpoint4 <> Nothing Then
-                AddNumericDataPointToChart("PID 4 Setpoint", dataPointIndexLoc, CDbl(Setpoint4))
+                AddNumericPenPoint("PID 4 Setpoint", dataPointIndexLoc, Setpoint4)
             End If
             ' Uses the same Off and null handling as the PID 1 and PID 2 setpoints above. PID 3
             ' and PID 4 current setpoints are converted with CDbl and carry the conversion risk
@@ -113,10 +113,10 @@ Partial Public Class Main1
                 AddDataPointToChart("PID 2 Current SP", dataPointIndexLoc, CurrentSP2.ToString)
             End If
             If SetupInfoTemp.PIDCurSPCkBx3 = True And CurrentSP3 <> Nothing Then
-                AddNumericDataPointToChart("PID 3 Current SP", dataPointIndexLoc, CDbl(CurrentSP3))
+                AddNumericPenPoint("PID 3 Current SP", dataPointIndexLoc, CurrentSP3)
             End If
             If SetupInfoTemp.PIDCurSPCkBx4 = True And CurrentSP4 <> Nothing Then
-                AddNumericDataPointToChart("PID 4 Current SP", dataPointIndexLoc, CDbl(CurrentSP4))
+                AddNumericPenPoint("PID 4 Current SP", dataPointIndexLoc, CurrentSP4)
             End If
             If SetupInfoTemp.PenCkBx17 = True And SetpointTemperature <> Nothing Then
                 ' Both dash placeholders mean there is no active setpoint. Only real values reach
@@ -244,6 +244,20 @@ Partial Public Class Main1
         Catch ex As Exception
             ' Handle any exceptions that occur within the main try block
         End Try
+    End Sub
+
+    ' Converts one pen reading with CDbl and plots it; a reading that cannot be converted is
+    ' left off the chart for this sample only.
+    Private Sub AddNumericPenPoint(seriesName As String, xIndex As Integer, rawValue As Object)
+        Dim numericValue As Double
+        Try
+            numericValue = CDbl(rawValue)
+        Catch ex As InvalidCastException
+            Exit Sub
+        Catch ex As OverflowException
+            Exit Sub
+        End Try
+        AddNumericDataPointToChart(seriesName, xIndex, numericValue)
     End Sub
 
 End Class
