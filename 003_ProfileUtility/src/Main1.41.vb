@@ -286,7 +286,7 @@ Partial Public Class Main1
             End If
 
             ' Read the Setpoint2 value (depends on the channel number and control mode).
-            If SetupInfoTemp.F4ChannelNumber = 0 Or (SetupInfoTemp.F4ChannelNumber > 9 And SetupInfoTemp.F4ChannelNumber > 11) Then
+            If SetupInfoTemp.F4ChannelNumber = 0 Or (SetupInfoTemp.F4ChannelNumber > 9 And SetupInfoTemp.F4ChannelNumber < 11) Then
                 If ControlMode2 = "Auto" Or ControlMode2 = "Off" Then
                     Setpoint2 = Regex.Replace(SPValue2.Text, "[^\d.-]", "")
                     If Setpoint2 = "." Then Setpoint2 = ""
@@ -295,8 +295,8 @@ Partial Public Class Main1
                     If Setpoint2 = "." Then Setpoint2 = ""
                 End If
             End If
-            ' Channel 20 also passes the test above. Because this block runs afterwards, channel
-            ' 20 always uses SPValue2, even in manual mode.
+            ' Channel 20 does not pass the test above. This block makes channel 20 always use
+            ' SPValue2, even in manual mode.
             If SetupInfoTemp.F4ChannelNumber = 20 Then
                 Setpoint2 = Regex.Replace(SPValue2.Text, "[^\d.-]", "")
                 If Setpoint2 = "." Then Setpoint2 = ""
@@ -437,7 +437,8 @@ Partial Public Class Main1
                         ' convert temperature2 band high (string) to band high (double)
                         BandHigh2 = Double.Parse(SetupInfoTemp.BandHigh2)
                     Catch
-
+                        BandHigh2 = 0
+                        MessageBox.Show("Error6")
                     End Try
 
                     Try
