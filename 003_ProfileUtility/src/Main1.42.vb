@@ -241,7 +241,6 @@ Partial Public Class Main1
         ' does not match yet. RemotePauseFlag marks a pause requested this way.
         If RunState = 1 And profileStatus <> "Running" Then
             ButtonStartProfile.PerformClick()
-            LastRunState = 1
         End If
         If RunState = 3 And profileStatus <> "Paused" Then
             ButtonPauseProfile.PerformClick()
