@@ -292,6 +292,11 @@ Partial Public Class Main1
     End Sub
 
     Private Sub ConfigureCurrentProfile()
+        ' This runs before every branch, so the version labels stay hidden unless the F4 read
+        ' below shows them.
+        SWVersionLbl.Visible = False
+        SWRevisionLbl.Visible = False
+
         If SetupInfoTemp.F4ChannelNumber < 4 And SetupInfoTemp.F4ChannelNumber <> 0 Then
             ConfigureF4CurrentProfile()
         ElseIf SetupInfoTemp.F4ChannelNumber > 9 And SetupInfoTemp.F4ChannelNumber < 11 Then
@@ -301,11 +306,6 @@ Partial Public Class Main1
         Else
             ConfigureMCT4CurrentProfile()
         End If
-
-        ' This runs after every branch, so the version labels end hidden even when the F4 read
-        ' above showed them.
-        SWVersionLbl.Visible = False
-        SWRevisionLbl.Visible = False
     End Sub
 
     Private Sub ConfigureF4CurrentProfile()
@@ -464,10 +464,10 @@ Partial Public Class Main1
                     ProfileCmBx.SelectedIndex = -1
                 Else
                     If ProfileCmBx.Items.Count > 0 Then
-                        ' The PM index is the raw profile number, not number - 1 as on the F4, so
-                        ' profile 2 selects index 2. An index past the last item throws
+                        ' The PM index is the profile number - 1, as on the F4, so
+                        ' profile 2 selects index 1. An index past the last item throws
                         ' ArgumentOutOfRangeException, which the Catch turns into CommError.
-                        ProfileCmBx.SelectedIndex = currentProfile
+                        ProfileCmBx.SelectedIndex = currentProfile - 1
                     Else
                         ProfileCmBx.SelectedIndex = -1
                     End If
@@ -493,9 +493,9 @@ Partial Public Class Main1
                     If ProfileCmBx.Items.Count > 0 Then ProfileCmBx.SelectedIndex = 0
                 Else
                     If ProfileCmBx.Items.Count > 0 Then
-                        ' Same raw-number indexing as the PM path; an out-of-range value ends in
+                        ' Same number - 1 indexing as the PM path; an out-of-range value ends in
                         ' the Catch with CommError set.
-                        ProfileCmBx.SelectedIndex = currentProfile
+                        ProfileCmBx.SelectedIndex = currentProfile - 1
                     Else
                         ProfileCmBx.SelectedIndex = -1
                     End If
