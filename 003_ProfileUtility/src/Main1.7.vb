@@ -320,6 +320,7 @@ Partial Public Class Main1
                 StopProfileSequence()
             End If
         Catch ex As Exception
+            MessageBox.Show("Error changing profile state: " & ex.Message)
         End Try
     End Sub
 
