@@ -36,8 +36,8 @@ Partial Public Class Main1
     ''' that was clicked.
     ''' </summary>
     Private Sub Alarms58MenuItem_Click(sender As Object, e As EventArgs) Handles Alarms58MenuItem.Click
-        ' Any exception from setting the title or showing the window ends the handler silently.
-        ' The operator then sees no window and no error.
+        ' Any exception from setting the title or showing the window ends the handler and is
+        ' reported to the operator in a message box.
         Try
             ' The mapping rests on the exact Name string given to each panel instance. Renaming a
             ' panel, or giving two panels the same name, changes which window opens, and the
@@ -205,7 +205,7 @@ Partial Public Class Main1
             End Select
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Alarm", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
