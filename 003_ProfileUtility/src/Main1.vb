@@ -308,6 +308,6 @@ Partial Public Class Main1
     ''' after 2^32 ms, about 49.7 days (4,294,967,296 / 86,400,000). An interval measured across the
     ''' wrap comes out negative unless the difference is taken modulo 2^32.
     ''' </summary>
-    Private Declare Function GetTickCount Lib "kernel32" () As Long
+    Private Declare Function GetTickCount Lib "kernel32" () As UInteger
 
 End Class
