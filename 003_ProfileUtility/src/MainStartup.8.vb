@@ -31,8 +31,9 @@ Partial Public Class MainStartup
         ' This holds the zero-based row index, not a label. It is used both as the Case selector
         ' and as the row to read cells from.
         Dim Label As Integer
-        ' CurrentRow is Nothing when the grid has no current cell, and then this line throws. The
-        ' command therefore needs a row to be selected before it runs.
+        ' CurrentRow is Nothing when the grid has no current cell, and then the command returns
+        ' at once. The command therefore needs a row to be selected before it does anything.
+        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
         Label = DataGridView1.CurrentRow.Index
         ' Implicit Integer-to-String conversion gives the one-based row number as text. For
         ' example, grid index 4 becomes "5".
@@ -47,7 +48,7 @@ Partial Public Class MainStartup
 
             ' Channel number 20 is listed here so that it passes this check and can reach the MCT4
             ' branch further down.
-            If SetupInfoTemp.F4ChannelNumber <= 3 Or SetupInfoTemp.F4ChannelNumber > 9 Or SetupInfoTemp.F4ChannelNumber < 11 Or SetupInfoTemp.F4ChannelNumber = 20 Then
+            If SetupInfoTemp.F4ChannelNumber <= 3 Or (SetupInfoTemp.F4ChannelNumber > 9 And SetupInfoTemp.F4ChannelNumber < 11) Or SetupInfoTemp.F4ChannelNumber = 20 Then
                 ' Rows whose first cell is empty, and every row while
                 ' SetupInfoTemp.F4ChannelNumber is 20, skip the per-row editors and go to the Else
                 ' branch. There only channel 20 opens anything, so an empty row with any other
@@ -508,7 +509,7 @@ Partial Public Class MainStartup
                                 End If
                             End If
 
-                        Case 32
+                        Case 31
                             If SetupInfo32.F4ChannelNumber = 0 Then
                                 ISetupEdit32.Text = "Edit Setup 32"
                                 ISetupEdit32.Show()
@@ -522,7 +523,7 @@ Partial Public Class MainStartup
                                 End If
                             End If
 
-                        Case 33
+                        Case 32
                             If SetupInfo33.F4ChannelNumber = 0 Then
                                 ISetupEdit33.Text = "Edit Setup 33"
                                 ISetupEdit33.Show()
@@ -536,7 +537,7 @@ Partial Public Class MainStartup
                                 End If
                             End If
 
-                        Case 34
+                        Case 33
                             If SetupInfo34.F4ChannelNumber = 0 Then
                                 ISetupEdit34.Text = "Edit Setup 34"
                                 ISetupEdit34.Show()
@@ -550,7 +551,7 @@ Partial Public Class MainStartup
                                 End If
                             End If
 
-                        Case 35
+                        Case 34
                             If SetupInfo35.F4ChannelNumber = 0 Then
                                 ISetupEdit35.Text = "Edit Setup 35"
                                 ISetupEdit35.Show()
@@ -561,6 +562,20 @@ Partial Public Class MainStartup
                                 Else
                                     IPMSetupEdit35.Text = "Edit Setup 35"
                                     IPMSetupEdit35.Show()
+                                End If
+                            End If
+
+                        Case 35
+                            If SetupInfo36.F4ChannelNumber = 0 Then
+                                ISetupEdit36.Text = "Edit Setup 36"
+                                ISetupEdit36.Show()
+                            Else
+                                If SetupInfo36.F4ChannelNumber < 4 Then
+                                    IF4SetupEdit36.Text = "Edit Setup 36"
+                                    IF4SetupEdit36.Show()
+                                Else
+                                    IPMSetupEdit36.Text = "Edit Setup 36"
+                                    IPMSetupEdit36.Show()
                                 End If
                             End If
 
