@@ -455,11 +455,11 @@ Partial Public Class Menu1
                             ControlMain.SPBtn4.Enabled = False
                         End If
                     Else
-                        ' In hide mode, granting the right shows and enables the four buttons, but
-                        ' ControlMenuItem only has Visible set. Its Enabled keeps the value from
-                        ' before this call.
+                        ' In hide mode, granting the right shows and enables ControlMenuItem and
+                        ' the four buttons.
                         If MainStartup.Menus.TechControlBtn = True Then
                             ControlMain.ControlMenuItem.Visible = True
+                            ControlMain.ControlMenuItem.Enabled = True
                             ControlMain.SPBtn1.Visible = True
                             ControlMain.SPBtn2.Visible = True
                             ControlMain.SPBtn3.Visible = True
@@ -575,8 +575,7 @@ Partial Public Class Menu1
                 Try
                     ' The right alone is not enough for remote control. The controller setup must
                     ' also use at least one of variable buttons 5 to 12. In grey-out mode a
-                    ' refused right changes nothing here, and the item keeps whatever Enabled
-                    ' state it had before this call.
+                    ' refused right disables the item.
                     If MainStartup.Menus.HideMenuCkBx = False Then
                         If MainStartup.Menus.TechRemoteControlBtn = True Then
                             ' Visual Basic binds And tighter than Or, so this reads as "VarButton5
@@ -591,6 +590,8 @@ Partial Public Class Menu1
                             Else
                                 ControlMain.RemoteControlMenuItem.Enabled = True
                             End If
+                        Else
+                            ControlMain.RemoteControlMenuItem.Enabled = False
                         End If
                     Else
                         If MainStartup.Menus.TechRemoteControlBtn = True Then
