@@ -551,6 +551,8 @@ Partial Public Class Menu1
                             ControlMain.RemoteControlMenuItem.Enabled = True
                             ControlMain.RemoteControlMenuItem.Visible = True
                         End If
+                    Else
+                        ControlMain.RemoteControlMenuItem.Enabled = False
                     End If
                 Else
                     If MainStartup.Menus.SupRemoteControlBtn = True Then
