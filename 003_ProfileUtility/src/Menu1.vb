@@ -557,6 +557,7 @@ Partial Class Menu1
                         Else
                             If MainStartup.Menus.OpControlBtn = True Then
                                 ControlMain.ControlMenuItem.Visible = True
+                                ControlMain.ControlMenuItem.Enabled = True
                                 ControlMain.SPBtn1.Visible = True
                                 ControlMain.SPBtn2.Visible = True
                                 ControlMain.SPBtn3.Visible = True
@@ -711,6 +712,8 @@ Partial Class Menu1
                                     ControlMain.RemoteControlMenuItem.Enabled = True
                                 End If
 
+                            Else
+                                ControlMain.RemoteControlMenuItem.Enabled = False
                             End If
                         Else
                             If MainStartup.Menus.OpRemoteControlBtn = True Then
