@@ -36,7 +36,7 @@ Public Class MqttSetup
             ' Now resize the form
             Me.Size = newSize
         End If
-        MainStartup.Menus.ServerPort = PortTxBx.Text
+        If MainStartup.Menus.RemoteServer = "" Then MainStartup.Menus.ServerPort = PortTxBx.Text
         ' Saved values load only when a server address is stored; otherwise the designer defaults
         ' stay.
         If MainStartup.Menus.RemoteServer <> "" Then
@@ -110,13 +110,13 @@ Public Class MqttSetup
         MainStartup.Menus.ServerPort = PortTxBx.Text
     End Sub
 
-    Private Sub Button1_Click_2(sender As Object, e As EventArgs) Handles DisconnectBtn.Click
+    Private Async Sub Button1_Click_2(sender As Object, e As EventArgs) Handles DisconnectBtn.Click
         Try
             If MainStartup.mqClient.IsConnected Then
                 Dim result = MessageBox.Show("The ProcessView Client is currently connected to the server, are you sure you want to disconnect?", "caption", MessageBoxButtons.YesNoCancel)
                 ' Only Yes disconnects; No and Cancel change nothing.
                 If (result = DialogResult.Yes) Then
-                    MainStartup.mqClient.DisconnectAsync().ConfigureAwait(False).GetAwaiter().GetResult()
+                    Await MainStartup.mqClient.DisconnectAsync()
                     MessageBox.Show("ProcessView Client has been disconnected!")
                     ' This clears ServerEnable in Menus only; it reaches the file on the next
                     ' Return.
