@@ -247,7 +247,8 @@ Public Class OpenLoop
                 UnitLbl4.Text = SetupInfoTemp.Unit4
             End If
         Catch ex As Exception
-
+            ReturnBtn.Enabled = False
+            MessageBox.Show("Error loading open loop settings: " & ex.Message)
         End Try
     End Sub
 
