@@ -105,10 +105,10 @@ Public Class PCDiagnostics
     '  FORM LOAD
     ' ----------------------------------------------------------------
     Private Sub PCDiagnostics_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' 0.9765625 is exactly 1000/1024, so together with cvNetMem a byte count is divided by
-        ' 1,024,000. Example: 17,179,869,184 bytes × 0.9765625 × 0.000001 = 16,777.216, which
-        ' FormatMB shows as 16.38 GB.
-        Dim cvSysMem As Double = 0.9765625
+        ' 0.95367431640625 is exactly 1,000,000/1,048,576, so together with cvNetMem a byte count
+        ' is divided by 1,048,576. Example: 17,179,869,184 bytes × 0.95367431640625 × 0.000001 =
+        ' 16,384, which FormatMB shows as 16.00 GB.
+        Dim cvSysMem As Double = 0.95367431640625
         Const cvNetMem As Double = 0.000001
 
         ' ---- Static OS info (set once, never changes) ----
