@@ -10,12 +10,12 @@ Public Class PMReadAll
     ''' until each finishes or the loop limit is reached.
     ''' </summary>
     Public Shared Sub Parameters(ByVal ComPort As AxMBAXPLib.AxMbaxp, ByVal SetupInfoTemp As SetupInfo, ByVal ControlMain As Main1)
-        ' Any exception ends the routine with no message. Slots already defined or enabled before
+        ' Any exception ends the routine with a message. Slots already defined or enabled before
         ' the failure stay as they are, and later steps are skipped.
         Try
             Dim NetAddr As Integer
             ' A NetworkAddr that CInt cannot convert throws before any read is defined. The Catch
-            ' below then absorbs it and nothing is scheduled.
+            ' below then shows it and nothing is scheduled.
             NetAddr = CInt(SetupInfoTemp.NetworkAddr)
             ' ***************************************************************************** setup ControlMain.ZoneTempAddr1  *****************************************************
             ComPort.ReadHoldingRegisters(1, NetAddr, ControlMain.ZoneTempAddr1, 2, MainStartup.UpdateRate1)
@@ -209,6 +209,7 @@ Public Class PMReadAll
             ComPort.UpdateOnce(0)
 
             Dim count As Integer = 0
+            ControlMain.CommError = False
             ' This wait counts loop passes, not time, and blocks the caller the whole while. It
             ' ends when slot 0 stops being busy, CommError turns True, or count reaches
             ' MainStartup.TimeoutCount. Reaching the limit shows the 206 message once and sets
@@ -221,9 +222,8 @@ Public Class PMReadAll
                 End If
             Loop
             ' count stays below the limit whenever the read finished in time, so CommError is
-            ' cleared here. If CommError was already True on entry, the loop body never runs and
-            ' count stays 0. CommError is then cleared here as well, and Register(0, 0) is read
-            ' below.
+            ' cleared here. CommError is cleared before the wait, so a value left True on entry
+            ' does not skip it.
             If count < MainStartup.TimeoutCount Then
                 ControlMain.CommError = False
             End If
@@ -1054,7 +1054,8 @@ Public Class PMReadAll
 
 
             End If
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class
