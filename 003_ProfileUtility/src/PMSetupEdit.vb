@@ -60,12 +60,12 @@ Public Class PMSetupEdit
                 Me.Size = newSize
             End If
             Me.TopMost = True
-            ' If any step throws, loading stops without a message and IsLoading stays True.
+            ' If any step throws, loading stops, a message is shown and IsLoading is reset.
             IsLoading = True
             MainStartup.SetupError = True
             SelectForm.Used(Me.Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, Me, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
             ' The tab index is one past the grid row index, so row 0 selects tab 1. If CurrentRow
-            ' is Nothing, the exception goes to the empty Catch and the rest of the load is
+            ' is Nothing, the exception goes to the Catch and the rest of the load is
             ' skipped.
             MainStartup.MainTab.SelectedIndex = MainStartup.DataGridView1.CurrentRow.Index + 1
             SetupEditInit.PMSetupInit(SetupInfoTemp, Me)
@@ -182,8 +182,9 @@ Public Class PMSetupEdit
                     IPMSetupEdit50.Show()
             End Select
             IsLoading = False
-        Catch
-
+        Catch ex As Exception
+            IsLoading = False
+            MessageBox.Show("PM Setup load error: " & ex.Message)
         End Try
     End Sub
 
