@@ -168,6 +168,7 @@ Public Class PMSetupExit
             ' ConfigureControlAddresses is fixed.
             comPort.ReadHoldingRegisters(0, CShort(setupInfoTemp.NetworkAddr), 2970 + offset, 1, CInt(MainStartup.UpdateRate0))
             comPort.UpdateOnce(0)
+            controlMain.CommError = False
             Dim I As Integer = 0
             While comPort.IsBusy(0) AndAlso I < MainStartup.TimeoutCount AndAlso not controlMain.CommError
                 I = I + 1
@@ -479,6 +480,10 @@ Public Class PMSetupExit
         End With
         With controlMain
             .Zone2Lbl.Text = CStr(setupInfoTemp.ZoneName2)
+            .Zone2Lbl.Visible = True
+            .ZoneValue2.Visible = True
+            .Chart1.Series("Zone 2").Enabled = CBool(setupInfoTemp.PenCkBx2)
+            .Chart1.Series("PID 2 Heat PWR").Enabled = CBool(setupInfoTemp.PenCkBx11)
             .SPLbl2.Visible = True
             .SPValue2.Visible = True
             .PIDCoolLbl2.Visible = True
