@@ -9,8 +9,8 @@ Partial Public Class PM_Setup
 
 
     Private Sub PM_Setup_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' Any exception not caught by an inner Try lands in the empty Catch at the end. That ends
-        ' the load with no message and skips MyBase.Show, so the form stays hidden. Index settings
+        ' Any exception not caught by an inner Try lands in the Catch at the end. That ends the
+        ' load early, reports the message and still calls MyBase.Show so the form appears. Index settings
         ' such as SelectedIndex = 0 or 1 throw when the list has too few items.
         Try
 
@@ -285,7 +285,9 @@ Partial Public Class PM_Setup
                 MessageBox.Show("Last Exception!")
             End Try
 
-        Catch
+        Catch ex As Exception
+            MessageBox.Show("Exception 5: " & ex.Message)
+            MyBase.Show()
         End Try
 
     End Sub
@@ -475,7 +477,7 @@ Partial Public Class PM_Setup
         MyNICs = System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces().Select(Function(n) New With {.IPAddress = n.GetIPProperties().UnicastAddresses.Select(Function(a) a.Address.ToString()).ToArray()})
         For Each AnObject In MyNICs
             For Each MyIPAddress In AnObject.IPAddress
-                If MyAddresses.IndexOf(MyIPAddress) < 0 Then
+                If Array.IndexOf(MyAddresses.Split(","c), MyIPAddress) < 0 Then
                     If MyAddresses <> "" Then MyAddresses = MyAddresses & ","
                     MyAddresses = MyAddresses & MyIPAddress
                 End If
