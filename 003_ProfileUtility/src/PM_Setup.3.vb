@@ -37,8 +37,8 @@ Partial Public Class PM_Setup
                 MessageBox.Show("Please select and RUI Gateway to use or a New RUI Gateway!")
             End If
         End If
-        ' Meterindex values outside 1 to 50 match no case, so ComPort keeps whatever it held
-        ' before, which is Nothing on the first click.
+        ' Meterindex values outside 1 to 50 have no channel, so the message is shown and no
+        ' address is assigned.
         Select Case Meterindex
             Case 1
                 ComPort = MainStartup.AxMbaxp1
@@ -142,6 +142,9 @@ Partial Public Class PM_Setup
                 ComPort = MainStartup.AxMbaxp49
             Case 50
                 ComPort = MainStartup.AxMbaxp50
+            Case Else
+                MessageBox.Show("No meter channel is available for this address.")
+                Exit Sub
 
         End Select
         ' The display is cleared first so that an empty result after the dialog means nothing was
@@ -157,9 +160,8 @@ Partial Public Class PM_Setup
         If Keyboard1.Display1.Text <> "" Then
             Dim _ip As IPAddress = Nothing
             ' TryParse also accepts short or IPv6 forms such as "10.1" or "::1". Splitting those
-            ' on "." then yields fewer than four parts, and the IndexOutOfRangeException is
-            ' reported by the Catch below.
-            If Not IPAddress.TryParse(Keyboard1.Display1.Text, _ip) Then
+            ' on "." yields fewer than four parts, so they are rejected here as well.
+            If Not IPAddress.TryParse(Keyboard1.Display1.Text, _ip) OrElse Keyboard1.Display1.Text.Split(".").Length <> 4 Then
                 MsgBox("Invalid Address, Enter IP format as XXX.XXX.XXX.XXX")
             Else
                 Dim splitIpAddress() = Keyboard1.Display1.Text.Split(".")
