@@ -339,7 +339,7 @@ Partial Public Class PM_Setup
             Case 2
                 ComPort = (MainStartup.AxMbaxp2)
             Case 3
-                ComPort = (MainStartup.AxMbaxp2)
+                ComPort = (MainStartup.AxMbaxp3)
             Case 4
                 ComPort = (MainStartup.AxMbaxp4)
             Case 5
@@ -445,6 +445,7 @@ Partial Public Class PM_Setup
         ' Hidden while scanning, and shown again only by a hit on labels 4 to 6 or by the success
         ' branch.
         IPAddressLstBx.Visible = False
+        IPAddressLstBx.Items.Clear()
         If IPLbl1.Visible = True Then
             ' The label must hold a dotted address with at least three parts, or the indexing
             ' below throws. Its fourth part is ignored: a label ending in .20 still sweeps .0 to
@@ -461,7 +462,6 @@ Partial Public Class PM_Setup
             ' The counter text restarts at "0" for every subnet, so the fourth octet always equals
             ' the loop index I.
             IPAddrStr = "0"
-            If IPEqual(IPLbl1.Text, IPlbl2.Text) = False Then
                 ' Probes 255 addresses, 0 to 254, so the last address 255 is never tried.
                 ' ProgressBar throws if Value leaves its Minimum to Maximum range, so the bar's
                 ' Maximum must be at least 254.
@@ -486,7 +486,6 @@ Partial Public Class PM_Setup
                     IPAddrNum += 1
                     IPAddrStr = IPAddrNum.ToString
                 Next
-            End If
         End If
         'Check the 3rd other possible modbus TCP SLAVE devices
         If IPlbl2.Visible = True Then
