@@ -75,12 +75,13 @@ Partial Public Class PM_Setup
 
             If BoolValue Then 'No read timeout on holding register
                 ErrorValue = ComPort.Register(0, 0)
-                ' A nonzero last error shows a timeout message. The status test below still runs
-                ' on whatever value was read.
+                ' A nonzero last error shows a timeout message. The status test below is then
+                ' skipped.
                 If ComPort.GetLastError Then
                     ComPort.GetLastError()
                     MessageBox.Show("Read Timeout")
                     BoolValue = False
+                    Exit Sub
                 End If
 
                 ' Only status values 30 or 15 count as a connected PM or RUI. Value 37 gets its
@@ -255,17 +256,19 @@ Partial Public Class PM_Setup
         Keyboard1.Display1.Text = ""
         Keyboard1.ShowDialog()
         If Keyboard1.Display1.Text <> "" Then
-            ' Integer.Parse throws FormatException on non-numeric text, such as a decimal point or
-            ' letters.
-            Dim enteredAddr As Integer = Integer.Parse(Keyboard1.Display1.Text)
+            ' Non-numeric text, such as a decimal point or letters, leaves enteredAddr at 0 and
+            ' fails the range test below.
+            Dim enteredAddr As Integer
+            Integer.TryParse(Keyboard1.Display1.Text, enteredAddr)
             ' Modbus slave addresses run from 1 to 247.
             If enteredAddr < 248 And enteredAddr > 0 Then
                 Dim nookay As Boolean = False
                 For k As Integer = 0 To MainStartup.DataGridView1.Rows.Count - 1
-                    ' Strips the "Slave #: " prefix and compares the text with the typed text, not
-                    ' with the parsed number. So "05" does not match an existing "5".
+                    ' Strips the "Slave #: " prefix and compares the number with the parsed
+                    ' number. So "05" matches an existing "5".
                     Dim test = MainStartup.DataGridView1("NetworkAddress", k).Value.ToString.Replace("Slave #: ", "")
-                    If test = Keyboard1.Display1.Text Then
+                    Dim existingAddr As Integer
+                    If Integer.TryParse(test, existingAddr) AndAlso existingAddr = enteredAddr Then
                         MessageBox.Show("Duplicate Modbus network address found!  Please enter a new and unique address for the network.")
                         nookay = True
                         Exit For
