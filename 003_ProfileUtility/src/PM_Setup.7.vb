@@ -290,8 +290,8 @@ Partial Public Class PM_Setup
 
                         Dim ipArray() As String
                         ipArray = IPLabel.Text.Split("."c)
-                        ' This Try also covers PopulateIPAddresses and CheckF4TConnection, so any
-                        ' failure in them shows the same format message.
+                        ' This Try also covers PopulateIPAddresses and CheckF4TConnection; failures
+                        ' other than address parsing show their own message.
                         Try
                             ' The address is written to the control before the connection check,
                             ' which then runs against these octets. Each octet is 0 to 255 and
@@ -309,8 +309,10 @@ Partial Public Class PM_Setup
                             ' The PC address list is hidden again after the check, whatever its
                             ' result.
                             IPAddressLstBx.Visible = False
-                        Catch
+                        Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is IndexOutOfRangeException OrElse TypeOf ex Is OverflowException
                             MessageBox.Show("IPAddress was entered in the wrong format XXX.XXX.XXX.XXX")
+                        Catch ex As Exception
+                            MessageBox.Show(ReadException(ex))
                         End Try
 
                     Else
@@ -532,8 +534,8 @@ Partial Public Class PM_Setup
     ''' </summary>
     Private Sub UnitsTxBx1_TextChanged(sender As Object, e As EventArgs) Handles UnitsTxBx1.TextChanged
         If UnitsTxBx1.Text = "F" Or UnitsTxBx1.Text = "C" Then
-            ' Chr maps through the system ANSI code page; in Windows-1252, 176 is the degree sign.
-            UnitsTxBx1.Text = Chr(176) & UnitsTxBx1.Text
+            ' ChrW takes a Unicode code point; U+00B0 is the degree sign on every code page.
+            UnitsTxBx1.Text = ChrW(176) & UnitsTxBx1.Text
         End If
     End Sub
 
@@ -543,7 +545,7 @@ Partial Public Class PM_Setup
     ''' </summary>
     Private Sub UnitsTxBx2_TextChanged(sender As Object, e As EventArgs) Handles UnitsTxBx2.TextChanged
         If UnitsTxBx2.Text = "F" Or UnitsTxBx2.Text = "C" Then
-            UnitsTxBx2.Text = Chr(176) & UnitsTxBx2.Text
+            UnitsTxBx2.Text = ChrW(176) & UnitsTxBx2.Text
         End If
     End Sub
 
