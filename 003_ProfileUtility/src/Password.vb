@@ -7,6 +7,12 @@ Public Class Password
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim T As String = TextBox1.Text
 
+        If Text <> "Password A" AndAlso T <> "oem1234" AndAlso T <> "user1234" AndAlso T <> "tpsnet" Then
+            MsgBox("Passord in Invalid", MsgBoxStyle.Critical, "Information")
+            Close()
+            Exit Sub
+        End If
+
         Select Case Text
             Case "Password A"
                 If T = "oem1234" Then
