@@ -11,8 +11,8 @@ Public Class Permission
         ' Deny Delete Permissions
         Dim UsersGroup As String = "Everyone"
         Dim fsInfo As New FileInfo(FilePath1)
-        ' This FileSecurity starts empty and holds only the rules added below.
-        Dim fileSec As New FileSecurity()
+        ' This FileSecurity starts from the file's current rules, and the rules below are added to it.
+        Dim fileSec As FileSecurity = fsInfo.GetAccessControl()
         Dim deny_delete As New FileSystemAccessRule(UsersGroup, FileSystemRights.Delete, AccessControlType.Deny)
         fileSec.AddAccessRule(deny_delete)
         fsInfo.SetAccessControl(fileSec)
@@ -28,7 +28,7 @@ Public Class Permission
         ' ReEnable Delete Permissions
         Dim UsersGroup As String = "Everyone"
         Dim fsInfo As New FileInfo(FilePath1)
-        Dim fileSec As New FileSecurity()
+        Dim fileSec As FileSecurity = fsInfo.GetAccessControl()
         Dim allow_delete As New FileSystemAccessRule(UsersGroup, FileSystemRights.Delete, AccessControlType.Allow)
         fileSec.AddAccessRule(allow_delete)
         fsInfo.SetAccessControl(fileSec)
