@@ -20,10 +20,10 @@ Partial Public Class PidSets
         ' these get the generic message, not the range message. Negative numbers parse and are
         ' rejected by the range check below.
         If Int16.TryParse(PB2ATxBx.Text, TempValue) Then 'Validate 16-Bit Integer
-            If TempValue >= 0 And TempValue < 30001 Then
+            If TempValue >= 0 And TempValue < 30001 And CLng(TempValue) * ControlMain.F4Divisor2 <= Short.MaxValue Then
                 ' Scaling comes after the range check, so 0-30000 limits the typed value, not the
-                ' stored one. The product must still fit in a Short. For example, with a
-                ' multiplier of 2, 20000 becomes 40000, which is outside Short range.
+                ' stored one. The product must also fit in a Short, so with a multiplier of 10,
+                ' 5000 (50000 stored) is refused like a value out of range.
                 TempValue = TempValue * ControlMain.F4Divisor2
                 ' Only indices 0 to 4 match a case. With -1 (nothing selected) or a higher index,
                 ' no array changes and PreviousValue stays 0, but the register write below still
@@ -55,7 +55,7 @@ Partial Public Class PidSets
                 ' For the integer fields the audit records the stored, scaled numbers, not the
                 ' typed text.
                 If MainStartup.Menus.AuditEnableCkBx = True Then
-                    AddAudit.Controller(ControlMain, PreviousValue.ToString, TempValue.ToString, "Changed Ch.2 PB A PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousValue.ToString, TempValue.ToString, "Changed Ch.2 PB A PID Set " & (PidSetCmBx2.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a PB Value between 0-30000!")
@@ -127,7 +127,7 @@ Partial Public Class PidSets
                     ' Stored values are hundredths, so dividing by 100 returns the old value to
                     ' typed units: 1234 is logged as "12.34".
                     PreviousValue = PreviousValue / 100
-                    AddAudit.Controller(ControlMain, PreviousValue.ToString("F2"), SharedVariable.ToString, "Changed Ch. 2 Integral/Reset A PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousValue.ToString("F2"), SharedVariable.ToString, "Changed Ch. 2 Integral/Reset A PID Set " & (PidSetCmBx2.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a Value between 0-" & Range & "!")
@@ -188,7 +188,7 @@ Partial Public Class PidSets
                 ComPort.UpdateOnce(0)
                 If MainStartup.Menus.AuditEnableCkBx = True Then
                     PreviousValue = PreviousValue / 100
-                    AddAudit.Controller(ControlMain, PreviousValue.ToString("F2"), SharedVariable.ToString, "Changed Ch.2 Derivative/Rate A PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousValue.ToString("F2"), SharedVariable.ToString, "Changed Ch.2 Derivative/Rate A PID Set " & (PidSetCmBx2.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a Value between 0-" & Range & " minutes!")
@@ -211,7 +211,7 @@ Partial Public Class PidSets
         Dim DecimalPosition As Integer = 5
 
         If Int16.TryParse(DB2ATxBx.Text, TempValue) Then 'Validate Integer Number
-            If TempValue >= 0 And TempValue < 30001 Then
+            If TempValue >= 0 And TempValue < 30001 And CLng(TempValue) * ControlMain.F4Divisor2 <= Short.MaxValue Then
                 TempValue = TempValue * ControlMain.F4Divisor2
                 Select Case PidSetCmBx2.SelectedIndex
                     Case 0
@@ -234,7 +234,7 @@ Partial Public Class PidSets
                 ComPort.Register(0, 0) = TempValue
                 ComPort.UpdateOnce(0)
                 If MainStartup.Menus.AuditEnableCkBx = True Then
-                    AddAudit.Controller(ControlMain, PreviousValue.ToString, TempValue.ToString, "Changed Ch.2 DB A PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousValue.ToString, TempValue.ToString, "Changed Ch.2 DB A PID Set " & (PidSetCmBx2.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a DB Value between 0-30000!")
@@ -258,7 +258,7 @@ Partial Public Class PidSets
         Dim DecimalPosition As Integer = 6
 
         If Int16.TryParse(His2ATxBx.Text, TempValue) Then 'Validate Integer Number
-            If TempValue >= 0 And TempValue < 30001 Then
+            If TempValue >= 0 And TempValue < 30001 And CLng(TempValue) * ControlMain.F4Divisor2 <= Short.MaxValue Then
                 TempValue = TempValue * ControlMain.F4Divisor2
                 Select Case PidSetCmBx2.SelectedIndex
                     Case 0
@@ -283,7 +283,7 @@ Partial Public Class PidSets
                 ComPort.Register(0, 0) = TempValue
                 ComPort.UpdateOnce(0)
                 If MainStartup.Menus.AuditEnableCkBx = True Then
-                    AddAudit.Controller(ControlMain, PreviousValue.ToString, TempValue.ToString, "Changed Ch.2 Hysteresis A PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousValue.ToString, TempValue.ToString, "Changed Ch.2 Hysteresis A PID Set " & (PidSetCmBx2.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a Hysteresis Value between 0-30000!")
@@ -305,7 +305,7 @@ Partial Public Class PidSets
         Dim PreviousValue As Int16 = 0
 
         If Int16.TryParse(PB2BTxBx.Text, TempValue) Then 'Validate 16-Bit Integer
-            If TempValue >= 0 And TempValue < 30001 Then
+            If TempValue >= 0 And TempValue < 30001 And CLng(TempValue) * ControlMain.F4Divisor2 <= Short.MaxValue Then
                 TempValue = TempValue * ControlMain.F4Divisor2
                 Select Case PidSetCmBx2.SelectedIndex
                     Case 0
@@ -329,7 +329,7 @@ Partial Public Class PidSets
                 ComPort.Register(0, 0) = TempValue
                 ComPort.UpdateOnce(0)
                 If MainStartup.Menus.AuditEnableCkBx = True Then
-                    AddAudit.Controller(ControlMain, PreviousValue.ToString, TempValue.ToString, "Changed Ch.2 PB B PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousValue.ToString, TempValue.ToString, "Changed Ch.2 PB B PID Set " & (PidSetCmBx2.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a PB Value between 0-30000!")
@@ -390,7 +390,7 @@ Partial Public Class PidSets
                 ComPort.UpdateOnce(0)
                 If MainStartup.Menus.AuditEnableCkBx = True Then
                     PreviousValue = PreviousValue / 100
-                    AddAudit.Controller(ControlMain, PreviousValue.ToString("F2"), SharedVariable.ToString, "Changed Ch.2 Integral/Reset B PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousValue.ToString("F2"), SharedVariable.ToString, "Changed Ch.2 Integral/Reset B PID Set " & (PidSetCmBx2.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a Value between 0-" & Range & "!")
@@ -447,7 +447,7 @@ Partial Public Class PidSets
                 ComPort.UpdateOnce(0)
                 If MainStartup.Menus.AuditEnableCkBx = True Then
                     PreviousValue = PreviousValue / 100
-                    AddAudit.Controller(ControlMain, PreviousValue.ToString("F2"), SharedVariable.ToString, "Changed Ch.2 Derivative/Rate B PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousValue.ToString("F2"), SharedVariable.ToString, "Changed Ch.2 Derivative/Rate B PID Set " & (PidSetCmBx2.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a Value between 0-" & Range & " minutes!")
@@ -469,7 +469,7 @@ Partial Public Class PidSets
         Dim DecimalPosition As Integer = 5
 
         If Int16.TryParse(DB2BTxBx.Text, TempValue) Then 'Validate Integer Number
-            If TempValue >= 0 And TempValue < 30001 Then
+            If TempValue >= 0 And TempValue < 30001 And CLng(TempValue) * ControlMain.F4Divisor2 <= Short.MaxValue Then
                 TempValue = TempValue * ControlMain.F4Divisor2
                 Select Case PidSetCmBx2.SelectedIndex
                     Case 0
@@ -492,7 +492,7 @@ Partial Public Class PidSets
                 ComPort.Register(0, 0) = TempValue
                 ComPort.UpdateOnce(0)
                 If MainStartup.Menus.AuditEnableCkBx = True Then
-                    AddAudit.Controller(ControlMain, PreviousValue.ToString, TempValue.ToString, "Changed Ch.2 DB B PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousValue.ToString, TempValue.ToString, "Changed Ch.2 DB B PID Set " & (PidSetCmBx2.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a DB Value between 0-30000!")
@@ -514,7 +514,7 @@ Partial Public Class PidSets
         Dim DecimalPosition As Integer = 6
 
         If Int16.TryParse(His2BTxBx.Text, TempValue) Then 'Validate Integer Number
-            If TempValue >= 0 And TempValue < 30001 Then
+            If TempValue >= 0 And TempValue < 30001 And CLng(TempValue) * ControlMain.F4Divisor2 <= Short.MaxValue Then
                 TempValue = TempValue * ControlMain.F4Divisor2
                 Select Case PidSetCmBx2.SelectedIndex
                     Case 0
@@ -538,7 +538,7 @@ Partial Public Class PidSets
                 ComPort.Register(0, 0) = TempValue
                 ComPort.UpdateOnce(0)
                 If MainStartup.Menus.AuditEnableCkBx = True Then
-                    AddAudit.Controller(ControlMain, PreviousValue.ToString, TempValue.ToString, "Changed Ch.2 Hysteresis B PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousValue.ToString, TempValue.ToString, "Changed Ch.2 Hysteresis B PID Set " & (PidSetCmBx2.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a Hysteresis Value between 0-30000!")
