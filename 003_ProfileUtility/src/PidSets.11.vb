@@ -64,7 +64,7 @@ Partial Public Class PidSets
                 If MainStartup.Menus.AuditEnableCkBx = True Then
                     ' PB, DB and hysteresis audit entries log the values as stored, after
                     ' F4Divisor1 scaling, not the typed text.
-                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString, DefaultSetting.ToString, "Changed Cascade PB A PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString, DefaultSetting.ToString, "Changed Cascade PB A PID Set " & (PidSetCmBx3.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a PB Value between 0-30000!")
@@ -142,7 +142,7 @@ Partial Public Class PidSets
                     ' in the units the user typed: 1234 is logged as 12.34. The new value is
                     ' logged from NumScale, the unscaled input.
                     PreviousPidSetting = PreviousPidSetting / 100
-                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString("F2"), NumScale.ToString(), "Changed Cascade Integral/Reset A PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString("F2"), NumScale.ToString(), "Changed Cascade Integral/Reset A PID Set " & (PidSetCmBx3.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a Value between 0-" & UpperLimit & "!")
@@ -210,7 +210,7 @@ Partial Public Class PidSets
                 ComPort.UpdateOnce(0)
                 If MainStartup.Menus.AuditEnableCkBx = True Then
                     PreviousPidSetting = PreviousPidSetting / 100
-                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString("F2"), NumScale.ToString(), "Changed Cascade Derivative/Rate A PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString("F2"), NumScale.ToString(), "Changed Cascade Derivative/Rate A PID Set " & (PidSetCmBx3.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a Value between 0-" & UpperLimit & " minutes!")
@@ -267,7 +267,7 @@ Partial Public Class PidSets
                 ComPort.Register(0, (0)) = DefaultSetting '"write" data to modbus data structure
                 ComPort.UpdateOnce(0) 'initiate one modbus "transaction"
                 If MainStartup.Menus.AuditEnableCkBx = True Then
-                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString, DefaultSetting.ToString, "Changed Cascade DB A PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString, DefaultSetting.ToString, "Changed Cascade DB A PID Set " & (PidSetCmBx3.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a DB Value between 0-30000!")
@@ -327,7 +327,7 @@ Partial Public Class PidSets
                 ComPort.Register(0, (0)) = DefaultSetting '"write" data to modbus data structure
                 ComPort.UpdateOnce(0) 'initiate one modbus "transaction"
                 If MainStartup.Menus.AuditEnableCkBx = True Then
-                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString, DefaultSetting.ToString, "Changed Cascade Hysteresis A PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString, DefaultSetting.ToString, "Changed Cascade Hysteresis A PID Set " & (PidSetCmBx3.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a Hysteresis Value between 0-30000!")
@@ -382,7 +382,7 @@ Partial Public Class PidSets
                 ComPort.Register(0, (0)) = DefaultSetting '"write" data to modbus data structure
                 ComPort.UpdateOnce(0) 'initiate one modbus "transaction"
                 If MainStartup.Menus.AuditEnableCkBx = True Then
-                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString, DefaultSetting.ToString, "Changed Cascade PB B PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString, DefaultSetting.ToString, "Changed Cascade PB B PID Set " & (PidSetCmBx3.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a PB Value between 0-30000!")
@@ -447,7 +447,7 @@ Partial Public Class PidSets
                 ComPort.UpdateOnce(0)
                 If MainStartup.Menus.AuditEnableCkBx = True Then
                     PreviousPidSetting = PreviousPidSetting / 100
-                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString("F2"), NumScale.ToString(), "Changed Cascade Integral/Reset B PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString("F2"), NumScale.ToString(), "Changed Cascade Integral/Reset B PID Set " & (PidSetCmBx3.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a Value between 0-" & UpperLimit & "!")
@@ -511,7 +511,7 @@ Partial Public Class PidSets
                 ComPort.UpdateOnce(0)
                 If MainStartup.Menus.AuditEnableCkBx = True Then
                     PreviousPidSetting = PreviousPidSetting / 100
-                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString("F2"), NumScale.ToString(), "Changed Cascade Derivative/Rate B PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString("F2"), NumScale.ToString(), "Changed Cascade Derivative/Rate B PID Set " & (PidSetCmBx3.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a Value between 0-" & UpperLimit & " minutes!")
@@ -566,7 +566,7 @@ Partial Public Class PidSets
                 ComPort.Register(0, (0)) = DefaultSetting '"write" data to modbus data structure
                 ComPort.UpdateOnce(0) 'initiate one modbus "transaction"
                 If MainStartup.Menus.AuditEnableCkBx = True Then
-                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString, DefaultSetting.ToString, "Changed Cascade DB B PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString, DefaultSetting.ToString, "Changed Cascade DB B PID Set " & (PidSetCmBx3.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a DB Value between 0-30000!")
@@ -623,7 +623,7 @@ Partial Public Class PidSets
                 ComPort.Register(0, (0)) = DefaultSetting '"write" data to modbus data structure
                 ComPort.UpdateOnce(0) 'initiate one modbus "transaction"
                 If MainStartup.Menus.AuditEnableCkBx = True Then
-                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString, DefaultSetting.ToString, "Changed Cascade Hysteresis B PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString, DefaultSetting.ToString, "Changed Cascade Hysteresis B PID Set " & (PidSetCmBx3.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a Hysteresis Value between 0-30000!")
