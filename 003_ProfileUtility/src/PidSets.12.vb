@@ -272,7 +272,7 @@ Partial Public Class PidSets
         End If
 
         'Read Cascade F4T Pid Outer Settings
-        ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.Cascade1OuterAddr, 48, MainStartup.UpdateRate0)
+        ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.Cascade1OuterAddr + ControlLoopNumber * AddrIncr, 48, MainStartup.UpdateRate0)
         ComPort.UpdateOnce(0)
         If WaitFor.F4CommOK(ComPort) = True Then
             For F4Count = 0 To 23
