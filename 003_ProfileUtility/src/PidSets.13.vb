@@ -428,10 +428,11 @@ Partial Public Class PidSets
                 PidSets.ZoneCmBx.Items.Add(SetupInfoTemp.ZoneName8 & " PID 4")
             End If
         End If
-        ' This selects the first listed zone. If no zone qualified, the list is empty and setting
-        ' SelectedIndex to 0 throws, so at least one enabled zone with an accepted loop number is
-        ' required.
-        PidSets.ZoneCmBx.SelectedIndex = 0
+        ' This selects the first listed zone. If no zone qualified, the list is empty and nothing
+        ' is selected.
+        If PidSets.ZoneCmBx.Items.Count > 0 Then
+            PidSets.ZoneCmBx.SelectedIndex = 0
+        End If
     End Sub
 
 End Class
