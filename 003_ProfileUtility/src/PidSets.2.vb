@@ -141,7 +141,8 @@ Partial Public Class PidSets
             End If
 
             IsLoaded = True
-        Catch
+        Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message, Me.Text, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
         End Try
 
     End Sub
