@@ -7,9 +7,8 @@ Public Class Populate
     ''' </summary>
     Public Shared Sub GridView()
 
-        ' The Catch is empty, so an exception at any step ends the method quietly. Slots after
-        ' that point get no row, and the progress indicators stay visible because the lines that
-        ' hide them are also inside this Try.
+        ' An exception at any step ends the method; the Catch reports it and hides the progress
+        ' indicators. Slots after that point get no row.
         Try
             Dim Plocation As Short = MainStartup.DataGridView1.RowCount + 1
             Dim Tb = New TabPage
@@ -592,7 +591,10 @@ Public Class Populate
                     Exit For
                 End If
             Next
-        Catch
+        Catch ex As Exception
+            MainStartup.DataViewProgressBar1.Visible = False
+            MainStartup.ProgressBarLabel1.Visible = False
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Class
