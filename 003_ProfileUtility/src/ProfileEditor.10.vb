@@ -21,10 +21,9 @@ Partial Public Class ProfileEditor
                         If AutoDayTxBx.Text = "0" Then
                             AutoDayTxBx.Text = "1"
                         End If
-                        ' Text that is not a whole number makes Convert.ToInt32 throw, and the
-                        ' empty Catch drops it with nothing stored and no message.
-                        If Convert.ToInt32(AutoDayTxBx.Text) < 32 Then
-                            Dim AutoDay As Integer
+                        ' Text that is not a whole number is reported below and nothing is stored.
+                        Dim AutoDay As Integer
+                        If Not Integer.TryParse(AutoDayTxBx.Text, AutoDay) OrElse (AutoDay > 0 AndAlso AutoDay < 32) Then
                             If Integer.TryParse(AutoDayTxBx.Text, AutoDay) Then
                                 TempProfile.Rows(StepIndex)("AutoStartDAY") = AutoDay
                             Else
@@ -55,9 +54,9 @@ Partial Public Class ProfileEditor
                             TempProfile.Rows(StepIndex)("EndF4SP2") = SetPoint
                         Else
                             MessageBox.Show("Not a valid number")
-                            ' The row is not updated on this path; it keeps its previous value
-                            ' until the box is validated with a number.
-                            EndSP2TxBx.Text = "0"
+                            ' After invalid input the box shows the row's stored EndF4SP2 value
+                            ' again.
+                            EndSP2TxBx.Text = TempProfile.Rows(StepIndex)("EndF4SP2").ToString()
                         End If
                     End If
                 End If
@@ -81,23 +80,27 @@ Partial Public Class ProfileEditor
 
                         ' Hour, minute and day always come from row 0 of TempProfile, whatever
                         ' step is selected. Convert.ToInt16 throws on a value outside the Int16
-                        ' range, and the empty Catch then stops the rest of the sequence with no
-                        ' message.
+                        ' range; hour and minute are converted before any write, and the Catch
+                        ' below reports the error.
                         Dim AutoHour As Integer = Convert.ToInt16(TempProfile.Rows(0)("AutoStartHR"))
+                        Dim AutoMinute As Integer = Convert.ToInt16(TempProfile.Rows(0)("AutoStartMIN"))
                         ' Each write follows the same order: preset slot 0 of ComPort, put the
-                        ' value in Register(0, 0), send once, then wait. The wait result is not
-                        ' checked, so the next write goes ahead either way.
+                        ' value in Register(0, 0), send once, then wait. If the wait does not
+                        ' report OK, the sequence stops with a message.
                         ComPort.PresetSingleRegister(0, CShort(SetupInfoTemp.NetworkAddr), 16582, CInt(My.Forms.MainStartup.UpdateRate1))
                         ComPort.Register(0, 0) = CShort(AutoHour)
                         ComPort.UpdateOnce(0)
-                        If WaitFor.F4CommOK(ComPort) = True Then
+                        If Not WaitFor.F4CommOK(ComPort) Then
+                            MessageBox.Show("Calendar Start could not be written to the controller!")
+                            Exit Sub
                         End If
 
-                        Dim AutoMinute As Integer = Convert.ToInt16(TempProfile.Rows(0)("AutoStartMIN"))
                         ComPort.PresetSingleRegister(0, CShort(SetupInfoTemp.NetworkAddr), 16580, CInt(My.Forms.MainStartup.UpdateRate1))
                         ComPort.Register(0, 0) = CShort(AutoMinute)
                         ComPort.UpdateOnce(0)
-                        If WaitFor.F4CommOK(ComPort) = True Then
+                        If Not WaitFor.F4CommOK(ComPort) Then
+                            MessageBox.Show("Calendar Start could not be written to the controller!")
+                            Exit Sub
                         End If
 
                         ' Any text other than the seven day names leaves DayValue at 0, and 0 is
@@ -124,7 +127,9 @@ Partial Public Class ProfileEditor
                         ComPort.PresetSingleRegister(0, CShort(SetupInfoTemp.NetworkAddr), 16584, CInt(My.Forms.MainStartup.UpdateRate1))
                         ComPort.Register(0, 0) = CShort(DayValue)
                         ComPort.UpdateOnce(0)
-                        If WaitFor.F4CommOK(ComPort) = True Then
+                        If Not WaitFor.F4CommOK(ComPort) Then
+                            MessageBox.Show("Calendar Start could not be written to the controller!")
+                            Exit Sub
                         End If
 
                         ' Entries sit two registers apart starting at 48002, so list index 0 reads
@@ -135,15 +140,20 @@ Partial Public Class ProfileEditor
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
                             ProfileNumber = ComPort.Register(0, 0)
+                        Else
+                            MessageBox.Show("Calendar Start could not be written to the controller!")
+                            Exit Sub
                         End If
 
                         ' The target register is 18486 plus two per profile number, so profile 1
                         ' gives 18486 and profile 3 gives 18490. If the read above did not report
-                        ' OK, ProfileNumber is still 0 and the address works out to 18484.
+                        ' OK, the sequence stops before this write.
                         ComPort.PresetSingleRegister(0, CShort(SetupInfoTemp.NetworkAddr), 18486 + (ProfileNumber - 1) * 2, CInt(My.Forms.MainStartup.UpdateRate1))
                         ComPort.Register(0, 0) = 1783
                         ComPort.UpdateOnce(0)
-                        If WaitFor.F4CommOK(ComPort) = True Then
+                        If Not WaitFor.F4CommOK(ComPort) Then
+                            MessageBox.Show("Calendar Start could not be written to the controller!")
+                            Exit Sub
                         End If
 
                         MessageBox.Show("Calendar Start Added to  selected Profile!")
@@ -155,6 +165,7 @@ Partial Public Class ProfileEditor
                     End If
                 End If
             Catch ex As Exception
+                MessageBox.Show("Calendar Start was not completed: " & ex.Message)
             End Try
         End If
     End Sub
