@@ -125,24 +125,26 @@ Partial Public Class ProfileEditor
                         ' is rebuilt afterwards from ControlMain.JoinedProfiles. Keep the clear,
                         ' the save and the rebuild in this order.
                         SetupInfoTemp.JoinedProfiles = Nothing
-
-                        ' The settings folder is under CommonApplicationData, so it is shared by
-                        ' every user of the machine. It is created first so the write does not
-                        ' fail on a fresh install.
-                        Dim Folder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
-                        Dim FilePath = Path.Combine(Folder, FileName)
-                        If Directory.Exists(Folder) = False Then
-                            Directory.CreateDirectory(Folder)
-                        End If
-                        File1.SaveXML(FilePath, SetupInfoTemp, GetType(SetupInfo))
-
-                        ' ToArray takes a snapshot, so later changes to ControlMain.JoinedProfiles
-                        ' are not seen here until the next add or remove rebuilds it.
-                        SetupInfoTemp.JoinedProfiles = ControlMain.JoinedProfiles.ToArray
+                        Try
+                            ' The settings folder is under CommonApplicationData, so it is shared by
+                            ' every user of the machine. It is created first so the write does not
+                            ' fail on a fresh install.
+                            Dim Folder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
+                            Dim FilePath = Path.Combine(Folder, FileName)
+                            If Directory.Exists(Folder) = False Then
+                                Directory.CreateDirectory(Folder)
+                            End If
+                            File1.SaveXML(FilePath, SetupInfoTemp, GetType(SetupInfo))
+                        Finally
+                            ' ToArray takes a snapshot, so later changes to ControlMain.JoinedProfiles
+                            ' are not seen here until the next add or remove rebuilds it.
+                            SetupInfoTemp.JoinedProfiles = ControlMain.JoinedProfiles.ToArray
+                        End Try
                     End If
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub RemoveProfileBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveProfileBtn.Click
@@ -157,16 +159,19 @@ Partial Public Class ProfileEditor
                 ' JoinedProfiles is cleared for the write and rebuilt afterwards, the same way as
                 ' when a profile is added.
                 SetupInfoTemp.JoinedProfiles = Nothing
-                Dim Folder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
-                Dim FilePath = Path.Combine(Folder, FileName)
-                If Directory.Exists(Folder) = False Then
-                    Directory.CreateDirectory(Folder)
-                End If
-                File1.SaveXML(FilePath, SetupInfoTemp, GetType(SetupInfo))
-                SetupInfoTemp.JoinedProfiles = ControlMain.JoinedProfiles.ToArray
+                Try
+                    Dim Folder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
+                    Dim FilePath = Path.Combine(Folder, FileName)
+                    If Directory.Exists(Folder) = False Then
+                        Directory.CreateDirectory(Folder)
+                    End If
+                    File1.SaveXML(FilePath, SetupInfoTemp, GetType(SetupInfo))
+                Finally
+                    SetupInfoTemp.JoinedProfiles = ControlMain.JoinedProfiles.ToArray
+                End Try
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub JoinProfileCkBx_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JoinProfileCkBx.CheckedChanged
