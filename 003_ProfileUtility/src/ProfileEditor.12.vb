@@ -17,6 +17,9 @@ Partial Public Class ProfileEditor
     Inherits System.Windows.Forms.Form
 
     Private Sub Button1_Click_5(ByVal sender As Object, ByVal e As EventArgs) Handles ExcelExportBtn.Click
+        Dim ExcApp As Microsoft.Office.Interop.Excel.Application = Nothing
+        Dim ExcWorkBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Dim ExcWorkSheet As Microsoft.Office.Interop.Excel.Worksheet = Nothing
         Try
             ' Works on a copy so the renames and removals leave TempProfile and the editor's
             ' binding unchanged.
@@ -25,9 +28,9 @@ Partial Public Class ProfileEditor
             Dim result As DialogResult
             Dim profName As String = " "
             Dim excelFileName As String
-            Dim ExcApp As New Microsoft.Office.Interop.Excel.Application
-            Dim ExcWorkBook As Microsoft.Office.Interop.Excel.Workbook = ExcApp.Workbooks.Add()
-            Dim ExcWorkSheet As Microsoft.Office.Interop.Excel.Worksheet = ExcWorkBook.Sheets(1)
+            ExcApp = New Microsoft.Office.Interop.Excel.Application
+            ExcWorkBook = ExcApp.Workbooks.Add()
+            ExcWorkSheet = ExcWorkBook.Sheets(1)
             Dim mytitle As String = Text
             SelectForm.Used(mytitle, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, excelFileName, Tune, DataLogSetup, Limit, ViewData, Profile1,
                             SetupEdit, F4SetupEdit, SoftAlarms, Me, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp,
@@ -42,13 +45,15 @@ Partial Public Class ProfileEditor
             commonFileDlg.Title = "Save Profile as Xcel Worksheet File"
             If (commonFileDlg.ShowDialog() = DialogResult.OK) Then
                 excelFileName = commonFileDlg.FileName
+            Else
+                Exit Sub
             End If
-            ' Row 0 must exist. With an empty profile this throws, and the empty Catch ends the
-            ' export with no message and no file.
+            ' Row 0 must exist. With an empty profile this throws, and the Catch ends the
+            ' export with a message and no file.
             profName = bndtab.Rows(0)("ProfileName").ToString()
-            ' Replaces / : * ? [ ] < > | with "_" because Excel rejects some of these in sheet
+            ' Replaces \ / : * ? [ ] < > | with "_" because Excel rejects some of these in sheet
             ' names.
-            Dim strFilename As String = Regex.Replace(profName, "[\/\:\*\?\[\]\<\>\|]", "_")
+            Dim strFilename As String = Regex.Replace(profName, "[\\\/\:\*\?\[\]\<\>\|]", "_")
             bndtab.Columns.Add("Step Number")
             bndtab.Columns("Step Number").SetOrdinal(0)
             ' DataColumnCollection.Remove throws if a column is missing, so every name here must
@@ -154,6 +159,7 @@ Partial Public Class ProfileEditor
                 bndtab.Columns.Remove("WaitValue1")
                 bndtab.Columns.Remove("EndStep1")
                 bndtab.Columns.Remove("WaitAnlg1")
+                bndtab.Columns.Remove("WaitAnlgValue1")
             End If
             If SetupInfoTemp.PV2Name <> "" Then
                 bndtab.Columns("GuarSoakDev2").ColumnName = SetupInfoTemp.PV2Name & " Garanteed Soak Deviation"
@@ -174,6 +180,7 @@ Partial Public Class ProfileEditor
                 bndtab.Columns.Remove("WaitValue2")
                 bndtab.Columns.Remove("EndStep2")
                 bndtab.Columns.Remove("WaitAnlg2")
+                bndtab.Columns.Remove("WaitAnlgValue2")
             End If
             If SetupInfoTemp.PV3Name <> "" Then
                 bndtab.Columns("GuarSoakDev3").ColumnName = SetupInfoTemp.PV3Name & " Garanteed Soak Deviation"
@@ -194,6 +201,7 @@ Partial Public Class ProfileEditor
                 bndtab.Columns.Remove("WaitValue3")
                 bndtab.Columns.Remove("EndStep3")
                 bndtab.Columns.Remove("WaitAnlg3")
+                bndtab.Columns.Remove("WaitAnlgValue3")
             End If
             If SetupInfoTemp.PV4Name <> "" Then
                 bndtab.Columns("GuarSoakDev4").ColumnName = SetupInfoTemp.PV4Name & " Garanteed Soak Deviation"
@@ -228,9 +236,8 @@ Partial Public Class ProfileEditor
             Next
             ' The title sits alone in D1, above the table, so it is not part of the table range.
             ExcWorkSheet.Cells(1, 4) = profName & " Profile Table"
-            ' Excel rejects sheet names over 31 characters, so a long profile name makes this
-            ' assignment throw and ends the export.
-            ExcWorkSheet.Name = "Profile_" & strFilename
+            ' Excel rejects sheet names over 31 characters, so the name is cut to that length.
+            ExcWorkSheet.Name = Strings.Left("Profile_" & strFilename, 31)
             Dim tableRange1 As Microsoft.Office.Interop.Excel.Range
             tableRange1 = DirectCast(ExcWorkSheet.Cells(1, 4), Microsoft.Office.Interop.Excel.Range)
             tableRange1.Font.Name = "Arial"
@@ -241,22 +248,23 @@ Partial Public Class ProfileEditor
             Dim sourceRange As Microsoft.Office.Interop.Excel.Range = ExcWorkSheet.Range("A3:" & LastColumnLetter & (bndtab.Rows.Count + 3).ToString())
             ' xlYes tells Excel the first row of the range holds the headers.
             ExcWorkSheet.ListObjects.Add(Microsoft.Office.Interop.Excel.XlListObjectSourceType.xlSrcRange, sourceRange, , Microsoft.Office.Interop.Excel.XlYesNoGuess.xlYes)
-            ' The match is exact and case-sensitive. Any other extension, ".XLSX" included, is
-            ' saved in the 97-2003 xlExcel8 format.
-            If System.IO.Path.GetExtension(excelFileName) = ".xlsx" Then
+            ' The match ignores case. Any other extension is saved in the 97-2003 xlExcel8 format.
+            If String.Equals(System.IO.Path.GetExtension(excelFileName), ".xlsx", System.StringComparison.OrdinalIgnoreCase) Then
                 ExcWorkBook.SaveAs(excelFileName)
             Else
                 ExcWorkBook.SaveAs(excelFileName, Microsoft.Office.Interop.Excel.XlFileFormat.xlExcel8)
             End If
-            ExcWorkBook.Close()
-            ExcApp.Quit()
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        Finally
+            If ExcWorkBook IsNot Nothing Then ExcWorkBook.Close(False)
+            If ExcApp IsNot Nothing Then ExcApp.Quit()
             ' The COM objects are released after Close and Quit, worksheet first and application
             ' last.
-            Marshal.ReleaseComObject(ExcWorkSheet)
-            Marshal.ReleaseComObject(ExcWorkBook)
-            Marshal.ReleaseComObject(ExcApp)
-
-        Catch
+            If ExcWorkSheet IsNot Nothing AndAlso Marshal.IsComObject(ExcWorkSheet) Then Marshal.ReleaseComObject(ExcWorkSheet)
+            If ExcWorkBook IsNot Nothing AndAlso Marshal.IsComObject(ExcWorkBook) Then Marshal.ReleaseComObject(ExcWorkBook)
+            If ExcApp IsNot Nothing AndAlso Marshal.IsComObject(ExcApp) Then Marshal.ReleaseComObject(ExcApp)
         End Try
     End Sub
 
@@ -304,9 +312,9 @@ Partial Public Class ProfileEditor
                             TempProfile.Rows(st).Item("EndF4SP1") = d1
                         Else
                             MessageBox.Show("Not a valid number")
-                            ' After invalid input the box shows "0", but the row keeps its
-                            ' previous EndF4SP1 value.
-                            EndSP1TxBx.Text = "0"
+                            ' After invalid input the box shows the row's stored EndF4SP1 value
+                            ' again.
+                            EndSP1TxBx.Text = TempProfile.Rows(st).Item("EndF4SP1").ToString()
                         End If
 
 
