@@ -31,6 +31,7 @@ Partial Public Class ProfileEditor
             InitializeWaitConditions()
             InitializeProfileList()
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message, Text, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
         End Try
     End Sub
 
