@@ -57,6 +57,8 @@ Partial Public Class ProfileEditor
                 Return ComPort.Register(0S, 0S)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Input Event Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return 246
         End Try
         Return 0
     End Function
@@ -74,8 +76,8 @@ Partial Public Class ProfileEditor
     ' Helper method to configure a specific input event based on its status.
     Private Sub ConfigureF4TInputEvent(ByVal eventStatus As Integer, ByVal comboBox As ComboBox, ByVal valueLabel As Label, ByVal valueTextBox As TextBox, ByVal waitLabel As Label)
         ' A status of 246 hides all four controls for that event and adds no items. A status of 61
-        ' offers On/Off. Any other value, including the 0 returned after a failed read, offers
-        ' Above/Below.
+        ' offers On/Off. Any other value, including the 0 returned when a read is not confirmed,
+        ' offers Above/Below.
         Select Case eventStatus
             Case 246
                 comboBox.Visible = False
