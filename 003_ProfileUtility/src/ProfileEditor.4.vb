@@ -114,7 +114,7 @@ Partial Public Class ProfileEditor
                 If StepLstBx.SelectedIndex <> -1 Then
                     Index = StepLstBx.SelectedIndex
                     If JumpCntTxBx.Text <> NoString Then
-                        If Convert.ToInt32(JumpStepTxBx.Text) < 10000 Then
+                        If Not Integer.TryParse(JumpCntTxBx.Text, Temp) OrElse Temp < 10000 Then
                             ' Integer.TryParse rejects fractions such as "2.5" and values outside
                             ' the Int32 range, and those show the message instead.
                             Flag = Integer.TryParse(JumpCntTxBx.Text, Temp)
