@@ -27,8 +27,8 @@ Partial Public Class ProfileEditor
                 For i As Integer = 0 To ProfileLstBx.Items.Count - 1
 
                     ' The name is the text between the first ":" and the next space. For example,
-                    ' "3:Ramp1 ..." gives "Ramp1". An item with no ":" throws here, and the empty
-                    ' Catch ends the handler with nothing sent.
+                    ' "3:Ramp1 ..." gives "Ramp1". An item with no ":" throws here, and the
+                    ' Catch shows the error with nothing sent.
                     Dim SavedProfileName As String = ProfileLstBx.Items(i).ToString.Split(":")(1).Split(" ")(0)
 
                     If SavedProfileName = ProfileNameTxBx.Text Then
@@ -60,13 +60,13 @@ Partial Public Class ProfileEditor
                 If Response = DialogResult.Yes Then
 
                     ' The last row must be an End step. With zero rows, CheckStep is -1, Rows(-1)
-                    ' throws, and the empty Catch leaves the profile unsent with no message.
+                    ' throws, and the Catch leaves the profile unsent and shows the error.
                     Dim CheckStep As Integer = TempProfile.Rows.Count - 1
 
                     If TempProfile.Rows(CheckStep)("StepType").ToString = "End" Then
 
                         ' EditProfileFlag is True only for the duration of the send. If a Send
-                        ' call throws, the Catch skips the reset below and the flag stays True.
+                        ' call throws, the Catch performs the reset instead of the line below.
                         EditProfileFlag = True
 
                         ' Channel 0 uses ProfileValues, channels 1 to 3 use ProfileF4Values, and
@@ -289,7 +289,10 @@ Partial Public Class ProfileEditor
 
                 End If
 
-            Catch
+            Catch ex As Exception
+
+                EditProfileFlag = False
+                MessageBox.Show(ex.Message)
 
             End Try
 
@@ -310,11 +313,11 @@ Partial Public Class ProfileEditor
 
                     If JumpStepTxBx.Text <> NoString Then
 
-                        ' Accepted values are those below Count + 1 other than the literal text
-                        ' "0". For example, with 5 steps, 1 to 5 pass. Non-numeric text makes
-                        ' Convert.ToInt32 throw, and the empty Catch discards it. A lone "-" typed
-                        ' on the way to a number therefore changes nothing.
-                        If Convert.ToInt32(JumpStepTxBx.Text) < (StepLstBx.Items.Count + 1) And JumpStepTxBx.Text <> "0" Then
+                        ' Accepted values are those below Count + 1 and above 0. For example,
+                        ' with 5 steps, 1 to 5 pass. Non-numeric text makes
+                        ' Convert.ToInt32 throw, and the Catch shows a message. A lone "-" typed
+                        ' on the way to a number therefore changes no stored value.
+                        If Convert.ToInt32(JumpStepTxBx.Text) < (StepLstBx.Items.Count + 1) And Convert.ToInt32(JumpStepTxBx.Text) > 0 Then
 
                             Dim LineNumber As Integer
 
@@ -351,6 +354,14 @@ Partial Public Class ProfileEditor
                     End If
 
                 End If
+
+            Catch ex As FormatException
+
+                MessageBox.Show("Not a valid number")
+
+            Catch ex As OverflowException
+
+                MessageBox.Show("Not a valid number")
 
             Catch
 
@@ -725,8 +736,10 @@ Partial Public Class ProfileEditor
                         TempProfile = GetProfile.Copy
 
                         ' Serial polling is paused and communications disabled before the read and
-                        ' re-enabled afterwards. There is no Try in this handler, so an exception
-                        ' from a read leaves PauseSerialComPort and ProfileBusy both set to True.
+                        ' re-enabled afterwards. An exception from a read is caught below, which
+                        ' resumes polling and lets ProfileBusy be cleared.
+                        Try
+
                         MainStartup.PauseSerialComPort = True
 
                         Disable.Communications(SetupInfoTemp, ControlMain, ComPort)
@@ -804,6 +817,14 @@ Partial Public Class ProfileEditor
                             End If
 
                         End If
+
+                        Catch ex As Exception
+
+                            EnableComs.Address(ComPort, SetupInfoTemp)
+                            MainStartup.PauseSerialComPort = False
+                            MessageBox.Show(ex.Message)
+
+                        End Try
 
                     Else
 
