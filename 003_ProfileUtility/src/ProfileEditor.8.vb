@@ -38,11 +38,13 @@ Partial Public Class ProfileEditor
                         ' "ramp1a", which the next line turns into "RAMP1A". Assigning Text here
                         ' raises this handler again, but that pass finds the text already filtered
                         ' and upper-cased.
+                        Dim caret As Integer = Regex.Replace(ProfileNameTxBx.Text.Substring(0, ProfileNameTxBx.SelectionStart), "[^,A-Za-z0-9]", "").Length
                         ProfileNameTxBx.Text = Regex.Replace(ProfileNameTxBx.Text, "[^,A-Za-z0-9]", "")
                         ProfileNameTxBx.Text = ProfileNameTxBx.Text.ToUpper()
-                        ' Assigning Text moves the caret to the start. Putting it back at the end
-                        ' lets typing continue where the user left off.
-                        ProfileNameTxBx.Select(ProfileNameTxBx.Text.Length, 0)
+                        ' Assigning Text moves the caret to the start. Putting it back where it
+                        ' was, less any removed characters before it, lets typing continue where
+                        ' the user left off.
+                        ProfileNameTxBx.Select(caret, 0)
                     End If
                 End If
             Catch ex As Exception
