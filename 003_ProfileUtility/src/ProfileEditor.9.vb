@@ -21,8 +21,8 @@ Partial Public Class ProfileEditor
             Try
                 SelectForm.Used(Me.Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName, Me.Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, Me, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
 
-                ' An empty TempProfile gives count -1. The row lookup then throws and the empty
-                ' Catch ends the click silently, so nothing is sent and no message appears.
+                ' An empty TempProfile gives count -1. The row lookup then throws and the
+                ' Catch shows the error, so nothing is sent.
                 Dim count As Integer = TempProfile.Rows.Count - 1
                 If TempProfile.Rows.Item(count).Item("StepType").ToString = "End" Then 'check to see if it has the end step there, otherwise the controller locks up.
 
@@ -38,8 +38,8 @@ Partial Public Class ProfileEditor
                             If Not ProfileLstBx.SelectedItem.ToString.Contains(ControlMain.ProfileCmBx.SelectedItem) Then
                                 Dim CurrentIndex = ProfileLstBx.SelectedIndex
                                 ' EditProfileFlag is raised only for the duration of the send. If
-                                ' a send throws, the empty Catch skips the reset, so the flag
-                                ' stays True and neither the audit entry nor the timestamp is
+                                ' a send throws, the Catch clears the flag and shows the error,
+                                ' and neither the audit entry nor the timestamp is
                                 ' written.
                                 EditProfileFlag = True
                                 ' F4ChannelNumber picks the send. 0 uses ProfileValues, nonzero
@@ -177,7 +177,9 @@ Partial Public Class ProfileEditor
                     MessageBox.Show("All profiles must have an END step as the last step in the profile.  Please add an END step as the last step in the profile.  This profile will not be downloaded!")
                 End If
 
-            Catch
+            Catch ex As Exception
+                EditProfileFlag = False
+                MessageBox.Show(ex.Message)
             End Try
         End If
     End Sub
@@ -259,7 +261,7 @@ Partial Public Class ProfileEditor
                         ' Non-numeric text throws here and is swallowed by the Catch, leaving the
                         ' row as it was with no message.
                         TextNum = Convert.ToInt32(AutoHourTxBx.Text)
-                        If TextNum < 24 Then
+                        If TextNum < 24 And TextNum >= 0 Then
                             If Integer.TryParse(AutoHourTxBx.Text, HourVar) Then
                                 ' Only F4 controllers on channels 1–3 keep a start time per step.
                                 ' For the others the hour is held once on the first row, whatever
@@ -299,7 +301,7 @@ Partial Public Class ProfileEditor
                         Dim TextNum As Integer
                         ' Non-numeric text throws here and the Catch drops it silently.
                         TextNum = Convert.ToInt32(AutoMinuteTxBx.Text)
-                        If TextNum < 60 Then
+                        If TextNum < 60 And TextNum >= 0 Then
                             If Integer.TryParse(AutoMinuteTxBx.Text, MinuteVar) Then
                                 ' Same row choice as the hour: per step for F4 channels 1–3,
                                 ' otherwise the first row.
