@@ -719,7 +719,9 @@ Public Class ProfileGUI
                                     End Try
                                     ' The font returns to 28 points here because the Autostart
                                     ' branch shrinks it to 24.
-                                    ControlMain.StepTimeRemainLbl.Font = New Font(ControlMain.StepTimeRemainLbl.Font.Name, 28, ControlMain.StepTimeRemainLbl.Font.Style)
+                                    If ControlMain.StepTimeRemainLbl.Font.Size <> 28 Then
+                                        ControlMain.StepTimeRemainLbl.Font = New Font(ControlMain.StepTimeRemainLbl.Font.Name, 28, ControlMain.StepTimeRemainLbl.Font.Style)
+                                    End If
                                 Else
                                     ' An hour count of 24 or more is shown as "Autostart" rather
                                     ' than a time.
