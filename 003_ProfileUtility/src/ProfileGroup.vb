@@ -105,7 +105,7 @@ Public Class ProfileGroup
                 If SetupInfoTemp.ZoneButton3 = "YES" Then
                     Select Case SetupInfoTemp.ZoneLoopComboBox3
                         Case 0 '"Loop 1 (Monitor)"
-                            ProfileEditor.ControlGrpBx1.Visible = True
+                            ProfileEditor.ControlGrpBx3.Visible = True
 
                         Case 1 ' "disabled"
 
@@ -129,7 +129,7 @@ Public Class ProfileGroup
                         Case 0 '"PID"
                             ProfileEditor.ControlGrpBx2.Visible = True
                         Case 1 '"off"
-                            ProfileEditor.ControlGrpBx1.Visible = True
+                            ProfileEditor.ControlGrpBx2.Visible = True
                         Case Else
 
                     End Select
