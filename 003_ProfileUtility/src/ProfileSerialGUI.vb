@@ -175,7 +175,7 @@ Public Class ProfileSerialGUI
                                             ControlMain.AlarmStatus1.Text = "Unknown"
                                             AlarmForm1.AlarmStatus1.BackColor = Color.White
                                             AlarmForm1.AlarmStatus1.ForeColor = Color.Black
-                                            AlarmForm1.AlarmStatus1.Text = "Unkown"
+                                            AlarmForm1.AlarmStatus1.Text = "Unknown"
                                             ControlMain.AlarmStat1 = "Unknown"
                                     End Select
 
@@ -729,10 +729,10 @@ Public Class ProfileSerialGUI
                                                     MainStartup.DataGridView1.Rows(RowNum).Cells("CurrentStep").Value = "Wait Event"
                                                 Case 209
                                                     ControlMain.StepTypeValue1.Text = "Wait Proc"
-                                                    MainStartup.DataGridView1.Rows(RowNum).Cells("CurrentStep").Value = "Ramp Proc"
+                                                    MainStartup.DataGridView1.Rows(RowNum).Cells("CurrentStep").Value = "Wait Proc"
                                                 Case 210
                                                     ControlMain.StepTypeValue1.Text = "Wait Proc/Evt"
-                                                    MainStartup.DataGridView1.Rows(RowNum).Cells("CurrentStep").Value = "Ramp Proc/Evt"
+                                                    MainStartup.DataGridView1.Rows(RowNum).Cells("CurrentStep").Value = "Wait Proc/Evt"
                                                 Case 116
                                                     ControlMain.StepTypeValue1.Text = "Jump"
                                                     MainStartup.DataGridView1.Rows(RowNum).Cells("CurrentStep").Value = "Jump"
@@ -1593,7 +1593,7 @@ Public Class ProfileSerialGUI
                                             AlarmForm1.AlarmStatus2.BackColor = Color.White
                                             AlarmForm1.AlarmStatus2.ForeColor = Color.Black
                                             AlarmForm1.AlarmStatus2.Text = "Unkown"
-                                            ControlMain.AlarmStat2 = "Unkown"
+                                            ControlMain.AlarmStat2 = "Unknown"
                                     End Select
                                 End If
                             End If
