@@ -19,7 +19,7 @@ Public Class ProgramBuilder
     Public Function SetHoldbackLimits(loop1Limit As Integer, loop2Limit As Integer, Loop3Limit As Integer) As ProgramBuilder
         _program.HoldbackLimitLoop1 = loop1Limit
         _program.HoldbackLimitLoop2 = loop2Limit
-        _program.HoldbackLimitLoop2 = Loop3Limit
+        _program.HoldbackLimitLoop3 = Loop3Limit
         Return Me
     End Function
 
