@@ -60,9 +60,9 @@ Public Class ProgramXmlManager
             If [step].Event4 Then events.Add("4")
             If [step].Event5 Then events.Add("5")
             If [step].Event6 Then events.Add("6")
-            If [step].Event4 Then events.Add("7")
-            If [step].Event5 Then events.Add("8")
-            If [step].Event6 Then events.Add("9")
+            If [step].Event7 Then events.Add("7")
+            If [step].Event8 Then events.Add("8")
+            If [step].Event9 Then events.Add("9")
 
             ' The line is left out when no event is set.
             If events.Count > 0 Then
@@ -94,7 +94,7 @@ Public Class ProgramXmlManager
         ' Callers only ever see a Boolean.
         Try
             ' Load the program from XML
-            Dim program As AutomaticProgram = F4ProgramXmlConverter.LoadProgramFromF4Xml(xmlFilePath)
+            Dim program As AutomaticProgram = MCT4ProgramXmlConverter.LoadProgramFromXml(xmlFilePath)
 
             ' Validate before downloading
             Dim validationErrors As List(Of String) = program.Validate()
