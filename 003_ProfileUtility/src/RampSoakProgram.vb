@@ -110,9 +110,9 @@ Public Class ProgramStep
 		registers(4) = eventMaskControllerEvents     ' controller events
 		registers(5) = HoldbackLoop1           ' Holdback Loop 1 (1-6)
 		registers(6) = DwellTime               ' Dwell Time (hh.mm, mm.ss)
-		' JumpStep is copied without adjustment, unlike StepNumber. Validate accepts 0 to Count-1
-		' here, for example 0-4 for a five-step program.
-		registers(7) = JumpStep                ' System Jump Step (0-based)
+		' JumpStep is 1-based and converted to 0-based like StepNumber. Validate accepts 0 to Count,
+		' for example 0-5 for a five-step program; 0 is sent as the first step.
+		registers(7) = Math.Max(JumpStep - 1, 0) ' System Jump Step (0-based)
 		registers(8) = JumpCycles              ' System Jump Cycles (1-9999)
 		registers(9) = FinalSetpointLoop1      ' Final Setpoint Loop 1
 
@@ -282,8 +282,9 @@ Public Class AutomaticProgram
 
 		' Validate each step's jump target
 		For Each step_ In Steps.Where(Function(s) s.StepType = StepType.Jump)
-			' Only Jump steps are checked, against the 0-based range the register carries.
-			If step_.JumpStep < 0 OrElse step_.JumpStep > Steps.Count - 1 Then
+			' Only Jump steps are checked, against the 1-based range of the property. 0 is taken
+			' as well, as DataTableProgramConverter accepts it.
+			If step_.JumpStep < 0 OrElse step_.JumpStep > Steps.Count Then
 				errors.Add($"Step {step_.StepNumber}: Invalid jump target step {step_.JumpStep}")
 			End If
 		Next
