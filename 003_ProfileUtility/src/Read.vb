@@ -22,8 +22,9 @@ Public Class Read
             End If
 
 
-            ComPort.ReadHoldingRegisters(0, 1, ControlMain.UnitsAddr, 1, CInt(MainStartup.UpdateRate0))
+            ComPort.ReadHoldingRegisters(0, CInt(SetupInfoTemp.NetworkAddr), ControlMain.UnitsAddr, 1, CInt(MainStartup.UpdateRate0))
             ComPort.UpdateOnce(0)
+            ControlMain.CommError = False
             X = 0
 
             ' The polls have no delay between them, so the timeout is a loop count, not a time.
@@ -47,11 +48,12 @@ Public Class Read
 
                 ControlMain.CommError = False
 
-
+            Else
+                Exit Sub
             End If
 
 
-            ' The registers are read even after a timeout.
+            ' The registers are read only when the request finished in time.
             ControlMain.Units0 = ComPort.Register(0, 0)
             RetVar = ComPort.Register(24, 0)
 
