@@ -14,7 +14,7 @@ Public Class ReadAllParameters
     ''' </summary>
     Public Shared Sub StartPolling(ComPort As AxMBAXPLib.AxMbaxp, SetupInfoTemp As SetupInfo, ControlMain As Main1)
 
-        ' An exception anywhere below ends the method with no message. Slots defined before the
+        ' An exception anywhere below ends the method with a message and sets CommError. Slots defined before the
         ' failing call stay defined, and every enable after it is skipped.
         Try
             Dim NodeAddress As Integer = SetupInfoTemp.NetworkAddr
@@ -341,6 +341,7 @@ Public Class ReadAllParameters
             ComPort.UpdateOnce(0)
             ' Wait for data to return
             TimeoutCount = 0
+            ControlMain.CommError = False
             ' The wait counts loop passes, not time, and has no sleep. Its real length depends on
             ' machine speed and MainStartup.TimeoutCount. Reaching the limit is the only way this
             ' loop sets CommError, and setting it also ends the loop.
@@ -431,7 +432,9 @@ Public Class ReadAllParameters
                     ' For channel 0, Units0 is replaced here with the ModbusUnitsAddr register.
                     ' This happens after the Units text was already chosen from the UnitsAddr
                     ' read, so Units0 and Units come from different registers for that channel.
-                    ControlMain.Units0 = ComPort.Register(0, 0)
+                    If ControlMain.CommError = False Then
+                        ControlMain.Units0 = ComPort.Register(0, 0)
+                    End If
                 Else
 
                 End If
@@ -735,7 +738,9 @@ Public Class ReadAllParameters
                 ComPort.UpdateEnable(106)  'read rate 1-4
             End If
 
-        Catch
+        Catch ex As Exception
+            ControlMain.CommError = True
+            MessageBox.Show(ControlMain, ex.Message, "Communications Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
