@@ -38,14 +38,14 @@ Public Class ReadBatch
                 BatchTbl.Columns(17).ColumnName = SetupInfoTemp.BatchCol4 & " Inputs"
 
 
-                ' Any failure above, such as too few columns or two equal names, is swallowed
-                ' before this point, so BatchInfo keeps its old rows.
+                ' Any failure above, such as too few columns or two equal names, is passed to the
+                ' caller before this point, so BatchInfo keeps its old rows.
                 ControlMain.BatchInfo.Clear()
                 ControlMain.BatchInfo = BatchTbl
             End If
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
