@@ -40,7 +40,7 @@ Public Class ReadData
                 MessageBox.Show("The DataTable is empty.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         Catch ex As Exception
-
+            MessageBox.Show($"Error adding row to viewer:{Environment.NewLine}{ex.Message}", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
