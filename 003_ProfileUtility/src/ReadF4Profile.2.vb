@@ -18,9 +18,9 @@ Partial Public Class ReadF4Profile
     ''' must have at least 40 elements, because slots are written by index up to 39.
     ''' </summary>
     Public Shared Sub F4TNames(ByVal ControlMain As Main1, ByVal ComPort As AxMBAXPLib.AxMbaxp, ByVal SetupInfoTemp As SetupInfo, ByVal Profile1 As Profile1, ByVal ProfileEditor As ProfileEditor)
-        ' Any exception ends the read where it happens, with no message. The list box keeps the
-        ' names added so far, the selector keeps its earlier items, and PauseSerialComPort is not
-        ' reset.
+        ' Any exception or timeout ends the read where it happens; an exception shows its message.
+        ' The list box keeps the names added so far, the selector keeps its earlier items, and
+        ' PauseSerialComPort is reset in every case.
         Try
             ' Both lists start empty so that a slot whose name is now blank does not keep a name
             ' from an earlier read.
@@ -56,9 +56,10 @@ Partial Public Class ReadF4Profile
             ' wait was skipped. If TimeoutCount is 0 or less, the loop never runs and the flag
             ' keeps whatever value it had.
             If Timeout < MainStartup.TimeoutCount Then ControlMain.CommError = False
+            If ControlMain.CommError Then Exit Try
 
-            ' After a timeout the method still goes on: it reads slot 0's registers and lists any
-            ' non-empty names found there. Profile 1 is registers 0 to 19 of this block, so a name
+            ' After a timeout the read stops above, so slot 0's registers are only parsed once the
+            ' request has finished. Profile 1 is registers 0 to 19 of this block, so a name
             ' has at most 20 characters.
             Dim ProfileByte1_0 As String = Chr(ComPort.Register(0, 0)) & Chr(ComPort.Register(0, 1)) & Chr(ComPort.Register(0, 2)) & Chr(ComPort.Register(0, 3)) & Chr(ComPort.Register(0, 4)) & Chr(ComPort.Register(0, 5)) & Chr(ComPort.Register(0, 6)) & Chr(ComPort.Register(0, 7)) & Chr(ComPort.Register(0, 8)) & Chr(ComPort.Register(0, 9)) & Chr(ComPort.Register(0, 10)) & Chr(ComPort.Register(0, 11)) & Chr(ComPort.Register(0, 12)) & Chr(ComPort.Register(0, 13)) & Chr(ComPort.Register(0, 14)) & Chr(ComPort.Register(0, 15)) & Chr(ComPort.Register(0, 16)) & Chr(ComPort.Register(0, 17)) & Chr(ComPort.Register(0, 18)) & Chr(ComPort.Register(0, 19))
             ' Null characters are removed wherever they appear, and only trailing spaces are cut;
@@ -106,6 +107,7 @@ Partial Public Class ReadF4Profile
                 End If
             End While
             If Timeout < MainStartup.TimeoutCount Then ControlMain.CommError = False
+            If ControlMain.CommError Then Exit Try
 
             ' Profile 4 is registers 0 to 19 of the second block, array index 3.
             Dim ProfileByte4_0 As String = Chr(ComPort.Register(0, 0)) & Chr(ComPort.Register(0, 1)) & Chr(ComPort.Register(0, 2)) & Chr(ComPort.Register(0, 3)) & Chr(ComPort.Register(0, 4)) & Chr(ComPort.Register(0, 5)) & Chr(ComPort.Register(0, 6)) & Chr(ComPort.Register(0, 7)) & Chr(ComPort.Register(0, 8)) & Chr(ComPort.Register(0, 9)) & Chr(ComPort.Register(0, 10)) & Chr(ComPort.Register(0, 11)) & Chr(ComPort.Register(0, 12)) & Chr(ComPort.Register(0, 13)) & Chr(ComPort.Register(0, 14)) & Chr(ComPort.Register(0, 15)) & Chr(ComPort.Register(0, 16)) & Chr(ComPort.Register(0, 17)) & Chr(ComPort.Register(0, 18)) & Chr(ComPort.Register(0, 19))
@@ -141,6 +143,7 @@ Partial Public Class ReadF4Profile
                 End If
             End While
             If Timeout < MainStartup.TimeoutCount Then ControlMain.CommError = False
+            If ControlMain.CommError Then Exit Try
 
             Dim ProfileByte7_0 As String = Chr(ComPort.Register(0, 0)) & Chr(ComPort.Register(0, 1)) & Chr(ComPort.Register(0, 2)) & Chr(ComPort.Register(0, 3)) & Chr(ComPort.Register(0, 4)) & Chr(ComPort.Register(0, 5)) & Chr(ComPort.Register(0, 6)) & Chr(ComPort.Register(0, 7)) & Chr(ComPort.Register(0, 8)) & Chr(ComPort.Register(0, 9)) & Chr(ComPort.Register(0, 10)) & Chr(ComPort.Register(0, 11)) & Chr(ComPort.Register(0, 12)) & Chr(ComPort.Register(0, 13)) & Chr(ComPort.Register(0, 14)) & Chr(ComPort.Register(0, 15)) & Chr(ComPort.Register(0, 16)) & Chr(ComPort.Register(0, 17)) & Chr(ComPort.Register(0, 18)) & Chr(ComPort.Register(0, 19))
             Dim ProfileByte7 As String = ProfileByte7_0.Replace(vbNullChar, "").TrimEnd(" ")
@@ -175,6 +178,7 @@ Partial Public Class ReadF4Profile
                 End If
             End While
             If Timeout < MainStartup.TimeoutCount Then ControlMain.CommError = False
+            If ControlMain.CommError Then Exit Try
 
             Dim ProfileByte10_0 As String = Chr(ComPort.Register(0, 0)) & Chr(ComPort.Register(0, 1)) & Chr(ComPort.Register(0, 2)) & Chr(ComPort.Register(0, 3)) & Chr(ComPort.Register(0, 4)) & Chr(ComPort.Register(0, 5)) & Chr(ComPort.Register(0, 6)) & Chr(ComPort.Register(0, 7)) & Chr(ComPort.Register(0, 8)) & Chr(ComPort.Register(0, 9)) & Chr(ComPort.Register(0, 10)) & Chr(ComPort.Register(0, 11)) & Chr(ComPort.Register(0, 12)) & Chr(ComPort.Register(0, 13)) & Chr(ComPort.Register(0, 14)) & Chr(ComPort.Register(0, 15)) & Chr(ComPort.Register(0, 16)) & Chr(ComPort.Register(0, 17)) & Chr(ComPort.Register(0, 18)) & Chr(ComPort.Register(0, 19))
             Dim ProfileByte10 As String = ProfileByte10_0.Replace(vbNullChar, "").TrimEnd(" ")
@@ -209,6 +213,7 @@ Partial Public Class ReadF4Profile
                 End If
             End While
             If Timeout < MainStartup.TimeoutCount Then ControlMain.CommError = False
+            If ControlMain.CommError Then Exit Try
 
             Dim ProfileByte13_0 As String = Chr(ComPort.Register(0, 0)) & Chr(ComPort.Register(0, 1)) & Chr(ComPort.Register(0, 2)) & Chr(ComPort.Register(0, 3)) & Chr(ComPort.Register(0, 4)) & Chr(ComPort.Register(0, 5)) & Chr(ComPort.Register(0, 6)) & Chr(ComPort.Register(0, 7)) & Chr(ComPort.Register(0, 8)) & Chr(ComPort.Register(0, 9)) & Chr(ComPort.Register(0, 10)) & Chr(ComPort.Register(0, 11)) & Chr(ComPort.Register(0, 12)) & Chr(ComPort.Register(0, 13)) & Chr(ComPort.Register(0, 14)) & Chr(ComPort.Register(0, 15)) & Chr(ComPort.Register(0, 16)) & Chr(ComPort.Register(0, 17)) & Chr(ComPort.Register(0, 18)) & Chr(ComPort.Register(0, 19))
             Dim ProfileByte13 As String = ProfileByte13_0.Replace(vbNullChar, "").TrimEnd(" ")
@@ -243,6 +248,7 @@ Partial Public Class ReadF4Profile
                 End If
             End While
             If Timeout < MainStartup.TimeoutCount Then ControlMain.CommError = False
+            If ControlMain.CommError Then Exit Try
 
             Dim ProfileByte16_0 As String = Chr(ComPort.Register(0, 0)) & Chr(ComPort.Register(0, 1)) & Chr(ComPort.Register(0, 2)) & Chr(ComPort.Register(0, 3)) & Chr(ComPort.Register(0, 4)) & Chr(ComPort.Register(0, 5)) & Chr(ComPort.Register(0, 6)) & Chr(ComPort.Register(0, 7)) & Chr(ComPort.Register(0, 8)) & Chr(ComPort.Register(0, 9)) & Chr(ComPort.Register(0, 10)) & Chr(ComPort.Register(0, 11)) & Chr(ComPort.Register(0, 12)) & Chr(ComPort.Register(0, 13)) & Chr(ComPort.Register(0, 14)) & Chr(ComPort.Register(0, 15)) & Chr(ComPort.Register(0, 16)) & Chr(ComPort.Register(0, 17)) & Chr(ComPort.Register(0, 18)) & Chr(ComPort.Register(0, 19))
             Dim ProfileByte16 As String = ProfileByte16_0.Replace(vbNullChar, "").TrimEnd(" ")
@@ -277,6 +283,7 @@ Partial Public Class ReadF4Profile
                 End If
             End While
             If Timeout < MainStartup.TimeoutCount Then ControlMain.CommError = False
+            If ControlMain.CommError Then Exit Try
 
             Dim ProfileByte19_0 As String = Chr(ComPort.Register(0, 0)) & Chr(ComPort.Register(0, 1)) & Chr(ComPort.Register(0, 2)) & Chr(ComPort.Register(0, 3)) & Chr(ComPort.Register(0, 4)) & Chr(ComPort.Register(0, 5)) & Chr(ComPort.Register(0, 6)) & Chr(ComPort.Register(0, 7)) & Chr(ComPort.Register(0, 8)) & Chr(ComPort.Register(0, 9)) & Chr(ComPort.Register(0, 10)) & Chr(ComPort.Register(0, 11)) & Chr(ComPort.Register(0, 12)) & Chr(ComPort.Register(0, 13)) & Chr(ComPort.Register(0, 14)) & Chr(ComPort.Register(0, 15)) & Chr(ComPort.Register(0, 16)) & Chr(ComPort.Register(0, 17)) & Chr(ComPort.Register(0, 18)) & Chr(ComPort.Register(0, 19))
             Dim ProfileByte19 As String = ProfileByte19_0.Replace(vbNullChar, "").TrimEnd(" ")
@@ -311,6 +318,7 @@ Partial Public Class ReadF4Profile
                 End If
             End While
             If Timeout < MainStartup.TimeoutCount Then ControlMain.CommError = False
+            If ControlMain.CommError Then Exit Try
 
             Dim ProfileByte22_0 As String = Chr(ComPort.Register(0, 0)) & Chr(ComPort.Register(0, 1)) & Chr(ComPort.Register(0, 2)) & Chr(ComPort.Register(0, 3)) & Chr(ComPort.Register(0, 4)) & Chr(ComPort.Register(0, 5)) & Chr(ComPort.Register(0, 6)) & Chr(ComPort.Register(0, 7)) & Chr(ComPort.Register(0, 8)) & Chr(ComPort.Register(0, 9)) & Chr(ComPort.Register(0, 10)) & Chr(ComPort.Register(0, 11)) & Chr(ComPort.Register(0, 12)) & Chr(ComPort.Register(0, 13)) & Chr(ComPort.Register(0, 14)) & Chr(ComPort.Register(0, 15)) & Chr(ComPort.Register(0, 16)) & Chr(ComPort.Register(0, 17)) & Chr(ComPort.Register(0, 18)) & Chr(ComPort.Register(0, 19))
             Dim ProfileByte22 As String = ProfileByte22_0.Replace(vbNullChar, "").TrimEnd(" ")
@@ -346,6 +354,7 @@ Partial Public Class ReadF4Profile
                 End If
             End While
             If Timeout < MainStartup.TimeoutCount Then ControlMain.CommError = False
+            If ControlMain.CommError Then Exit Try
 
             Dim ProfileByte25_0 As String = Chr(ComPort.Register(0, 0)) & Chr(ComPort.Register(0, 1)) & Chr(ComPort.Register(0, 2)) & Chr(ComPort.Register(0, 3)) & Chr(ComPort.Register(0, 4)) & Chr(ComPort.Register(0, 5)) & Chr(ComPort.Register(0, 6)) & Chr(ComPort.Register(0, 7)) & Chr(ComPort.Register(0, 8)) & Chr(ComPort.Register(0, 9)) & Chr(ComPort.Register(0, 10)) & Chr(ComPort.Register(0, 11)) & Chr(ComPort.Register(0, 12)) & Chr(ComPort.Register(0, 13)) & Chr(ComPort.Register(0, 14)) & Chr(ComPort.Register(0, 15)) & Chr(ComPort.Register(0, 16)) & Chr(ComPort.Register(0, 17)) & Chr(ComPort.Register(0, 18)) & Chr(ComPort.Register(0, 19))
             Dim ProfileByte25 As String = ProfileByte25_0.Replace(vbNullChar, "").TrimEnd(" ")
@@ -380,6 +389,7 @@ Partial Public Class ReadF4Profile
                 End If
             End While
             If Timeout < MainStartup.TimeoutCount Then ControlMain.CommError = False
+            If ControlMain.CommError Then Exit Try
 
             Dim ProfileByte28_0 As String = Chr(ComPort.Register(0, 0)) & Chr(ComPort.Register(0, 1)) & Chr(ComPort.Register(0, 2)) & Chr(ComPort.Register(0, 3)) & Chr(ComPort.Register(0, 4)) & Chr(ComPort.Register(0, 5)) & Chr(ComPort.Register(0, 6)) & Chr(ComPort.Register(0, 7)) & Chr(ComPort.Register(0, 8)) & Chr(ComPort.Register(0, 9)) & Chr(ComPort.Register(0, 10)) & Chr(ComPort.Register(0, 11)) & Chr(ComPort.Register(0, 12)) & Chr(ComPort.Register(0, 13)) & Chr(ComPort.Register(0, 14)) & Chr(ComPort.Register(0, 15)) & Chr(ComPort.Register(0, 16)) & Chr(ComPort.Register(0, 17)) & Chr(ComPort.Register(0, 18)) & Chr(ComPort.Register(0, 19))
             Dim ProfileByte28 As String = ProfileByte28_0.Replace(vbNullChar, "").TrimEnd(" ")
@@ -414,6 +424,7 @@ Partial Public Class ReadF4Profile
                 End If
             End While
             If Timeout < MainStartup.TimeoutCount Then ControlMain.CommError = False
+            If ControlMain.CommError Then Exit Try
 
             Dim ProfileByte31_0 As String = Chr(ComPort.Register(0, 0)) & Chr(ComPort.Register(0, 1)) & Chr(ComPort.Register(0, 2)) & Chr(ComPort.Register(0, 3)) & Chr(ComPort.Register(0, 4)) & Chr(ComPort.Register(0, 5)) & Chr(ComPort.Register(0, 6)) & Chr(ComPort.Register(0, 7)) & Chr(ComPort.Register(0, 8)) & Chr(ComPort.Register(0, 9)) & Chr(ComPort.Register(0, 10)) & Chr(ComPort.Register(0, 11)) & Chr(ComPort.Register(0, 12)) & Chr(ComPort.Register(0, 13)) & Chr(ComPort.Register(0, 14)) & Chr(ComPort.Register(0, 15)) & Chr(ComPort.Register(0, 16)) & Chr(ComPort.Register(0, 17)) & Chr(ComPort.Register(0, 18)) & Chr(ComPort.Register(0, 19))
             Dim ProfileByte31 As String = ProfileByte31_0.Replace(vbNullChar, "").TrimEnd(" ")
@@ -448,6 +459,7 @@ Partial Public Class ReadF4Profile
                 End If
             End While
             If Timeout < MainStartup.TimeoutCount Then ControlMain.CommError = False
+            If ControlMain.CommError Then Exit Try
 
             Dim ProfileByte34_0 As String = Chr(ComPort.Register(0, 0)) & Chr(ComPort.Register(0, 1)) & Chr(ComPort.Register(0, 2)) & Chr(ComPort.Register(0, 3)) & Chr(ComPort.Register(0, 4)) & Chr(ComPort.Register(0, 5)) & Chr(ComPort.Register(0, 6)) & Chr(ComPort.Register(0, 7)) & Chr(ComPort.Register(0, 8)) & Chr(ComPort.Register(0, 9)) & Chr(ComPort.Register(0, 10)) & Chr(ComPort.Register(0, 11)) & Chr(ComPort.Register(0, 12)) & Chr(ComPort.Register(0, 13)) & Chr(ComPort.Register(0, 14)) & Chr(ComPort.Register(0, 15)) & Chr(ComPort.Register(0, 16)) & Chr(ComPort.Register(0, 17)) & Chr(ComPort.Register(0, 18)) & Chr(ComPort.Register(0, 19))
             Dim ProfileByte34 As String = ProfileByte34_0.Replace(vbNullChar, "").TrimEnd(" ")
@@ -484,6 +496,7 @@ Partial Public Class ReadF4Profile
                 End If
             End While
             If Timeout < MainStartup.TimeoutCount Then ControlMain.CommError = False
+            If ControlMain.CommError Then Exit Try
 
             Dim ProfileByte37_0 As String = Chr(ComPort.Register(0, 0)) & Chr(ComPort.Register(0, 1)) & Chr(ComPort.Register(0, 2)) & Chr(ComPort.Register(0, 3)) & Chr(ComPort.Register(0, 4)) & Chr(ComPort.Register(0, 5)) & Chr(ComPort.Register(0, 6)) & Chr(ComPort.Register(0, 7)) & Chr(ComPort.Register(0, 8)) & Chr(ComPort.Register(0, 9)) & Chr(ComPort.Register(0, 10)) & Chr(ComPort.Register(0, 11)) & Chr(ComPort.Register(0, 12)) & Chr(ComPort.Register(0, 13)) & Chr(ComPort.Register(0, 14)) & Chr(ComPort.Register(0, 15)) & Chr(ComPort.Register(0, 16)) & Chr(ComPort.Register(0, 17)) & Chr(ComPort.Register(0, 18)) & Chr(ComPort.Register(0, 19))
             Dim ProfileByte37 As String = ProfileByte37_0.Replace(vbNullChar, "").TrimEnd(" ")
@@ -519,6 +532,7 @@ Partial Public Class ReadF4Profile
                 End If
             End While
             If Timeout < MainStartup.TimeoutCount Then ControlMain.CommError = False
+            If ControlMain.CommError Then Exit Try
 
             ' Profile 40 is registers 0 to 19, the whole of this short block, array index 39.
             Dim ProfileByte40_0 As String = Chr(ComPort.Register(0, 0)) & Chr(ComPort.Register(0, 1)) & Chr(ComPort.Register(0, 2)) & Chr(ComPort.Register(0, 3)) & Chr(ComPort.Register(0, 4)) & Chr(ComPort.Register(0, 5)) & Chr(ComPort.Register(0, 6)) & Chr(ComPort.Register(0, 7)) & Chr(ComPort.Register(0, 8)) & Chr(ComPort.Register(0, 9)) & Chr(ComPort.Register(0, 10)) & Chr(ComPort.Register(0, 11)) & Chr(ComPort.Register(0, 12)) & Chr(ComPort.Register(0, 13)) & Chr(ComPort.Register(0, 14)) & Chr(ComPort.Register(0, 15)) & Chr(ComPort.Register(0, 16)) & Chr(ComPort.Register(0, 17)) & Chr(ComPort.Register(0, 18)) & Chr(ComPort.Register(0, 19))
@@ -537,10 +551,13 @@ Partial Public Class ReadF4Profile
                 ' are skipped as well as blank ones.
                 If Not ControlMain.ProfileNameArray(Indx) = "" Then ControlMain.ProfileCmBx.Items.Add(ControlMain.ProfileNameArray(Indx).ToString)
             Next
-            ' Reached only after a full pass without an exception; the empty Catch skips this
-            ' line.
+            ' Reached only after a full pass without an exception or timeout; the Finally block
+            ' also clears the flag on the other paths.
             MainStartup.PauseSerialComPort = False
         Catch xmsg As Exception
+            MessageBox.Show(xmsg.Message)
+        Finally
+            MainStartup.PauseSerialComPort = False
         End Try
     End Sub
 
