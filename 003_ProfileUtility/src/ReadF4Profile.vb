@@ -85,6 +85,8 @@ Partial Public Class ReadF4Profile
                 End If
             Next
         Catch
+        Finally
+            PauseSerialComPort = False
         End Try
 
     End Sub
