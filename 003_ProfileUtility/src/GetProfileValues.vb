@@ -1156,10 +1156,10 @@ Partial Public Class GetProfileValues
                     End If
                 Else
                     MsgBox("Open Connection Error, Check Network Cable, F4T and PC addresses should be on the same Network. Stored F4T will not be activated.")
-                    MainStartup.DataGridView1.Rows(0).Cells("F4tName").Value = MenuMgrTemp.MonitorTabName
-                    MainStartup.DataGridView1.Rows(0).Cells("NetworkAddress").Value = "Off Line"
-                    MainStartup.DataGridView1.Rows(0).Cells("NetworkAddress").Style.ForeColor = Color.Red
-                    MainStartup.DataGridView1.Rows(0).Cells("Enabled").Value = False
+                    MainStartup.DataGridView1.Rows(rowNumber).Cells("F4tName").Value = MenuMgrTemp.MonitorTabName
+                    MainStartup.DataGridView1.Rows(rowNumber).Cells("NetworkAddress").Value = "Off Line"
+                    MainStartup.DataGridView1.Rows(rowNumber).Cells("NetworkAddress").Style.ForeColor = Color.Red
+                    MainStartup.DataGridView1.Rows(rowNumber).Cells("Enabled").Value = False
                 End If
 
                 '-----------------------------------------'
