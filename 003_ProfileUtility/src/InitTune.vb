@@ -108,8 +108,8 @@ Public Class InitTune
             ' "6" to "C" give the cascade mixes named on each case. "5" and any other value fall
             ' to Case Else, which leaves every panel hidden. These titles are built from zone
             ' names. So they match the exact-text tests in the reads below only if a zone name
-            ' happens to make them so, except that the loop 1 read also accepts a title ending
-            ' in " Control Loop".
+            ' happens to make them so, except that the loop 1 and loop 2 reads also accept a title
+            ' ending in " Control Loop".
             Select Case SetupInfoTemp.F4TConfig
                 Case "1" '1 Control Loop
 
@@ -502,9 +502,10 @@ SecondForm:
             ' While Cascade1Used is set, panel 2 is routed differently. A title of "Control Loop
             ' 1" reads ControlActionAddr1. Any other title reads CascadeControlActionAddr2.
             If Not ControlMain.Cascade1Used Then
-                If Tune.PIDGrpBx2.Text = "Control Loop 2" Then
-                    ' Without cascade 1, the exact title "Control Loop 2" reads
-                    ' ControlActionAddr2. Any other title reads the cascade address for loop 2.
+                If Tune.PIDGrpBx2.Text = "Control Loop 2" OrElse Tune.PIDGrpBx2.Text.EndsWith(" Control Loop", StringComparison.Ordinal) Then
+                    ' Without cascade 1, the title "Control Loop 2" or one ending in " Control
+                    ' Loop" reads ControlActionAddr2. Any other title reads the cascade address
+                    ' for loop 2.
                     ComPort.ReadHoldingRegisters(0, NetworkAddr, ControlMain.ControlActionAddr2, 1, 500)
                 Else
                     ComPort.ReadHoldingRegisters(0, NetworkAddr, ControlMain.CascadeControlActionAddr2, 1, 500)
@@ -529,7 +530,9 @@ SecondForm:
                 End If
             End While
             Dim tmp2 As Short
-            tmp2 = ComPort.Register(0, 0)
+            If Not ControlMain.CommError Then
+                tmp2 = ComPort.Register(0, 0)
+            End If
             'STATUS
             '20-PID, 36-ON OFF, 62-Disabled, 13 -Auto Tune
             Select Case tmp2
@@ -605,7 +608,9 @@ SecondForm:
                 End If
             End While
             Dim tmp3 As Short
-            tmp3 = ComPort.Register(0, 0)
+            If Not ControlMain.CommError Then
+                tmp3 = ComPort.Register(0, 0)
+            End If
             'STATUS
             '20-PID, 36-ON OFF, 62-Disabled, 13 -Auto Tune
             Select Case tmp3
@@ -650,7 +655,9 @@ SecondForm:
                 End If
             End While
             Dim tmp4 As Short
-            tmp4 = ComPort.Register(0, 0)
+            If Not ControlMain.CommError Then
+                tmp4 = ComPort.Register(0, 0)
+            End If
 
             Select Case tmp4
                 ' The same status mapping as the other loops applies: 62 disables both, 20 enables
