@@ -551,8 +551,8 @@ Partial Public Class FastChart
                 SelectForm.Used(ControlNumber.ToString, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
                 Chart1.ChartAreas(0).AxisX.IntervalType = DataVisualization.Charting.DateTimeIntervalType.Auto
                 ' NaN limits return the X axis to automatic range, so it follows new points again.
-                Chart1.ChartAreas(0).AxisX.Maximum = Convert.ToDouble("NaN")
-                Chart1.ChartAreas(0).AxisX.Minimum = Convert.ToDouble("NaN")
+                Chart1.ChartAreas(0).AxisX.Maximum = Double.NaN
+                Chart1.ChartAreas(0).AxisX.Minimum = Double.NaN
                 PauseBtn.Show()
                 PlayBtn.Hide()
                 GraphStatLbl.Text = "Trending"
@@ -682,11 +682,11 @@ Partial Public Class FastChart
                 ' limits cleared. With fixed limits, the axis keeps MaxYAxisValue and
                 ' MinYAxisValue.
                 If SetupInfoTemp.YFastaxisMaxL = "NaN" And SetupInfoTemp.YFastaxisMinL = "NaN" Then
-                    Chart1.ChartAreas(0).AxisY.Minimum = Convert.ToDouble("NaN")
-                    Chart1.ChartAreas(0).AxisY.Maximum = Convert.ToDouble("NaN")
+                    Chart1.ChartAreas(0).AxisY.Minimum = Double.NaN
+                    Chart1.ChartAreas(0).AxisY.Maximum = Double.NaN
                     Chart1.ChartAreas(0).AxisY.ScaleView.ZoomReset()
                     Chart1.ChartAreas(0).AxisY.IsStartedFromZero = False
-                    Chart1.ChartAreas(0).AxisY.ScaleView.Zoom("NaN", "NaN")
+                    Chart1.ChartAreas(0).AxisY.ScaleView.Zoom(Double.NaN, Double.NaN)
                     MaxYAxisValue = 0 ' resets the values for the zoom function
                     MinYAxisValue = 0
                     LAutoScaleLbl.Text = "Left Auto Scale On"
@@ -938,8 +938,8 @@ Partial Public Class FastChart
                     GraphStatLbl.BackColor = Color.Lime
                     GraphMode = 1
                     Chart1.ChartAreas(0).AxisX.IntervalType = DataVisualization.Charting.DateTimeIntervalType.Auto
-                    Chart1.ChartAreas(0).AxisX.Maximum = Convert.ToDouble("NaN")
-                    Chart1.ChartAreas(0).AxisX.Minimum = Convert.ToDouble("NaN")
+                    Chart1.ChartAreas(0).AxisX.Maximum = Double.NaN
+                    Chart1.ChartAreas(0).AxisX.Minimum = Double.NaN
                 Else
 
                     TrendMode.Text = "Trend In" & Chr(13) & Chr(10) & "Continuous" & Chr(13) & Chr(10) & "Mode"

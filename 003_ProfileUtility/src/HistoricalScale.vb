@@ -107,7 +107,7 @@ Public Class HistoricalScale
 
         Try
             state = DataView1.Chart1.ChartAreas(0).AxisY.Minimum
-            DataView1.Chart1.ChartAreas(0).AxisX.Maximum = Convert.ToDouble("NaN")
+            DataView1.Chart1.ChartAreas(0).AxisX.Maximum = Double.NaN
             DataView1.Chart1.ChartAreas(0).AxisX.IntervalType = DataVisualization.Charting.DateTimeIntervalType.Auto
             ' Unchecking marks the left axis as manual; the CheckedChanged handler only acts on a
             ' checked box, so this leaves the axis untouched. It is skipped if any line above
@@ -138,12 +138,12 @@ Public Class HistoricalScale
                     ' the range fit the data instead of being anchored at zero. Unchecking changes
                     ' nothing on the chart.
                     If Me.LeftScaleCkBx.Checked = True Then
-                        DataView1.Chart1.ChartAreas(0).AxisY.Minimum = Convert.ToDouble("NaN")
-                        DataView1.Chart1.ChartAreas(0).AxisY.Maximum = Convert.ToDouble("NaN")
+                        DataView1.Chart1.ChartAreas(0).AxisY.Minimum = Double.NaN
+                        DataView1.Chart1.ChartAreas(0).AxisY.Maximum = Double.NaN
                         DataView1.Chart1.ChartAreas(0).AxisY.ScaleView.ZoomReset()
                         DataView1.Chart1.ChartAreas(0).AxisY.IsStartedFromZero = False
                         DataView1.Chart1.ChartAreas(0).RecalculateAxesScale()
-                        DataView1.Chart1.ChartAreas(0).AxisY.ScaleView.Zoom(CDbl("NaN"), CDbl("NaN"))
+                        DataView1.Chart1.ChartAreas(0).AxisY.ScaleView.Zoom(Double.NaN, Double.NaN)
                     End If
                 End If
             End If
@@ -156,12 +156,12 @@ Public Class HistoricalScale
             If IsLoaded Then
                 If Me.Text <> "DataView" And Me.Text <> "" Then
                     If Me.RightScaleCkBx.Checked = True Then
-                        DataView1.Chart1.ChartAreas(0).AxisY2.Minimum = Convert.ToDouble("NaN")
-                        DataView1.Chart1.ChartAreas(0).AxisY2.Maximum = Convert.ToDouble("NaN")
+                        DataView1.Chart1.ChartAreas(0).AxisY2.Minimum = Double.NaN
+                        DataView1.Chart1.ChartAreas(0).AxisY2.Maximum = Double.NaN
                         DataView1.Chart1.ChartAreas(0).AxisY2.ScaleView.ZoomReset()
                         DataView1.Chart1.ChartAreas(0).AxisY2.IsStartedFromZero = False
                         DataView1.Chart1.ChartAreas(0).RecalculateAxesScale()
-                        DataView1.Chart1.ChartAreas(0).AxisY2.ScaleView.Zoom(CDbl("NaN"), CDbl("NaN"))
+                        DataView1.Chart1.ChartAreas(0).AxisY2.ScaleView.Zoom(Double.NaN, Double.NaN)
                     End If
                 End If
             End If
@@ -284,7 +284,7 @@ Public Class HistoricalScale
         Try
             state = DataView1.Chart1.ChartAreas(0).AxisY2.Minimum
 
-            DataView1.Chart1.ChartAreas(0).AxisX.Maximum = Convert.ToDouble("NaN")
+            DataView1.Chart1.ChartAreas(0).AxisX.Maximum = Double.NaN
             DataView1.Chart1.ChartAreas(0).AxisX.IntervalType = DataVisualization.Charting.DateTimeIntervalType.Auto
             Me.RightScaleCkBx.Checked = False
         Catch

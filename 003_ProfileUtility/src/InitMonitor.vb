@@ -272,17 +272,17 @@ Public Class InitMonitor
         If MainStartup.Menus.MYaxisMaxL IsNot Nothing Then
             MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY.Maximum = Convert.ToDouble(MainStartup.Menus.MYaxisMaxL)
         Else
-            MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY.Maximum = Convert.ToDouble("NaN")
+            MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY.Maximum = Double.NaN
         End If
         If MainStartup.Menus.MYaxisMinR IsNot Nothing Then
             MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY2.Minimum = Convert.ToDouble(MainStartup.Menus.MYaxisMinR)
         Else
-            MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY2.Minimum = Convert.ToDouble("NaN")
+            MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY2.Minimum = Double.NaN
         End If
         If MainStartup.Menus.MYaxisMaxR IsNot Nothing Then
             MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY2.Maximum = Convert.ToDouble(MainStartup.Menus.MYaxisMaxR)
         Else
-            MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY2.Maximum = Convert.ToDouble("NaN")
+            MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY2.Maximum = Double.NaN
         End If
         ' Without this, automatic scaling stretches each Y axis to include 0. Readings of 180 to
         ' 220 would then be squeezed into a 0 to 220 range.
@@ -303,13 +303,13 @@ Public Class InitMonitor
         ' stays off. A Nothing bound compares as an empty string here, so it does not throw, but
         ' it also does not match.
         If MainStartup.Menus.MYaxisMaxR = "NaN" And MainStartup.Menus.MYaxisMinR = "NaN" Then
-            MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY2.Minimum = Convert.ToDouble("NaN")
-            MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY2.Maximum = Convert.ToDouble("NaN")
+            MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY2.Minimum = Double.NaN
+            MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY2.Maximum = Double.NaN
             ' ZoomReset drops any earlier zoom on this axis, so the view follows the automatic
             ' range.
             MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY2.ScaleView.ZoomReset()
             MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY2.IsStartedFromZero = False
-            MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY2.ScaleView.Zoom("NaN", "NaN")
+            MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY2.ScaleView.Zoom(Double.NaN, Double.NaN)
             MainStartup.Monitor1.RAutoScaleLbl.Text = "Right Auto Scale On"
             MainStartup.Monitor1.RAutoScaleLbl.ForeColor = Color.Green
             ' The unit suffix is added only once. If the stored right title already holds a degree
@@ -330,11 +330,11 @@ Public Class InitMonitor
         ' Same test for the left axis. Only when both left bounds read "NaN" does the left side
         ' switch to automatic scaling and get a unit title.
         If MainStartup.Menus.MYaxisMaxL = "NaN" And MainStartup.Menus.MYaxisMinL = "NaN" Then
-            MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY.Minimum = Convert.ToDouble("NaN")
-            MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY.Maximum = Convert.ToDouble("NaN")
+            MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY.Minimum = Double.NaN
+            MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY.Maximum = Double.NaN
             MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY.ScaleView.ZoomReset()
             MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY.IsStartedFromZero = False
-            MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY.ScaleView.Zoom("NaN", "NaN")
+            MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY.ScaleView.Zoom(Double.NaN, Double.NaN)
             ' These shared values are reset to 0 only on the left auto-scale path; the right path
             ' leaves them as they were.
             MonitorChart.MaxYAxisValue = 0

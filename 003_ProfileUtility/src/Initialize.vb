@@ -140,10 +140,10 @@ Public Class Initialize
         End If
 
         If SetupInfoTemp.YFastaxisMaxL = "NaN" And SetupInfoTemp.YFastaxisMinL = "NaN" Then
-            FastChart.Chart1.ChartAreas(0).AxisY.Minimum = System.Convert.ToDouble("NaN")
-            FastChart.Chart1.ChartAreas(0).AxisY.Maximum = System.Convert.ToDouble("NaN")
+            FastChart.Chart1.ChartAreas(0).AxisY.Minimum = Double.NaN
+            FastChart.Chart1.ChartAreas(0).AxisY.Maximum = Double.NaN
             FastChart.Chart1.ChartAreas(0).AxisY.IsStartedFromZero = False
-            FastChart.Chart1.ChartAreas(0).AxisY.ScaleView.Zoom(CDbl("NaN"), CDbl("NaN"))
+            FastChart.Chart1.ChartAreas(0).AxisY.ScaleView.Zoom(Double.NaN, Double.NaN)
             FastChart.MaxYAxisValue = 0
             FastChart.MinYAxisValue = 0
             FastChart.LAutoScaleLbl.Text = "Left Auto Scale On"

@@ -300,10 +300,10 @@ Public Class MonitorChart
         ' STEP 1: COMPLETE RESET - Clear chart and make it suitable for mode switch
 
         ' 1. CLEAR EVERYTHING FIRST
-        Chart1.ChartAreas(0).AxisX.Maximum = Convert.ToDouble("NaN")
+        Chart1.ChartAreas(0).AxisX.Maximum = Double.NaN
         dataBuffer.Clear()
         ClearAllSeriesPoints()
-        Chart1.ChartAreas(0).AxisX.Maximum = Convert.ToDouble("NaN")
+        Chart1.ChartAreas(0).AxisX.Maximum = Double.NaN
         GraphStatLbl.Text = "Trending"
         GraphStatLbl.BackColor = Color.Lime
         ' CLEAR MOUSEVALUE LABELS

@@ -92,7 +92,7 @@ Public Class SetProfileGraph
             End If
             
             'added to set x-axis auto
-            MainControl.Chart1.ChartAreas(0).AxisX.Maximum = Convert.ToDouble("NaN")
+            MainControl.Chart1.ChartAreas(0).AxisX.Maximum = Double.NaN
             MainControl.GraphStatLbl.Text = "Trending"
             MainControl.GraphStatLbl.BackColor = Color.Lime
             ' The mouse readouts show "----" until the next cursor reading replaces them.

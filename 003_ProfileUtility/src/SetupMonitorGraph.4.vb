@@ -380,7 +380,7 @@ Partial Public Class SetupMonitorGraph
                     ' With this False, the automatic range fits the data rather than always
                     ' including zero.
                     Monitor1.Chart1.ChartAreas(0).AxisY.IsStartedFromZero = False
-                    Monitor1.Chart1.ChartAreas(0).AxisY.ScaleView.Zoom("NaN", "NaN")
+                    Monitor1.Chart1.ChartAreas(0).AxisY.ScaleView.Zoom(Double.NaN, Double.NaN)
                     ' The saved limits are set to "NaN" too, so reapplying them keeps auto-scale
                     ' rather than restoring the old fixed range.
                     Menus.YaxisMaxL = "NaN"
@@ -411,7 +411,7 @@ Partial Public Class SetupMonitorGraph
                     Monitor1.Chart1.ChartAreas(0).AxisY2.Maximum = "NaN"
                     Monitor1.Chart1.ChartAreas(0).AxisY2.ScaleView.ZoomReset()
                     Monitor1.Chart1.ChartAreas(0).AxisY2.IsStartedFromZero = False
-                    Monitor1.Chart1.ChartAreas(0).AxisY2.ScaleView.Zoom("NaN", "NaN")
+                    Monitor1.Chart1.ChartAreas(0).AxisY2.ScaleView.Zoom(Double.NaN, Double.NaN)
                     Menus.YaxisMaxR = "NaN"
                     Menus.YaxisMinR = "NaN"
                     Monitor1.RAutoScaleLbl.Text = "Right Auto Scale On"

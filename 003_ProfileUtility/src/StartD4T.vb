@@ -20,7 +20,7 @@ Public Class StartD4T
         ' the range follows new points. The X Minimum is not touched here and keeps whatever value
         ' it had.
         MainStartup.Monitor1.Chart1.ChartAreas(0).AxisX.IntervalType = DateTimeIntervalType.Auto
-        MainStartup.Monitor1.Chart1.ChartAreas(0).AxisX.Maximum = Convert.ToDouble("NaN")
+        MainStartup.Monitor1.Chart1.ChartAreas(0).AxisX.Maximum = Double.NaN
 
         ' Each of the 24 blocks below follows one pattern. The D4TEnable flag decides whether the
         ' channel's row appears on the setup screen at all, and the AinPenCkBx flag decides
@@ -811,8 +811,8 @@ Public Class StartD4T
         ' NaN for both Minimum and Maximum returns the left Y axis to an automatic range. Only
         ' AxisY of the first chart area is reset; AxisY2 and any other chart area keep their
         ' settings.
-        MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY.Minimum = Convert.ToDouble("NaN")
-        MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY.Maximum = Convert.ToDouble("NaN")
+        MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY.Minimum = Double.NaN
+        MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY.Maximum = Double.NaN
         ' The zoom state is dropped first so that a zoom made earlier does not keep hiding part of
         ' the new automatic range.
         MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY.ScaleView.ZoomReset()
@@ -821,7 +821,7 @@ Public Class StartD4T
         ' band rather than running from 0 to 420.
         MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY.IsStartedFromZero = False
         ' Both view ends are NaN, so no fixed view window is left on the left axis.
-        MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY.ScaleView.Zoom(CDbl("NaN"), CDbl("NaN"))
+        MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY.ScaleView.Zoom(Double.NaN, Double.NaN)
         ' The stored limits are written as the text NaN to match the values just put on the axis,
         ' so the menu state and the chart agree that the left axis is automatic.
         MainStartup.Menus.YaxisMaxL = "NaN"

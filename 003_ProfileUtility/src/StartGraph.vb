@@ -50,7 +50,7 @@ Public Class StartGraph
             ControlMain.Chart1.ChartAreas(0).AxisX.IntervalType = DateTimeIntervalType.Number
             ' With IntervalType set to Number, X values are treated as plain numbers rather than
             ' dates. NaN on Maximum lets the chart work out the X maximum from the data.
-            ControlMain.Chart1.ChartAreas(0).AxisX.Maximum = Convert.ToDouble("NaN")
+            ControlMain.Chart1.ChartAreas(0).AxisX.Maximum = Double.NaN
 
             ' InputScale 0 to 3 sets the number of decimals on both Y axes; for example, 2 shows
             ' 12.5 as 12.50. Any other value leaves the previous format in place.
@@ -1188,7 +1188,7 @@ Public Class StartGraph
                 ' These are applied again after SwitchGraphMode(0), so the X axis ends numeric
                 ' with an automatic maximum whatever that call left.
                 ControlMain.Chart1.ChartAreas(0).AxisX.IntervalType = DateTimeIntervalType.Number
-                ControlMain.Chart1.ChartAreas(0).AxisX.Maximum = Convert.ToDouble("NaN")
+                ControlMain.Chart1.ChartAreas(0).AxisX.Maximum = Double.NaN
             End If
 
             ' Channel numbers 1 to 9 mark the profile as used. Nothing here sets ProfileUsed back
@@ -1293,11 +1293,11 @@ Public Class StartGraph
             ' 500 range just above, returning the left axis to automatic scaling. If one bound is
             ' "NaN" and the other is a number, this branch is not entered.
             If SetupInfoTemp.YaxisMaxL = "NaN" And SetupInfoTemp.YaxisMinL = "NaN" Then
-                ControlMain.Chart1.ChartAreas(0).AxisY.Minimum = Convert.ToDouble("NaN")
-                ControlMain.Chart1.ChartAreas(0).AxisY.Maximum = Convert.ToDouble("NaN")
+                ControlMain.Chart1.ChartAreas(0).AxisY.Minimum = Double.NaN
+                ControlMain.Chart1.ChartAreas(0).AxisY.Maximum = Double.NaN
                 ControlMain.Chart1.ChartAreas(0).AxisY.IsStartedFromZero = False
 
-                ControlMain.Chart1.ChartAreas(0).AxisY.ScaleView.Zoom(CDbl("NaN"), CDbl("NaN"))
+                ControlMain.Chart1.ChartAreas(0).AxisY.ScaleView.Zoom(Double.NaN, Double.NaN)
 
                 ' The stored left-axis extremes restart at 0 whenever left auto scaling is chosen
                 ' here.
@@ -1310,11 +1310,11 @@ Public Class StartGraph
 
             ' The same rule applies to the right axis: both strings must be exactly "NaN".
             If SetupInfoTemp.YaxisMaxR = "NaN" And SetupInfoTemp.YaxisMinR = "NaN" Then
-                ControlMain.Chart1.ChartAreas(0).AxisY2.Minimum = Convert.ToDouble("NaN")
-                ControlMain.Chart1.ChartAreas(0).AxisY2.Maximum = Convert.ToDouble("NaN")
+                ControlMain.Chart1.ChartAreas(0).AxisY2.Minimum = Double.NaN
+                ControlMain.Chart1.ChartAreas(0).AxisY2.Maximum = Double.NaN
                 ControlMain.Chart1.ChartAreas(0).AxisY2.IsStartedFromZero = False
 
-                ControlMain.Chart1.ChartAreas(0).AxisY2.ScaleView.Zoom(CDbl("NaN"), CDbl("NaN"))
+                ControlMain.Chart1.ChartAreas(0).AxisY2.ScaleView.Zoom(Double.NaN, Double.NaN)
 
                 ControlMain.RAutoScaleLbl.Text = "Right Auto Scale On"
                 ControlMain.RAutoScaleLbl.ForeColor = Color.Green
