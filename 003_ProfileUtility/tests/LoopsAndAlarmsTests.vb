@@ -89,6 +89,25 @@ Public Class LoopsAndAlarmsTests
     End Sub
 
     <Fact>
+    Public Sub TuneEnablesEachPlainLoopsBandsFromItsControlAction()
+        Dim Port = Station()
+        Try
+            ' Zone-named plain loops: their control action, not the cascade blocks' (4014, 4214).
+            WriteRegister(Port, 2816, 62)        ' loop 1 off: neither band
+            WriteRegister(Port, 4014, 13)
+            WriteRegister(Port, 2976, 20)        ' loop 2 cool only
+            WriteRegister(Port, 4214, 13)
+            MainStartup.ControlMain1.CommError = False
+            MainMenuTests.Answering(Sub() Call New Main1 With {.Name = "ControlMain1"}.TuningMenuItem.PerformClick())
+            Assert.Equal({False, False}, {Forms.Itune1.HeatPBBtn1.Enabled, Forms.Itune1.CoolPBBtn1.Enabled})
+            Assert.Equal({False, True}, {Forms.Itune1.HeatPBBtn2.Enabled, Forms.Itune1.CoolPBBtn2.Enabled})
+        Finally
+            If Not Forms.Itune1.IsDisposed Then Forms.Itune1.Dispose()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PMLimitWindowStatusFollowsTheDeviceWhileOpen()
         Dim Port = Station()
         Dim Panel = MainStartup.ControlMain1
