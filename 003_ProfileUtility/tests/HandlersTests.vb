@@ -191,6 +191,24 @@ Public Class StationSetupHandlerTests
     End Sub
 
     <Fact>
+    Public Sub MonitorChartWithUnsetBoundsScalesItselfUnderAnotherCulture()
+        Dim Culture = Threading.Thread.CurrentThread.CurrentCulture
+        Dim Menus = MainStartup.Menus
+        Dim Bounds = {Menus.MYaxisMinL, Menus.MYaxisMaxL, Menus.MYaxisMinR, Menus.MYaxisMaxR}
+        Menus.MYaxisMinL = Nothing : Menus.MYaxisMaxL = Nothing : Menus.MYaxisMinR = Nothing : Menus.MYaxisMaxR = Nothing
+        Try
+            ' Russian writes not-a-number as "не число".
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ru-RU")
+            InitMonitor.Graph(MainStartup.Monitor1)
+            Dim Area = MainStartup.Monitor1.Chart1.ChartAreas(0)
+            Assert.Equal({Double.NaN, Double.NaN, Double.NaN, Double.NaN}, {Area.AxisY.Minimum, Area.AxisY.Maximum, Area.AxisY2.Minimum, Area.AxisY2.Maximum})
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Culture
+            Menus.MYaxisMinL = Bounds(0) : Menus.MYaxisMaxL = Bounds(1) : Menus.MYaxisMinR = Bounds(2) : Menus.MYaxisMaxR = Bounds(3)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CommsNetworkAddressTakesADecimalAsOutOfRange()
         Dim Window As New Comms
         Dim Typer As New Timer With {.Interval = 100}
