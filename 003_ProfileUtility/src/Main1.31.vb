@@ -35,11 +35,12 @@ Partial Public Class Main1
     Private Sub SPBtn1_Click(sender As Object, e As EventArgs) Handles SPBtn1.Click
 
 
-        ' The Catch is empty, so any exception, including a CShort overflow or a COM error from
-        ' ComPort, ends the click silently without an audit entry.
+        ' The Catch reports any exception, including a CShort overflow or a COM error from
+        ' ComPort, and ends the click without an audit entry.
         Try
             Dim newSP As Single
             Dim TempS1 As Long
+            Dim SP1Written As Boolean
 
 
             SelectForm.Used(Me.Name, Me, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, Filename,
@@ -102,6 +103,7 @@ Partial Public Class Main1
                     ' The read back happens only when the write returned result 0, so the display
                     ' shows what the controller holds rather than what was typed.
                     If ComPort.GetResult(0) = 0 Then
+                        SP1Written = True
                         ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr,
                                                SetPoint1Addr, 2, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
@@ -140,6 +142,7 @@ Partial Public Class Main1
                     End If
 
                     If ComPort.GetResult(0) = 0 Then
+                        SP1Written = True
                         ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr,
                                               ManualPwrAddr1, 2, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
@@ -165,7 +168,7 @@ Partial Public Class Main1
                 ' Channel numbers 1 to 3 use one 16-bit register, so the value is scaled to an
                 ' integer. With F4Divisor1 = 10, typing 72.5 writes 725. CShort rounds halves to
                 ' even and throws OverflowException outside -32768 to 32767 (3300 at a divisor of
-                ' 10 gives 33000). The Catch swallows that exception, so nothing is sent and no
+                ' 10 gives 33000). The Catch reports that exception, so nothing is sent and no
                 ' audit entry is written.
                 ComPort.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, 300, MainStartup.UpdateRate0)
                 ComPort.set_Register(0, 0, CShort(newSP * F4Divisor1))
@@ -184,6 +187,7 @@ Partial Public Class Main1
                 End If
 
                 If ComPort.GetResult(0) = 0 Then
+                    SP1Written = True
                     ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 300, 1, MainStartup.UpdateRate0)
 
                     ComPort.UpdateOnce(0)
@@ -225,7 +229,21 @@ Partial Public Class Main1
                     End If
 
                     If ComPort.GetResult(0) = 0 Then
-
+                        SP1Written = True
+                        ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr,
+                                               SetPoint1Addr + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
+                        ComPort.UpdateOnce(0)
+                        TempS1 = 0
+                        Do While ComPort.IsBusy(0) And TempS1 < MainStartup.TimeoutCount And CommError = False
+                            TempS1 = TempS1 + 1
+                            If TempS1 = MainStartup.TimeoutCount Then
+                                MessageBox.Show("88-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
+                                CommError = True
+                            End If
+                        Loop
+                        If TempS1 < MainStartup.TimeoutCount Then
+                            CommError = False
+                        End If
 
                         Control.ClosedLoopSP1.Text = String.Format("{0:0.0}", ComPort.get_Float(0, 0)) + SetupInfoTemp.Unit1
                         ControlSP1 = Control.ClosedLoopSP1.Text
@@ -248,6 +266,7 @@ Partial Public Class Main1
                     End If
 
                     If ComPort.GetResult(0) = 0 Then
+                        SP1Written = True
                         ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr,
                                               ManualPwrAddr1 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
@@ -268,14 +287,17 @@ Partial Public Class Main1
                     End If
                 End If
             End If
-            ' This is reached from every branch once a value was entered; cancelled entries exit
-            ' earlier and leave no audit row.
-            AddAudit.Controller(Me, TempValue, SP1Value.Text, "Changed Setpoint 1", SetupInfoTemp, DataLogSettingsTemp)
+            ' An audit row is written only when the controller accepted the write; cancelled entries
+            ' exit earlier and leave no audit row.
+            If SP1Written Then
+                AddAudit.Controller(Me, TempValue, Control.ClosedLoopSP1.Text, "Changed Setpoint 1", SetupInfoTemp, DataLogSettingsTemp)
+            End If
             ' The keypad is disposed on both normal exits: the cancel path above and here.
             Keyboard1.Dispose()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            Keyboard1.Dispose()
         End Try
     End Sub
 
@@ -360,9 +382,9 @@ Partial Public Class Main1
                     End If
 
                     If ComPort.GetResult(0) = 0 Then
-                        ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr,
+                        ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr,
                                                       ManualPwrAddr2 + RuiOffset, 2, MainStartup.UpdateRate0)
-                        ComPort.set_Float(0, 0, newSP)
+                        ComPort.UpdateOnce(0)
                         TempS1 = 0
                         Do While ComPort.IsBusy(0) And TempS1 < MainStartup.TimeoutCount And CommError = False
                             TempS1 = TempS1 + 1
@@ -477,9 +499,9 @@ Partial Public Class Main1
                     End If
 
                     If ComPort.GetResult(0) = 0 Then
-                        ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr,
+                        ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr,
                                                       ManualPwrAddr2 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
-                        ComPort.set_Float(0, 0, newSP)
+                        ComPort.UpdateOnce(0)
                         TempS1 = 0
                         Do While ComPort.IsBusy(0) And TempS1 < MainStartup.TimeoutCount And CommError = False
                             TempS1 = TempS1 + 1
@@ -501,7 +523,8 @@ Partial Public Class Main1
             Keyboard1.Dispose()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            Keyboard1.Dispose()
         End Try
     End Sub
 
