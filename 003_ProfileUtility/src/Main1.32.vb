@@ -116,9 +116,9 @@ Partial Public Class Main1
                     End If
                 End If
 
-                ' The audit entry is written whenever the keypad returned text, whether or not the
+                ' The audit entry is written whenever the keypad returned a number, whether or not the
                 ' write or read-back succeeded.
-                AddAudit.Controller(Me, TempValue, SP3Value.Text, "Changed Setpoint 3", SetupInfoTemp, DataLogSettingsTemp)
+                AddAudit.Controller(Me, TempValue, Keyboard1.Display1.Text, "Changed Setpoint 3", SetupInfoTemp, DataLogSettingsTemp)
                 ' Keyboard1 is disposed on both the empty and non-empty paths once the entry has
                 ' been handled.
                 Keyboard1.Dispose()
@@ -212,8 +212,8 @@ Partial Public Class Main1
                     End If
                 End If
 
-                ' Logged whenever text was entered, independent of the communication result.
-                AddAudit.Controller(Me, TempValue, SP4Value.Text, "Changed Setpoint 4", SetupInfoTemp, DataLogSettingsTemp)
+                ' Logged whenever a number was entered, independent of the communication result.
+                AddAudit.Controller(Me, TempValue, Keyboard1.Display1.Text, "Changed Setpoint 4", SetupInfoTemp, DataLogSettingsTemp)
                 Keyboard1.Dispose()
             End If
         Catch ex As Exception
