@@ -311,6 +311,7 @@ Partial Public Class Main1
             Dim newSP As Single
             Dim TempS1 As Long
             Dim RuiOffset As Int32
+            Dim SP2Written As Boolean
             SelectForm.Used(Me.Name, Me, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, Filename,
                             Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms,
                             ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
@@ -346,6 +347,7 @@ Partial Public Class Main1
                     End If
 
                     If ComPort.GetResult(0) = 0 Then
+                        SP2Written = True
                         ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr,
                                                    SetPoint2Addr + RuiOffset, 2, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
@@ -382,6 +384,7 @@ Partial Public Class Main1
                     End If
 
                     If ComPort.GetResult(0) = 0 Then
+                        SP2Written = True
                         ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr,
                                                       ManualPwrAddr2 + RuiOffset, 2, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
@@ -424,6 +427,7 @@ Partial Public Class Main1
                 End If
 
                 If ComPort.GetResult(0) = 0 Then
+                    SP2Written = True
                     ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 319, 1, MainStartup.UpdateRate0)
 
                     ComPort.UpdateOnce(0)
@@ -463,6 +467,7 @@ Partial Public Class Main1
                     End If
 
                     If ComPort.GetResult(0) = 0 Then
+                        SP2Written = True
                         ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr,
                                                    SetPoint2Addr + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
@@ -499,6 +504,7 @@ Partial Public Class Main1
                     End If
 
                     If ComPort.GetResult(0) = 0 Then
+                        SP2Written = True
                         ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr,
                                                       ManualPwrAddr2 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
@@ -519,7 +525,9 @@ Partial Public Class Main1
                     End If
                 End If
             End If
-            AddAudit.Controller(Me, TempValue, SP2Value.Text, "Changed Setpoint 2", SetupInfoTemp, DataLogSettingsTemp)
+            If SP2Written Then
+                AddAudit.Controller(Me, TempValue, Control.ClosedLoopSP2.Text, "Changed Setpoint 2", SetupInfoTemp, DataLogSettingsTemp)
+            End If
             Keyboard1.Dispose()
 
         Catch ex As Exception
