@@ -11,8 +11,7 @@ Partial Public Class Main1
     ''' changes which window opens, or stops any window opening.
     ''' </summary>
     Private Sub Alarms14MenuItem_Click(sender As Object, e As EventArgs) Handles Alarms14MenuItem.Click
-        ' Every exception raised here is caught and dropped with no message. If an alarm window
-        ' member is Nothing or cannot be shown, the click simply does nothing.
+        ' Every exception raised here is caught and its message is shown to the user.
         Try
             ' Each Case compares the whole string, so "ControlMain1" never matches "ControlMain10"
             ' and the order of the cases does not matter. There is no Case Else, so a name outside
@@ -176,7 +175,7 @@ Partial Public Class Main1
 
             End Select
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
