@@ -108,6 +108,22 @@ Public Class LoopsAndAlarmsTests
     End Sub
 
     <Fact>
+    Public Sub OpenLoopThreeShowsItsOwnStateAtTheLoopSpacing()
+        Dim Port = Station()
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            ' Loop 3's open loop state sits 160 registers past loop 2's (2928); 3038 is another register.
+            WriteRegister(Port, 3088, 28)
+            WriteRegister(Port, 3038, 61)
+            Show(Port, 167)
+            Assert.Equal("Error", Forms.IOpenLoop1.OpenLoopStatusLbl3.Text)
+        Finally
+            Closer.Stop()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PMLimitWindowStatusFollowsTheDeviceWhileOpen()
         Dim Port = Station()
         Dim Panel = MainStartup.ControlMain1
