@@ -323,6 +323,27 @@ Public Class LoopsAndAlarmsTests
     End Sub
 
     <Fact>
+    Public Sub PanelSetpointOneIsAuditedWithTheValueTheControllerTook()
+        Dim Port = Station()
+        Dim Panel = MainStartup.ControlMain1
+        MainStartup.Menus.AuditEnableCkBx = True
+        MainStartup.Menus.AuditCommentCkBx = False
+        WriteFloats(Port, Panel.SetPoint1Addr, 150)
+        Panel.SP1Value.Text = "150.0"
+        Forms.IControl1.Cmode1Label.Text = "Auto"
+        Dim Audit As DataGridView = Forms.AuditTrail.AuditGridView
+        Dim Rows As Integer = Audit.Rows.Count
+        Try
+            AnswerKeypad("81.5")
+            GetType(Main1).GetMethod("SPBtn1_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Panel, {Nothing, EventArgs.Empty})
+            Dim Row = Audit.Rows.Cast(Of DataGridViewRow).Skip(Rows).Last(Function(r) "Changed Setpoint 1".Equals(r.Cells(3).Value))
+            Assert.StartsWith("81.5", CStr(Row.Cells(5).Value))
+        Finally
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub StaticSetpointManualPowerShowsInThePowerLabel()
         Dim Port = Station()
         Dim Window As New Control1 With {.Text = "Static Setpoint 1"}
