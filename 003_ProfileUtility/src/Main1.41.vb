@@ -398,7 +398,7 @@ Partial Public Class Main1
                         ' convert temperature band high (string) to band high (double)
                         BandHigh = Double.Parse(SetupInfoTemp.BandHigh)
                     Catch
-
+                        BandHigh = 0
                         MessageBox.Show("Error3")
                     End Try
 
@@ -407,7 +407,7 @@ Partial Public Class Main1
                         ' convert temperature band low (string) to band low (double)
                         BandLow = Double.Parse(SetupInfoTemp.BandLow)
                     Catch
-
+                        BandLow = 0
                         MessageBox.Show("Error4")
                     End Try
 
@@ -445,7 +445,7 @@ Partial Public Class Main1
                         ' convert temperature2 band low (string) to band low (double)
                         BandLow2 = Double.Parse(SetupInfoTemp.BandLow2)
                     Catch
-
+                        BandLow2 = 0
                         MessageBox.Show("Error6")
                     End Try
 
