@@ -231,4 +231,21 @@ Public Class MainMenuTests
         End Try
     End Sub
 
+    ''' <summary>With denied items greyed out, an operator refused remote control loses the panel's remote-control item that an earlier login enabled.</summary>
+    <Fact>
+    Public Sub OperatorWithoutTheRemoteControlRightCannotUseIt()
+        Dim Hide As Boolean = MainStartup.Menus.HideMenuCkBx, Remote As Boolean = MainStartup.Menus.OpRemoteControlBtn
+        MainStartup.Menus.HideMenuCkBx = False
+        MainStartup.Menus.OpRemoteControlBtn = False
+        Dim Panel As New Main1
+        Panel.RemoteControlMenuItem.Enabled = True
+        Try
+            Menu1.OpDisplay(New SetupInfo With {.F4tName = "Oven 1"}, Panel)
+            Assert.False(Panel.RemoteControlMenuItem.Enabled)
+        Finally
+            MainStartup.Menus.HideMenuCkBx = Hide
+            MainStartup.Menus.OpRemoteControlBtn = Remote
+        End Try
+    End Sub
+
 End Class
