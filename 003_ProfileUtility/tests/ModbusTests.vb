@@ -122,6 +122,29 @@ Public Class ModbusTests
     End Sub
 
     ''' <summary>
+    ''' An F4T that reports profile 2 as its current profile (16588) when its panel loads: the
+    ''' panel's profile list shows profile 2, the one a START sends.
+    ''' </summary>
+    <Fact>
+    Public Sub F4TPanelSelectsTheProfileTheControllerReports()
+        Dim SetupInfoTemp As SetupInfo = F4TSetup()
+        Dim ComPort As AxMBAXPLib.AxMbaxp = OpenPort(SetupInfoTemp)
+        ComPort.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, 16588, MainStartup.UpdateRate0)
+        ComPort.Register(0, 0) = 2
+        ComPort.UpdateOnce(0)
+        Assert.True(WaitFor.F4CommOK(ComPort))
+        Dim ControlMain As New Main1 With {.SetupInfoTemp = SetupInfoTemp}
+        GetType(Main1).GetField("ComPort", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(ControlMain, ComPort)
+        ControlMain.ProfileCmBx.Items.AddRange({"1:WARM", "2:SOAK", "3:COOL"})
+
+        GetType(Main1).GetMethod("ConfigureCurrentProfile", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ControlMain, Nothing)
+
+        Assert.Equal("2:SOAK", ControlMain.ProfileCmBx.SelectedItem)
+        Assert.False(ControlMain.CommError)
+        ComPort.CloseConnection()
+    End Sub
+
+    ''' <summary>
     ''' The live-value job: an F4T saved at the device stand-in is loaded when the program starts,
     ''' its link polls loop 1's process value (a float) and the station's panel shows it.
     ''' </summary>
