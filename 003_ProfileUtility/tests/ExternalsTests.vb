@@ -74,6 +74,24 @@ Public Class ExternalsTests
         Assert.False(MainStartup.mqClient.IsConnected)
     End Sub
 
+    ''' <summary>The ProcessView client window opened with a saved server and a custom port shows that port and keeps it in the settings.</summary>
+    <Fact>
+    Public Sub MqttSetupOpensWithTheSavedPort()
+        Dim Server As Object = MainStartup.Menus.RemoteServer, Port As Object = MainStartup.Menus.ServerPort
+        MainStartup.Menus.RemoteServer = "127.0.0.1"
+        MainStartup.Menus.ServerPort = 1884
+        Dim Window As New MqttSetup
+        Try
+            Window.Show()
+            Assert.Equal("1884", Window.PortTxBx.Text)
+            Assert.Equal(1884, CInt(MainStartup.Menus.ServerPort))
+        Finally
+            Window.Close()
+            MainStartup.Menus.RemoteServer = Server
+            MainStartup.Menus.ServerPort = Port
+        End Try
+    End Sub
+
     <Fact>
     Public Sub WebServerAnswersDataWithTheProcessValues()
         Dim Form As MainStartup = Main()
