@@ -155,7 +155,7 @@ Public Class PCDiagnostics
     '  TIMER TICK (every 3 s)
     ' ----------------------------------------------------------------
     Private Sub PCSystemTimer_Tick(sender As Object, e As EventArgs)
-        Const cvMB As Double = 0.9765625 * 0.000001   ' same byte-to-MB conversion as Load
+        Const cvMB As Double = 0.95367431640625 * 0.000001   ' same byte-to-MB conversion as Load
         _tickCount += 1
         Dim proc As System.Diagnostics.Process = System.Diagnostics.Process.GetCurrentProcess()
 
