@@ -363,12 +363,12 @@ Public Class PMSetupEdit
     End Sub
 
     ''' <summary>
-    ''' Typing a bare "F" or "C" prefixes Chr(176), so "F" becomes "°F". The new text no longer
+    ''' Typing a bare "F" or "C" prefixes ChrW(176), so "F" becomes "°F". The new text no longer
     ''' matches, so the re-raised TextChanged does not loop.
     ''' </summary>
     Private Sub UnitsTxBx1_TextChanged(sender As Object, e As EventArgs) Handles UnitsTxBx1.TextChanged
         If UnitsTxBx1.Text = "F" Or UnitsTxBx1.Text = "C" Then
-            UnitsTxBx1.Text = Chr(176) & UnitsTxBx1.Text
+            UnitsTxBx1.Text = ChrW(176) & UnitsTxBx1.Text
         End If
     End Sub
 
@@ -377,7 +377,7 @@ Public Class PMSetupEdit
     ''' </summary>
     Private Sub UnitsTxBx2_TextChanged(sender As Object, e As EventArgs) Handles UnitsTxBx2.TextChanged
         If UnitsTxBx2.Text = "F" Or UnitsTxBx2.Text = "C" Then
-            UnitsTxBx2.Text = Chr(176) & UnitsTxBx2.Text
+            UnitsTxBx2.Text = ChrW(176) & UnitsTxBx2.Text
         End If
     End Sub
 
