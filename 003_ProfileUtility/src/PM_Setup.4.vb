@@ -331,8 +331,7 @@ Partial Public Class PM_Setup
 
         CommFlag = False
         ' Maps the slot number to the matching AxMbaxp control on MainStartup. A value outside 1
-        ' to 50 matches no Case, so ComPort keeps the control it held from an earlier scan, or
-        ' Nothing on the first scan.
+        ' to 50 has no channel, so the message is shown and no scan runs.
         Select Case CommPortCount
             Case 1
                 ComPort = (MainStartup.AxMbaxp1)
@@ -434,6 +433,9 @@ Partial Public Class PM_Setup
                 ComPort = (MainStartup.AxMbaxp49)
             Case 50
                 ComPort = (MainStartup.AxMbaxp50)
+            Case Else
+                MessageBox.Show("No meter channel is available for this address.")
+                Exit Sub
         End Select
 
         ' Short timeout for the sweep only. Each subnet probes 255 addresses and up to six subnets

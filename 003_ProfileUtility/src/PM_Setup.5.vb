@@ -296,7 +296,8 @@ Partial Public Class PM_Setup
             networkdelinc = MainStartup.DataGridView1.RowCount + 1
 
             ' Same mapping as in NetworkAddrBtn_Click: the next row number selects AxMbaxp1
-            ' through AxMbaxp50. Past 50, ComPort is left unchanged.
+            ' through AxMbaxp50. Past 50 there is no channel, so the message is shown and no
+            ' connection is checked.
             Select Case MainStartup.DataGridView1.RowCount + 1
                 Case 1
                     ComPort = MainStartup.AxMbaxp1
@@ -399,7 +400,8 @@ Partial Public Class PM_Setup
                 Case 50
                     ComPort = MainStartup.AxMbaxp50
                 Case Else
-
+                    MessageBox.Show("No meter channel is available for this address.")
+                    Exit Sub
             End Select
 
             Dim testAddr As String = ""

@@ -170,8 +170,8 @@ Partial Public Class PM_Setup
                             MessageBox.Show("Please select and RUI Gateway to use or a New RUI Gateway!")
                         End If
 
-                        ' Only 1 to 50 match a case. Any other count leaves ComPort pointing at
-                        ' whatever control it held before, or Nothing on first use.
+                        ' Only 1 to 50 match a case. Any other count has no channel, so the
+                        ' message is shown and no address is assigned.
                         Select Case DGVRowCount
                             Case 1
                                 ComPort = MainStartup.AxMbaxp1
@@ -273,6 +273,9 @@ Partial Public Class PM_Setup
                                 ComPort = MainStartup.AxMbaxp49
                             Case 50
                                 ComPort = MainStartup.AxMbaxp50
+                            Case Else
+                                MessageBox.Show("No meter channel is available for this address.")
+                                Exit Sub
                         End Select
                         ' The connection-check label is shown only outside RUI mode.
                         If RuiCkBx.Checked = False Then
@@ -281,9 +284,8 @@ Partial Public Class PM_Setup
 
                         Dim address As IPAddress = Nothing
                         ' TryParse also accepts forms such as "10.1" or IPv6 text. Those do not
-                        ' split into four parts below, so they end up in the Catch rather than
-                        ' here.
-                        If Not IPAddress.TryParse(IPLabel.Text, address) Then
+                        ' split into four parts, so they are rejected here as well.
+                        If Not IPAddress.TryParse(IPLabel.Text, address) OrElse IPLabel.Text.Split("."c).Length <> 4 Then
                             MsgBox("Invalid Address, Enter IP format as XXX.XXX.XXX.XXX")
                             Exit Sub
                         End If
