@@ -608,8 +608,8 @@ Partial Public Class D4TSetup
             If Keyboard1.Display1.Text <> "" Then                                     ' Stop from blowing up with an empty entry
                 Dim addr As System.Net.IPAddress = Nothing
                 ' TryParse also accepts forms like "10.1" or IPv6 text, which split into fewer
-                ' than four parts. IPAddr(2) or IPAddr(3) then throws, the inner Catch shows the
-                ' format message and the scan timer restarts.
+                ' than four parts. Those are refused before any part is written: the inner Catch
+                ' shows the format message and the scan timer restarts.
                 If (System.Net.IPAddress.TryParse(Keyboard1.Display1.Text, addr) = False) Then
                     MsgBox("Invalid Address, Enter IP format as XXX.XXX.XXX.XXX")
                 Else
@@ -618,7 +618,7 @@ Partial Public Class D4TSetup
                     Dim IPAddr As String()
                     IPAddr = Keyboard1.Display1.Text.Split(".")              ' parse the  string
                     Try
-
+                        If IPAddr.Length <> 4 Then Throw New FormatException()
                         ComPort.IPAddr1 = CShort(IPAddr(0))
                         ComPort.IPAddr2 = CShort(IPAddr(1))         ' store the parsed result in the com port setting
                         ComPort.IPAddr3 = CShort(IPAddr(2))

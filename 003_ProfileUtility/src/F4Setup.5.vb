@@ -91,7 +91,7 @@ Partial Public Class F4Setup
         Keyboard1.ShowDialog()
         If Keyboard1.Display1.Text <> "" Then
             Dim _ip As IPAddress = Nothing
-            If Not IPAddress.TryParse(Keyboard1.Display1.Text, _ip) Then
+            If Not IPAddress.TryParse(Keyboard1.Display1.Text, _ip) OrElse Keyboard1.Display1.Text.Split(".").Length <> 4 Then
                 MsgBox("Invalid Address, Enter IP format as XXX.XXX.XXX.XXX")
             Else
                 Dim splitIpAddress() = Keyboard1.Display1.Text.Split(".")

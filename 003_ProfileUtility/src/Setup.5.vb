@@ -138,18 +138,15 @@ Partial Public Class Setup
 
             Dim validator As System.Net.IPAddress = Nothing
 
-            ' TryParse also accepts forms that are not four dotted parts. For example, "10"
-            ' parses, but it splits into one part, so reading the second part throws and the catch
-            ' below shows the format message.
-            If System.Net.IPAddress.TryParse(Keyboard1.Display1.Text, validator) = False Then
+            ' TryParse also accepts forms that are not four dotted parts, such as "10"; those are
+            ' rejected here as well.
+            If System.Net.IPAddress.TryParse(Keyboard1.Display1.Text, validator) = False OrElse Keyboard1.Display1.Text.Split(".").Length <> 4 Then
                 MsgBox("Invalid Address, Enter IP format as XXX.XXX.XXX.XXX")
             Else
 
                 Dim IPLabelAddresses() As String = Keyboard1.Display1.Text.Split(".")
 
                 Try
-                    ' The parts are written one at a time, so a short address leaves the earlier
-                    ' octets already changed when the exception is raised.
                     ComPort.IPAddr1 = IPLabelAddresses(0)
                     ComPort.IPAddr2 = IPLabelAddresses(1)
                     ComPort.IPAddr3 = IPLabelAddresses(2)
@@ -317,7 +314,7 @@ Partial Public Class Setup
 
                 Dim validator As System.Net.IPAddress = Nothing
 
-                If System.Net.IPAddress.TryParse(Keyboard1.Display1.Text, validator) = False Then
+                If System.Net.IPAddress.TryParse(Keyboard1.Display1.Text, validator) = False OrElse Keyboard1.Display1.Text.Split(".").Length <> 4 Then
                     MsgBox("Invalid Address, Enter IP format as XXX.XXX.XXX.XXX")
                     F4TScanTimer.Enabled = True
                 Else
