@@ -765,11 +765,11 @@ Partial Public Class SetupExit2
             ' TimeoutCount is a number of iterations, not a time.
             ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, &H530, 1, MainStartup.UpdateRate0)
             ComPort.UpdateOnce(0)
-
+            ControlMain.CommError = False
             k = 0
             ' The loop ends on the first of three conditions: the port is no longer busy, the
-            ' count reaches TimeoutCount, or CommError is set. If CommError is already True on
-            ' entry, the loop never runs.
+            ' count reaches TimeoutCount, or CommError is set. CommError is cleared just above, so
+            ' a value left True from an earlier failure does not skip the wait.
             While ComPort.IsBusy(0) And k < MainStartup.TimeoutCount And Not ControlMain.CommError
                 k = k + 1
 
@@ -781,8 +781,7 @@ Partial Public Class SetupExit2
                     ControlMain.CommError = True
                 End If
             End While
-            ' Any k below TimeoutCount clears CommError. That includes k = 0 when the loop did not
-            ' run at all.
+            ' Any k below TimeoutCount clears CommError.
             If k < MainStartup.TimeoutCount Then
                 ControlMain.CommError = False
 
