@@ -229,6 +229,34 @@ Public Class StationSetupHandlerTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub PMSetupNetworkAddressWithALeadingZeroIsTakenAsTheSameAddress()
+        Dim Window As New PM_Setup
+        Dim Grid As DataGridView = Forms.MainStartup.DataGridView1
+        Dim Typer As New Timer With {.Interval = 100}
+        AddHandler Typer.Tick, Sub()
+                                   If Not Forms.Keyboard1.Visible Then Return
+                                   Typer.Stop()
+                                   Forms.Keyboard1.Display1.Text = "05"
+                                   Forms.Keyboard1.EnterBtn.PerformClick()
+                               End Sub
+        Dim Closer = BoxCloser()
+        Grid.Rows.Clear()
+        Grid.Rows.Add()
+        Grid("NetworkAddress", 0).Value = "Slave #: 5"
+        Try
+            Window.NetworkAddr.Text = "1"
+            Typer.Start()
+            GetType(PM_Setup).GetMethod("NetworkAddrBtn_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+            Assert.Equal("1", Window.NetworkAddr.Text)
+        Finally
+            Typer.Stop()
+            Closer.Stop()
+            Grid.Rows.Clear()
+            Window.Dispose()
+        End Try
+    End Sub
+
 End Class
 
 ''' <summary>
