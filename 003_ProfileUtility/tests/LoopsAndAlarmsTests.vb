@@ -150,6 +150,26 @@ Public Class LoopsAndAlarmsTests
     End Sub
 
     <Fact>
+    Public Sub PMUnitsAreWaitedForAfterAnEarlierCommunicationError()
+        Dim Port = Station()
+        Dim Panel = MainStartup.ControlMain1
+        MainStartup.SetupInfo1.F4ChannelNumber = 10
+        Dim Grid As DataGridView = Forms.MainStartup.DataGridView1
+        If Grid.Rows.Count = 0 Then Grid.Rows.Add()
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            WriteRegister(Port, 901, 15)         ' the PM's units (°C)
+            Port.Register(0, 0) = 30             ' slot 0 still holds an earlier answer
+            Panel.CommError = True               ' left set by an earlier failure
+            PMReadAll.Parameters(Port, MainStartup.SetupInfo1, Panel)
+            Assert.Equal("15", CStr(Panel.Units0))
+        Finally
+            Closer.Stop()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub F4TAlarmsInUseOpenWithTheirNamesStatesAndSetpoints()
         Dim Port = Station()
         Dim Closer = StationSetupHandlerTests.BoxCloser()
