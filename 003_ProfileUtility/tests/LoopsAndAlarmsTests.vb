@@ -170,6 +170,26 @@ Public Class LoopsAndAlarmsTests
     End Sub
 
     <Fact>
+    Public Sub PMZone2TraceComesBackWhenZone2IsUsedAgain()
+        Dim Port = Station()
+        Dim Info = MainStartup.SetupInfo1
+        Dim Panel As New Main1 With {.Name = "ControlMain1"}
+        Info.F4ChannelNumber = 10 : Info.PenCkBx2 = True
+        WriteRegister(Port, 2970, 30)        ' the PM's units (°F), read as the setup is saved
+        Try
+            ' Saved with zone 2 off, then again with zone 2 on as a PID loop.
+            Info.ZoneButton2 = "NO"
+            PMSetupExit.SaveAdresses(Port, Panel, Info, Forms.IControl1, Forms.IAlarm1_1, Forms.IDataLogSetup1, Forms.ISetupGraph1, Forms.IProfileEditor1, Forms.Itune1, 0)
+            Assert.False(Panel.Chart1.Series("Zone 2").Enabled)
+            Info.ZoneButton2 = "YES" : Info.ZoneLoopComboBox2 = 0
+            PMSetupExit.SaveAdresses(Port, Panel, Info, Forms.IControl1, Forms.IAlarm1_1, Forms.IDataLogSetup1, Forms.ISetupGraph1, Forms.IProfileEditor1, Forms.Itune1, 0)
+            Assert.True(Panel.Chart1.Series("Zone 2").Enabled)
+        Finally
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub F4TAlarmsInUseOpenWithTheirNamesStatesAndSetpoints()
         Dim Port = Station()
         Dim Closer = StationSetupHandlerTests.BoxCloser()
