@@ -28,7 +28,7 @@ Partial Public Class PidSets
             ' This second check catches values that rounded up when converted to Short. 30000.6
             ' passes the Decimal test but becomes 30001 and is rejected here. Negative input was
             ' already mapped to -1 above.
-            If DefaultSetting >= 0 And DefaultSetting < 30001 Then
+            If DefaultSetting >= 0 And DefaultSetting < 30001 And CLng(DefaultSetting) * ControlMain.F4Divisor1 <= Short.MaxValue Then
                 ' The range test applies to the typed value. The value stored and sent is the
                 ' product with F4Divisor1.
                 DefaultSetting = DefaultSetting * ControlMain.F4Divisor1
@@ -243,7 +243,7 @@ Partial Public Class PidSets
 
 
         If IsNumber = True Then
-            If DefaultSetting >= 0 And DefaultSetting < 30001 Then
+            If DefaultSetting >= 0 And DefaultSetting < 30001 And CLng(DefaultSetting) * ControlMain.F4Divisor1 <= Short.MaxValue Then
                 DefaultSetting = DefaultSetting * ControlMain.F4Divisor1
                 Select Case PidSetCmBx3.SelectedIndex
                     Case 0
@@ -301,7 +301,7 @@ Partial Public Class PidSets
 
 
         If IsNumber = True Then
-            If DefaultSetting >= 0 And DefaultSetting < 30001 Then
+            If DefaultSetting >= 0 And DefaultSetting < 30001 And CLng(DefaultSetting) * ControlMain.F4Divisor1 <= Short.MaxValue Then
                 DefaultSetting = DefaultSetting * ControlMain.F4Divisor1
                 Select Case PidSetCmBx3.SelectedIndex
                     Case 0
@@ -358,7 +358,7 @@ Partial Public Class PidSets
         End If
 
         If IsNumber = True Then
-            If DefaultSetting >= 0 And DefaultSetting < 30001 Then
+            If DefaultSetting >= 0 And DefaultSetting < 30001 And CLng(DefaultSetting) * ControlMain.F4Divisor1 <= Short.MaxValue Then
                 DefaultSetting = DefaultSetting * ControlMain.F4Divisor1
                 Select Case PidSetCmBx3.SelectedIndex
                     Case 0
@@ -543,7 +543,7 @@ Partial Public Class PidSets
 
 
         If IsNumber = True Then
-            If DefaultSetting >= 0 And DefaultSetting < 30001 Then
+            If DefaultSetting >= 0 And DefaultSetting < 30001 And CLng(DefaultSetting) * ControlMain.F4Divisor1 <= Short.MaxValue Then
                 DefaultSetting = DefaultSetting * ControlMain.F4Divisor1
                 Select Case PidSetCmBx3.SelectedIndex
                     Case 0
@@ -599,7 +599,7 @@ Partial Public Class PidSets
 
 
         If IsNumber = True Then
-            If DefaultSetting >= 0 And DefaultSetting < 30001 Then
+            If DefaultSetting >= 0 And DefaultSetting < 30001 And CLng(DefaultSetting) * ControlMain.F4Divisor1 <= Short.MaxValue Then
                 DefaultSetting = DefaultSetting * ControlMain.F4Divisor1
                 Select Case PidSetCmBx3.SelectedIndex
                     Case 0

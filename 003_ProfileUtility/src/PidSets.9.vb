@@ -20,7 +20,7 @@ Partial Public Class PidSets
             If Decimal.TryParse(PB1ATxBx.Text, PB1A) Then
                 ' The upper bound is exclusive, so 0 through 30000 are accepted, matching the
                 ' message below.
-                If PB1A >= 0 And PB1A < 30001 Then
+                If PB1A >= 0 And PB1A < 30001 And CLng(PB1A) * ControlMain.F4Divisor1 <= Short.MaxValue Then
                     ' The range check above applies to the number as typed. The value that is
                     ' stored, sent and logged is that number times F4Divisor1.
                     PB1A = PB1A * ControlMain.F4Divisor1
@@ -249,10 +249,10 @@ Partial Public Class PidSets
             ' offset within the set's block.
             RegIdx = 5
             If Decimal.TryParse(DB1ATxBx.Text, DeadBand1A) Then
-                ' Here the entry is multiplied by F4Divisor1 before the 0-30000 check, so the
+                ' Here the entry multiplied by F4Divisor1 is what the 0-30000 check takes, so the
                 ' limit applies to the scaled value.
-                DeadBand1A = DeadBand1A * ControlMain.F4Divisor1
-                If DeadBand1A >= 0 And DeadBand1A < 30001 Then
+                If DeadBand1A >= 0 And CLng(DeadBand1A) * ControlMain.F4Divisor1 < 30001 Then
+                    DeadBand1A = DeadBand1A * ControlMain.F4Divisor1
                     Select Case PidSetCmBx1.SelectedIndex
                         Case 0
                             PreviousSetpointValue = ControlMain.PidSet1A1(RegIdx)
@@ -304,7 +304,7 @@ Partial Public Class PidSets
             ' 1, so for set 1 the write goes to the base + 7.
             RegIdx = 6
             If Decimal.TryParse(His1ATxBx.Text, Hysteresis1A) Then
-                If Hysteresis1A >= 0 And Hysteresis1A < 30001 Then
+                If Hysteresis1A >= 0 And Hysteresis1A < 30001 And CLng(Hysteresis1A) * ControlMain.F4Divisor1 <= Short.MaxValue Then
                     Hysteresis1A = Hysteresis1A * ControlMain.F4Divisor1
                     Select Case PidSetCmBx1.SelectedIndex
                         Case 0
@@ -353,7 +353,7 @@ Partial Public Class PidSets
             Dim PreviousSetpointValue As Short
             PreviousSetpointValue = 0
             If Decimal.TryParse(PB1BTxBx.Text, PB1B) Then
-                If PB1B >= 0 And PB1B < 30001 Then
+                If PB1B >= 0 And PB1B < 30001 And CLng(PB1B) * ControlMain.F4Divisor1 <= Short.MaxValue Then
                     PB1B = PB1B * ControlMain.F4Divisor1
                     Select Case PidSetCmBx1.SelectedIndex
                         Case 0
@@ -545,7 +545,7 @@ Partial Public Class PidSets
             If Decimal.TryParse(DB1BTxBx.Text, DeadBand1B) Then
                 ' Here the check applies to the entry as typed, and the scaling by F4Divisor1
                 ' comes after it.
-                If DeadBand1B >= 0 And DeadBand1B < 30001 Then
+                If DeadBand1B >= 0 And DeadBand1B < 30001 And CLng(DeadBand1B) * ControlMain.F4Divisor1 <= Short.MaxValue Then
                     DeadBand1B = DeadBand1B * ControlMain.F4Divisor1
                     Select Case PidSetCmBx1.SelectedIndex
                         Case 0
@@ -596,7 +596,7 @@ Partial Public Class PidSets
             Dim RegIdx As Integer
             RegIdx = 6
             If Decimal.TryParse(His1BTxBx.Text, Hysteresis1B) Then
-                If Hysteresis1B >= 0 And Hysteresis1B < 30001 Then
+                If Hysteresis1B >= 0 And Hysteresis1B < 30001 And CLng(Hysteresis1B) * ControlMain.F4Divisor1 <= Short.MaxValue Then
                     Hysteresis1B = Hysteresis1B * ControlMain.F4Divisor1
                     Select Case PidSetCmBx1.SelectedIndex
                         Case 0
