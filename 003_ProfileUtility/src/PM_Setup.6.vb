@@ -916,7 +916,7 @@ Partial Public Class PM_Setup
         If RuiCkBx.Checked = True Then
             ' "Add New RUI" is the list entry for a new gateway; only an existing entry points
             ' ComPortNumber at SelectedRUI.
-            If (RuiNameLstBx.SelectedItem.ToString <> "Add New RUI") Then     'Ethernet Rui
+            If (RuiNameLstBx.SelectedIndex <> -1) AndAlso (RuiNameLstBx.SelectedItem.ToString <> "Add New RUI") Then     'Ethernet Rui
                 SetupInfoTemp.ComPortNumber = SelectedRUI
             End If
 
@@ -1862,12 +1862,13 @@ Partial Public Class PM_Setup
             End Try
 
             ' The rollback clears the entry just added: the last non-zero entry that is followed
-            ' by a 0. For example 3, 5, 0 becomes 3, 0, 0. Cases exist only for ports 1 to 4.
+            ' by a 0 or ends the list. For example 3, 5, 0 becomes 3, 0, 0. Cases exist only for ports
+            ' 1 to 4; for the other ports RemoveArray.Item below takes the entry out.
             Select Case SetupInfoTemp.ComPortNumber
                 Case 1
                     For j = 0 To MainStartup.ComPortArray1.Length - 1
                         If MainStartup.ComPortArray1(j) <> 0 Then
-                            If MainStartup.ComPortArray1(j + 1) = 0 Then
+                            If j = MainStartup.ComPortArray1.Length - 1 OrElse MainStartup.ComPortArray1(j + 1) = 0 Then
                                 MainStartup.ComPortArray1(j) = 0
                                 Exit For
                             End If
@@ -1876,7 +1877,7 @@ Partial Public Class PM_Setup
                 Case 2
                     For j = 0 To MainStartup.ComPortArray2.Length - 1
                         If MainStartup.ComPortArray2(j) <> 0 Then
-                            If MainStartup.ComPortArray2(j + 1) = 0 Then
+                            If j = MainStartup.ComPortArray2.Length - 1 OrElse MainStartup.ComPortArray2(j + 1) = 0 Then
                                 MainStartup.ComPortArray2(j) = 0
                                 Exit For
                             End If
@@ -1885,7 +1886,7 @@ Partial Public Class PM_Setup
                 Case 3
                     For j = 0 To MainStartup.ComPortArray3.Length - 1
                         If MainStartup.ComPortArray3(j) <> 0 Then
-                            If MainStartup.ComPortArray3(j + 1) = 0 Then
+                            If j = MainStartup.ComPortArray3.Length - 1 OrElse MainStartup.ComPortArray3(j + 1) = 0 Then
                                 MainStartup.ComPortArray3(j) = 0
                                 Exit For
                             End If
@@ -1895,7 +1896,7 @@ Partial Public Class PM_Setup
                 Case 4
                     For j = 0 To MainStartup.ComPortArray4.Length - 1
                         If MainStartup.ComPortArray4(j) <> 0 Then
-                            If MainStartup.ComPortArray4(j + 1) = 0 Then
+                            If j = MainStartup.ComPortArray4.Length - 1 OrElse MainStartup.ComPortArray4(j + 1) = 0 Then
                                 MainStartup.ComPortArray4(j) = 0
                                 Exit For
                             End If
