@@ -86,6 +86,22 @@ Public Class FormsC2Tests
     End Sub
 
     <Fact>
+    Public Sub PidSetsRefusesAChannel2BandThatIsTooLargeOnceScaled()
+        Dim Sets As New PidSets
+        Dim Panel As New Main1
+        Panel.F4Divisor2 = 10
+        Panel.PidSet2A1(0) = 5
+        GetType(PidSets).GetField("ControlMain", Flags).SetValue(Sets, Panel)
+        Sets.PB2ATxBx.Text = "5000"
+        Dim Answer = StationSetupHandlerTests.BoxCloser()
+        Dim Args As New ComponentModel.CancelEventArgs
+        Raise(Sets, "PB2ATxBx_Validating", Args)
+        Answer.Stop()
+        Assert.True(Args.Cancel)
+        Assert.Equal(5, Panel.PidSet2A1(0))
+    End Sub
+
+    <Fact>
     Public Sub Mct4SerialSetupTakesTheChosenBaudRate()
         Dim Form As New MCT4Setup
         Form.NetworkAddr.Text = "1"
