@@ -341,7 +341,7 @@ Partial Public Class ProfileEditor
                         Dim TextNum As Integer
                         ' Non-numeric text throws here and the Catch drops it silently.
                         TextNum = Convert.ToInt32(AutoSecondTxBx.Text)
-                        If TextNum < 60 Then
+                        If TextNum < 60 And TextNum >= 0 Then
                             If Integer.TryParse(AutoSecondTxBx.Text, SecondVar) Then
                                 ' Same row choice as the hour and minute handlers.
                                 If SetupInfoTemp.F4ChannelNumber < 4 And SetupInfoTemp.F4ChannelNumber <> 0 Then
