@@ -849,7 +849,9 @@ Public Class ProfileSerialGUI
                                                 MainStartup.DataGridView1.Rows(RowNum).Cells("StepTime").Value = ProfileTime1.StepTimeHr & ":" & ProfileTime1.StepTimeMin & ":" & ProfileTime1.StepTimeSec
                                             Catch
                                             End Try
-                                            ControlMain.StepTimeRemainLbl.Font = New Font(ControlMain.StepTimeRemainLbl.Font.Name, 28, ControlMain.StepTimeRemainLbl.Font.Style)
+                                            If ControlMain.StepTimeRemainLbl.Font.Size <> 28 Then
+                                                ControlMain.StepTimeRemainLbl.Font = New Font(ControlMain.StepTimeRemainLbl.Font.Name, 28, ControlMain.StepTimeRemainLbl.Font.Style)
+                                            End If
                                             Profile1.StepTimeRemaing.Text = ControlMain.StepTimeRemainLbl.Text
                                         Else
                                             ControlMain.StepTimeRemainLbl.Font = New Font(ControlMain.StepTimeRemainLbl.Font.Name, 24, ControlMain.StepTimeRemainLbl.Font.Style)
