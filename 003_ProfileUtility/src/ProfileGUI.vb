@@ -986,7 +986,7 @@ Public Class ProfileGUI
 
                                         AlarmForm1.AlarmStatus1.BackColor = Color.White
                                         AlarmForm1.AlarmStatus1.ForeColor = Color.Black
-                                        AlarmForm1.AlarmStatus1.Text = "Unkown"
+                                        AlarmForm1.AlarmStatus1.Text = "Unknown"
 
                                 End Select
 
@@ -1270,7 +1270,7 @@ Public Class ProfileGUI
 
                                         AlarmForm1.AlarmStatus1.BackColor = Color.White
                                         AlarmForm1.AlarmStatus1.ForeColor = Color.Black
-                                        AlarmForm1.AlarmStatus1.Text = "Unkown"
+                                        AlarmForm1.AlarmStatus1.Text = "Unknown"
 
                                 End Select
 
@@ -1420,10 +1420,8 @@ Public Class ProfileGUI
 
                                     AlarmForm1.AlarmStatus2.BackColor = Color.White
                                     AlarmForm1.AlarmStatus2.ForeColor = Color.Black
-                                    ' The alarm form label is spelled "Unkown" while the panel
-                                    ' says "Unknown". Only the panel text feeds the all-clear
-                                    ' checks.
-                                    AlarmForm1.AlarmStatus2.Text = "Unkown"
+                                    ' Only the panel text feeds the all-clear checks.
+                                    AlarmForm1.AlarmStatus2.Text = "Unknown"
 
                             End Select
                         End If

@@ -405,7 +405,7 @@ Public Class ProfileSerialGUI
                                             ControlMain.AlarmStatus1.Text = "Unknown"
                                             AlarmForm1.AlarmStatus1.BackColor = Color.White
                                             AlarmForm1.AlarmStatus1.ForeColor = Color.Black
-                                            AlarmForm1.AlarmStatus1.Text = "Unkown"
+                                            AlarmForm1.AlarmStatus1.Text = "Unknown"
                                             ControlMain.AlarmStat1 = "Unknown"
                                     End Select
                                 End If
@@ -1594,7 +1594,7 @@ Public Class ProfileSerialGUI
                                             ControlMain.AlarmStatus2.Text = "Unknown"
                                             AlarmForm1.AlarmStatus2.BackColor = Color.White
                                             AlarmForm1.AlarmStatus2.ForeColor = Color.Black
-                                            AlarmForm1.AlarmStatus2.Text = "Unkown"
+                                            AlarmForm1.AlarmStatus2.Text = "Unknown"
                                             ControlMain.AlarmStat2 = "Unknown"
                                     End Select
                                 End If
