@@ -39,8 +39,9 @@ Partial Public Class ReadF4Profile
             ' IsBusy with no pause between them, so its length in time depends on how fast the
             ' loop spins.
             Dim Timeout As Integer = 0
-            ' The loop also ends at once if CommError is already set. In that case Timeout stays
-            ' 0, no message is shown, and the line after the loop clears CommError.
+            ' CommError is cleared first so an error left from an earlier read does not skip this
+            ' wait.
+            ControlMain.CommError = False
             While ComPort.IsBusy(0) And Timeout < MainStartup.TimeoutCount And ControlMain.CommError = False
                 Timeout = Timeout + 1
                 ' The message appears at most once per block, on the pass where the count reaches
@@ -52,9 +53,7 @@ Partial Public Class ReadF4Profile
                     ControlMain.CommError = True
                 End If
             End While
-            ' CommError is cleared whenever the count stayed below the limit, including when the
-            ' wait was skipped. If TimeoutCount is 0 or less, the loop never runs and the flag
-            ' keeps whatever value it had.
+            ' CommError is cleared whenever the count stayed below the limit.
             If Timeout < MainStartup.TimeoutCount Then ControlMain.CommError = False
             If ControlMain.CommError Then Exit Try
 
