@@ -121,6 +121,22 @@ Public Class ModbusTests
         ComPort.CloseConnection()
     End Sub
 
+    ''' <summary>An error flag left from an earlier failed read does not make the units read take the register before the reply.</summary>
+    <Fact>
+    Public Sub F4TUnitsAreReadFromTheControllerAfterAnEarlierCommError()
+        Dim SetupInfoTemp As SetupInfo = F4TSetup()
+        Dim ControlMain As New Main1
+        Dim ComPort As AxMBAXPLib.AxMbaxp = OpenPort(SetupInfoTemp)
+        ControlMain.CommError = True
+
+        Read.F4TUnits(SetupInfoTemp, ControlMain, ComPort)
+
+        Assert.Equal("30", ControlMain.Units0.ToString)
+        Assert.Equal(Chr(176) & "F", ControlMain.Units)
+        Assert.False(ControlMain.CommError)
+        ComPort.CloseConnection()
+    End Sub
+
     ''' <summary>
     ''' An F4T that reports profile 2 as its current profile (16588) when its panel loads: the
     ''' panel's profile list shows profile 2, the one a START sends.
