@@ -154,4 +154,17 @@ Public Class FormsBTests
         File.Delete(FilePath)
     End Sub
 
+    ''' <summary>A jump target is entered 1-based and reaches the controller 0-based, like the step number.</summary>
+    <Fact>
+    Public Sub MCT4JumpToTheLastStepIsSentAsItsZeroBasedIndex()
+        Dim Program As New AutomaticProgram With {.ProgramName = "Cure 1"}
+        Program.AddStep(New ProgramStep With {.StepType = StepType.Ramp, .RampTargetSetpointLoop1 = 350, .RampTime = 30})
+        Program.AddStep(New ProgramStep With {.StepType = StepType.Jump, .JumpStep = 3, .JumpCycles = 2})
+        Program.AddStep(New ProgramStep With {.StepType = StepType.EndStep, .FinalSetpointLoop1 = 70})
+        Assert.Empty(Program.Validate())
+        Dim Registers() As Integer = Program.Steps(1).ToRegisters()
+        Assert.Equal(1, Registers(0))
+        Assert.Equal(2, Registers(7))
+    End Sub
+
 End Class
