@@ -136,6 +136,7 @@ Partial Public Class MCT4Setup
             'If the address is valid, assign it to the IP address parts
             Dim IPParts() As String = Keyboard1.Display1.Text.Split("."c)
             Try
+                If IPParts.Length <> 4 Then Throw New FormatException()
 
                 ComPort.IPAddr1 = IPParts(0)
 
