@@ -68,7 +68,8 @@ Partial Public Class F4Setup
         Keyboard1.Display1.Text = ""
         Keyboard1.ShowDialog()
         If Keyboard1.Display1.Text <> "" Then
-            Dim addr As Integer = Integer.Parse(Keyboard1.Display1.Text)
+            Dim addr As Integer
+            Integer.TryParse(Keyboard1.Display1.Text, addr)
             If addr < 248 And addr > 0 Then
                 For i As Integer = 0 To MainStartup.DataGridView1.Rows.Count - 1
                     If MainStartup.DataGridView1("NetworkAddress", i).Value.ToString().Replace("Slave #: ", "") = Keyboard1.Display1.Text Then

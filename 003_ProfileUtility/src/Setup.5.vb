@@ -382,7 +382,8 @@ Partial Public Class Setup
         Keyboard1.ShowDialog()
 
         If Keyboard1.Display1.Text <> "" Then
-            Dim addr As Integer = Integer.Parse(Keyboard1.Display1.Text)
+            Dim addr As Integer
+            Integer.TryParse(Keyboard1.Display1.Text, addr)
 
             ' Modbus serial slave addresses run from 1 to 247. Address 0 is broadcast and 248 and
             ' above are reserved.
