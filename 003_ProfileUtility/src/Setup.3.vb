@@ -403,7 +403,7 @@ Partial Public Class Setup
                 ip = CStr(ipaddr)
 
                 'search for any repeats just in case
-                If ipStrings.IndexOf(ip) < 0 Then
+                If ("," & ipStrings & ",").IndexOf("," & ip & ",") < 0 Then
                     'add the ip adress to the running string--append with commas
                     If ipStrings <> "" Then ipStrings &= ","
                     ' Addresses are joined with commas and split again on return. With no
