@@ -164,7 +164,11 @@ Partial Public Class Setup
     End Sub
 
     Private Sub SerialBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SerialBtn.Click
-        If NetworkAddr.Text <> "" Then
+        If NetworkAddr.Text <> "" AndAlso Short.TryParse(NetworkAddr.Text, Nothing) Then
+            If PortCmboBx.SelectedItem Is Nothing Then
+                MessageBox.Show("Please select a COM port")
+                Exit Sub
+            End If
             'Port Check
             Dim portstring As String = ""
             Dim Port As Integer = 0
@@ -178,14 +182,13 @@ Partial Public Class Setup
                 NameTxtBx.Text = "F4T Name " + f.ToString
             End If
 
-            ' Convert.ToInt16 throws FormatException for text that is not a number and
-            ' OverflowException outside -32768 to 32767. Only an empty label is stopped above.
+            ' The address was checked above to parse as an Int16, the rule Convert.ToInt16 applies.
             SetupInfoTemp.NetworkAddr = Convert.ToInt16(NetworkAddr.Text)
             ' With f = 3 this stores "Slave #: 3".
             SetupInfoTemp.IPAddress = "Slave #: " + CType(f, String) 'record channel number as IPAddress
-            ' A port must be selected and listed as "COM" plus digits, so "COM3" gives "3". With
-            ' no selection SelectedItem is Nothing and this line throws. If what remains is not a
-            ' number, the Integer conversion below throws.
+            ' A port must be selected and listed as "COM" plus digits, so "COM3" gives "3". A
+            ' missing selection is handled above. If what remains is not a number, the Integer
+            ' conversion below throws.
             portstring = PortCmboBx.SelectedItem.ToString.Replace("COM", "")
             SetupInfoTemp.ComType = True
             Port = Duplicate.PortCheck(CType(portstring, Integer))
