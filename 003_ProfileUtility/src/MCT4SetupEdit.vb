@@ -81,6 +81,11 @@ Public Class MCT4SetupEdit
     ''' controller has events 1 to 3 only.
     ''' </summary>
     Private Sub CtrlTypeCmBx_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CtrlTypeCmBx.SelectedIndexChanged
+        ' Indexes 3 and 4 use all three rows, so a checked limit is rejected as in LimitCkBx_CheckedChanged.
+        If CtrlTypeCmBx.SelectedIndex >= 3 AndAlso LimitCkBx.Checked Then
+            MessageBox.Show("Limit is not available for this configuration")
+            LimitCkBx.Checked = False
+        End If
         Select Case CtrlTypeCmBx.SelectedIndex
             Case 0
                 If LimitCkBx.Checked Then ShowLoops("Loop 1", "Limit") Else ShowLoops("Loop 1")
