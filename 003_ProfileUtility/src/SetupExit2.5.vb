@@ -464,9 +464,9 @@ Partial Public Class SetupExit2
 
         ControlMain.SPValue4.Visible = False
         ControlMain.SPLbl4.Visible = False
-        ControlMain.SP1Value.Visible = False
-        ControlMain.SPLabel1.Visible = False
-        ControlMain.SPBtn1.Visible = False
+        ControlMain.SP4Value.Visible = False
+        ControlMain.SPLabel4.Visible = False
+        ControlMain.SPBtn4.Visible = False
 
         ControlMain.PIDHeatLbl1.Visible = False
         ControlMain.PIDHeatLbl2.Visible = False
