@@ -257,6 +257,28 @@ Public Class StationSetupHandlerTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub MCT4NetworkAddressTakesADecimalAsOutOfRange()
+        Dim Window As New MCT4Setup
+        Dim Before As String = Window.NetworkAddr.Text
+        Dim Typer As New Timer With {.Interval = 100}
+        AddHandler Typer.Tick, Sub()
+                                   If Not Forms.Keyboard1.Visible Then Return
+                                   Typer.Stop()
+                                   Forms.Keyboard1.Display1.Text = "1.5"
+                                   Forms.Keyboard1.EnterBtn.PerformClick()
+                               End Sub
+        Dim Closer = BoxCloser()
+        Try
+            Typer.Start()
+            GetType(MCT4Setup).GetMethod("NetworkAddrBtn_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+            Assert.Equal(Before, Window.NetworkAddr.Text)
+        Finally
+            Typer.Stop()
+            Closer.Stop()
+        End Try
+    End Sub
+
 End Class
 
 ''' <summary>
