@@ -125,4 +125,31 @@ Public Class ProfileEditorTests
         End Try
     End Sub
 
+    ''' <summary>An upper-case extension and a backslash in the name still give the sheet; an unnamed PV's columns stay out.</summary>
+    <Fact>
+    Public Sub MCT4ExcelExportTakesABackslashNameAndAnUpperCaseExtension()
+        MainStartup.SetupInfo1.PV1Name = "Temp"
+        MainStartup.SetupInfo1.PV2Name = ""
+        Dim Editor As New MCT4ProfileEditor With {.Text = "Profile Editor 1"}
+        Editor.Show()
+        Try
+            Editor.StepTypeCmboBx.SelectedItem = "Soak"
+            Editor.SP1TxBx.Text = "90"
+            Editor.TempProfile.Rows(0)("ProfileName") = "Bake\Dry"
+
+            Dim Book As String = Path.Combine(Path.GetTempPath(), "ProfileEditorTests-mct4-upper.XLSX")
+            File.Delete(Book)
+            ExternalsTests.AnswerFileDialog(Book, "Save")
+            Editor.ExcelExportBtn.PerformClick()
+            Using Workbook As New ClosedXML.Excel.XLWorkbook(Book)
+                Dim Sheet = Workbook.Worksheet("Profile_Bake_Dry")
+                Dim Headers = Sheet.Row(3).CellsUsed().Select(Function(c) c.GetString()).ToArray()
+                Assert.Contains("Temp Target Setpoint", Headers)
+                Assert.DoesNotContain("WaitAnlgValue2", Headers)
+            End Using
+        Finally
+            Editor.Close()
+        End Try
+    End Sub
+
 End Class
