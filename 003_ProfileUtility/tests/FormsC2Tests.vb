@@ -68,6 +68,14 @@ Public Class FormsC2Tests
     End Sub
 
     <Fact>
+    Public Sub JumpCountIsStoredWhileTheJumpStepBoxIsEmpty()
+        Dim Editor = EditorWithTwoSteps()
+        Editor.JumpStepTxBx.Text = ""
+        Editor.JumpCntTxBx.Text = "3"
+        Assert.Equal(3, CInt(Editor.TempProfile.Rows(0)("JumpCount")))
+    End Sub
+
+    <Fact>
     Public Sub PidSetsRefusesAnOutOfRangeHeatBand()
         Dim Sets As New PidSets
         Dim Panel As New Main1
