@@ -76,6 +76,15 @@ Public Class FormsC2Tests
     End Sub
 
     <Fact>
+    Public Sub JumpStepBelowOneIsNotStored()
+        Dim Editor = EditorWithTwoSteps()
+        Dim Answer = StationSetupHandlerTests.BoxCloser()
+        Editor.JumpStepTxBx.Text = "-1"
+        Answer.Stop()
+        Assert.Equal(1, CInt(Editor.TempProfile.Rows(0)("JumpStep")))
+    End Sub
+
+    <Fact>
     Public Sub PidSetsRefusesAnOutOfRangeHeatBand()
         Dim Sets As New PidSets
         Dim Panel As New Main1
