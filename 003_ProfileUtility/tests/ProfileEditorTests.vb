@@ -41,6 +41,26 @@ Public Class ProfileEditorTests
     End Sub
 
     <Fact>
+    Public Sub ExcelExportOfALongProfileNameShortensTheSheetName()
+        Dim Editor As New ProfileEditor With {.Text = "Profile Editor 1"}
+        GetType(ProfileEditor).GetField("SetupInfoTemp", Flags).SetValue(Editor, MainStartup.SetupInfo1)
+        Editor.TempProfile = CType(GetType(ProfileEditor).GetMethod("GetProfile", Flags).Invoke(Editor, Nothing), DataTable)
+        Dim Row As DataRow = Editor.TempProfile.NewRow()
+        Row("ProfileName") = "CureCycleForCompositePanels"
+        Row("StepType") = "Soak"
+        Editor.TempProfile.Rows.Add(Row)
+        Dim FileName As String = Path.Combine(Path.GetTempPath(), "ProfileEditorTests-long.xlsx")
+        File.Delete(FileName)
+        ExternalsTests.AnswerFileDialog(FileName, "Save")
+        Click(Editor, "Button1_Click_5")
+
+        Assert.True(File.Exists(FileName))
+        Using Book As New ClosedXML.Excel.XLWorkbook(FileName)
+            Assert.Equal("Soak", Book.Worksheet("Profile_CureCycleForCompositePa").Cell(4, 2).GetString())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MCT4EditorStepsReachTheProgramWithTheirUnitsAndHoldback()
         Dim Editor As New MCT4ProfileEditor With {.Text = "Profile Editor 1"}
         Editor.Show()
