@@ -247,6 +247,10 @@ Public Class ModbusTests
             For i As Integer = 1 To 2 : Main.MainTab.TabPages(i).Controls.Clear() : Next
             Main.Close()
             StartupTests.ClearSavedControllers()
+            ' Their timers are stopped, as MainStartup's Remove does, so that they don't tick on into the next test.
+            For Each Panel As Main1 In {MainStartup.ControlMain1, MainStartup.ControlMain2}
+                Panel.ArrayTimer.Enabled = False : Panel.DataTimer.Enabled = False : Panel.ChartTimer.Enabled = False : Panel.AlarmTimer.Enabled = False
+            Next
         End Try
     End Sub
 
