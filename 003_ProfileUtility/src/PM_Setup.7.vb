@@ -170,8 +170,8 @@ Partial Public Class PM_Setup
                             MessageBox.Show("Please select and RUI Gateway to use or a New RUI Gateway!")
                         End If
 
-                        ' Only 1 to 50 match a case. Any other count leaves ComPort pointing at
-                        ' whatever control it held before, or Nothing on first use.
+                        ' Only 1 to 50 match a case. Any other count has no channel, so the
+                        ' message is shown and no address is assigned.
                         Select Case DGVRowCount
                             Case 1
                                 ComPort = MainStartup.AxMbaxp1
@@ -273,6 +273,9 @@ Partial Public Class PM_Setup
                                 ComPort = MainStartup.AxMbaxp49
                             Case 50
                                 ComPort = MainStartup.AxMbaxp50
+                            Case Else
+                                MessageBox.Show("No meter channel is available for this address.")
+                                Exit Sub
                         End Select
                         ' The connection-check label is shown only outside RUI mode.
                         If RuiCkBx.Checked = False Then
@@ -281,17 +284,16 @@ Partial Public Class PM_Setup
 
                         Dim address As IPAddress = Nothing
                         ' TryParse also accepts forms such as "10.1" or IPv6 text. Those do not
-                        ' split into four parts below, so they end up in the Catch rather than
-                        ' here.
-                        If Not IPAddress.TryParse(IPLabel.Text, address) Then
+                        ' split into four parts, so they are rejected here as well.
+                        If Not IPAddress.TryParse(IPLabel.Text, address) OrElse IPLabel.Text.Split("."c).Length <> 4 Then
                             MsgBox("Invalid Address, Enter IP format as XXX.XXX.XXX.XXX")
                             Exit Sub
                         End If
 
                         Dim ipArray() As String
                         ipArray = IPLabel.Text.Split("."c)
-                        ' This Try also covers PopulateIPAddresses and CheckF4TConnection, so any
-                        ' failure in them shows the same format message.
+                        ' This Try also covers PopulateIPAddresses and CheckF4TConnection; failures
+                        ' other than address parsing show their own message.
                         Try
                             ' The address is written to the control before the connection check,
                             ' which then runs against these octets. Each octet is 0 to 255 and
@@ -309,8 +311,10 @@ Partial Public Class PM_Setup
                             ' The PC address list is hidden again after the check, whatever its
                             ' result.
                             IPAddressLstBx.Visible = False
-                        Catch
+                        Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is IndexOutOfRangeException OrElse TypeOf ex Is OverflowException
                             MessageBox.Show("IPAddress was entered in the wrong format XXX.XXX.XXX.XXX")
+                        Catch ex As Exception
+                            MessageBox.Show(ReadException(ex))
                         End Try
 
                     Else
@@ -532,8 +536,8 @@ Partial Public Class PM_Setup
     ''' </summary>
     Private Sub UnitsTxBx1_TextChanged(sender As Object, e As EventArgs) Handles UnitsTxBx1.TextChanged
         If UnitsTxBx1.Text = "F" Or UnitsTxBx1.Text = "C" Then
-            ' Chr maps through the system ANSI code page; in Windows-1252, 176 is the degree sign.
-            UnitsTxBx1.Text = Chr(176) & UnitsTxBx1.Text
+            ' ChrW takes a Unicode code point; U+00B0 is the degree sign on every code page.
+            UnitsTxBx1.Text = ChrW(176) & UnitsTxBx1.Text
         End If
     End Sub
 
@@ -543,7 +547,7 @@ Partial Public Class PM_Setup
     ''' </summary>
     Private Sub UnitsTxBx2_TextChanged(sender As Object, e As EventArgs) Handles UnitsTxBx2.TextChanged
         If UnitsTxBx2.Text = "F" Or UnitsTxBx2.Text = "C" Then
-            UnitsTxBx2.Text = Chr(176) & UnitsTxBx2.Text
+            UnitsTxBx2.Text = ChrW(176) & UnitsTxBx2.Text
         End If
     End Sub
 

@@ -28,7 +28,7 @@ Partial Public Class PidSets
             ' This second check catches values that rounded up when converted to Short. 30000.6
             ' passes the Decimal test but becomes 30001 and is rejected here. Negative input was
             ' already mapped to -1 above.
-            If DefaultSetting >= 0 And DefaultSetting < 30001 Then
+            If DefaultSetting >= 0 And DefaultSetting < 30001 And CLng(DefaultSetting) * ControlMain.F4Divisor1 <= Short.MaxValue Then
                 ' The range test applies to the typed value. The value stored and sent is the
                 ' product with F4Divisor1.
                 DefaultSetting = DefaultSetting * ControlMain.F4Divisor1
@@ -64,7 +64,7 @@ Partial Public Class PidSets
                 If MainStartup.Menus.AuditEnableCkBx = True Then
                     ' PB, DB and hysteresis audit entries log the values as stored, after
                     ' F4Divisor1 scaling, not the typed text.
-                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString, DefaultSetting.ToString, "Changed Cascade PB A PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString, DefaultSetting.ToString, "Changed Cascade PB A PID Set " & (PidSetCmBx3.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a PB Value between 0-30000!")
@@ -142,7 +142,7 @@ Partial Public Class PidSets
                     ' in the units the user typed: 1234 is logged as 12.34. The new value is
                     ' logged from NumScale, the unscaled input.
                     PreviousPidSetting = PreviousPidSetting / 100
-                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString("F2"), NumScale.ToString(), "Changed Cascade Integral/Reset A PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString("F2"), NumScale.ToString(), "Changed Cascade Integral/Reset A PID Set " & (PidSetCmBx3.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a Value between 0-" & UpperLimit & "!")
@@ -210,7 +210,7 @@ Partial Public Class PidSets
                 ComPort.UpdateOnce(0)
                 If MainStartup.Menus.AuditEnableCkBx = True Then
                     PreviousPidSetting = PreviousPidSetting / 100
-                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString("F2"), NumScale.ToString(), "Changed Cascade Derivative/Rate A PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString("F2"), NumScale.ToString(), "Changed Cascade Derivative/Rate A PID Set " & (PidSetCmBx3.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a Value between 0-" & UpperLimit & " minutes!")
@@ -243,7 +243,7 @@ Partial Public Class PidSets
 
 
         If IsNumber = True Then
-            If DefaultSetting >= 0 And DefaultSetting < 30001 Then
+            If DefaultSetting >= 0 And DefaultSetting < 30001 And CLng(DefaultSetting) * ControlMain.F4Divisor1 <= Short.MaxValue Then
                 DefaultSetting = DefaultSetting * ControlMain.F4Divisor1
                 Select Case PidSetCmBx3.SelectedIndex
                     Case 0
@@ -267,7 +267,7 @@ Partial Public Class PidSets
                 ComPort.Register(0, (0)) = DefaultSetting '"write" data to modbus data structure
                 ComPort.UpdateOnce(0) 'initiate one modbus "transaction"
                 If MainStartup.Menus.AuditEnableCkBx = True Then
-                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString, DefaultSetting.ToString, "Changed Cascade DB A PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString, DefaultSetting.ToString, "Changed Cascade DB A PID Set " & (PidSetCmBx3.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a DB Value between 0-30000!")
@@ -301,7 +301,7 @@ Partial Public Class PidSets
 
 
         If IsNumber = True Then
-            If DefaultSetting >= 0 And DefaultSetting < 30001 Then
+            If DefaultSetting >= 0 And DefaultSetting < 30001 And CLng(DefaultSetting) * ControlMain.F4Divisor1 <= Short.MaxValue Then
                 DefaultSetting = DefaultSetting * ControlMain.F4Divisor1
                 Select Case PidSetCmBx3.SelectedIndex
                     Case 0
@@ -327,7 +327,7 @@ Partial Public Class PidSets
                 ComPort.Register(0, (0)) = DefaultSetting '"write" data to modbus data structure
                 ComPort.UpdateOnce(0) 'initiate one modbus "transaction"
                 If MainStartup.Menus.AuditEnableCkBx = True Then
-                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString, DefaultSetting.ToString, "Changed Cascade Hysteresis A PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString, DefaultSetting.ToString, "Changed Cascade Hysteresis A PID Set " & (PidSetCmBx3.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a Hysteresis Value between 0-30000!")
@@ -358,7 +358,7 @@ Partial Public Class PidSets
         End If
 
         If IsNumber = True Then
-            If DefaultSetting >= 0 And DefaultSetting < 30001 Then
+            If DefaultSetting >= 0 And DefaultSetting < 30001 And CLng(DefaultSetting) * ControlMain.F4Divisor1 <= Short.MaxValue Then
                 DefaultSetting = DefaultSetting * ControlMain.F4Divisor1
                 Select Case PidSetCmBx3.SelectedIndex
                     Case 0
@@ -382,7 +382,7 @@ Partial Public Class PidSets
                 ComPort.Register(0, (0)) = DefaultSetting '"write" data to modbus data structure
                 ComPort.UpdateOnce(0) 'initiate one modbus "transaction"
                 If MainStartup.Menus.AuditEnableCkBx = True Then
-                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString, DefaultSetting.ToString, "Changed Cascade PB B PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString, DefaultSetting.ToString, "Changed Cascade PB B PID Set " & (PidSetCmBx3.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a PB Value between 0-30000!")
@@ -447,7 +447,7 @@ Partial Public Class PidSets
                 ComPort.UpdateOnce(0)
                 If MainStartup.Menus.AuditEnableCkBx = True Then
                     PreviousPidSetting = PreviousPidSetting / 100
-                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString("F2"), NumScale.ToString(), "Changed Cascade Integral/Reset B PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString("F2"), NumScale.ToString(), "Changed Cascade Integral/Reset B PID Set " & (PidSetCmBx3.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a Value between 0-" & UpperLimit & "!")
@@ -511,7 +511,7 @@ Partial Public Class PidSets
                 ComPort.UpdateOnce(0)
                 If MainStartup.Menus.AuditEnableCkBx = True Then
                     PreviousPidSetting = PreviousPidSetting / 100
-                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString("F2"), NumScale.ToString(), "Changed Cascade Derivative/Rate B PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString("F2"), NumScale.ToString(), "Changed Cascade Derivative/Rate B PID Set " & (PidSetCmBx3.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a Value between 0-" & UpperLimit & " minutes!")
@@ -543,7 +543,7 @@ Partial Public Class PidSets
 
 
         If IsNumber = True Then
-            If DefaultSetting >= 0 And DefaultSetting < 30001 Then
+            If DefaultSetting >= 0 And DefaultSetting < 30001 And CLng(DefaultSetting) * ControlMain.F4Divisor1 <= Short.MaxValue Then
                 DefaultSetting = DefaultSetting * ControlMain.F4Divisor1
                 Select Case PidSetCmBx3.SelectedIndex
                     Case 0
@@ -566,7 +566,7 @@ Partial Public Class PidSets
                 ComPort.Register(0, (0)) = DefaultSetting '"write" data to modbus data structure
                 ComPort.UpdateOnce(0) 'initiate one modbus "transaction"
                 If MainStartup.Menus.AuditEnableCkBx = True Then
-                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString, DefaultSetting.ToString, "Changed Cascade DB B PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString, DefaultSetting.ToString, "Changed Cascade DB B PID Set " & (PidSetCmBx3.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a DB Value between 0-30000!")
@@ -599,7 +599,7 @@ Partial Public Class PidSets
 
 
         If IsNumber = True Then
-            If DefaultSetting >= 0 And DefaultSetting < 30001 Then
+            If DefaultSetting >= 0 And DefaultSetting < 30001 And CLng(DefaultSetting) * ControlMain.F4Divisor1 <= Short.MaxValue Then
                 DefaultSetting = DefaultSetting * ControlMain.F4Divisor1
                 Select Case PidSetCmBx3.SelectedIndex
                     Case 0
@@ -623,7 +623,7 @@ Partial Public Class PidSets
                 ComPort.Register(0, (0)) = DefaultSetting '"write" data to modbus data structure
                 ComPort.UpdateOnce(0) 'initiate one modbus "transaction"
                 If MainStartup.Menus.AuditEnableCkBx = True Then
-                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString, DefaultSetting.ToString, "Changed Cascade Hysteresis B PID Set " & (PidSetCmBx1.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, PreviousPidSetting.ToString, DefaultSetting.ToString, "Changed Cascade Hysteresis B PID Set " & (PidSetCmBx3.SelectedIndex + 1).ToString & " " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
                 MessageBox.Show("Enter a Hysteresis Value between 0-30000!")

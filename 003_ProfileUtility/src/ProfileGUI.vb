@@ -719,7 +719,9 @@ Public Class ProfileGUI
                                     End Try
                                     ' The font returns to 28 points here because the Autostart
                                     ' branch shrinks it to 24.
-                                    ControlMain.StepTimeRemainLbl.Font = New Font(ControlMain.StepTimeRemainLbl.Font.Name, 28, ControlMain.StepTimeRemainLbl.Font.Style)
+                                    If ControlMain.StepTimeRemainLbl.Font.Size <> 28 Then
+                                        ControlMain.StepTimeRemainLbl.Font = New Font(ControlMain.StepTimeRemainLbl.Font.Name, 28, ControlMain.StepTimeRemainLbl.Font.Style)
+                                    End If
                                 Else
                                     ' An hour count of 24 or more is shown as "Autostart" rather
                                     ' than a time.
@@ -984,7 +986,7 @@ Public Class ProfileGUI
 
                                         AlarmForm1.AlarmStatus1.BackColor = Color.White
                                         AlarmForm1.AlarmStatus1.ForeColor = Color.Black
-                                        AlarmForm1.AlarmStatus1.Text = "Unkown"
+                                        AlarmForm1.AlarmStatus1.Text = "Unknown"
 
                                 End Select
 
@@ -1268,7 +1270,7 @@ Public Class ProfileGUI
 
                                         AlarmForm1.AlarmStatus1.BackColor = Color.White
                                         AlarmForm1.AlarmStatus1.ForeColor = Color.Black
-                                        AlarmForm1.AlarmStatus1.Text = "Unkown"
+                                        AlarmForm1.AlarmStatus1.Text = "Unknown"
 
                                 End Select
 
@@ -1418,10 +1420,8 @@ Public Class ProfileGUI
 
                                     AlarmForm1.AlarmStatus2.BackColor = Color.White
                                     AlarmForm1.AlarmStatus2.ForeColor = Color.Black
-                                    ' The alarm form label is spelled "Unkown" while the panel
-                                    ' says "Unknown". Only the panel text feeds the all-clear
-                                    ' checks.
-                                    AlarmForm1.AlarmStatus2.Text = "Unkown"
+                                    ' Only the panel text feeds the all-clear checks.
+                                    AlarmForm1.AlarmStatus2.Text = "Unknown"
 
                             End Select
                         End If

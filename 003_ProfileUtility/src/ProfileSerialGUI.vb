@@ -175,7 +175,7 @@ Public Class ProfileSerialGUI
                                             ControlMain.AlarmStatus1.Text = "Unknown"
                                             AlarmForm1.AlarmStatus1.BackColor = Color.White
                                             AlarmForm1.AlarmStatus1.ForeColor = Color.Black
-                                            AlarmForm1.AlarmStatus1.Text = "Unkown"
+                                            AlarmForm1.AlarmStatus1.Text = "Unknown"
                                             ControlMain.AlarmStat1 = "Unknown"
                                     End Select
 
@@ -405,7 +405,7 @@ Public Class ProfileSerialGUI
                                             ControlMain.AlarmStatus1.Text = "Unknown"
                                             AlarmForm1.AlarmStatus1.BackColor = Color.White
                                             AlarmForm1.AlarmStatus1.ForeColor = Color.Black
-                                            AlarmForm1.AlarmStatus1.Text = "Unkown"
+                                            AlarmForm1.AlarmStatus1.Text = "Unknown"
                                             ControlMain.AlarmStat1 = "Unknown"
                                     End Select
                                 End If
@@ -729,10 +729,10 @@ Public Class ProfileSerialGUI
                                                     MainStartup.DataGridView1.Rows(RowNum).Cells("CurrentStep").Value = "Wait Event"
                                                 Case 209
                                                     ControlMain.StepTypeValue1.Text = "Wait Proc"
-                                                    MainStartup.DataGridView1.Rows(RowNum).Cells("CurrentStep").Value = "Ramp Proc"
+                                                    MainStartup.DataGridView1.Rows(RowNum).Cells("CurrentStep").Value = "Wait Proc"
                                                 Case 210
                                                     ControlMain.StepTypeValue1.Text = "Wait Proc/Evt"
-                                                    MainStartup.DataGridView1.Rows(RowNum).Cells("CurrentStep").Value = "Ramp Proc/Evt"
+                                                    MainStartup.DataGridView1.Rows(RowNum).Cells("CurrentStep").Value = "Wait Proc/Evt"
                                                 Case 116
                                                     ControlMain.StepTypeValue1.Text = "Jump"
                                                     MainStartup.DataGridView1.Rows(RowNum).Cells("CurrentStep").Value = "Jump"
@@ -849,7 +849,9 @@ Public Class ProfileSerialGUI
                                                 MainStartup.DataGridView1.Rows(RowNum).Cells("StepTime").Value = ProfileTime1.StepTimeHr & ":" & ProfileTime1.StepTimeMin & ":" & ProfileTime1.StepTimeSec
                                             Catch
                                             End Try
-                                            ControlMain.StepTimeRemainLbl.Font = New Font(ControlMain.StepTimeRemainLbl.Font.Name, 28, ControlMain.StepTimeRemainLbl.Font.Style)
+                                            If ControlMain.StepTimeRemainLbl.Font.Size <> 28 Then
+                                                ControlMain.StepTimeRemainLbl.Font = New Font(ControlMain.StepTimeRemainLbl.Font.Name, 28, ControlMain.StepTimeRemainLbl.Font.Style)
+                                            End If
                                             Profile1.StepTimeRemaing.Text = ControlMain.StepTimeRemainLbl.Text
                                         Else
                                             ControlMain.StepTimeRemainLbl.Font = New Font(ControlMain.StepTimeRemainLbl.Font.Name, 24, ControlMain.StepTimeRemainLbl.Font.Style)
@@ -1592,8 +1594,8 @@ Public Class ProfileSerialGUI
                                             ControlMain.AlarmStatus2.Text = "Unknown"
                                             AlarmForm1.AlarmStatus2.BackColor = Color.White
                                             AlarmForm1.AlarmStatus2.ForeColor = Color.Black
-                                            AlarmForm1.AlarmStatus2.Text = "Unkown"
-                                            ControlMain.AlarmStat2 = "Unkown"
+                                            AlarmForm1.AlarmStatus2.Text = "Unknown"
+                                            ControlMain.AlarmStat2 = "Unknown"
                                     End Select
                                 End If
                             End If

@@ -68,6 +68,23 @@ Public Class FormsC2Tests
     End Sub
 
     <Fact>
+    Public Sub JumpCountIsStoredWhileTheJumpStepBoxIsEmpty()
+        Dim Editor = EditorWithTwoSteps()
+        Editor.JumpStepTxBx.Text = ""
+        Editor.JumpCntTxBx.Text = "3"
+        Assert.Equal(3, CInt(Editor.TempProfile.Rows(0)("JumpCount")))
+    End Sub
+
+    <Fact>
+    Public Sub JumpStepBelowOneIsNotStored()
+        Dim Editor = EditorWithTwoSteps()
+        Dim Answer = StationSetupHandlerTests.BoxCloser()
+        Editor.JumpStepTxBx.Text = "-1"
+        Answer.Stop()
+        Assert.Equal(1, CInt(Editor.TempProfile.Rows(0)("JumpStep")))
+    End Sub
+
+    <Fact>
     Public Sub PidSetsRefusesAnOutOfRangeHeatBand()
         Dim Sets As New PidSets
         Dim Panel As New Main1
@@ -83,6 +100,22 @@ Public Class FormsC2Tests
         Answer.Stop()
         Assert.True(Args.Cancel)
         Assert.Equal(5.0, Panel.F4TPidSets1(0))
+    End Sub
+
+    <Fact>
+    Public Sub PidSetsRefusesAChannel2BandThatIsTooLargeOnceScaled()
+        Dim Sets As New PidSets
+        Dim Panel As New Main1
+        Panel.F4Divisor2 = 10
+        Panel.PidSet2A1(0) = 5
+        GetType(PidSets).GetField("ControlMain", Flags).SetValue(Sets, Panel)
+        Sets.PB2ATxBx.Text = "5000"
+        Dim Answer = StationSetupHandlerTests.BoxCloser()
+        Dim Args As New ComponentModel.CancelEventArgs
+        Raise(Sets, "PB2ATxBx_Validating", Args)
+        Answer.Stop()
+        Assert.True(Args.Cancel)
+        Assert.Equal(5, Panel.PidSet2A1(0))
     End Sub
 
     <Fact>

@@ -191,6 +191,24 @@ Public Class StationSetupHandlerTests
     End Sub
 
     <Fact>
+    Public Sub MonitorChartWithUnsetBoundsScalesItselfUnderAnotherCulture()
+        Dim Culture = Threading.Thread.CurrentThread.CurrentCulture
+        Dim Menus = MainStartup.Menus
+        Dim Bounds = {Menus.MYaxisMinL, Menus.MYaxisMaxL, Menus.MYaxisMinR, Menus.MYaxisMaxR}
+        Menus.MYaxisMinL = Nothing : Menus.MYaxisMaxL = Nothing : Menus.MYaxisMinR = Nothing : Menus.MYaxisMaxR = Nothing
+        Try
+            ' Russian writes not-a-number as "не число".
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ru-RU")
+            InitMonitor.Graph(MainStartup.Monitor1)
+            Dim Area = MainStartup.Monitor1.Chart1.ChartAreas(0)
+            Assert.Equal({Double.NaN, Double.NaN, Double.NaN, Double.NaN}, {Area.AxisY.Minimum, Area.AxisY.Maximum, Area.AxisY2.Minimum, Area.AxisY2.Maximum})
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Culture
+            Menus.MYaxisMinL = Bounds(0) : Menus.MYaxisMaxL = Bounds(1) : Menus.MYaxisMinR = Bounds(2) : Menus.MYaxisMaxR = Bounds(3)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CommsNetworkAddressTakesADecimalAsOutOfRange()
         Dim Window As New Comms
         Dim Typer As New Timer With {.Interval = 100}
@@ -205,6 +223,56 @@ Public Class StationSetupHandlerTests
             Typer.Start()
             GetType(Comms).GetMethod("NetworkAddrBtn_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
             Assert.Equal("1", Window.NetworkAddr.Text)
+        Finally
+            Typer.Stop()
+            Closer.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PMSetupNetworkAddressWithALeadingZeroIsTakenAsTheSameAddress()
+        Dim Window As New PM_Setup
+        Dim Grid As DataGridView = Forms.MainStartup.DataGridView1
+        Dim Typer As New Timer With {.Interval = 100}
+        AddHandler Typer.Tick, Sub()
+                                   If Not Forms.Keyboard1.Visible Then Return
+                                   Typer.Stop()
+                                   Forms.Keyboard1.Display1.Text = "05"
+                                   Forms.Keyboard1.EnterBtn.PerformClick()
+                               End Sub
+        Dim Closer = BoxCloser()
+        Grid.Rows.Clear()
+        Grid.Rows.Add()
+        Grid("NetworkAddress", 0).Value = "Slave #: 5"
+        Try
+            Window.NetworkAddr.Text = "1"
+            Typer.Start()
+            GetType(PM_Setup).GetMethod("NetworkAddrBtn_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+            Assert.Equal("1", Window.NetworkAddr.Text)
+        Finally
+            Typer.Stop()
+            Closer.Stop()
+            Grid.Rows.Clear()
+            Window.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MCT4NetworkAddressTakesADecimalAsOutOfRange()
+        Dim Window As New MCT4Setup
+        Dim Before As String = Window.NetworkAddr.Text
+        Dim Typer As New Timer With {.Interval = 100}
+        AddHandler Typer.Tick, Sub()
+                                   If Not Forms.Keyboard1.Visible Then Return
+                                   Typer.Stop()
+                                   Forms.Keyboard1.Display1.Text = "1.5"
+                                   Forms.Keyboard1.EnterBtn.PerformClick()
+                               End Sub
+        Dim Closer = BoxCloser()
+        Try
+            Typer.Start()
+            GetType(MCT4Setup).GetMethod("NetworkAddrBtn_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+            Assert.Equal(Before, Window.NetworkAddr.Text)
         Finally
             Typer.Stop()
             Closer.Stop()

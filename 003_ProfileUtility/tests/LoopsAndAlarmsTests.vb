@@ -89,6 +89,41 @@ Public Class LoopsAndAlarmsTests
     End Sub
 
     <Fact>
+    Public Sub TuneEnablesEachPlainLoopsBandsFromItsControlAction()
+        Dim Port = Station()
+        Try
+            ' Zone-named plain loops: their control action, not the cascade blocks' (4014, 4214).
+            WriteRegister(Port, 2816, 62)        ' loop 1 off: neither band
+            WriteRegister(Port, 4014, 13)
+            WriteRegister(Port, 2976, 20)        ' loop 2 cool only
+            WriteRegister(Port, 4214, 13)
+            MainStartup.ControlMain1.CommError = False
+            MainMenuTests.Answering(Sub() Call New Main1 With {.Name = "ControlMain1"}.TuningMenuItem.PerformClick())
+            Assert.Equal({False, False}, {Forms.Itune1.HeatPBBtn1.Enabled, Forms.Itune1.CoolPBBtn1.Enabled})
+            Assert.Equal({False, True}, {Forms.Itune1.HeatPBBtn2.Enabled, Forms.Itune1.CoolPBBtn2.Enabled})
+        Finally
+            If Not Forms.Itune1.IsDisposed Then Forms.Itune1.Dispose()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OpenLoopThreeShowsItsOwnStateAtTheLoopSpacing()
+        Dim Port = Station()
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            ' Loop 3's open loop state sits 160 registers past loop 2's (2928); 3038 is another register.
+            WriteRegister(Port, 3088, 28)
+            WriteRegister(Port, 3038, 61)
+            Show(Port, 167)
+            Assert.Equal("Error", Forms.IOpenLoop1.OpenLoopStatusLbl3.Text)
+        Finally
+            Closer.Stop()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PMLimitWindowStatusFollowsTheDeviceWhileOpen()
         Dim Port = Station()
         Dim Panel = MainStartup.ControlMain1
@@ -110,6 +145,46 @@ Public Class LoopsAndAlarmsTests
             Next
         Finally
             Forms.ILimit1.Close()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PMUnitsAreWaitedForAfterAnEarlierCommunicationError()
+        Dim Port = Station()
+        Dim Panel = MainStartup.ControlMain1
+        MainStartup.SetupInfo1.F4ChannelNumber = 10
+        Dim Grid As DataGridView = Forms.MainStartup.DataGridView1
+        If Grid.Rows.Count = 0 Then Grid.Rows.Add()
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            WriteRegister(Port, 901, 15)         ' the PM's units (°C)
+            Port.Register(0, 0) = 30             ' slot 0 still holds an earlier answer
+            Panel.CommError = True               ' left set by an earlier failure
+            PMReadAll.Parameters(Port, MainStartup.SetupInfo1, Panel)
+            Assert.Equal("15", CStr(Panel.Units0))
+        Finally
+            Closer.Stop()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PMZone2TraceComesBackWhenZone2IsUsedAgain()
+        Dim Port = Station()
+        Dim Info = MainStartup.SetupInfo1
+        Dim Panel As New Main1 With {.Name = "ControlMain1"}
+        Info.F4ChannelNumber = 10 : Info.PenCkBx2 = True
+        WriteRegister(Port, 2970, 30)        ' the PM's units (°F), read as the setup is saved
+        Try
+            ' Saved with zone 2 off, then again with zone 2 on as a PID loop.
+            Info.ZoneButton2 = "NO"
+            PMSetupExit.SaveAdresses(Port, Panel, Info, Forms.IControl1, Forms.IAlarm1_1, Forms.IDataLogSetup1, Forms.ISetupGraph1, Forms.IProfileEditor1, Forms.Itune1, 0)
+            Assert.False(Panel.Chart1.Series("Zone 2").Enabled)
+            Info.ZoneButton2 = "YES" : Info.ZoneLoopComboBox2 = 0
+            PMSetupExit.SaveAdresses(Port, Panel, Info, Forms.IControl1, Forms.IAlarm1_1, Forms.IDataLogSetup1, Forms.ISetupGraph1, Forms.IProfileEditor1, Forms.Itune1, 0)
+            Assert.True(Panel.Chart1.Series("Zone 2").Enabled)
+        Finally
             Port.CloseConnection()
         End Try
     End Sub
@@ -283,6 +358,27 @@ Public Class LoopsAndAlarmsTests
             Assert.StartsWith("72.5", Window.ClosedLoopSP1.Text)
         Finally
             Window.Dispose()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PanelSetpointOneIsAuditedWithTheValueTheControllerTook()
+        Dim Port = Station()
+        Dim Panel = MainStartup.ControlMain1
+        MainStartup.Menus.AuditEnableCkBx = True
+        MainStartup.Menus.AuditCommentCkBx = False
+        WriteFloats(Port, Panel.SetPoint1Addr, 150)
+        Panel.SP1Value.Text = "150.0"
+        Forms.IControl1.Cmode1Label.Text = "Auto"
+        Dim Audit As DataGridView = Forms.AuditTrail.AuditGridView
+        Dim Rows As Integer = Audit.Rows.Count
+        Try
+            AnswerKeypad("81.5")
+            GetType(Main1).GetMethod("SPBtn1_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Panel, {Nothing, EventArgs.Empty})
+            Dim Row = Audit.Rows.Cast(Of DataGridViewRow).Skip(Rows).Last(Function(r) "Changed Setpoint 1".Equals(r.Cells(3).Value))
+            Assert.StartsWith("81.5", CStr(Row.Cells(5).Value))
+        Finally
             Port.CloseConnection()
         End Try
     End Sub

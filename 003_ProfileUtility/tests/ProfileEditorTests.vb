@@ -41,6 +41,26 @@ Public Class ProfileEditorTests
     End Sub
 
     <Fact>
+    Public Sub ExcelExportOfALongProfileNameShortensTheSheetName()
+        Dim Editor As New ProfileEditor With {.Text = "Profile Editor 1"}
+        GetType(ProfileEditor).GetField("SetupInfoTemp", Flags).SetValue(Editor, MainStartup.SetupInfo1)
+        Editor.TempProfile = CType(GetType(ProfileEditor).GetMethod("GetProfile", Flags).Invoke(Editor, Nothing), DataTable)
+        Dim Row As DataRow = Editor.TempProfile.NewRow()
+        Row("ProfileName") = "CureCycleForCompositePanels"
+        Row("StepType") = "Soak"
+        Editor.TempProfile.Rows.Add(Row)
+        Dim FileName As String = Path.Combine(Path.GetTempPath(), "ProfileEditorTests-long.xlsx")
+        File.Delete(FileName)
+        ExternalsTests.AnswerFileDialog(FileName, "Save")
+        Click(Editor, "Button1_Click_5")
+
+        Assert.True(File.Exists(FileName))
+        Using Book As New ClosedXML.Excel.XLWorkbook(FileName)
+            Assert.Equal("Soak", Book.Worksheet("Profile_CureCycleForCompositePa").Cell(4, 2).GetString())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MCT4EditorStepsReachTheProgramWithTheirUnitsAndHoldback()
         Dim Editor As New MCT4ProfileEditor With {.Text = "Profile Editor 1"}
         Editor.Show()
@@ -120,6 +140,33 @@ Public Class ProfileEditorTests
             Assert.Equal({"Soak", "End"}, Editor.StepLstBx.Items.Cast(Of Object).Select(Function(i) i.ToString).ToArray())
             Assert.Equal("Bake", Editor.ProfileNameTxBx.Text)
             Assert.Equal("120", Editor.SP1TxBx.Text)
+        Finally
+            Editor.Close()
+        End Try
+    End Sub
+
+    ''' <summary>An upper-case extension and a backslash in the name still give the sheet; an unnamed PV's columns stay out.</summary>
+    <Fact>
+    Public Sub MCT4ExcelExportTakesABackslashNameAndAnUpperCaseExtension()
+        MainStartup.SetupInfo1.PV1Name = "Temp"
+        MainStartup.SetupInfo1.PV2Name = ""
+        Dim Editor As New MCT4ProfileEditor With {.Text = "Profile Editor 1"}
+        Editor.Show()
+        Try
+            Editor.StepTypeCmboBx.SelectedItem = "Soak"
+            Editor.SP1TxBx.Text = "90"
+            Editor.TempProfile.Rows(0)("ProfileName") = "Bake\Dry"
+
+            Dim Book As String = Path.Combine(Path.GetTempPath(), "ProfileEditorTests-mct4-upper.XLSX")
+            File.Delete(Book)
+            ExternalsTests.AnswerFileDialog(Book, "Save")
+            Editor.ExcelExportBtn.PerformClick()
+            Using Workbook As New ClosedXML.Excel.XLWorkbook(Book)
+                Dim Sheet = Workbook.Worksheet("Profile_Bake_Dry")
+                Dim Headers = Sheet.Row(3).CellsUsed().Select(Function(c) c.GetString()).ToArray()
+                Assert.Contains("Temp Target Setpoint", Headers)
+                Assert.DoesNotContain("WaitAnlgValue2", Headers)
+            End Using
         Finally
             Editor.Close()
         End Try
