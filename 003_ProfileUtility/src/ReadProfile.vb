@@ -799,14 +799,14 @@ Public Class ReadProfile
             ComPort.UpdateOnce(0)
             LogData = 0
             ' Register 19038 applies to the whole profile, so the result is kept on row 0 only.
-            ' 106 gives "On"; anything else gives "Off".
+            ' 106 gives "Yes"; anything else gives "No".
             If WaitFor.F4CommOK(ComPort) = True Then
                 LogData = ComPort.Register(0, 0)
                 If LogData = 106 And LogData <> 0 Then
-                    ProfileEditor.TempProfile.Rows(0)("LogData") = "On"
+                    ProfileEditor.TempProfile.Rows(0)("LogData") = "Yes"
                     ProfileEditor.LogDataCkBx.Checked = True
                 Else
-                    ProfileEditor.TempProfile.Rows(0)("LogData") = "Off"
+                    ProfileEditor.TempProfile.Rows(0)("LogData") = "No"
                     ProfileEditor.LogDataCkBx.Checked = False
                 End If
             End If
@@ -900,7 +900,7 @@ Public Class ReadProfile
             If ProfileEditor.StepLstBx.Items.Count > 0 Then
                 ProfileEditor.StepLstBx.SelectedIndex = 0
             End If
-            If ProfileEditor.TempProfile.Rows(0)("LogData") IsNot Nothing Then
+            If ProfileEditor.TempProfile.Rows(0)("LogData") IsNot Nothing AndAlso Not IsDBNull(ProfileEditor.TempProfile.Rows(0)("LogData")) Then
                 If CStr(ProfileEditor.TempProfile.Rows(0)("LogData")) = "Yes" Then
                     ProfileEditor.LogDataCkBx.Checked = True
                 Else
@@ -1090,8 +1090,8 @@ Public Class ReadProfile
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
                             Dim DayOfWeekReg As Integer = ComPort.Register(0, 0)
+                            ProfileEditor.TempProfile.Rows(x)("AutoStartDAY") = string.Format("{0:0}", DayOfWeekReg)
                         End If
-                        ProfileEditor.TempProfile.Rows(x)("AutoStartDAY") = string.Format("{0:0}", ComPort.Register(0, 0))
                         StrTemp = ProfileEditor.TempProfile.Rows(x)("AutoStartDAY").ToString
                         ' Known day codes become names for the combo box, while AutoStartDAY keeps
                         ' the numeric code. An unknown code stays as its number, so FindString
@@ -1144,12 +1144,12 @@ Public Class ReadProfile
                         ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.ProfileTarget1SPAddr + SetupInfoTemp.RuiOffset + (ProfileNumber * 1000) + (x * 100), 2, 500) ' Target 1SP And Target 2 SP under programmable setpoint _3 
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
-                            ProfileEditor.TempProfile.Rows(x)("TargetSP1") = string.Format("{0:00}", ComPort.Float(0, 0))
+                            ProfileEditor.TempProfile.Rows(x)("TargetSP1") = ComPort.Float(0, 0)
                         End If
                         ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.ProfileTargetSP2Addr + SetupInfoTemp.RuiOffset + (ProfileNumber * 1000) + (x * 100), 2, 500) ' Target 1SP And Target 2 SP under programmable setpoint _3 
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
-                            ProfileEditor.TempProfile.Rows(x)("TargetSP2") = string.Format("{0:00}", ComPort.Float(0, 0))
+                            ProfileEditor.TempProfile.Rows(x)("TargetSP2") = ComPort.Float(0, 0)
                         End If
                         ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.ProfileTimeAddr + SetupInfoTemp.RuiOffset + (ProfileNumber * 1000) + (x * 100), 6, 500) ' Hours and Minutes and Seconds
                         ComPort.UpdateOnce(0)
@@ -1163,18 +1163,18 @@ Public Class ReadProfile
                         ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.ProfileRateAddr + SetupInfoTemp.RuiOffset + (ProfileNumber * 1000) + (x * 100), 2, 500) ' Rate 1
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
-                            ProfileEditor.TempProfile.Rows(x)("Rate1") = string.Format("{0:00}", ComPort.Float(0, 0))
+                            ProfileEditor.TempProfile.Rows(x)("Rate1") = ComPort.Float(0, 0)
                         End If
 
                         ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.ProfileTarget1SPAddr + SetupInfoTemp.RuiOffset + (ProfileNumber * 1000) + (x * 100), 2, 500) ' Target 1SP  under programmable setpoint _3 
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
-                            ProfileEditor.TempProfile.Rows(x)("TargetSP1") = string.Format("{0:00}", ComPort.Float(0, 0))
+                            ProfileEditor.TempProfile.Rows(x)("TargetSP1") = ComPort.Float(0, 0)
                         End If
                         ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.ProfileTargetSP2Addr + SetupInfoTemp.RuiOffset + (ProfileNumber * 1000) + (x * 100), 2, 500) ' Target 2 SP under programmable setpoint _3 
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
-                            ProfileEditor.TempProfile.Rows(x)("TargetSP2") = string.Format("{0:00}", ComPort.Float(0, 0))
+                            ProfileEditor.TempProfile.Rows(x)("TargetSP2") = ComPort.Float(0, 0)
                         End If
                     Case 27 '"END STEP "
                         ProfileEditor.StepLstBx.Items.Add("End")
@@ -1233,7 +1233,7 @@ Public Class ReadProfile
                 ProfileEditor.StepLstBx.SelectedIndex = 0
             End If
             ' Row 0 always exists here, because the first loop pass adds it before any exit.
-            If ProfileEditor.TempProfile.Rows(0)("LogData") IsNot Nothing Then
+            If ProfileEditor.TempProfile.Rows(0)("LogData") IsNot Nothing AndAlso Not IsDBNull(ProfileEditor.TempProfile.Rows(0)("LogData")) Then
                 If CStr(ProfileEditor.TempProfile.Rows(0)("LogData")) = "Yes" Then
                     ProfileEditor.LogDataCkBx.Checked = True
                 Else
