@@ -63,8 +63,8 @@ Public Class ReadTotal
         ' F4 current profiles recorded in processor shown below   
         ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 16820, 1, MainStartup.UpdateRate0)
         ComPort.UpdateOnce(0)
-        If WaitFor.F4CommOK(ComPort) = True Then
-
+        If WaitFor.F4CommOK(ComPort) <> True Then
+            Return "ERR"
         End If
         Return CInt(ComPort.Register(0, 0))
     End Function
@@ -94,7 +94,8 @@ Public Class ReadTotal
             'Update the Total Register Length
             ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 4500 + (Idxf4 * 100), 1, MainStartup.UpdateRate0)
             ComPort.UpdateOnce(0)
-            If WaitFor.F4CommOK(ComPort) = True Then
+            If WaitFor.F4CommOK(ComPort) <> True Then
+                Return "ERR"
             End If
             TotalNumReg = ComPort.Register(0, 0)
 
