@@ -187,12 +187,14 @@ Public Class RemoveArray
                 ' with SelectedRow 4 matches index 1, where ComArray(3) is 0, so ComArray(1)
                 ' becomes 7 and ComArray(2) becomes 0, giving [3,7,0,0,...].
                 Do While MatchPoint <= 49
-                    ' Or evaluates both sides, so ComArray(MatchPoint + 2) is read even at
-                    ' MatchPoint 47, where it is index 49. The MatchPoint = 47 test then ends the
-                    ' shift before any read two ahead would pass index 49.
-                    If ComArray(MatchPoint + 2) = 0 Or MatchPoint = 47 Then
+                    ' At MatchPoint 48 and 49 there is no slot two ahead, so the shift ends there
+                    ' and the last slot is set to 0 so the list still ends with a 0.
+                    If MatchPoint = 49 Then
+                        ComArray(MatchPoint) = 0
+                        Exit Do
+                    ElseIf MatchPoint = 48 OrElse ComArray(MatchPoint + 2) = 0 Then
                         ComArray(MatchPoint) = ComArray(MatchPoint + 1)
-                        ComArray(MatchPoint + 1) = ComArray(MatchPoint + 2)
+                        ComArray(MatchPoint + 1) = 0
                         Exit Do
                     Else
                         ' No zero was found two ahead yet, so only this slot is overwritten and
