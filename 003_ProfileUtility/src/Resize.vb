@@ -13,8 +13,9 @@ Public Class Resize
     Public NewFontScale As Single = 0.9 ' Moderate default font scaling (not too aggressive)
     Public NewTabSize As System.Drawing.Size
     ''' <summary>
-    ''' IterationCount is set to 1 once and never reset in this class, so on this instance only the
-    ''' first tab page ever sets NewTabSize and TMP.
+    ''' IterationCount is reset to 0 at the start of each ResizeAllControls call on a form (not on a
+    ''' tab page) and set to 1 by the first tab page, so on each resize only the first tab page sets
+    ''' NewTabSize.
     ''' </summary>
     Public IterationCount As Integer = 0
 
@@ -97,8 +98,8 @@ Public Class Resize
                         Dim availableSpace As Integer = Math.Min(nearestControlTop - 15, scaledHeight + 20) ' Allow a bit more space
                         ' Example: scaledHeight is 40, the text needs 60, and the next control is
                         ' 50 pixels lower. availableSpace is min(35, 60) = 35 and maxHeight is
-                        ' min(48, 35) = 35, so the label ends up shorter than its scaled height.
-                        maxHeight = Math.Min(maxHeight, availableSpace)
+                        ' min(48, 35) = 35, which is then raised to the scaled height of 40.
+                        maxHeight = Math.Max(scaledHeight, Math.Min(maxHeight, availableSpace))
                     End If
                     
                     ' Cap at reasonable max expansion (can expand up to 30 pixels from scaled height for headings)
@@ -304,8 +305,8 @@ Public Class Resize
                         ' Create scaled font
                         Menu.Items(i).Font = CreateScaledFont(originalFont, newSize)
                         
-                        ' Dispose original font if it's not a system font
-                        If originalFont IsNot Nothing AndAlso Not originalFont.IsSystemFont Then
+                        ' Dispose original font if it's not a system font or the strip's own font
+                        If originalFont IsNot Nothing AndAlso Not originalFont.IsSystemFont AndAlso originalFont IsNot Menu.Font Then
                             originalFont.Dispose()
                         End If
                     End If
@@ -353,8 +354,8 @@ Public Class Resize
                 ' Create scaled font
                 ListBx.Font = CreateScaledFont(originalFont, newSize)
                 
-                ' Dispose original font if it's not a system font
-                If originalFont IsNot Nothing AndAlso Not originalFont.IsSystemFont Then
+                ' Dispose original font if it's not a system font or inherited from the parent
+                If originalFont IsNot Nothing AndAlso Not originalFont.IsSystemFont AndAlso (ListBx.Parent Is Nothing OrElse originalFont IsNot ListBx.Parent.Font) Then
                     originalFont.Dispose()
                 End If
             End If
@@ -439,6 +440,7 @@ Public Class Resize
     Public Sub ResizeAllControls(ByVal container As Control, ByVal DesignWidth As Integer, ByVal DesignHeight As Integer, ByVal NewForm As System.Drawing.Size)
         Dim TMP As Size
         Try
+            If Not TypeOf container Is TabPage Then IterationCount = 0
             ' First suspend layout to reduce flickering and improve performance
             container.SuspendLayout()
             
@@ -492,9 +494,8 @@ Public Class Resize
                             ' TMP is read here, before the width and height change below, so it
                             ' holds the TabControl's size from before the resize. It is taken only
                             ' while IterationCount is 0 and becomes the design size for every tab
-                            ' page. Once IterationCount is 1, TMP stays 0 by 0,
-                            ' CalculateScaleFactors then gets infinity or NaN, and the page scale
-                            ' resets to 1.
+                            ' page. IterationCount is reset at the start of each resize, so TMP is
+                            ' taken again on every resize.
                             TMP = ctrl.Size
                         End If
                     End If
@@ -833,10 +834,12 @@ Public Class Resize
                     If TypeOf ctrl Is Label AndAlso IsMultiLineText(ctrl) Then
                         ' Only adjust height if font was successfully changed
                         If fontChanged Then
-                            ' Only multi-line labels whose font changed get a new height here.
-                            ' Every other control moves and widens but keeps its current height.
+                            ' Multi-line labels get their scaled height here once their font has
+                            ' changed. Other controls take the scaled height below.
                             ctrl.Height = newSize.Height
                         End If
+                    Else
+                        ctrl.Height = newSize.Height
                     End If
                     
                     ctrl.ResumeLayout(False)
