@@ -17,6 +17,7 @@ Public Class SaveEncrypted
             End If
             oConfig.Save()
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
