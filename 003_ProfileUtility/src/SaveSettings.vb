@@ -1,9 +1,9 @@
 ''' <summary>
 ''' Shared helpers that copy one setup screen into a SetupInfo record. In the same pass they reset
 ''' chart series colours, grid colours, axis titles and the alarm, band and axis-select defaults on
-''' ControlMain.Chart1. Every method wraps its body in an empty Catch. Any exception stops the copy
-''' at that line: earlier fields stay written, later fields keep their previous values, and the
-''' caller is not told.
+''' ControlMain.Chart1. Every method wraps its body in a Catch. Any exception stops the copy
+''' at that line: earlier fields stay written and later fields keep their previous values. The
+''' four non-edit methods pass the exception on to the caller; the edit methods do not tell it.
 ''' </summary>
 Public Class SaveSettings
 
@@ -213,7 +213,7 @@ Public Class SaveSettings
             SetupInfoTemp.LoopUnits3 = Setup.CntrlUnitLbl3.Text
             SetupInfoTemp.LoopUnits4 = Setup.CntrlUnitLbl4.Text
             ' Series are looked up by name. A name missing from Chart1.Series makes the indexer
-            ' throw, and the empty Catch then ends the save here, leaving every later field
+            ' throw, and the Catch then ends the save here, leaving every later field
             ' unwritten. Each chart assignment is paired with the colour string stored in the
             ' record.
             ControlMain.Chart1.Series("Zone 1").Color = (Drawing.Color.Blue)
@@ -257,9 +257,9 @@ Public Class SaveSettings
             ControlMain.Chart1.Series("PID 1 Setpoint").Color = (Drawing.Color.DarkMagenta)
             SetupInfoTemp.Color20 = ColorToString.Convert(Drawing.Color.DarkMagenta)
             ControlMain.Chart1.Series("PID 2 Setpoint").Color = (Drawing.Color.DarkGreen)
-            SetupInfoTemp.Color21 = ColorToString.Convert(Drawing.Color.DarkMagenta)
+            SetupInfoTemp.Color21 = ColorToString.Convert(Drawing.Color.DarkGreen)
             ControlMain.Chart1.Series("PID 3 Setpoint").Color = (Drawing.Color.DarkGreen)
-            SetupInfoTemp.Color22 = ColorToString.Convert(Drawing.Color.DarkMagenta)
+            SetupInfoTemp.Color22 = ColorToString.Convert(Drawing.Color.DarkGreen)
             ControlMain.Chart1.Series("PID 4 Setpoint").Color = (Drawing.Color.DarkOrchid)
             SetupInfoTemp.Color23 = ColorToString.Convert(Drawing.Color.DarkOrchid)
             ControlMain.Chart1.Series("Current Setpoint 2").Color = (Drawing.Color.Black)
@@ -267,9 +267,9 @@ Public Class SaveSettings
             ControlMain.Chart1.Series("PID 1 Current SP").Color = (Drawing.Color.DarkGreen)
             SetupInfoTemp.Color25 = ColorToString.Convert(Drawing.Color.DarkGreen)
             ControlMain.Chart1.Series("PID 2 Current SP").Color = (Drawing.Color.DarkBlue)
-            SetupInfoTemp.Color26 = ColorToString.Convert(Drawing.Color.DarkGray)
+            SetupInfoTemp.Color26 = ColorToString.Convert(Drawing.Color.DarkBlue)
             ControlMain.Chart1.Series("PID 3 Current SP").Color = (Drawing.Color.DarkRed)
-            SetupInfoTemp.Color27 = ColorToString.Convert(Drawing.Color.DarkGreen)
+            SetupInfoTemp.Color27 = ColorToString.Convert(Drawing.Color.DarkRed)
             ControlMain.Chart1.Series("PID 4 Current SP").Color = (Drawing.Color.DarkSeaGreen)
             SetupInfoTemp.Color28 = ColorToString.Convert(Drawing.Color.DarkSeaGreen)
             ' The analog series use the same group-and-position numbering, 11 to 64, as the slot
@@ -453,7 +453,7 @@ Public Class SaveSettings
                 SetupInfoTemp.BaudRate = Setup.BaudRateCmboBx.SelectedItem
 
                 SetupInfoTemp.ComType = True
-                ' If this parse throws, the empty Catch ends the save with ComType True and
+                ' If this parse throws, the Catch ends the save with ComType True and
                 ' BaudRate already set. NetworkAddr stays at the provisional 1 and IPAddress keeps
                 ' the IPLabel text. ManufacturerType, the read-only flags, the slot fields and the
                 ' digital-input texts are not saved. Example: "12" stores 12, while "70000"
@@ -556,14 +556,13 @@ Public Class SaveSettings
             SetupInfoTemp.DigitalInTxBx3 = Setup.DigitalInTxBx3.Text
             SetupInfoTemp.DigitalInTxBx4 = Setup.DigitalInTxBx4.Text
         Catch
-
+            Throw
         End Try
 
     End Sub
     ''' <summary>
     ''' Saves the F4Setup screen. The communication settings are written only for grid rows that are
-    ''' not marked "Server". Loop1 to Loop3 are read from F4SetupEdit while the other zone fields
-    ''' come from F4Setup.
+    ''' not marked "Server". Loop1 to Loop3 are read from F4Setup, like the other zone fields.
     ''' </summary>
     Public Shared Sub F4SaveSetupValues(ByVal SetupInfoTemp As SetupInfo, ByVal ControlMain As Main1)
         Try
@@ -590,10 +589,9 @@ Public Class SaveSettings
                     SetupInfoTemp.ComType = True
                 Else
                     SetupInfoTemp.ComType = False
-                    ' In this method the Ethernet branch also parses the address box with
-                    ' Convert.ToInt16, instead of storing a fixed 1 as the other methods do. An
-                    ' empty or non-numeric box therefore throws here, and the rest of the save
-                    ' from InputScale onward is skipped.
+                    ' Unlike the other methods, the Ethernet branch keeps the address box: a legacy
+                    ' F4 behind an Ethernet gateway is reached by this ID (F4Setup stores it as
+                    ' ".ID:" in IPAddress and parses the same box before calling this method).
                     SetupInfoTemp.NetworkAddr = Convert.ToInt16(F4Setup.NetworkAddr.Text)    'Used to track whether it is modbus or ethernet-used by A10PMComms 
                 End If
             End If
@@ -638,9 +636,9 @@ Public Class SaveSettings
             SetupInfoTemp.ZoneButton1 = F4Setup.SensorPresentBtn1.Text
             SetupInfoTemp.ZoneButton2 = F4Setup.SensorPresentBtn2.Text
             SetupInfoTemp.ZoneButton3 = F4Setup.SensorPresentBtn3.Text
-            SetupInfoTemp.Loop1 = F4SetupEdit.SensorPresentBtn1.Text
-            SetupInfoTemp.Loop2 = F4SetupEdit.SensorPresentBtn2.Text
-            SetupInfoTemp.Loop3 = F4SetupEdit.SensorPresentBtn3.Text
+            SetupInfoTemp.Loop1 = F4Setup.SensorPresentBtn1.Text
+            SetupInfoTemp.Loop2 = F4Setup.SensorPresentBtn2.Text
+            SetupInfoTemp.Loop3 = F4Setup.SensorPresentBtn3.Text
             SetupInfoTemp.ZoneLoopComboBox1 = F4Setup.LoopCmboBx1.SelectedIndex
             SetupInfoTemp.ZoneLoopComboBox2 = F4Setup.LoopCmboBx2.SelectedIndex
             SetupInfoTemp.ZoneLoopComboBox3 = F4Setup.LoopCmboBx3.SelectedIndex
@@ -812,6 +810,7 @@ Public Class SaveSettings
                 SetupInfoTemp.DigitalInUsed4 = False
             End If
         Catch
+            Throw
         End Try
     End Sub
     ''' <summary>
@@ -1100,7 +1099,7 @@ Public Class SaveSettings
                 ' Convert.ToInt16 accepts leading and trailing spaces, so " 7" gives 7, but the
                 ' label below uses the raw text and would read "Slave #:  7". Empty or non-numeric
                 ' text throws FormatException, and values outside -32768 to 32767 throw
-                ' OverflowException. The empty Catch then ends the save here: ComType is already
+                ' OverflowException. The Catch then ends the save here: ComType is already
                 ' True, but IPAddress, the RUI name and every event, alarm, zone, colour and
                 ' default value after this line keep their previous values.
                 SetupInfoTemp.NetworkAddr = Convert.ToInt16(Setup.NetworkAddr.Text)
@@ -1270,6 +1269,7 @@ Public Class SaveSettings
             SetupInfoTemp.ReadOnly1 = Setup.ReadOnly1.Checked
             SetupInfoTemp.ReadOnly2 = Setup.ReadOnly2.Checked
         Catch
+            Throw
         End Try
     End Sub
     ''' <summary>
@@ -1603,17 +1603,17 @@ Public Class SaveSettings
             ControlMain.Chart1.Series("PID 1 Setpoint").Color = (Drawing.Color.DarkMagenta)
             SetupInfoTemp.Color20 = ColorToString.Convert(Drawing.Color.DarkMagenta)
             ControlMain.Chart1.Series("PID 2 Setpoint").Color = (Drawing.Color.DarkGreen)
-            SetupInfoTemp.Color21 = ColorToString.Convert(Drawing.Color.DarkMagenta)
+            SetupInfoTemp.Color21 = ColorToString.Convert(Drawing.Color.DarkGreen)
             ControlMain.Chart1.Series("PID 3 Setpoint").Color = (Drawing.Color.DarkGreen)
-            SetupInfoTemp.Color22 = ColorToString.Convert(Drawing.Color.DarkMagenta)
+            SetupInfoTemp.Color22 = ColorToString.Convert(Drawing.Color.DarkGreen)
             ControlMain.Chart1.Series("Current Setpoint 2").Color = (Drawing.Color.Black)
             SetupInfoTemp.Color24 = ColorToString.Convert(Drawing.Color.Black)
             ControlMain.Chart1.Series("PID 1 Current SP").Color = (Drawing.Color.DarkGreen)
             SetupInfoTemp.Color25 = ColorToString.Convert(Drawing.Color.DarkGreen)
             ControlMain.Chart1.Series("PID 2 Current SP").Color = (Drawing.Color.DarkBlue)
-            SetupInfoTemp.Color26 = ColorToString.Convert(Drawing.Color.DarkGray)
+            SetupInfoTemp.Color26 = ColorToString.Convert(Drawing.Color.DarkBlue)
             ControlMain.Chart1.Series("PID 3 Current SP").Color = (Drawing.Color.DarkRed)
-            SetupInfoTemp.Color27 = ColorToString.Convert(Drawing.Color.DarkGreen)
+            SetupInfoTemp.Color27 = ColorToString.Convert(Drawing.Color.DarkRed)
             ' Same back and grid colours as SaveSetupValues: one stored GridLineColor is applied
             ' to five separate grid lines.
             ControlMain.Chart1.ChartAreas(0).BackColor = (Drawing.Color.White)    'backcolor is the graphing area color
@@ -1723,15 +1723,15 @@ Public Class SaveSettings
                 SetupInfoTemp.IPAddress = MCT4Setup.IPLabel.Text
             End If
         Catch
-
+            Throw
         End Try
 
     End Sub
     ''' <summary>
     ''' The parameter MCT4Setup is typed MCT4SetupEdit and hides the MCT4Setup name used in
     ''' MCT4SaveSetupValues, so every MCT4Setup reference here is the passed edit form. NetworkAddr
-    ''' is set to 1 and no communication branch follows. Any stored slave address is therefore
-    ''' replaced by 1, while ComType, BaudRate, IPAddress and ComPortArray keep their stored values.
+    ''' is set to 1 only for an Ethernet record and no communication branch follows. A stored Modbus
+    ''' slave address is kept, and ComType, BaudRate, IPAddress and ComPortArray keep their stored values.
     ''' </summary>
     Public Shared Sub MCT4SaveSetupEditValues(ByVal SetupInfoTemp As SetupInfo, ByVal ControlMain As Main1, ByVal MenuMgrTemp As MenuMgr, ByVal MCT4Setup As MCT4SetupEdit)
         Try
@@ -1740,8 +1740,8 @@ Public Class SaveSettings
             SetupInfoTemp.F4tName = MCT4Setup.NameTxtBx.Text
             SetupInfoTemp.SaveFlag = GlobalVariables.Version    'this is a debug flag to see if the save went through, holds current version
             ' Unlike in MCT4SaveSetupValues, nothing later in this method replaces this 1, so it
-            ' is the value saved.
-            SetupInfoTemp.NetworkAddr = 1 'Default network address is 1-comeback to this 7-11-08
+            ' is the value saved for an Ethernet record. A Modbus record keeps its slave address.
+            If SetupInfoTemp.ComType = False Then SetupInfoTemp.NetworkAddr = 1 'Default network address is 1-comeback to this 7-11-08
             SetupInfoTemp.InputScale = MCT4Setup.InputScaleCmBx.SelectedIndex
             SetupInfoTemp.ProfileUsed = True
 
