@@ -93,7 +93,7 @@ Public Class ScanFor
         Try
             Dim result As Integer = 0
             If SetupInfoTemp.F4ChannelNumber = 0 Then
-                ControlMain.ProfileUnits1 = ControlMain.Units
+                ControlMain.ProfileUnits2 = ControlMain.Units
                 If SetupInfoTemp.ZoneButton2 = "YES" Then
                     If SetupInfoTemp.ZoneLoopComboBox2 = 1 Then
                         ControlMain.ProfileUnits2 = SetupInfoTemp.Unit2
