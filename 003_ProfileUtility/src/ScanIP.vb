@@ -5,6 +5,9 @@ Imports System.Windows.Forms.VisualStyles.VisualStyleElement
 
 Public Class ScanIP
 
+    ' Set while MCT4Adresses runs, so replies are shown on the MCT4Setup labels.
+    <ThreadStatic> Private Shared mct4Scan As Boolean
+
     ''' <summary>
     ''' Runs the broadcast discovery up to maxRetries times. Only non-timeout socket errors are
     ''' retried, with 500 ms between tries. A timed-out socket error or any other exception is
@@ -63,6 +66,7 @@ Public Class ScanIP
             Dim maxRetries As Integer = 3
             Dim retryCount As Integer = 0
 
+            mct4Scan = True
             For retryCount = 0 To maxRetries - 1
                 Try
                     PerformNetworkScan(ScanAddress, receiveTimeout, maxWaitTime)
@@ -84,6 +88,8 @@ Public Class ScanIP
         Catch ex As Exception
             ' Top-level catch to prevent any unhandled crashes
             MessageBox.Show($"Critical error in network scan for {ScanAddress}: {ex.Message}")
+        Finally
+            mct4Scan = False
         End Try
     End Sub
 
@@ -151,7 +157,11 @@ Public Class ScanIP
             End While
 
             ' Process results
-            ProcessResponses(responses, scanAddress)
+            If mct4Scan Then
+                MCT4ProcessResponses(responses, scanAddress)
+            Else
+                ProcessResponses(responses, scanAddress)
+            End If
 
         Finally
             ' Ensure socket is always closed
