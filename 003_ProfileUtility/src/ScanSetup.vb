@@ -157,7 +157,8 @@ Public Class ScanSetup
             AutoFitTable()
 
         Catch ex As Exception
-
+            ReturnBtn.Enabled = False
+            MessageBox.Show("Error Loading Batch Input Settings: " & ex.Message)
         End Try
 
         ' This is set even if loading failed, so later header edits still take effect.
@@ -291,7 +292,7 @@ Public Class ScanSetup
             End If
             Me.Close()
         Catch ex As Exception
-
+            MessageBox.Show("Error Saving Batch Input Settings: " & ex.Message)
         End Try
 
     End Sub
