@@ -10,7 +10,7 @@ Public Class SearchDataGrid
 
         Try
             For i = 0 To MainStartup.DataGridView1.RowCount - 1
-                If MainStartup.DataGridView1.Item(Column, i).Value = Alert Then
+                If Convert.ToString(MainStartup.DataGridView1.Item(Column, i).Value) = Alert Then
                     If MainStartup.AlarmArray(i) = False Then
                         CurrentState = i + 1
                         MainStartup.AlarmArray(i) = True
