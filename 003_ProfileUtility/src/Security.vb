@@ -69,13 +69,12 @@ Public Class Security
 
 
 		Catch exp As Exception
-			ControlMain.fsInput.Close()
-			ControlMain.fsOutput.Close()
+			If ControlMain.fsInput IsNot Nothing Then ControlMain.fsInput.Close()
+			If ControlMain.fsOutput IsNot Nothing Then ControlMain.fsOutput.Close()
 			If Direction = CryptoAction.ActionDecrypt Then
 
 				Dim MYFileInfo As FileInfo
-				' Any other failure removes DataLog1.csv from the startup folder, whichever
-				' direction ran.
+				' A failed decryption removes DataLog1.csv from the startup folder.
 				MYFileInfo = New FileInfo(Application.StartupPath & ("\DataLog1.csv"))
 				Call MYFileInfo.Delete()
 
@@ -84,10 +83,6 @@ Public Class Security
 						   MsgBoxStyle.OkOnly, "Invalid Password")
 
 			Else
-				Dim MYFileInfo As FileInfo
-				MYFileInfo = New FileInfo(Application.StartupPath & ("\DataLog1.csv"))
-				Call MYFileInfo.Delete()
-
 				MsgBox("This file cannot be encrypted.", MsgBoxStyle.Exclamation + _
 						   MsgBoxStyle.OkOnly, "Invalid File")
 			End If
@@ -140,8 +135,8 @@ Public Class Security
 
 
 		Catch exp As Exception
-			fsInput.Close()
-			fsOutput.Close()
+			If fsInput IsNot Nothing Then fsInput.Close()
+			If fsOutput IsNot Nothing Then fsOutput.Close()
 			If Direction = CryptoAction.ActionDecrypt Then
 				MsgBox("Please check to make sure that you entered the correct" _
 				& "password.", MsgBoxStyle.Exclamation + _
