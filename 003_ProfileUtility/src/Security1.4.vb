@@ -289,10 +289,12 @@ Partial Public Class Security1
                     Catch
                     End Try
 
-                    ' This block has no NewPM assignment, so the NewPM node keeps the checked
-                    ' state left by the previously selected role.
                     Try
                         NetworkTreeVw.Nodes.Item("Settings").Nodes.Item("NewF4").Checked = Menus.OpF4Btn
+                    Catch
+                    End Try
+                    Try
+                        NetworkTreeVw.Nodes.Item("Settings").Nodes.Item("NewPM").Checked = Menus.OpPMBtn
                     Catch
                     End Try
                     Try
