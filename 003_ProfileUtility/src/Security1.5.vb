@@ -162,6 +162,7 @@ Partial Public Class Security1
         End If
     End Sub
     Private Sub TabPage1_Click(sender As Object, e As EventArgs) Handles EditUser.Click
+        UsersDataGridView.Rows.Clear()
         For Each dr1 As DataRow In MainStartup.UserTable.Rows
             If Not (User.Decrypt(dr1.Item("UserName").ToString) = "") Then
                 Me.UsersDataGridView.Rows.Add(User.Decrypt(dr1.Item("FullName")), User.Decrypt(dr1.Item("UserName")), User.Decrypt(dr1.Item("Role")))
@@ -178,13 +179,14 @@ Partial Public Class Security1
                 Dim FilePath As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
                 If UsersDataGridView.Columns(e.ColumnIndex).GetType() Is GetType(DataGridViewComboBoxColumn) Then
                     val = UsersDataGridView.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString
-                    MainStartup.UserTable.Rows(e.RowIndex).Item("Role") = User.Encrypt(val).ToString()
+                    FindUserRow(e.RowIndex).Item("Role") = User.Encrypt(val).ToString()
                     MainStartup.UserTable.WriteXmlSchema(FilePath & "\Users_sh.xml")
                     MainStartup.UserTable.WriteXml(FilePath & "\Users_dt.xml")
                     MessageBox.Show("User Role Changed!")
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show("User role not saved: " + ex.Message)
         End Try
     End Sub
     Private Sub Button1_Click_1(sender As Object, e As EventArgs)
@@ -228,16 +230,26 @@ Partial Public Class Security1
         Try
             If IsLoaded = True Then
                 Dim cellint As Integer = Me.UsersDataGridView.CurrentCell.RowIndex
-                OldFullName = User.Decrypt(MainStartup.UserTable.Rows(UsersDataGridView.CurrentCell.RowIndex)("FullName"))
-                OldUserName = User.Decrypt(MainStartup.UserTable.Rows(UsersDataGridView.CurrentCell.RowIndex)("UserName"))
-                OldPin = User.Decrypt(MainStartup.UserTable.Rows(UsersDataGridView.CurrentCell.RowIndex)("Pin"))
-                OldPassword = User.Decrypt(MainStartup.UserTable.Rows(UsersDataGridView.CurrentCell.RowIndex)("Password"))
-                OldRole = User.Decrypt(MainStartup.UserTable.Rows(UsersDataGridView.CurrentCell.RowIndex)("Role"))
+                OldFullName = User.Decrypt(FindUserRow(cellint)("FullName"))
+                OldUserName = User.Decrypt(FindUserRow(cellint)("UserName"))
+                OldPin = User.Decrypt(FindUserRow(cellint)("Pin"))
+                OldPassword = User.Decrypt(FindUserRow(cellint)("Password"))
+                OldRole = User.Decrypt(FindUserRow(cellint)("Role"))
                 Dim ResetPassword As ResetPW = New ResetPW
                 ResetPassword.Show()
             End If
         Catch
         End Try
     End Sub
+
+    Private Function FindUserRow(ByVal gridRow As Integer) As DataRow
+        Dim name As String = Convert.ToString(UsersDataGridView.Rows(gridRow).Cells(1).Value)
+        For Each dr1 As DataRow In MainStartup.UserTable.Rows
+            If User.Decrypt(dr1.Item("UserName").ToString) = name Then
+                Return dr1
+            End If
+        Next
+        Return Nothing
+    End Function
 
 End Class
