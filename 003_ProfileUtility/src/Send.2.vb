@@ -147,10 +147,10 @@ Partial Public Class Send
                     If ProfileEditor.ProfileLstBx.SelectedIndex = -1 Then
                         ProfileSelected = FindAvailableProfileSlot(ProfileEditor)
                     Else
-                        ' SelectedIndex is 0-based and the slot number 1-based, so list entry 4
-                        ' gives slot 5. The slot register read below is at 48002 + slot * 2, so
-                        ' slot 5 reads 48012.
-                        ProfileSelected = ProfileEditor.ProfileLstBx.SelectedIndex + 1
+                        ' SelectedIndex is 0-based and counts only the non-empty names, so it is
+                        ' mapped back to the 1-based slot number. The slot register read below is
+                        ' at 48002 + (slot - 1) * 2, so slot 5 reads 48010.
+                        ProfileSelected = SlotFromListIndex(ControlMain, ProfileEditor.ProfileLstBx.SelectedIndex)
 
                     End If
 
@@ -159,7 +159,7 @@ Partial Public Class Send
                     TempProfileSlotNumber = ProfileSelected
                     ProfileEditor.ProfileNumberLbl.Text = "Profile Number: " & TempProfileSlotNumber.ToString
                     'read the profile number stored in the selected slot
-                    ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 48002 + ProfileSelected * 2, 1, My.Forms.MainStartup.UpdateRate0)
+                    ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, 48002 + (ProfileSelected - 1) * 2, 1, My.Forms.MainStartup.UpdateRate0)
                     ' Request 0 is redefined by every Read/Preset call in this method. Each
                     ' transfer is defined, filled, sent with UpdateOnce(0), and only then is
                     ' Register(0, 0) read or reused, so keep that order when adding a transfer.
@@ -208,10 +208,12 @@ Partial Public Class Send
                         ' NumberProfiles holds the count reported at 48000 until the search below
                         ' reuses it.
                         NumberProfiles = ComPort.Register(0, 0)
-                        ' -32000 is the value the code treats as an unusable count. Only a message
-                        ' is shown, and the method continues with that value.
+                        ' -32000 is the value the code treats as an unusable count. A message is
+                        ' shown and the send stops there.
                         If NumberProfiles = -32000 Then
                             MessageBox.Show("Profile Count Register In F4T Is Not correct!  Update F4T Firmware!")
+                            ProfileEditor.ProfileProgressBar1.Visible = False
+                            Exit Sub
                         End If
                     End If
 
@@ -227,14 +229,18 @@ Partial Public Class Send
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
                             NumberProfilesList(num) = ComPort.Register(0, 0)
+                        Else
+                            MessageBox.Show("Profile numbers could not be read from the F4T!")
+                            ProfileEditor.ProfileProgressBar1.Visible = False
+                            Exit Sub
                         End If
                     Next
 
                     ' The first number from 1 to 40 missing from the list becomes the new profile
-                    ' number and replaces the count held in NumberProfiles. Entries left at 0 by a
-                    ' failed read never match 1 to 40, so the numbers they held look free. If all
-                    ' 40 are present the loop ends without a match, NumberProfiles still holds the
-                    ' count, and that count is what gets written as the slot.
+                    ' number and replaces the count held in NumberProfiles. A failed read has
+                    ' already ended the send above. If all 40 are present the loop ends without a
+                    ' match, NumberProfiles stays 0, and the send stops without writing a slot.
+                    NumberProfiles = 0
                     For num = 1 To 40
                         If Array.IndexOf(NumberProfilesList, num) = -1 Then
                             ' From here NumberProfiles holds a profile number, not a count, and
@@ -244,11 +250,15 @@ Partial Public Class Send
                             Exit For
                         End If
                     Next
+                    If NumberProfiles = 0 Then
+                        MessageBox.Show("No free profile number is left in the F4T!")
+                        ProfileEditor.ProfileProgressBar1.Visible = False
+                        Exit Sub
+                    End If
 
                     '-----Build Profile Number Register 
                     ComPort.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, 18888, My.Forms.MainStartup.UpdateRate0)
-                    ' The number written is 1 to 40, or the count from 48000 when no free number
-                    ' was found.
+                    ' The number written is 1 to 40.
                     ComPort.Register(0, 0) = CShort(NumberProfiles)
                     ComPort.UpdateOnce(0)
                     If WaitFor.F4CommOK(ComPort) = True Then
@@ -1536,9 +1546,9 @@ Partial Public Class Send
                 Next
                 If formOpen Then
 
-                    ' Selects the sent profile's slot in the open viewer (the slot is 1-based, the list
-                    ' 0-based); a new profile, whose TempProfileSlotNumber stays 0, selects nothing.
-                    Profile1.ProfileListBx.SelectedIndex = TempProfileSlotNumber - 1
+                    ' Selects the entry "<slot>:" in the open viewer, wherever empty names put it in
+                    ' the list; a new profile, whose TempProfileSlotNumber stays 0, selects nothing.
+                    Profile1.ProfileListBx.SelectedIndex = Profile1.ProfileListBx.FindString(TempProfileSlotNumber.ToString & ":")
                 End If
                 ' Reached only when the whole send finished. On an exception the Catch runs
                 ' instead, and these controls keep their current state.
@@ -1561,5 +1571,17 @@ Partial Public Class Send
 
     End Sub
 
+    Private Shared Function SlotFromListIndex(ControlMain As Main1, listIndex As Integer) As Integer
+        Dim count As Integer = -1
+        For NameIndex As Integer = 0 To 39
+            If ControlMain.ProfileNameArray(NameIndex) <> String.Empty Then
+                count += 1
+                If count = listIndex Then
+                    Return NameIndex + 1
+                End If
+            End If
+        Next
+        Return listIndex + 1
+    End Function
 
 End Class
