@@ -5,8 +5,9 @@ Partial Public Class Send
     ''' <summary>
     ''' Uploads the rows of ProfileEditor.TempProfile as one profile to the controller at
     ''' SetupInfoTemp.NetworkAddr, then mirrors it in ControlMain's profile tables and name lists.
-    ''' Any exception is absorbed by the Catch, which only clears MainStartup.PauseSerialComPort.
-    ''' The progress bar, EnableComs.Address and the final list refresh are then skipped. Nothing is
+    ''' Any exception is caught by the Catch, which clears MainStartup.PauseSerialComPort, calls
+    ''' EnableComs.Address when comms were disabled, hides the progress bar and shows the error.
+    ''' The final list refresh is then skipped. Nothing is
     ''' sent unless StepTypeCmboBx holds a step type other than the placeholder.
     ''' </summary>
     Public Shared Sub ProfileF4Values(ByVal ControlMain As Main1, ByVal ComPort As AxMBAXPLib.AxMbaxp, ByVal SetupInfoTemp As SetupInfo, ByVal ProfileEditor As ProfileEditor, ByVal Profile1 As Profile1)
@@ -42,10 +43,12 @@ Partial Public Class Send
         Dim ProfileStepNum As Integer = 0
         ' Each failure site sets its own number here and COMS2Error gets ComPort.GetLastError;
         ' both appear in the failure message. Failures before the loop do not stop execution, so
-        ' this holds the last failure rather than the first. A few sites record no code and leave
-        ' the earlier value, so 0 means no site recorded one.
+        ' this holds the last failure rather than the first. The final write to register 25
+        ' records no code and leaves the earlier value, so 0 means no site recorded one.
         Dim COMS1Error As Integer = 0
         Dim COMS2Error As Integer = 0
+        Dim ComsDisabled As Boolean = False
+        Dim ProfileSent As Boolean = False
 
         Try
             ' Maps the owning form's name to the window title it uses, so the open-forms scan at
@@ -181,8 +184,9 @@ Partial Public Class Send
                 ProfileEditor.ProfileProgressBar1.Visible = True
 
                 ' Paired with EnableComs.Address near the end. Both run only on the path that
-                ' passes the step-type check. An exception between them skips the re-enable.
+                ' passes the step-type check. After an exception between them the Catch re-enables.
                 DisableComs.Address(ComPort, ControlMain, SetupInfoTemp)
+                ComsDisabled = True
                 ' Busy-wait with no clock: (TimeoutCount + 1) × 7 empty iterations. The pause
                 ' scales with MainStartup.TimeoutCount and with machine speed.
                 For uu = 0 To MainStartup.TimeoutCount
@@ -314,7 +318,7 @@ Partial Public Class Send
                         ComPort.UpdateOnce(0)
                         ' The message names one cause: the controller refuses the delete while
                         ' another profile has a jump step to this one. The local table below is
-                        ' cleared even when the delete failed.
+                        ' cleared only when no transaction so far has failed.
                         If WaitFor.F4CommOK(ComPort) = False Then
                             F4CommGoodFlag = False
                             COMS1Error = 7
@@ -325,6 +329,7 @@ Partial Public Class Send
                         ' This clears the local table only for EditProfileNum 1..40; 0 or a number
                         ' above 40 clears nothing. It uses the 1-based number, unlike the store
                         ' after the loop, which uses the 0-based ProfileNum.
+                        If F4CommGoodFlag = True Then
                         Select Case EditProfileNum
                             Case 1
                                 ControlMain.ProfileTable1.Clear()
@@ -407,6 +412,7 @@ Partial Public Class Send
                             Case 40
                                 ControlMain.ProfileTable40.Clear()
                         End Select
+                        End If
 
                         ' Register 4001 also selects the step number inside the step loop. Here
                         ' the value 1 is written right after the delete.
@@ -462,6 +468,10 @@ Partial Public Class Send
                             COMS2Error = ComPort.GetLastError
                         End If
 
+                    Else
+                        F4CommGoodFlag = False
+                        COMS1Error = 11
+                        COMS2Error = ComPort.GetLastError
                     End If
 
                     'Write the Profile Name to the F4 Start at a preset number of 3500 plus 10 steps for every profile
@@ -506,6 +516,8 @@ Partial Public Class Send
                     Next
 
                     'Write the Profile Name to the F4 Controller through MODBUS 
+                    ' Skipped when no profile number came back (ProfileNum -1): 3490.. holds no name.
+                    If ProfileNum >= 0 Then
 
                     ComPort.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, NumOfSteps, MainStartup.UpdateRate0)
                     ' After the padding ProfileValueArray always has at least ten entries, so
@@ -537,13 +549,14 @@ Partial Public Class Send
                         COMS2Error = ComPort.GetLastError
                     End If
 
-                    ' A failure of the fourth character write clears the flag but records no error
-                    ' codes.
+                    ' A failure of the fourth character write records code 177.
                     ComPort.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, NumOfSteps + 3, MainStartup.UpdateRate0)
                     ComPort.Register(0, 0) = ProfileValueArray(3)
                     ComPort.UpdateOnce(0)
                     If WaitFor.F4CommOK(ComPort) = False Then
                         F4CommGoodFlag = False
+                        COMS1Error = 177
+                        COMS2Error = ComPort.GetLastError
                     End If
 
 
@@ -599,6 +612,7 @@ Partial Public Class Send
                         F4CommGoodFlag = False
                         COMS1Error = 20
                         COMS2Error = ComPort.GetLastError
+                    End If
                     End If
 
                     ' Resets the bar for per-step progress. Maximum is still the row count set
@@ -1698,12 +1712,13 @@ Partial Public Class Send
                                             ComPort.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, 4032, MainStartup.UpdateRate0) 'Event Out3 ON/OFF
                                             ComPort.Register(0, 0) = 0
                                             ComPort.UpdateOnce(0)
-                                            ' A failure for event 3 off clears the flag and exits,
-                                            ' but records no error codes.
+                                            ' A failure for event 3 off records code 176 and exits.
                                             If WaitFor.F4CommOK(ComPort) = True Then
 
                                             Else
                                                 F4CommGoodFlag = False
+                                                COMS1Error = 176
+                                                COMS2Error = ComPort.GetLastError
                                                 Exit For
                                             End If
 
@@ -2822,6 +2837,7 @@ Partial Public Class Send
                         If WaitFor.F4CommOK(ComPort) = False Then
                             F4CommGoodFlag = False
                         End If
+                        ProfileSent = True
 
                         ' Empty delay of (TimeoutCount + 1) × 4 iterations before the local copies
                         ' are updated; kk and uu swap roles here.
@@ -2948,6 +2964,7 @@ Partial Public Class Send
                 ' Runs after a successful upload, after a failed one and after the memory refusal.
                 ' It does not run when an exception reached the Catch.
                 EnableComs.Address(ComPort, SetupInfoTemp)
+                ComsDisabled = False
                 ' Deselects the editor list on every path that reaches this point.
                 ProfileEditor.ProfileLstBx.SelectedIndex = (-1)
                 Dim Ox As Boolean = False
@@ -2958,9 +2975,8 @@ Partial Public Class Send
                         Ox = True
                     End If
                 Next
-                ' Runs even after a refused or failed upload. When memory was refused ProfileNum
-                ' is still 0, so entry 0 is rewritten from ProfileNameArray(0).
-                If Ox = True Then
+                ' Runs only after the profile was stored, so ProfileNum is its 0-based index.
+                If Ox = True And ProfileSent = True Then
                     Profile1.ProfileListBx.Items(ProfileNum) = ControlMain.ProfileNameArray(ProfileNum)
                     ' Going through -1 makes SelectedIndex change even when ProfileNum was already
                     ' selected. The list therefore raises SelectedIndexChanged for this entry
@@ -2978,9 +2994,14 @@ Partial Public Class Send
             MainStartup.PauseSerialComPort = False
 
         Catch ex As Exception
-            ' The only cleanup on an exception. The error is not shown, the progress bar keeps its
-            ' state and EnableComs.Address is not called.
+            ' The only cleanup on an exception. It calls EnableComs.Address when comms were
+            ' disabled, hides the progress bar and shows the error.
             MainStartup.PauseSerialComPort = False
+            If ComsDisabled = True Then
+                EnableComs.Address(ComPort, SetupInfoTemp)
+            End If
+            ProfileEditor.ProfileProgressBar1.Visible = False
+            MessageBox.Show("Error loading Profile in Step: " & ProfileStepNum.ToString & " " & ex.Message)
         End Try
 
     End Sub
