@@ -9,7 +9,7 @@ Partial Public Class Send
     ''' the editor. Each step uses a 100-register block and each profile a 1000-register block, so
     ''' an address is 4500 + 1000 * profile index + 100 * row + field offset + RuiOffset. Example:
     ''' profile index 2, row 3, Minutes (+6) gives 4500 + 2000 + 300 + 6 = 6806, plus RuiOffset. Any
-    ''' exception in the body is caught and dropped without a message.
+    ''' exception in the body is caught and shown in a message.
     ''' </summary>
     Public Shared Sub PMProfileValues(ByVal ControlMain As Profile.Utility.Main1, ByVal ComPort As AxMbaxp,
                                       ByVal SetupInfoTemp As SetupInfo, ByVal ProfileEditor As ProfileEditor, Profile1 As Profile.Utility.Profile1)
@@ -126,15 +126,16 @@ Partial Public Class Send
             End Select
 
             ' If nothing is selected, SelectedItem is Nothing and ToString throws. The outer Catch
-            ' then ends the call with no message.
+            ' then ends the call and shows the error.
             If ProfileEditor.StepTypeCmboBx.SelectedItem.ToString <> "Select Step Type" Then
                 ProfileEditor.ProfileProgressBar1.Visible = True
                 ProfileEditor.ProfileProgressBar1.Value = 1
 
                 ' When EditProfileFlag is False, no steps are cleared and ProfileRegisterOffset
-                ' stays 0, so the rows are written into the block that starts at 4500.
+                ' is taken from the selected profile, as when editing.
                 If False = ProfileEditor.EditProfileFlag Then
-
+                    Dim NewProfileIndex As Integer = If(ProfileEditor.PMProfCmBx.Visible = True, ProfileEditor.PMProfCmBx.SelectedIndex, ProfileEditor.ProfileLstBx.SelectedIndex)
+                    If NewProfileIndex >= 0 AndAlso NewProfileIndex <= 3 Then ProfileRegisterOffset = 1000 * NewProfileIndex
                 Else
 
                     If ProfileEditor.PMProfCmBx.Visible = True Then
@@ -183,9 +184,8 @@ Partial Public Class Send
                     ' at 10 until it is hidden.
                     If Bar < 10 Then Bar = Bar + 1
 
-                    ' A DBNull cell is not Nothing, so this test lets it through to the Select
-                    ' Case. Only a Nothing value skips the step and its event outputs.
-                    If ProfileEditor.TempProfile.Rows(RowValue)("StepType") IsNot Nothing Then
+                    ' A Nothing or DBNull value skips the step and its event outputs.
+                    If ProfileEditor.TempProfile.Rows(RowValue)("StepType") IsNot Nothing AndAlso Not IsDBNull(ProfileEditor.TempProfile.Rows(RowValue)("StepType")) Then
                         ' Each case first writes the step's type code to register +0 of its block,
                         ' and then the fields for that type. Offsets used: +2 TargetSP1, +4/+6/+8
                         ' Hours/Minutes/Seconds, +10 Rate1, +12/+14 EventOut1/EventOut2, +16
@@ -620,6 +620,9 @@ Partial Public Class Send
 
             MainStartup.PauseSerialComPort = False
         Catch ex As Exception
+            MainStartup.PauseSerialComPort = False
+            ProfileEditor.ProfileProgressBar1.Visible = False
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
