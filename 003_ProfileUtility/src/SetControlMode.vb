@@ -15,7 +15,7 @@ Public Class SetControlMode
         ' The AxMbaxp created here is replaced by a shared instance in every case from 1 to 50.
         Dim MbaxpX As New AxMBAXPLib.AxMbaxp, ControlMainX As Main1, SetupInfoX As SetupInfo, ModeAddr As Integer = 0, ModeActiveAddr As Integer = 0, IControlX As Form
 
-        ' Any exception ends the call silently through the empty Catch. This includes a member
+        ' Any exception ends the call, and the Catch shows its message. This includes a member
         ' access on ControlMainX left as Nothing. Label and chart then keep their previous state.
         Try
 
@@ -376,7 +376,7 @@ Public Class SetControlMode
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show("Auto mode could not be set: " & ex.Message)
         End Try
 
     End Sub
@@ -392,7 +392,7 @@ Public Class SetControlMode
         Try
 
             ' Same unit table as Auto. Numbers outside 1 to 50 leave ControlMainX as Nothing, and
-            ' the empty Catch ends the call.
+            ' the Catch shows the error and ends the call.
             Select Case ControlMainNumber
                 Case 1
                     SetupInfoX = MainStartup.SetupInfo1
@@ -730,7 +730,7 @@ Public Class SetControlMode
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show("Manual mode could not be set: " & ex.Message)
         End Try
 
     End Sub
@@ -1078,7 +1078,7 @@ Public Class SetControlMode
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show("Off mode could not be set: " & ex.Message)
         End Try
 
     End Sub
