@@ -44,6 +44,7 @@ Public Class SetPen
             If SetupInfoTemp.ZoneButton2 = "NO" Or SetupInfoTemp.ZoneButton2 Is Nothing Then
                 ControlMain.Chart1.Series("Zone 2").IsVisibleInLegend = False
                 ControlMain.Chart1.Series("Zone 2").Enabled = False
+                SetupGraph.InputLbl2.Visible = False
                 SetupGraph.PenColorBtn2.Visible = False
                 SetupGraph.PenChkBx2.Visible = False
                 SetupGraph.AxisComboBox2.Visible = False
@@ -79,10 +80,8 @@ Public Class SetPen
                 SetupGraph.PenChkBx3.Visible = False
                 SetupGraph.AxisComboBox3.Visible = False
             Else
-                ' PenChkBx3.Visible is read here, before the lines below set it to True. The pen
-                ' is therefore turned on only if the checkbox was already visible from earlier
-                ' state.
-                If SetupInfoTemp.PenCkBx3 = True And SetupGraph.PenChkBx3.Visible = True Then
+                ' An enabled zone with a True pen flag turns the zone 3 series and checkbox on.
+                If SetupInfoTemp.PenCkBx3 = True Then
                     ControlMain.Chart1.Series("Zone 3").IsVisibleInLegend = True
                     ControlMain.Chart1.Series("Zone 3").Enabled = True
                     SetupGraph.PenChkBx3.Text = "On"
