@@ -27,9 +27,17 @@ Partial Public Class Setup
         ' CommonApplicationData is shared by all Windows users of the machine, so every user reads
         ' the same settings.
         Dim savePath As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
-        ' Any exception not handled by an inner Try ends the handler silently, and Close is not
-        ' reached.
+        ' Any exception not handled by an inner Try ends the handler with a message, and Close is
+        ' not reached.
         Try
+            ' The loop warning is asked before anything is saved, so answering No keeps the form
+            ' open with nothing registered.
+            Dim result As DialogResult
+            If SPLbl3.Text.Contains("Control Loop is connected" & vbCrLf & "to SP1") And SPLbl4.Text.Contains("Control Loop is connected" & vbCrLf & "to SP2") And LPBtn3.Text = "NO" And LPBtn4.Text = "NO" Then
+                result = MessageBox.Show("Are you sure you want to exit with both Control Loops which are connected to the profile block and are set to NO? If you choose to exit you will not see any profile activity or be able to create profiles!!!", "Attention!",
+    MessageBoxButtons.YesNo)
+                If result <> DialogResult.Yes Then Exit Sub
+            End If
 
             If Not SetupInfoTemp Is Nothing Then
                 ' The name was checked when the focus left its box. Mono validates the box again
@@ -94,14 +102,13 @@ Partial Public Class Setup
                                 If File1.SaveXML(FilePath, SetupInfoTemp, GetType(SetupInfo)) Then
 
                                     Try
-                                        ' This row gets the name held before the save, because the
-                                        ' name is only taken from NameTxtBx below. The web grid
-                                        ' and the new tab get the text box name. If either
-                                        ' assignment here throws, that update is skipped and the
-                                        ' tab keeps the older name.
+                                        ' The name is taken from NameTxtBx first, so this row, the
+                                        ' web grid and the new tab all get the text box name. If
+                                        ' an assignment here throws, the ones after it are
+                                        ' skipped.
+                                        SetupInfoTemp.F4tName = NameTxtBx.Text
                                         MainStartup.DataGridView1.Rows(SetupInfoTemp.F4TRowNumber).Cells("F4tName").Value = SetupInfoTemp.F4tName.ToString
                                         MainStartup.DataGridView1.Rows(SetupInfoTemp.F4TRowNumber).Cells("NetworkAddress").Value = SetupInfoTemp.IPAddress.ToString
-                                        SetupInfoTemp.F4tName = NameTxtBx.Text
                                     Catch ex As Exception
                                         MessageBox.Show(ReadException(ex) & " " & SetupInfoTemp.F4tName.ToString & " " & SetupInfoTemp.IPAddress.ToString)
                                     End Try
@@ -357,8 +364,6 @@ Partial Public Class Setup
                 ReadF4Profile.F4TNames(ControlMain, ComPort, SetupInfoTemp, Profile1, ProfileEditor)
                 ChangeMain.Address(ComPort, ControlMain, SetupInfoTemp, 0)
 
-                ' Execution goes on past Close to the loop check below, so the warning can only
-                ' keep the form open when SetupInfoTemp was Nothing.
                 Close()
                 SaveFD.Dispose()
                 OpenFD.Dispose()
@@ -368,12 +373,6 @@ Partial Public Class Setup
             ' Both labels must match this text exactly, line break included. Otherwise the warning
             ' is skipped and the form closes directly.
             If SPLbl3.Text.Contains("Control Loop is connected" & vbCrLf & "to SP1") And SPLbl4.Text.Contains("Control Loop is connected" & vbCrLf & "to SP2") Then
-                Dim result As DialogResult
-                If LPBtn3.Text = "NO" And LPBtn4.Text = "NO" Then
-                    result = MessageBox.Show("Are you sure you want to exit with both Control Loops which are connected to the profile block and are set to NO? If you choose to exit you will not see any profile activity or be able to create profiles!!!", "Attention!",
-    MessageBoxButtons.YesNo)
-
-                End If
                 ' When no prompt was shown, result stays DialogResult.None, so the form closes
                 ' only if a loop button reads YES. If both buttons show text other than YES or NO,
                 ' the form stays open with no message.
@@ -391,6 +390,7 @@ Partial Public Class Setup
 
             End If
         Catch ex As Exception
+            MessageBox.Show(ReadException(ex))
         End Try
 
 
