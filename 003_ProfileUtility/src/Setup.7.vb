@@ -265,6 +265,7 @@ Partial Public Class Setup
             End If
         Catch ex As Exception
             Dim exceptionMessage As String = $"Exception in F4TScanTimer_Tick at {DateTime.Now:yyyy-MM-dd HH:mm:ss.fff}: {ex.Message}{vbCrLf}Stack Trace: {ex.StackTrace}{vbCrLf}Inner Exception: {If(ex.InnerException IsNot Nothing, ex.InnerException.Message, "None")}"
+            System.Diagnostics.Trace.WriteLine(exceptionMessage)
         End Try
     End Sub
 
@@ -550,7 +551,6 @@ Partial Public Class Setup
                     SlotTxBx21.Text = "Slot 2 Input 1"
                     SlotTxBx31.Text = "Slot 3 Input 1"
                     SlotTxBx41.Text = "Slot 4 Input 1"
-                    SlotTxBx51.Text = "Slot 5 Input 1"
                     CntrlTxBx1.Text = "Product Temp"
                     InnerTxBx1.Text = "Air Temp"
                     CntrlUnitLbl1.Text = PV1UnitsTxBx.Text
