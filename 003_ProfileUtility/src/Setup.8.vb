@@ -225,14 +225,12 @@ Partial Public Class Setup
         SetupInfoTemp.SlotTxBx64 = SlotTxBx64.Text
     End Sub
     ''' <summary>
-    ''' Stores the unit into SetupInfoTemp, then adds a degree sign to the on-screen text for
-    ''' the temperature units F and C.
+    ''' Adds a degree sign to the on-screen text for the temperature units F and C, then
+    ''' stores the unit into SetupInfoTemp.
     ''' </summary>
     Private Sub Units11_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units11.Leave
-        ' The store happens before the degree sign is added, so a first entry of "F" is saved
-        ' as plain "F". On a later Leave the box already shows the degree form, and that text
-        ' is what gets stored.
-        SetupInfoTemp.Units11 = Units11.Text
+        ' The store happens after the degree sign is added, so a first entry of "F" and a
+        ' later Leave both save the degree form.
         ' Matching is exact and case-sensitive. "f", " F" or "F " stay as typed.
         If Units11.Text = "F" Then
             Units11.Text = Chr(176) & "F"
@@ -243,9 +241,10 @@ Partial Public Class Setup
         If Units11.Text = "C" Then
             Units11.Text = Chr(176) & "C"
         End If
+        SetupInfoTemp.Units11 = Units11.Text
     End Sub
     ''' <summary>
-    ''' Same store-then-format rule as Units11. This applies to every units box below.
+    ''' Stores the text before adding the degree sign. This applies to every units box below.
     ''' </summary>
     Private Sub Units12_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units12.Leave
         SetupInfoTemp.Units12 = Units12.Text
@@ -487,9 +486,9 @@ Partial Public Class Setup
                     ControlMain.PV1Number = 1
                 Else
                     ' Clearing the box raises CheckedChanged again. That inner call goes to
-                    ' the Else branch and may reset SPLbl1 before this call goes on to the
-                    ' next setpoint block.
+                    ' the Else branch and may reset SPLbl1, and this call then ends.
                     LP1CkBx.Checked = False
+                    Exit Sub
                 End If
             End If
             ' Same free test for SP2, tried only if SP1 was not taken.
@@ -508,6 +507,7 @@ Partial Public Class Setup
                     ControlMain.PV1Number = 2
                 Else
                     LP1CkBx.Checked = False
+                    Exit Sub
                 End If
             End If
             ' Same free test for SP3, tried only if SP1 and SP2 were not taken.
@@ -523,6 +523,7 @@ Partial Public Class Setup
                     ControlMain.PV1Number = 3
                 Else
                     LP1CkBx.Checked = False
+                    Exit Sub
                 End If
             End If
             ' Same free test for SP4, the last choice. If none of the four blocks connects,
