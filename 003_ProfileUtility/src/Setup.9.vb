@@ -38,11 +38,12 @@ Partial Public Class Setup
                         ControlMain.PV2Number = 2
                     Else
                         LP2CkBx.Checked = False
+                        Exit Sub
                     End If
                 End If
             End If
-            ' For SP3 and SP4 the SPLbl1 test is waived while SPLbl2 still reads not connected.
-            If ((SPLbl1.Text.Contains("Control Loop is connected" & vbNewLine & "to SP3") = False) Or (SPLbl2.Text.Contains("Cascade Loop is not connected") = True)) And (SPLbl3.Text.Contains("Control Loop is connected" & vbNewLine & "to SP3") = False) And (SPLbl4.Text.Contains("Control Loop is connected" & vbNewLine & "to SP3") = False) Then
+            ' For SP3 and SP4 SPLbl1 must not hold that setpoint either, as a cascade or control loop.
+            If (SPLbl1.Text.Contains("Loop is connected" & vbNewLine & "to SP3") = False) And (SPLbl3.Text.Contains("Control Loop is connected" & vbNewLine & "to SP3") = False) And (SPLbl4.Text.Contains("Control Loop is connected" & vbNewLine & "to SP3") = False) Then
                 If found = False Then
                     If LPBtn2.Text = "YES" And PVInputLbl3.Text <> "None" Then
                         ControlMain.PV3Title = CntrlTxBx2.Text
@@ -51,10 +52,11 @@ Partial Public Class Setup
                         ControlMain.PV2Number = 3
                     Else
                         LP2CkBx.Checked = False
+                        Exit Sub
                     End If
                 End If
             End If
-            If ((SPLbl1.Text.Contains("Control Loop is connected" & vbNewLine & "to SP4") = False) Or (SPLbl2.Text.Contains("Cascade Loop is not connected") = True)) And (SPLbl3.Text.Contains("Control Loop is connected" & vbNewLine & "to SP4") = False) And (SPLbl4.Text.Contains("Control Loop is connected" & vbNewLine & "to SP4") = False) Then
+            If (SPLbl1.Text.Contains("Loop is connected" & vbNewLine & "to SP4") = False) And (SPLbl3.Text.Contains("Control Loop is connected" & vbNewLine & "to SP4") = False) And (SPLbl4.Text.Contains("Control Loop is connected" & vbNewLine & "to SP4") = False) Then
                 If found = False Then
                     If LPBtn2.Text = "YES" And PVInputLbl4.Text <> "None" Then
                         ControlMain.PV4Title = CntrlTxBx2.Text
