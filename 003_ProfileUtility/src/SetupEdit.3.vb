@@ -284,7 +284,8 @@ Partial Public Class SetupEdit
             ' This is reached only if every step above completed without an exception.
             IsLoaded = True
 
-        Catch
+        Catch ex As System.Exception
+            MsgBox("Setup could not be loaded: " & ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
