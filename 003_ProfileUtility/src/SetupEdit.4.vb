@@ -16,6 +16,7 @@ Partial Public Class SetupEdit
             Dim FirstFlag As Boolean
             Dim FProfileName As String
             Dim AppDir As String
+            Dim Activated As Boolean
 
             ' Used to choose which form is used( F4SetupEdit or PMSetupEdit)
             SelectForm.Used(Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, Me, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
@@ -32,6 +33,7 @@ Partial Public Class SetupEdit
             ' short-circuit, StartPolling runs even for an offline chamber, and an offline chamber
             ' still takes the save path when polling fails.
             If (GetProfileValues.StartPolling(ComPort, SetupInfoTemp, ControlMain, Control, SetupGraph, DataLogSetup, ProfileEditor, FirstFlag) Or (MainStartup.DataGridView1.Rows.Item(ChamberIndex).Cells("NetworkAddress").Value = "Off Line" = True)) Then
+                Activated = True
                 ' Only a chamber that is online gets its addresses written to the other forms.
                 If MainStartup.DataGridView1.Rows.Item(ChamberIndex).Cells("NetworkAddress").Value = "Off Line" = False Then
                     SetupEditExit.Init(SetupInfoTemp, ControlMain, Me)
@@ -45,7 +47,7 @@ Partial Public Class SetupEdit
                         ' When the first grid cell has text and there is one tab per grid row,
                         ' chamber tabs sit one position after their row. Otherwise the tab index
                         ' equals the row index.
-                        If MainStartup.DataGridView1.Rows.Item(0).Cells(0).Value.ToString <> "" And MainStartup.MainTab.TabPages.Count = MainStartup.DataGridView1.Rows.Count Then
+                        If Convert.ToString(MainStartup.DataGridView1.Rows.Item(0).Cells(0).Value) <> "" And MainStartup.MainTab.TabPages.Count = MainStartup.DataGridView1.Rows.Count Then
                             ' Clearing the text first makes the next assignment a real change even
                             ' when the name is the same.
                             MainStartup.MainTab.TabPages.Item(ChamberIndex + 1).Text = String.Empty
@@ -116,8 +118,10 @@ Partial Public Class SetupEdit
             If Not (OneTimeFlag) Then
                 OneTimeFlag = True
             End If
-            ' Also reached after a communication error, so the row is marked enabled either way.
-            MainStartup.DataGridView1.Rows.Item(SetupInfoTemp.F4TRowNumber).Cells("Enabled").Value = True
+            ' Also reached after a communication error, but the row is marked enabled only when activated.
+            If Activated Then
+                MainStartup.DataGridView1.Rows.Item(SetupInfoTemp.F4TRowNumber).Cells("Enabled").Value = True
+            End If
             Dim ExitNow As Boolean
             Dim result As DialogResult
             ExitNow = False
@@ -148,6 +152,7 @@ Partial Public Class SetupEdit
             ExitNow = False
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -217,7 +222,7 @@ Partial Public Class SetupEdit
                 My.Computer.FileSystem.WriteAllText(fullSaveFDPath, str, False)
 
             Catch ex As Exception
-                Throw ex
+                MessageBox.Show(ex.Message)
             End Try
             SaveFD.Dispose()
         Else
