@@ -126,7 +126,7 @@ Partial Public Class SetupEdit
                         SlotTxBx21.Text = "Slot 2 Input 1"
                         SlotTxBx31.Text = "Slot 3 Input 1"
                         SlotTxBx41.Text = "Slot 4 Input 1"
-                        SlotTxBx51.Text = "Slot 5 Input 1"
+                        SlotTxBx51.Text = "Product Temp"
                         CntrlTxBx1.Text = "Product Temp"
                         InnerTxBx1.Text = "Air Temp"
                     Else
@@ -249,10 +249,12 @@ Partial Public Class SetupEdit
                     ' Setting Checked to False raises CheckedChanged again. The nested call runs
                     ' with Checked False and takes the ElseIf branch.
                     LP1CkBx.Checked = False
+                    Exit Sub
                 End If
             ElseIf SPLbl3.Text.Contains("Control Loop is connected" & vbCrLf & "to SP1") = True And SPLbl4.Text.Contains("Control Loop is connected" & vbCrLf & "to SP2") = True Then
                 MessageBox.Show("Control Loop 1 and Control Loop 2 are connected to SP1 and SP2, Cascade Loop cannot be connected to SP1 or SP2 of the Profile Block")
                 LP1CkBx.Checked = False
+                Exit Sub
             End If
             ' Each later attempt has the same shape as the SP1 attempt, but also requires that no
             ' earlier attempt has linked.
@@ -265,6 +267,7 @@ Partial Public Class SetupEdit
                 Else
                     MessageBox.Show("There is no input connection to PV2 of the Profile Block or Control Loop Used is set to NO")
                     LP1CkBx.Checked = False
+                    Exit Sub
                 End If
             End If
             If (SPLbl2.Text.Contains("Control Loop is connected" & vbCrLf & "to SP3") = False Or SPLbl2.Text.Contains("Cascade Loop is not connected") = True) And SPLbl3.Text.Contains("Control Loop is connected" & vbCrLf & "to SP3") = False And SPLbl4.Text.Contains("Control Loop is connected" & vbCrLf & "to SP3") = False And IsCntrlConnected = False Then
@@ -276,6 +279,7 @@ Partial Public Class SetupEdit
                 Else
                     MessageBox.Show("There is no input connection to PV3 of the Profile Block or Control Loop Used is set to NO")
                     LP1CkBx.Checked = False
+                    Exit Sub
                 End If
             End If
             If (SPLbl2.Text.Contains("Control Loop is connected" & vbCrLf & "to SP4") = False Or SPLbl2.Text.Contains("Cascade Loop is not connected") = True) And SPLbl3.Text.Contains("Control Loop is connected" & vbCrLf & "to SP4") = False And SPLbl4.Text.Contains("Control Loop is connected" & vbCrLf & "to SP4") = False And IsCntrlConnected = False Then
@@ -309,7 +313,7 @@ Partial Public Class SetupEdit
             ' SP1 is offered only while the loop 1 cascade label still reads "Cascade Loop is not
             ' connected".
             If SPLbl1.Text.Contains("Cascade Loop is not connected") = True And SPLbl3.Text.Contains("Control Loop is connected" & vbCrLf & "to SP1") = False And SPLbl4.Text.Contains("Control Loop is connected" & vbCrLf & "to SP1") = False Then
-                If LPBtn2.Text = "YES" Then
+                If LPBtn2.Text = "YES" And PVInputLbl1.Text <> "None" Then
                     ControlMain.PV1Title = CntrlTxBx2.Text
                     IsCntrlConnected = True
                     SPLbl2.Text = "Cascade Loop is connected" & vbCrLf & "to SP1 of Profile Block"
@@ -317,6 +321,7 @@ Partial Public Class SetupEdit
                 Else
                     MessageBox.Show("There is no input connection to PV1 of the Profile Block or Control Loop Used is set to NO")
                     LP2CkBx.Checked = False
+                    Exit Sub
                 End If
             End If
             If SPLbl1.Text.Contains("Cascade Loop is connected" & vbCrLf & "to SP2") = False And SPLbl3.Text.Contains("Control Loop is connected" & vbCrLf & "to SP2") = False And SPLbl4.Text.Contains("Control Loop is connected" & vbCrLf & "to SP2") = False And IsCntrlConnected = False Then
@@ -328,6 +333,7 @@ Partial Public Class SetupEdit
                 Else
                     MessageBox.Show("There is no input connection to PV2 of the Profile Block or Control Loop Used is set to NO")
                     LP2CkBx.Checked = False
+                    Exit Sub
                 End If
             End If
             If (SPLbl1.Text.Contains("Control Loop is connected" & vbCrLf & "to SP3") = False Or SPLbl2.Text.Contains("Cascade Loop is not connected") = True) And SPLbl3.Text.Contains("Control Loop is connected" & vbCrLf & "to SP3") = False And SPLbl4.Text.Contains("Control Loop is connected" & vbCrLf & "to SP3") = False And IsCntrlConnected = False Then
@@ -339,6 +345,7 @@ Partial Public Class SetupEdit
                 Else
                     MessageBox.Show("There is no input connection to PV3 of the Profile Block or Control Loop Used is set to NO")
                     LP2CkBx.Checked = False
+                    Exit Sub
                 End If
             End If
             If (SPLbl1.Text.Contains("Control Loop is connected" & vbCrLf & "to SP4") = False Or SPLbl2.Text.Contains("Cascade Loop is not connected") = True) And SPLbl3.Text.Contains("Control Loop is connected" & vbCrLf & "to SP4") = False And SPLbl4.Text.Contains("Control Loop is connected" & vbCrLf & "to SP4") = False And IsCntrlConnected = False Then
