@@ -567,9 +567,10 @@ Public Class SetupEditExit
     End Sub
 
     ''' <summary>
-    ''' Only setupInfoTemp and controlMain are checked up front. UpdateF4TTabName,
-    ''' SetExit.SaveValues, the CheckSingleSP calls and ReadControllerUnits are called without a
-    ''' local Try, so an exception from them reaches the Catch below and skips every later step.
+    ''' Only setupInfoTemp and controlMain are checked up front. UpdateF4TTabName is called without
+    ''' a local Try, so an exception from it reaches the Catch below and skips every later step.
+    ''' SetExit.SaveValues, each CheckSingleSP call and ReadControllerUnits have a local Try, so a
+    ''' failure there skips only that call.
     ''' </summary>
     Public Shared Sub SaveAdresses(setupInfoTemp As SetupInfo, controlMain As Main1, control1 As Control1, alarm1 As Alarm1, alarm2 As Alarm2, setupGraph As SetupGraph, tune As Tune, dataLogSetup As DataLogSetup, softAlarms As SoftAlarms, comPort As AxMBAXPLib.AxMbaxp, profileEditor As ProfileEditor, profile1 As Profile1, variables As Variables)
         Try
@@ -594,12 +595,24 @@ Public Class SetupEditExit
             ConfigureChartSettings(setupInfoTemp, controlMain, setupGraph, softAlarms)
 
             ' Step 6: Execute SetExit.SaveValues
-            SetExit.SaveValues(setupInfoTemp, controlMain, control1, alarm1, alarm2, setupGraph, tune, dataLogSetup, softAlarms, comPort, profileEditor, profile1, variables)
+            Try
+                SetExit.SaveValues(setupInfoTemp, controlMain, control1, alarm1, alarm2, setupGraph, tune, dataLogSetup, softAlarms, comPort, profileEditor, profile1, variables)
+            Catch
+            End Try
 
             ' Step 7: Check Single SP and Read Controller Units
-            CheckSingleSP.Status1(setupInfoTemp, controlMain, setupInfoTemp.NetworkAddr, control1, comPort, profile1, Tolerance)
-            CheckSingleSP.Status2(setupInfoTemp, controlMain, setupInfoTemp.NetworkAddr, control1, comPort, profile1, Tolerance)
-            ReadControllerUnits(setupInfoTemp, controlMain, comPort)
+            Try
+                CheckSingleSP.Status1(setupInfoTemp, controlMain, setupInfoTemp.NetworkAddr, control1, comPort, profile1, Tolerance)
+            Catch
+            End Try
+            Try
+                CheckSingleSP.Status2(setupInfoTemp, controlMain, setupInfoTemp.NetworkAddr, control1, comPort, profile1, Tolerance)
+            Catch
+            End Try
+            Try
+                ReadControllerUnits(setupInfoTemp, controlMain, comPort)
+            Catch
+            End Try
             ConfigureToleranceBands(setupInfoTemp, controlMain)
             CheckChartEnabled(setupInfoTemp, controlMain)
 
