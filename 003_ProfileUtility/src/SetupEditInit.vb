@@ -73,12 +73,12 @@ Public Class SetupEditInit
                 End If
 
             End If
-            If SetupInfoTemp.LoopType3.Contains("Control") Then
+            If SetupInfoTemp.LoopType4.Contains("Control") Then
                 If SetupInfoTemp.LoopType1.Contains("Control") And SetupInfoTemp.LoopType2.Contains("Control") Then
                     Setup1.CntrlTxBx4.Text = SetupInfoTemp.ZoneName4
                 End If
                 If SetupInfoTemp.LoopType1.Contains("Cascade") And SetupInfoTemp.LoopType2.Contains("Control") Then
-                    Setup1.CntrlTxBx3.Text = SetupInfoTemp.ZoneName6
+                    Setup1.CntrlTxBx4.Text = SetupInfoTemp.ZoneName6
                 End If
             End If
 
