@@ -122,7 +122,7 @@ Partial Public Class SetupExit2
                 Else
 
                     SetupInfoTemp.ZoneButton2 = "NO"
-                    SetupInfoTemp.Loop2 = "YES"
+                    SetupInfoTemp.Loop2 = "NO"
 
                 End If
 
@@ -134,7 +134,7 @@ Partial Public Class SetupExit2
                 Else
 
                     SetupInfoTemp.ZoneButton3 = "NO"
-                    SetupInfoTemp.Loop3 = "YES"
+                    SetupInfoTemp.Loop3 = "NO"
 
                 End If
 
