@@ -621,9 +621,8 @@ Partial Public Class SetupExit2
         End If
 
         ' Alarms14MenuItem is shown when any of alarms 1–4 is used, and Alarms58MenuItem when any
-        ' of 5–8 is used. They are only ever set True inside the Else branch. If alarms 1–4 are
-        ' all unused but some of 5–8 are used, Alarms14MenuItem keeps whatever visibility it had
-        ' before.
+        ' of 5–8 is used. Inside the Else branch each one is shown or hidden from its own four
+        ' alarms.
         If SetupInfoTemp.AlarmUsed1 = False And
             SetupInfoTemp.AlarmUsed2 = False And
             SetupInfoTemp.AlarmUsed3 = False And
@@ -642,12 +641,16 @@ Partial Public Class SetupExit2
             SetupInfoTemp.AlarmUsed3 = False And
             SetupInfoTemp.AlarmUsed4 = False) Then
                 ControlMain.Alarms14MenuItem.Visible = True
+            Else
+                ControlMain.Alarms14MenuItem.Visible = False
             End If
             If Not (SetupInfoTemp.AlarmUsed5 = False And
             SetupInfoTemp.AlarmUsed6 = False And
             SetupInfoTemp.AlarmUsed7 = False And
             SetupInfoTemp.AlarmUsed8 = False) Then
                 ControlMain.Alarms58MenuItem.Visible = True
+            Else
+                ControlMain.Alarms58MenuItem.Visible = False
             End If
         End If
 
