@@ -688,12 +688,10 @@ Partial Public Class SetupExit2
             ControlMain.Chart1.Series("PID 3 Cool PWR").IsVisibleInLegend = False
 
 
-            ' In this Else branch all four PV names are blanked, and ZoneButton3 is "YES" only in
-            ' layouts 3 and 4. For layouts 0, 1 and 2 the PV titles end up empty, and the
-            ' target/current SP checkboxes further down are hidden because their PV names are now
+            ' In this Else branch the PV3 and PV4 names are blanked, and ZoneButton3 is "YES" only
+            ' in layouts 3 and 4. For layouts 0, 1 and 2 the PV3 title ends up empty, and the
+            ' third target/current SP checkboxes further down are hidden because PV3Name is now
             ' "".
-            SetupInfoTemp.PV1Name = ""
-            SetupInfoTemp.PV2Name = ""
             SetupInfoTemp.PV3Name = ""
             SetupInfoTemp.PV4Name = ""
 
@@ -1122,18 +1120,17 @@ Partial Public Class SetupExit2
             ControlMain.Alarms58MenuItem.Visible = False
         Else
             ControlMain.AlarmGrpBx.Visible = True
-            ' The empty Then branches leave a menu item as it was. For example, with alarms 1-4
-            ' off and alarm 5 on, Alarms14MenuItem keeps whatever visibility it had before this
-            ' call. Only the all-off case above hides both items.
+            ' Each menu item is hidden when none of its four alarms is used and shown otherwise.
             If SetupInfoTemp.AlarmUsed1 = False And SetupInfoTemp.AlarmUsed2 = False And
             SetupInfoTemp.AlarmUsed3 = False And SetupInfoTemp.AlarmUsed4 = False Then
-
+                ControlMain.Alarms14MenuItem.Visible = False
             Else
                 ControlMain.Alarms14MenuItem.Visible = True
 
             End If
             If SetupInfoTemp.AlarmUsed5 = False And SetupInfoTemp.AlarmUsed6 = False And
                 SetupInfoTemp.AlarmUsed7 = False And SetupInfoTemp.AlarmUsed8 = False Then
+                ControlMain.Alarms58MenuItem.Visible = False
             Else
                 ControlMain.Alarms58MenuItem.Visible = True
 
@@ -1159,12 +1156,6 @@ Partial Public Class SetupExit2
         DataLogSetup.CurrentSPCkBx3.Visible = False
         DataLogSetup.CurrentSPCkBx4.Visible = False
 
-        ' SPLabel1-3 take whatever SPLbl1-3 hold at this point. The Select below renames SPLbl1-3
-        ' only afterwards, so the zone names chosen in this pass reach SPLabel1-3 only on the next
-        ' apply. Moving these three lines below the Select would change that.
-        ControlMain.SPLabel1.Text = ControlMain.SPLbl1.Text
-        ControlMain.SPLabel2.Text = ControlMain.SPLbl2.Text
-        ControlMain.SPLabel3.Text = ControlMain.SPLbl3.Text
         ' VB compares Nothing equal to "", so a Nothing PV name also hides both checkboxes.
         If SetupInfoTemp.PV1Name = "" Then
             DataLogSetup.TargetSPCkBx.Visible = False
@@ -1310,11 +1301,9 @@ Partial Public Class SetupExit2
                 SetupGraph.PIDCurSP1.Text = SetupInfoTemp.ZoneName1 & " " & "Current SP"
                 SetupGraph.PID1Heat.Text = SetupInfoTemp.ZoneName1 & " " & "Power"
                 SetupGraph.PIDGrpBx1.Text = SetupInfoTemp.ZoneName1 & " Cascade Loop"
-                ' PV1Name was blanked in the zone-3 Else branch above, because this layout leaves
-                ' ZoneButton3 at "NO". With PV1Name = "" the label becomes just a line break
-                ' followed by "Profile Target SP".
-                ControlMain.TargetSPLbl1.Text = SetupInfoTemp.PV1Name & vbCrLf & "Profile Target SP"
-                ControlMain.CurrentSPLbl1.Text = SetupInfoTemp.PV1Name & vbCrLf & "Profile Current SP"
+                ' The profile SP labels carry the outer loop name, as in layouts 0 and 3.
+                ControlMain.TargetSPLbl1.Text = SetupInfoTemp.ZoneName1 & vbCrLf & "Profile Target SP"
+                ControlMain.CurrentSPLbl1.Text = SetupInfoTemp.ZoneName1 & vbCrLf & "Profile Current SP"
 
                 ControlMain.Chart1.Series("Zone 1").LegendText = SetupInfoTemp.ZoneName1
 
@@ -1726,6 +1715,11 @@ Partial Public Class SetupExit2
                 ProfileEditor.ControlGrpBx3.Visible = True
 
         End Select
+
+        ' SPLabel1-3 take the SPLbl1-3 texts set by the layout Select above.
+        ControlMain.SPLabel1.Text = ControlMain.SPLbl1.Text
+        ControlMain.SPLabel2.Text = ControlMain.SPLbl2.Text
+        ControlMain.SPLabel3.Text = ControlMain.SPLbl3.Text
 
 
         ' This second pass over the event outputs runs after the layout Select. The DataLogSetup
