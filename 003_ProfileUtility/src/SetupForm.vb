@@ -120,6 +120,7 @@ Public Class SetupForm
                 listBoxUnits.Clear()
 
                 ' Get the process values set for the timer
+                If parentForm IsNot Nothing Then
                 If parentForm.Zone1Lbl.Visible Then
                     PVLstBx.Items.Add(parentForm.Zone1Lbl.Text)
                     Dim parsed = ExtractNumericValue(parentForm.ZoneValue1.Text)
@@ -153,6 +154,7 @@ Public Class SetupForm
                     PVLstBx.Items.Add(parentForm.Zone4Lbl.Text)
                     Dim parsed = ExtractNumericValue(parentForm.ZoneValue4.Text)
                     listBoxUnits.Add(parsed.Item2)
+                End If
                 End If
             End If
 
@@ -191,7 +193,7 @@ Public Class SetupForm
     ''' </summary>
     Private Sub SetupForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         TopMost = True
-        If setupInfo IsNot Nothing And setupInfo.MonitorLabel1 <> "" Then
+        If setupInfo IsNot Nothing AndAlso setupInfo.MonitorLabel1 <> "" Then
             OpLbl.Text = setupInfo.MonitorLabel1
             JobLbl.Text = setupInfo.MonitorLabel2
             PartLbl.Text = setupInfo.MonitorLabel3
@@ -205,7 +207,7 @@ Public Class SetupForm
     "ProcessView\Reports")
 
         ' Check if setupInfo contains a saved path
-        If setupInfo.PDFTimerFolder Is Nothing Then
+        If setupInfo Is Nothing OrElse setupInfo.PDFTimerFolder Is Nothing Then
             ' Ensure the directory exists and is writable
             Try
                 ' The directory is created and its ReadOnly attribute cleared only when the folder
@@ -224,7 +226,7 @@ Public Class SetupForm
             PDFFolderPathLbl.Text = reportPath
 
             ' Save the default path to setupInfo so that FileLocationBtn_Click can access it
-            setupInfo.PDFTimerFolder = reportPath
+            If setupInfo IsNot Nothing Then setupInfo.PDFTimerFolder = reportPath
         Else
             ' Use the saved path from setupInfo
             PDFFolderPathLbl.Text = setupInfo.PDFTimerFolder
