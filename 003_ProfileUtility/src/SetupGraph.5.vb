@@ -117,6 +117,7 @@ Partial Public Class SetupGraph
                     Else
                         SetupInfoTemp.LAutoScale = False
                         ControlMain.LAutoScaleLbl.Text = "Left Auto Scale Off"
+                        ControlMain.LAutoScaleLbl.ForeColor = Color.Black
 
                         Try
                             ControlMain.Chart1.ChartAreas(0).AxisY.Maximum = SetupInfoTemp.YaxisMaxL
@@ -137,9 +138,12 @@ Partial Public Class SetupGraph
                     End If
                 Else
                     ' If the box had just been checked, clearing it raises CheckedChanged again,
-                    ' so this branch and its message run once more before returning.
-                    LeftScaleCkBx.Checked = False
-                    MessageBox.Show("There needs to be a pen enabled and left Y-axis scale selected first!")
+                    ' and that inner run shows the message.
+                    If LeftScaleCkBx.Checked = True Then
+                        LeftScaleCkBx.Checked = False
+                    Else
+                        MessageBox.Show("There needs to be a pen enabled and left Y-axis scale selected first!")
+                    End If
                 End If
             End If
         Catch ex As Exception
@@ -189,8 +193,11 @@ Partial Public Class SetupGraph
                 Else
                     ' Clearing the box re-enters this handler the same way as on the left
                     ' checkbox.
-                    RightScaleCkBx.Checked = False
-                    MessageBox.Show("There needs to be a pen enabled and right Y-axis scale selected first!")
+                    If RightScaleCkBx.Checked = True Then
+                        RightScaleCkBx.Checked = False
+                    Else
+                        MessageBox.Show("There needs to be a pen enabled and right Y-axis scale selected first!")
+                    End If
                 End If
             End If
         Catch ex As Exception
@@ -262,12 +269,14 @@ Partial Public Class SetupGraph
                 If Keyboard1.Display1.Text = "" Then
                     Keyboard1.Dispose()
                 Else
-                    ' And binds tighter than Or, so the minimum is enforced only when the units
-                    ' are "Sec", and entries in other units are accepted at any size. VB And and
-                    ' Or do not short-circuit, so Convert.ToDecimal runs for every unit. A
+                    ' The entry is converted to seconds with the same unit factors as the
+                    ' trend-time label and compared with the minimum for every unit. A
                     ' non-numeric entry throws here and ends the handler through the outer Catch,
                     ' leaving the rate and the trend-time label unchanged.
-                    If Convert.ToDecimal(Keyboard1.Display1.Text) >= MinimumValue And UnitsCmboBx.Text = "Sec" Or UnitsCmboBx.Text <> "Sec" Then
+                    Dim EntrySeconds As Decimal = Convert.ToDecimal(Keyboard1.Display1.Text)
+                    If UnitsCmboBx.SelectedIndex = 1 Then EntrySeconds = EntrySeconds * 60
+                    If UnitsCmboBx.SelectedIndex = 2 Then EntrySeconds = EntrySeconds * 3600
+                    If EntrySeconds >= MinimumValue Then
                         If UnitsCmboBx.Text = "Sec" Then
                             SamRateValue.Text = Keyboard1.Display1.Text
                         ElseIf UnitsCmboBx.Text = "Min" Then
@@ -286,15 +295,19 @@ Partial Public Class SetupGraph
                         ' fallback below.
                         TimeChangeFlag = True
                     Else
-                        ' The fallback is chosen by F4ChannelNumber alone, even in the nine-tab
-                        ' case whose minimum was 0.5 s.
-                        If SetupInfoTemp.F4ChannelNumber = 0 Then
+                        ' The fallback follows the same minimum that was chosen above.
+                        If MainStartup.MainTab.TabCount = 9 Then
+                            MessageBox.Show("The minimum sample rate for the trend plot is 0.5 seconds!")
+                            SamRateValue.Text = "0.5"
+                        ElseIf SetupInfoTemp.F4ChannelNumber = 0 Then
                             MessageBox.Show("The minimum sample rate for the trend plot is 4.0 seconds!")
                             SamRateValue.Text = "4.0"
                         Else
                             MessageBox.Show("The minimum sample rate for the trend plot is 5.0 seconds!")
                             SamRateValue.Text = "5.0"
                         End If
+                        ' The minimum shown is in seconds, so the units go back to seconds.
+                        UnitsCmboBx.SelectedIndex = 0
 
 
                         SetupInfoTemp.GraphSampleRate = UnitsCmboBx.SelectedIndex
