@@ -52,7 +52,7 @@ Partial Public Class SetupMonitorGraph
 
         BackColorBtn.BackColor = ConvertStringToColor.Convert(MainStartup.Menus.MGraphBackColor)
 
-        MainStartup.Monitor1.Chart1.ChartAreas(0).AxisX.MinorGrid.LineColor = ConvertStringToColor.Convert(MainStartup.Menus.MGraphBackColor)
+        MainStartup.Monitor1.Chart1.ChartAreas(0).AxisX.MinorGrid.LineColor = ConvertStringToColor.Convert(MainStartup.Menus.MGraphGridColor)
 
         MainStartup.Monitor1.Chart1.ChartAreas(0).AxisY.MinorGrid.LineColor = ConvertStringToColor.Convert(MainStartup.Menus.MGraphGridColor)
         MainStartup.Monitor1.Chart1.ChartAreas(0).AxisX.MajorGrid.LineColor = ConvertStringToColor.Convert(MainStartup.Menus.MGraphGridColor)
@@ -95,6 +95,9 @@ Partial Public Class SetupMonitorGraph
 
         ' Decimal.Parse uses the current culture. Empty or non-numeric text raises a
         ' FormatException, and the rest of the load does not run.
+        If MainStartup.Menus.MSampleRateValue <> "" Then
+            SamRateValue.Text = MainStartup.Menus.MSampleRateValue
+        End If
         SampleRatio = Decimal.Parse(SamRateValue.Text)
 
         Select Case Me.UnitsCmboBx.SelectedIndex   'converts seconds to whatever unit is being used [Seconds, Minutes, Hours]
