@@ -306,7 +306,7 @@ Partial Public Class SetupMonitorGraph
     Private Sub SampleBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SampleBtn.Click
         Try
             ' Every exception in this handler, including a non-numeric entry or a CInt overflow,
-            ' lands in the empty Catch, so the handler ends with no message.
+            ' lands in the Catch, which disposes the keypad and shows a message.
             SelectForm.Used(Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
             Keyboard1.Display1.Text = ""
             Keyboard1.ShowDialog()
@@ -326,14 +326,14 @@ Partial Public Class SetupMonitorGraph
                 ' when the units are minutes or hours.
                 If (Convert.ToSingle(Convert.ToDecimal(Keyboard1.Display1.Text)) >= val2) And ((UnitsCmboBx.Text) = ("Sec")) Or ((UnitsCmboBx.Text <> ("Sec"))) Then
                     If (UnitsCmboBx.Text) = ("Sec") Then
-                        SamRateValue.Text = Keyboard1.Display1.Text
                         MainStartup.Monitor1.ChartTimer.Interval = CInt(CDbl(Keyboard1.Display1.Text) * 1000)
+                        SamRateValue.Text = Keyboard1.Display1.Text
                     ElseIf (UnitsCmboBx.Text) = ("Min") Then
-                        SamRateValue.Text = Keyboard1.Display1.Text
                         MainStartup.Monitor1.ChartTimer.Interval = CInt(CDbl(Keyboard1.Display1.Text) * 1000 * 60)
-                    Else
                         SamRateValue.Text = Keyboard1.Display1.Text
+                    Else
                         MainStartup.Monitor1.ChartTimer.Interval = CInt(CDbl(Keyboard1.Display1.Text) * 1000 * 60 * 60)
+                        SamRateValue.Text = Keyboard1.Display1.Text
                     End If
                     ' Only an accepted entry is reformatted and stored. For example, "10" becomes
                     ' "10.0", and that formatted text is what goes into Menus.SampleRateValue.
@@ -350,7 +350,9 @@ Partial Public Class SetupMonitorGraph
                 End If
             End If
             Keyboard1.Dispose()
-        Catch
+        Catch ex As Exception
+            Keyboard1.Dispose()
+            MessageBox.Show("The sample rate entry is not valid!")
         End Try
     End Sub
     Private Sub YmaxBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles YmaxBtn.Click
