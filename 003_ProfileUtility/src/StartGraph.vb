@@ -232,10 +232,11 @@ Public Class StartGraph
                 If ControlMain.Cascade1Used Then
                     ControlMain.CascadeInnerValueLbl1.ForeColor = ConvertStringToColor.Convert(SetupInfoTemp.Color2)
                     ControlMain.ZoneValue2.ForeColor = ConvertStringToColor.Convert(SetupInfoTemp.Color3)
+                    ControlMain.ZoneValue3.ForeColor = ConvertStringToColor.Convert(SetupInfoTemp.Color4)
                 Else
                     ControlMain.ZoneValue2.ForeColor = ConvertStringToColor.Convert(SetupInfoTemp.Color2)
+                    ControlMain.ZoneValue3.ForeColor = ConvertStringToColor.Convert(SetupInfoTemp.Color3)
                 End If
-                ControlMain.ZoneValue3.ForeColor = ConvertStringToColor.Convert(SetupInfoTemp.Color3)
             End If
 
 
