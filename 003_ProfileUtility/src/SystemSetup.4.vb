@@ -6,8 +6,8 @@ Partial Public Class SystemSetup
     ''' <summary>
     ''' This copies the dialog state into MainStartup.Menus, matches tabs and menus to the
     ''' checkboxes, points the analyzer browsers, saves the XML file and, when chosen, connects the
-    ''' PLC. Everything after the MAC checks sits inside a Try with an empty Catch, so a failure
-    ''' skips the remaining steps without a message and the form still closes.
+    ''' PLC. Everything after the MAC checks sits inside a Try whose Catch shows the error and
+    ''' leaves the form open, so a failure skips the remaining steps.
     ''' </summary>
     Private Sub ExitButton_Click(sender As Object, e As EventArgs) Handles ExitButton.Click
         'Save Setting Changes
@@ -33,6 +33,8 @@ Partial Public Class SystemSetup
             ' The tab removal and the browser address below read VibeCkBx.Checked again, so this
             ' uncheck takes effect there.
             VibeCkBx.Checked = False
+            MainStartup.Menus.VibeUsedCkBx = False
+            MainStartup.Menus.SettingsCkBx = SettingsCkBx.Checked
         End If
 
         'Check MAC Address validity for WebDaq 504 #2
@@ -41,6 +43,7 @@ Partial Public Class SystemSetup
         ElseIf (MacAddrTxBx2.Text = "XXXXXX" Or MacAddrTxBx2.Text = "") And VibeCkBx2.Checked Then
             MessageBox.Show("An invalid MAC address for WebDaq 504-2 was detected, WebDaq 504-2 will be Disabled")
             VibeCkBx2.Checked = False
+            MainStartup.Menus.VibeUsedCkBx2 = False
         End If
 
         'Check MAC Address validity for WebDaq 504 #3
@@ -49,6 +52,7 @@ Partial Public Class SystemSetup
         ElseIf (MacAddrTxBx3.Text = "XXXXXX" Or MacAddrTxBx3.Text = "") And VibeCkBx3.Checked Then
             MessageBox.Show("An invalid MAC address for WebDaq 504-3 was detected, WebDaq 504-3 will be Disabled")
             VibeCkBx3.Checked = False
+            MainStartup.Menus.VibeUsedCkBx3 = False
         End If
 
         'Check MAC Address validity for WebDaq 504 #4
@@ -57,6 +61,7 @@ Partial Public Class SystemSetup
         ElseIf (MacAddrTxBx4.Text = "XXXXXX" Or MacAddrTxBx4.Text = "") And VibeCkBx4.Checked Then
             MessageBox.Show("An invalid MAC address for WebDaq 504-4 was detected, WebDaq 504-4 will be Disabled")
             VibeCkBx4.Checked = False
+            MainStartup.Menus.VibeUsedCkBx4 = False
         End If
 
         Dim FoundPLC As Boolean = False
@@ -279,12 +284,16 @@ Partial Public Class SystemSetup
                 'Connect to WebDaq.local, this will make it so update process does not need mac address
                 Try
                     If VibeCkBx.Checked Then
-                        Dim MyUri As New Uri("http://webdaq-" & MacAddrTxBx.Text & ".local/")
-                        MainStartup.WebView22.Source = MyUri
-                        MainStartup.UrlTextTxBx.Text = MyUri.ToString
-                        If MacAddrTxBx.Text <> "XXXXXX" Or MacAddrTxBx.Text <> "" Then
-                            MainStartup.Menus.VibeMACAddr = MacAddrTxBx.Text
-                        End If
+                        Try
+                            Dim MyUri As New Uri("http://webdaq-" & MacAddrTxBx.Text & ".local/")
+                            MainStartup.WebView22.Source = MyUri
+                            MainStartup.UrlTextTxBx.Text = MyUri.ToString
+                            If MacAddrTxBx.Text <> "XXXXXX" Or MacAddrTxBx.Text <> "" Then
+                                MainStartup.Menus.VibeMACAddr = MacAddrTxBx.Text
+                            End If
+                        Catch Ex As UriFormatException
+                            MessageBox.Show("Unable to open WebDaq 504-1 with the MAC address entered: " & Ex.Message)
+                        End Try
                     End If
 
                     If SettingsCkBx.Checked Then
@@ -296,30 +305,41 @@ Partial Public Class SystemSetup
                     End If
 
                     If VibeCkBx2.Checked Then
-                        Dim MyUri As New Uri("http://webdaq-" & MacAddrTxBx2.Text & ".local/")
-                        MainStartup.WebView23.Source = MyUri
-                        MainStartup.UrlTextTxBx2.Text = MyUri.ToString
-                        If MacAddrTxBx2.Text <> "XXXXXX" Or MacAddrTxBx2.Text <> "" Then
-                            MainStartup.Menus.VibeMACAddr2 = MacAddrTxBx2.Text
-                        End If
+                        Try
+                            Dim MyUri As New Uri("http://webdaq-" & MacAddrTxBx2.Text & ".local/")
+                            MainStartup.WebView23.Source = MyUri
+                            MainStartup.UrlTextTxBx2.Text = MyUri.ToString
+                            If MacAddrTxBx2.Text <> "XXXXXX" Or MacAddrTxBx2.Text <> "" Then
+                                MainStartup.Menus.VibeMACAddr2 = MacAddrTxBx2.Text
+                            End If
+                        Catch Ex As UriFormatException
+                            MessageBox.Show("Unable to open WebDaq 504-2 with the MAC address entered: " & Ex.Message)
+                        End Try
                     End If
 
                     If VibeCkBx3.Checked Then
-                        Dim MyUri As New Uri("http://webdaq-" & MacAddrTxBx3.Text & ".local/")
-                        MainStartup.WebView24.Source = MyUri
-                        MainStartup.MainTab.Text = MyUri.ToString
-                        If MacAddrTxBx3.Text <> "XXXXXX" Or MacAddrTxBx3.Text <> "" Then
-                            MainStartup.Menus.VibeMACAddr3 = MacAddrTxBx3.Text
-                        End If
+                        Try
+                            Dim MyUri As New Uri("http://webdaq-" & MacAddrTxBx3.Text & ".local/")
+                            MainStartup.WebView24.Source = MyUri
+                            If MacAddrTxBx3.Text <> "XXXXXX" Or MacAddrTxBx3.Text <> "" Then
+                                MainStartup.Menus.VibeMACAddr3 = MacAddrTxBx3.Text
+                            End If
+                        Catch Ex As UriFormatException
+                            MessageBox.Show("Unable to open WebDaq 504-3 with the MAC address entered: " & Ex.Message)
+                        End Try
                     End If
 
                     If VibeCkBx4.Checked Then
-                        Dim MyUri As New Uri("http://webdaq-" & MacAddrTxBx4.Text & ".local/")
-                        MainStartup.WebView25.Source = MyUri
-                        MainStartup.UrlTextTxBx4.Text = MyUri.ToString
-                        If MacAddrTxBx4.Text <> "XXXXXX" Or MacAddrTxBx4.Text <> "" Then
-                            MainStartup.Menus.VibeMACAddr4 = MacAddrTxBx4.Text
-                        End If
+                        Try
+                            Dim MyUri As New Uri("http://webdaq-" & MacAddrTxBx4.Text & ".local/")
+                            MainStartup.WebView25.Source = MyUri
+                            MainStartup.UrlTextTxBx4.Text = MyUri.ToString
+                            If MacAddrTxBx4.Text <> "XXXXXX" Or MacAddrTxBx4.Text <> "" Then
+                                MainStartup.Menus.VibeMACAddr4 = MacAddrTxBx4.Text
+                            End If
+                        Catch Ex As UriFormatException
+                            MessageBox.Show("Unable to open WebDaq 504-4 with the MAC address entered: " & Ex.Message)
+                        End Try
                     End If
                 Catch Ex As Exception
                 End Try
@@ -484,9 +504,12 @@ Partial Public Class SystemSetup
                         PLCCkBx.Checked = False
                     End If
                 End If
-            Catch : End Try
+            Catch Ex As Exception
+                MessageBox.Show("System setup could not be completed: " & Ex.Message)
+                Exit Sub
+            End Try
         End With
-        ' This is reached whether or not any step above threw.
+        ' This is reached only when no step above threw.
         Me.Close() 'Close Setup Form
     End Sub
 End Class
