@@ -27,8 +27,8 @@ Partial Public Class Tune
                 ' This is taken before the label changes, so the audit entry gets the old value as
                 ' it was shown, including its unit suffix.
                 TempValue = SetpointLbl4.Text
-                Single.TryParse(Keyboard1.Display1.Text, Setpoint)
-                If Keyboard1.Display1.Text <> "" Then
+                Dim Parsed As Boolean = Single.TryParse(Keyboard1.Display1.Text, Setpoint)
+                If Keyboard1.Display1.Text <> "" And Parsed Then
                     ' A Single is 32 bits, so it spans two 16-bit Modbus holding registers. The
                     ' count of 2 has to stay in step with the Float type.
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.SetPoint4Addr, 2, MainStartup.UpdateRate0)
@@ -91,7 +91,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch err As Exception
-
+            MessageBox.Show("Setpoint 4 Error: " & err.Message)
         End Try
     End Sub
 
@@ -120,8 +120,7 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = RangeHighLbl1.Text
-                Single.TryParse(Keyboard1.Display1.Text, Setpoint)
-                If Keyboard1.Display1.Text <> "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, Setpoint) Then
                     ' The cascade range addresses are shifted by RuiOffset. The setpoint 4 address
                     ' is not.
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.CascadeRangeHighAddr1 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
@@ -165,7 +164,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch err As Exception
-
+            MessageBox.Show("Range High 1 Error: " & err.Message)
         End Try
     End Sub
 
@@ -182,8 +181,7 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = RangeLowLbl1.Text
-                Single.TryParse(Keyboard1.Display1.Text, Setpoint)
-                If Keyboard1.Display1.Text <> "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, Setpoint) Then
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.CascadeRangeLowAddr1 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
                     ComPort.Float(0, 0) = Setpoint
                     ComPort.UpdateOnce(0)
@@ -222,7 +220,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch err As Exception
-
+            MessageBox.Show("Range Low 1 Error: " & err.Message)
         End Try
     End Sub
 
@@ -238,8 +236,7 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = RangeHighLbl2.Text
-                Single.TryParse(Keyboard1.Display1.Text, Setpoint)
-                If Keyboard1.Display1.Text <> "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, Setpoint) Then
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.CascadeRangeHighAddr2 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
                     ComPort.Float(0, 0) = Setpoint
                     ComPort.UpdateOnce(0)
@@ -278,7 +275,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch err As Exception
-
+            MessageBox.Show("Range High 2 Error: " & err.Message)
         End Try
     End Sub
 
@@ -294,8 +291,7 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = RangeLowLbl2.Text
-                Single.TryParse(Keyboard1.Display1.Text, Setpoint)
-                If Keyboard1.Display1.Text <> "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, Setpoint) Then
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.CascadeRangeLowAddr2 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
                     ComPort.Float(0, 0) = Setpoint
                     ComPort.UpdateOnce(0)
@@ -334,7 +330,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch err As Exception
-
+            MessageBox.Show("Range Low 2 Error: " & err.Message)
         End Try
     End Sub
 End Class
