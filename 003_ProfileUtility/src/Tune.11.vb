@@ -15,8 +15,8 @@ Partial Public Class Tune
                 ' The label's old text is kept before the read-back overwrites it, because the
                 ' audit needs both old and new values.
                 TempValue = OuterDBLbl1.Text
-                Single.TryParse(Keyboard1.Display1.Text, value)
-                If Keyboard1.Display1.Text <> "" Then
+                Dim parsed As Boolean = Single.TryParse(Keyboard1.Display1.Text, value)
+                If Keyboard1.Display1.Text <> "" AndAlso parsed AndAlso (SetupInfoTemp.F4ChannelNumber = 0 OrElse SetupInfoTemp.F4ChannelNumber > 9) Then
                     ' Channel 0 uses the outer dead-band address. Channels above 9 use
                     ' DeadBandAddr2 or DeadBandAddr1, chosen by ZoneLoopComboBox1.
                     If SetupInfoTemp.F4ChannelNumber = 0 Then
@@ -94,6 +94,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -105,8 +106,8 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = OuterDBLbl2.Text
-                Single.TryParse(Keyboard1.Display1.Text, value)
-                If Keyboard1.Display1.Text <> "" Then
+                Dim parsed As Boolean = Single.TryParse(Keyboard1.Display1.Text, value)
+                If Keyboard1.Display1.Text <> "" AndAlso parsed Then
                     ' Outer DB 2 always uses OuterDeadBandAddr2, whatever the channel number.
                     ComPort.PresetMultipleRegisters(0, CShort(SetupInfoTemp.NetworkAddr), ControlMain.OuterDeadBandAddr2 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
                     ComPort.Float(0, 0) = value
@@ -148,6 +149,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
