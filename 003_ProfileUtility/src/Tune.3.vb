@@ -66,8 +66,9 @@ Partial Public Class Tune
             ' IsLoaded is set only after every load step has run. If any step throws, it stays
             ' False and all the Heat PB buttons do nothing.
             IsLoaded = True
-        Catch
+        Catch ex As Exception
             'unhandeled exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -92,11 +93,10 @@ Partial Public Class Tune
                 ' before the change.
                 TempValue = HeatPBLbl1.Text
                 Dim temp As Single
-                Single.TryParse(Keyboard1.Display1.Text, temp)
-                ' Only an empty display skips the write.
-                If Keyboard1.Display1.Text <> "" Then
+                ' An empty or non-numeric display skips the write.
+                If Single.TryParse(Keyboard1.Display1.Text, temp) And (SetupInfoTemp.F4ChannelNumber = 0 Or SetupInfoTemp.F4ChannelNumber > 9) Then
                     ' Channel 0 always writes loop 1. Channels above 9 pick loop 1 or 2 from
-                    ' ZoneLoopComboBox1. Channels 1 to 9 set up no request here.
+                    ' ZoneLoopComboBox1. Channels 1 to 9 have no address here and write nothing.
                     If SetupInfoTemp.F4ChannelNumber = 0 Then
                         ' Two registers carry the one 32-bit float. The same address, including
                         ' RuiOffset, must be used for the readback below.
@@ -174,8 +174,8 @@ Partial Public Class Tune
                     End If
                 End If
             End If
-        Catch
-
+        Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -192,8 +192,7 @@ Partial Public Class Tune
                 Keyboard1.ShowDialog()
                 TempValue = HeatPBLbl2.Text
                 Dim temp As Single
-                Single.TryParse(Keyboard1.Display1.Text, temp)
-                If Keyboard1.Display1.Text <> "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, temp) Then
                     ' Loop 2 always uses HeatPBAddr2, whatever the channel number.
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.HeatPBAddr2 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
                     ComPort.Float(0, 0) = temp
@@ -234,8 +233,8 @@ Partial Public Class Tune
                     End If
                 End If
             End If
-        Catch
-
+        Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -252,8 +251,7 @@ Partial Public Class Tune
                 Keyboard1.ShowDialog()
                 TempValue = HeatPBLbl3.Text
                 Dim temp As Single
-                Single.TryParse(Keyboard1.Display1.Text, temp)
-                If Keyboard1.Display1.Text <> "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, temp) Then
                     ' Unlike loops 1 and 2, the loop 3 address does not add RuiOffset. The
                     ' readback below uses the same address.
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.HeatPBAddr3, 2, MainStartup.UpdateRate0)
@@ -296,7 +294,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class
