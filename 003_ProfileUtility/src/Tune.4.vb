@@ -23,8 +23,7 @@ Partial Public Class Tune
                 ' updated after a good read-back.
                 TempValue = HeatPBLbl4.Text
                 'Read PB Value
-                Single.TryParse(KeyBoard1.Display1.Text, HeatPB4ReadValue)
-                If Not KeyBoard1.Display1.Text = "" Then
+                If Single.TryParse(KeyBoard1.Display1.Text, HeatPB4ReadValue) Then
                     ' Two 16-bit registers hold the one 32-bit float. The command is defined
                     ' before the value is set and sent.
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.HeatPBAddr4, 2, MainStartup.UpdateRate0)
@@ -81,7 +80,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -98,9 +97,8 @@ Partial Public Class Tune
                 KeyBoard1.Display1.Text = ""
                 KeyBoard1.ShowDialog()
                 TempValue = CoolPBLbl1.Text
-                Single.TryParse(KeyBoard1.Display1.Text, CoolPB1ReadValue)
 
-                If KeyBoard1.Display1.Text <> "" Then
+                If Single.TryParse(KeyBoard1.Display1.Text, CoolPB1ReadValue) And (SetupInfoTemp.F4ChannelNumber = 0 Or SetupInfoTemp.F4ChannelNumber > 9) Then
 
                     ' With F4ChannelNumber 0, the address is CoolPBAddr1 shifted by RuiOffset.
                     If SetupInfoTemp.F4ChannelNumber = 0 Then 'Check if Format 4 Setup 
@@ -175,7 +173,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
@@ -195,9 +193,8 @@ Partial Public Class Tune
                 KeyBoard1.ShowDialog()
                 ' Old label text is kept for the audit before the label changes.
                 TempValue = CoolPBLbl2.Text
-                Single.TryParse(KeyBoard1.Display1.Text, CoolPB2ReadValue)
 
-                If KeyBoard1.Display1.Text <> "" Then
+                If Single.TryParse(KeyBoard1.Display1.Text, CoolPB2ReadValue) Then
 
                     ' Two registers hold the single float value.
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.CoolPBAddr2 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
@@ -245,7 +242,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
@@ -265,9 +262,8 @@ Partial Public Class Tune
                 KeyBoard1.ShowDialog()
                 ' Old label text is kept for the audit before the label changes.
                 TempValue = CoolPBLbl3.Text
-                Single.TryParse(KeyBoard1.Display1.Text, CoolPB3ReadValue)
 
-                If KeyBoard1.Display1.Text <> "" Then
+                If Single.TryParse(KeyBoard1.Display1.Text, CoolPB3ReadValue) Then
 
                     ' The read-back below uses the same unshifted address, so the two stay
                     ' matched.
@@ -316,7 +312,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
@@ -335,9 +331,8 @@ Partial Public Class Tune
                 KeyBoard1.ShowDialog()
                 ' Old label text is kept for the audit before the label changes.
                 TempValue = CoolPBLbl4.Text
-                Single.TryParse(KeyBoard1.Display1.Text, CoolPB4ReadValue)
 
-                If KeyBoard1.Display1.Text <> "" Then
+                If Single.TryParse(KeyBoard1.Display1.Text, CoolPB4ReadValue) Then
 
                     ' Two 16-bit registers make up the one float value.
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.CoolPBAddr4, 2, MainStartup.UpdateRate0)
@@ -385,7 +380,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
