@@ -22,8 +22,8 @@ Partial Public Class Tune
                 ' Taken from the label before it is overwritten; this is the "old" value in the
                 ' audit entry.
                 TempValue = IntLbl1.Text
-                Single.TryParse(Keyboard1.Display1.Text, temp)
-                If Keyboard1.Display1.Text <> "" Then
+                Dim parsed As Boolean = Single.TryParse(Keyboard1.Display1.Text, temp)
+                If Keyboard1.Display1.Text <> "" AndAlso parsed Then
                     ' Channel 0 uses IntAddr1. Channels above 9 choose IntAddr1 or IntAddr2 by
                     ' ZoneLoopComboBox1. Both are shifted by RuiOffset.
                     If SetupInfoTemp.F4ChannelNumber = 0 Then
@@ -36,6 +36,8 @@ Partial Public Class Tune
                         Else
                             ComPort.PresetMultipleRegisters(0, CShort(SetupInfoTemp.NetworkAddr), ControlMain.IntAddr2 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
                         End If
+                    Else
+                        Exit Sub
                     End If
 
                     ' The value goes into transaction 0's data after the transaction is defined
@@ -110,6 +112,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -125,9 +128,8 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = IntLbl2.Text
-                Single.TryParse(Keyboard1.Display1.Text, temp)
 
-                If Keyboard1.Display1.Text <> "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, temp) Then
                     ' Two registers hold one 32-bit Single. The address does not depend on
                     ' F4ChannelNumber here.
                     ComPort.PresetMultipleRegisters(0, CShort(SetupInfoTemp.NetworkAddr), ControlMain.IntAddr2 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
@@ -174,6 +176,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -188,9 +191,8 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = IntLbl3.Text
-                Single.TryParse(Keyboard1.Display1.Text, temp)
 
-                If Keyboard1.Display1.Text <> "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, temp) Then
                     ' Plain IntAddr3 with no offset; the read-back below uses the same address.
                     ComPort.PresetMultipleRegisters(0, CShort(SetupInfoTemp.NetworkAddr), ControlMain.IntAddr3, 2, MainStartup.UpdateRate0)
                     ComPort.Float(0, 0) = temp
@@ -233,6 +235,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -248,9 +251,8 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = IntLbl4.Text
-                Single.TryParse(Keyboard1.Display1.Text, temp)
 
-                If Keyboard1.Display1.Text <> "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, temp) Then
                     ' Plain IntAddr4 with no offset; the read-back below uses the same address.
                     ComPort.PresetMultipleRegisters(0, CShort(SetupInfoTemp.NetworkAddr), ControlMain.IntAddr4, 2, MainStartup.UpdateRate0)
                     ComPort.Float(0, 0) = temp
@@ -293,6 +295,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -308,9 +311,8 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = DerLbl1.Text
-                Single.TryParse(Keyboard1.Display1.Text, temp)
 
-                If Keyboard1.Display1.Text <> "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, temp) Then
                     ' Channel 0 uses DerAddr1. Channels above 9 choose DerAddr1 or DerAddr2 by
                     ' ZoneLoopComboBox1. Both are shifted by RuiOffset.
                     If SetupInfoTemp.F4ChannelNumber = 0 Then
@@ -321,6 +323,8 @@ Partial Public Class Tune
                         Else
                             ComPort.PresetMultipleRegisters(0, CShort(SetupInfoTemp.NetworkAddr), ControlMain.DerAddr2 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
                         End If
+                    Else
+                        Exit Sub
                     End If
 
 
@@ -378,6 +382,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
