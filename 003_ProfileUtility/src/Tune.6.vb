@@ -28,10 +28,9 @@ Partial Public Class Tune
                 ' It is kept for the audit entry.
                 TempValue = DerLbl2.Text
                 Dim ValueTemp As Single
-                Single.TryParse(Keyboard1.Display1.Text, ValueTemp)
                 ' An empty display means nothing was entered on the keypad, and no write or read
-                ' is made.
-                If Not Keyboard1.Display1.Text = "" Then
+                ' is made. Text that is not a valid number is treated the same way.
+                If Single.TryParse(Keyboard1.Display1.Text, ValueTemp) Then
                     ' A Single spans two 16-bit holding registers, hence the count of 2. Block 0
                     ' is set up for the write here and reused for the read-back below.
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr,
@@ -105,6 +104,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -128,8 +128,7 @@ Partial Public Class Tune
                 Keyboard1.ShowDialog()
                 TempValue = DerLbl3.Text
                 Dim ValueTemp As Single
-                Single.TryParse(Keyboard1.Display1.Text, ValueTemp)
-                If Not Keyboard1.Display1.Text = "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, ValueTemp) Then
                     ' Same address as the read-back below: DerAddr3 with no offset.
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr,
                                                      ControlMain.DerAddr3, 2,
@@ -182,6 +181,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -204,8 +204,7 @@ Partial Public Class Tune
                 Keyboard1.ShowDialog()
                 TempValue = DerLbl4.Text
                 Dim ValueTemp As Single
-                Single.TryParse(Keyboard1.Display1.Text, ValueTemp)
-                If Not Keyboard1.Display1.Text = "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, ValueTemp) Then
                     ' Same address as the read-back below: DerAddr4 with no offset.
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr,
                                                      ControlMain.DerAddr4, 2,
@@ -254,6 +253,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -277,8 +277,7 @@ Partial Public Class Tune
                 Keyboard1.ShowDialog()
                 TempValue = DeadBandLbl1.Text
                 Dim ValueTemp As Single
-                Single.TryParse(Keyboard1.Display1.Text, ValueTemp)
-                If Not Keyboard1.Display1.Text = "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, ValueTemp) And (SetupInfoTemp.F4ChannelNumber = 0 Or SetupInfoTemp.F4ChannelNumber > 9) Then
                     ' Channel 0 and channels above 9 each pick a dead-band register here. The
                     ' read-back below repeats the same choice so the value shown is read from the
                     ' register just written.
@@ -359,6 +358,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -382,8 +382,7 @@ Partial Public Class Tune
                 Keyboard1.ShowDialog()
                 TempValue = DeadBandLbl2.Text
                 Dim ValueTemp As Single
-                Single.TryParse(Keyboard1.Display1.Text, ValueTemp)
-                If Not Keyboard1.Display1.Text = "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, ValueTemp) Then
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr,
                                                      ControlMain.DeadBandAddr2 + SetupInfoTemp.RuiOffset, 2,
                                                      MainStartup.UpdateRate0)
@@ -431,6 +430,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -454,8 +454,7 @@ Partial Public Class Tune
                 Keyboard1.ShowDialog()
                 TempValue = DeadBandLbl3.Text
                 Dim ValueTemp As Single
-                Single.TryParse(Keyboard1.Display1.Text, ValueTemp)
-                If Not Keyboard1.Display1.Text = "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, ValueTemp) Then
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr,
                                                      ControlMain.DeadBandAddr3, 2,
                                                      MainStartup.UpdateRate0)
@@ -503,6 +502,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class
