@@ -17,8 +17,7 @@ Partial Public Class Tune
                 ' The old value is captured before the label is overwritten by the read-back, so
                 ' the audit entry gets both the old and the new value.
                 TempValue = OuterCoolPBLbl1.Text
-                Single.TryParse(Keyboard1.Display1.Text, Temp)
-                If Keyboard1.Display1.Text <> "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, Temp) AndAlso Keyboard1.Display1.Text <> "" AndAlso (SetupInfoTemp.F4ChannelNumber = 0 OrElse SetupInfoTemp.F4ChannelNumber > 9) Then
 
                     ' Channel 0 uses the outer-loop address. Channels above 9 use a loop address
                     ' picked by ZoneLoopComboBox1, where 0 selects the Addr2 register and any
@@ -98,6 +97,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As System.Exception
+            MessageBox.Show("Outer Cool PB Error: " & ex.Message)
         End Try
     End Sub
 
@@ -113,8 +113,7 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = OuterIntLbl1.Text
-                Single.TryParse(Keyboard1.Display1.Text, Temp)
-                If Keyboard1.Display1.Text <> "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, Temp) And (SetupInfoTemp.F4ChannelNumber = 0 Or SetupInfoTemp.F4ChannelNumber > 9) Then
 
                     If SetupInfoTemp.F4ChannelNumber = 0 Then
                         ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.OuterIntAddr1 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
@@ -175,6 +174,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As System.Exception
+            MessageBox.Show("Tune Outer Heat Int 1 Error: " & ex.Message)
         End Try
     End Sub
 
@@ -190,8 +190,7 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = OuterDerLbl1.Text
-                Single.TryParse(Keyboard1.Display1.Text, Temp)
-                If Keyboard1.Display1.Text <> "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, Temp) And (SetupInfoTemp.F4ChannelNumber = 0 Or SetupInfoTemp.F4ChannelNumber > 9) Then
 
                     If SetupInfoTemp.F4ChannelNumber = 0 Then
                         ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.OuterDerAddr1 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
@@ -249,6 +248,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As System.Exception
+            MessageBox.Show("Outer Heat DER 1 Error: " & ex.Message)
         End Try
     End Sub
 
@@ -264,8 +264,7 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = SetpointLbl1.Text
-                Single.TryParse(Keyboard1.Display1.Text, Temp)
-                If Keyboard1.Display1.Text <> "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, Temp) Then
                     ' Each communications message carries its own number, 276 to 283 in this file,
                     ' so a reported number points to one specific write or read.
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.SetPoint1Addr, 2, MainStartup.UpdateRate0)
@@ -311,6 +310,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As System.Exception
+            MessageBox.Show("Setpoint 1 Error: " & ex.Message)
         End Try
     End Sub
 
