@@ -13,9 +13,9 @@ Partial Public Class Tune
                 ' The label is read before anything is written, so TempValue holds the value shown
                 ' before this change and serves as the old value in the audit record.
                 TempValue = OuterHeatPBLbl2.Text
-                ' If the entered text does not parse, CPValue keeps its default of 0 and that 0 is
-                ' what gets written. Only an empty entry stops the change below.
-                Single.TryParse(Keyboard1.Display1.Text, CPValue)
+                ' If the entered text does not parse, the handler leaves before any Modbus traffic
+                ' and before any audit record, as it does for an empty entry below.
+                If Not Single.TryParse(Keyboard1.Display1.Text, CPValue) Then Exit Sub
                 ' The display is cleared before the dialog opens, so an empty result means nothing
                 ' was entered. The handler then leaves before any Modbus traffic and before any
                 ' audit record.
@@ -29,11 +29,10 @@ Partial Public Class Tune
                 ComPort.set_Float(0, 0, CPValue)
                 ComPort.UpdateOnce(0)
                 Dim t As Integer = 0
-                ' The wait counts polls while request 0 is busy. It stops early if CommError is
-                ' already set, so after an earlier timeout it does not wait at all, and GetResult
-                ' below is read at once. With TimeoutCount 500, a reply after 37 polls leaves t at
+                ' The wait counts polls while request 0 is busy, even when CommError is still set
+                ' from an earlier timeout. With TimeoutCount 500, a reply after 37 polls leaves t at
                 ' 37.
-                While ComPort.IsBusy(0) And t < MainStartup.TimeoutCount And Not ControlMain.CommError
+                While ComPort.IsBusy(0) And t < MainStartup.TimeoutCount
                     t = t + 1
                     ' The message and the CommError flag are raised only on the poll that reaches
                     ' TimeoutCount, so the operator sees one message per timed-out step, not one
@@ -45,8 +44,7 @@ Partial Public Class Tune
                         ControlMain.CommError = True
                     End If
                 End While
-                ' Any exit before TimeoutCount clears the shared CommError flag, even when the
-                ' loop never ran because the flag was already set. So each new click tries the
+                ' Any exit before TimeoutCount clears the shared CommError flag. So each new click tries the
                 ' port again instead of staying locked out by an earlier timeout.
                 If t < MainStartup.TimeoutCount Then ControlMain.CommError = False
                 ' A result of 0 means the write went through. Only then is the same register pair
@@ -83,6 +81,7 @@ Partial Public Class Tune
 
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -95,13 +94,13 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = OuterCoolLbl2.Text
-                Single.TryParse(Keyboard1.Display1.Text, CPValue)
+                If Not Single.TryParse(Keyboard1.Display1.Text, CPValue) Then Exit Sub
                 If Keyboard1.Display1.Text = "" Then Exit Sub
                 ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.OuterCoolPBAddr2 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
                 ComPort.set_Float(0, 0, CPValue)
                 ComPort.UpdateOnce(0)
                 Dim t As Integer = 0
-                While ComPort.IsBusy(0) And t < MainStartup.TimeoutCount And Not ControlMain.CommError
+                While ComPort.IsBusy(0) And t < MainStartup.TimeoutCount
                     t = t + 1
                     If t = MainStartup.TimeoutCount Then
                         MessageBox.Show("286-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -135,6 +134,7 @@ Partial Public Class Tune
 
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -147,13 +147,13 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = OuterIntLbl2.Text
-                Single.TryParse(Keyboard1.Display1.Text, CPValue)
+                If Not Single.TryParse(Keyboard1.Display1.Text, CPValue) Then Exit Sub
                 If Keyboard1.Display1.Text = "" Then Exit Sub
                 ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.OuterIntAddr2 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
                 ComPort.set_Float(0, 0, CPValue)
                 ComPort.UpdateOnce(0)
                 Dim t As Integer = 0
-                While ComPort.IsBusy(0) And t < MainStartup.TimeoutCount And Not ControlMain.CommError
+                While ComPort.IsBusy(0) And t < MainStartup.TimeoutCount
                     t = t + 1
                     If t = MainStartup.TimeoutCount Then
                         MessageBox.Show("288-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -175,7 +175,7 @@ Partial Public Class Tune
                     If t < MainStartup.TimeoutCount Then ControlMain.CommError = False
                     If ComPort.GetResult(0) = 0 Then
                         OuterIntLbl2.Text = String.Format("{0:0}", ComPort.get_Float(0, 0))
-                        AddAudit.Controller(ControlMain, TempValue, OuterIntLbl2.Text, "Change Outer Cool PB 2", SetupInfoTemp, DataLogSettingsTemp)
+                        AddAudit.Controller(ControlMain, TempValue, OuterIntLbl2.Text, "Change Outer Integral 2", SetupInfoTemp, DataLogSettingsTemp)
                     Else
                         MessageBox.Show("Outer Cool PB 2 Error")
                     End If
@@ -185,6 +185,7 @@ Partial Public Class Tune
 
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -197,13 +198,13 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = OuterDerLbl2.Text
-                Single.TryParse(Keyboard1.Display1.Text, CPValue)
+                If Not Single.TryParse(Keyboard1.Display1.Text, CPValue) Then Exit Sub
                 If Keyboard1.Display1.Text = "" Then Exit Sub
                 ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.OuterDerAddr2 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
                 ComPort.set_Float(0, 0, CPValue)
                 ComPort.UpdateOnce(0)
                 Dim t As Integer = 0
-                While ComPort.IsBusy(0) And t < MainStartup.TimeoutCount And Not ControlMain.CommError
+                While ComPort.IsBusy(0) And t < MainStartup.TimeoutCount
                     t = t + 1
                     If t = MainStartup.TimeoutCount Then
                         MessageBox.Show("290-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -235,6 +236,7 @@ Partial Public Class Tune
 
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -248,7 +250,7 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = SetpointLbl2.Text
-                Single.TryParse(Keyboard1.Display1.Text, CPValue)
+                If Not Single.TryParse(Keyboard1.Display1.Text, CPValue) Then Exit Sub
                 If Keyboard1.Display1.Text = "" Then Exit Sub
                 ' The setpoint addresses are used as they stand, without the RuiOffset that the
                 ' outer tuning registers add.
@@ -256,7 +258,7 @@ Partial Public Class Tune
                 ComPort.set_Float(0, 0, CPValue)
                 ComPort.UpdateOnce(0)
                 Dim t As Integer = 0
-                While ComPort.IsBusy(0) And t < MainStartup.TimeoutCount And Not ControlMain.CommError
+                While ComPort.IsBusy(0) And t < MainStartup.TimeoutCount
                     t = t + 1
                     If t = MainStartup.TimeoutCount Then
                         MessageBox.Show("292-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -294,6 +296,7 @@ Partial Public Class Tune
 
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -306,13 +309,13 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = SetpointLbl3.Text
-                Single.TryParse(Keyboard1.Display1.Text, CPValue)
+                If Not Single.TryParse(Keyboard1.Display1.Text, CPValue) Then Exit Sub
                 If Keyboard1.Display1.Text = "" Then Exit Sub
                 ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.SetPoint3Addr, 2, MainStartup.UpdateRate0)
                 ComPort.set_Float(0, 0, CPValue)
                 ComPort.UpdateOnce(0)
                 Dim t As Integer = 0
-                While ComPort.IsBusy(0) And t < MainStartup.TimeoutCount And Not ControlMain.CommError
+                While ComPort.IsBusy(0) And t < MainStartup.TimeoutCount
                     t = t + 1
                     If t = MainStartup.TimeoutCount Then
                         MessageBox.Show("294-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -344,6 +347,7 @@ Partial Public Class Tune
 
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
