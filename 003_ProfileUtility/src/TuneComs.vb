@@ -365,14 +365,13 @@ Public Class TuneComs
                         Comport.UpdateDisable(152)
                     End If
 
-                    ' Under code "C", loop 4 uses 123, 143, 147 and 151, the group that loop 2
-                    ' uses under codes "2" to "9", plus 145.
+                    ' Under code "C", loop 4 adds register 141 to the group 125, 145, 149 and 153.
                     If SetupInfoTemp.Loop4 = "YES" Then
-                        Comport.UpdateDisable(123)
-                        Comport.UpdateDisable(143)
-                        Comport.UpdateDisable(147)
-                        Comport.UpdateDisable(151)
+                        Comport.UpdateDisable(125)
+                        Comport.UpdateDisable(141)
                         Comport.UpdateDisable(145)
+                        Comport.UpdateDisable(149)
+                        Comport.UpdateDisable(153)
                     End If
             End Select
         End If
@@ -510,6 +509,7 @@ Public Class TuneComs
                         Comport.UpdateEnable(145)
                         Comport.UpdateEnable(149)
                         Comport.UpdateEnable(153)
+                        Comport.UpdateEnable(108)
                     End If
                 ' From code "6" on, loop 1 uses the wider set starting at 126, not the
                 ' four-register set of codes "1" to "4".
@@ -535,6 +535,7 @@ Public Class TuneComs
                         Comport.UpdateEnable(150)
                         Comport.UpdateEnable(154)
                         Comport.UpdateEnable(155)
+                        Comport.UpdateEnable(158)
                         Comport.UpdateEnable(160)
                         Comport.UpdateEnable(138)
                     End If
@@ -554,6 +555,7 @@ Public Class TuneComs
                         Comport.UpdateEnable(150)
                         Comport.UpdateEnable(154)
                         Comport.UpdateEnable(155)
+                        Comport.UpdateEnable(158)
                         Comport.UpdateEnable(160)
                         Comport.UpdateEnable(138)
                     End If
@@ -580,6 +582,7 @@ Public Class TuneComs
                         Comport.UpdateEnable(150)
                         Comport.UpdateEnable(154)
                         Comport.UpdateEnable(155)
+                        Comport.UpdateEnable(158)
                         Comport.UpdateEnable(160)
                         Comport.UpdateEnable(138)
                     End If
@@ -619,6 +622,7 @@ Public Class TuneComs
                         Comport.UpdateEnable(150)
                         Comport.UpdateEnable(154)
                         Comport.UpdateEnable(155)
+                        Comport.UpdateEnable(158)
                     End If
 
                     If SetupInfoTemp.Loop2 = "YES" Then
@@ -632,6 +636,7 @@ Public Class TuneComs
                         Comport.UpdateEnable(151)
                         Comport.UpdateEnable(156)
                         Comport.UpdateEnable(157)
+                        Comport.UpdateEnable(159)
                     End If
                 Case "B"
                     If SetupInfoTemp.Loop1 = "YES" Then
@@ -644,6 +649,7 @@ Public Class TuneComs
                         Comport.UpdateEnable(150)
                         Comport.UpdateEnable(154)
                         Comport.UpdateEnable(155)
+                        Comport.UpdateEnable(158)
                     End If
 
                     If SetupInfoTemp.Loop2 = "YES" Then
@@ -657,6 +663,7 @@ Public Class TuneComs
                         Comport.UpdateEnable(151)
                         Comport.UpdateEnable(156)
                         Comport.UpdateEnable(157)
+                        Comport.UpdateEnable(159)
                     End If
 
                     ' Loop 3 adds register 140 to its four-register group under codes "B" and "C".
@@ -678,6 +685,7 @@ Public Class TuneComs
                         Comport.UpdateEnable(150)
                         Comport.UpdateEnable(154)
                         Comport.UpdateEnable(155)
+                        Comport.UpdateEnable(158)
                     End If
 
                     If SetupInfoTemp.Loop2 = "YES" Then
@@ -691,6 +699,7 @@ Public Class TuneComs
                         Comport.UpdateEnable(151)
                         Comport.UpdateEnable(156)
                         Comport.UpdateEnable(157)
+                        Comport.UpdateEnable(159)
                     End If
 
                     If SetupInfoTemp.Loop3 = "YES" Then
