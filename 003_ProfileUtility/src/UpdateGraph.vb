@@ -125,7 +125,7 @@ Public Class UpdateGraph
                 ControlMain.Chart1.Series("PID 4 Setpoint").Enabled = True
                 ControlMain.Chart1.Series("PID 4 Setpoint").IsVisibleInLegend = True
                 If Not ControlMain.Cascade1Used Then
-                    If SetupGraph.AxisComboBox4.SelectedIndex = 1 And SetupGraph.AxisComboBox3.Visible Then
+                    If SetupGraph.AxisComboBox4.SelectedIndex = 1 And SetupGraph.AxisComboBox4.Visible Then
                         ControlMain.Chart1.Series("PID 4 Setpoint").YAxisType = AxisType.Secondary
                         ControlMain.Chart1.Series("PID 4 Current SP").YAxisType = AxisType.Secondary
                     End If
@@ -609,6 +609,7 @@ Public Class UpdateGraph
             SetupInfoTemp.AinPenCkBx31 = SetupGraph.AinCkBx31.Checked
             SetupInfoTemp.AinPenCkBx32 = SetupGraph.AinCkBx32.Checked
             SetupInfoTemp.AinPenCkBx33 = SetupGraph.AinCkBx33.Checked
+            SetupInfoTemp.AinPenCkBx34 = SetupGraph.AinCkBx34.Checked
             SetupInfoTemp.AinPenCkBx41 = SetupGraph.AinCkBx41.Checked
             SetupInfoTemp.AinPenCkBx42 = SetupGraph.AinCkBx42.Checked
             SetupInfoTemp.AinPenCkBx43 = SetupGraph.AinCkBx43.Checked
