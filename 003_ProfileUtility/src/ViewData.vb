@@ -79,9 +79,10 @@ Public Class ViewData
             End If
 
             If (DataViewerDGV.DataSource IsNot Nothing) Then
+                Dim gridSource As Object = DataViewerDGV.DataSource
                 DataViewerDGV.Columns.Clear()
                 DataViewerDGV.DataSource = Nothing
-                DataViewerDGV.DataSource = DataViewerDGV.DataSource
+                DataViewerDGV.DataSource = gridSource
                 DataViewerDGV.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
                 DataViewerDGV.Refresh()
             End If
@@ -228,7 +229,8 @@ Public Class ViewData
                     DataViewerDGV.Refresh()
                 End If
             End If
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -412,13 +414,13 @@ Public Class ViewData
             ' Datalog File" or "End of Digital Signature". Because the block below ends with "End
             ' of Digital Signature", a file that is already signed can be signed again, and each
             ' signing adds another block.
-            If DataViewerDGV.Item("* Data Log Notes", iDataGridcommentrow).Value.ToString = "End of Datalog File" Or DataViewerDGV.Item("* Data Log Notes", iDataGridcommentrow).Value.ToString = "End of Digital Signature" Then 'Check if data log is done logging and XML is not already signed
+            If iDataGridcommentrow >= 0 AndAlso DataViewerDGV.Item("* Data Log Notes", iDataGridcommentrow).Value IsNot Nothing AndAlso (DataViewerDGV.Item("* Data Log Notes", iDataGridcommentrow).Value.ToString = "End of Datalog File" Or DataViewerDGV.Item("* Data Log Notes", iDataGridcommentrow).Value.ToString = "End of Digital Signature") Then 'Check if data log is done logging and XML is not already signed
 
                 If ElectronicSignature.ShowDialog() = DialogResult.OK Then
                     'Find the folder path and filename of the encrypted file
                     TempDir = My.Computer.FileSystem.CombinePath(My.Computer.FileSystem.SpecialDirectories.Temp, "DataLogTemp")
                     If Path.GetExtension(FileLbl.Text.ToString) = ".csv" Then
-                        ControlMain.FolderPath = DataLogSettingsTemp.DataFileFolderPath
+                        ControlMain.FolderPath = System.IO.Path.GetDirectoryName(FileLbl.Text.ToString)
                         ControlMain.FullPath = ControlMain.FolderPath + "\" + System.IO.Path.GetFileName(FileLbl.Text.ToString)
                     Else
                         ControlMain.FolderPath = System.IO.Path.GetFullPath(TempDir)
@@ -615,7 +617,7 @@ Public Class ViewData
                         Dim strEncryptFileName As String
 
 
-                        strFilePath = ControlMain.DataLogFile
+                        strFilePath = textFileLname
                         strEncryptFileName = System.IO.Path.GetFullPath(strDecryptedFileName)
                         bytKey = Key.CreateKey(MainStartup.AuditPassword)
                         bytIV = IVector.CreateIV(MainStartup.AuditPassword)
@@ -626,7 +628,7 @@ Public Class ViewData
 
                     ' Store the filename of text box in a variable for other forms
                     MainStartup.ViewDataFile = FileLbl.Text
-                    MainStartup.DataFileNameTemp = FileLbl.Text
+                    If Not FileLbl.Text.Contains(".encrypt") Then MainStartup.DataFileNameTemp = FileLbl.Text
 
                     ' Open DataView1
                     Try
@@ -656,7 +658,7 @@ Public Class ViewData
             OpenDataLogFileDialog.Dispose()
             'Set the filter and flags for opening data logging files
             If ControlMain.DataLogFile <> "" Then
-                OpenDataLogFileDialog.InitialDirectory = System.IO.Path.GetFullPath(ControlMain.DataLogFile)
+                OpenDataLogFileDialog.InitialDirectory = System.IO.Path.GetDirectoryName(System.IO.Path.GetFullPath(ControlMain.DataLogFile))
             Else
                 OpenDataLogFileDialog.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\ProcessView\Data Log Files"
             End If
@@ -718,6 +720,7 @@ Public Class ViewData
             OpenDataLogFileDialog.Dispose()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -762,12 +765,16 @@ Public Class ViewData
                 End If
 
                 ' The timer starts only when DataLogFile is set and DataRow is longer than 2
-                ' characters. Because And does not short-circuit, a Nothing DataRow throws, and
-                ' the Catch shows the exception message.
-                If ControlMain.DataLogFile IsNot Nothing And ControlMain.DataRow.Length > 2 Then
+                ' characters. Otherwise the logging indicators are set back to off.
+                If ControlMain.DataLogFile IsNot Nothing AndAlso ControlMain.DataRow IsNot Nothing AndAlso ControlMain.DataRow.Length > 2 Then
                     ControlMain.DataTimer.Enabled = True
                 Else
                     MessageBox.Show("Data File or Data Error!")
+                    ControlMain.EnableLbl.Text = "OFF"
+                    ControlMain.EnableLbl.ForeColor = System.Drawing.Color.Gray
+                    ControlMain.DataLogOffPxBx.Visible = True
+                    ControlMain.DataLogPxBx.Visible = False
+                    Exit Sub
                 End If
                 StartDataLogBtn.Enabled = False
                 EndDataLogBtn.Enabled = True
@@ -856,7 +863,8 @@ Public Class ViewData
                 MessageBox.Show("Data Logging is not active!")
             End If
 
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
