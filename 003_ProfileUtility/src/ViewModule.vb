@@ -51,8 +51,9 @@ Public Class ViewModule
 
                                  Dim appFolder As String = AppDomain.CurrentDomain.BaseDirectory
                                  Dim imagePath As String = "~/Debug/Splash.jpg"
+                                 Dim AlarmColVisible As Boolean = MainStartup.Instance.DataGridView1.Columns("AlarmState").Visible
 
-                                 If AlarmExists = True Then
+                                 If AlarmColVisible = True Then
                                      Dim newmodule = New PostData With {.AlarmColExists = True, .ImagePath = imagePath, .DataTable2 = DataT1}
                                      Return View("ProcessData.vbhtml", newmodule)
                                  Else
