@@ -13,6 +13,7 @@ Public Class WaitFor
             End While
             If ComPort.GetResult(0) <> 0 Then CommOK = False
         Catch
+            CommOK = False
         End Try
         Return CommOK
     End Function
