@@ -69,7 +69,6 @@ Public Class WriteData
                             sw.WriteLine(summaryRowStr)
                         Next
 
-                        summaryData.Rows.Clear()
                     End If
 
 
@@ -191,8 +190,10 @@ Public Class WriteData
             End If
 
 
-        Catch ex As System.Exception
+            If summaryData IsNot Nothing Then summaryData.Rows.Clear()
 
+        Catch ex As System.Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -311,7 +312,7 @@ Public Class WriteData
                     End Using
 
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
 
 
@@ -355,7 +356,7 @@ Public Class WriteData
                         End Using
 
                     Catch ex As Exception
-
+                        MessageBox.Show(ex.Message)
                     End Try
 
                 Catch ex As Exception
