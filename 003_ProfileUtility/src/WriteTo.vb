@@ -12,6 +12,7 @@ Public Class WriteTo
             Next
             DataTable.Rows.Add(dr)
         Catch ex As System.Exception
+            Throw
 
         End Try
     End Sub
