@@ -73,10 +73,10 @@ Partial Public Class Setup
 
             ' Connection successful - update UI
             WriteToLog("Connection process completed successfully")
-            ' UpdateIPAddressDisplay runs after HandleSuccessfulConnection, so it also runs
-            ' when the result check there reported a failure.
+            ' UpdateIPAddressDisplay runs after HandleSuccessfulConnection, and only when
+            ' the result check there reported success.
             HandleSuccessfulConnection(ComPort, SetupInfoTemp, "Ethernet Port")
-            UpdateIPAddressDisplay(IPAddress1)
+            If ComPort.GetResult(0) = 0 Then UpdateIPAddressDisplay(IPAddress1)
 
         Catch ex As Exception
             WriteToLog("=== Ethernet Connection Error ===")
@@ -297,7 +297,10 @@ Partial Public Class Setup
             WriteToLog("Success message displayed to user")
         Else
             ' This runs after the tabs were enabled. The reset returns to the first tab and
-            ' hides the success indicators, but the added tabs stay.
+            ' hides the success indicators, and the added tabs stay but are disabled.
+            For i As Integer = 1 To SetupTab.TabPages.Count - 1
+                SetupTab.TabPages(i).Enabled = False
+            Next
             HandleConnectionError(Nothing, "Connection verification failed", resultCode)
         End If
     End Sub
@@ -359,12 +362,16 @@ Partial Public Class Setup
             If IPAddressLstBx.Items.Count > 0 Then
                 Dim selectedIndex As Integer = IPAddressLstBx.SelectedIndex
                 If selectedIndex = -1 Then
-                    selectedIndex = IPAddressLstBx.Items.Count - 1
-                    ' Assigning SelectedIndex raises SelectedIndexChanged. With ListBoxFlag
-                    ' set, that handler starts another connection attempt for the last entry.
-                    IPAddressLstBx.SelectedIndex = selectedIndex
+                    ' Look up the entry for this address without changing the selection.
+                    For i As Integer = 0 To IPAddressLstBx.Items.Count - 1
+                        Dim itemText As String = IPAddressLstBx.Items(i).ToString()
+                        If itemText = ipAddress OrElse itemText.StartsWith(ipAddress & " ") Then
+                            selectedIndex = i
+                            Exit For
+                        End If
+                    Next
                 End If
-                UpdateDeviceName(selectedIndex)
+                If selectedIndex <> -1 Then UpdateDeviceName(selectedIndex)
             End If
         Catch ex As Exception
             WriteToLog($"Error updating IP address display: {ex.Message}")
