@@ -226,6 +226,41 @@ Public Class DataLogTests
         Assert.Equal("Oven 1_", CStr(GetDate.Values(Settings, New Main1, New SetupInfo With {.F4tName = "Oven 1"})))
     End Sub
 
+    ''' <summary>Signing a log loaded from a folder other than the log folder adds the signature to the loaded file.</summary>
+    <Fact>
+    Public Sub SignatureGoesIntoTheLoadedFile()
+        Dim Folder = IO.Path.Combine(IO.Path.GetTempPath(), "DataLogTests" & Guid.NewGuid().ToString("N"))
+        Dim Loaded = IO.Path.Combine(Folder, "Signed.csv")
+        IO.Directory.CreateDirectory(Folder)
+        IO.File.WriteAllLines(Loaded, {"Date,Time,PV1,* Data Log Notes", "01-02-2024,10:00:00,72.5,", ",,,End of Datalog File"})
+        MainStartup.DataLogSettings1.DataFileFolderPath = IO.Path.Combine(Folder, "Logs")
+        MainStartup.DataLogSettings1.EncryptCkBx = False
+        MainStartup.Menus.DigitalSigCkBx = True
+        MainStartup.ControlMain1.Name = "ControlMain1"
+        MainStartup.ControlMain1.BackupPath = "None"
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Dim Signer As New Timer With {.Interval = 300}
+        AddHandler Signer.Tick, Sub()
+                                    For Each Open In Application.OpenForms.OfType(Of ElectronicSignature).ToArray()
+                                        Open.DialogResult = DialogResult.OK
+                                    Next
+                                End Sub
+        Try
+            MainStartup.ControlMain1.ViewDataLogMenuItem.PerformClick()
+            ExternalsTests.AnswerFileDialog(Loaded, "Open")
+            Forms.IViewData1.LoadDataBtn.PerformClick()
+            Signer.Start()
+            Forms.IViewData1.SignBtn.PerformClick()
+            Assert.Contains("End of Digital Signature", IO.File.ReadAllText(Loaded))
+        Finally
+            Signer.Stop() : Closer.Stop()
+            MainStartup.Menus.DigitalSigCkBx = False
+            Forms.IViewData1.Close()
+            IO.Directory.Delete(Folder, True)
+            IO.File.Delete(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Signed Data Log Files\Signed_csv_signed.xml"))
+        End Try
+    End Sub
+
     ''' <summary>A station's data-log settings file that doesn't parse is not left open, and so locked, by the failed read.</summary>
     <Fact>
     Public Sub UnreadableLogSettingsFileIsNotLeftLocked()
