@@ -244,214 +244,214 @@ Partial Public Class Setup
         SetupInfoTemp.Units11 = Units11.Text
     End Sub
     ''' <summary>
-    ''' Stores the text before adding the degree sign. This applies to every units box below.
+    ''' Same format-then-store rule as Units11. This applies to every units box below.
     ''' </summary>
     Private Sub Units12_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units12.Leave
-        SetupInfoTemp.Units12 = Units12.Text
         If Units12.Text = "F" Then
             Units12.Text = Chr(176) & "F"
         End If
         If Units12.Text = "C" Then
             Units12.Text = Chr(176) & "C"
         End If
+        SetupInfoTemp.Units12 = Units12.Text
     End Sub
     Private Sub Units13_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units13.Leave
-        SetupInfoTemp.Units13 = Units13.Text
         If Units13.Text = "F" Then
             Units13.Text = Chr(176) & "F"
         End If
         If Units13.Text = "C" Then
             Units13.Text = Chr(176) & "C"
         End If
+        SetupInfoTemp.Units13 = Units13.Text
     End Sub
     Private Sub Units14_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units14.Leave
-        SetupInfoTemp.Units14 = Units14.Text
         If Units14.Text = "F" Then
             Units14.Text = Chr(176) & "F"
         End If
         If Units14.Text = "C" Then
             Units14.Text = Chr(176) & "C"
         End If
+        SetupInfoTemp.Units14 = Units14.Text
     End Sub
     Private Sub Units21_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units21.Leave
-        SetupInfoTemp.Units21 = Units21.Text
         If Units21.Text = "F" Then
             Units21.Text = Chr(176) & "F"
         End If
         If Units21.Text = "C" Then
             Units21.Text = Chr(176) & "C"
         End If
+        SetupInfoTemp.Units21 = Units21.Text
     End Sub
     Private Sub Units22_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units22.Leave
-        SetupInfoTemp.Units22 = Units22.Text
         If Units22.Text = "F" Then
             Units22.Text = Chr(176) & "F"
         End If
         If Units22.Text = "C" Then
             Units22.Text = Chr(176) & "C"
         End If
+        SetupInfoTemp.Units22 = Units22.Text
     End Sub
     Private Sub Units23_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units23.Leave
-        SetupInfoTemp.Units23 = Units23.Text
         If Units23.Text = "F" Then
             Units23.Text = Chr(176) & "F"
         End If
         If Units23.Text = "C" Then
             Units23.Text = Chr(176) & "C"
         End If
+        SetupInfoTemp.Units23 = Units23.Text
     End Sub
     Private Sub Units24_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units24.Leave
-        SetupInfoTemp.Units24 = Units24.Text
         If Units24.Text = "F" Then
             Units24.Text = Chr(176) & "F"
         End If
         If Units24.Text = "C" Then
             Units24.Text = Chr(176) & "C"
         End If
+        SetupInfoTemp.Units24 = Units24.Text
     End Sub
     Private Sub Units31_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units31.Leave
-        SetupInfoTemp.Units31 = Units31.Text
         If Units31.Text = "F" Then
             Units31.Text = Chr(176) & "F"
         End If
         If Units31.Text = "C" Then
             Units31.Text = Chr(176) & "C"
         End If
+        SetupInfoTemp.Units31 = Units31.Text
     End Sub
     Private Sub Units32_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units32.Leave
-        SetupInfoTemp.Units32 = Units32.Text
         If Units32.Text = "F" Then
             Units32.Text = Chr(176) & "F"
         End If
         If Units32.Text = "C" Then
             Units32.Text = Chr(176) & "C"
         End If
+        SetupInfoTemp.Units32 = Units32.Text
     End Sub
     Private Sub Units33_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units33.Leave
-        SetupInfoTemp.Units33 = Units33.Text
         If Units33.Text = "F" Then
             Units33.Text = Chr(176) & "F"
         End If
         If Units33.Text = "C" Then
             Units33.Text = Chr(176) & "C"
         End If
+        SetupInfoTemp.Units33 = Units33.Text
     End Sub
     Private Sub Units34_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units34.Leave
-        SetupInfoTemp.Units34 = Units34.Text
         If Units34.Text = "F" Then
             Units34.Text = Chr(176) & "F"
         End If
         If Units34.Text = "C" Then
             Units34.Text = Chr(176) & "C"
         End If
+        SetupInfoTemp.Units34 = Units34.Text
     End Sub
     Private Sub Units41_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units41.Leave
-        SetupInfoTemp.Units41 = Units41.Text
         If Units41.Text = "F" Then
             Units41.Text = Chr(176) & "F"
         End If
         If Units41.Text = "C" Then
             Units41.Text = Chr(176) & "C"
         End If
+        SetupInfoTemp.Units41 = Units41.Text
     End Sub
     Private Sub Units42_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units42.Leave
-        SetupInfoTemp.Units42 = Units42.Text
         If Units42.Text = "F" Then
             Units42.Text = Chr(176) & "F"
         End If
         If Units42.Text = "C" Then
             Units42.Text = Chr(176) & "C"
         End If
+        SetupInfoTemp.Units42 = Units42.Text
     End Sub
     Private Sub Units43_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units43.Leave
-        SetupInfoTemp.Units43 = Units43.Text
         If Units43.Text = "F" Then
             Units43.Text = Chr(176) & "F"
         End If
         If Units43.Text = "C" Then
             Units43.Text = Chr(176) & "C"
         End If
+        SetupInfoTemp.Units43 = Units43.Text
     End Sub
     Private Sub Units44_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units44.Leave
-        SetupInfoTemp.Units44 = Units44.Text
         If Units44.Text = "F" Then
             Units44.Text = Chr(176) & "F"
         End If
         If Units44.Text = "C" Then
             Units44.Text = Chr(176) & "C"
         End If
+        SetupInfoTemp.Units44 = Units44.Text
     End Sub
     Private Sub Units51_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units51.Leave
-        SetupInfoTemp.Units51 = Units51.Text
         If Units51.Text = "F" Then
             Units51.Text = Chr(176) & "F"
         End If
         If Units51.Text = "C" Then
             Units51.Text = Chr(176) & "C"
         End If
+        SetupInfoTemp.Units51 = Units51.Text
     End Sub
     Private Sub Units52_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units52.Leave
-        SetupInfoTemp.Units52 = Units52.Text
         If Units52.Text = "F" Then
             Units52.Text = Chr(176) & "F"
         End If
         If Units52.Text = "C" Then
             Units52.Text = Chr(176) & "C"
         End If
+        SetupInfoTemp.Units52 = Units52.Text
     End Sub
     Private Sub Units53_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units53.Leave
-        SetupInfoTemp.Units53 = Units53.Text
         If Units53.Text = "F" Then
             Units53.Text = Chr(176) & "F"
         End If
         If Units53.Text = "C" Then
             Units53.Text = Chr(176) & "C"
         End If
+        SetupInfoTemp.Units53 = Units53.Text
     End Sub
     Private Sub Units54_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units54.Leave
-        SetupInfoTemp.Units54 = Units54.Text
         If Units54.Text = "F" Then
             Units54.Text = Chr(176) & "F"
         End If
         If Units54.Text = "C" Then
             Units54.Text = Chr(176) & "C"
         End If
+        SetupInfoTemp.Units54 = Units54.Text
     End Sub
     Private Sub Units61_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units61.Leave
-        SetupInfoTemp.Units61 = Units61.Text
         If Units61.Text = "F" Then
             Units61.Text = Chr(176) & "F"
         End If
         If Units61.Text = "C" Then
             Units61.Text = Chr(176) & "C"
         End If
+        SetupInfoTemp.Units61 = Units61.Text
     End Sub
     Private Sub Units62_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units62.Leave
-        SetupInfoTemp.Units62 = Units62.Text
         If Units62.Text = "F" Then
             Units62.Text = Chr(176) & "F"
         End If
         If Units62.Text = "C" Then
             Units62.Text = Chr(176) & "C"
         End If
+        SetupInfoTemp.Units62 = Units62.Text
     End Sub
     Private Sub Units63_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units63.Leave
-        SetupInfoTemp.Units63 = Units63.Text
         If Units63.Text = "F" Then
             Units63.Text = Chr(176) & "F"
         End If
         If Units63.Text = "C" Then
             Units63.Text = Chr(176) & "C"
         End If
+        SetupInfoTemp.Units63 = Units63.Text
     End Sub
     Private Sub Units64_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Units64.Leave
-        SetupInfoTemp.Units64 = Units64.Text
         If Units64.Text = "F" Then
             Units64.Text = Chr(176) & "F"
         End If
         If Units64.Text = "C" Then
             Units64.Text = Chr(176) & "C"
         End If
+        SetupInfoTemp.Units64 = Units64.Text
     End Sub
     ''' <summary>
     ''' Connects the cascade loop of loop 1 to the first free setpoint of the profile block,
