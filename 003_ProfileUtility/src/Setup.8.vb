@@ -467,11 +467,11 @@ Partial Public Class Setup
         ' form has finished loading. Any other case falls to the Else branch at the end, which
         ' includes check changes made while IsLoaded is still False.
         If (LP1CkBx.Checked) And (LoopLbl1.Text.Contains("Cascade")) And (IsLoaded = True) Then
-            ' SP1 counts as free when no other label claims it. For SPLbl2 only, a "Cascade
-            ' Loop is not connected" text also counts as free even if the SP1 text is present.
+            ' SP1 counts as free when no other label claims it. SPLbl2 is matched without
+            ' "Control", so loop 2 holding SP1 as a cascade loop also claims it.
             ' This block has no AcceptedSP test because AcceptedSP is always False at this
             ' point.
-            If ((SPLbl2.Text.Contains("Control Loop is connected" & vbCrLf & "to SP1") = False) Or _
+            If ((SPLbl2.Text.Contains("Loop is connected" & vbCrLf & "to SP1") = False) Or _
             (SPLbl2.Text.Contains("Cascade Loop is not connected"))) And _
             (SPLbl3.Text.Contains("Control Loop is connected" & vbCrLf & "to SP1") = False) And _
             (SPLbl4.Text.Contains("Control Loop is connected" & vbCrLf & "to SP1") = False) Then
@@ -492,7 +492,7 @@ Partial Public Class Setup
                 End If
             End If
             ' Same free test for SP2, tried only if SP1 was not taken.
-            If ((SPLbl2.Text.Contains("Control Loop is connected" & vbCrLf & "to SP2") = False) Or _
+            If ((SPLbl2.Text.Contains("Loop is connected" & vbCrLf & "to SP2") = False) Or _
             (SPLbl2.Text.Contains("Cascade Loop is not connected"))) And _
             (SPLbl3.Text.Contains("Control Loop is connected" & vbCrLf & "to SP2") = False) And _
             (SPLbl4.Text.Contains("Control Loop is connected" & vbCrLf & "to SP2") = False) And _
@@ -511,7 +511,7 @@ Partial Public Class Setup
                 End If
             End If
             ' Same free test for SP3, tried only if SP1 and SP2 were not taken.
-            If ((SPLbl2.Text.Contains("Control Loop is connected" & vbCrLf & "to SP3") = False) Or _
+            If ((SPLbl2.Text.Contains("Loop is connected" & vbCrLf & "to SP3") = False) Or _
             (SPLbl2.Text.Contains("Cascade Loop is not connected"))) And _
             (SPLbl3.Text.Contains("Control Loop is connected" & vbCrLf & "to SP3") = False) And _
             (SPLbl4.Text.Contains("Control Loop is connected" & vbCrLf & "to SP3") = False) And _
@@ -528,7 +528,7 @@ Partial Public Class Setup
             End If
             ' Same free test for SP4, the last choice. If none of the four blocks connects,
             ' SPLbl1 keeps whatever text it had before.
-            If ((SPLbl2.Text.Contains("Control Loop is connected" & vbCrLf & "to SP4") = False) Or _
+            If ((SPLbl2.Text.Contains("Loop is connected" & vbCrLf & "to SP4") = False) Or _
             (SPLbl2.Text.Contains("Cascade Loop is not connected"))) And _
             (SPLbl3.Text.Contains("Control Loop is connected" & vbCrLf & "to SP4") = False) And _
             (SPLbl4.Text.Contains("Control Loop is connected" & vbCrLf & "to SP4") = False) And _
