@@ -482,10 +482,10 @@ Partial Public Class Setup
             Catch ex As Exception
                 Throw ex
             End Try
-            SaveFD.Dispose()
 
 
         End If
+        saveFileDialog1.Dispose()
 
 
     End Sub
