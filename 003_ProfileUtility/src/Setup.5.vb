@@ -391,8 +391,9 @@ Partial Public Class Setup
                 Dim addressExists As Boolean = False
                 For i As Integer = 0 To MainStartup.DataGridView1.Rows.Count - 1
                     ' Grid cells hold text such as "Slave #: 5". Only the prefix is removed and
-                    ' the result is compared as text, so "05" does not match "5".
-                    If MainStartup.DataGridView1("NetworkAddress", i).Value.ToString().Replace("Slave #: ", "") = Keyboard1.Display1.Text Then
+                    ' the result is compared as a number, so "05" matches "5".
+                    Dim existingAddr As Integer
+                    If Integer.TryParse(MainStartup.DataGridView1("NetworkAddress", i).Value.ToString().Replace("Slave #: ", ""), existingAddr) AndAlso existingAddr = addr Then
                         MessageBox.Show("Duplicate Modbus network address found!  Please enter a new and unique address for the network.")
                         addressExists = True
                         Exit For
