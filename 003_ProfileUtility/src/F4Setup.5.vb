@@ -72,7 +72,8 @@ Partial Public Class F4Setup
             Integer.TryParse(Keyboard1.Display1.Text, addr)
             If addr < 248 And addr > 0 Then
                 For i As Integer = 0 To MainStartup.DataGridView1.Rows.Count - 1
-                    If MainStartup.DataGridView1("NetworkAddress", i).Value.ToString().Replace("Slave #: ", "") = Keyboard1.Display1.Text Then
+                    Dim existingAddr As Integer
+                    If Integer.TryParse(MainStartup.DataGridView1("NetworkAddress", i).Value.ToString().Replace("Slave #: ", ""), existingAddr) AndAlso existingAddr = addr Then
                         MessageBox.Show("Duplicate Modbus network address found!  Please enter a new and unique address for the network.")
                         Exit Sub
                     End If

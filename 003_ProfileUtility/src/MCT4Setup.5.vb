@@ -409,9 +409,10 @@ Partial Public Class MCT4Setup
                 Dim Flag = False
                 For x As Integer = 0 To MainStartup.DataGridView1.Rows.Count - 1
                     ' The grid shows addresses as "Slave #: n", so the prefix is stripped before
-                    ' comparing. This is a text comparison, so "05" does not match a stored "5".
-                    If MainStartup.DataGridView1.Item("NetworkAddress", x).Value.ToString().Replace("Slave #: ", "") =
-                        Keyboard1.Display1.Text Then
+                    ' comparing as a number, so "05" matches a stored "5".
+                    Dim existingAddr As Integer
+                    If Integer.TryParse(MainStartup.DataGridView1.Item("NetworkAddress", x).Value.ToString().Replace("Slave #: ", ""), existingAddr) AndAlso
+                        existingAddr = NetworkAddress Then
                         MessageBox.Show(
                             "Duplicate Modbus network address found!  Please enter a new and unique address for the network.")
                         Flag = True
