@@ -258,6 +258,47 @@ Public Class StationSetupHandlerTests
     End Sub
 
     <Fact>
+    Public Sub F4TSetupNetworkAddressWithALeadingZeroIsTakenAsTheSameAddress()
+        Dim Window As New Setup
+        Dim Grid As DataGridView = Forms.MainStartup.DataGridView1
+        Dim Typer As New Timer With {.Interval = 100}
+        AddHandler Typer.Tick, Sub()
+                                   If Not Forms.Keyboard1.Visible Then Return
+                                   Typer.Stop()
+                                   Forms.Keyboard1.Display1.Text = "05"
+                                   Forms.Keyboard1.EnterBtn.PerformClick()
+                               End Sub
+        Dim Closer = BoxCloser()
+        Grid.Rows.Clear()
+        Grid.Rows.Add()
+        Grid("NetworkAddress", 0).Value = "Slave #: 5"
+        Try
+            Window.NetworkAddr.Text = "1"
+            Typer.Start()
+            GetType(Setup).GetMethod("NetworkAddrBtn_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+            Assert.Equal("1", Window.NetworkAddr.Text)
+        Finally
+            Typer.Stop()
+            Closer.Stop()
+            Grid.Rows.Clear()
+            Window.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>A cascade loop 1 whose first free setpoint has no input stays off and unconnected.</summary>
+    <Fact>
+    Public Sub F4TSetupCascadeLoopRefusedOnSP1IsNotConnectedToSP2()
+        Dim Window As New Setup With {.IsLoaded = True}
+        GetType(Setup).GetField("ControlMain", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(Window, New Main1)
+        Window.LoopLbl1.Text = "Cascade" : Window.LPBtn1.Text = "YES"
+        Window.PVInputLbl1.Text = "None" : Window.PVInputLbl2.Text = "Slot 1"
+        Window.LP1CkBx.Checked = True
+        Assert.False(Window.LP1CkBx.Checked)
+        Assert.DoesNotContain("to SP2", Window.SPLbl1.Text)
+        Window.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub MCT4NetworkAddressTakesADecimalAsOutOfRange()
         Dim Window As New MCT4Setup
         Dim Before As String = Window.NetworkAddr.Text

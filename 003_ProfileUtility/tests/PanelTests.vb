@@ -187,6 +187,15 @@ Public Class PanelTests
     End Sub
 
     <Fact>
+    Public Sub GraphSetupTurnsOnASavedF4ZoneThreePen()
+        Dim Panel As New Main1
+        Panel.Chart1.Series("Zone 3").Enabled = False
+        SetupGraph.IsLoaded = False ' as the window's Load has it
+        SetPen.Values(New SetupInfo With {.F4ChannelNumber = 1, .ZoneButton1 = "YES", .ZoneButton2 = "YES", .ZoneButton3 = "YES", .PenCkBx3 = True}, Panel, New SetupGraph)
+        Assert.True(Panel.Chart1.Series("Zone 3").Enabled)
+    End Sub
+
+    <Fact>
     Public Sub PolledValuesReachTheStationsWebRow()
         Dim Grid As DataGridView = Global.Profile.Utility.My.MyProject.Forms.MainStartup.WebGridView2
         Dim Row As Integer = Grid.Rows.Add("Oven 3", "", "", "", "", "", "", "")
