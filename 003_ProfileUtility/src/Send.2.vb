@@ -1565,6 +1565,7 @@ Partial Public Class Send
             ' i is the 1-based step being written, or 0 when the failure came before the step
             ' loop. Writes already sent are not undone, so the controller can hold a partly
             ' written profile.
+            ProfileEditor.ProfileProgressBar1.Visible = False
             MessageBox.Show(ex.Message & " There was an Error downloading the profile To the controller at Step number: " & i.ToString & " The profile was not updated!")
 
         End Try
