@@ -32,8 +32,8 @@ Public Class SearchDataGrid
         Dim CurrentState As Integer = 0
         Try
             Dim CurrentString As String
-            CurrentString = CStr(MainStartup.DataGridView1.Item(Column, RowIndex).Value)
-            If MainStartup.DataGridView1.Item(Column, RowIndex).Value = Alert Then
+            CurrentString = Convert.ToString(MainStartup.DataGridView1.Item(Column, RowIndex).Value)
+            If CurrentString = Alert Then
                 If MainStartup.EOPArray(RowIndex) = False Then
                     CurrentState = RowIndex + 1
                     MainStartup.EOPArray(RowIndex) = True
