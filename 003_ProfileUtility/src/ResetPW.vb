@@ -27,12 +27,13 @@ Public Class ResetPW
                 End If
                 'Build a path to save the User settings
                 Dim UserSettingsPathname As String = Path.Combine(System.Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
-                ' The row edited is whichever row is current in Security1's grid when Save is
-                ' pressed, so grid rows must be in the same order as UserTable rows; with no
-                ' current cell this throws and the catch below reports it.
-                MainStartup.UserTable.Rows(Security1.UsersDataGridView.CurrentCell.RowIndex).Item("Password") = User.Encrypt(PWTxBx.Text).ToString
-                MainStartup.UserTable.Rows(Security1.UsersDataGridView.CurrentCell.RowIndex).Item("Role") = User.Encrypt(CStr(RoleCmboBx.SelectedItem)).ToString
-                MainStartup.UserTable.Rows(Security1.UsersDataGridView.CurrentCell.RowIndex).Item("Pin") = User.Encrypt(PinTxBx.Text).ToString
+                ' The row edited is the user of whichever row is current in Security1's grid when
+                ' Save is pressed, found by user name; with no current cell this throws and the
+                ' catch below reports it.
+                Dim UserRow As DataRow = Security1.FindUserRow(Security1.UsersDataGridView.CurrentCell.RowIndex)
+                UserRow.Item("Password") = User.Encrypt(PWTxBx.Text).ToString
+                UserRow.Item("Role") = User.Encrypt(CStr(RoleCmboBx.SelectedItem)).ToString
+                UserRow.Item("Pin") = User.Encrypt(PinTxBx.Text).ToString
                 'Write the updates to the Users xml files
                 MainStartup.UserTable.WriteXmlSchema(UserSettingsPathname & "\Users_sh.xml")
                 MainStartup.UserTable.WriteXml(UserSettingsPathname & "\Users_dt.xml")

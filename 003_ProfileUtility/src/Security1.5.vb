@@ -242,7 +242,7 @@ Partial Public Class Security1
         End Try
     End Sub
 
-    Private Function FindUserRow(ByVal gridRow As Integer) As DataRow
+    Friend Function FindUserRow(ByVal gridRow As Integer) As DataRow
         Dim name As String = Convert.ToString(UsersDataGridView.Rows(gridRow).Cells(1).Value)
         For Each dr1 As DataRow In MainStartup.UserTable.Rows
             If User.Decrypt(dr1.Item("UserName").ToString) = name Then
