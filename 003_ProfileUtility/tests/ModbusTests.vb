@@ -352,6 +352,43 @@ Public Class ModbusTests
     End Sub
 
     ''' <summary>
+    ''' Editing the F4T profile listed first while slot 1 has no name (list entry 0 is "2:A") writes
+    ''' slot 2 to 18888: the slot whose number register, 48004, holds its profile number.
+    ''' </summary>
+    <Fact>
+    Public Sub EditedF4TProfileAfterAnEmptySlotIsSentToItsOwnSlot()
+        Dim SetupInfoTemp As SetupInfo = F4TSetup()
+        Dim ComPort As AxMBAXPLib.AxMbaxp = OpenPort(SetupInfoTemp)
+        For Each Preset As Integer() In {({48000, 1}), ({48002, 0}), ({48004, 2}), ({18888, 0})}
+            ComPort.PresetSingleRegister(0, 1, Preset(0), MainStartup.UpdateRate0)
+            ComPort.Register(0, 0) = CShort(Preset(1))
+            ComPort.UpdateOnce(0)
+            Assert.True(WaitFor.F4CommOK(ComPort))
+        Next
+        Dim ControlMain As New Main1
+        ControlMain.ProfileNameArray(1) = "2:A"
+        Dim Editor As New ProfileEditor
+        Editor.TempProfile = CType(GetType(ProfileEditor).GetMethod("GetProfile", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Editor, Nothing), DataTable)
+        Editor.TempProfile.Rows.Add(Editor.TempProfile.NewRow())
+        Editor.TempProfile.Rows(0)("StepType") = "End"
+        Editor.StepTypeCmboBx.SelectedItem = "End"
+        Editor.ProfileLstBx.Items.Add("2:A")
+        Editor.ProfileLstBx.SelectedIndex = 0
+        Editor.EditProfileFlag = True
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            Send.ProfileValues(ControlMain, ComPort, SetupInfoTemp, Editor, New Profile1)
+            ComPort.ReadHoldingRegisters(0, 1, 18888, 1, MainStartup.UpdateRate0)
+            ComPort.UpdateOnce(0)
+            Assert.True(WaitFor.F4CommOK(ComPort))
+            Assert.Equal(2, CInt(ComPort.Register(0, 0)))
+        Finally
+            Closer.Stop()
+            ComPort.CloseConnection()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Auto for loop 3 of an MCT4 station (channel 20) writes register 9 on the controller: the
     ''' manual status with loop 3's bit (4) cleared, 5 giving 1.
     ''' </summary>
