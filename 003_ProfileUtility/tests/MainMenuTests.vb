@@ -166,6 +166,34 @@ Public Class MainMenuTests
         Assert.Equal("Supervisor", User.Decrypt(LoginRow.Item("Role").ToString))
     End Sub
 
+    ''' <summary>A password reset changes the user picked in the users list, also when a user above it has no full name and is left out of the list.</summary>
+    <Fact>
+    Public Sub PasswordResetChangesTheUserPickedInTheList()
+        Directory.CreateDirectory(SettingsFolder)
+        MainStartup.UserTable = New DataTable("Users")
+        For Each Col As String In {"FullName", "UserName", "Password", "Role", "CreateTime", "Pin"}
+            MainStartup.UserTable.Columns.Add(Col)
+        Next
+        For Each Name As String() In {({"", "anon"}), ({"Bob B", "bob"})}
+            MainStartup.UserTable.Rows.Add(User.Encrypt(Name(0)), User.Encrypt(Name(1)), User.Encrypt("Old#Pass1"), User.Encrypt("Operator"), User.Encrypt("today"), User.Encrypt(""))
+        Next
+        Global.Profile.Utility.My.MyProject.Forms.Security1 = Nothing
+        Dim Security As Security1 = Global.Profile.Utility.My.MyProject.Forms.Security1
+        Try
+            Security.Show()
+            Security.SecureTab.SelectedTab = Security.EditUser
+            Security.UsersDataGridView.CurrentCell = Security.UsersDataGridView.Rows(0).Cells(0)
+            Security.ResetPWBtn.PerformClick()
+            Dim Reset As ResetPW = Application.OpenForms.OfType(Of ResetPW).Single()
+            Reset.PWTxBx.Text = "New#Pass1" : Reset.ConfirmPWTxBx.Text = "New#Pass1"
+            Answering(Sub() Reset.SubmitBtn.PerformClick())
+            Assert.Equal("New#Pass1", User.Decrypt(MainStartup.UserTable.Rows(1)("Password").ToString))
+            Assert.Equal("Old#Pass1", User.Decrypt(MainStartup.UserTable.Rows(0)("Password").ToString))
+        Finally
+            Security.Dispose()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub RegistrationOpensUnregisteredAndRefusesACode()
         Dim Upgrade As String = Global.Profile.Utility.My.Settings.Upgrade
