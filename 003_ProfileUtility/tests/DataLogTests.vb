@@ -276,6 +276,19 @@ Public Class DataLogTests
         End Try
     End Sub
 
+    ''' <summary>A log decrypted to a path that can't be opened (a folder) gets the password message; no error escapes.</summary>
+    <Fact>
+    Public Sub DecryptingToAPathThatCannotBeOpenedShowsAMessage()
+        Dim InStream As IO.FileStream = Nothing, OutStream As IO.FileStream = Nothing
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            Global.Profile.Utility.Security.AuditEncryptOrDecryptFile(IO.Path.GetTempFileName(), IO.Path.GetTempPath(), Key.CreateKey("pw"), IVector.CreateIV("pw"), Global.Profile.Utility.Security.CryptoAction.ActionDecrypt, InStream, OutStream)
+        Finally
+            Closer.Stop()
+        End Try
+        Assert.False(InStream.CanRead)
+    End Sub
+
 End Class
 
 ''' <summary>
