@@ -23,12 +23,9 @@ Partial Public Class Tune
                 ' This is captured before the label is overwritten, so the audit trail gets the
                 ' old value next to the new one.
                 TempValue = Me.DeadBandLbl4.Text
-                ' TryParse leaves NewHys1 at 0 when the text does not parse. Only empty text stops
-                ' the write below.
-                Single.TryParse(Keyboard1.Display1.Text, NewHys1)
-                ' An empty display means nothing was entered, so no register is touched and no
-                ' audit entry is made.
-                If Keyboard1.Display1.Text <> "" Then
+                ' An empty display means nothing was entered, and text that is not a number is
+                ' no value, so no register is touched and no audit entry is made.
+                If Single.TryParse(Keyboard1.Display1.Text, NewHys1) Then
                     ' Every handler on this form reuses request slot 0 and configures it again
                     ' first. It therefore holds whatever the last click set up.
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.DeadBandAddr4, 2, MainStartup.UpdateRate0)
@@ -79,6 +76,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -95,8 +93,7 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = Me.AutoTuneLbl1.Text
-                Single.TryParse(Keyboard1.Display1.Text, NewSP)
-                If Keyboard1.Display1.Text <> "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, NewSP) Then
                     ' Setpoints 1 and 2 add RuiOffset to the base address, while setpoints 3 and 4
                     ' and the deadband use the address as it stands. With AutoSPAddr1 at 2000 and
                     ' RuiOffset at 100, registers 2100 and 2101 are written.
@@ -140,6 +137,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -155,8 +153,7 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = Me.AutoTuneLbl2.Text
-                Single.TryParse(Keyboard1.Display1.Text, NewSP)
-                If Keyboard1.Display1.Text <> "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, NewSP) Then
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.AutoSPAddr2 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
                     ComPort.Float(0, 0) = NewSP
                     ComPort.UpdateOnce(0)
@@ -193,6 +190,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -208,8 +206,7 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = Me.AutoTuneLbl3.Text
-                Single.TryParse(Keyboard1.Display1.Text, NewSP)
-                If Keyboard1.Display1.Text <> "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, NewSP) Then
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.AutoSPAddr3, 2, MainStartup.UpdateRate0)
                     ComPort.Float(0, 0) = NewSP
                     ComPort.UpdateOnce(0)
@@ -246,6 +243,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -261,8 +259,7 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = Me.AutoTuneLbl4.Text
-                Single.TryParse(Keyboard1.Display1.Text, NewSP)
-                If Keyboard1.Display1.Text <> "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, NewSP) Then
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.AutoSPAddr4, 2, MainStartup.UpdateRate0)
                     ComPort.Float(0, 0) = NewSP
                     ComPort.UpdateOnce(0)
@@ -299,6 +296,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -344,6 +342,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -380,6 +379,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
