@@ -13,8 +13,7 @@ Partial Public Class Tune
 
     ''' <summary>
     ''' Starts or cancels autotune on loop 3 by writing one register at AutotuneAddr3. It then waits
-    ''' for the device and reports a timeout or device error. Any exception is dropped without a
-    ''' message.
+    ''' for the device and reports a timeout or device error. Any exception is shown in a message.
     ''' </summary>
     Private Sub StartBtn3_Click(sender As Object, e As EventArgs) Handles StartBtn3.Click
         Try
@@ -28,7 +27,7 @@ Partial Public Class Tune
                 ' The button caption is the only record of autotune state here. A caption
                 ' containing "Start" selects 106 and anything else selects 59. The caption flips
                 ' before the device answers, so it stays flipped even if the write fails or an
-                ' exception is swallowed.
+                ' exception is thrown.
                 If StartBtn3.Text.Contains("Start") Then
                     StartBtn3.Text = "Cancel Autotune"
                     ComPort.set_Register(0, 0, 106)
@@ -66,7 +65,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -106,7 +105,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -319,8 +318,7 @@ Partial Public Class Tune
 
     ''' <summary>
     ''' Prompts for an outer heat proportional band on the keypad and writes it as a float. It then
-    ''' reads back or rewrites the value and shows the result. Exceptions are dropped without a
-    ''' message.
+    ''' reads back or rewrites the value and shows the result. An exception is shown in a message.
     ''' </summary>
     Private Sub OuterHeatPBBtn1_Click(sender As Object, e As EventArgs) Handles OuterHeatPBBtn1.Click
         Try
@@ -335,15 +333,13 @@ Partial Public Class Tune
                 Keyboard1.ShowDialog()
                 ' The label text before the change is kept as the old value for the audit entry.
                 TempValue = OuterHeatPBLbl1.Text
-                ' TryParse leaves Temp at 0 when the text is not a number, and that 0 is then
-                ' sent.
-                Single.TryParse(Keyboard1.Display1.Text, Temp)
+                ' Text that is not a number, or channels 1 to 9, which have no address here,
+                ' send nothing.
+                If Not Single.TryParse(Keyboard1.Display1.Text, Temp) Or Not (SetupInfoTemp.F4ChannelNumber = 0 Or SetupInfoTemp.F4ChannelNumber > 9) Then Exit Sub
 
                 If Keyboard1.Display1.Text <> "" Then
                     ' Channel 0 uses the outer heat address. Channels above 9 use HeatPBAddr2 when
-                    ' ZoneLoopComboBox1 is 0, else HeatPBAddr1. Channels 1 to 9, or an empty
-                    ' entry, configure nothing here, yet set_Float and UpdateOnce below still run
-                    ' on request 0 as last configured.
+                    ' ZoneLoopComboBox1 is 0, else HeatPBAddr1.
                     If SetupInfoTemp.F4ChannelNumber = 0 Then
                         ' A Single spans two 16-bit registers, hence the count of 2.
                         ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.OuterHeatPBAddr1 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
@@ -409,6 +405,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
