@@ -400,4 +400,41 @@ Public Class LoopsAndAlarmsTests
         End Try
     End Sub
 
+    ''' <summary>Clicks Tuning 1's Handler, its form loaded, answers the keypad with Keys, and returns the float at Address then.</summary>
+    Private Shared Function TuneEntry(Port As AxMBAXPLib.AxMbaxp, Handler As String, Keys As String, Address As Integer) As Single
+        Dim Window = Forms.Itune1
+        Window.Text = "Tuning 1"
+        GetType(Tune).GetField("IsLoaded", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(Window, True)
+        AnswerKeypad(Keys)
+        GetType(Tune).GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+        Window.Dispose()
+        Port.ReadHoldingRegisters(0, 1, Address, 2, MainStartup.UpdateRate0)
+        Poll(Port, 0)
+        Return Port.Float(0, 0)
+    End Function
+
+    <Fact>
+    Public Sub TuneBandEntryWithoutANumberLeavesTheControllersBand()
+        Dim Port = Station()
+        Try
+            WriteFloats(Port, 2742, 14)          ' loop 1's heat band
+            Assert.Equal(14.0F, TuneEntry(Port, "HeatPBBtn1_Click", ".", 2742))
+        Finally
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TuneBandOnAnOldF4ChannelWritesNoOtherRegister()
+        Dim Port = Station()
+        MainStartup.SetupInfo1.F4ChannelNumber = 1
+        Try
+            ' Request 0 was last set up for loop 2's heat band; cool band 1 has no address on channel 1.
+            WriteFloats(Port, 2902, 30)
+            Assert.Equal(30.0F, TuneEntry(Port, "CoolPBBtn_Click", "5", 2902))
+        Finally
+            Port.CloseConnection()
+        End Try
+    End Sub
+
 End Class
