@@ -362,6 +362,54 @@ Public Class LoopsAndAlarmsTests
         End Try
     End Sub
 
+    ''' <summary>Station 1's Tuning window, loaded, and a click on its Setpoint 2 button.</summary>
+    Private Shared Function TuneWindow() As Tune
+        Dim Window As New Tune With {.Text = "Tuning 1"}
+        GetType(Tune).GetField("IsLoaded", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(Window, True)
+        Return Window
+    End Function
+
+    Private Shared Sub ClickSetpoint2(Window As Tune)
+        GetType(Tune).GetMethod("SetpointBtn2_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub TuneSetpointEntryWithoutANumberLeavesTheControllersSetpoint()
+        Dim Port = Station()
+        Dim Address As Integer = MainStartup.ControlMain1.SetPoint2Addr
+        WriteFloats(Port, Address, 150)
+        Dim Window = TuneWindow()
+        Try
+            ' Only the minus key: no number was entered, so nothing is written.
+            AnswerKeypad("-")
+            ClickSetpoint2(Window)
+            Port.ReadHoldingRegisters(0, 1, Address, 2, MainStartup.UpdateRate0)
+            Poll(Port, 0)
+            Assert.Equal(150.0F, Port.Float(0, 0))
+        Finally
+            Window.Dispose()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TuneSetpointAfterAnEarlierTimeoutShowsTheValueTheControllerTook()
+        Dim Port = Station()
+        Dim Window = TuneWindow()
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            ' An earlier step timed out: the next write is still waited for and shown, not called failed.
+            MainStartup.ControlMain1.CommError = True
+            AnswerKeypad("72.5")
+            ClickSetpoint2(Window)
+            Assert.StartsWith("72.5", Window.SetpointLbl2.Text)
+        Finally
+            Closer.Stop()
+            Window.Dispose()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub PanelSetpointOneIsAuditedWithTheValueTheControllerTook()
         Dim Port = Station()
