@@ -37,10 +37,10 @@ Partial Public Class Tune
                     ComPort.Float(0, 0) = Setpoint
                     ComPort.UpdateOnce(0)
                     Dim I As Integer = 0
-                    ' The wait ends when the port goes idle, when TimeoutCount polls have passed,
-                    ' or when CommError is already set. With a TimeoutCount of 100, the message
-                    ' appears on the hundredth poll and the flag stops any further waiting.
-                    Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount And ControlMain.CommError = False
+                    ' The wait ends when the port goes idle or when TimeoutCount polls have passed,
+                    ' even with CommError still set from an earlier timeout. With a TimeoutCount of
+                    ' 100, the message appears on the hundredth poll.
+                    Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount
                         I = I + 1
                         ' The message is shown at most once per wait, because reaching the count
                         ' also ends the loop.
@@ -127,7 +127,7 @@ Partial Public Class Tune
                     ComPort.Float(0, 0) = Setpoint
                     ComPort.UpdateOnce(0)
                     Dim I As Integer = 0
-                    Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount And ControlMain.CommError = False
+                    Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount
                         I = I + 1
                         If I = MainStartup.TimeoutCount Then
                             MessageBox.Show("298-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -186,7 +186,7 @@ Partial Public Class Tune
                     ComPort.Float(0, 0) = Setpoint
                     ComPort.UpdateOnce(0)
                     Dim I As Integer = 0
-                    Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount And ControlMain.CommError = False
+                    Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount
                         I = I + 1
                         If I = MainStartup.TimeoutCount Then
                             MessageBox.Show("300-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -241,7 +241,7 @@ Partial Public Class Tune
                     ComPort.Float(0, 0) = Setpoint
                     ComPort.UpdateOnce(0)
                     Dim I As Integer = 0
-                    Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount And ControlMain.CommError = False
+                    Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount
                         I = I + 1
                         If I = MainStartup.TimeoutCount Then
                             MessageBox.Show("302-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -296,7 +296,7 @@ Partial Public Class Tune
                     ComPort.Float(0, 0) = Setpoint
                     ComPort.UpdateOnce(0)
                     Dim I As Integer = 0
-                    Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount And ControlMain.CommError = False
+                    Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount
                         I = I + 1
                         If I = MainStartup.TimeoutCount Then
                             MessageBox.Show("304-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")

@@ -36,9 +36,9 @@ Partial Public Class Tune
                     ComPort.UpdateOnce(0)
                     Dim TimeoutPreset As Integer = 0
                     ' This counts loop passes, not elapsed time. It ends when the request
-                    ' completes, when TimeoutCount passes are reached, or as soon as CommError is
-                    ' already set, so after one timeout later writes stop waiting.
-                    Do While ComPort.IsBusy(0) And TimeoutPreset < MainStartup.TimeoutCount And Not ControlMain.CommError
+                    ' completes or when TimeoutCount passes are reached, even with CommError still
+                    ' set from an earlier timeout.
+                    Do While ComPort.IsBusy(0) And TimeoutPreset < MainStartup.TimeoutCount
                         TimeoutPreset += 1
                         ' The message appears only on the pass that reaches the limit. CommError
                         ' is set there, so other handlers skip their waits.
@@ -113,7 +113,7 @@ Partial Public Class Tune
                     ComPort.Float(0, 0) = value
                     ComPort.UpdateOnce(0)
                     Dim TimeoutPreset As Integer = 0
-                    Do While ComPort.IsBusy(0) And TimeoutPreset < MainStartup.TimeoutCount And Not ControlMain.CommError
+                    Do While ComPort.IsBusy(0) And TimeoutPreset < MainStartup.TimeoutCount
                         TimeoutPreset += 1
                         If TimeoutPreset = MainStartup.TimeoutCount Then
                             MessageBox.Show("308-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")

@@ -114,9 +114,9 @@ Partial Public Class Tune
                     ComPort.UpdateOnce(0)
                     Dim Count As Integer = 0
                     ' TimeoutCount bounds loop passes, not elapsed time, since the loop does not
-                    ' wait between checks. If CommError is already True on entry, the loop does
-                    ' not run at all.
-                    While ComPort.IsBusy(0) And Count < MainStartup.TimeoutCount And ControlMain.CommError = False
+                    ' wait between checks. It waits even when CommError is still True from an
+                    ' earlier timeout.
+                    While ComPort.IsBusy(0) And Count < MainStartup.TimeoutCount
                         Count = Count + 1
                         ' The message shows once, when the count first reaches the limit, and the
                         ' loop then ends.
@@ -125,8 +125,7 @@ Partial Public Class Tune
                             ControlMain.CommError = True
                         End If
                     End While
-                    ' Any count below TimeoutCount clears CommError. That includes the case where
-                    ' the loop was skipped because CommError was already set.
+                    ' Any count below TimeoutCount clears CommError.
                     If Count < MainStartup.TimeoutCount Then
                         ControlMain.CommError = False
                     End If
@@ -198,7 +197,7 @@ Partial Public Class Tune
                     ComPort.Float(0, 0) = temp
                     ComPort.UpdateOnce(0)
                     Dim Count As Integer = 0
-                    While ComPort.IsBusy(0) And Count < MainStartup.TimeoutCount And ControlMain.CommError = False
+                    While ComPort.IsBusy(0) And Count < MainStartup.TimeoutCount
                         Count = Count + 1
                         If Count = MainStartup.TimeoutCount Then
                             System.Windows.Forms.MessageBox.Show("219-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -258,7 +257,7 @@ Partial Public Class Tune
                     ComPort.Float(0, 0) = temp
                     ComPort.UpdateOnce(0)
                     Dim Count As Integer = 0
-                    While ComPort.IsBusy(0) And Count < MainStartup.TimeoutCount And ControlMain.CommError = False
+                    While ComPort.IsBusy(0) And Count < MainStartup.TimeoutCount
                         Count = Count + 1
                         If Count = MainStartup.TimeoutCount Then
                             System.Windows.Forms.MessageBox.Show("221-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")

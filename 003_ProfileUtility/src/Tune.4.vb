@@ -31,9 +31,9 @@ Partial Public Class Tune
                     ComPort.UpdateOnce(0)
                     Dim x As Integer = 0
                     ' The timeout counts polls, not time. With a TimeoutCount of 500, the 500th
-                    ' poll shows the message and sets CommError, and the loop then ends. If
-                    ' CommError is already True on entry, the loop does not wait at all.
-                    While ComPort.IsBusy(0) And x < MainStartup.TimeoutCount And Not (ControlMain.CommError)
+                    ' poll shows the message and sets CommError, and the loop then ends. It waits
+                    ' even when CommError is still True from an earlier timeout.
+                    While ComPort.IsBusy(0) And x < MainStartup.TimeoutCount
                         x = x + 1
                         ' The message appears only once, on the final poll.
                         If x = MainStartup.TimeoutCount Then
@@ -41,8 +41,7 @@ Partial Public Class Tune
                             ControlMain.CommError = True
                         End If
                     End While
-                    ' This also clears a CommError that was True on entry, because x stays 0. The
-                    ' next transfer then waits again.
+                    ' An answer before the limit clears CommError.
                     If x < MainStartup.TimeoutCount Then
                         ControlMain.CommError = False
                     End If
@@ -119,9 +118,8 @@ Partial Public Class Tune
 
                     ComPort.UpdateOnce(0)
                     Dim x As Integer = 0
-                    ' Same poll-count wait as the heat handler. A CommError already set skips the
-                    ' wait, and the flag is then cleared below.
-                    While ComPort.IsBusy(0) And x < MainStartup.TimeoutCount And Not (ControlMain.CommError)
+                    ' Same poll-count wait as the heat handler.
+                    While ComPort.IsBusy(0) And x < MainStartup.TimeoutCount
                         x = x + 1
                         If x = MainStartup.TimeoutCount Then
                             MessageBox.Show("225-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -201,8 +199,8 @@ Partial Public Class Tune
                     ComPort.Float(0, 0) = CoolPB2ReadValue
                     ComPort.UpdateOnce(0)
                     Dim x As Integer = 0
-                    ' Waits by poll count, and ends early when CommError is set.
-                    While ComPort.IsBusy(0) And x < MainStartup.TimeoutCount And Not (ControlMain.CommError)
+                    ' Waits by poll count.
+                    While ComPort.IsBusy(0) And x < MainStartup.TimeoutCount
                         x = x + 1
                         If x = MainStartup.TimeoutCount Then
                             MessageBox.Show("227-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -271,8 +269,8 @@ Partial Public Class Tune
                     ComPort.Float(0, 0) = CoolPB3ReadValue
                     ComPort.UpdateOnce(0)
                     Dim x As Integer = 0
-                    ' Waits by poll count, and ends early when CommError is set.
-                    While ComPort.IsBusy(0) And x < MainStartup.TimeoutCount And Not (ControlMain.CommError)
+                    ' Waits by poll count.
+                    While ComPort.IsBusy(0) And x < MainStartup.TimeoutCount
                         x = x + 1
                         If x = MainStartup.TimeoutCount Then
                             MessageBox.Show("229-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -339,8 +337,8 @@ Partial Public Class Tune
                     ComPort.Float(0, 0) = CoolPB4ReadValue
                     ComPort.UpdateOnce(0)
                     Dim x As Integer = 0
-                    ' Waits by poll count, and ends early when CommError is set.
-                    While ComPort.IsBusy(0) And x < MainStartup.TimeoutCount And Not (ControlMain.CommError)
+                    ' Waits by poll count.
+                    While ComPort.IsBusy(0) And x < MainStartup.TimeoutCount
                         x = x + 1
                         If x = MainStartup.TimeoutCount Then
                             MessageBox.Show("231-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")

@@ -46,9 +46,9 @@ Partial Public Class Tune
                     ComPort.UpdateOnce(0)
                     Dim Timeout As Integer = 0
                     ' TimeoutCount is a number of loop passes, not a time. The loop polls IsBusy
-                    ' with no pause between passes. If CommError is already set on entry, the wait
-                    ' ends at once with Timeout still 0.
-                    Do Until ComPort.IsBusy(0) = False Or Timeout >= MainStartup.TimeoutCount Or ControlMain.CommError = True
+                    ' with no pause between passes, even when CommError is still set from an earlier
+                    ' timeout.
+                    Do Until ComPort.IsBusy(0) = False Or Timeout >= MainStartup.TimeoutCount
                         Timeout += 1
                         ' The message is shown only once, when the count reaches exactly
                         ' TimeoutCount. Setting CommError then ends the loop.
@@ -57,9 +57,8 @@ Partial Public Class Tune
                             ControlMain.CommError = True
                         End If
                     Loop
-                    ' Any wait that ends before the limit clears the shared error flag, even one
-                    ' that ended because the flag was already set. GetResult below decides whether
-                    ' the write actually succeeded.
+                    ' Any wait that ends before the limit clears the shared error flag. GetResult
+                    ' below decides whether the write actually succeeded.
                     If Timeout < MainStartup.TimeoutCount Then
                         ControlMain.CommError = False
                     End If
@@ -136,7 +135,7 @@ Partial Public Class Tune
                     ComPort.Float(0, 0) = temp
                     ComPort.UpdateOnce(0)
                     Dim Timeout As Integer = 0
-                    Do Until ComPort.IsBusy(0) = False Or Timeout >= MainStartup.TimeoutCount Or ControlMain.CommError = True
+                    Do Until ComPort.IsBusy(0) = False Or Timeout >= MainStartup.TimeoutCount
                         Timeout += 1
                         If Timeout = MainStartup.TimeoutCount Then
                             MessageBox.Show("235-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -198,7 +197,7 @@ Partial Public Class Tune
                     ComPort.Float(0, 0) = temp
                     ComPort.UpdateOnce(0)
                     Dim Timeout As Integer = 0
-                    Do Until ComPort.IsBusy(0) = False Or Timeout >= MainStartup.TimeoutCount Or ControlMain.CommError = True
+                    Do Until ComPort.IsBusy(0) = False Or Timeout >= MainStartup.TimeoutCount
                         Timeout += 1
                         If Timeout = MainStartup.TimeoutCount Then
                             MessageBox.Show("237-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -258,7 +257,7 @@ Partial Public Class Tune
                     ComPort.Float(0, 0) = temp
                     ComPort.UpdateOnce(0)
                     Dim Timeout As Integer = 0
-                    Do Until ComPort.IsBusy(0) = False Or Timeout >= MainStartup.TimeoutCount Or ControlMain.CommError = True
+                    Do Until ComPort.IsBusy(0) = False Or Timeout >= MainStartup.TimeoutCount
                         Timeout += 1
                         If Timeout = MainStartup.TimeoutCount Then
                             MessageBox.Show("239-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -334,7 +333,7 @@ Partial Public Class Tune
                     ComPort.UpdateOnce(0)
                     Dim Timeout As Integer = 0
 
-                    Do Until ComPort.IsBusy(0) = False Or Timeout >= MainStartup.TimeoutCount Or ControlMain.CommError = True
+                    Do Until ComPort.IsBusy(0) = False Or Timeout >= MainStartup.TimeoutCount
                         Timeout += 1
                         If Timeout = MainStartup.TimeoutCount Then
                             MessageBox.Show("241-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")

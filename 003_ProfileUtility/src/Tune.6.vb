@@ -43,9 +43,8 @@ Partial Public Class Tune
                     'Check to see if communication is complete
                     Dim i As Integer = 0
                     ' The limit is a count of IsBusy polls, not a time span. With TimeoutCount =
-                    ' 1000 the message shows on the 1000th busy poll and CommError is set. A
-                    ' CommError already True on entry ends the loop at once with i = 0.
-                    While ComPort.IsBusy(0) And i < MainStartup.TimeoutCount And Not ControlMain.CommError
+                    ' 1000 the message shows on the 1000th busy poll and CommError is set.
+                    While ComPort.IsBusy(0) And i < MainStartup.TimeoutCount
                         i += 1
                         If i = MainStartup.TimeoutCount Then
                             ' Each poll loop on this form shows its own number, 243 to 254, so a
@@ -55,8 +54,7 @@ Partial Public Class Tune
                         End If
                     End While
                     ' A transfer that stops being busy before the limit clears CommError, so later
-                    ' loops poll again. If the flag was already True on entry, i is 0 here, so
-                    ' this also clears it when TimeoutCount is above 0.
+                    ' loops poll again.
                     If i < MainStartup.TimeoutCount Then
                         ControlMain.CommError = False
                     End If
@@ -137,7 +135,7 @@ Partial Public Class Tune
                     ComPort.UpdateOnce(0)
                     'Check to see if communication is complete
                     Dim i As Integer = 0
-                    While ComPort.IsBusy(0) And i < MainStartup.TimeoutCount And Not ControlMain.CommError
+                    While ComPort.IsBusy(0) And i < MainStartup.TimeoutCount
                         i += 1
                         If i = MainStartup.TimeoutCount Then
                             MessageBox.Show("245-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -213,7 +211,7 @@ Partial Public Class Tune
                     ComPort.UpdateOnce(0)
                     'Check to see if communication is complete
                     Dim i As Integer = 0
-                    While ComPort.IsBusy(0) And i < MainStartup.TimeoutCount And Not ControlMain.CommError
+                    While ComPort.IsBusy(0) And i < MainStartup.TimeoutCount
                         i += 1
                         If i = MainStartup.TimeoutCount Then
                             MessageBox.Show("247-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -302,7 +300,7 @@ Partial Public Class Tune
                     ComPort.UpdateOnce(0)
                     'Check to see if communication is complete
                     Dim i As Integer = 0
-                    While ComPort.IsBusy(0) And i < MainStartup.TimeoutCount And Not ControlMain.CommError
+                    While ComPort.IsBusy(0) And i < MainStartup.TimeoutCount
                         i += 1
                         If i = MainStartup.TimeoutCount Then
                             MessageBox.Show("249-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -390,7 +388,7 @@ Partial Public Class Tune
                     ComPort.UpdateOnce(0)
                     'Check to see if communication is complete
                     Dim i As Integer = 0
-                    While ComPort.IsBusy(0) And i < MainStartup.TimeoutCount And Not ControlMain.CommError
+                    While ComPort.IsBusy(0) And i < MainStartup.TimeoutCount
                         i += 1
                         If i = MainStartup.TimeoutCount Then
                             MessageBox.Show("251-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -462,7 +460,7 @@ Partial Public Class Tune
                     ComPort.UpdateOnce(0)
                     'Check to see if communication is complete
                     Dim i As Integer = 0
-                    While ComPort.IsBusy(0) And i < MainStartup.TimeoutCount And Not ControlMain.CommError
+                    While ComPort.IsBusy(0) And i < MainStartup.TimeoutCount
                         i += 1
                         If i = MainStartup.TimeoutCount Then
                             MessageBox.Show("253-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")

@@ -35,7 +35,7 @@ Partial Public Class Tune
                     ComPort.Float(0, 0) = NewHys1
                     ComPort.UpdateOnce(0)
                     Dim I As Integer = 0
-                    Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount And ControlMain.CommError = False
+                    Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount
                         I = I + 1
                         If I = MainStartup.TimeoutCount Then
                             ' Each wait loop on this form uses its own number, from 255 to 267, so
@@ -103,7 +103,7 @@ Partial Public Class Tune
                     Dim I As Integer = 0
                     ' This loop follows the same polling and CommError rules as the deadband
                     ' write.
-                    Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount And ControlMain.CommError = False
+                    Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount
                         I = I + 1
                         If I = MainStartup.TimeoutCount Then
                             MessageBox.Show("258" & "-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -158,7 +158,7 @@ Partial Public Class Tune
                     ComPort.Float(0, 0) = NewSP
                     ComPort.UpdateOnce(0)
                     Dim I As Integer = 0
-                    Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount And ControlMain.CommError = False
+                    Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount
                         I = I + 1
                         If I = MainStartup.TimeoutCount Then
                             MessageBox.Show("260" & "-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -211,7 +211,7 @@ Partial Public Class Tune
                     ComPort.Float(0, 0) = NewSP
                     ComPort.UpdateOnce(0)
                     Dim I As Integer = 0
-                    Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount And ControlMain.CommError = False
+                    Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount
                         I = I + 1
                         If I = MainStartup.TimeoutCount Then
                             MessageBox.Show("262" & "-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -264,7 +264,7 @@ Partial Public Class Tune
                     ComPort.Float(0, 0) = NewSP
                     ComPort.UpdateOnce(0)
                     Dim I As Integer = 0
-                    Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount And ControlMain.CommError = False
+                    Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount
                         I = I + 1
                         If I = MainStartup.TimeoutCount Then
                             MessageBox.Show("264" & "-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -328,7 +328,7 @@ Partial Public Class Tune
                 End If
                 ComPort.UpdateOnce(0)
                 I = 0
-                Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount And ControlMain.CommError = False
+                Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount
                     I = I + 1
                     If I = MainStartup.TimeoutCount Then
                         MessageBox.Show("266" & "-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -366,7 +366,7 @@ Partial Public Class Tune
                 End If
                 ComPort.UpdateOnce(0)
                 I = 0
-                Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount And ControlMain.CommError = False
+                Do While ComPort.IsBusy(0) And I < MainStartup.TimeoutCount
                     I = I + 1
                     If I = MainStartup.TimeoutCount Then
                         MessageBox.Show("267" & "-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")

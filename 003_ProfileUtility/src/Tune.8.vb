@@ -42,10 +42,9 @@ Partial Public Class Tune
                 ComPort.UpdateOnce(0)
                 counter = 0
                 ' The wait counts loop passes rather than time and does not yield to the UI, so
-                ' how long TimeoutCount lasts depends on machine speed. It also stops at once when
-                ' CommError is already True. The counter then stays 0, the check below clears
-                ' CommError, and GetResult is read without having waited.
-                While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount And ControlMain.CommError = False
+                ' how long TimeoutCount lasts depends on machine speed. It waits even when
+                ' CommError is still True from an earlier timeout.
+                While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount
                     counter += 1
                     If counter = MainStartup.TimeoutCount Then
                         ' Each wait site has its own number, 268 to 275, so a reported message
@@ -90,7 +89,7 @@ Partial Public Class Tune
                 End If
                 ComPort.UpdateOnce(0)
                 counter = 0
-                While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount And ControlMain.CommError = False
+                While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount
                     counter += 1
                     If counter = MainStartup.TimeoutCount Then
                         MessageBox.Show("269-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -141,7 +140,7 @@ Partial Public Class Tune
                         ComPort.UpdateOnce(0)
                         ComPort.UpdateOnce(0)
                         Dim counter As Integer = 0
-                        While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount And ControlMain.CommError = False
+                        While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount
                             counter += 1
                             If counter = MainStartup.TimeoutCount Then
                                 MessageBox.Show("270-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -191,7 +190,7 @@ Partial Public Class Tune
                         ComPort.UpdateOnce(0)
                         ComPort.UpdateOnce(0)
                         Dim counter As Integer = 0
-                        While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount And ControlMain.CommError = False
+                        While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount
                             counter += 1
                             If counter = MainStartup.TimeoutCount Then
                                 MessageBox.Show("271-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -239,7 +238,7 @@ Partial Public Class Tune
                         ComPort.UpdateOnce(0)
                         ComPort.UpdateOnce(0)
                         Dim counter As Integer = 0
-                        While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount And ControlMain.CommError = False
+                        While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount
                             counter += 1
                             If counter = MainStartup.TimeoutCount Then
                                 MessageBox.Show("272-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -288,7 +287,7 @@ Partial Public Class Tune
                         ComPort.UpdateOnce(0)
                         ComPort.UpdateOnce(0)
                         Dim counter As Integer = 0
-                        While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount And ControlMain.CommError = False
+                        While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount
                             counter += 1
                             If counter = MainStartup.TimeoutCount Then
                                 MessageBox.Show("273-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -355,7 +354,7 @@ Partial Public Class Tune
                 ComPort.UpdateOnce(0)
 
                 counter = 0
-                While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount And ControlMain.CommError = False
+                While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount
                     counter += 1
                     If counter = MainStartup.TimeoutCount Then
                         MessageBox.Show("274-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -380,7 +379,7 @@ Partial Public Class Tune
                     ComPort.UpdateOnce(0)
 
                     counter = 0
-                    While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount And ControlMain.CommError = False
+                    While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount
                         counter += 1
                         If counter = MainStartup.TimeoutCount Then
                             MessageBox.Show("275-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")

@@ -38,9 +38,9 @@ Partial Public Class Tune
                     ComPort.UpdateOnce(0)
                     Dim I As Integer = 0
                     ' This wait counts loop passes, not time. It ends when the port is no longer
-                    ' busy, when the count reaches TimeoutCount, or at once if CommError is
-                    ' already set.
-                    Do While ComPort.IsBusy(0) And (I < MainStartup.TimeoutCount And ControlMain.CommError = False)
+                    ' busy or when the count reaches TimeoutCount, even with CommError still set
+                    ' from an earlier timeout.
+                    Do While ComPort.IsBusy(0) And (I < MainStartup.TimeoutCount)
                         I = I + 1
                         ' The message appears only on the pass where the count equals
                         ' TimeoutCount. For example, with TimeoutCount 100 it shows on pass 100,
@@ -127,7 +127,7 @@ Partial Public Class Tune
                     ComPort.Float(0, 0) = Temp
                     ComPort.UpdateOnce(0)
                     Dim I As Integer = 0
-                    Do While ComPort.IsBusy(0) And (I < MainStartup.TimeoutCount And ControlMain.CommError = False)
+                    Do While ComPort.IsBusy(0) And (I < MainStartup.TimeoutCount)
                         I = I + 1
                         If I = MainStartup.TimeoutCount Then
                             MessageBox.Show("278-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -204,7 +204,7 @@ Partial Public Class Tune
                     ComPort.Float(0, 0) = Temp
                     ComPort.UpdateOnce(0)
                     Dim I As Integer = 0
-                    Do While ComPort.IsBusy(0) And (I < MainStartup.TimeoutCount And ControlMain.CommError = False)
+                    Do While ComPort.IsBusy(0) And (I < MainStartup.TimeoutCount)
                         I = I + 1
                         If I = MainStartup.TimeoutCount Then
                             MessageBox.Show("280-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -271,7 +271,7 @@ Partial Public Class Tune
                     ComPort.Float(0, 0) = Temp
                     ComPort.UpdateOnce(0)
                     Dim I As Integer = 0
-                    Do While ComPort.IsBusy(0) And (I < MainStartup.TimeoutCount And ControlMain.CommError = False)
+                    Do While ComPort.IsBusy(0) And (I < MainStartup.TimeoutCount)
                         I = I + 1
                         If I = MainStartup.TimeoutCount Then
                             MessageBox.Show("282-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
