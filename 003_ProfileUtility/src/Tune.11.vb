@@ -178,15 +178,17 @@ Partial Public Class Tune
                     End If
                 End If
                 ' The write is sent once, with no wait for completion and no result check. Port
-                ' exceptions are swallowed here.
+                ' exceptions are shown in a message.
                 Try
                     ComPort.PresetSingleRegister(0, CShort(SetupInfoTemp.NetworkAddr), ControlMain.CascadeFunctionAddr1 + SetupInfoTemp.RuiOffset, MainStartup.UpdateRate0)
                     ComPort.Register(0, 0) = FunctionSetValue
                     ComPort.UpdateOnce(0)
-                Catch
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FunctionCmboBx2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FunctionCmboBx2.SelectedIndexChanged
@@ -209,10 +211,12 @@ Partial Public Class Tune
                         ComPort.Register(0, 0) = FunctionSetValue
                         ComPort.UpdateOnce(0)
                     End If
-                Catch
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class

@@ -110,7 +110,7 @@ Partial Public Class Tune
 
     ''' <summary>
     ''' Writes the chosen autotune aggressiveness for loop 1. UpdateOnce is issued twice before the
-    ''' wait, and an exception in either Try ends the handler silently.
+    ''' wait, and an exception in either Try ends the handler with its message.
     ''' </summary>
     Private Sub AutoCmboBx1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles AutoCmboBx1.SelectedIndexChanged
         Try
@@ -155,13 +155,14 @@ Partial Public Class Tune
                         If ComPort.GetResult(0) <> 0 Then
                             MessageBox.Show("AutoTune Aggressiveness Error")
                         End If
-                    Catch
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
                     End Try
 
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -204,12 +205,13 @@ Partial Public Class Tune
                         If ComPort.GetResult(0) <> 0 Then
                             MessageBox.Show("AutoTune Aggressivness Error")
                         End If
-                    Catch
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
                     End Try
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -253,13 +255,14 @@ Partial Public Class Tune
                         Else
                             MessageBox.Show("AutoTune Aggressivness 3 Error")
                         End If
-                    Catch
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
                     End Try
 
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -302,12 +305,13 @@ Partial Public Class Tune
                         Else
                             MessageBox.Show("AutoTune Aggressiveness 4 Error")
                         End If
-                    Catch
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
                     End Try
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
