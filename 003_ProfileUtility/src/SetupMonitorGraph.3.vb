@@ -321,10 +321,12 @@ Partial Public Class SetupMonitorGraph
                 ' non-numeric text.
                 val1 = Convert.ToSingle(Convert.ToDecimal(SamRateValue.Text))
                 SamRateValue.Text = String.Format("{0:0.0}", val1)
-                ' VB's And binds tighter than Or, so this reads (value >= 4 And units = "Sec") Or
-                ' units <> "Sec". The 4-second minimum applies only to seconds; any value passes
-                ' when the units are minutes or hours.
-                If (Convert.ToSingle(Convert.ToDecimal(Keyboard1.Display1.Text)) >= val2) And ((UnitsCmboBx.Text) = ("Sec")) Or ((UnitsCmboBx.Text <> ("Sec"))) Then
+                ' The entry is converted to seconds with the unit factors used below, and the
+                ' 4-second minimum applies to every unit.
+                Dim EntrySeconds As Decimal = Convert.ToDecimal(Keyboard1.Display1.Text)
+                If (UnitsCmboBx.Text) = ("Min") Then EntrySeconds = EntrySeconds * 60
+                If (UnitsCmboBx.Text) <> ("Sec") And (UnitsCmboBx.Text) <> ("Min") Then EntrySeconds = EntrySeconds * 3600
+                If EntrySeconds >= val2 Then
                     If (UnitsCmboBx.Text) = ("Sec") Then
                         MainStartup.Monitor1.ChartTimer.Interval = CInt(CDbl(Keyboard1.Display1.Text) * 1000)
                         SamRateValue.Text = Keyboard1.Display1.Text
