@@ -279,7 +279,7 @@ Partial Public Class SystemSetup
                 MainStartup.Menus.PLCOUTOffName7 = OutOffTxBx6.Text
                 MainStartup.Menus.PLCOUTOffName8 = OutOffTxBx7.Text
                 MainStartup.Menus.PLCIPAddr = IPTxBx.Text
-                MainStartup.Menus.PLCNetworkAddr = NetworkTxBx.Text
+                If NetworkTxBx.Text <> "" Then MainStartup.Menus.PLCNetworkAddr = NetworkTxBx.Text
 
                 'Connect to WebDaq.local, this will make it so update process does not need mac address
                 Try
