@@ -32,6 +32,72 @@ Public Class SetupGraphAndMCT4EditorHandlerTests
         End Try
     End Sub
 
+    ''' <summary>Types Entry on the keypad as soon as it shows.</summary>
+    Private Shared Function Typing(Entry As String) As Timer
+        Dim Pad = Global.Profile.Utility.My.MyProject.Forms.Keyboard1
+        Dim Typer As New Timer With {.Interval = 100}
+        AddHandler Typer.Tick, Sub()
+                                   If Not Pad.Visible Then Return
+                                   Typer.Stop()
+                                   Pad.Display1.Text = Entry
+                                   Pad.EnterBtn.PerformClick()
+                               End Sub
+        Typer.Start()
+        Return Typer
+    End Function
+
+    <Fact>
+    Public Sub SetupGraphSampleRateInMinutesKeepsTheMinimumInSeconds()
+        Dim Graph As New SetupGraph With {.Text = "Setup Graph 1"}
+        Dim Rates = Enumerable.Range(1, 10).Select(Function(i) GetType(MainStartup).GetField("UpdateRate" & i)).ToDictionary(Function(f) f, Function(f) f.GetValue(Nothing))
+        SetupGraph.IsLoaded = True
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            Graph.UnitsCmboBx.SelectedIndex = 1
+            Typing("0.01")
+            GetType(SetupGraph).GetMethod("SampleBtn_Click_1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Graph, {Nothing, EventArgs.Empty})
+            ' 0.01 minutes is 0.6 s, below the minimum: the minimum is kept, in seconds.
+            Assert.Equal({"4.0", "0"}, {CStr(MainStartup.SetupInfo1.SampleRateValue), CStr(MainStartup.SetupInfo1.GraphSampleRate)})
+        Finally
+            Closer.Stop()
+            SetupGraph.IsLoaded = False
+            For Each Saved In Rates : Saved.Key.SetValue(Nothing, Saved.Value) : Next
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MonitorGraphSampleRateInMinutesKeepsTheFourSecondMinimum()
+        Dim Window As New SetupMonitorGraph
+        Dim Interval As Integer = MainStartup.Monitor1.ChartTimer.Interval
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            Window.UnitsCmboBx.SelectedIndex = 1
+            Typing("0.01")
+            GetType(SetupMonitorGraph).GetMethod("SampleBtn_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+            Assert.Equal(Interval, MainStartup.Monitor1.ChartTimer.Interval)
+            Assert.Equal("4.0", Window.SamRateValue.Text)
+        Finally
+            Closer.Stop()
+            Window.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MonitorGraphSetupShowsTheTrendTimeOfTheSavedRate()
+        Dim Menus = MainStartup.Menus
+        Dim Saved = {Menus.MSampleRateValue, Menus.GraphSampleRate}
+        Menus.MSampleRateValue = "10.0" : Menus.GraphSampleRate = 0
+        Dim Window As New SetupMonitorGraph
+        Try
+            Window.Show()
+            Dim Span = TimeSpan.FromSeconds(MainStartup.MaxDataPoints * 10)
+            Assert.Contains(Span.Hours & " Hours " & Span.Minutes & " Minutes " & Span.Seconds & " Seconds", Window.CalcTimeLbl.Text)
+        Finally
+            Window.Close()
+            Menus.MSampleRateValue = Saved(0) : Menus.GraphSampleRate = Saved(1)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub MCT4EditorInsertAfterAddsAStepThatTakesItsOwnValues()
         Dim Editor As New MCT4ProfileEditor With {.Text = "Profile Editor 1"}

@@ -276,4 +276,21 @@ Public Class MainMenuTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub SystemSetupSavesAnAnalyzerWithoutAMACAddressAsOff()
+        Dim Main As MainStartup = ShownMain()
+        Dim Setup As New SystemSetup
+        Try
+            Answering(Sub() Setup.Show())
+            Setup.VibeCkBx.Checked = True
+            Setup.MacAddrTxBx.Text = "XXXXXX"
+            Answering(Sub() Setup.ExitButton.PerformClick())
+            Assert.False(CBool(MainStartup.Menus.VibeUsedCkBx))
+            Assert.Matches("<VibeUsedCkBx[^>]*>false<", File.ReadAllText(Path.Combine(SettingsFolder, "SettingsF4TM.XML")))
+        Finally
+            MainStartup.Menus.VibeUsedCkBx = False
+            CloseMain(Main)
+        End Try
+    End Sub
+
 End Class
