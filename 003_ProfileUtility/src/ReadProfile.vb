@@ -1046,12 +1046,9 @@ Public Class ReadProfile
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
                             If WaitForProcInst = 1 Then
-                                ' "{0:00}" on a float rounds to a whole number with at least two
-                                ' digits. 37.6 becomes "38" and 4.2 becomes "04", so the table
-                                ' loses decimal places.
-                                ProfileEditor.TempProfile.Rows(x)("WaitValue1") = string.Format("{0:00}", ComPort.Float(0, 0))
+                                ProfileEditor.TempProfile.Rows(x)("WaitValue1") = ComPort.Float(0, 0)
                             Else
-                                ProfileEditor.TempProfile.Rows(x)("WaitValue2") = string.Format("{0:00}", ComPort.Float(0, 0))
+                                ProfileEditor.TempProfile.Rows(x)("WaitValue2") = ComPort.Float(0, 0)
                             End If
                         End If
                     Case 210 ' WAIT STEP
@@ -1071,9 +1068,9 @@ Public Class ReadProfile
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
                             If WaitForProcInst = 1 Then
-                                ProfileEditor.TempProfile.Rows(x)("WaitValue1") = string.Format("{0:00}", ComPort.Float(0, 0))
+                                ProfileEditor.TempProfile.Rows(x)("WaitValue1") = ComPort.Float(0, 0)
                             Else
-                                ProfileEditor.TempProfile.Rows(x)("WaitValue2") = string.Format("{0:00}", ComPort.Float(0, 0))
+                                ProfileEditor.TempProfile.Rows(x)("WaitValue2") = ComPort.Float(0, 0)
                             End If
                         End If
 
