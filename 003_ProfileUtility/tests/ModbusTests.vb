@@ -389,6 +389,41 @@ Public Class ModbusTests
     End Sub
 
     ''' <summary>
+    ''' An F4T profile whose log-data register (19038) holds 106 is read into the station's editor
+    ''' with its box already ticked: the box stays ticked and the row keeps "Yes", the value a send
+    ''' turns back into 106.
+    ''' </summary>
+    <Fact>
+    Public Sub ReadF4TProfileKeepsItsLogDataTicked()
+        Dim Info = MainStartup.SetupInfo1
+        Info.F4tNumber = 1 : Info.NetworkAddr = 1 : Info.F4ChannelNumber = 0
+        Dim Port = Global.Profile.Utility.My.MyProject.Forms.MainStartup.AxMbaxp1
+        Port.IPAddr1 = 127 : Port.IPAddr2 = 0 : Port.IPAddr3 = 0 : Port.IPAddr4 = 1
+        Port.ConnectTimeout = 5000
+        Assert.True(Port.OpenConnection())
+        For Each Preset In {({18920, 1}), ({19094, 27}), ({19038, 106})}
+            Port.PresetSingleRegister(0, 1, Preset(0), MainStartup.UpdateRate0)
+            Port.Register(0, 0) = CShort(Preset(1))
+            Port.UpdateOnce(0)
+            Assert.True(WaitFor.F4CommOK(Port))
+        Next
+        Dim Editor = Global.Profile.Utility.My.MyProject.Forms.IProfileEditor1
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            Call New Main1 With {.Name = "ControlMain1", .SetupInfoTemp = Info}.ProfileEditorMenuItem.PerformClick()
+            Application.DoEvents()
+            Editor.LogDataCkBx.Checked = True
+            Editor.ProfileLstBx.SelectedIndex = Editor.ProfileLstBx.Items.Add("1:Bake")
+            Assert.True(Editor.LogDataCkBx.Checked)
+            Assert.Equal("Yes", Editor.TempProfile.Rows(0)("LogData").ToString)
+        Finally
+            Editor.Close()
+            Closer.Stop()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Auto for loop 3 of an MCT4 station (channel 20) writes register 9 on the controller: the
     ''' manual status with loop 3's bit (4) cleared, 5 giving 1.
     ''' </summary>
