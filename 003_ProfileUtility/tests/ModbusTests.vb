@@ -424,6 +424,29 @@ Public Class ModbusTests
     End Sub
 
     ''' <summary>
+    ''' A PM profile's Ramp Time step to 72.5 (4502, a float, low word first) is read into the
+    ''' editor's table with its decimals.
+    ''' </summary>
+    <Fact>
+    Public Sub ReadPMProfileKeepsAFractionalSetpoint()
+        Dim Info = F4TSetup()
+        Info.F4ChannelNumber = 10
+        Dim Port = OpenPort(Info)
+        For Each Preset In {({4500, 143}), ({4502, 0}), ({4503, 17041}), ({4600, 27})}
+            Port.PresetSingleRegister(0, 1, Preset(0), MainStartup.UpdateRate0)
+            Port.Register(0, 0) = CShort(Preset(1))
+            Port.UpdateOnce(0)
+            Assert.True(WaitFor.F4CommOK(Port))
+        Next
+        Dim Editor As New ProfileEditor
+        Editor.TempProfile = CType(GetType(ProfileEditor).GetMethod("GetProfile", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Editor, Nothing), DataTable)
+        Editor.ProfileLstBx.SelectedIndex = Editor.ProfileLstBx.Items.Add("1:Bake")
+        ReadProfile.FromPM(New Main1, Port, Info, Editor)
+        Port.CloseConnection()
+        Assert.Equal(72.5, CDbl(Editor.TempProfile.Rows(0)("TargetSP1")))
+    End Sub
+
+    ''' <summary>
     ''' Auto for loop 3 of an MCT4 station (channel 20) writes register 9 on the controller: the
     ''' manual status with loop 3's bit (4) cleared, 5 giving 1.
     ''' </summary>
