@@ -233,7 +233,7 @@ Partial Public Class SetupExit2
                     Case 2
                         ControlMain.ZoneTempAddr6 = 3140
                     Case 3
-                        ControlMain.ZoneTempAddr6 = 2980
+                        ControlMain.ZoneTempAddr6 = 3300
                     Case 4
                         ControlMain.ZoneTempAddr6 = 4180
                     Case 5
