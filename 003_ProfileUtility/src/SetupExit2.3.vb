@@ -709,7 +709,8 @@ Partial Public Class SetupExit2
                 ' NetworkAddr from the saved setup.
                 CheckSingleSP.Status1(SetupInfoTemp, ControlMain, SetupInfoTemp.NetworkAddr, Control1, ComPort, Profile1, Tolerance)
                 CheckSingleSP.Status2(SetupInfoTemp, ControlMain, SetupInfoTemp.NetworkAddr, Control1, ComPort, Profile1, Tolerance)
-            Catch
+            Catch ex As Exception
+                MessageBox.Show("Setup could not be fully applied: " & ex.Message)
             End Try
 
 
