@@ -167,4 +167,21 @@ Public Class FormsBTests
         Assert.Equal(2, Registers(7))
     End Sub
 
+    ' ---- MCT4 Edit Setup's exit (SetupExit2.MC4TInitEdit) ----
+
+    <Fact>
+    Public Sub MCT4EditCascadeKeepsTheLoopNameOnTheProfileLabels()
+        Dim Forms = Global.Profile.Utility.My.MyProject.Forms
+        Dim Info As New SetupInfo With {.F4tNumber = 1, .PV1Name = "Oven", .ProfileUsed = True, .OutButton1 = "Not Used", .OutButton2 = "Not Used",
+            .OutButton3 = "Not Used", .OutButton4 = "Not Used", .OutButton5 = "Not Used", .OutButton6 = "Not Used", .OutButton7 = "Not Used", .OutButton8 = "Not Used"}
+        Dim Panel = MainStartup.ControlMain1
+        Using Edit As New MCT4SetupEdit
+            Edit.CtrlTypeCmBx.SelectedIndex = 1 ' Cascade
+            Edit.CntrlTxBx1.Text = "Oven" : Edit.CntrlTxBx2.Text = "Air"
+            SetupExit2.MC4TInitEdit(Info, Panel, Edit, Forms.IControl1, Forms.IDataLogSetup1, MainStartup.DataLogSettings1)
+        End Using
+        Assert.Equal("Oven", Info.PV1Name)
+        Assert.Equal("Oven" & vbCrLf & "Profile Target SP", Panel.TargetSPLbl1.Text)
+    End Sub
+
 End Class

@@ -485,4 +485,39 @@ Public Class LoopsAndAlarmsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ZoneSixOnLoopSelectionThreeReadsRegister3300()
+        Dim Info = MainStartup.SetupInfo1
+        Dim Panel = MainStartup.ControlMain1
+        Dim Port = Station()
+        Info.ZoneButton6 = "YES" : Info.ZoneLoopComboBox6 = 3
+        Try
+            SetupExit2.SaveAdresses(Info, Panel, Forms.IControl1, Forms.IAlarm1_1, Forms.IAlarm2_1, Forms.ISetupGraph1, Forms.Itune1, Forms.IDataLogSetup1, Forms.ISoftAlarms1, Port, Forms.IProfileEditor1, Forms.IProfile1_1, Forms.IVariables1)
+            ' Zones 1-5 read 3300 for selection 3; 2980 is loop 2's register.
+            Assert.Equal(3300, Panel.ZoneTempAddr6)
+        Finally
+            Info.ZoneButton6 = "NO"
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EditSetupNamesLoopFourInItsOwnBox()
+        Dim Port = Station()
+        Dim Grid = Forms.MainStartup.DataGridView1
+        Grid.Rows.Clear() : Grid.Rows.Add() : Grid.CurrentCell = Grid.Rows(0).Cells(0)
+        ' Loop 1 cascade, loops 2-4 control: boxes 3 and 4 name loops 3 and 4 (ZoneName5, ZoneName6).
+        Dim Info As New SetupInfo With {.LoopType1 = "Cascade", .LoopType2 = "Control", .LoopType3 = "Control", .LoopType4 = "Control",
+                                        .ZoneName5 = "Three", .ZoneName6 = "Four", .InputScale = 0, .AnalogScale = 0}
+        Try
+            MainMenuTests.Answering(Sub() Forms.ISetupEdit1.Show())
+            SetupEditInit.SetupInit(Info, Forms.ISetupEdit1)
+            Assert.Equal("Three", Forms.ISetupEdit1.CntrlTxBx3.Text)
+            Assert.Equal("Four", Forms.ISetupEdit1.CntrlTxBx4.Text)
+        Finally
+            Forms.ISetupEdit1.Close()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
 End Class

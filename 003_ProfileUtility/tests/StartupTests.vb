@@ -208,4 +208,15 @@ Public Class StartupTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AddF4TStoresASwitchedOffLoopAsOff()
+        Dim Saved As New SetupInfo()
+        Using Form As New Setup With {.F4TConfig = "3"}
+            Form.LPBtn1.Text = "YES" : Form.LPBtn2.Text = "NO" : Form.LPBtn3.Text = "NO"
+            SetupExit2.Init(Saved, New Main1, Form)
+        End Using
+        Assert.Equal("NO", Saved.Loop2)
+        Assert.Equal("NO", Saved.Loop3)
+    End Sub
+
 End Class
