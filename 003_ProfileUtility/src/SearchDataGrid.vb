@@ -10,7 +10,7 @@ Public Class SearchDataGrid
 
         Try
             For i = 0 To MainStartup.DataGridView1.RowCount - 1
-                If MainStartup.DataGridView1.Item(Column, i).Value = Alert Then
+                If Convert.ToString(MainStartup.DataGridView1.Item(Column, i).Value) = Alert Then
                     If MainStartup.AlarmArray(i) = False Then
                         CurrentState = i + 1
                         MainStartup.AlarmArray(i) = True
@@ -32,8 +32,8 @@ Public Class SearchDataGrid
         Dim CurrentState As Integer = 0
         Try
             Dim CurrentString As String
-            CurrentString = CStr(MainStartup.DataGridView1.Item(Column, RowIndex).Value)
-            If MainStartup.DataGridView1.Item(Column, RowIndex).Value = Alert Then
+            CurrentString = Convert.ToString(MainStartup.DataGridView1.Item(Column, RowIndex).Value)
+            If CurrentString = Alert Then
                 If MainStartup.EOPArray(RowIndex) = False Then
                     CurrentState = RowIndex + 1
                     MainStartup.EOPArray(RowIndex) = True

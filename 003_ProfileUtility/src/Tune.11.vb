@@ -15,8 +15,8 @@ Partial Public Class Tune
                 ' The label's old text is kept before the read-back overwrites it, because the
                 ' audit needs both old and new values.
                 TempValue = OuterDBLbl1.Text
-                Single.TryParse(Keyboard1.Display1.Text, value)
-                If Keyboard1.Display1.Text <> "" Then
+                Dim parsed As Boolean = Single.TryParse(Keyboard1.Display1.Text, value)
+                If Keyboard1.Display1.Text <> "" AndAlso parsed AndAlso (SetupInfoTemp.F4ChannelNumber = 0 OrElse SetupInfoTemp.F4ChannelNumber > 9) Then
                     ' Channel 0 uses the outer dead-band address. Channels above 9 use
                     ' DeadBandAddr2 or DeadBandAddr1, chosen by ZoneLoopComboBox1.
                     If SetupInfoTemp.F4ChannelNumber = 0 Then
@@ -36,9 +36,9 @@ Partial Public Class Tune
                     ComPort.UpdateOnce(0)
                     Dim TimeoutPreset As Integer = 0
                     ' This counts loop passes, not elapsed time. It ends when the request
-                    ' completes, when TimeoutCount passes are reached, or as soon as CommError is
-                    ' already set, so after one timeout later writes stop waiting.
-                    Do While ComPort.IsBusy(0) And TimeoutPreset < MainStartup.TimeoutCount And Not ControlMain.CommError
+                    ' completes or when TimeoutCount passes are reached, even with CommError still
+                    ' set from an earlier timeout.
+                    Do While ComPort.IsBusy(0) And TimeoutPreset < MainStartup.TimeoutCount
                         TimeoutPreset += 1
                         ' The message appears only on the pass that reaches the limit. CommError
                         ' is set there, so other handlers skip their waits.
@@ -94,6 +94,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -105,14 +106,14 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = OuterDBLbl2.Text
-                Single.TryParse(Keyboard1.Display1.Text, value)
-                If Keyboard1.Display1.Text <> "" Then
+                Dim parsed As Boolean = Single.TryParse(Keyboard1.Display1.Text, value)
+                If Keyboard1.Display1.Text <> "" AndAlso parsed Then
                     ' Outer DB 2 always uses OuterDeadBandAddr2, whatever the channel number.
                     ComPort.PresetMultipleRegisters(0, CShort(SetupInfoTemp.NetworkAddr), ControlMain.OuterDeadBandAddr2 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
                     ComPort.Float(0, 0) = value
                     ComPort.UpdateOnce(0)
                     Dim TimeoutPreset As Integer = 0
-                    Do While ComPort.IsBusy(0) And TimeoutPreset < MainStartup.TimeoutCount And Not ControlMain.CommError
+                    Do While ComPort.IsBusy(0) And TimeoutPreset < MainStartup.TimeoutCount
                         TimeoutPreset += 1
                         If TimeoutPreset = MainStartup.TimeoutCount Then
                             MessageBox.Show("308-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -148,6 +149,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -176,15 +178,17 @@ Partial Public Class Tune
                     End If
                 End If
                 ' The write is sent once, with no wait for completion and no result check. Port
-                ' exceptions are swallowed here.
+                ' exceptions are shown in a message.
                 Try
                     ComPort.PresetSingleRegister(0, CShort(SetupInfoTemp.NetworkAddr), ControlMain.CascadeFunctionAddr1 + SetupInfoTemp.RuiOffset, MainStartup.UpdateRate0)
                     ComPort.Register(0, 0) = FunctionSetValue
                     ComPort.UpdateOnce(0)
-                Catch
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub FunctionCmboBx2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FunctionCmboBx2.SelectedIndexChanged
@@ -207,10 +211,12 @@ Partial Public Class Tune
                         ComPort.Register(0, 0) = FunctionSetValue
                         ComPort.UpdateOnce(0)
                     End If
-                Catch
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class

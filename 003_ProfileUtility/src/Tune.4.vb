@@ -23,8 +23,7 @@ Partial Public Class Tune
                 ' updated after a good read-back.
                 TempValue = HeatPBLbl4.Text
                 'Read PB Value
-                Single.TryParse(KeyBoard1.Display1.Text, HeatPB4ReadValue)
-                If Not KeyBoard1.Display1.Text = "" Then
+                If Single.TryParse(KeyBoard1.Display1.Text, HeatPB4ReadValue) Then
                     ' Two 16-bit registers hold the one 32-bit float. The command is defined
                     ' before the value is set and sent.
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.HeatPBAddr4, 2, MainStartup.UpdateRate0)
@@ -32,9 +31,9 @@ Partial Public Class Tune
                     ComPort.UpdateOnce(0)
                     Dim x As Integer = 0
                     ' The timeout counts polls, not time. With a TimeoutCount of 500, the 500th
-                    ' poll shows the message and sets CommError, and the loop then ends. If
-                    ' CommError is already True on entry, the loop does not wait at all.
-                    While ComPort.IsBusy(0) And x < MainStartup.TimeoutCount And Not (ControlMain.CommError)
+                    ' poll shows the message and sets CommError, and the loop then ends. It waits
+                    ' even when CommError is still True from an earlier timeout.
+                    While ComPort.IsBusy(0) And x < MainStartup.TimeoutCount
                         x = x + 1
                         ' The message appears only once, on the final poll.
                         If x = MainStartup.TimeoutCount Then
@@ -42,8 +41,7 @@ Partial Public Class Tune
                             ControlMain.CommError = True
                         End If
                     End While
-                    ' This also clears a CommError that was True on entry, because x stays 0. The
-                    ' next transfer then waits again.
+                    ' An answer before the limit clears CommError.
                     If x < MainStartup.TimeoutCount Then
                         ControlMain.CommError = False
                     End If
@@ -81,7 +79,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -98,9 +96,8 @@ Partial Public Class Tune
                 KeyBoard1.Display1.Text = ""
                 KeyBoard1.ShowDialog()
                 TempValue = CoolPBLbl1.Text
-                Single.TryParse(KeyBoard1.Display1.Text, CoolPB1ReadValue)
 
-                If KeyBoard1.Display1.Text <> "" Then
+                If Single.TryParse(KeyBoard1.Display1.Text, CoolPB1ReadValue) And (SetupInfoTemp.F4ChannelNumber = 0 Or SetupInfoTemp.F4ChannelNumber > 9) Then
 
                     ' With F4ChannelNumber 0, the address is CoolPBAddr1 shifted by RuiOffset.
                     If SetupInfoTemp.F4ChannelNumber = 0 Then 'Check if Format 4 Setup 
@@ -121,9 +118,8 @@ Partial Public Class Tune
 
                     ComPort.UpdateOnce(0)
                     Dim x As Integer = 0
-                    ' Same poll-count wait as the heat handler. A CommError already set skips the
-                    ' wait, and the flag is then cleared below.
-                    While ComPort.IsBusy(0) And x < MainStartup.TimeoutCount And Not (ControlMain.CommError)
+                    ' Same poll-count wait as the heat handler.
+                    While ComPort.IsBusy(0) And x < MainStartup.TimeoutCount
                         x = x + 1
                         If x = MainStartup.TimeoutCount Then
                             MessageBox.Show("225-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -175,7 +171,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
@@ -195,17 +191,16 @@ Partial Public Class Tune
                 KeyBoard1.ShowDialog()
                 ' Old label text is kept for the audit before the label changes.
                 TempValue = CoolPBLbl2.Text
-                Single.TryParse(KeyBoard1.Display1.Text, CoolPB2ReadValue)
 
-                If KeyBoard1.Display1.Text <> "" Then
+                If Single.TryParse(KeyBoard1.Display1.Text, CoolPB2ReadValue) Then
 
                     ' Two registers hold the single float value.
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.CoolPBAddr2 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
                     ComPort.Float(0, 0) = CoolPB2ReadValue
                     ComPort.UpdateOnce(0)
                     Dim x As Integer = 0
-                    ' Waits by poll count, and ends early when CommError is set.
-                    While ComPort.IsBusy(0) And x < MainStartup.TimeoutCount And Not (ControlMain.CommError)
+                    ' Waits by poll count.
+                    While ComPort.IsBusy(0) And x < MainStartup.TimeoutCount
                         x = x + 1
                         If x = MainStartup.TimeoutCount Then
                             MessageBox.Show("227-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -245,7 +240,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
@@ -265,9 +260,8 @@ Partial Public Class Tune
                 KeyBoard1.ShowDialog()
                 ' Old label text is kept for the audit before the label changes.
                 TempValue = CoolPBLbl3.Text
-                Single.TryParse(KeyBoard1.Display1.Text, CoolPB3ReadValue)
 
-                If KeyBoard1.Display1.Text <> "" Then
+                If Single.TryParse(KeyBoard1.Display1.Text, CoolPB3ReadValue) Then
 
                     ' The read-back below uses the same unshifted address, so the two stay
                     ' matched.
@@ -275,8 +269,8 @@ Partial Public Class Tune
                     ComPort.Float(0, 0) = CoolPB3ReadValue
                     ComPort.UpdateOnce(0)
                     Dim x As Integer = 0
-                    ' Waits by poll count, and ends early when CommError is set.
-                    While ComPort.IsBusy(0) And x < MainStartup.TimeoutCount And Not (ControlMain.CommError)
+                    ' Waits by poll count.
+                    While ComPort.IsBusy(0) And x < MainStartup.TimeoutCount
                         x = x + 1
                         If x = MainStartup.TimeoutCount Then
                             MessageBox.Show("229-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -316,7 +310,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
@@ -335,17 +329,16 @@ Partial Public Class Tune
                 KeyBoard1.ShowDialog()
                 ' Old label text is kept for the audit before the label changes.
                 TempValue = CoolPBLbl4.Text
-                Single.TryParse(KeyBoard1.Display1.Text, CoolPB4ReadValue)
 
-                If KeyBoard1.Display1.Text <> "" Then
+                If Single.TryParse(KeyBoard1.Display1.Text, CoolPB4ReadValue) Then
 
                     ' Two 16-bit registers make up the one float value.
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.CoolPBAddr4, 2, MainStartup.UpdateRate0)
                     ComPort.Float(0, 0) = CoolPB4ReadValue
                     ComPort.UpdateOnce(0)
                     Dim x As Integer = 0
-                    ' Waits by poll count, and ends early when CommError is set.
-                    While ComPort.IsBusy(0) And x < MainStartup.TimeoutCount And Not (ControlMain.CommError)
+                    ' Waits by poll count.
+                    While ComPort.IsBusy(0) And x < MainStartup.TimeoutCount
                         x = x + 1
                         If x = MainStartup.TimeoutCount Then
                             MessageBox.Show("231-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -385,7 +378,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub

@@ -22,8 +22,8 @@ Partial Public Class Tune
                 ' Taken from the label before it is overwritten; this is the "old" value in the
                 ' audit entry.
                 TempValue = IntLbl1.Text
-                Single.TryParse(Keyboard1.Display1.Text, temp)
-                If Keyboard1.Display1.Text <> "" Then
+                Dim parsed As Boolean = Single.TryParse(Keyboard1.Display1.Text, temp)
+                If Keyboard1.Display1.Text <> "" AndAlso parsed Then
                     ' Channel 0 uses IntAddr1. Channels above 9 choose IntAddr1 or IntAddr2 by
                     ' ZoneLoopComboBox1. Both are shifted by RuiOffset.
                     If SetupInfoTemp.F4ChannelNumber = 0 Then
@@ -36,6 +36,8 @@ Partial Public Class Tune
                         Else
                             ComPort.PresetMultipleRegisters(0, CShort(SetupInfoTemp.NetworkAddr), ControlMain.IntAddr2 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
                         End If
+                    Else
+                        Exit Sub
                     End If
 
                     ' The value goes into transaction 0's data after the transaction is defined
@@ -44,9 +46,9 @@ Partial Public Class Tune
                     ComPort.UpdateOnce(0)
                     Dim Timeout As Integer = 0
                     ' TimeoutCount is a number of loop passes, not a time. The loop polls IsBusy
-                    ' with no pause between passes. If CommError is already set on entry, the wait
-                    ' ends at once with Timeout still 0.
-                    Do Until ComPort.IsBusy(0) = False Or Timeout >= MainStartup.TimeoutCount Or ControlMain.CommError = True
+                    ' with no pause between passes, even when CommError is still set from an earlier
+                    ' timeout.
+                    Do Until ComPort.IsBusy(0) = False Or Timeout >= MainStartup.TimeoutCount
                         Timeout += 1
                         ' The message is shown only once, when the count reaches exactly
                         ' TimeoutCount. Setting CommError then ends the loop.
@@ -55,9 +57,8 @@ Partial Public Class Tune
                             ControlMain.CommError = True
                         End If
                     Loop
-                    ' Any wait that ends before the limit clears the shared error flag, even one
-                    ' that ended because the flag was already set. GetResult below decides whether
-                    ' the write actually succeeded.
+                    ' Any wait that ends before the limit clears the shared error flag. GetResult
+                    ' below decides whether the write actually succeeded.
                     If Timeout < MainStartup.TimeoutCount Then
                         ControlMain.CommError = False
                     End If
@@ -110,6 +111,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -125,16 +127,15 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = IntLbl2.Text
-                Single.TryParse(Keyboard1.Display1.Text, temp)
 
-                If Keyboard1.Display1.Text <> "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, temp) Then
                     ' Two registers hold one 32-bit Single. The address does not depend on
                     ' F4ChannelNumber here.
                     ComPort.PresetMultipleRegisters(0, CShort(SetupInfoTemp.NetworkAddr), ControlMain.IntAddr2 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
                     ComPort.Float(0, 0) = temp
                     ComPort.UpdateOnce(0)
                     Dim Timeout As Integer = 0
-                    Do Until ComPort.IsBusy(0) = False Or Timeout >= MainStartup.TimeoutCount Or ControlMain.CommError = True
+                    Do Until ComPort.IsBusy(0) = False Or Timeout >= MainStartup.TimeoutCount
                         Timeout += 1
                         If Timeout = MainStartup.TimeoutCount Then
                             MessageBox.Show("235-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -174,6 +175,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -188,15 +190,14 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = IntLbl3.Text
-                Single.TryParse(Keyboard1.Display1.Text, temp)
 
-                If Keyboard1.Display1.Text <> "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, temp) Then
                     ' Plain IntAddr3 with no offset; the read-back below uses the same address.
                     ComPort.PresetMultipleRegisters(0, CShort(SetupInfoTemp.NetworkAddr), ControlMain.IntAddr3, 2, MainStartup.UpdateRate0)
                     ComPort.Float(0, 0) = temp
                     ComPort.UpdateOnce(0)
                     Dim Timeout As Integer = 0
-                    Do Until ComPort.IsBusy(0) = False Or Timeout >= MainStartup.TimeoutCount Or ControlMain.CommError = True
+                    Do Until ComPort.IsBusy(0) = False Or Timeout >= MainStartup.TimeoutCount
                         Timeout += 1
                         If Timeout = MainStartup.TimeoutCount Then
                             MessageBox.Show("237-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -233,6 +234,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -248,15 +250,14 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = IntLbl4.Text
-                Single.TryParse(Keyboard1.Display1.Text, temp)
 
-                If Keyboard1.Display1.Text <> "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, temp) Then
                     ' Plain IntAddr4 with no offset; the read-back below uses the same address.
                     ComPort.PresetMultipleRegisters(0, CShort(SetupInfoTemp.NetworkAddr), ControlMain.IntAddr4, 2, MainStartup.UpdateRate0)
                     ComPort.Float(0, 0) = temp
                     ComPort.UpdateOnce(0)
                     Dim Timeout As Integer = 0
-                    Do Until ComPort.IsBusy(0) = False Or Timeout >= MainStartup.TimeoutCount Or ControlMain.CommError = True
+                    Do Until ComPort.IsBusy(0) = False Or Timeout >= MainStartup.TimeoutCount
                         Timeout += 1
                         If Timeout = MainStartup.TimeoutCount Then
                             MessageBox.Show("239-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -293,6 +294,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -308,9 +310,8 @@ Partial Public Class Tune
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 TempValue = DerLbl1.Text
-                Single.TryParse(Keyboard1.Display1.Text, temp)
 
-                If Keyboard1.Display1.Text <> "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, temp) Then
                     ' Channel 0 uses DerAddr1. Channels above 9 choose DerAddr1 or DerAddr2 by
                     ' ZoneLoopComboBox1. Both are shifted by RuiOffset.
                     If SetupInfoTemp.F4ChannelNumber = 0 Then
@@ -321,6 +322,8 @@ Partial Public Class Tune
                         Else
                             ComPort.PresetMultipleRegisters(0, CShort(SetupInfoTemp.NetworkAddr), ControlMain.DerAddr2 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
                         End If
+                    Else
+                        Exit Sub
                     End If
 
 
@@ -330,7 +333,7 @@ Partial Public Class Tune
                     ComPort.UpdateOnce(0)
                     Dim Timeout As Integer = 0
 
-                    Do Until ComPort.IsBusy(0) = False Or Timeout >= MainStartup.TimeoutCount Or ControlMain.CommError = True
+                    Do Until ComPort.IsBusy(0) = False Or Timeout >= MainStartup.TimeoutCount
                         Timeout += 1
                         If Timeout = MainStartup.TimeoutCount Then
                             MessageBox.Show("241-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -378,6 +381,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 

@@ -28,10 +28,9 @@ Partial Public Class Tune
                 ' It is kept for the audit entry.
                 TempValue = DerLbl2.Text
                 Dim ValueTemp As Single
-                Single.TryParse(Keyboard1.Display1.Text, ValueTemp)
                 ' An empty display means nothing was entered on the keypad, and no write or read
-                ' is made.
-                If Not Keyboard1.Display1.Text = "" Then
+                ' is made. Text that is not a valid number is treated the same way.
+                If Single.TryParse(Keyboard1.Display1.Text, ValueTemp) Then
                     ' A Single spans two 16-bit holding registers, hence the count of 2. Block 0
                     ' is set up for the write here and reused for the read-back below.
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr,
@@ -44,9 +43,8 @@ Partial Public Class Tune
                     'Check to see if communication is complete
                     Dim i As Integer = 0
                     ' The limit is a count of IsBusy polls, not a time span. With TimeoutCount =
-                    ' 1000 the message shows on the 1000th busy poll and CommError is set. A
-                    ' CommError already True on entry ends the loop at once with i = 0.
-                    While ComPort.IsBusy(0) And i < MainStartup.TimeoutCount And Not ControlMain.CommError
+                    ' 1000 the message shows on the 1000th busy poll and CommError is set.
+                    While ComPort.IsBusy(0) And i < MainStartup.TimeoutCount
                         i += 1
                         If i = MainStartup.TimeoutCount Then
                             ' Each poll loop on this form shows its own number, 243 to 254, so a
@@ -56,8 +54,7 @@ Partial Public Class Tune
                         End If
                     End While
                     ' A transfer that stops being busy before the limit clears CommError, so later
-                    ' loops poll again. If the flag was already True on entry, i is 0 here, so
-                    ' this also clears it when TimeoutCount is above 0.
+                    ' loops poll again.
                     If i < MainStartup.TimeoutCount Then
                         ControlMain.CommError = False
                     End If
@@ -105,6 +102,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -128,8 +126,7 @@ Partial Public Class Tune
                 Keyboard1.ShowDialog()
                 TempValue = DerLbl3.Text
                 Dim ValueTemp As Single
-                Single.TryParse(Keyboard1.Display1.Text, ValueTemp)
-                If Not Keyboard1.Display1.Text = "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, ValueTemp) Then
                     ' Same address as the read-back below: DerAddr3 with no offset.
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr,
                                                      ControlMain.DerAddr3, 2,
@@ -138,7 +135,7 @@ Partial Public Class Tune
                     ComPort.UpdateOnce(0)
                     'Check to see if communication is complete
                     Dim i As Integer = 0
-                    While ComPort.IsBusy(0) And i < MainStartup.TimeoutCount And Not ControlMain.CommError
+                    While ComPort.IsBusy(0) And i < MainStartup.TimeoutCount
                         i += 1
                         If i = MainStartup.TimeoutCount Then
                             MessageBox.Show("245-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -182,6 +179,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -204,8 +202,7 @@ Partial Public Class Tune
                 Keyboard1.ShowDialog()
                 TempValue = DerLbl4.Text
                 Dim ValueTemp As Single
-                Single.TryParse(Keyboard1.Display1.Text, ValueTemp)
-                If Not Keyboard1.Display1.Text = "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, ValueTemp) Then
                     ' Same address as the read-back below: DerAddr4 with no offset.
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr,
                                                      ControlMain.DerAddr4, 2,
@@ -214,7 +211,7 @@ Partial Public Class Tune
                     ComPort.UpdateOnce(0)
                     'Check to see if communication is complete
                     Dim i As Integer = 0
-                    While ComPort.IsBusy(0) And i < MainStartup.TimeoutCount And Not ControlMain.CommError
+                    While ComPort.IsBusy(0) And i < MainStartup.TimeoutCount
                         i += 1
                         If i = MainStartup.TimeoutCount Then
                             MessageBox.Show("247-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -254,6 +251,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -277,8 +275,7 @@ Partial Public Class Tune
                 Keyboard1.ShowDialog()
                 TempValue = DeadBandLbl1.Text
                 Dim ValueTemp As Single
-                Single.TryParse(Keyboard1.Display1.Text, ValueTemp)
-                If Not Keyboard1.Display1.Text = "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, ValueTemp) And (SetupInfoTemp.F4ChannelNumber = 0 Or SetupInfoTemp.F4ChannelNumber > 9) Then
                     ' Channel 0 and channels above 9 each pick a dead-band register here. The
                     ' read-back below repeats the same choice so the value shown is read from the
                     ' register just written.
@@ -303,7 +300,7 @@ Partial Public Class Tune
                     ComPort.UpdateOnce(0)
                     'Check to see if communication is complete
                     Dim i As Integer = 0
-                    While ComPort.IsBusy(0) And i < MainStartup.TimeoutCount And Not ControlMain.CommError
+                    While ComPort.IsBusy(0) And i < MainStartup.TimeoutCount
                         i += 1
                         If i = MainStartup.TimeoutCount Then
                             MessageBox.Show("249-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -359,6 +356,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -382,8 +380,7 @@ Partial Public Class Tune
                 Keyboard1.ShowDialog()
                 TempValue = DeadBandLbl2.Text
                 Dim ValueTemp As Single
-                Single.TryParse(Keyboard1.Display1.Text, ValueTemp)
-                If Not Keyboard1.Display1.Text = "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, ValueTemp) Then
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr,
                                                      ControlMain.DeadBandAddr2 + SetupInfoTemp.RuiOffset, 2,
                                                      MainStartup.UpdateRate0)
@@ -391,7 +388,7 @@ Partial Public Class Tune
                     ComPort.UpdateOnce(0)
                     'Check to see if communication is complete
                     Dim i As Integer = 0
-                    While ComPort.IsBusy(0) And i < MainStartup.TimeoutCount And Not ControlMain.CommError
+                    While ComPort.IsBusy(0) And i < MainStartup.TimeoutCount
                         i += 1
                         If i = MainStartup.TimeoutCount Then
                             MessageBox.Show("251-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -431,6 +428,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -454,8 +452,7 @@ Partial Public Class Tune
                 Keyboard1.ShowDialog()
                 TempValue = DeadBandLbl3.Text
                 Dim ValueTemp As Single
-                Single.TryParse(Keyboard1.Display1.Text, ValueTemp)
-                If Not Keyboard1.Display1.Text = "" Then
+                If Single.TryParse(Keyboard1.Display1.Text, ValueTemp) Then
                     ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr,
                                                      ControlMain.DeadBandAddr3, 2,
                                                      MainStartup.UpdateRate0)
@@ -463,7 +460,7 @@ Partial Public Class Tune
                     ComPort.UpdateOnce(0)
                     'Check to see if communication is complete
                     Dim i As Integer = 0
-                    While ComPort.IsBusy(0) And i < MainStartup.TimeoutCount And Not ControlMain.CommError
+                    While ComPort.IsBusy(0) And i < MainStartup.TimeoutCount
                         i += 1
                         If i = MainStartup.TimeoutCount Then
                             MessageBox.Show("253-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -503,6 +500,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class

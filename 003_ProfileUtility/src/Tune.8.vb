@@ -13,8 +13,7 @@ Partial Public Class Tune
 
     ''' <summary>
     ''' Starts or cancels autotune on loop 3 by writing one register at AutotuneAddr3. It then waits
-    ''' for the device and reports a timeout or device error. Any exception is dropped without a
-    ''' message.
+    ''' for the device and reports a timeout or device error. Any exception is shown in a message.
     ''' </summary>
     Private Sub StartBtn3_Click(sender As Object, e As EventArgs) Handles StartBtn3.Click
         Try
@@ -28,7 +27,7 @@ Partial Public Class Tune
                 ' The button caption is the only record of autotune state here. A caption
                 ' containing "Start" selects 106 and anything else selects 59. The caption flips
                 ' before the device answers, so it stays flipped even if the write fails or an
-                ' exception is swallowed.
+                ' exception is thrown.
                 If StartBtn3.Text.Contains("Start") Then
                     StartBtn3.Text = "Cancel Autotune"
                     ComPort.set_Register(0, 0, 106)
@@ -43,10 +42,9 @@ Partial Public Class Tune
                 ComPort.UpdateOnce(0)
                 counter = 0
                 ' The wait counts loop passes rather than time and does not yield to the UI, so
-                ' how long TimeoutCount lasts depends on machine speed. It also stops at once when
-                ' CommError is already True. The counter then stays 0, the check below clears
-                ' CommError, and GetResult is read without having waited.
-                While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount And ControlMain.CommError = False
+                ' how long TimeoutCount lasts depends on machine speed. It waits even when
+                ' CommError is still True from an earlier timeout.
+                While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount
                     counter += 1
                     If counter = MainStartup.TimeoutCount Then
                         ' Each wait site has its own number, 268 to 275, so a reported message
@@ -66,7 +64,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -91,7 +89,7 @@ Partial Public Class Tune
                 End If
                 ComPort.UpdateOnce(0)
                 counter = 0
-                While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount And ControlMain.CommError = False
+                While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount
                     counter += 1
                     If counter = MainStartup.TimeoutCount Then
                         MessageBox.Show("269-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -106,13 +104,13 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
     ''' <summary>
     ''' Writes the chosen autotune aggressiveness for loop 1. UpdateOnce is issued twice before the
-    ''' wait, and an exception in either Try ends the handler silently.
+    ''' wait, and an exception in either Try ends the handler with its message.
     ''' </summary>
     Private Sub AutoCmboBx1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles AutoCmboBx1.SelectedIndexChanged
         Try
@@ -142,7 +140,7 @@ Partial Public Class Tune
                         ComPort.UpdateOnce(0)
                         ComPort.UpdateOnce(0)
                         Dim counter As Integer = 0
-                        While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount And ControlMain.CommError = False
+                        While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount
                             counter += 1
                             If counter = MainStartup.TimeoutCount Then
                                 MessageBox.Show("270-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -157,13 +155,14 @@ Partial Public Class Tune
                         If ComPort.GetResult(0) <> 0 Then
                             MessageBox.Show("AutoTune Aggressiveness Error")
                         End If
-                    Catch
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
                     End Try
 
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -192,7 +191,7 @@ Partial Public Class Tune
                         ComPort.UpdateOnce(0)
                         ComPort.UpdateOnce(0)
                         Dim counter As Integer = 0
-                        While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount And ControlMain.CommError = False
+                        While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount
                             counter += 1
                             If counter = MainStartup.TimeoutCount Then
                                 MessageBox.Show("271-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -206,12 +205,13 @@ Partial Public Class Tune
                         If ComPort.GetResult(0) <> 0 Then
                             MessageBox.Show("AutoTune Aggressivness Error")
                         End If
-                    Catch
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
                     End Try
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -240,7 +240,7 @@ Partial Public Class Tune
                         ComPort.UpdateOnce(0)
                         ComPort.UpdateOnce(0)
                         Dim counter As Integer = 0
-                        While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount And ControlMain.CommError = False
+                        While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount
                             counter += 1
                             If counter = MainStartup.TimeoutCount Then
                                 MessageBox.Show("272-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -255,13 +255,14 @@ Partial Public Class Tune
                         Else
                             MessageBox.Show("AutoTune Aggressivness 3 Error")
                         End If
-                    Catch
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
                     End Try
 
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -289,7 +290,7 @@ Partial Public Class Tune
                         ComPort.UpdateOnce(0)
                         ComPort.UpdateOnce(0)
                         Dim counter As Integer = 0
-                        While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount And ControlMain.CommError = False
+                        While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount
                             counter += 1
                             If counter = MainStartup.TimeoutCount Then
                                 MessageBox.Show("273-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -304,12 +305,13 @@ Partial Public Class Tune
                         Else
                             MessageBox.Show("AutoTune Aggressiveness 4 Error")
                         End If
-                    Catch
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
                     End Try
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -319,8 +321,7 @@ Partial Public Class Tune
 
     ''' <summary>
     ''' Prompts for an outer heat proportional band on the keypad and writes it as a float. It then
-    ''' reads back or rewrites the value and shows the result. Exceptions are dropped without a
-    ''' message.
+    ''' reads back or rewrites the value and shows the result. An exception is shown in a message.
     ''' </summary>
     Private Sub OuterHeatPBBtn1_Click(sender As Object, e As EventArgs) Handles OuterHeatPBBtn1.Click
         Try
@@ -335,15 +336,13 @@ Partial Public Class Tune
                 Keyboard1.ShowDialog()
                 ' The label text before the change is kept as the old value for the audit entry.
                 TempValue = OuterHeatPBLbl1.Text
-                ' TryParse leaves Temp at 0 when the text is not a number, and that 0 is then
-                ' sent.
-                Single.TryParse(Keyboard1.Display1.Text, Temp)
+                ' Text that is not a number, or channels 1 to 9, which have no address here,
+                ' send nothing.
+                If Not Single.TryParse(Keyboard1.Display1.Text, Temp) Or Not (SetupInfoTemp.F4ChannelNumber = 0 Or SetupInfoTemp.F4ChannelNumber > 9) Then Exit Sub
 
                 If Keyboard1.Display1.Text <> "" Then
                     ' Channel 0 uses the outer heat address. Channels above 9 use HeatPBAddr2 when
-                    ' ZoneLoopComboBox1 is 0, else HeatPBAddr1. Channels 1 to 9, or an empty
-                    ' entry, configure nothing here, yet set_Float and UpdateOnce below still run
-                    ' on request 0 as last configured.
+                    ' ZoneLoopComboBox1 is 0, else HeatPBAddr1.
                     If SetupInfoTemp.F4ChannelNumber = 0 Then
                         ' A Single spans two 16-bit registers, hence the count of 2.
                         ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, ControlMain.OuterHeatPBAddr1 + SetupInfoTemp.RuiOffset, 2, MainStartup.UpdateRate0)
@@ -359,7 +358,7 @@ Partial Public Class Tune
                 ComPort.UpdateOnce(0)
 
                 counter = 0
-                While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount And ControlMain.CommError = False
+                While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount
                     counter += 1
                     If counter = MainStartup.TimeoutCount Then
                         MessageBox.Show("274-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -384,7 +383,7 @@ Partial Public Class Tune
                     ComPort.UpdateOnce(0)
 
                     counter = 0
-                    While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount And ControlMain.CommError = False
+                    While ComPort.IsBusy(0) And counter < MainStartup.TimeoutCount
                         counter += 1
                         If counter = MainStartup.TimeoutCount Then
                             MessageBox.Show("275-Communications Error, Please check serial port settings, Ethernet IP Adress and or restart PC")
@@ -409,6 +408,7 @@ Partial Public Class Tune
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region

@@ -362,6 +362,54 @@ Public Class LoopsAndAlarmsTests
         End Try
     End Sub
 
+    ''' <summary>Station 1's Tuning window, loaded, and a click on its Setpoint 2 button.</summary>
+    Private Shared Function TuneWindow() As Tune
+        Dim Window As New Tune With {.Text = "Tuning 1"}
+        GetType(Tune).GetField("IsLoaded", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(Window, True)
+        Return Window
+    End Function
+
+    Private Shared Sub ClickSetpoint2(Window As Tune)
+        GetType(Tune).GetMethod("SetpointBtn2_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub TuneSetpointEntryWithoutANumberLeavesTheControllersSetpoint()
+        Dim Port = Station()
+        Dim Address As Integer = MainStartup.ControlMain1.SetPoint2Addr
+        WriteFloats(Port, Address, 150)
+        Dim Window = TuneWindow()
+        Try
+            ' Only the minus key: no number was entered, so nothing is written.
+            AnswerKeypad("-")
+            ClickSetpoint2(Window)
+            Port.ReadHoldingRegisters(0, 1, Address, 2, MainStartup.UpdateRate0)
+            Poll(Port, 0)
+            Assert.Equal(150.0F, Port.Float(0, 0))
+        Finally
+            Window.Dispose()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TuneSetpointAfterAnEarlierTimeoutShowsTheValueTheControllerTook()
+        Dim Port = Station()
+        Dim Window = TuneWindow()
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            ' An earlier step timed out: the next write is still waited for and shown, not called failed.
+            MainStartup.ControlMain1.CommError = True
+            AnswerKeypad("72.5")
+            ClickSetpoint2(Window)
+            Assert.StartsWith("72.5", Window.SetpointLbl2.Text)
+        Finally
+            Closer.Stop()
+            Window.Dispose()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub PanelSetpointOneIsAuditedWithTheValueTheControllerTook()
         Dim Port = Station()
@@ -396,6 +444,78 @@ Public Class LoopsAndAlarmsTests
             Assert.Equal("150.0", Window.ClosedLoopSP2.Text)
         Finally
             Window.Dispose()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    ''' <summary>Clicks Tuning 1's Handler, its form loaded, answers the keypad with Keys, and returns the float at Address then.</summary>
+    Private Shared Function TuneEntry(Port As AxMBAXPLib.AxMbaxp, Handler As String, Keys As String, Address As Integer) As Single
+        Dim Window = Forms.Itune1
+        Window.Text = "Tuning 1"
+        GetType(Tune).GetField("IsLoaded", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(Window, True)
+        AnswerKeypad(Keys)
+        GetType(Tune).GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+        Window.Dispose()
+        Port.ReadHoldingRegisters(0, 1, Address, 2, MainStartup.UpdateRate0)
+        Poll(Port, 0)
+        Return Port.Float(0, 0)
+    End Function
+
+    <Fact>
+    Public Sub TuneBandEntryWithoutANumberLeavesTheControllersBand()
+        Dim Port = Station()
+        Try
+            WriteFloats(Port, 2742, 14)          ' loop 1's heat band
+            Assert.Equal(14.0F, TuneEntry(Port, "HeatPBBtn1_Click", ".", 2742))
+        Finally
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TuneBandOnAnOldF4ChannelWritesNoOtherRegister()
+        Dim Port = Station()
+        MainStartup.SetupInfo1.F4ChannelNumber = 1
+        Try
+            ' Request 0 was last set up for loop 2's heat band; cool band 1 has no address on channel 1.
+            WriteFloats(Port, 2902, 30)
+            Assert.Equal(30.0F, TuneEntry(Port, "CoolPBBtn_Click", "5", 2902))
+        Finally
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ZoneSixOnLoopSelectionThreeReadsRegister3300()
+        Dim Info = MainStartup.SetupInfo1
+        Dim Panel = MainStartup.ControlMain1
+        Dim Port = Station()
+        Info.ZoneButton6 = "YES" : Info.ZoneLoopComboBox6 = 3
+        Try
+            SetupExit2.SaveAdresses(Info, Panel, Forms.IControl1, Forms.IAlarm1_1, Forms.IAlarm2_1, Forms.ISetupGraph1, Forms.Itune1, Forms.IDataLogSetup1, Forms.ISoftAlarms1, Port, Forms.IProfileEditor1, Forms.IProfile1_1, Forms.IVariables1)
+            ' Zones 1-5 read 3300 for selection 3; 2980 is loop 2's register.
+            Assert.Equal(3300, Panel.ZoneTempAddr6)
+        Finally
+            Info.ZoneButton6 = "NO"
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EditSetupNamesLoopFourInItsOwnBox()
+        Dim Port = Station()
+        Dim Grid = Forms.MainStartup.DataGridView1
+        Grid.Rows.Clear() : Grid.Rows.Add() : Grid.CurrentCell = Grid.Rows(0).Cells(0)
+        ' Loop 1 cascade, loops 2-4 control: boxes 3 and 4 name loops 3 and 4 (ZoneName5, ZoneName6).
+        Dim Info As New SetupInfo With {.LoopType1 = "Cascade", .LoopType2 = "Control", .LoopType3 = "Control", .LoopType4 = "Control",
+                                        .ZoneName5 = "Three", .ZoneName6 = "Four", .InputScale = 0, .AnalogScale = 0}
+        Try
+            MainMenuTests.Answering(Sub() Forms.ISetupEdit1.Show())
+            SetupEditInit.SetupInit(Info, Forms.ISetupEdit1)
+            Assert.Equal("Three", Forms.ISetupEdit1.CntrlTxBx3.Text)
+            Assert.Equal("Four", Forms.ISetupEdit1.CntrlTxBx4.Text)
+        Finally
+            Forms.ISetupEdit1.Close()
             Port.CloseConnection()
         End Try
     End Sub

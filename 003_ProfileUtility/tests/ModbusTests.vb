@@ -352,6 +352,101 @@ Public Class ModbusTests
     End Sub
 
     ''' <summary>
+    ''' Editing the F4T profile listed first while slot 1 has no name (list entry 0 is "2:A") writes
+    ''' slot 2 to 18888: the slot whose number register, 48004, holds its profile number.
+    ''' </summary>
+    <Fact>
+    Public Sub EditedF4TProfileAfterAnEmptySlotIsSentToItsOwnSlot()
+        Dim SetupInfoTemp As SetupInfo = F4TSetup()
+        Dim ComPort As AxMBAXPLib.AxMbaxp = OpenPort(SetupInfoTemp)
+        For Each Preset As Integer() In {({48000, 1}), ({48002, 0}), ({48004, 2}), ({18888, 0})}
+            ComPort.PresetSingleRegister(0, 1, Preset(0), MainStartup.UpdateRate0)
+            ComPort.Register(0, 0) = CShort(Preset(1))
+            ComPort.UpdateOnce(0)
+            Assert.True(WaitFor.F4CommOK(ComPort))
+        Next
+        Dim ControlMain As New Main1
+        ControlMain.ProfileNameArray(1) = "2:A"
+        Dim Editor As New ProfileEditor
+        Editor.TempProfile = CType(GetType(ProfileEditor).GetMethod("GetProfile", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Editor, Nothing), DataTable)
+        Editor.TempProfile.Rows.Add(Editor.TempProfile.NewRow())
+        Editor.TempProfile.Rows(0)("StepType") = "End"
+        Editor.StepTypeCmboBx.SelectedItem = "End"
+        Editor.ProfileLstBx.Items.Add("2:A")
+        Editor.ProfileLstBx.SelectedIndex = 0
+        Editor.EditProfileFlag = True
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            Send.ProfileValues(ControlMain, ComPort, SetupInfoTemp, Editor, New Profile1)
+            ComPort.ReadHoldingRegisters(0, 1, 18888, 1, MainStartup.UpdateRate0)
+            ComPort.UpdateOnce(0)
+            Assert.True(WaitFor.F4CommOK(ComPort))
+            Assert.Equal(2, CInt(ComPort.Register(0, 0)))
+        Finally
+            Closer.Stop()
+            ComPort.CloseConnection()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' An F4T profile whose log-data register (19038) holds 106 is read into the station's editor
+    ''' with its box already ticked: the box stays ticked and the row keeps "Yes", the value a send
+    ''' turns back into 106.
+    ''' </summary>
+    <Fact>
+    Public Sub ReadF4TProfileKeepsItsLogDataTicked()
+        Dim Info = MainStartup.SetupInfo1
+        Info.F4tNumber = 1 : Info.NetworkAddr = 1 : Info.F4ChannelNumber = 0
+        Dim Port = Global.Profile.Utility.My.MyProject.Forms.MainStartup.AxMbaxp1
+        Port.IPAddr1 = 127 : Port.IPAddr2 = 0 : Port.IPAddr3 = 0 : Port.IPAddr4 = 1
+        Port.ConnectTimeout = 5000
+        Assert.True(Port.OpenConnection())
+        For Each Preset In {({18920, 1}), ({19094, 27}), ({19038, 106})}
+            Port.PresetSingleRegister(0, 1, Preset(0), MainStartup.UpdateRate0)
+            Port.Register(0, 0) = CShort(Preset(1))
+            Port.UpdateOnce(0)
+            Assert.True(WaitFor.F4CommOK(Port))
+        Next
+        Dim Editor = Global.Profile.Utility.My.MyProject.Forms.IProfileEditor1
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            Call New Main1 With {.Name = "ControlMain1", .SetupInfoTemp = Info}.ProfileEditorMenuItem.PerformClick()
+            Application.DoEvents()
+            Editor.LogDataCkBx.Checked = True
+            Editor.ProfileLstBx.SelectedIndex = Editor.ProfileLstBx.Items.Add("1:Bake")
+            Assert.True(Editor.LogDataCkBx.Checked)
+            Assert.Equal("Yes", Editor.TempProfile.Rows(0)("LogData").ToString)
+        Finally
+            Editor.Close()
+            Closer.Stop()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A PM profile's Ramp Time step to 72.5 (4502, a float, low word first) is read into the
+    ''' editor's table with its decimals.
+    ''' </summary>
+    <Fact>
+    Public Sub ReadPMProfileKeepsAFractionalSetpoint()
+        Dim Info = F4TSetup()
+        Info.F4ChannelNumber = 10
+        Dim Port = OpenPort(Info)
+        For Each Preset In {({4500, 143}), ({4502, 0}), ({4503, 17041}), ({4600, 27})}
+            Port.PresetSingleRegister(0, 1, Preset(0), MainStartup.UpdateRate0)
+            Port.Register(0, 0) = CShort(Preset(1))
+            Port.UpdateOnce(0)
+            Assert.True(WaitFor.F4CommOK(Port))
+        Next
+        Dim Editor As New ProfileEditor
+        Editor.TempProfile = CType(GetType(ProfileEditor).GetMethod("GetProfile", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Editor, Nothing), DataTable)
+        Editor.ProfileLstBx.SelectedIndex = Editor.ProfileLstBx.Items.Add("1:Bake")
+        ReadProfile.FromPM(New Main1, Port, Info, Editor)
+        Port.CloseConnection()
+        Assert.Equal(72.5, CDbl(Editor.TempProfile.Rows(0)("TargetSP1")))
+    End Sub
+
+    ''' <summary>
     ''' Auto for loop 3 of an MCT4 station (channel 20) writes register 9 on the controller: the
     ''' manual status with loop 3's bit (4) cleared, 5 giving 1.
     ''' </summary>
