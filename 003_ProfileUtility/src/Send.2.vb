@@ -147,10 +147,10 @@ Partial Public Class Send
                     If ProfileEditor.ProfileLstBx.SelectedIndex = -1 Then
                         ProfileSelected = FindAvailableProfileSlot(ProfileEditor)
                     Else
-                        ' SelectedIndex is 0-based and counts only the non-empty names, so it is
-                        ' mapped back to the 1-based slot number. The slot register read below is
-                        ' at 48002 + (slot - 1) * 2, so slot 5 reads 48010.
-                        ProfileSelected = SlotFromListIndex(ControlMain, ProfileEditor.ProfileLstBx.SelectedIndex)
+                        ' The list skips empty names, so the 1-based slot number is taken from the
+                        ' entry's "<slot>:" prefix, as the editor's profile read does. The slot
+                        ' register read below is at 48002 + (slot - 1) * 2, so slot 5 reads 48010.
+                        ProfileSelected = Int32.Parse(ProfileEditor.ProfileLstBx.SelectedItem.ToString.Split(":")(0))
 
                     End If
 
@@ -1572,17 +1572,5 @@ Partial Public Class Send
 
     End Sub
 
-    Private Shared Function SlotFromListIndex(ControlMain As Main1, listIndex As Integer) As Integer
-        Dim count As Integer = -1
-        For NameIndex As Integer = 0 To 39
-            If ControlMain.ProfileNameArray(NameIndex) <> String.Empty Then
-                count += 1
-                If count = listIndex Then
-                    Return NameIndex + 1
-                End If
-            End If
-        Next
-        Return listIndex + 1
-    End Function
 
 End Class
