@@ -230,11 +230,12 @@ Partial Public Class Security1
         Try
             If IsLoaded = True Then
                 Dim cellint As Integer = Me.UsersDataGridView.CurrentCell.RowIndex
-                OldFullName = User.Decrypt(FindUserRow(cellint)("FullName"))
-                OldUserName = User.Decrypt(FindUserRow(cellint)("UserName"))
-                OldPin = User.Decrypt(FindUserRow(cellint)("Pin"))
-                OldPassword = User.Decrypt(FindUserRow(cellint)("Password"))
-                OldRole = User.Decrypt(FindUserRow(cellint)("Role"))
+                Dim UserRow As DataRow = FindUserRow(cellint)
+                OldFullName = User.Decrypt(UserRow("FullName"))
+                OldUserName = User.Decrypt(UserRow("UserName"))
+                OldPin = User.Decrypt(UserRow("Pin"))
+                OldPassword = User.Decrypt(UserRow("Password"))
+                OldRole = User.Decrypt(UserRow("Role"))
                 Dim ResetPassword As ResetPW = New ResetPW
                 ResetPassword.Show()
             End If
