@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Round-robin over the controllers that share the serial link (AxMbaxp51Serial in
-''' mainStartup.5.vb). Serial controllers show "Slave #: n" (or "Slave RUI #: n") as their network
+''' MainStartup.SerialResultOk.vb). Serial controllers show "Slave #: n" (or "Slave RUI #: n") as their network
 ''' address in MainStartup.DataGridView1; rows marked "Off Line" are skipped.
 ''' </summary>
 Public Class GotoNext

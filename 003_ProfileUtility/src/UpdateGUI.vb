@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Shows one polled result on a station's windows. The link's ResultOk handlers (CommOK.Values
-''' and the serial round-robin in mainStartup.5.vb) call UpdateDisplays for every handle after
+''' and the serial round-robin in MainStartup.SerialResultOk.vb) call UpdateDisplays for every handle after
 ''' ProfileSerialGUI has taken the profile handles; this class takes the live process values that
 ''' ReadAllParameters and ChangeMain define:
 '''   1, 2, 3, 113, 114, 115  zone 1 to 6 process values (ControlMain.ZonePVn, ZoneValue1..4,
