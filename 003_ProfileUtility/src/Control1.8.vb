@@ -123,7 +123,7 @@ Partial Public Class Control1
                     End If
                     If WaitFor.F4CommOK(ComPort) = True Then
                     End If
-                    If Double.TryParse(Keyboard1.Display1.Text, SetPoint) AndAlso CStr(TempValue) <> SetPoint.ToString AndAlso CStr(TempValue) <> "" Then
+                    If Double.TryParse(Keyboard1.Display1.Text, SetPoint) AndAlso TempValue <> SetPoint.ToString AndAlso TempValue <> "" Then
                         ' The new value is logged as the parsed number, not the typed text. For
                         ' example, "05.50" is recorded as "5.5".
                         AddAudit.Controller(ControlMain, TempValue, SetPoint.ToString, "Change Ramp Rate " & SetupInfoTemp.ZoneName1, SetupInfoTemp, DataLogSettingsTemp)
@@ -172,7 +172,7 @@ Partial Public Class Control1
                     End If
                     If WaitFor.F4CommOK(ComPort) = True Then
                     End If
-                    If Double.TryParse(Keyboard1.Display1.Text, SetPoint) AndAlso CStr(TempValue) <> SetPoint.ToString AndAlso CStr(TempValue) <> "" Then
+                    If Double.TryParse(Keyboard1.Display1.Text, SetPoint) AndAlso TempValue <> SetPoint.ToString AndAlso TempValue <> "" Then
                         AddAudit.Controller(ControlMain, TempValue, SetPoint.ToString, "Change Ramp Rate " & SetupInfoTemp.ZoneName2, SetupInfoTemp, DataLogSettingsTemp)
                     End If
                     Keyboard1.Dispose()
@@ -216,7 +216,7 @@ Partial Public Class Control1
                     End If
                     If WaitFor.F4CommOK(ComPort) = True Then
                     End If
-                    If Double.TryParse(Keyboard1.Display1.Text, SetPoint) AndAlso CStr(TempValue) <> SetPoint.ToString AndAlso CStr(TempValue) <> "" Then
+                    If Double.TryParse(Keyboard1.Display1.Text, SetPoint) AndAlso TempValue <> SetPoint.ToString AndAlso TempValue <> "" Then
                         AddAudit.Controller(ControlMain, TempValue, SetPoint.ToString, "Change Ramp Rate " & SetupInfoTemp.ZoneName3, SetupInfoTemp, DataLogSettingsTemp)
                     End If
                     Keyboard1.Dispose()
@@ -260,7 +260,7 @@ Partial Public Class Control1
                     End If
                     If WaitFor.F4CommOK(ComPort) = True Then
                     End If
-                    If Double.TryParse(Keyboard1.Display1.Text, SetPoint) AndAlso CStr(TempValue) <> SetPoint.ToString AndAlso CStr(TempValue) <> "" Then
+                    If Double.TryParse(Keyboard1.Display1.Text, SetPoint) AndAlso TempValue <> SetPoint.ToString AndAlso TempValue <> "" Then
                         AddAudit.Controller(ControlMain, TempValue, SetPoint.ToString, "Change Ramp Rate " & SetupInfoTemp.ZoneName4, SetupInfoTemp, DataLogSettingsTemp)
                     End If
                     Keyboard1.Dispose()
