@@ -2063,7 +2063,7 @@ Public Class MonitorChart
                     'Load the Saved Font
                     Dim converter As New FontConverter()
                     Font = CType(converter.ConvertFromString(CStr(MainStartup.Menus.AnnoFont)), System.Drawing.Font)
-                    ForeColor = DirectCast(System.Drawing.Color.FromArgb(CInt(MainStartup.Menus.AnnoColor)), System.Drawing.Color)
+                    ForeColor = System.Drawing.Color.FromArgb(CInt(MainStartup.Menus.AnnoColor))
                     calloutAnnotation1.Font = Font
                     calloutAnnotation1.ForeColor = ForeColor
                 End If
@@ -2094,12 +2094,12 @@ Public Class MonitorChart
         If MainStartup.Menus.AnnoFont <> Nothing Then
             'Load Saved Annotate Font Properties
             FontDialog1.Font = CType(converter.ConvertFromString(CStr(MainStartup.Menus.AnnoFont)), System.Drawing.Font)
-            FontDialog1.Color = DirectCast(System.Drawing.Color.FromArgb(CInt(MainStartup.Menus.AnnoColor)), System.Drawing.Color)
+            FontDialog1.Color = System.Drawing.Color.FromArgb(CInt(MainStartup.Menus.AnnoColor))
         End If
 
         If FontDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.Cancel Then
-            MainStartup.Menus.AnnoFont = CStr(converter.ConvertToString(FontDialog1.Font))
-            MainStartup.Menus.AnnoColor = CStr(FontDialog1.Color.ToArgb().ToString())
+            MainStartup.Menus.AnnoFont = converter.ConvertToString(FontDialog1.Font)
+            MainStartup.Menus.AnnoColor = FontDialog1.Color.ToArgb().ToString()
             For Each annotation As Annotation In Chart1.Annotations
                 ' Apply same Font to all annotations Globally
                 annotation.Font = FontDialog1.Font
