@@ -41,7 +41,7 @@ Public Class GetD4T
 
         ComPort.IsConnected() 'Added to make sure we are connected before we read the register
         ' The value in register 6730 picks the temperature label used for every channel below.
-        ComPort.ReadHoldingRegisters(0, 1, 6730, 1, CInt(MainStartup.UpdateRate0)) 'read the register..
+        ComPort.ReadHoldingRegisters(0, 1, 6730, 1, MainStartup.UpdateRate0) 'read the register..
         ComPort.UpdateOnce(0)
 
 
@@ -67,7 +67,7 @@ Public Class GetD4T
             If A > 11 And A < 16 Then D4TAddress = 28914 + ((A - 12) * ChannelOffset)
             If A > 15 And A < 20 Then D4TAddress = 29354 + ((A - 16) * ChannelOffset)
             If A > 19 And A < 24 Then D4TAddress = 29794 + ((A - 20) * ChannelOffset)
-            ComPort.ReadHoldingRegisters(0, 1, D4TAddress, 1, CInt(MainStartup.UpdateRate0)) 'read the D4T unit address
+            ComPort.ReadHoldingRegisters(0, 1, D4TAddress, 1, MainStartup.UpdateRate0) 'read the D4T unit address
             ComPort.UpdateOnce(0)
             'Wait for the communication to complete.
             WaitFor.F4CommOK(ComPort)

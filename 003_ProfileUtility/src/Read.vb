@@ -22,7 +22,7 @@ Public Class Read
             End If
 
 
-            ComPort.ReadHoldingRegisters(0, CInt(SetupInfoTemp.NetworkAddr), ControlMain.UnitsAddr, 1, CInt(MainStartup.UpdateRate0))
+            ComPort.ReadHoldingRegisters(0, CInt(SetupInfoTemp.NetworkAddr), ControlMain.UnitsAddr, 1, MainStartup.UpdateRate0)
             ComPort.UpdateOnce(0)
             ControlMain.CommError = False
             X = 0
@@ -73,7 +73,7 @@ Public Class Read
                 If ControlMain.Units0 = 30 Then
 
 
-                    ComPort.PresetSingleRegister(0, CInt(SetupInfoTemp.NetworkAddr), ControlMain.ModbusUnitsAddr, CInt(MainStartup.UpdateRate0))
+                    ComPort.PresetSingleRegister(0, CInt(SetupInfoTemp.NetworkAddr), ControlMain.ModbusUnitsAddr, MainStartup.UpdateRate0)
                     ComPort.Register(0, 0) = 30
                     ComPort.UpdateOnce(0)
 
@@ -105,7 +105,7 @@ Public Class Read
 
             ElseIf ControlMain.Units0 = 15 Then
 
-                ComPort.PresetSingleRegister(0, CInt(SetupInfoTemp.NetworkAddr), ControlMain.ModbusUnitsAddr, CInt(MainStartup.UpdateRate0))
+                ComPort.PresetSingleRegister(0, CInt(SetupInfoTemp.NetworkAddr), ControlMain.ModbusUnitsAddr, MainStartup.UpdateRate0)
                 ComPort.Register(0, 0) = 15
                 ComPort.UpdateOnce(0)
 
