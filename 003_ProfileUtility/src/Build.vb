@@ -378,7 +378,7 @@ Public Class Build
         Dim success As Boolean = False
         Dim database As Database = Nothing
         ' Every new header starts with the date and time columns (a second log in the same run
-        ' starts anew), and the whole result is written back to HeaderRow at 471.
+        ' starts anew), and the whole result is written back to ControlMain.HeaderRow.
         Dim builder = New StringBuilder("Date,Time", 1024)
         Databases.TryGetValue(ControlMain.Name, database)
 
@@ -619,10 +619,10 @@ Public Class Build
                         If i < 2 Then
                             headerDates(i) = headerDates(i).Replace("MDY", dateFmt)
                         End If
-                        ' After the Clear at 475 the table has no rows, so each name is added to
+                        ' After the Clear above the table has no rows, so each name is added to
                         ' both tables (StoreDataTable, the viewer's grid, under the header's own
                         ' name, as a loaded file shows it). Two headers that clean up to the same name make Columns.Add
-                        ' throw, and the exception is reported by the Catch at 509 with success
+                        ' throw, and the exception is reported by the Catch below with success
                         ' left False.
                         If ControlMain.SQLDataTable.Rows.Count = 0 Then
                             ControlMain.SQLDataTable.Columns.Add(headerDates(i), GetType(String))
