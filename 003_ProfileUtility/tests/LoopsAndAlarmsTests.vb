@@ -241,7 +241,7 @@ Public Class LoopsAndAlarmsTests
             Dim Messages = MainMenuTests.Answering(Sub() Call New Main1 With {.Name = "ControlMain1"}.PIDSetsMenuItem.PerformClick())
             Assert.Equal(14.0, MainStartup.ControlMain1.F4TPidSets1(0))
             Assert.Equal(24.0, MainStartup.ControlMain1.F4TPidSets2(0))
-            ' The hidden legacy-F4 boxes are empty; they no longer stop the close.
+            ' The hidden legacy-F4 boxes are empty; they do not stop the close.
             Messages = MainMenuTests.Answering(Sub() Sets.ReturnBtn.PerformClick())
             Assert.Empty(Messages)
             Assert.False(Sets.Visible)
