@@ -36,7 +36,7 @@ Public Class Alarm1
     Dim ReportSettingsTemp As ReportMgr
     Dim rs As New Resize
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles ReturnBtn.Click
+    Private Sub ReturnBtn_Click(sender As Object, e As EventArgs) Handles ReturnBtn.Click
         Close()
     End Sub
 
@@ -118,7 +118,7 @@ Public Class Alarm1
     ''' register 302 scaled by F4AlarmDivisor1 for below 4 and not 0, and the float pair at 1882
     ''' otherwise.
     ''' </summary>
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles LowAlarm1.Click
+    Private Sub LowAlarm1_Click(sender As Object, e As EventArgs) Handles LowAlarm1.Click
         Dim ErrorFlag As Boolean
         Dim AdjustValue As Single
 
@@ -273,7 +273,7 @@ Public Class Alarm1
     ''' Low setpoint of alarm 2. It uses 1436, the short register 321 scaled by F4AlarmDivisor2, or
     ''' the float pair at 1942.
     ''' </summary>
-    Private Sub Button2_Click_1(sender As Object, e As EventArgs) Handles LowAlarm2.Click
+    Private Sub LowAlarm2_Click(sender As Object, e As EventArgs) Handles LowAlarm2.Click
         Dim ErrorFlag As Boolean
         Dim AdjustValue As Single
 
@@ -388,7 +388,7 @@ Public Class Alarm1
     ''' Low setpoint of alarm 3. It uses the float pair at 1536 for F4ChannelNumber 0 or at 2002
     ''' otherwise. There is no short-register branch, and Load hides this group for that layout.
     ''' </summary>
-    Private Sub AlarmLow3_Click(sender As Object, e As EventArgs) Handles LowAlarm3.Click
+    Private Sub LowAlarm3_Click(sender As Object, e As EventArgs) Handles LowAlarm3.Click
         Dim ErrorFlag As Boolean
         Dim AdjustValue As Single
 
@@ -503,7 +503,7 @@ Public Class Alarm1
     ''' High setpoint of alarm 1. It uses the float pair at 1334, the short register 303 scaled by
     ''' F4AlarmDivisor1, or the float pair at 1880 plus RuiOffset.
     ''' </summary>
-    Private Sub Button2_Click_2(sender As Object, e As EventArgs) Handles HighAlarm1.Click
+    Private Sub HighAlarm1_Click(sender As Object, e As EventArgs) Handles HighAlarm1.Click
         Dim ErrorFlag As Boolean
         Dim AdjustValue As Single
 
@@ -624,7 +624,7 @@ Public Class Alarm1
     ''' High setpoint of alarm 2. It uses 1434, the short register 322 scaled by F4AlarmDivisor2, or
     ''' 1940 plus RuiOffset.
     ''' </summary>
-    Private Sub Button2_Click_3(sender As Object, e As EventArgs) Handles HighAlarm2.Click
+    Private Sub HighAlarm2_Click(sender As Object, e As EventArgs) Handles HighAlarm2.Click
         Dim ErrorFlag As Boolean
         Dim AdjustValue As Single
 
@@ -851,7 +851,7 @@ Public Class Alarm1
     ''' <summary>
     ''' Sends the reset command for alarm 4, after a fresh login when ReAuthenticationCkBx is set.
     ''' </summary>
-    Private Sub Button2_Click_4(sender As Object, e As EventArgs) Handles ResetAlarm4.Click
+    Private Sub ResetAlarm4_Click(sender As Object, e As EventArgs) Handles ResetAlarm4.Click
 
         SelectForm.Used(Me.Text, ControlMain, ComPort, SetupInfoTemp, Control, Me, Alarm22, FileName, Me.Tune, Me.DataLogSetup, Me.Limit, Me.ViewData, Me.Profile1, Me.SetupEdit, Me.F4SetupEdit, Me.SoftAlarms, Me.ProfileEditor, Me.SetupGraph, Me.PMSetupEdit, DataLogSettingsTemp, Me.Variables, Me.Analog, Me.Database, ReportSettingsTemp, Me.Tolerance, Me.PidSets)
         If MainStartup.Menus.ReAuthenticationCkBx = True Then Login1.ShowDialog()
