@@ -37,7 +37,7 @@ Public Class Alarm2
     Private ReportSettingsTemp As ReportMgr
     Dim rs As New Resize
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles ReturnBtn.Click
+    Private Sub ReturnBtn_Click(sender As Object, e As EventArgs) Handles ReturnBtn.Click
         Me.Close()
     End Sub
 
@@ -113,7 +113,7 @@ Public Class Alarm2
     ''' Despite its name, this handler is wired to HighAlarm5. It writes the high setpoint of alarm
     ''' 5 as a 32-bit float to registers 1734 and 1735.
     ''' </summary>
-    Private Sub HighAlarm1_Click(sender As Object, e As EventArgs) Handles HighAlarm5.Click
+    Private Sub HighAlarm5_Click(sender As Object, e As EventArgs) Handles HighAlarm5.Click
         SelectForm.Used(Me.Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Me, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp,
                           Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
         Dim SetpointFloat As Single
@@ -159,7 +159,7 @@ Public Class Alarm2
     ''' Wired to ResetAlarm5. It writes the same value, 129, to register 1752, which is also what
     ''' the other resets write to their own registers.
     ''' </summary>
-    Private Sub ResetAlarm1_Click(sender As Object, e As EventArgs) Handles ResetAlarm5.Click
+    Private Sub ResetAlarm5_Click(sender As Object, e As EventArgs) Handles ResetAlarm5.Click
         SelectForm.Used(Me.Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Me, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp,
                           Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
         ' The login box is shown only when re-authentication is enabled.
@@ -189,7 +189,7 @@ Public Class Alarm2
     ''' Wired to LowAlarm5. It writes the low setpoint of alarm 5 as a float to registers 1736 and
     ''' 1737.
     ''' </summary>
-    Private Sub LowAlarm1_Click(sender As Object, e As EventArgs) Handles LowAlarm5.Click
+    Private Sub LowAlarm5_Click(sender As Object, e As EventArgs) Handles LowAlarm5.Click
         SelectForm.Used(Me.Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Me, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp,
                           Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
         Dim SetpointFloat As Single
