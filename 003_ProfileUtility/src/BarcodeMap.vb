@@ -219,7 +219,7 @@ Public Class BarcodeMap
     ''' <summary>
     ''' The cell is cleared before RemoveAt because removing the item changes SelectedIndex.
     ''' </summary>
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles DeleteBtn.Click
+    Private Sub DeleteBtn_Click(sender As Object, e As EventArgs) Handles DeleteBtn.Click
 
         If ProductLstBx.SelectedIndex <> -1 Then
 
