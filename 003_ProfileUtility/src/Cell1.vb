@@ -440,7 +440,7 @@ Public Class Cell1
         Me.Visible = False
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles AlarmButton.Click
+    Private Sub AlarmButton_Click(sender As Object, e As EventArgs) Handles AlarmButton.Click
         If AlarmButton.Text = "Text Alarm ON" Then
             AlarmButton.ForeColor = Color.Black
             AlarmButton.BackColor = Color.LightGray
@@ -467,7 +467,7 @@ Public Class Cell1
         End If
     End Sub
 
-    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles ProfileButton.Click
+    Private Sub ProfileButton_Click(sender As Object, e As EventArgs) Handles ProfileButton.Click
         If ProfileButton.Text = "Text Profile End ON" Then
             ProfileButton.ForeColor = Color.Black
             ProfileButton.BackColor = Color.LightGray
