@@ -11,7 +11,7 @@ Imports System.Data.SqlClient
 
 Partial Public Class Control1
     Inherits System.Windows.Forms.Form
-    Private Async Sub Auto1_Click(sender As Object, e As EventArgs) Handles Auto1Btn.Click
+    Private Async Sub Auto1Btn_Click(sender As Object, e As EventArgs) Handles Auto1Btn.Click
 
         Try
 
@@ -169,7 +169,7 @@ Partial Public Class Control1
 
     End Sub
 
-    Private Async Sub Off1_Click(sender As Object, e As EventArgs) Handles Off1Btn.Click
+    Private Async Sub Off1Btn_Click(sender As Object, e As EventArgs) Handles Off1Btn.Click
 
         Try
 
@@ -182,7 +182,7 @@ Partial Public Class Control1
                 Login1.ShowDialog()
             End If
 
-            ' As in Auto1_Click, And binds tighter than Or, so with re-authentication off the
+            ' As in Auto1Btn_Click, And binds tighter than Or, so with re-authentication off the
             ' change always goes ahead.
             If Login1.DialogResult = Windows.Forms.DialogResult.OK And MainStartup.LoginFlag = True Or MainStartup.Menus.ReAuthenticationCkBx = False Then
                 TempControlMode = Cmode1Label.Text
@@ -201,7 +201,7 @@ Partial Public Class Control1
                         ControlMain.CommError = True
                     End If
                 End While
-                ' As in Auto1_Click, a CommError flag set before the loop is cleared here, because
+                ' As in Auto1Btn_Click, a CommError flag set before the loop is cleared here, because
                 ' CommTimer stays 0.
                 If CommTimer < MainStartup.TimeoutCount Then ControlMain.CommError = False
 

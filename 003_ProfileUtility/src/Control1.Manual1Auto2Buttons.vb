@@ -20,7 +20,7 @@ Partial Public Class Control1
     ''' Handles Manual1Btn: puts loop 1 into manual. Setpoint fields switch before any write, so
     ''' they change even if the controller never accepts the mode.
     ''' </summary>
-    Private Async Sub Button2_Click(sender As Object, e As EventArgs) Handles Manual1Btn.Click
+    Private Async Sub Manual1Btn_Click(sender As Object, e As EventArgs) Handles Manual1Btn.Click
         Try
 
             SelectForm.Used(Me.Text, ControlMain, ComPort, SetupInfoTemp, Me, Alarm11, Alarm22, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
@@ -171,7 +171,7 @@ Partial Public Class Control1
         End Try
     End Sub
     'Control Mode 2
-    Private Async Sub Auto2_Click(sender As Object, e As EventArgs) Handles Auto2Btn.Click
+    Private Async Sub Auto2Btn_Click(sender As Object, e As EventArgs) Handles Auto2Btn.Click
         Try
 
             SelectForm.Used(Me.Text, ControlMain, ComPort, SetupInfoTemp, Me, Alarm11, Alarm22, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)

@@ -10,7 +10,7 @@ Partial Public Class Control1
     ''' reads the active mode back. It then updates the label, chart axis and audit, and publishes
     ''' "Man" over MQTT.
     ''' </summary>
-    Private Async Sub Manual2_Click(sender As Object, e As EventArgs) Handles Manual2Btn.Click
+    Private Async Sub Manual2Btn_Click(sender As Object, e As EventArgs) Handles Manual2Btn.Click
         Dim Pmessage As String
         Try
             Pmessage = Me.Text    'save caption for restore later
@@ -160,10 +160,10 @@ Partial Public Class Control1
     End Sub
 
     ''' <summary>
-    ''' Switches loop 2 off by writing 62 to the mode register. Unlike Manual2_Click, there is no
+    ''' Switches loop 2 off by writing 62 to the mode register. Unlike Manual2Btn_Click, there is no
     ''' F4ChannelNumber check, so it always uses Mode2Addr plus RuiOffset.
     ''' </summary>
-    Private Async Sub Off2_Click(sender As Object, e As EventArgs) Handles Off2Btn.Click
+    Private Async Sub Off2Btn_Click(sender As Object, e As EventArgs) Handles Off2Btn.Click
         Dim Pmessage As String
         Try
             Pmessage = Me.Text    'save caption for restore later

@@ -89,7 +89,7 @@ Partial Public Class Control1
 #End Region
 
 
-    Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles RampRateBtn1.Click
+    Private Sub RampRateBtn1_Click(sender As Object, e As EventArgs) Handles RampRateBtn1.Click
         Try
             ' This call runs before the login prompt, so it happens even when the login is
             ' refused.

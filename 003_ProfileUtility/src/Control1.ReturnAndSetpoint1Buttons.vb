@@ -1,13 +1,13 @@
 Partial Public Class Control1
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles ReturnBtn.Click
+    Private Sub ReturnBtn_Click(sender As Object, e As EventArgs) Handles ReturnBtn.Click
         ' The form is hidden rather than closed, so its fields and labels are kept for the next
         ' time it is shown.
         Me.Hide()
     End Sub
 
-    Private Sub SPButton1_Click(sender As Object, e As EventArgs) Handles SPBtn1.Click
+    Private Sub SPBtn1_Click(sender As Object, e As EventArgs) Handles SPBtn1.Click
         ' Any exception ends the change with a message. The Catch disposes the dialogs, and no
         ' audit entry is made.
         Try

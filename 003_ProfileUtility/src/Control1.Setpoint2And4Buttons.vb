@@ -10,7 +10,7 @@ Imports System.Runtime.InteropServices
 Partial Public Class Control1
     Inherits System.Windows.Forms.Form
 
-    Private Sub SPButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SPBtn2.Click
+    Private Sub SPBtn2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SPBtn2.Click
         ' Any exception ends the handler with a message. A write already sent stays in the
         ' controller, and no audit record is made.
         Try

@@ -165,7 +165,7 @@ Public Class ExternalsTests
         MainStartup.SetupInfo1.F4tNumber = 1
         Try
             Dim Window As New Control1 With {.Text = "Static Setpoint 1"}
-            GetType(Control1).GetMethod("Auto1_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+            GetType(Control1).GetMethod("Auto1Btn_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
             Assert.True(Pump(Function() Received.Contains("F4T/C1/CMode1=Auto"), 10))
             ' The broker forwards the message before it acknowledges it: let the click's publish finish before the disconnect.
             Pump(Function() False, 1)

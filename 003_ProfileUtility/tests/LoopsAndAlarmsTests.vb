@@ -345,7 +345,7 @@ Public Class LoopsAndAlarmsTests
         WriteFloats(Port, Address, 150)
         Dim Window As New Control1 With {.Text = "Static Setpoint 1"}
         Window.Cmode1Label.Text = "Auto"
-        Dim Click = GetType(Control1).GetMethod("SPButton1_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim Click = GetType(Control1).GetMethod("SPBtn1_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Try
             ' Only the point key: no number was entered, so nothing is written.
             AnswerKeypad(".")
@@ -439,7 +439,7 @@ Public Class LoopsAndAlarmsTests
         Window.ClosedLoopSP2.Text = "150.0"
         Try
             AnswerKeypad("40")
-            GetType(Control1).GetMethod("SPButton2_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+            GetType(Control1).GetMethod("SPBtn2_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
             Assert.Equal("40.0 %", Window.PowerSP2.Text)
             Assert.Equal("150.0", Window.ClosedLoopSP2.Text)
         Finally
