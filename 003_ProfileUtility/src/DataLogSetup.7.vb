@@ -89,7 +89,7 @@ Partial Public Class DataLogSetup
     ''' <summary>
     ''' Runs on both check and uncheck, and clears the report PDF option either way.
     ''' </summary>
-    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles PDFProfCkBx.CheckedChanged   'save PDF
+    Private Sub PDFProfCkBx_CheckedChanged(sender As Object, e As EventArgs) Handles PDFProfCkBx.CheckedChanged   'save PDF
         If PDFProfCkBx.Checked = True Then
             If ReportSettingsTemp.ReportCkBx = True Then
                 MessageBox.Show("Auto Save PDF will replace the Auto Report Save PDF function")
@@ -120,7 +120,7 @@ Partial Public Class DataLogSetup
     ''' With no saved folder the default ProcessView\Graphs folder is shown; cancelling leaves
     ''' GraphFolderPath unset.
     ''' </summary>
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles PDFSaveBtn.Click
+    Private Sub PDFSaveBtn_Click(sender As Object, e As EventArgs) Handles PDFSaveBtn.Click
         If IsLoaded = True Then
             Dim _pdfFolder As String
             Dim applicationFolderPath = Path.Combine(Environment.GetFolderPath(System.Environment.SpecialFolder.CommonApplicationData), "ProcessView\Graphs")
