@@ -100,7 +100,7 @@ Public Class Database
             MessageBox.Show("Database Connection Error! " & ex.Message)
         End Try
     End Sub
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles LoginBtn.Click ' connect to the server
+    Private Sub LoginBtn_Click(sender As Object, e As EventArgs) Handles LoginBtn.Click ' connect to the server
         Try ' Test connect to the command DB
             Dim csb1 As String
             If DataNameTxBx.Text <> "" Then ' test for blank database name which will assign insert into Master Db
@@ -554,7 +554,7 @@ Public Class Database
             SetupInfoTemp.DatabaseName = DataNameTxBx.Text
         End If
     End Sub
-    Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles ReturnBtn.Click
+    Private Sub ReturnBtn_Click(sender As Object, e As EventArgs) Handles ReturnBtn.Click
         Try
             SetupInfoTemp.SQLServerFile = DBFileLocationTxBx.Text
             SetupInfoTemp.DBFormat = DatabaseTypeCmBx.SelectedIndex
