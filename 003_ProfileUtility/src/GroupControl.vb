@@ -97,7 +97,7 @@ Public Class GroupControl
         Me.Close()
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles AddBtn.Click
+    Private Sub AddBtn_Click(sender As Object, e As EventArgs) Handles AddBtn.Click
         ' SelectedIndex is -1 when nothing is selected.
         If ControllerLstBx.SelectedIndex <> -1 Then
             ' Duplicates are not rejected, and nothing limits the list to 25. SaveGroupList keeps
@@ -109,7 +109,7 @@ Public Class GroupControl
         End If
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles RemoveBtn.Click
+    Private Sub RemoveBtn_Click(sender As Object, e As EventArgs) Handles RemoveBtn.Click
         If GroupLstBx.SelectedIndex <> -1 Then
             Dim RemovedIndex As Integer = GroupLstBx.SelectedIndex
             GroupLstBx.Items.RemoveAt(RemovedIndex)
