@@ -46,7 +46,7 @@ Partial Public Class MCT4Setup
         Return flag1
     End Function
 
-    Private Sub Out1Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutButton1.Click
+    Private Sub OutButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutButton1.Click
 
         ' Any text other than "Used" becomes "Used", so each click toggles between the two states.
         If OutButton1.Text = "Used" Then

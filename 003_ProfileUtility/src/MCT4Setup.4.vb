@@ -3,7 +3,7 @@ Imports System.IO
 Partial Public Class MCT4Setup
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button1_Click_3(sender As Object, e As EventArgs) Handles ExitButton.Click
+    Private Sub ExitButton_Click(sender As Object, e As EventArgs) Handles ExitButton.Click
         Dim Text As String = ""
         Dim F4TNumber5 As Short = MainStartup.DataGridView1.RowCount
         Dim F4TNumber6 As Short = MainStartup.DataGridView1.RowCount + 1

@@ -411,7 +411,7 @@ Partial Public Class MCT4Setup
     ''' This runs on every AlarmTab selection change, but only index 1 does any work. Each visit to
     ''' that tab rereads the three unit registers.
     ''' </summary>
-    Private Sub SetupTab_Selected(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlEventArgs) Handles AlarmTab.Selected
+    Private Sub AlarmTab_Selected(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlEventArgs) Handles AlarmTab.Selected
         Dim Count As Integer = 0
         Dim CurTab As TabPage = AlarmTab.SelectedTab
         Dim Units As Integer = 0
