@@ -9,7 +9,7 @@ Partial Public Class Main1
    ''' Runs on a click of BatchMapMenuItem, whatever this handler's own name says. It opens the
    ''' mapping window that belongs to this panel's station.
    ''' </summary>
-   Private Sub MapProductIDToProfileSetupMenuItem_Click(sender As Object, e As EventArgs) Handles BatchMapMenuItem.Click
+   Private Sub BatchMapMenuItem_Click(sender As Object, e As EventArgs) Handles BatchMapMenuItem.Click
       ' The station is chosen only by this control's Name. Only "ControlMain1" through
       ' "ControlMain50" match, and there is no Case Else, so a panel with any other name gets no
       ' window and no error. Renaming the panel instance breaks this link without any warning.

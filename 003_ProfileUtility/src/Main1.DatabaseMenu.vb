@@ -7,7 +7,7 @@ Partial Public Class Main1
     ''' Opens the setup window that belongs to this panel. The handler is attached through the
     ''' Handles clause on DatabaseMenuItem, not through its own method name.
     ''' </summary>
-    Private Sub DatabaseSetupMenuItem_Click(sender As Object, e As EventArgs) Handles DatabaseMenuItem.Click
+    Private Sub DatabaseMenuItem_Click(sender As Object, e As EventArgs) Handles DatabaseMenuItem.Click
         ' The panel is identified only by its Name, which is compared as a whole string against
         ' "ControlMain1" to "ControlMain50". With no Case Else, a panel whose Name is changed or
         ' falls outside this range gets no window and no error when the menu item is clicked.

@@ -29,7 +29,7 @@ Partial Class Main1
     ''' This handler runs on GraphPDFMenuItem.Click. It does not read sender or e, so the result is
     ''' the same however the click is raised.
     ''' </summary>
-    Private Sub StoreGraphAsPDFFileMenuItem_Click(sender As Object, e As EventArgs) Handles GraphPDFMenuItem.Click
+    Private Sub GraphPDFMenuItem_Click(sender As Object, e As EventArgs) Handles GraphPDFMenuItem.Click
         ' Which window opens depends only on this control's Name, not on Batch. Each panel must be
         ' named exactly ControlMain1 to ControlMain50. Any other name matches no Case, so the
         ' click does nothing and raises no error.

@@ -8,7 +8,7 @@ Partial Public Class Main1
     ''' Name set on this panel decides which limit window opens, so renaming the panel breaks the
     ''' mapping.
     ''' </summary>
-    Private Sub OverTemperatureLimitMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles LimitMenuItem.Click
+    Private Sub LimitMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles LimitMenuItem.Click
         ' Any exception from setting a title or showing a window is caught and its message is
         ' shown to the user.
         Try

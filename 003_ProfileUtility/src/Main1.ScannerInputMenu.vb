@@ -13,7 +13,7 @@ Partial Public Class Main1
     ''' Runs when BatchInputMenuItem is clicked. It opens the scanner/user input window that belongs
     ''' to this panel, and each panel has its own window.
     ''' </summary>
-    Private Sub ScannerInputMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BatchInputMenuItem.Click
+    Private Sub BatchInputMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BatchInputMenuItem.Click
 
         ' The panel is identified only by its Name, so renaming an instance breaks its link to its
         ' input window. A Name outside ControlMain1 to ControlMain50 matches no case and the click

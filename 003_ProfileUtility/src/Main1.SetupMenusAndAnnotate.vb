@@ -3,7 +3,7 @@ Imports System.Windows.Forms.DataVisualization.Charting
 Partial Public Class Main1
     Inherits System.Windows.Forms.UserControl
 
-    Private Sub ScannerSetupMenuItem_Click(ByVal sender As System.Object,
+    Private Sub BatchSetupMenuItem_Click(ByVal sender As System.Object,
                                         ByVal e As System.EventArgs) _
        Handles BatchSetupMenuItem.Click
         ' The window opened depends on this control's Name, which must be "ControlMain1" to
@@ -125,7 +125,7 @@ Partial Public Class Main1
 
     End Sub
 
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles AnnotateBtn.Click
+    Private Sub AnnotateBtn_Click(sender As System.Object, e As System.EventArgs) Handles AnnotateBtn.Click
         Dim Plotted As Boolean = False
         ' Only the first enabled series with more than 10 points counts, and Exit For below adds
         ' one note per click however many series qualify.

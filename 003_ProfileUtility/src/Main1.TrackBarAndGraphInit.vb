@@ -375,7 +375,7 @@ Partial Public Class Main1
         Return Math.Sqrt(sum / (data.Length - 1))
     End Function
 
-    Private Sub ToleranceBandMonitoringToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ToleranceMenuItem.Click
+    Private Sub ToleranceMenuItem_Click(sender As Object, e As EventArgs) Handles ToleranceMenuItem.Click
         ' The control's Name picks which tolerance window opens. A name outside ControlMain1 to
         ' ControlMain20 opens nothing.
         Select Case Me.Name

@@ -372,7 +372,7 @@ Partial Public Class Main1
         End If
     End Function
 
-    Private Sub Button1_Click_2(sender As Object, e As EventArgs) Handles ClearTrendBtn.Click
+    Private Sub ClearTrendBtn_Click(sender As Object, e As EventArgs) Handles ClearTrendBtn.Click
         SelectForm.Used(Name, Me, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, Filename, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor,
                         SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
         ' Any answer but Yes returns before the track bar or any series is touched.
