@@ -517,7 +517,7 @@ Partial Public Class MainStartup
     ''' Opens the F4 setup window unless RemoveFlag is set. This handler does not clear RemoveFlag,
     ''' so once it is set every later attempt shows the restart message instead.
     ''' </summary>
-    Private Sub AddNewLegacyF4OnlineToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AddNewF4MenuItem.Click
+    Private Sub AddNewF4MenuItem_Click(sender As Object, e As EventArgs) Handles AddNewF4MenuItem.Click
         If RemoveFlag = False Then
             F4Setup.Show()
         Else

@@ -13,7 +13,7 @@ Partial Public Class MainStartup
     ''' It then removes its tab and files and clears its grid row. When no controller is left, it
     ''' deletes the saved network settings and returns the menus to their first-run state.
     ''' </summary>
-    Private Sub RemoveSelectedF4TFromNetworkToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RemoveF4TMenuItem.Click
+    Private Sub RemoveF4TMenuItem_Click(sender As Object, e As EventArgs) Handles RemoveF4TMenuItem.Click
         ' The Catch is empty, so an exception at any step ends the handler with no message. Steps
         ' already done stay done, such as stopped timers or a closed connection, and the steps
         ' after it never run.
