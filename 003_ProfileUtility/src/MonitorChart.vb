@@ -144,7 +144,7 @@ Public Class MonitorChart
     Private Sub GraphSetupMenuItem_Click(sender As Object, e As EventArgs) Handles GraphSetupMenuItem.Click
         SetupMonitorGraph.Show()
     End Sub
-    Private Sub MonitorValuesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MonitorValuesMenuItem.Click
+    Private Sub MonitorValuesMenuItem_Click(sender As Object, e As EventArgs) Handles MonitorValuesMenuItem.Click
         If MainStartup.Menus.MonitorDevice <> 0 Then
             MonitorValues.Show()
         Else
@@ -1928,7 +1928,7 @@ Public Class MonitorChart
     ''' dialog carry over into printing. After OK, the chart shows a print preview rather than
     ''' printing directly.
     ''' </summary>
-    Private Sub PrintGraphToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PrintGraphMenuItem.Click
+    Private Sub PrintGraphMenuItem_Click(sender As Object, e As EventArgs) Handles PrintGraphMenuItem.Click
         Me.Chart1.Printing.PrintDocument = Me.PrintDocument1
         Me.PrintDialog1.Document = Me.PrintDocument1
         Me.PrintDialog1.PrinterSettings = Me.PrintDocument1.PrinterSettings
