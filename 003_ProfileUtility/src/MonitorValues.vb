@@ -385,7 +385,7 @@ Public Class MonitorValues
     End Sub
 
     'This is used when the monitor state is off.
-    Private Sub MonitorValueLbl16_TextChanged(sender As Object, e As EventArgs) Handles ValueLbl44.TextChanged
+    Private Sub ValueLbl44_TextChanged(sender As Object, e As EventArgs) Handles ValueLbl44.TextChanged
         ' Runs only while MonitorTypeFlag is set and the sensor 16 value reads something other
         ' than "0.0". The flag is cleared first, so the block runs once until the flag is set
         ' again elsewhere. This handler shares the flag with the sensor 8 handler, so whichever
@@ -404,7 +404,7 @@ Public Class MonitorValues
         End If
     End Sub
 
-    Private Sub MonitorValueLbl8_TextChanged(sender As Object, e As EventArgs) Handles ValueLbl24.TextChanged
+    Private Sub ValueLbl24_TextChanged(sender As Object, e As EventArgs) Handles ValueLbl24.TextChanged
         ' Same as the sensor 16 handler, triggered by the sensor 8 value (ValueLbl24). It clears
         ' the same shared flag.
         If MainStartup.MonitorTypeFlag = True And ValueLbl24.Text <> "0.0" Then
