@@ -52,7 +52,7 @@ Public Class MqttSetup
     ''' Copies the fields into Menus, saves the XML and starts the client when enabled. The form
     ''' closes even if any step throws, because Close is outside the Try.
     ''' </summary>
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles ReturnBtn.Click
+    Private Sub ReturnBtn_Click(sender As Object, e As EventArgs) Handles ReturnBtn.Click
         Try
             folderPath = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
             fullPath = Path.Combine(folderPath, Filename2)
@@ -110,7 +110,7 @@ Public Class MqttSetup
         MainStartup.Menus.ServerPort = PortTxBx.Text
     End Sub
 
-    Private Async Sub Button1_Click_2(sender As Object, e As EventArgs) Handles DisconnectBtn.Click
+    Private Async Sub DisconnectBtn_Click(sender As Object, e As EventArgs) Handles DisconnectBtn.Click
         Try
             If MainStartup.mqClient.IsConnected Then
                 Dim result = MessageBox.Show("The ProcessView Client is currently connected to the server, are you sure you want to disconnect?", "caption", MessageBoxButtons.YesNoCancel)
@@ -143,7 +143,7 @@ Public Class MqttSetup
 
     End Sub
 
-    Private Async Sub Button1_Click_1(sender As Object, e As EventArgs) Handles TestBtn.Click
+    Private Async Sub TestBtn_Click(sender As Object, e As EventArgs) Handles TestBtn.Click
         Try
             MainStartup.mmqt_start()
             If MainStartup.mqClient Is Nothing Then
