@@ -6,7 +6,7 @@ Partial Public Class PidSets
     ''' to 4 map to PidSet3A1/3B1 through PidSet3A5/3B5. Any other index, including -1 when nothing
     ''' is selected, matches no case and leaves every text box as it was.
     ''' </summary>
-    Private Sub CascadeCmBx_SelectedIndexChanged(sender As Object, e As EventArgs) Handles PidSetCmBx3.SelectedIndexChanged
+    Private Sub PidSetCmBx3_SelectedIndexChanged(sender As Object, e As EventArgs) Handles PidSetCmBx3.SelectedIndexChanged
         Dim SelectedPidSet As Integer
         SelectedPidSet = PidSetCmBx3.SelectedIndex
         ' PIDUnits is read when the selection changes, so the integral and derivative entries
