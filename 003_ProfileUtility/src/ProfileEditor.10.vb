@@ -5,7 +5,7 @@ Partial Public Class ProfileEditor
 
 #End Region
 
-    Private Sub AutoDayCmboBx_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AutoDayTxBx.TextChanged
+    Private Sub AutoDayTxBx_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AutoDayTxBx.TextChanged
         If IsLoaded Then
             SelectForm.Used(Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, Me, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
             Try
@@ -65,7 +65,7 @@ Partial Public Class ProfileEditor
         End If
     End Sub
 
-    Private Sub Button1_Click_3(ByVal sender As Object, ByVal e As System.EventArgs) Handles CalendarStartBtn.Click
+    Private Sub CalendarStartBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CalendarStartBtn.Click
         Dim ProfileNumber As Integer
         If IsLoaded Then
             Try

@@ -111,7 +111,7 @@ Partial Public Class ProfileEditor
             End If
         End If
     End Sub
-    Private Sub Button1_Click_4(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddProfileBtn.Click
+    Private Sub AddProfileBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddProfileBtn.Click
         Try
             If IsLoaded = True Then
                 If ProfileLstBx.SelectedIndex <> -1 Then

@@ -16,7 +16,7 @@ Imports MQTTnet
 Partial Public Class ProfileEditor
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button1_Click_5(ByVal sender As Object, ByVal e As EventArgs) Handles ExcelExportBtn.Click
+    Private Sub ExcelExportBtn_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ExcelExportBtn.Click
         Dim ExcApp As Microsoft.Office.Interop.Excel.Application = Nothing
         Dim ExcWorkBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
         Dim ExcWorkSheet As Microsoft.Office.Interop.Excel.Worksheet = Nothing

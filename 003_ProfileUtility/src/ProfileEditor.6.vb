@@ -12,7 +12,7 @@ Imports ProcessView
 Partial Public Class ProfileEditor
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button2_Click_1(sender As Object, e As EventArgs) Handles SendF4Btn.Click
+    Private Sub SendF4Btn_Click(sender As Object, e As EventArgs) Handles SendF4Btn.Click
         If IsLoaded = True Then
             Try
 

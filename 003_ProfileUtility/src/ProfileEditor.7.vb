@@ -12,7 +12,7 @@ Partial Public Class ProfileEditor
     ''' The button caption decides the action: "Create New Profile" resets the form to a blank
     ''' one-row profile. Any other caption returns to update mode and restores the caption.
     ''' </summary>
-    Private Sub Button1_Click_2(sender As Object, e As EventArgs) Handles CreateProfileBtn.Click
+    Private Sub CreateProfileBtn_Click(sender As Object, e As EventArgs) Handles CreateProfileBtn.Click
         ' The handler does nothing until IsLoaded is set.
         If IsLoaded Then
 

@@ -57,7 +57,7 @@ Partial Public Class ProfileEditor
     ''' select the same profile there. Any exception, including a Nothing ControlMain, is ignored
     ''' and nothing further happens.
     ''' </summary>
-    Private Sub Button2_Click_2(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewProfileBtn.Click
+    Private Sub ViewProfileBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewProfileBtn.Click
         Try
             If IsLoaded Then
                 ' The form name picks one of 50 fixed viewer windows, and the number in the name

@@ -14,7 +14,7 @@ Imports PdfSharp.Drawing
 
 Partial Public Class ProfileEditor
     Inherits System.Windows.Forms.Form
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateProfileBtn.Click
+    Private Sub UpdateProfileBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateProfileBtn.Click
         ' Nothing happens until IsLoaded is True, so control changes made before that never reach
         ' TempProfile or the controller.
         If IsLoaded Then

@@ -19,7 +19,7 @@ Public Class ProfileEditorTests
         Editor.TempProfile = CType(GetType(ProfileEditor).GetMethod("GetProfile", Flags).Invoke(Editor, Nothing), DataTable)
         GetType(ProfileEditor).GetField("IsLoaded", Flags).SetValue(Editor, True)
         Assert.Equal("Create New Profile", Editor.CreateProfileBtn.Text)
-        Click(Editor, "Button1_Click_2")
+        Click(Editor, "CreateProfileBtn_Click")
         Editor.StepTypeCmboBx.SelectedItem = "Soak"
         Editor.SP1TxBx.Text = "80"
         Editor.MinTxBx.Text = "5"
@@ -52,7 +52,7 @@ Public Class ProfileEditorTests
         Dim FileName As String = Path.Combine(Path.GetTempPath(), "ProfileEditorTests-long.xlsx")
         File.Delete(FileName)
         ExternalsTests.AnswerFileDialog(FileName, "Save")
-        Click(Editor, "Button1_Click_5")
+        Click(Editor, "ExcelExportBtn_Click")
 
         Assert.True(File.Exists(FileName))
         Using Book As New ClosedXML.Excel.XLWorkbook(FileName)
