@@ -348,7 +348,7 @@ Public Class ScanSetup
         End If
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles EnableBtn.Click
+    Private Sub EnableBtn_Click(sender As Object, e As EventArgs) Handles EnableBtn.Click
         For i = 1 To BatchGV1.Columns.Count - 1 Step 3
             For Row = 0 To BatchGV1.Rows.Count - 1
                 BatchGV1.Rows(Row).Cells(i).Value = True
