@@ -24,7 +24,7 @@ Partial Public Class Security1
         End If
         MainStartup.Menus.AuditPassword = Decrypt.EncryptText(MainStartup.Menus.AuditPassword)
     End Sub
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles ReturnBtn.Click
+    Private Sub ReturnBtn_Click(sender As Object, e As EventArgs) Handles ReturnBtn.Click
         MainStartup.Menus.UserPINCkBx = PinEnableCkBx.Checked
         MainStartup.Menus.UserTimeCkBx = PWExpireCxBx.Checked
         MainStartup.Menus.UserDays = ExpDaysTxBx.Text
@@ -161,7 +161,7 @@ Partial Public Class Security1
             DaysLbl.Visible = False
         End If
     End Sub
-    Private Sub TabPage1_Click(sender As Object, e As EventArgs) Handles EditUser.Click
+    Private Sub EditUser_Click(sender As Object, e As EventArgs) Handles EditUser.Click
         UsersDataGridView.Rows.Clear()
         For Each dr1 As DataRow In MainStartup.UserTable.Rows
             If Not (User.Decrypt(dr1.Item("UserName").ToString) = "") Then
