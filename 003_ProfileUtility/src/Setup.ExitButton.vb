@@ -14,7 +14,7 @@ Partial Public Class Setup
     ''' Exit button handler. With pending setup data it saves and registers the controller, then
     ''' warns before closing if both profile-linked loops are off.
     ''' </summary>
-    Private Sub Button1_Click_3(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitButton.Click
+    Private Sub ExitButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitButton.Click
 
         Dim NetSetupFile$ = ""
         Dim NewTableIndex As Short

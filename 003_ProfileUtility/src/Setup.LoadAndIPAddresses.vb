@@ -496,7 +496,7 @@ Partial Public Class Setup
     '=================================================================================================
 
 
-    Private Sub Out1Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutButton1.Click
+    Private Sub OutButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutButton1.Click
         ' Any text other than "Used" switches to "Used" on the first click. The same rule applies to
         ' all eight buttons.
         If OutButton1.Text = "Used" Then
