@@ -10,7 +10,7 @@ Partial Public Class SetupEdit
     ''' Exit handler: saves the setup, refreshes the chamber tab and grid row, restarts polling, and
     ''' then closes the form unless the loop warning below is declined.
     ''' </summary>
-    Private Sub Button1_Click_3(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitButton.Click
+    Private Sub ExitButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitButton.Click
         Try
             Dim ChamberIndex As Integer
             Dim FirstFlag As Boolean
@@ -233,7 +233,7 @@ Partial Public Class SetupEdit
     ''' Any text other than "Used", including an empty one, becomes "Used". The other OutButton and
     ''' VarButton handlers follow the same rule.
     ''' </summary>
-    Private Sub Out1Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutButton1.Click
+    Private Sub OutButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutButton1.Click
         If OutButton1.Text = "Used" Then
             OutButton1.Text = "Not Used"
         Else
@@ -302,7 +302,7 @@ Partial Public Class SetupEdit
     ''' Leaves without saving. Changes already made to SetupInfoTemp or ControlMain by the loop
     ''' buttons stay in memory.
     ''' </summary>
-    Private Sub Button1_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelBut.Click
+    Private Sub CancelBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelBut.Click
         Close()
         SaveFD.Dispose()
         OpenFD.Dispose()
