@@ -95,7 +95,7 @@ Partial Public Class SetupGraph
     End Sub
 
     ''' <summary>
-    ''' Like CurrentSPCkBx1 (PenChkBx17_CheckedChanged), for the second current setpoint; stored as
+    ''' Like CurrentSPCkBx1 (CurrentSPCkBx1_CheckedChanged), for the second current setpoint; stored as
     ''' PenCkBx24.
     ''' </summary>
     Private Sub CurrentSPCkBx2_CheckedChanged(sender As Object, e As EventArgs) Handles CurrentSPCkBx2.CheckedChanged

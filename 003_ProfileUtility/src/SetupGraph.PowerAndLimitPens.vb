@@ -192,7 +192,7 @@ Partial Public Class SetupGraph
     ''' <summary>
     ''' This handler serves CurrentSPCkBx1, and its choice is stored as PenCkBx17.
     ''' </summary>
-    Private Sub PenChkBx17_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CurrentSPCkBx1.CheckedChanged
+    Private Sub CurrentSPCkBx1_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CurrentSPCkBx1.CheckedChanged
         If IsLoaded = True Then
             If Me.Text <> "Setup Graph" And Me.Text <> "" Then
                 SelectForm.Used(Me.Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, Me, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)

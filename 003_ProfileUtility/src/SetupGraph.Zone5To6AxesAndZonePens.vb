@@ -119,7 +119,7 @@ Partial Public Class SetupGraph
         End If
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PenChkBx1.CheckedChanged
+    Private Sub PenChkBx1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PenChkBx1.CheckedChanged
         If IsLoaded = True Then
             ' Pen handlers act only when the form title is neither the default "Setup Graph" nor
             ' empty. The axis handlers skip this test.
