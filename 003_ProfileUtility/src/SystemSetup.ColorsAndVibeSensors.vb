@@ -27,7 +27,7 @@ Partial Public Class SystemSetup
     ''' The method name does not match the button. Only the Handles clause binds it to
     ''' InOnColorBtn0, so renaming the method changes nothing.
     ''' </summary>
-    Private Sub Button40_Click(sender As Object, e As EventArgs) Handles InOnColorBtn0.Click
+    Private Sub InOnColorBtn0_Click(sender As Object, e As EventArgs) Handles InOnColorBtn0.Click
         If ColorDialog1.ShowDialog() = DialogResult.OK Then
             InOnColorBtn0.BackColor = ColorDialog1.Color
             Menus.InOnColor0 = ColorToString.Convert(ColorDialog1.Color)
