@@ -87,7 +87,7 @@ Partial Public Class Tune
     ''' Handles CoolPBBtn1. The register address depends on the channel and zone settings, but the
     ''' result always goes to CoolPBLbl1.
     ''' </summary>
-    Private Sub CoolPBBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CoolPBBtn1.Click
+    Private Sub CoolPBBtn1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CoolPBBtn1.Click
         Try
 
             Dim CoolPB1ReadValue As Single

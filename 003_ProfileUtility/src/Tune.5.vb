@@ -302,7 +302,7 @@ Partial Public Class Tune
     ''' Handles DerBtn1. It follows the same write, read-back and audit steps as integral 1, but
     ''' uses DerAddr1 or DerAddr2.
     ''' </summary>
-    Private Sub DirBtn1_Click(sender As Object, e As EventArgs) Handles DerBtn1.Click
+    Private Sub DerBtn1_Click(sender As Object, e As EventArgs) Handles DerBtn1.Click
         Try
             If IsLoaded = True Then
                 Dim temp As Single

@@ -5,7 +5,7 @@ Partial Public Class Tune
     ''' Wired to DerBtn2.Click. Writes Heat Derivative 2 to DerAddr2 plus RuiOffset, reads it back
     ''' into DerLbl2 and logs the change.
     ''' </summary>
-    Private Sub DirBtn2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DerBtn2.Click
+    Private Sub DerBtn2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DerBtn2.Click
         Try
             ' Clicks while IsLoaded is False do nothing.
             If IsLoaded Then

@@ -182,7 +182,7 @@ Partial Public Class Tune
     ''' Writes the outer derivative value and reads it back, following the same steps and address
     ''' rules as the cool proportional band handler.
     ''' </summary>
-    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles OuterDerBtn1.Click
+    Private Sub OuterDerBtn1_Click(sender As Object, e As EventArgs) Handles OuterDerBtn1.Click
         Try
             Dim Temp As Single
             If IsLoaded = True Then

@@ -479,7 +479,7 @@ Public Class LoopsAndAlarmsTests
         Try
             ' Request 0 was last set up for loop 2's heat band; cool band 1 has no address on channel 1.
             WriteFloats(Port, 2902, 30)
-            Assert.Equal(30.0F, TuneEntry(Port, "CoolPBBtn_Click", "5", 2902))
+            Assert.Equal(30.0F, TuneEntry(Port, "CoolPBBtn1_Click", "5", 2902))
         Finally
             Port.CloseConnection()
         End Try
