@@ -241,7 +241,7 @@ Public Class ViewData
     ''' CSV to XML under CommonApplicationData\ProcessView\Signed Data Log Files, and signs that
     ''' XML.
     ''' </summary>
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles SignBtn.Click
+    Private Sub SignBtn_Click(sender As Object, e As EventArgs) Handles SignBtn.Click
 
         'Find the value for note comments in the data grid view and test for end of file comment and if XML signature is complete.
         Dim iDataGridcommentrow = DataViewerDGV.Rows.Count - 1 'set row pos for end of file comment detection
@@ -896,7 +896,7 @@ Public Class ViewData
         DigitalSignature.Show()
     End Sub
 
-    Private Sub Button1_Click_2(sender As Object, e As EventArgs) Handles VerifyBtn.Click
+    Private Sub VerifyBtn_Click(sender As Object, e As EventArgs) Handles VerifyBtn.Click
         Dim filepath As String
 
         OpenDataLogFileDialog.Dispose()
