@@ -268,7 +268,7 @@ Partial Class Analog
             System.IO.Directory.CreateDirectory(SettingsPath)
         End If
 
-        If Not (File1.SaveXML(fullPath, SetupInfoTemp, GetType(SetupInfo))) Then
+        If Not (XmlFileHelper.SaveXML(fullPath, SetupInfoTemp, GetType(SetupInfo))) Then
             MessageBox.Show("Save Error!")
         End If
 
@@ -526,7 +526,7 @@ Partial Class Analog
 
             ' SaveXML reports failure through its return value. Exceptions from anything in this
             ' block are caught below instead.
-            If (File1.SaveXML(fullPath, SetupInfoTemp, GetType(SetupInfo))) Then
+            If (XmlFileHelper.SaveXML(fullPath, SetupInfoTemp, GetType(SetupInfo))) Then
                 MessageBox.Show("Fonts and Locations Saved!")
             Else
                 MessageBox.Show("Save Error!")

@@ -11,7 +11,7 @@ Public Class AuditSetup
             ' The audit password is converted only for the file write; the line after SaveXML
             ' restores it. The FTP password is kept encrypted in memory and is written as it is.
             Menus.AuditPassword = Encrypt.PlainText(Menus.AuditPassword)
-            If Not File1.SaveXML(SaveFilename, Menus, GetType(MenuMgr)) Then
+            If Not XmlFileHelper.SaveXML(SaveFilename, Menus, GetType(MenuMgr)) Then
                 MessageBox.Show("Save XML File Error")
             End If
             Menus.AuditPassword = Decrypt.EncryptText(Menus.AuditPassword)

@@ -520,14 +520,14 @@ Public Class BarcodeMap
             ' Created before the save so the first save on a machine has a folder to write to.
             Directory.CreateDirectory(settingsPath)
         End If
-        If (File1.SaveXML(fullPath, SetupInfoTemp, GetType(SetupInfo))) Then
+        If (XmlFileHelper.SaveXML(fullPath, SetupInfoTemp, GetType(SetupInfo))) Then
             MessageBox.Show("setup saved")
         Else
         End If
         ' The menu settings file is only rewritten when it already exists; it is never created
         ' here.
         If File.Exists(settingsPath & "\SettingsF4TM.XML") Then
-            If (File1.SaveXML(settingsPath & "\SettingsF4TM.XML", MainStartup.Menus, GetType(MenuMgr))) Then
+            If (XmlFileHelper.SaveXML(settingsPath & "\SettingsF4TM.XML", MainStartup.Menus, GetType(MenuMgr))) Then
 
             Else
                 MessageBox.Show("Error Saving XML File")

@@ -39,7 +39,7 @@ Public Class CheckComArray
                 Dim NewLoc As String
                 NewLoc = Path.Combine(Folder, FileName)
                 FileName = "SettingsF4T" & SetupInfoTemp.ComPortNumber & ".XML"
-                File1.SaveXML(Path.Combine(Folder, FileName), SetupInfoTemp, GetType(SetupInfo))
+                XmlFileHelper.SaveXML(Path.Combine(Folder, FileName), SetupInfoTemp, GetType(SetupInfo))
                 Return True
             End If
         End If

@@ -33,7 +33,7 @@ Public Class CheckProfile
         If File.Exists(FilePath1) Then
             Try
                 '======> SAVE the temporary info to the XML
-                File1.SaveXML(FilePath1, SetupInfoTemp, GetType(SetupInfo))
+                XmlFileHelper.SaveXML(FilePath1, SetupInfoTemp, GetType(SetupInfo))
             Catch
             End Try
         End If

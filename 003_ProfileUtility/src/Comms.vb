@@ -457,7 +457,7 @@ Public Class Comms
 
         ' FileName here is the local filled in by SelectForm.Used and not the class field. The
         ' grid row is updated only when the file was written.
-        If File1.SaveXML(Path.Combine(folderPath, FileName), SetupInfoTemp, GetType(SetupInfo)) = True Then
+        If XmlFileHelper.SaveXML(Path.Combine(folderPath, FileName), SetupInfoTemp, GetType(SetupInfo)) = True Then
             MessageBox.Show("setup saved")
             MainStartup.DataGridView1.Rows(SetupInfoTemp.F4TRowNumber).Cells("F4tName").Value = SetupInfoTemp.F4tName
             MainStartup.DataGridView1.Rows(SetupInfoTemp.F4TRowNumber).Cells("NetworkAddress").Value = SetupInfoTemp.IPAddress

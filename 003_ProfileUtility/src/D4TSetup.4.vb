@@ -115,7 +115,7 @@ Partial Public Class D4TSetup
         ' Nothing is saved and no tab is added unless this read succeeds.
         If GetProfileValues.D4TReadMonitor(ComPort, TempMenus, ControlMain, SetupInfoTemp) Then
             Try
-                If File1.SaveXML(SaveFile, SetupInfoTemp, GetType(SetupInfo)) = True Then
+                If XmlFileHelper.SaveXML(SaveFile, SetupInfoTemp, GetType(SetupInfo)) = True Then
                     Try
                         ' A failed grid update is reported on its own and does not stop the "Setup
                         ' Saved" message.
@@ -255,7 +255,7 @@ Partial Public Class D4TSetup
 
             ' The tab is added only when the menu file saves. With 3 tab pages and rows 3 it is
             ' appended; with 5 pages it is inserted at position 3.
-            If File1.SaveXML(SaveFile, MainStartup.Menus, GetType(MenuMgr)) = True Then
+            If XmlFileHelper.SaveXML(SaveFile, MainStartup.Menus, GetType(MenuMgr)) = True Then
                 If rows < MainStartup.MainTab.TabPages.Count Then
                     MainStartup.MainTab.TabPages.Insert(rows, NewTab)
                 Else

@@ -57,7 +57,7 @@ Public Class D4TSetupEdit
         D4TSetupExit.Save(MenuMgrTemp)                              'save d4t parameters to xml file
         MainStartup.Menus = MenuMgrTemp                             'copy back to menumgr global variable
         'to xml
-        If Not File1.SaveXML(filePath, MainStartup.Menus, GetType(MenuMgr)) Then
+        If Not XmlFileHelper.SaveXML(filePath, MainStartup.Menus, GetType(MenuMgr)) Then
             ' A failed write only shows this message. The edits stay in MainStartup.Menus and both
             ' windows still close, so nothing on disk changes until the next successful save.
             MessageBox.Show("Error Saving D4T Parameters!")

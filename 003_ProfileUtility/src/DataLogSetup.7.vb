@@ -83,7 +83,7 @@ Partial Public Class DataLogSetup
             ReportSettingsTemp.ReportCkBx = False
             Dim reportName As String = "ReportSettings" & SetupInfoTemp.F4tNumber & ".XML"
             Dim ReportPath = System.IO.Path.Combine(folderPath, reportName)
-            File1.SaveXML(ReportPath, ReportSettingsTemp, GetType(ReportMgr))
+            XmlFileHelper.SaveXML(ReportPath, ReportSettingsTemp, GetType(ReportMgr))
         End If
     End Sub
     ''' <summary>
@@ -105,12 +105,12 @@ Partial Public Class DataLogSetup
         Dim SavePath = Path.Combine(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings"), FileName)
         ' A failed save of the data log settings is silent, unlike the report settings save below.
         Try
-            File1.SaveXML(SavePath, DataLogSettingsTemp, GetType(DataLogSettings))
+            XmlFileHelper.SaveXML(SavePath, DataLogSettingsTemp, GetType(DataLogSettings))
         Catch
         End Try
         Dim reportName As String = "ReportSettings" & SetupInfoTemp.F4tNumber & ".XML"
         SavePath = System.IO.Path.Combine(folderPath, reportName)
-        If Not File1.SaveXML(SavePath, ReportSettingsTemp, GetType(ReportMgr)) Then
+        If Not XmlFileHelper.SaveXML(SavePath, ReportSettingsTemp, GetType(ReportMgr)) Then
             MessageBox.Show("Report Settings Save Error!")
         End If
 
@@ -175,7 +175,7 @@ Partial Public Class DataLogSetup
             FileName = "DataLogSettings" & SetupInfoTemp.F4tNumber & ".XML"
             Dim SavePath = Path.Combine(FileFolder, FileName)
             Try
-                File1.SaveXML(SavePath, DataLogSettingsTemp, GetType(DataLogSettings))
+                XmlFileHelper.SaveXML(SavePath, DataLogSettingsTemp, GetType(DataLogSettings))
             Catch
             End Try
         Catch ex As Exception

@@ -563,7 +563,7 @@ Public Class Database
             SetupInfoTemp.DBPassword = PasswordTxtBx.Text
             SetupInfoTemp.DBUsername = UsernameTxtBx.Text
             SetupInfoTemp.LoginDBCkBx = LoginDBCkBx.Checked
-            If File1.SaveXML(Path.Combine(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings"), FileName), SetupInfoTemp, GetType(SetupInfo)) = False Then
+            If XmlFileHelper.SaveXML(Path.Combine(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings"), FileName), SetupInfoTemp, GetType(SetupInfo)) = False Then
                 MessageBox.Show("Save Error")
             End If
         Catch ex As Exception

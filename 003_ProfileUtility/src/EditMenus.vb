@@ -352,7 +352,7 @@ Public Class EditMenus
         ' up in the saved controller file.
         GetMenu.SaveTree2(Me, SetupInfoTemp)    '4-26-24
 
-        File1.SaveXML(sFile, SetupInfoTemp, GetType(SetupInfo))
+        XmlFileHelper.SaveXML(sFile, SetupInfoTemp, GetType(SetupInfo))
 
         ' The shared menu file sits in the same settings folder as the per-controller files.
         Dim FName = "SettingsF4TM.XML"
@@ -360,7 +360,7 @@ Public Class EditMenus
     Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData),
     "ProcessView\Settings")
 
-        If File1.SaveXML(Path.Combine(file, FName), MainStartup.Menus, GetType(MenuMgr)) Then
+        If XmlFileHelper.SaveXML(Path.Combine(file, FName), MainStartup.Menus, GetType(MenuMgr)) Then
             ' The decryption runs only after a successful save, so the file holds the audit
             ' password as it was before this step. If the save fails, it is not changed and no
             ' message is shown.

@@ -56,7 +56,7 @@ Partial Public Class EditReport
             ReportSettingsTemp.SummaryDataCkBx = SummaryDataCkBx.Checked
             ReportSettingsTemp.ReportCkBx = PDFSaveCkBx.Checked
             ReportSettingsTemp.PDFReportFolder = ReportPathLbl.Text
-            If Not File1.SaveXML(Path.Combine(folderPath, "ReportSettings" & SetupInfoTemp.F4tNumber & ".XML"), ReportSettingsTemp, GetType(ReportMgr)) Then
+            If Not XmlFileHelper.SaveXML(Path.Combine(folderPath, "ReportSettings" & SetupInfoTemp.F4tNumber & ".XML"), ReportSettingsTemp, GetType(ReportMgr)) Then
                 MessageBox.Show("Report Settings Save Error!")
             End If
         Catch ex As Exception

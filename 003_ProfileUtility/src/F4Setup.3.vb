@@ -1593,7 +1593,7 @@ Partial Class F4Setup
             End If
             ' If SaveXML returns False, no message, grid update or tab is shown. The menu file,
             ' the port arrays and the polling below still run.
-            If File1.SaveXML(Path.Combine(NewSettingTemp, SaveFileX), SetupInfoTemp, GetType(SetupInfo)) = True Then
+            If XmlFileHelper.SaveXML(Path.Combine(NewSettingTemp, SaveFileX), SetupInfoTemp, GetType(SetupInfo)) = True Then
                 MessageBox.Show("Setup Saved", "Save", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.DefaultDesktopOnly)
 
                 MainStartup.DataGridView1.Rows.Item(SetupInfoTemp.F4TRowNumber).Cells("F4tName").Value = SetupInfoTemp.F4tName
@@ -1646,7 +1646,7 @@ Partial Class F4Setup
                 SaveMenuPw.MenuItems()
             End If
 
-            File1.SaveXML(fullFileName, MainStartup.Menus, GetType(MenuMgr))
+            XmlFileHelper.SaveXML(fullFileName, MainStartup.Menus, GetType(MenuMgr))
             ' Dim TempPortarray(49) declares 50 entries, indexes 0 to 49. The copy below therefore
             ' needs SetupInfoTemp.ComPortArray to have at least 50 entries.
             Dim TempPortarray(49) As Integer
@@ -1772,7 +1772,7 @@ Partial Class F4Setup
                 SetupInfoTemp = GetSetupInfo.ReadFile(SetupInfoTemp, "SettingsF4T" & SetupInfoTemp.ComPortNumber & ".XML")
                 Array.Copy(TempPortarray, SetupInfoTemp.ComPortArray, SetupInfoTemp.ComPortArray.Length)
                 SaveFileX = "SettingsF4T" & SetupInfoTemp.ComPortNumber & ".XML"
-                File1.SaveXML(Path.Combine(NewSettingTemp, SaveFileX), SetupInfoTemp, GetType(SetupInfo))
+                XmlFileHelper.SaveXML(Path.Combine(NewSettingTemp, SaveFileX), SetupInfoTemp, GetType(SetupInfo))
             End If
 
             'If the last row of datagridview1.rows is blank I need to delete it

@@ -81,7 +81,7 @@ Public Class FTPLogin
 
             ' A False result only shows a message. The decrypt step still runs, and the dialog
             ' still closes.
-            If File1.SaveXML(fullpath, Menus, GetType(MenuMgr)) = False Then MessageBox.Show("Save XML File Error")
+            If XmlFileHelper.SaveXML(fullpath, Menus, GetType(MenuMgr)) = False Then MessageBox.Show("Save XML File Error")
 
             Menus.AuditPassword = Decrypt.EncryptText(Menus.AuditPassword)
         Catch ex As Exception

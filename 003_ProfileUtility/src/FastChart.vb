@@ -822,7 +822,7 @@ Partial Public Class FastChart
         End If
 
         'save information to a XML page
-        If File1.SaveXML(pathname, MainStartup.Menus, GetType(MenuMgr)) Then
+        If XmlFileHelper.SaveXML(pathname, MainStartup.Menus, GetType(MenuMgr)) Then
             ' The confirmation appears only when SaveXML returns True.
             MessageBox.Show("Annotate Font Settings Updated!")
         End If

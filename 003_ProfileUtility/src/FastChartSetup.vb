@@ -83,7 +83,7 @@ Public Class FastChartSetup
         SetupInfoTemp.FastColor4 = ColorToString.Convert(FastColorBtn4.BackColor)
 
         Dim SettingsPath As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
-        If Not File1.SaveXML(Path.Combine(SettingsPath, FileName), SetupInfoTemp, GetType(SetupInfo)) Then
+        If Not XmlFileHelper.SaveXML(Path.Combine(SettingsPath, FileName), SetupInfoTemp, GetType(SetupInfo)) Then
             MessageBox.Show("Save Error!")
         End If
 

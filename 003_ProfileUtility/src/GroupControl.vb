@@ -90,7 +90,7 @@ Public Class GroupControl
         If File.Exists(ApplicationPath & "\Settings\SettingsF4TM.XML") Then
             ' If the save fails, a message is shown but the form still closes, and the in-memory
             ' settings keep the new values.
-            If Not File1.SaveXML(ApplicationPath & "\Settings\SettingsF4TM.XML", MainStartup.Menus, GetType(MenuMgr)) Then
+            If Not XmlFileHelper.SaveXML(ApplicationPath & "\Settings\SettingsF4TM.XML", MainStartup.Menus, GetType(MenuMgr)) Then
                 MessageBox.Show("Error Saving XML File")
             End If
         End If

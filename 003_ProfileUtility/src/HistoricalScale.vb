@@ -196,7 +196,7 @@ Public Class HistoricalScale
             DataView1.FontDialog1.Dispose()
             ' The chart and Menus already hold the new font, so a failed save leaves them changed
             ' in memory only.
-            If Not File1.SaveXML(DataView1.fullPath, MainStartup.Menus, GetType(MenuMgr)) Then
+            If Not XmlFileHelper.SaveXML(DataView1.fullPath, MainStartup.Menus, GetType(MenuMgr)) Then
                 MessageBox.Show("Save XML File Error")
                 Exit Sub
             End If
@@ -222,7 +222,7 @@ Public Class HistoricalScale
             MainStartup.Menus.XAxisColor = DataView1.FontDialog1.Color.ToArgb.ToString()
             DataView1.FontDialog1.Dispose()
 
-            If Not File1.SaveXML(DataView1.fullPath, MainStartup.Menus, GetType(MenuMgr)) Then
+            If Not XmlFileHelper.SaveXML(DataView1.fullPath, MainStartup.Menus, GetType(MenuMgr)) Then
                 MessageBox.Show("Save XML File Error")
                 Exit Sub
             End If

@@ -75,7 +75,7 @@ Public Class InitSetup
             ' The record is written back only when Validate.ComArray returns True. A failed
             ' save shows a message but does not stop the remaining steps.
             If Validate.ComArray(SetupInfoTemp) = True Then
-                If File1.SaveXML(SetupInfoPath, SetupInfoTemp, GetType(SetupInfo)) = False Then
+                If XmlFileHelper.SaveXML(SetupInfoPath, SetupInfoTemp, GetType(SetupInfo)) = False Then
                     MessageBox.Show("File Save Error!")
                 End If
             End If
@@ -593,7 +593,7 @@ Public Class InitSetup
                         ' The record read from the F4tNumber file is written back to that same
                         ' file, in the folder of SetupInfoPath. A failed save shows a message,
                         ' like the first save.
-                        If File1.SaveXML(Path.Combine(Path.GetDirectoryName(SetupInfoPath), "SettingsF4T" & SetupInfoTemp.F4tNumber & ".XML"), SetupInfoTemp, GetType(SetupInfo)) = False Then
+                        If XmlFileHelper.SaveXML(Path.Combine(Path.GetDirectoryName(SetupInfoPath), "SettingsF4T" & SetupInfoTemp.F4tNumber & ".XML"), SetupInfoTemp, GetType(SetupInfo)) = False Then
                             MessageBox.Show("File Save Error!")
                         End If
                         ' This reads the argument's file again, so the ByRef caller receives

@@ -75,7 +75,7 @@ Partial Public Class MCT4Setup
                                 ' The grid, the web grid and the new tab are only updated when the
                                 ' file is written. A False result shows no message here, and the
                                 ' port arrays and menu file below are still processed.
-                                If File1.SaveXML(SettingsFile, SetupInfoTemp, GetType(SetupInfo)) Then
+                                If XmlFileHelper.SaveXML(SettingsFile, SetupInfoTemp, GetType(SetupInfo)) Then
                                     Try
                                         ' An out-of-range F4TRowNumber throws here. The message
                                         ' shows the name and address, and the web grid update
@@ -252,7 +252,7 @@ Partial Public Class MCT4Setup
                                         SaveMenuPw.MenuItems()
                                     End If
                                     ' Saves MainStartup.Menus, not the local SetupMenu.
-                                    If Not File1.SaveXML(SettingsFile, MainStartup.Menus, GetType(MenuMgr)) Then
+                                    If Not XmlFileHelper.SaveXML(SettingsFile, MainStartup.Menus, GetType(MenuMgr)) Then
                                         MessageBox.Show("Save XML File Error")
                                     End If
                                 Catch e35 As Exception
@@ -271,7 +271,7 @@ Partial Public Class MCT4Setup
 
                                     Text = "SettingsF4T" & SetupInfoTemp.ComPortNumber & ".XML"
                                     SettingsFile = Path.Combine(SettingsPath, Text)
-                                    If Not File1.SaveXML(SettingsFile, SetupInfoTemp, GetType(SetupInfo)) Then
+                                    If Not XmlFileHelper.SaveXML(SettingsFile, SetupInfoTemp, GetType(SetupInfo)) Then
                                         MessageBox.Show("Save XML File Error " & SettingsFile)
                                     End If
 

@@ -150,7 +150,7 @@ Public Class MCT4SetupEdit
             If Not System.IO.Directory.Exists(SavePath) Then
                 System.IO.Directory.CreateDirectory(SavePath)
             End If
-            If File1.SaveXML(System.IO.Path.Combine(SavePath, FileName), SetupInfoTemp, GetType(SetupInfo)) = True Then
+            If XmlFileHelper.SaveXML(System.IO.Path.Combine(SavePath, FileName), SetupInfoTemp, GetType(SetupInfo)) = True Then
                 MessageBox.Show("Setup Saved")
             End If
             MainStartup.DataGridView1.Rows(SetupInfoTemp.F4TRowNumber).Cells("F4tName").Value = SetupInfoTemp.F4tName

@@ -347,7 +347,7 @@ myLabel:    Chart1.Annotations.Remove(annToDelete)
             Directory.CreateDirectory(directoryPath)
         End If
         ' The confirmation appears only when SaveXML returns True; otherwise nothing is reported.
-        If File1.SaveXML(file, Menus, GetType(MenuMgr)) = True Then
+        If XmlFileHelper.SaveXML(file, Menus, GetType(MenuMgr)) = True Then
             MessageBox.Show("Annotate Font Settings Updated!")
         End If
 

@@ -416,7 +416,7 @@ Partial Public Class Main1
             Try
                 ' The settings just read are written back to the same path. A failed write is
                 ' ignored, after StoreDataLogSettingsInMemory has already run.
-                File1.SaveXML(fullPath, DataLogSettingsTemp, GetType(DataLogSettings))
+                XmlFileHelper.SaveXML(fullPath, DataLogSettingsTemp, GetType(DataLogSettings))
             Catch
             End Try
         End If

@@ -757,7 +757,7 @@ Partial Public Class MainStartup
     Private Sub DisplayScalingMenuItem_Click(sender As Object, e As EventArgs) Handles DisplayScalingMenuItem.Click
         Menus.DisplayScale = Not Menus.DisplayScale
         DisplayScalingMenuItem.Checked = Menus.DisplayScale
-        File1.SaveXML(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings\SettingsF4TM.XML"), Menus, GetType(MenuMgr))
+        XmlFileHelper.SaveXML(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings\SettingsF4TM.XML"), Menus, GetType(MenuMgr))
     End Sub
 
     Private Sub SystemInformationMenuItem_Click(sender As Object, e As EventArgs) Handles SystemInformationMenuItem.Click

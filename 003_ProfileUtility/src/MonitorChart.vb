@@ -2122,7 +2122,7 @@ Public Class MonitorChart
 
         ' The whole Menus object is serialised, so any other menu setting changed in memory is
         ' written out too.
-        If File1.SaveXML(SettingsF4TMfilePath, MainStartup.Menus, GetType(MenuMgr)) Then
+        If XmlFileHelper.SaveXML(SettingsF4TMfilePath, MainStartup.Menus, GetType(MenuMgr)) Then
             MessageBox.Show("Annotate Font Settings Updated!")
         End If
     End Sub

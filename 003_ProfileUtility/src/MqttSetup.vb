@@ -68,7 +68,7 @@ Public Class MqttSetup
             MainStartup.Menus.ServerEnable = EnableCkBx.Checked
             MainStartup.ServerEnableFlag = EnableCkBx.Checked
             ' this code is intented to save the all the data to an xml file
-            If File1.SaveXML(fullPath, MainStartup.Menus, GetType(MenuMgr)) = False Then
+            If XmlFileHelper.SaveXML(fullPath, MainStartup.Menus, GetType(MenuMgr)) = False Then
                 MessageBox.Show("Error Saving XML File")
             End If
             ' Connect to the server if enabled

@@ -316,7 +316,7 @@ Public Class OpenLoop
         End If
 
         ' Save data in the SetupInfoTemp class to update the HMI information
-        SaveOK = File1.SaveXML(Path.Combine(Path.Combine(Environment.GetFolderPath _
+        SaveOK = XmlFileHelper.SaveXML(Path.Combine(Path.Combine(Environment.GetFolderPath _
                               (Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings"), FileName), _
                               SetupInfoTemp, GetType(SetupInfo))
 

@@ -278,7 +278,7 @@ Public Class PMSetupEdit
             End If
 
             ' A failed save shows no message, and execution continues to the reload.
-            Dim Save As Boolean = File1.SaveXML(Path, SetupInfoTemp, GetType(SetupInfo))
+            Dim Save As Boolean = XmlFileHelper.SaveXML(Path, SetupInfoTemp, GetType(SetupInfo))
             If Save = True Then
                 MessageBox.Show("Setup Saved")
             End If

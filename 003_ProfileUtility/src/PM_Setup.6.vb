@@ -1691,7 +1691,7 @@ Partial Public Class PM_Setup
             Try
                 ' The grids and the tab are updated only when SaveXML returns True; a False result
                 ' shows no message.
-                If (File1.SaveXML(PMSetupPath, SetupInfoTemp, GetType(SetupInfo))) Then
+                If (XmlFileHelper.SaveXML(PMSetupPath, SetupInfoTemp, GetType(SetupInfo))) Then
                     MessageBox.Show("Setup Saved", "Save", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.DefaultDesktopOnly)
                     ' The grid gets the name held before the NameTxtBx text is copied in; the web
                     ' grid and the tab get the new name.
@@ -1729,7 +1729,7 @@ Partial Public Class PM_Setup
                 ' Menu items are rebuilt here only when the folder had to be created.
                 Call SaveMenuPw.MenuItems()
             End If
-            File1.SaveXML(PMSetupPath, MainStartup.Menus, GetType(MenuMgr))
+            XmlFileHelper.SaveXML(PMSetupPath, MainStartup.Menus, GetType(MenuMgr))
             ' A buffer of 50 entries, indexes 0 to 49. SetupInfoTemp.ComPortArray needs at least
             ' 50 entries, and each MainStartup list at most 50, or Array.Copy throws.
             Dim ComPortArrayTemp(49) As Integer
@@ -1847,7 +1847,7 @@ Partial Public Class PM_Setup
                 Array.Copy(ComPortArrayTemp, SetupInfoTemp.ComPortArray, SetupInfoTemp.ComPortArray.Length)
                 FileSetupName = "SettingsF4T" & (SetupInfoTemp.ComPortNumber) & ".XML"
                 PMSetupPath = Path.Combine(directorys, FileSetupName)
-                File1.SaveXML(PMSetupPath, SetupInfoTemp, GetType(SetupInfo))
+                XmlFileHelper.SaveXML(PMSetupPath, SetupInfoTemp, GetType(SetupInfo))
             End If
 
             MainStartup.LoginMenuItem1.Visible = True

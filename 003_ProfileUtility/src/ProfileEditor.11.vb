@@ -134,7 +134,7 @@ Partial Public Class ProfileEditor
                             If Directory.Exists(Folder) = False Then
                                 Directory.CreateDirectory(Folder)
                             End If
-                            File1.SaveXML(FilePath, SetupInfoTemp, GetType(SetupInfo))
+                            XmlFileHelper.SaveXML(FilePath, SetupInfoTemp, GetType(SetupInfo))
                         Finally
                             ' ToArray takes a snapshot, so later changes to ControlMain.JoinedProfiles
                             ' are not seen here until the next add or remove rebuilds it.
@@ -165,7 +165,7 @@ Partial Public Class ProfileEditor
                     If Directory.Exists(Folder) = False Then
                         Directory.CreateDirectory(Folder)
                     End If
-                    File1.SaveXML(FilePath, SetupInfoTemp, GetType(SetupInfo))
+                    XmlFileHelper.SaveXML(FilePath, SetupInfoTemp, GetType(SetupInfo))
                 Finally
                     SetupInfoTemp.JoinedProfiles = ControlMain.JoinedProfiles.ToArray
                 End Try

@@ -390,7 +390,7 @@ Partial Public Class ProfileEditor
 
             End If
 
-            File1.SaveXML(Path1, SetupInfoTemp, GetType(SetupInfo))
+            XmlFileHelper.SaveXML(Path1, SetupInfoTemp, GetType(SetupInfo))
 
         End If
 

@@ -216,7 +216,7 @@ Public Class RemoveArray
         If ComArray(0) <> 0 Then
             ' For example, port 3 gives SettingsF4T3.XML in the ProcessView\Settings folder.
             FileName = "SettingsF4T" & SetupInfoTemp.ComPortNumber & ".XML"
-            File1.SaveXML(Path.Combine(SettingsDirectoryPath, FileName), SetupInfoTemp, GetType(SetupInfo))
+            XmlFileHelper.SaveXML(Path.Combine(SettingsDirectoryPath, FileName), SetupInfoTemp, GetType(SetupInfo))
         End If
 
 

@@ -183,7 +183,7 @@ Public Class ScanInput
 
             Dim SavePath As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
             If Not Directory.Exists(SavePath) Then Directory.CreateDirectory(SavePath)
-            If FileName <> "" Then File1.SaveXML(Path.Combine(SavePath, FileName), SetupInfoTemp, GetType(SetupInfo))
+            If FileName <> "" Then XmlFileHelper.SaveXML(Path.Combine(SavePath, FileName), SetupInfoTemp, GetType(SetupInfo))
             Me.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message)

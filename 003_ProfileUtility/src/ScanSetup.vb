@@ -277,7 +277,7 @@ Public Class ScanSetup
             If Not System.IO.Directory.Exists(datapath) Then
                 System.IO.Directory.CreateDirectory(datapath)
             End If
-            If File1.SaveXML(completeFileName, SetupInfoTemp, GetType(SetupInfo)) Then
+            If XmlFileHelper.SaveXML(completeFileName, SetupInfoTemp, GetType(SetupInfo)) Then
                 ' No message is shown when SaveXML returns False, and any exception skips
                 ' Me.Close, which leaves the dialog open.
                 MessageBox.Show("Batch Input Settings Updated!")
@@ -286,7 +286,7 @@ Public Class ScanSetup
             ' never creates it.
             If IO.File.Exists(datapath + "\" + "SettingsF4TM.XML") Then
 
-                If Not File1.SaveXML(datapath + "\" + "SettingsF4TM.XML", MainStartup.Menus, GetType(MenuMgr)) Then
+                If Not XmlFileHelper.SaveXML(datapath + "\" + "SettingsF4TM.XML", MainStartup.Menus, GetType(MenuMgr)) Then
                     MessageBox.Show("Error Saving XML File")
                 End If
             End If

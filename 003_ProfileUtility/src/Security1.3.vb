@@ -267,7 +267,7 @@ Partial Public Class Security1
             MainStartup.Menus.AuditPassword = Encrypt.PlainText(CStr(MainStartup.Menus.AuditPassword))
             ' SaveXML is given GetType(MenuMgr) to serialize Menus as that type. The message and
             ' the reverse conversion of the passwords run only when it returns True.
-            If File1.SaveXML(FullPath, MainStartup.Menus, GetType(MenuMgr)) Then
+            If XmlFileHelper.SaveXML(FullPath, MainStartup.Menus, GetType(MenuMgr)) Then
                 MessageBox.Show("Operator Settings Saved")
                 ' This reverses the conversion done before the save, so Menus holds the password
                 ' in the form it had before the click.
@@ -502,7 +502,7 @@ Partial Public Class Security1
             MainStartup.Menus.AuditPassword = Encrypt.PlainText(CStr(MainStartup.Menus.AuditPassword))
             ' This writes the full Menus object, including operator and supervisor flags as they
             ' stand in memory, not only the technician flags just read.
-            If File1.SaveXML(FullPath, MainStartup.Menus, GetType(MenuMgr)) Then
+            If XmlFileHelper.SaveXML(FullPath, MainStartup.Menus, GetType(MenuMgr)) Then
                 MessageBox.Show("Technician Settings Saved")
                 ' This restores the audit password to its pre-save form. It must mirror the
                 ' conversion directly above.
@@ -740,7 +740,7 @@ Partial Public Class Security1
             ' holds the converted form.
             MainStartup.Menus.AuditPassword = Encrypt.PlainText(CStr(MainStartup.Menus.AuditPassword))
             ' Only a True result shows the confirmation and runs the reverse conversion below.
-            If File1.SaveXML(FullPath, MainStartup.Menus, GetType(MenuMgr)) Then
+            If XmlFileHelper.SaveXML(FullPath, MainStartup.Menus, GetType(MenuMgr)) Then
                 MessageBox.Show("Supervisor Settings saved")
                 ' This reverses the pre-save conversion of the audit password. It has to stay
                 ' paired with the line before SaveXML.

@@ -17,7 +17,7 @@ Partial Public Class Security1
             Directory.CreateDirectory(FilePath)
         End If
         MainStartup.Menus.AuditPassword = Encrypt.PlainText(MainStartup.Menus.AuditPassword)
-        If File1.SaveXML(FullPath, MainStartup.Menus, GetType(MenuMgr)) Then
+        If XmlFileHelper.SaveXML(FullPath, MainStartup.Menus, GetType(MenuMgr)) Then
             MsgBox("Passwords Stored")
         Else
             MessageBox.Show("Password file not saved")
@@ -46,7 +46,7 @@ Partial Public Class Security1
             Directory.CreateDirectory(FilePath)
         End If
         MainStartup.Menus.AuditPassword = Encrypt.PlainText(MainStartup.Menus.AuditPassword)
-        If (Not (File1.SaveXML(FullPath, MainStartup.Menus, GetType(MenuMgr)))) Then
+        If (Not (XmlFileHelper.SaveXML(FullPath, MainStartup.Menus, GetType(MenuMgr)))) Then
             MessageBox.Show("Error Saving XML File")
         End If
         MainStartup.Menus.AuditPassword = Decrypt.EncryptText(MainStartup.Menus.AuditPassword)

@@ -99,7 +99,7 @@ Partial Public Class Setup
                             Try
                                 ' If SaveXML returns False, the grids and tab are left unchanged
                                 ' with no message, but the port arrays below are still copied.
-                                If File1.SaveXML(FilePath, SetupInfoTemp, GetType(SetupInfo)) Then
+                                If XmlFileHelper.SaveXML(FilePath, SetupInfoTemp, GetType(SetupInfo)) Then
 
                                     Try
                                         ' The name is taken from NameTxtBx first, so this row, the
@@ -277,7 +277,7 @@ Partial Public Class Setup
                                         SaveMenuPw.MenuItems()
                                     End If
 
-                                    If Not File1.SaveXML(FilePath, Menus, GetType(MenuMgr)) Then
+                                    If Not XmlFileHelper.SaveXML(FilePath, Menus, GetType(MenuMgr)) Then
                                         MessageBox.Show("Save XML File Error")
                                     End If
                                 Catch ex As Exception
@@ -295,7 +295,7 @@ Partial Public Class Setup
                                     Array.Copy(ComPortTempArray, SetupInfoTemp.ComPortArray, SetupInfoTemp.ComPortArray.Length)
                                     NetSetupFile = "SettingsF4T" & SetupInfoTemp.ComPortNumber & ".XML"
                                     FilePath = Path.Combine(savePath, NetSetupFile)
-                                    File1.SaveXML(FilePath, SetupInfoTemp, GetType(SetupInfo))
+                                    XmlFileHelper.SaveXML(FilePath, SetupInfoTemp, GetType(SetupInfo))
                                 End If
 
                             Catch ex As Exception

@@ -73,7 +73,7 @@ Partial Public Class SetupEdit
                 AppDir = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
                 FProfileName = System.IO.Path.Combine(AppDir, FileName)
                 If Not Directory.Exists(AppDir) Then Directory.CreateDirectory(AppDir)
-                If File1.SaveXML(FProfileName, SetupInfoTemp, GetType(SetupInfo)) Then
+                If XmlFileHelper.SaveXML(FProfileName, SetupInfoTemp, GetType(SetupInfo)) Then
                     ' The confirmation appears only on the first save made by this form instance.
                     ' The flag is set after the first pass below.
                     If OneTimeFlag = False Then

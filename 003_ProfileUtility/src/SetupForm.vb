@@ -395,7 +395,7 @@ Public Class SetupForm
                 setupInfo.MonitorLabel3 = PartLbl.Text
                 setupInfo.MonitorLabel4 = SerialLbl.Text
                 ' Saved in the station's settings file, which LoadCurrentSettings reads back after a restart.
-                File1.SaveXML(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings", "SettingsF4T" & setupInfo.F4tNumber & ".XML"), setupInfo, GetType(SetupInfo))
+                XmlFileHelper.SaveXML(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings", "SettingsF4T" & setupInfo.F4tNumber & ".XML"), setupInfo, GetType(SetupInfo))
             End If
         Catch ex As Exception
         End Try

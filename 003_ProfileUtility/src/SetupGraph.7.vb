@@ -324,7 +324,7 @@ Partial Public Class SetupGraph
             ' The chart takes the mouse again once a pen is on (it is disabled while all are off).
             SetupEditExit.CheckChartEnabled(SetupInfoTemp, ControlMain)
             StoreSetupInfo.SaveValues(SetupInfoTemp, SetupInfoTemp.F4tNumber)
-            File1.SaveXML(System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings", FileName), SetupInfoTemp, GetType(SetupInfo))
+            XmlFileHelper.SaveXML(System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings", FileName), SetupInfoTemp, GetType(SetupInfo))
         End If
         Me.Close()
     End Sub

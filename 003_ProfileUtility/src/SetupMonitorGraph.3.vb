@@ -295,7 +295,7 @@ Partial Public Class SetupMonitorGraph
         End If
         ' The confirmation appears only when SaveXML returns True. The form closes whether or not
         ' the save succeeded.
-        If File1.SaveXML(settingsPath, MainStartup.Menus, GetType(MenuMgr)) Then
+        If XmlFileHelper.SaveXML(settingsPath, MainStartup.Menus, GetType(MenuMgr)) Then
             MessageBox.Show("Graph Settings Updated!")
         End If
         Me.Close()

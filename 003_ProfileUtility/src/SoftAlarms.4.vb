@@ -41,7 +41,7 @@ Partial Public Class SoftAlarms
             If Double.TryParse(LowValue(n).Text, Value) Then CallByName(SetupInfoTemp, "AlarmLow" & n, CallType.Let, LowValue(n).Text) Else MessageBox.Show(Zone(n).Text & ": Low Alarm is not a valid number")
         Next
         Dim SettingsPath As String = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
-        If FileName <> "" AndAlso Not File1.SaveXML(System.IO.Path.Combine(SettingsPath, FileName), SetupInfoTemp, GetType(SetupInfo)) Then
+        If FileName <> "" AndAlso Not XmlFileHelper.SaveXML(System.IO.Path.Combine(SettingsPath, FileName), SetupInfoTemp, GetType(SetupInfo)) Then
             MessageBox.Show("Save Error!")
         End If
     End Sub

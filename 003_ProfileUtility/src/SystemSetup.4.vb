@@ -437,7 +437,7 @@ Partial Public Class SystemSetup
                     ' it. It sits under CommonApplicationData, so it is shared by all Windows
                     ' users.
                     If Not IO.Directory.Exists(folderPath) Then System.IO.Directory.CreateDirectory(folderPath) 'FilePath
-                    If File1.SaveXML(FullPath, MainStartup.Menus, GetType(MenuMgr)) Then
+                    If XmlFileHelper.SaveXML(FullPath, MainStartup.Menus, GetType(MenuMgr)) Then
                         MessageBox.Show("System Configuraiton Settings Saved!")
                     Else
                         MessageBox.Show("Save XML File Error")

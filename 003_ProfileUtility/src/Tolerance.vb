@@ -79,7 +79,7 @@ Public Class Tolerance
             If Not Directory.Exists(SettingsPath) Then
                 Directory.CreateDirectory(SettingsPath)
             End If
-            If Not File1.SaveXML(Path.Combine(SettingsPath, FileName), SetupInfoTemp, GetType(SetupInfo)) Then
+            If Not XmlFileHelper.SaveXML(Path.Combine(SettingsPath, FileName), SetupInfoTemp, GetType(SetupInfo)) Then
                 MessageBox.Show("Save Error!")
             End If
         Catch

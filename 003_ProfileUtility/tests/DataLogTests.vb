@@ -308,7 +308,7 @@ Public Class DataLogRestartTests
         StartupTests.ClearSavedControllers()
         StartupTests.SaveController()
         Dim Saved As New DataLogSettings With {.LogIntervalValue = "", .DataLogProfCkBx = True, .DataFileFolderPath = Folder, .DateFormat = "MM/dd/yyyy"}
-        Assert.True(File1.SaveXML(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings\DataLogSettings1.XML"), Saved, GetType(DataLogSettings)))
+        Assert.True(XmlFileHelper.SaveXML(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings\DataLogSettings1.XML"), Saved, GetType(DataLogSettings)))
         Dim Main As MainStartup = Global.Profile.Utility.My.MyProject.Forms.MainStartup
         Dim Panel = MainStartup.ControlMain1
         Dim Closer = StationSetupHandlerTests.BoxCloser()

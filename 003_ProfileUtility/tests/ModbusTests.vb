@@ -172,7 +172,7 @@ Public Class ModbusTests
         Saved.SaveFlag = GlobalVariables.Version
         Saved.F4tName = "Oven 1" : Saved.F4tNumber = 1 : Saved.ComPort = 1 : Saved.F4TRowNumber = 0 : Saved.ComPortArray(0) = 1
         Saved.F4TConfig = "1" : Saved.Loop1 = "YES" : Saved.ZoneButton1 = "YES" : Saved.ZoneName1 = "Zone 1" : Saved.ZoneLoopComboBox1 = 0
-        Assert.True(File1.SaveXML(System.IO.Path.Combine(Folder, "SettingsF4T1.XML"), Saved, GetType(SetupInfo)))
+        Assert.True(XmlFileHelper.SaveXML(System.IO.Path.Combine(Folder, "SettingsF4T1.XML"), Saved, GetType(SetupInfo)))
 
         ' The controller holds 72.5 in loop 1's process value, written as the program writes a float.
         Dim ComPort As AxMBAXPLib.AxMbaxp = OpenPort(Saved)
@@ -226,7 +226,7 @@ Public Class ModbusTests
             ' Station 2 saved as Add New F4T Online saves it, while the grid holds station 1's row only:
             ' its zone in use is put on the chart with its pen on.
             If k = 2 Then Forms.MainStartup.DataGridView1.Rows.Clear() : Forms.MainStartup.DataGridView1.Rows.Add() : SetupExit2.SaveAdresses(Saved, New Main1, Forms.IControl2, Forms.IAlarm1_2, Forms.IAlarm2_2, Forms.ISetupGraph2, Forms.Itune2, Forms.IDataLogSetup2, Forms.ISoftAlarms2, ComPort, Forms.IProfileEditor2, Forms.IProfile1_2, Forms.IVariables2)
-            Assert.True(File1.SaveXML(System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings\SettingsF4T" & k & ".XML"), Saved, GetType(SetupInfo)))
+            Assert.True(XmlFileHelper.SaveXML(System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings\SettingsF4T" & k & ".XML"), Saved, GetType(SetupInfo)))
         Next
         ComPort.CloseConnection()
 
@@ -266,7 +266,7 @@ Public Class ModbusTests
             Dim Saved As SetupInfo = F4TSetup()
             Saved.SaveFlag = GlobalVariables.Version
             Saved.F4tName = "Oven " & k : Saved.F4tNumber = k : Saved.ComPort = k : Saved.ComPortNumber = k : Saved.F4TRowNumber = k - 1 : Saved.ComPortArray(0) = k
-            Assert.True(File1.SaveXML(System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings\SettingsF4T" & k & ".XML"), Saved, GetType(SetupInfo)))
+            Assert.True(XmlFileHelper.SaveXML(System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings\SettingsF4T" & k & ".XML"), Saved, GetType(SetupInfo)))
         Next
         Dim Main As MainStartup = Global.Profile.Utility.My.MyProject.Forms.MainStartup
         Main.Show()
@@ -502,7 +502,7 @@ Public Class PanelProfileRunTests
         Saved.SaveFlag = GlobalVariables.Version
         Saved.F4tName = "Oven 1" : Saved.F4tNumber = 1 : Saved.ComPort = 1 : Saved.F4TRowNumber = 0 : Saved.ComPortArray(0) = 1
         Saved.F4TConfig = "1" : Saved.Loop1 = "YES" : Saved.ProfileUsed = True
-        Assert.True(File1.SaveXML(System.IO.Path.Combine(Folder, "SettingsF4T1.XML"), Saved, GetType(SetupInfo)))
+        Assert.True(XmlFileHelper.SaveXML(System.IO.Path.Combine(Folder, "SettingsF4T1.XML"), Saved, GetType(SetupInfo)))
 
         Dim Main As MainStartup = Global.Profile.Utility.My.MyProject.Forms.MainStartup
         Dim ComPort As AxMBAXPLib.AxMbaxp = ModbusTests.OpenPort(Saved)

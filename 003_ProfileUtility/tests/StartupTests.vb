@@ -43,7 +43,7 @@ Public Class StartupTests
         Saved.NetworkAddr = 1
         Saved.IPAddress = "127.0.0.1"
         Saved.ComPortArray(0) = 1
-        Assert.True(File1.SaveXML(Path.Combine(SettingsFolder, "SettingsF4T1.XML"), Saved, GetType(SetupInfo)))
+        Assert.True(XmlFileHelper.SaveXML(Path.Combine(SettingsFolder, "SettingsF4T1.XML"), Saved, GetType(SetupInfo)))
     End Sub
 
     <Fact>
@@ -95,7 +95,7 @@ Public Class StartupTests
             Saved.NetworkAddr = 1
             Saved.IPAddress = Addresses(k - 1)
             Saved.ComPortArray(0) = k
-            Assert.True(File1.SaveXML(Path.Combine(SettingsFolder, "SettingsF4T" & k & ".XML"), Saved, GetType(SetupInfo)))
+            Assert.True(XmlFileHelper.SaveXML(Path.Combine(SettingsFolder, "SettingsF4T" & k & ".XML"), Saved, GetType(SetupInfo)))
         Next
 
         Dim Main As MainStartup = StartProgram()
@@ -200,7 +200,7 @@ Public Class StartupTests
         Dim Before As String = File.ReadAllText(Saved)
         Dim Closer = StationSetupHandlerTests.BoxCloser()
         Try
-            Assert.False(File1.SaveXML(Saved, New HalfWritable, GetType(HalfWritable)))
+            Assert.False(XmlFileHelper.SaveXML(Saved, New HalfWritable, GetType(HalfWritable)))
             Assert.Equal(Before, File.ReadAllText(Saved))
         Finally
             Closer.Stop()

@@ -12,7 +12,7 @@ Imports System.Xml.XPath
 ''' Static helpers for writing and checking XML files. Failures are shown in a message box and
 ''' returned as False or a (False, reason) tuple, not thrown.
 ''' </summary>
-Public Class File1
+Public Class XmlFileHelper
 
     ''' <summary>
     ''' Returns True only when the file was written, exists, is not empty and parses back as XML.
