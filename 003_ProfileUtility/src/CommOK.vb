@@ -11,7 +11,7 @@ Public Class CommOK
     ''' </summary>
     Public Shared Sub Values(ByVal AxMbaxp As AxMBAXPLib.AxMbaxp, ByRef ComError As Boolean, ByRef LastSerialComs As Integer, ComPortArray() As Integer, ByRef SerialComsFinished As Integer, ByVal e As AxMBAXPLib._DMbaxpEvents_ResultOkEvent, ByVal ProfileTime As ProfileTimes, ByRef EHandle As Int16)
 
-        Dim f4c As Main1 = Nothing
+        Dim ControlMain As Main1 = Nothing
         Dim SetupChanNumber As SetupInfo = Nothing
         Dim Control As Control1 = Nothing
         Dim Alarm As Alarm1 = Nothing
@@ -40,7 +40,7 @@ Public Class CommOK
 
             Select Case LastSerialComs.ToString
                 Case Else
-                    SelectForm.Used(LastSerialComs.ToString, f4c, axMbaxp1, SetupChanNumber, Control, Alarm, Alarm2, f6c, Tune, DataLogSetup, Settings, ViewData, Profile, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettings, Variables, Analog, Database, ReportMgr, Tolerance, PidSets)
+                    SelectForm.Used(LastSerialComs.ToString, ControlMain, axMbaxp1, SetupChanNumber, Control, Alarm, Alarm2, f6c, Tune, DataLogSetup, Settings, ViewData, Profile, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettings, Variables, Analog, Database, ReportMgr, Tolerance, PidSets)
             End Select
             ' Without setup info for this port, nothing else runs: no status label, no result read
             ' and no move to the next controller.
@@ -399,11 +399,11 @@ Public Class CommOK
                                                                  SetupChanNumber.F4TRowNumber,
                                                                  ProfileTime,
                                                                  MainStartup.Alarm1,
-                                                                 f4c, Alarm, Settings, SetupChanNumber,
+                                                                 ControlMain, Alarm, Settings, SetupChanNumber,
                                                                  SerialComsFinished)
 
                             UpdateGUI.UpdateDisplays(axMbaxp1, e.handle, SetupChanNumber,
-                                                     f4c, Control, Alarm,
+                                                     ControlMain, Control, Alarm,
                                                      Alarm2, Settings, Profile, Tune,
                                                      SetupChanNumber.F4TRowNumber, SetupGraph, DataLogSetup, ProfileEditor, Variables, Analog, IOpenLoop1, SerialComsFinished)
 
@@ -413,7 +413,7 @@ Public Class CommOK
 
                                 ' Only channel 20 feeds the Modbus processor, and only after both
                                 ' display updates.
-                                f4c.modbusProcessor.ProcessModbusData(f4c.MCT4Data)
+                                ControlMain.modbusProcessor.ProcessModbusData(ControlMain.MCT4Data)
 
                             End If
 
@@ -448,7 +448,7 @@ Public Class CommOK
                                 ' through DisableComs.
                                 If SetupChanNumber.F4ChannelNumber <> 0 Then
 
-                                    DisableComs.Address(axMbaxp1, f4c, SetupChanNumber)
+                                    DisableComs.Address(axMbaxp1, ControlMain, SetupChanNumber)
                                 Else
 
                                     F4TDisable.Comms(SetupChanNumber, axMbaxp1)
@@ -465,14 +465,14 @@ Public Class CommOK
                                 ' ... check to see that the current selection is aligned too
                                 ' ... with com names ...
 
-                                SelectForm.Used(LastSerialComs.ToString, f4c, axMbaxp1, SetupChanNumber, Control, Alarm, Alarm2, f6c, Tune, DataLogSetup, Settings, ViewData, Profile, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettings, Variables, Analog, Database, ReportMgr, Tolerance, PidSets)
+                                SelectForm.Used(LastSerialComs.ToString, ControlMain, axMbaxp1, SetupChanNumber, Control, Alarm, Alarm2, f6c, Tune, DataLogSetup, Settings, ViewData, Profile, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettings, Variables, Analog, Database, ReportMgr, Tolerance, PidSets)
 
                                 ' This is reread after the reload, so the offset belongs to the
                                 ' next controller, not the one just disabled.
                                 StartingLabel = SetupChanNumber.RuiOffset
                                 Dim F4NameVal As String = CStr(SetupChanNumber.F4tName)
 
-                                ChangeMain.Address(axMbaxp1, f4c, SetupChanNumber, StartingLabel)
+                                ChangeMain.Address(axMbaxp1, ControlMain, SetupChanNumber, StartingLabel)
 
                                 ' reset count ...
                                 SerialComsFinished = 0
