@@ -12,7 +12,7 @@ Public Class CommOK
     Public Shared Sub Values(ByVal AxMbaxp As AxMBAXPLib.AxMbaxp, ByRef ComError As Boolean, ByRef LastSerialComs As Integer, ComPortArray() As Integer, ByRef SerialComsFinished As Integer, ByVal e As AxMBAXPLib._DMbaxpEvents_ResultOkEvent, ByVal ProfileTime As ProfileTimes, ByRef EHandle As Int16)
 
         Dim ControlMain As Main1 = Nothing
-        Dim SetupChanNumber As SetupInfo = Nothing
+        Dim SetupInfoTemp As SetupInfo = Nothing
         Dim Control As Control1 = Nothing
         Dim Alarm As Alarm1 = Nothing
         Dim Alarm2 As Alarm2 = Nothing
@@ -40,11 +40,11 @@ Public Class CommOK
 
             Select Case LastSerialComs.ToString
                 Case Else
-                    SelectForm.Used(LastSerialComs.ToString, ControlMain, axMbaxp1, SetupChanNumber, Control, Alarm, Alarm2, f6c, Tune, DataLogSetup, Settings, ViewData, Profile, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettings, Variables, Analog, Database, ReportMgr, Tolerance, PidSets)
+                    SelectForm.Used(LastSerialComs.ToString, ControlMain, axMbaxp1, SetupInfoTemp, Control, Alarm, Alarm2, f6c, Tune, DataLogSetup, Settings, ViewData, Profile, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettings, Variables, Analog, Database, ReportMgr, Tolerance, PidSets)
             End Select
             ' Without setup info for this port, nothing else runs: no status label, no result read
             ' and no move to the next controller.
-            If SetupChanNumber Is Nothing Then : Exit Sub
+            If SetupInfoTemp Is Nothing Then : Exit Sub
             End If
 
             '+++ code added to allow last N to be determined from "axmbaxp1"
@@ -99,7 +99,7 @@ Public Class CommOK
 
                     ' ... a) Enable comms for each on a new com port (only)
 
-                    EnableComs.Address(AxMbaxp, SetupChanNumber)
+                    EnableComs.Address(AxMbaxp, SetupInfoTemp)
 
                     ' ... when a Port is open, the Com Status Link on the F4T tab
                     ' ... is made visible again
@@ -157,7 +157,7 @@ Public Class CommOK
 
                         ' Serial label format: COM digits "3" and NetworkAddr 1 give "COM3 OK-1".
                         MainStartup.ComStatusLbl1.Text =
-                            $"COM{comCommand} OK-{SetupChanNumber.NetworkAddr.ToString}"
+                            $"COM{comCommand} OK-{SetupInfoTemp.NetworkAddr.ToString}"
 
                     End If
 
@@ -171,7 +171,7 @@ Public Class CommOK
 
                     Else
 
-                        MainStartup.ComStatusLbl2.Text = $"COM{comCommand} OK-{SetupChanNumber.NetworkAddr}"
+                        MainStartup.ComStatusLbl2.Text = $"COM{comCommand} OK-{SetupInfoTemp.NetworkAddr}"
 
                     End If
 
@@ -186,7 +186,7 @@ Public Class CommOK
                         MainStartup.ComStatusLbl3.Text = $"{AxMbaxp.IPAddr4} OK"
 
                     Else
-                        MainStartup.ComStatusLbl3.Text = $"COM{comCommand} OK-{SetupChanNumber.NetworkAddr}"
+                        MainStartup.ComStatusLbl3.Text = $"COM{comCommand} OK-{SetupInfoTemp.NetworkAddr}"
 
                     End If
 
@@ -198,7 +198,7 @@ Public Class CommOK
                         MainStartup.ComStatusLbl4.Text = $"{AxMbaxp.IPAddr4} OK"
 
                     Else
-                        MainStartup.ComStatusLbl4.Text = $"COM{comCommand} OK-{SetupChanNumber.NetworkAddr.ToString()}"
+                        MainStartup.ComStatusLbl4.Text = $"COM{comCommand} OK-{SetupInfoTemp.NetworkAddr.ToString()}"
 
                     End If
 
@@ -210,7 +210,7 @@ Public Class CommOK
                         MainStartup.ComStatusLbl5.Text = $"{AxMbaxp.IPAddr4} OK"
 
                     Else
-                        MainStartup.ComStatusLbl5.Text = $"COM{comCommand} OK-{SetupChanNumber.NetworkAddr.ToString()}"
+                        MainStartup.ComStatusLbl5.Text = $"COM{comCommand} OK-{SetupInfoTemp.NetworkAddr.ToString()}"
 
                     End If
 
@@ -222,7 +222,7 @@ Public Class CommOK
                         MainStartup.ComStatusLbl6.Text = $"{AxMbaxp.IPAddr4} OK"
 
                     Else
-                        MainStartup.ComStatusLbl6.Text = $"COM{comCommand} OK-{SetupChanNumber.NetworkAddr.ToString()}"
+                        MainStartup.ComStatusLbl6.Text = $"COM{comCommand} OK-{SetupInfoTemp.NetworkAddr.ToString()}"
 
                     End If
 
@@ -234,7 +234,7 @@ Public Class CommOK
                         MainStartup.ComStatusLbl7.Text = $"{AxMbaxp.IPAddr4} OK"
 
                     Else
-                        MainStartup.ComStatusLbl7.Text = $"COM{comCommand} OK-{SetupChanNumber.NetworkAddr.ToString()}"
+                        MainStartup.ComStatusLbl7.Text = $"COM{comCommand} OK-{SetupInfoTemp.NetworkAddr.ToString()}"
 
                     End If
 
@@ -246,7 +246,7 @@ Public Class CommOK
                         MainStartup.ComStatusLbl8.Text = $"{AxMbaxp.IPAddr4} OK"
 
                     Else
-                        MainStartup.ComStatusLbl8.Text = $"COM{comCommand} OK-{SetupChanNumber.NetworkAddr.ToString()}"
+                        MainStartup.ComStatusLbl8.Text = $"COM{comCommand} OK-{SetupInfoTemp.NetworkAddr.ToString()}"
 
                     End If
 
@@ -258,7 +258,7 @@ Public Class CommOK
                         MainStartup.ComStatusLbl9.Text = $"{AxMbaxp.IPAddr4} OK"
 
                     Else
-                        MainStartup.ComStatusLbl9.Text = $"COM{comCommand} OK-{SetupChanNumber.NetworkAddr.ToString}"
+                        MainStartup.ComStatusLbl9.Text = $"COM{comCommand} OK-{SetupInfoTemp.NetworkAddr.ToString}"
 
                     End If
 
@@ -270,7 +270,7 @@ Public Class CommOK
                         MainStartup.ComStatusLbl10.Text = $"{AxMbaxp.IPAddr4} OK"
 
                     Else
-                        MainStartup.ComStatusLbl10.Text = $"COM{comCommand} OK-{SetupChanNumber.NetworkAddr.ToString}"
+                        MainStartup.ComStatusLbl10.Text = $"COM{comCommand} OK-{SetupInfoTemp.NetworkAddr.ToString}"
 
                     End If
 
@@ -282,7 +282,7 @@ Public Class CommOK
                         MainStartup.ComStatusLbl11.Text = $"{AxMbaxp.IPAddr4} OK"
 
                     Else
-                        MainStartup.ComStatusLbl11.Text = $"COM{comCommand} OK-{SetupChanNumber.NetworkAddr.ToString}"
+                        MainStartup.ComStatusLbl11.Text = $"COM{comCommand} OK-{SetupInfoTemp.NetworkAddr.ToString}"
 
                     End If
 
@@ -294,7 +294,7 @@ Public Class CommOK
                         MainStartup.ComStatusLbl12.Text = $"{AxMbaxp.IPAddr4} OK"
 
                     Else
-                        MainStartup.ComStatusLbl12.Text = $"COM{comCommand} OK-{SetupChanNumber.NetworkAddr.ToString}"
+                        MainStartup.ComStatusLbl12.Text = $"COM{comCommand} OK-{SetupInfoTemp.NetworkAddr.ToString}"
 
                     End If
 
@@ -306,7 +306,7 @@ Public Class CommOK
                         MainStartup.ComStatusLbl13.Text = $"{AxMbaxp.IPAddr4} OK"
 
                     Else
-                        MainStartup.ComStatusLbl13.Text = $"COM{comCommand} OK-{SetupChanNumber.NetworkAddr.ToString}"
+                        MainStartup.ComStatusLbl13.Text = $"COM{comCommand} OK-{SetupInfoTemp.NetworkAddr.ToString}"
 
                     End If
 
@@ -322,7 +322,7 @@ Public Class CommOK
                             MainStartup.ComStatusLbl14.Text = $"{AxMbaxp.IPAddr4} OK"
 
                         Else
-                            MainStartup.ComStatusLbl14.Text = $"COM{comCommand} OK-{SetupChanNumber.NetworkAddr.ToString}"
+                            MainStartup.ComStatusLbl14.Text = $"COM{comCommand} OK-{SetupInfoTemp.NetworkAddr.ToString}"
 
                         End If
 
@@ -340,7 +340,7 @@ Public Class CommOK
                             MainStartup.ComStatusLbl15.Text = $"{AxMbaxp.IPAddr4} OK"
 
                         Else
-                            MainStartup.ComStatusLbl15.Text = $"COM{comCommand} OK-{SetupChanNumber.NetworkAddr.ToString}"
+                            MainStartup.ComStatusLbl15.Text = $"COM{comCommand} OK-{SetupInfoTemp.NetworkAddr.ToString}"
 
                         End If
 
@@ -364,11 +364,11 @@ Public Class CommOK
             End If
 
             Dim StartingLabel As Integer = 0
-            If SetupChanNumber.RuiOffset <> 0 Then
-                StartingLabel = SetupChanNumber.RuiOffset
+            If SetupInfoTemp.RuiOffset <> 0 Then
+                StartingLabel = SetupInfoTemp.RuiOffset
             End If
 
-            If Not SetupChanNumber Is Nothing Then
+            If Not SetupInfoTemp Is Nothing Then
 
                 Dim RegisterResult As Integer = axMbaxp1.GetResult(e.handle)
                 ' Nothing is counted or displayed while PauseSerialComPort is set, or for handle
@@ -396,20 +396,20 @@ Public Class CommOK
                             ProfileSerialGUI.UpdateProfileStatus(Profile,
                                                                  axMbaxp1,
                                                                  e.handle,
-                                                                 SetupChanNumber.F4TRowNumber,
+                                                                 SetupInfoTemp.F4TRowNumber,
                                                                  ProfileTime,
                                                                  MainStartup.Alarm1,
-                                                                 ControlMain, Alarm, Settings, SetupChanNumber,
+                                                                 ControlMain, Alarm, Settings, SetupInfoTemp,
                                                                  SerialComsFinished)
 
-                            UpdateGUI.UpdateDisplays(axMbaxp1, e.handle, SetupChanNumber,
+                            UpdateGUI.UpdateDisplays(axMbaxp1, e.handle, SetupInfoTemp,
                                                      ControlMain, Control, Alarm,
                                                      Alarm2, Settings, Profile, Tune,
-                                                     SetupChanNumber.F4TRowNumber, SetupGraph, DataLogSetup, ProfileEditor, Variables, Analog, IOpenLoop1, SerialComsFinished)
+                                                     SetupInfoTemp.F4TRowNumber, SetupGraph, DataLogSetup, ProfileEditor, Variables, Analog, IOpenLoop1, SerialComsFinished)
 
                             ' ... process the Modbus data after the displays were updated, which turns on
                             ' the delayed and red light indicators in chamber mode
-                            If SetupChanNumber.F4ChannelNumber = 20 Then
+                            If SetupInfoTemp.F4ChannelNumber = 20 Then
 
                                 ' Only channel 20 feeds the Modbus processor, and only after both
                                 ' display updates.
@@ -439,40 +439,40 @@ Public Class CommOK
                             ' ... shall be CLONES of each other ...
 
                             If ComPortArray(1) > 0 AndAlso ((SerialComsFinished = 1 And
-                                                            SetupChanNumber.F4ChannelNumber = 0) _
+                                                            SetupInfoTemp.F4ChannelNumber = 0) _
                                  Or (SerialComsFinished = 2 And
-                                 SetupChanNumber.F4ChannelNumber <> 0 And SetupChanNumber.F4ChannelNumber <= 9) Or SetupChanNumber.F4ChannelNumber > 9 And
+                                 SetupInfoTemp.F4ChannelNumber <> 0 And SetupInfoTemp.F4ChannelNumber <= 9) Or SetupInfoTemp.F4ChannelNumber > 9 And
                                  SerialComsFinished = 3) Then
 
                                 ' Channel 0 is shut down through F4TDisable, every other channel
                                 ' through DisableComs.
-                                If SetupChanNumber.F4ChannelNumber <> 0 Then
+                                If SetupInfoTemp.F4ChannelNumber <> 0 Then
 
-                                    DisableComs.Address(axMbaxp1, ControlMain, SetupChanNumber)
+                                    DisableComs.Address(axMbaxp1, ControlMain, SetupInfoTemp)
                                 Else
 
-                                    F4TDisable.Comms(SetupChanNumber, axMbaxp1)
+                                    F4TDisable.Comms(SetupInfoTemp, axMbaxp1)
 
                                 End If
 
                                 ' Order matters here. The current controller's comms are disabled
                                 ' first. GotoNextControl then gets LastSerialComs and the current
-                                ' offset. SelectForm.Used reloads SetupChanNumber and the forms
+                                ' offset. SelectForm.Used reloads SetupInfoTemp and the forms
                                 ' for LastSerialComs. Only then is the offset reread, so
                                 ' ChangeMain.Address works on the newly selected controller.
-                                MainStartup.GotoNextControl(LastSerialComs, ComPortArray, StartingLabel, SetupChanNumber)
+                                MainStartup.GotoNextControl(LastSerialComs, ComPortArray, StartingLabel, SetupInfoTemp)
 
                                 ' ... check to see that the current selection is aligned too
                                 ' ... with com names ...
 
-                                SelectForm.Used(LastSerialComs.ToString, ControlMain, axMbaxp1, SetupChanNumber, Control, Alarm, Alarm2, f6c, Tune, DataLogSetup, Settings, ViewData, Profile, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettings, Variables, Analog, Database, ReportMgr, Tolerance, PidSets)
+                                SelectForm.Used(LastSerialComs.ToString, ControlMain, axMbaxp1, SetupInfoTemp, Control, Alarm, Alarm2, f6c, Tune, DataLogSetup, Settings, ViewData, Profile, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettings, Variables, Analog, Database, ReportMgr, Tolerance, PidSets)
 
                                 ' This is reread after the reload, so the offset belongs to the
                                 ' next controller, not the one just disabled.
-                                StartingLabel = SetupChanNumber.RuiOffset
-                                Dim F4NameVal As String = CStr(SetupChanNumber.F4tName)
+                                StartingLabel = SetupInfoTemp.RuiOffset
+                                Dim F4NameVal As String = CStr(SetupInfoTemp.F4tName)
 
-                                ChangeMain.Address(axMbaxp1, ControlMain, SetupChanNumber, StartingLabel)
+                                ChangeMain.Address(axMbaxp1, ControlMain, SetupInfoTemp, StartingLabel)
 
                                 ' reset count ...
                                 SerialComsFinished = 0
