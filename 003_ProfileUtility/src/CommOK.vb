@@ -16,7 +16,7 @@ Public Class CommOK
         Dim Control As Control1 = Nothing
         Dim Alarm As Alarm1 = Nothing
         Dim Alarm2 As Alarm2 = Nothing
-        Dim Settings As Limit = Nothing
+        Dim Limit As Limit = Nothing
         Dim SetupGraph As SetupGraph = Nothing
         Dim Tune As Tune = Nothing
         Dim DataLogSetup As DataLogSetup = Nothing
@@ -40,7 +40,7 @@ Public Class CommOK
 
             Select Case LastSerialComs.ToString
                 Case Else
-                    SelectForm.Used(LastSerialComs.ToString, ControlMain, axMbaxp1, SetupInfoTemp, Control, Alarm, Alarm2, f6c, Tune, DataLogSetup, Settings, ViewData, Profile, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettings, Variables, Analog, Database, ReportMgr, Tolerance, PidSets)
+                    SelectForm.Used(LastSerialComs.ToString, ControlMain, axMbaxp1, SetupInfoTemp, Control, Alarm, Alarm2, f6c, Tune, DataLogSetup, Limit, ViewData, Profile, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettings, Variables, Analog, Database, ReportMgr, Tolerance, PidSets)
             End Select
             ' Without setup info for this port, nothing else runs: no status label, no result read
             ' and no move to the next controller.
@@ -399,12 +399,12 @@ Public Class CommOK
                                                                  SetupInfoTemp.F4TRowNumber,
                                                                  ProfileTime,
                                                                  MainStartup.Alarm1,
-                                                                 ControlMain, Alarm, Settings, SetupInfoTemp,
+                                                                 ControlMain, Alarm, Limit, SetupInfoTemp,
                                                                  SerialComsFinished)
 
                             UpdateGUI.UpdateDisplays(axMbaxp1, e.handle, SetupInfoTemp,
                                                      ControlMain, Control, Alarm,
-                                                     Alarm2, Settings, Profile, Tune,
+                                                     Alarm2, Limit, Profile, Tune,
                                                      SetupInfoTemp.F4TRowNumber, SetupGraph, DataLogSetup, ProfileEditor, Variables, Analog, IOpenLoop1, SerialComsFinished)
 
                             ' ... process the Modbus data after the displays were updated, which turns on
@@ -465,7 +465,7 @@ Public Class CommOK
                                 ' ... check to see that the current selection is aligned too
                                 ' ... with com names ...
 
-                                SelectForm.Used(LastSerialComs.ToString, ControlMain, axMbaxp1, SetupInfoTemp, Control, Alarm, Alarm2, f6c, Tune, DataLogSetup, Settings, ViewData, Profile, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettings, Variables, Analog, Database, ReportMgr, Tolerance, PidSets)
+                                SelectForm.Used(LastSerialComs.ToString, ControlMain, axMbaxp1, SetupInfoTemp, Control, Alarm, Alarm2, f6c, Tune, DataLogSetup, Limit, ViewData, Profile, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettings, Variables, Analog, Database, ReportMgr, Tolerance, PidSets)
 
                                 ' This is reread after the reload, so the offset belongs to the
                                 ' next controller, not the one just disabled.
