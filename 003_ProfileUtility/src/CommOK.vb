@@ -35,12 +35,12 @@ Public Class CommOK
         Dim Database As Database = Nothing
         Dim ReportMgr As ReportMgr = Nothing
         Dim axMbaxp1 As New AxMBAXPLib.AxMbaxp
-        Dim f6c As String = ""
+        Dim FileName As String = ""
         Try
 
             Select Case LastSerialComs.ToString
                 Case Else
-                    SelectForm.Used(LastSerialComs.ToString, ControlMain, axMbaxp1, SetupInfoTemp, Control, Alarm, Alarm2, f6c, Tune, DataLogSetup, Limit, ViewData, Profile, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettings, Variables, Analog, Database, ReportMgr, Tolerance, PidSets)
+                    SelectForm.Used(LastSerialComs.ToString, ControlMain, axMbaxp1, SetupInfoTemp, Control, Alarm, Alarm2, FileName, Tune, DataLogSetup, Limit, ViewData, Profile, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettings, Variables, Analog, Database, ReportMgr, Tolerance, PidSets)
             End Select
             ' Without setup info for this port, nothing else runs: no status label, no result read
             ' and no move to the next controller.
@@ -465,7 +465,7 @@ Public Class CommOK
                                 ' ... check to see that the current selection is aligned too
                                 ' ... with com names ...
 
-                                SelectForm.Used(LastSerialComs.ToString, ControlMain, axMbaxp1, SetupInfoTemp, Control, Alarm, Alarm2, f6c, Tune, DataLogSetup, Limit, ViewData, Profile, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettings, Variables, Analog, Database, ReportMgr, Tolerance, PidSets)
+                                SelectForm.Used(LastSerialComs.ToString, ControlMain, axMbaxp1, SetupInfoTemp, Control, Alarm, Alarm2, FileName, Tune, DataLogSetup, Limit, ViewData, Profile, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettings, Variables, Analog, Database, ReportMgr, Tolerance, PidSets)
 
                                 ' This is reread after the reload, so the offset belongs to the
                                 ' next controller, not the one just disabled.
