@@ -29,7 +29,7 @@ Public Class CheckCom
         Dim Profile11 As Profile1
         Dim F4SetupEdit As F4SetupEdit
         Dim Setup1 As SetupEdit
-        Dim ComIP As String = ""
+        Dim FileName As String = ""
         Dim PMSetupEdit1 As PMSetupEdit
         Dim DataLogPoint As DataLogSettings
         Dim VariablesPoint As Variables
@@ -39,7 +39,7 @@ Public Class CheckCom
         Dim DatabasePoint As Database
         Dim ReportMgrPoint As ReportMgr
         Dim ErrorFlag As Boolean = False
-        SelectForm.Used(PortNumber, ControlMain, MbaxpPanel1, SetupInfoTemp1, Control11, Alarm11, Alarm22, ComIP, Tune1, DataLogSetup1, Limit1, PostRun, Profile11, Setup1, F4SetupEdit, SoftAlarm1, EditProfile1, SetupGraph1, PMSetupEdit1, DataLogPoint, VariablesPoint, AnalogPoint, DatabasePoint, ReportMgrPoint, TolPoint, PidTemp)
+        SelectForm.Used(PortNumber, ControlMain, MbaxpPanel1, SetupInfoTemp1, Control11, Alarm11, Alarm22, FileName, Tune1, DataLogSetup1, Limit1, PostRun, Profile11, Setup1, F4SetupEdit, SoftAlarm1, EditProfile1, SetupGraph1, PMSetupEdit1, DataLogPoint, VariablesPoint, AnalogPoint, DatabasePoint, ReportMgrPoint, TolPoint, PidTemp)
         ' A connected link returns False at once, so the error flags are not consulted and the
         ' data-log flags are left as they were.
         If MbaxpPanel1.IsConnected() Then
