@@ -21,7 +21,7 @@ Public Class EnableDataLog
         Dim ViewData As ViewData = My.Forms.IViewData1
         Dim Profile As Profile1 = My.Forms.IProfile1_1
         Dim F4SetupEdit As F4SetupEdit = My.Forms.IF4SetupEdit1
-        Dim PMbaxp As String = ""
+        Dim FileName As String = ""
         Dim PMSetupEdit As PMSetupEdit = My.Forms.IPMSetupEdit1
         Dim DataLogSettings As DataLogSettings = MainStartup.DataLogSettings1
         Dim Variables As Variables = My.Forms.IVariables1
@@ -33,7 +33,7 @@ Public Class EnableDataLog
         ' Stays 0 when the status read fails, and 0 is neither 149 nor 2, so logging is then
         ' left off.
         Dim F4status As Integer
-        SelectForm.Used(ControlMain.Name, ControlMain, F4Mbaxp, SetupInfo, Control, Alarm1, Alarm2, PMbaxp, Tune, DataLogSetup, Limit, ViewData, Profile, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportMgr, Tolerance, PidSet)
+        SelectForm.Used(ControlMain.Name, ControlMain, F4Mbaxp, SetupInfo, Control, Alarm1, Alarm2, FileName, Tune, DataLogSetup, Limit, ViewData, Profile, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportMgr, Tolerance, PidSet)
         Dim FilePath As String = (System.IO.Path.Combine(System.Environment.GetFolderPath(System.Environment.SpecialFolder.CommonApplicationData) & "\ProcessView\Settings"))
         ' One settings file per unit number, e.g. F4tNumber 3 gives "DataLogSettings3.XML".
         Dim DataLogSettingsFile As String = "DataLogSettings" & SetupInfo.F4tNumber & ".XML"
