@@ -29,7 +29,7 @@ Public Class AddComm
         Dim Profile1 As Profile1
         Dim F4SetupEdit1 As F4SetupEdit
         Dim SetupEdit1 As SetupEdit
-        Dim Current As String = ""
+        Dim FileName As String = ""
         Dim PMSetupEdit1 As PMSetupEdit
         Dim DataLogSettings1 As DataLogSettings
         Dim Variables1 As Variables
@@ -929,7 +929,7 @@ Public Class AddComm
             ' First call to SelectForm.Used. RowNumber goes in as a string, and F4tNumber,
             ' ComType, ComPort and ComPortNumber are still as SetupInfoTemp held them before this
             ' add. They are set only between this call and the second one.
-            SelectForm.Used(RowNumber.ToString, Main1, myAXARCtrl, SetupInfoTemp, Control1, Alarm1, Alarm2, Current, Tune1, DataLogSetup1, Limit1, ViewData1, Profile1, SetupEdit1, F4SetupEdit1, SoftAlarms1, ProfileEdit1, SetupGraph1, PMSetupEdit1, DataLogSettings1, Variables1, Analog1, Database1, ReportMgr1, Tolerance1, PidSets1)
+            SelectForm.Used(RowNumber.ToString, Main1, myAXARCtrl, SetupInfoTemp, Control1, Alarm1, Alarm2, FileName, Tune1, DataLogSetup1, Limit1, ViewData1, Profile1, SetupEdit1, F4SetupEdit1, SoftAlarms1, ProfileEdit1, SetupGraph1, PMSetupEdit1, DataLogSettings1, Variables1, Analog1, Database1, ReportMgr1, Tolerance1, PidSets1)
             ' F4tNumber records the chosen slot, for example 7 when slots 1 to 6 are taken.
             SetupInfoTemp.F4tNumber = RowNumber
             ' Serial Modbus RTU uses the COM port number as the group key. Otherwise the
@@ -976,7 +976,7 @@ Public Class AddComm
             End If
             ' Second call, now with F4tNumber, ComType, ComPort and ComPortNumber filled in.
             ' Dropping either call or swapping their order changes what each one sees.
-            SelectForm.Used(RowNumber.ToString, Main1, myAXARCtrl, SetupInfoTemp, Control1, Alarm1, Alarm2, Current, Tune1, DataLogSetup1, Limit1, ViewData1, Profile1, SetupEdit1, F4SetupEdit1, SoftAlarms1, ProfileEdit1, SetupGraph1, PMSetupEdit1, DataLogSettings1, Variables1, Analog1, Database1, ReportMgr1, Tolerance1, PidSets1)
+            SelectForm.Used(RowNumber.ToString, Main1, myAXARCtrl, SetupInfoTemp, Control1, Alarm1, Alarm2, FileName, Tune1, DataLogSetup1, Limit1, ViewData1, Profile1, SetupEdit1, F4SetupEdit1, SoftAlarms1, ProfileEdit1, SetupGraph1, PMSetupEdit1, DataLogSettings1, Variables1, Analog1, Database1, ReportMgr1, Tolerance1, PidSets1)
 
 
             ' T stays 0 when the control's name has no digit. There is no Case 0, so no group list
@@ -1685,7 +1685,7 @@ Public Class AddComm
         Dim Profile1 As Profile1
         Dim F4SetupEdit1 As F4SetupEdit
         Dim SetupEdit1 As SetupEdit
-        Dim Current As String = ""
+        Dim FileName As String = ""
         Dim PMSetupEdit1 As PMSetupEdit
         Dim DataLogSettings1 As DataLogSettings
         Dim Variables1 As Variables
@@ -2566,7 +2566,7 @@ Public Class AddComm
             End If
             ' SelectForm.Used runs here before F4tNumber, ComType, ComPort and ComPortNumber are
             ' updated for this add.
-            SelectForm.Used(RowNumber.ToString, Main1, myAXARCtrl, SetupInfoTemp, Control1, Alarm1, Alarm2, Current, Tune1, DataLogSetup1, Limit1, ViewData1, Profile1, SetupEdit1, F4SetupEdit1, SoftAlarms1, ProfileEdit1, SetupGraph1, PMSetupEdit1, DataLogSettings1, Variables1, Analog1, Database1, ReportMgr1, Tolerance1, PidSets1)
+            SelectForm.Used(RowNumber.ToString, Main1, myAXARCtrl, SetupInfoTemp, Control1, Alarm1, Alarm2, FileName, Tune1, DataLogSetup1, Limit1, ViewData1, Profile1, SetupEdit1, F4SetupEdit1, SoftAlarms1, ProfileEdit1, SetupGraph1, PMSetupEdit1, DataLogSettings1, Variables1, Analog1, Database1, ReportMgr1, Tolerance1, PidSets1)
             ' Records the chosen slot, for example 3 when slots 1 and 2 are taken.
             SetupInfoTemp.F4tNumber = RowNumber
             If Setup.ModbusRTUCkBx.Checked = True Then
@@ -2603,7 +2603,7 @@ Public Class AddComm
             End If
             ' Runs again now that the slot's port fields are set; the order of the two calls
             ' decides what each one sees.
-            SelectForm.Used(RowNumber.ToString, Main1, myAXARCtrl, SetupInfoTemp, Control1, Alarm1, Alarm2, Current, Tune1, DataLogSetup1, Limit1, ViewData1, Profile1, SetupEdit1, F4SetupEdit1, SoftAlarms1, ProfileEdit1, SetupGraph1, PMSetupEdit1, DataLogSettings1, Variables1, Analog1, Database1, ReportMgr1, Tolerance1, PidSets1)
+            SelectForm.Used(RowNumber.ToString, Main1, myAXARCtrl, SetupInfoTemp, Control1, Alarm1, Alarm2, FileName, Tune1, DataLogSetup1, Limit1, ViewData1, Profile1, SetupEdit1, F4SetupEdit1, SoftAlarms1, ProfileEdit1, SetupGraph1, PMSetupEdit1, DataLogSettings1, Variables1, Analog1, Database1, ReportMgr1, Tolerance1, PidSets1)
             ' With no digit in the control's name, T stays 0, no case matches and no group list
             ' changes.
             Dim T As Integer = 0
