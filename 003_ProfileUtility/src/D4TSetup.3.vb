@@ -12,7 +12,7 @@ Partial Public Class D4TSetup
         Try
             Dim Startad As String
             Dim IPString() As String
-            Dim PortNumString As String
+            Dim SettingsFileName As String
             Dim ThumbsUpFileName As String
             Dim NewId As Short
             Dim FileExistsFlag As Boolean
@@ -26,7 +26,7 @@ Partial Public Class D4TSetup
             ' Parse the dot from IP Address 
             IPString = Startad.Split(".")
 
-            PortNumString = ""
+            SettingsFileName = ""
             ' NewId and TotalD4TCnt start at the grid row count plus one, so three installed rows
             ' give 4.
             TotalD4TCnt = MainStartup.DataGridView1.RowCount + 1
@@ -244,7 +244,7 @@ Partial Public Class D4TSetup
             FileExistsFlag = False
             Dim Uut As String
             Uut = CStr(NewId)
-            SelectForm.Used(Uut, ControlMain, ComPort, SetupInfoTemp, Control, Alarm1, Alarm2, PortNumString, Tune, DataLogSetup, Limit,
+            SelectForm.Used(Uut, ControlMain, ComPort, SetupInfoTemp, Control, Alarm1, Alarm2, SettingsFileName, Tune, DataLogSetup, Limit,
                                     ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor,
                                     SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables,
                                     Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
