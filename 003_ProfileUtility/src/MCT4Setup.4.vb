@@ -4,7 +4,7 @@ Partial Public Class MCT4Setup
     Inherits System.Windows.Forms.Form
 
     Private Sub Button1_Click_3(sender As Object, e As EventArgs) Handles ExitButton.Click
-        Dim Text As String = ""
+        Dim SettingsFileName As String = ""
         Dim F4TNumber5 As Short = MainStartup.DataGridView1.RowCount
         Dim F4TNumber6 As Short = MainStartup.DataGridView1.RowCount + 1
         Dim SendEnable As Boolean = False
@@ -21,7 +21,7 @@ Partial Public Class MCT4Setup
 
                 MainStartup.FirstTimeFlag2 = 1
                 SaveSetupInfo = SetupInfoTemp
-                SelectForm.Used(SetupInfoTemp.F4tNumber, ControlMain, ComPort, SetupInfoTemp, Control, Alarm1, Alarm2, Text, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
+                SelectForm.Used(SetupInfoTemp.F4tNumber, ControlMain, ComPort, SetupInfoTemp, Control, Alarm1, Alarm2, SettingsFileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
 
                 ' SetupInfoTemp is pointed back at the object held before SelectForm.Used, so any
                 ' other object the call left in it is dropped. Changes the call made to that
@@ -269,8 +269,8 @@ Partial Public Class MCT4Setup
                                     SetupInfoTemp = GetSetupInfo.ReadFile(SetupInfoTemp, "SettingsF4T" & SetupInfoTemp.ComPortNumber & ".XML")
                                     Array.Copy(arrayTemp, SetupInfoTemp.ComPortArray, SetupInfoTemp.ComPortArray.Length)
 
-                                    Text = "SettingsF4T" & SetupInfoTemp.ComPortNumber & ".XML"
-                                    SettingsFile = Path.Combine(SettingsPath, Text)
+                                    SettingsFileName = "SettingsF4T" & SetupInfoTemp.ComPortNumber & ".XML"
+                                    SettingsFile = Path.Combine(SettingsPath, SettingsFileName)
                                     If Not XmlFileHelper.SaveXML(SettingsFile, SetupInfoTemp, GetType(SetupInfo)) Then
                                         MessageBox.Show("Save XML File Error " & SettingsFile)
                                     End If
