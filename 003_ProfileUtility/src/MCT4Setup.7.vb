@@ -24,7 +24,7 @@ Partial Public Class MCT4Setup
             Dim IPLine As String = "0"
             Dim BlowTime() As String = New String(6) {}
             Dim TimeSplit() As String = IPLine.Split(".")
-            Dim CurrentConnection As String = ""
+            Dim SettingsFileName As String = ""
             Dim LastConnection As Short
             LastConnection = MainStartup.DataGridView1.RowCount + 1
             ' This default stays when all fifty files exist. It is the grid row count plus one, so
@@ -341,7 +341,7 @@ Partial Public Class MCT4Setup
                 FileNotFound = False
                 ' This runs after the slot search, so it always gets either the first free slot or
                 ' the row-count default.
-                SelectForm.Used(CurrentIPRow, ControlMain, ComPort, SetupInfoTemp, Control, Alarm1, Alarm2, CurrentConnection, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
+                SelectForm.Used(CurrentIPRow, ControlMain, ComPort, SetupInfoTemp, Control, Alarm1, Alarm2, SettingsFileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
 
                 'End of setup file checks
                 ComPort.LicenseKey("XXXX-XXXX-XXXX-XXXX-XXXX-XXXX")
