@@ -22,7 +22,7 @@ Partial Public Class D4TSetup
     ''' item.
     ''' </summary>
     Private Sub ExitButton_Click(sender As Object, e As EventArgs) Handles ExitButton.Click
-        Dim F4tDevice As DataLogSetup
+        Dim UnitDataLogSetup As DataLogSetup
         Dim SettingsFile As String = "SettingsF4T4.XML"
         Dim SettingsFileM = "SettingsF4TM.XML"
         Dim RowCount1 As Short = MainStartup.DataGridView1.RowCount
@@ -40,7 +40,7 @@ Partial Public Class D4TSetup
         ' A filled first cell means the grid already holds a controller, so the new one takes the
         ' next number; RowCount 2 gives rows 3. Otherwise rows stays at RowCount.
         If MainStartup.DataGridView1.Rows.Item(0).Cells(0).Value <> NoString Then rows = rows + 1
-        SelectForm.Used(rows.ToString, ControlMain, ComPort, SetupInfoTemp, Control, Alarm1, Alarm2, SettingsFile, Tune, F4tDevice, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
+        SelectForm.Used(rows.ToString, ControlMain, ComPort, SetupInfoTemp, Control, Alarm1, Alarm2, SettingsFile, Tune, UnitDataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
         GlobalVariables.IPaddr = IPLabel.Text
         IPLabel.Text = GlobalVariables.IPaddr
         ' IPAddress takes the label before the default below is filled in. A blank entry is stored
