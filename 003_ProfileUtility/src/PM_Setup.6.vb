@@ -15,7 +15,7 @@ Partial Public Class PM_Setup
    ''' are rolled back.
    ''' </summary>
    Private Sub ExitButton_Click(sender As Object, e As EventArgs) Handles ExitButton.Click
-        Dim DataEntry As DataLogSetup
+        Dim UnitDataLogSetup As DataLogSetup
         Dim FileSetupName As String = ""
         Dim FileMenuName As String
         Dim BlankRowNumber As Int16
@@ -898,7 +898,7 @@ Partial Public Class PM_Setup
         Dim F4T_Num As String = Controllernumber.ToString
         ' The objects passed here are the ones every later step uses for this slot. This first
         ' call runs before the port fields of SetupInfoTemp are changed.
-        SelectForm.Used(F4T_Num, ControlMain, ComPort, SetupInfoTemp, Control, Alarm1, Alarm2, FileSetupName, Tune, DataEntry, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
+        SelectForm.Used(F4T_Num, ControlMain, ComPort, SetupInfoTemp, Control, Alarm1, Alarm2, FileSetupName, Tune, UnitDataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
         If (ModbusRTUCkBx.Checked) Then
             ' Keeps only the port number, for example "COM4" becomes "4". SelectedItem must not be
             ' Nothing here, or ToString throws.
@@ -923,7 +923,7 @@ Partial Public Class PM_Setup
         End If
         F4T_Num = Controllernumber.ToString
         ' Called again with the same slot number, now that the port fields above are set.
-        SelectForm.Used(F4T_Num, ControlMain, ComPort, SetupInfoTemp, Control, Alarm1, Alarm2, FileSetupName, Tune, DataEntry, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
+        SelectForm.Used(F4T_Num, ControlMain, ComPort, SetupInfoTemp, Control, Alarm1, Alarm2, FileSetupName, Tune, UnitDataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
 
         ' The result of IsConnected is not used here.
         ComPort.IsConnected()
@@ -1660,7 +1660,7 @@ Partial Public Class PM_Setup
 
         ' The polling result decides everything below. True keeps the controller and saves it;
         ' False shows an error and runs the rollback branch.
-        If (GetProfileValues.StartPolling(ComPort, SetupInfoTemp, ControlMain, Control, SetupGraph, DataEntry, ProfileEditor, ControllerExists)) Then
+        If (GetProfileValues.StartPolling(ComPort, SetupInfoTemp, ControlMain, Control, SetupGraph, UnitDataLogSetup, ProfileEditor, ControllerExists)) Then
             Call SaveMenuPw.MenuItems()
             Call SaveSettings.PMSaveSetupValues(SetupInfoTemp, ControlMain, Me)
             Call Display.DisplayAllMenus(SetupInfoTemp)
@@ -1674,7 +1674,7 @@ Partial Public Class PM_Setup
 
             ' Register addresses are saved with the gateway offset, which is 0 when no gateway is
             ' used.
-            PMSetupExit.SaveAdresses(ComPort, ControlMain, SetupInfoTemp, Control, Alarm1, DataEntry, SetupGraph, ProfileEditor, Tune, SetupInfoTemp.RuiOffset)
+            PMSetupExit.SaveAdresses(ComPort, ControlMain, SetupInfoTemp, Control, Alarm1, UnitDataLogSetup, SetupGraph, ProfileEditor, Tune, SetupInfoTemp.RuiOffset)
             ReadAllParameters.StartPolling(ComPort, SetupInfoTemp, ControlMain)
             Call SaveSettings.PMSaveSetupValues(SetupInfoTemp, ControlMain, Me)
             ' The menu nodes are attached only after the polling calls and just before the XML
