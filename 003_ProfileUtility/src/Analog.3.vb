@@ -20,7 +20,7 @@ Partial Public Class Analog
     Private components As System.ComponentModel.IContainer
     Dim ComPort As New AxMBAXPLib.AxMbaxp, ControlMain As Main1, Control As Control1, Alarm11 As Alarm1, Alarm22 As Alarm2, FileName As String = ""
     Dim Tune As Tune, DataLogSetup As DataLogSetup, Limit As Limit, ViewData As ViewData, Profile1 As Profile1, SetupEdit As SetupEdit, F4SetupEdit As F4SetupEdit
-    Dim SoftAlarms As SoftAlarms, ProfileEditor As ProfileEditor, SetupGraph As SetupGraph, PMSetupEdit As PMSetupEdit, Variables As Variables, SetPointEdit As Analog
+    Dim SoftAlarms As SoftAlarms, ProfileEditor As ProfileEditor, SetupGraph As SetupGraph, PMSetupEdit As PMSetupEdit, Variables As Variables, UnitAnalog As Analog
     Dim DataLogSettingsTemp As DataLogSettings, Database As Database, ReportSettingsTemp As ReportMgr, Tolerance As Tolerance, PidSets As PidSets, rs As New Resize
     Dim isLoaded As Boolean, HideFlag As Boolean, wasMinimized As Boolean, previousFormSize As System.Drawing.Size, minWidth As Integer, minHeight As Integer
     Private Const GridSize As Integer = 20

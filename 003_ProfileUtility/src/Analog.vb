@@ -26,7 +26,7 @@ Partial Public Class Analog
 
         Try
             DisableLabelInteraction()
-            SelectForm.Used(Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, SetPointEdit, Database, ReportSettingsTemp, Tolerance, PidSets)
+            SelectForm.Used(Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, UnitAnalog, Database, ReportSettingsTemp, Tolerance, PidSets)
 
             ' Labels are hidden while every control is scaled and shown again afterwards. Their
             ' final visibility is set further down, per slot.
