@@ -9,7 +9,7 @@ Partial Public Class SoftAlarms
 
     Private Sub SoftAlarms_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
-            SelectForm.Used(Me.Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, ij, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
+            SelectForm.Used(Me.Text, ControlMain, ComPort, SetupInfoTemp, Control, Alarm11, Alarm22, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, UnitSoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
             For n = 1 To 8
                 If CStr(CallByName(SetupInfoTemp, "ZoneName" & n, CallType.Get)) <> "" Then Zone(n).Text = CallByName(SetupInfoTemp, "ZoneName" & n, CallType.Get)
                 HighCkBx(n).Checked = CallByName(SetupInfoTemp, "AlarmHighCkBx" & n, CallType.Get)

@@ -23,7 +23,7 @@ Partial Public Class SoftAlarms
     Private SetupGraph As SetupGraph
     Private Tune As Tune
     Private DataLogSetup As DataLogSetup
-    Private ij As SoftAlarms
+    Private UnitSoftAlarms As SoftAlarms
     Private ProfileEditor As ProfileEditor
     Private ViewData As ViewData
     Private Profile1 As Profile1
