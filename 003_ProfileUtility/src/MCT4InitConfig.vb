@@ -29,10 +29,10 @@ Public Class MCT4InitConfig
     ''' Handles the initial configuration for the MCT4 controller.
     ''' </summary>
     ''' <param name="ControlMain">Main control form</param>
-    ''' <param name="SetupEdit">Setup edit form</param>
+    ''' <param name="MCT4Setup">Setup edit form</param>
     ''' <param name="SetupInfoTemp">Setup information structure</param>
     Public Shared Sub TabPage(ByRef ControlMain As Main1,
-                              ByRef SetupEdit As MCT4Setup,
+                              ByRef MCT4Setup As MCT4Setup,
                               ByRef SetupInfoTemp As SetupInfo)
         Try
             ' Configuration parameters based on F4T settings
@@ -45,7 +45,7 @@ Public Class MCT4InitConfig
             Dim rowNumber As Integer = If(SetupInfoTemp.F4tNumber > 0, SetupInfoTemp.F4tNumber, 1)
 
             ' Initialize communication and form components
-            InitializeComponents(configData, comPort, ControlMain, SetupEdit, SetupInfoTemp, rowNumber)
+            InitializeComponents(configData, comPort, ControlMain, MCT4Setup, SetupInfoTemp, rowNumber)
 
             ' Establish communication
             If Not EstablishCommunication(comPort, SetupInfoTemp) Then
@@ -54,7 +54,7 @@ Public Class MCT4InitConfig
             End If
 
             ' Setup control loop connections
-            SetupControlLoopConnections(comPort, SetupInfoTemp, SetupEdit, ControlMain)
+            SetupControlLoopConnections(comPort, SetupInfoTemp, MCT4Setup, ControlMain)
 
         Catch ex As Exception
             ' Exceptions from InitializeComponents reach this point. SetupControlLoopConnections
@@ -72,7 +72,7 @@ Public Class MCT4InitConfig
     Private Shared Sub InitializeComponents(ByRef configData As F4TConfigurationData,
                                           ByRef comPort As AxMBAXPLib.AxMbaxp,
                                           ControlMain As Main1,
-                                          SetupEdit As MCT4Setup,
+                                          MCT4Setup As MCT4Setup,
                                           SetupInfoTemp As SetupInfo,
                                           rowNumber As Integer)
 
@@ -163,227 +163,227 @@ Public Class MCT4InitConfig
     ''' <summary>
     ''' Sets up the configuration for a single control loop.
     ''' </summary>
-    ''' <param name="SetupEdit"> Instance of the setup editor form.</param>
+    ''' <param name="MCT4Setup"> Instance of the setup editor form.</param>
     ''' <param name="configData"> Reference to the configuration data object.</param>
-    Private Shared Sub SetupSingleLoopConfiguration(ByVal SetupEdit As MCT4Setup,
+    Private Shared Sub SetupSingleLoopConfiguration(ByVal MCT4Setup As MCT4Setup,
                                                   ByRef configData As F4TConfigurationData)
-        SetupEdit.CntrlTxBx1.Text = "PV 1"
+        MCT4Setup.CntrlTxBx1.Text = "PV 1"
         ' CntrlTxBx2, CntrlTxBx3, CntrlTxBx4 already set to "" in form load
         configData.NumberOfLoops = 1
 
         ' The labels set here drive IsControlLoop and GetControlLoopAddress later. The word
         ' "Control" and the loop digit in each label decide which register gets read.
-        SetLoopLabels(SetupEdit, "Control Loop 1", "", "", "")
-        SetCascadeFlags(SetupEdit, False, False)
+        SetLoopLabels(MCT4Setup, "Control Loop 1", "", "", "")
+        SetCascadeFlags(MCT4Setup, False, False)
     End Sub
 
     ''' <summary>
     ''' Sets up the configuration for dual control loops.
     ''' </summary>
-    ''' <param name="SetupEdit"> Instance of the setup editor form.</param>
+    ''' <param name="MCT4Setup"> Instance of the setup editor form.</param>
     ''' <param name="configData"> Reference to the configuration data object.</param>
-    Private Shared Sub SetupDualLoopConfiguration(ByVal SetupEdit As MCT4Setup,
+    Private Shared Sub SetupDualLoopConfiguration(ByVal MCT4Setup As MCT4Setup,
                                                 ByRef configData As F4TConfigurationData)
-        SetupEdit.CntrlTxBx1.Text = "PV 1"
-        SetupEdit.CntrlTxBx2.Text = "PV 2"
+        MCT4Setup.CntrlTxBx1.Text = "PV 1"
+        MCT4Setup.CntrlTxBx2.Text = "PV 2"
         ' CntrlTxBx3, CntrlTxBx4 already set to ""
         configData.NumberOfLoops = 2
 
-        SetLoopLabels(SetupEdit, "Control Loop 1", "Control Loop 2", "", "")
-        SetCascadeFlags(SetupEdit, False, False)
+        SetLoopLabels(MCT4Setup, "Control Loop 1", "Control Loop 2", "", "")
+        SetCascadeFlags(MCT4Setup, False, False)
     End Sub
 
     ''' <summary>
     ''' Sets up the configuration for triple control loops.
     ''' </summary>
-    ''' <param name="SetupEdit">Instance of the setup editor form.</param>
+    ''' <param name="MCT4Setup">Instance of the setup editor form.</param>
     ''' <param name="configData"> Reference to the configuration data object.</param>
-    Private Shared Sub SetupTripleLoopConfiguration(ByVal SetupEdit As MCT4Setup,
+    Private Shared Sub SetupTripleLoopConfiguration(ByVal MCT4Setup As MCT4Setup,
                                                     ByRef configData As F4TConfigurationData)
-        SetupEdit.CntrlTxBx1.Text = "PV 1"
-        SetupEdit.CntrlTxBx2.Text = "PV 2"
-        SetupEdit.CntrlTxBx3.Text = "PV 3"
+        MCT4Setup.CntrlTxBx1.Text = "PV 1"
+        MCT4Setup.CntrlTxBx2.Text = "PV 2"
+        MCT4Setup.CntrlTxBx3.Text = "PV 3"
 
         ' CntrlTxBx4 already set to ""
         configData.NumberOfLoops = 3
 
-        SetLoopLabels(SetupEdit, "Control Loop 1", "Control Loop 2", "Control Loop 3", "")
-        SetCascadeFlags(SetupEdit, False, False)
+        SetLoopLabels(MCT4Setup, "Control Loop 1", "Control Loop 2", "Control Loop 3", "")
+        SetCascadeFlags(MCT4Setup, False, False)
     End Sub
 
     ''' <summary>
     ''' Sets up the configuration for quad control loops.
     ''' </summary>
-    ''' <param name="SetupEdit">Instance of the setup editor form.</param>
-    Private Shared Sub SetupQuadLoopConfiguration(ByVal SetupEdit As MCT4Setup,
+    ''' <param name="MCT4Setup">Instance of the setup editor form.</param>
+    Private Shared Sub SetupQuadLoopConfiguration(ByVal MCT4Setup As MCT4Setup,
                                                ByRef configData As F4TConfigurationData)
-        SetupEdit.CntrlTxBx1.Text = "PV 1"
-        SetupEdit.CntrlTxBx2.Text = "PV 2"
-        SetupEdit.CntrlTxBx3.Text = "PV 3"
+        MCT4Setup.CntrlTxBx1.Text = "PV 1"
+        MCT4Setup.CntrlTxBx2.Text = "PV 2"
+        MCT4Setup.CntrlTxBx3.Text = "PV 3"
         ' CntrlTxBx4 already set to ""
         configData.NumberOfLoops = 4
 
-        SetLoopLabels(SetupEdit, "Control Loop 1", "Control Loop 2", "Control Loop 3", "Control Loop 4")
-        SetCascadeFlags(SetupEdit, False, False)
+        SetLoopLabels(MCT4Setup, "Control Loop 1", "Control Loop 2", "Control Loop 3", "Control Loop 4")
+        SetCascadeFlags(MCT4Setup, False, False)
     End Sub
 
     ''' <summary>
     ''' Sets up a configuration with no control loops.
     ''' </summary>
-    ''' <param name="SetupEdit">Instance of the setup editor form.</param>
+    ''' <param name="MCT4Setup">Instance of the setup editor form.</param>
     ''' <param name="configData"> Reference to the configuration data object.</param>
-    Private Shared Sub SetupNoLoopConfiguration(ByVal SetupEdit As MCT4Setup,
+    Private Shared Sub SetupNoLoopConfiguration(ByVal MCT4Setup As MCT4Setup,
                                              ByRef configData As F4TConfigurationData)
         ' Cascade flags and text boxes are left as they are here. Only the labels are cleared.
         configData.NumberOfLoops = 0
-        SetLoopLabels(SetupEdit, "", "", "", "")
+        SetLoopLabels(MCT4Setup, "", "", "", "")
     End Sub
 #End Region
 #Region "SetupCascadeModule Methods"
     ''' <summary>
     ''' Sets up the configuration for a single cascade loop.
     ''' </summary>
-    ''' <param name="SetupEdit">Instance of the setup editor form.</param>
+    ''' <param name="MCT4Setup">Instance of the setup editor form.</param>
     ''' <param name="configData"> Reference to the configuration data object.</param>
-    Private Shared Sub SetupSingleCascadeConfiguration(ByVal SetupEdit As MCT4Setup,
+    Private Shared Sub SetupSingleCascadeConfiguration(ByVal MCT4Setup As MCT4Setup,
                                                          ByRef configData As F4TConfigurationData)
-        SetupEdit.CntrlTxBx1.Text = "PV 1 Outer"
+        MCT4Setup.CntrlTxBx1.Text = "PV 1 Outer"
         ' CntrlTxBx2, CntrlTxBx3, CntrlTxBx4 already set to ""
         configData.NumberOfLoops = 0
 
         ' "Cascade Loop 1" has no "Control" in it, so loop 1 is skipped by IsControlLoop and its
         ' unit label becomes "None".
-        SetLoopLabels(SetupEdit, "Cascade Loop 1", "", "", "")
-        SetCascadeFlags(SetupEdit, True, False)
+        SetLoopLabels(MCT4Setup, "Cascade Loop 1", "", "", "")
+        SetCascadeFlags(MCT4Setup, True, False)
 
         ' Show cascade loop 1 message
-        SetCascadeMessage(SetupEdit, 1)
+        SetCascadeMessage(MCT4Setup, 1)
     End Sub
 
     ''' <summary>
     ''' Sets up the configuration for cascade loop 1 and one control loop.
     ''' </summary>
-    ''' <param name="SetupEdit">Instance of the setup editor form.</param>
+    ''' <param name="MCT4Setup">Instance of the setup editor form.</param>
     ''' <param name="configData"> Reference to the configuration data object.</param>
-    Private Shared Sub SetupCascadePlusOneConfiguration(ByVal SetupEdit As MCT4Setup,
+    Private Shared Sub SetupCascadePlusOneConfiguration(ByVal MCT4Setup As MCT4Setup,
                                               ByRef configData As F4TConfigurationData)
-        SetupEdit.CntrlTxBx1.Text = "PV 1 Outer"
+        MCT4Setup.CntrlTxBx1.Text = "PV 1 Outer"
         ' The first control loop moves to the second text box, because the cascade loop takes box
         ' 1.
-        SetupEdit.CntrlTxBx2.Text = "PV 1"
+        MCT4Setup.CntrlTxBx2.Text = "PV 1"
         ' CntrlTxBx3, CntrlTxBx4 already set to ""
         configData.NumberOfLoops = 1
 
-        SetLoopLabels(SetupEdit, "Cascade Loop 1", "Control Loop 1", "", "")
-        SetCascadeFlags(SetupEdit, True, False)
+        SetLoopLabels(MCT4Setup, "Cascade Loop 1", "Control Loop 1", "", "")
+        SetCascadeFlags(MCT4Setup, True, False)
 
         ' Show cascade loop 1 message
-        SetCascadeMessage(SetupEdit, 1)
+        SetCascadeMessage(MCT4Setup, 1)
     End Sub
 
     ''' <summary>
     ''' Sets up the configuration for cascade loop 1 and two control loops.
     ''' </summary>
-    ''' <param name="SetupEdit">Instance of the setup editor form.</param>
+    ''' <param name="MCT4Setup">Instance of the setup editor form.</param>
     ''' <param name="configData"> Reference to the configuration data object.</param>
-    Private Shared Sub SetupCascadePlusTwoConfiguration(ByVal SetupEdit As MCT4Setup,
+    Private Shared Sub SetupCascadePlusTwoConfiguration(ByVal MCT4Setup As MCT4Setup,
                                                            ByRef configData As F4TConfigurationData)
-        SetupEdit.CntrlTxBx1.Text = "PV 1 Outer"
-        SetupEdit.CntrlTxBx2.Text = "PV 1"
-        SetupEdit.CntrlTxBx3.Text = "PV 2"
+        MCT4Setup.CntrlTxBx1.Text = "PV 1 Outer"
+        MCT4Setup.CntrlTxBx2.Text = "PV 1"
+        MCT4Setup.CntrlTxBx3.Text = "PV 2"
         ' CntrlTxBx4 already set to ""
         configData.NumberOfLoops = 2
 
-        SetLoopLabels(SetupEdit, "Cascade Loop 1", "Control Loop 1", "Control Loop 2", "")
-        SetCascadeFlags(SetupEdit, True, False)
+        SetLoopLabels(MCT4Setup, "Cascade Loop 1", "Control Loop 1", "Control Loop 2", "")
+        SetCascadeFlags(MCT4Setup, True, False)
 
         ' Show cascade loop 1 message
-        SetCascadeMessage(SetupEdit, 1)
+        SetCascadeMessage(MCT4Setup, 1)
     End Sub
 
     ''' <summary>
     ''' Sets up the configuration for cascade loop 1 and three control loops.
     ''' </summary>
-    ''' <param name="SetupEdit"> Instance of the setup editor form.</param>
+    ''' <param name="MCT4Setup"> Instance of the setup editor form.</param>
     ''' <param name="configData"> Reference to the configuration data object.</param>
-    Private Shared Sub SetupCascadePlusThreeConfiguration(ByVal SetupEdit As MCT4Setup,
+    Private Shared Sub SetupCascadePlusThreeConfiguration(ByVal MCT4Setup As MCT4Setup,
                                                              ByRef configData As F4TConfigurationData)
-        SetupEdit.CntrlTxBx1.Text = "PV 1 Outer"
-        SetupEdit.CntrlTxBx2.Text = "PV 1"
-        SetupEdit.CntrlTxBx3.Text = "PV 2"
+        MCT4Setup.CntrlTxBx1.Text = "PV 1 Outer"
+        MCT4Setup.CntrlTxBx2.Text = "PV 1"
+        MCT4Setup.CntrlTxBx3.Text = "PV 2"
         ' CntrlTxBx4 already set to ""
         configData.NumberOfLoops = 3
 
-        SetLoopLabels(SetupEdit, "Cascade Loop 1", "Control Loop 1", "Control Loop 2", "Control Loop 3")
-        SetCascadeFlags(SetupEdit, True, False)
+        SetLoopLabels(MCT4Setup, "Cascade Loop 1", "Control Loop 1", "Control Loop 2", "Control Loop 3")
+        SetCascadeFlags(MCT4Setup, True, False)
 
         ' Show cascade loop 1 message
-        SetCascadeMessage(SetupEdit, 1)
+        SetCascadeMessage(MCT4Setup, 1)
     End Sub
 
     ''' <summary>
     ''' Sets up the configuration for two cascade loops.
     ''' </summary>
-    ''' <param name="SetupEdit"> Instance of the setup editor form.</param>
+    ''' <param name="MCT4Setup"> Instance of the setup editor form.</param>
     ''' <param name="configData"> Reference to the configuration data object.</param>
-    Private Shared Sub SetupDualCascadeConfiguration(ByVal SetupEdit As MCT4Setup,
+    Private Shared Sub SetupDualCascadeConfiguration(ByVal MCT4Setup As MCT4Setup,
                                                          ByRef configData As F4TConfigurationData)
-        SetupEdit.CntrlTxBx1.Text = "PV 1 Outer"
-        SetupEdit.CntrlTxBx2.Text = "PV 2 Outer"
+        MCT4Setup.CntrlTxBx1.Text = "PV 1 Outer"
+        MCT4Setup.CntrlTxBx2.Text = "PV 2 Outer"
         ' CntrlTxBx3, CntrlTxBx4 already set to ""
         configData.NumberOfLoops = 2
 
-        SetLoopLabels(SetupEdit, "Cascade Loop 1", "Cascade Loop 2", "", "")
+        SetLoopLabels(MCT4Setup, "Cascade Loop 1", "Cascade Loop 2", "", "")
         ' Both flags are set only in the dual-cascade layouts. The single-cascade layouts set only
         ' Cascade1.
-        SetCascadeFlags(SetupEdit, True, True)
+        SetCascadeFlags(MCT4Setup, True, True)
 
         ' Show messages for both cascade loops
-        SetCascadeMessage(SetupEdit, 1)
-        SetCascadeMessage(SetupEdit, 2)
+        SetCascadeMessage(MCT4Setup, 1)
+        SetCascadeMessage(MCT4Setup, 2)
     End Sub
 
     ''' <summary>
     ''' Sets up the configuration for two cascade loops and one control loop.
     ''' </summary>
-    ''' <param name="SetupEdit">Instance of the setup editor form.</param>
+    ''' <param name="MCT4Setup">Instance of the setup editor form.</param>
     ''' <param name="configData"> Reference to the configuration data object.</param>
-    Private Shared Sub SetupDualCascadePlusOneConfiguration(ByVal SetupEdit As MCT4Setup,
+    Private Shared Sub SetupDualCascadePlusOneConfiguration(ByVal MCT4Setup As MCT4Setup,
                                                            ByRef configData As F4TConfigurationData)
-        SetupEdit.CntrlTxBx1.Text = "PV 1 Outer"
-        SetupEdit.CntrlTxBx2.Text = "PV 2 Outer"
+        MCT4Setup.CntrlTxBx1.Text = "PV 1 Outer"
+        MCT4Setup.CntrlTxBx2.Text = "PV 2 Outer"
         ' With two cascade loops in boxes 1 and 2, control loop 1 moves to box 3.
-        SetupEdit.CntrlTxBx3.Text = "PV 1"
+        MCT4Setup.CntrlTxBx3.Text = "PV 1"
         ' CntrlTxBx4 already set to ""
         configData.NumberOfLoops = 1
 
-        SetLoopLabels(SetupEdit, "Cascade Loop 1", "Cascade Loop 2", "Control Loop 1", "")
-        SetCascadeFlags(SetupEdit, True, True)
+        SetLoopLabels(MCT4Setup, "Cascade Loop 1", "Cascade Loop 2", "Control Loop 1", "")
+        SetCascadeFlags(MCT4Setup, True, True)
 
         ' Show messages for both cascade loops
-        SetCascadeMessage(SetupEdit, 1)
-        SetCascadeMessage(SetupEdit, 2)
+        SetCascadeMessage(MCT4Setup, 1)
+        SetCascadeMessage(MCT4Setup, 2)
     End Sub
 
     ''' <summary>
     ''' Sets up the configuration for two cascade loops and two control loops.
     ''' </summary>
-    ''' <param name="SetupEdit">Instance of the setup editor form.</param>
+    ''' <param name="MCT4Setup">Instance of the setup editor form.</param>
     ''' <param name="configData"> Reference to the configuration data object.</param>
-    Private Shared Sub SetupDualCascadePlusTwoConfiguration(ByVal SetupEdit As MCT4Setup,
+    Private Shared Sub SetupDualCascadePlusTwoConfiguration(ByVal MCT4Setup As MCT4Setup,
                                                       ByRef configData As F4TConfigurationData)
-        SetupEdit.CntrlTxBx1.Text = "PV 1 Outer LP"
-        SetupEdit.CntrlTxBx2.Text = "PV 2 Outer LP"
-        SetupEdit.CntrlTxBx3.Text = "PV 1"
+        MCT4Setup.CntrlTxBx1.Text = "PV 1 Outer LP"
+        MCT4Setup.CntrlTxBx2.Text = "PV 2 Outer LP"
+        MCT4Setup.CntrlTxBx3.Text = "PV 1"
         ' CntrlTxBx4 already set to ""
         configData.NumberOfLoops = 2
 
-        SetLoopLabels(SetupEdit, "Cascade Loop 1", "Cascade Loop 2", "Control Loop 1", "Control Loop 2")
-        SetCascadeFlags(SetupEdit, True, True)
+        SetLoopLabels(MCT4Setup, "Cascade Loop 1", "Cascade Loop 2", "Control Loop 1", "Control Loop 2")
+        SetCascadeFlags(MCT4Setup, True, True)
 
         ' Show messages for both cascade loops
-        SetCascadeMessage(SetupEdit, 1)
-        SetCascadeMessage(SetupEdit, 2)
+        SetCascadeMessage(MCT4Setup, 1)
+        SetCascadeMessage(MCT4Setup, 2)
     End Sub
 #End Region
 #End Region
@@ -393,32 +393,32 @@ Public Class MCT4InitConfig
     ''' <summary>
     ''' Sets labels for loop 1, 2, 3 on the setup form.
     ''' </summary>
-    Private Shared Sub SetLoopLabels(ByVal SetupEdit As MCT4Setup,
+    Private Shared Sub SetLoopLabels(ByVal MCT4Setup As MCT4Setup,
                                   ByVal label1 As String,
                                   ByVal label2 As String,
                                   ByVal label3 As String,
                                   ByVal label4 As String)
-        SetupEdit.LoopLbl1.Text = label1
-        SetupEdit.LoopLbl2.Text = label2
-        SetupEdit.LoopLbl3.Text = label3
+        MCT4Setup.LoopLbl1.Text = label1
+        MCT4Setup.LoopLbl2.Text = label2
+        MCT4Setup.LoopLbl3.Text = label3
     End Sub
 
     ''' <summary>
     ''' Sets cascade flags for the setup form.
     ''' </summary>
-    Private Shared Sub SetCascadeFlags(ByVal SetupEdit As MCT4Setup,
+    Private Shared Sub SetCascadeFlags(ByVal MCT4Setup As MCT4Setup,
                                      ByVal cascade1 As Boolean,
                                      ByVal cascade2 As Boolean)
         ' These flags are written on the form. IsControlLoop does not look at them; it goes only
         ' by the label text.
-        SetupEdit.Cascade1 = cascade1
-        SetupEdit.Cascade2 = cascade2
+        MCT4Setup.Cascade1 = cascade1
+        MCT4Setup.Cascade2 = cascade2
     End Sub
 
     ''' <summary>
     ''' Shows the cascade loop message for a specific loop.
     ''' </summary>
-    Private Shared Sub SetCascadeMessage(SetupEdit As MCT4Setup, loopNumber As Integer)
+    Private Shared Sub SetCascadeMessage(MCT4Setup As MCT4Setup, loopNumber As Integer)
     End Sub
 #End Region
 #Region "ReadProcessValueConfiguration"
@@ -458,7 +458,7 @@ Public Class MCT4InitConfig
     ''' </summary>
     Private Shared Sub ReadProcessValueConfiguration(comPort As AxMBAXPLib.AxMbaxp,
                                                    SetupInfoTemp As SetupInfo,
-                                                   SetupEdit As MCT4Setup,
+                                                   MCT4Setup As MCT4Setup,
                                                    ControlMain As Main1)
         ' Any exception is swallowed, so a failed read leaves ControlMain as it was.
         Try
@@ -481,7 +481,7 @@ Public Class MCT4InitConfig
 
             ' This sits inside the same Try as the input read. The units read runs when the comm
             ' check fails, but is skipped if the input read throws.
-            ReadProcessValueUnits(comPort, SetupInfoTemp, SetupEdit, ControlMain)
+            ReadProcessValueUnits(comPort, SetupInfoTemp, MCT4Setup, ControlMain)
 
         Catch ex As Exception
 
@@ -560,7 +560,7 @@ Public Class MCT4InitConfig
     ''' </summary>
     Private Shared Sub ReadProcessValueUnits(comPort As AxMBAXPLib.AxMbaxp,
                                            SetupInfoTemp As SetupInfo,
-                                           SetupEdit As MCT4Setup,
+                                           MCT4Setup As MCT4Setup,
                                            ControlMain As Main1)
         ' A throw here is swallowed too, and the caller carries on as if the read had finished.
         Try
@@ -606,7 +606,7 @@ Public Class MCT4InitConfig
     ''' </summary>
     Private Shared Sub SetupControlLoopConnections(comPort As AxMBAXPLib.AxMbaxp,
                                                  SetupInfoTemp As SetupInfo,
-                                                 SetupEdit As MCT4Setup,
+                                                 MCT4Setup As MCT4Setup,
                                                  ControlMain As Main1)
         Try
             ' Check which loops are configured as control loops
@@ -617,13 +617,13 @@ Public Class MCT4InitConfig
                 ' Read PV Unit:  50 01 EC 08 00 68 08 10 FE 08 FE (Temperature Units)
                 ' Read Shared Loop Comms Cmd ASCII:50 01 C9 AE F5 76
                 ' Read Shared Loop Unit Cmd ASCII:50 01 C9 AE F4 E7
-                If IsControlLoop(SetupEdit, loopNum) Then
+                If IsControlLoop(MCT4Setup, loopNum) Then
                     ' Only loops whose label holds "Control" get a register read. Every other loop
                     ' gets its unit label set to "None".
-                    CheckControlLoopConnection(comPort, SetupInfoTemp, SetupEdit, ControlMain, loopNum)
+                    CheckControlLoopConnection(comPort, SetupInfoTemp, MCT4Setup, ControlMain, loopNum)
                 Else
                     ' If the loop is not configured as a control loop, then show the cascade loop message
-                    SetCascadeLoopMessage(SetupEdit, loopNum)
+                    SetCascadeLoopMessage(MCT4Setup, loopNum)
                 End If
             Next
 
@@ -635,25 +635,25 @@ Public Class MCT4InitConfig
     ''' <summary>
     ''' Checks if a loop is configured as a control loop.
     ''' </summary>
-    Private Shared Function IsControlLoop(ByVal SetupEdit As MCT4Setup,
+    Private Shared Function IsControlLoop(ByVal MCT4Setup As MCT4Setup,
                                         loopNumber As Integer) As Boolean
         ' The match is case-sensitive. Empty labels and "Cascade Loop" labels give False.
         ' GetLoopLabel returns "" for loop 4, so loop 4 always takes the else branch in
         ' SetupControlLoopConnections.
-        Return GetLoopLabel(SetupEdit, loopNumber).Contains("Control")
+        Return GetLoopLabel(MCT4Setup, loopNumber).Contains("Control")
     End Function
 
     '<summary>
     'Gets the loop label text.
     '</summary>
-    Private Shared Function GetLoopLabel(ByVal SetupEdit As MCT4Setup,
+    Private Shared Function GetLoopLabel(ByVal MCT4Setup As MCT4Setup,
                                       loopNumber As Integer) As String
         ' Only loops 1 to 3 have labels. Any other number gives "", which IsControlLoop treats as
         ' not a control loop.
         Select Case loopNumber
-            Case 1 : Return SetupEdit.LoopLbl1.Text
-            Case 2 : Return SetupEdit.LoopLbl2.Text
-            Case 3 : Return SetupEdit.LoopLbl3.Text
+            Case 1 : Return MCT4Setup.LoopLbl1.Text
+            Case 2 : Return MCT4Setup.LoopLbl2.Text
+            Case 3 : Return MCT4Setup.LoopLbl3.Text
             Case Else : Return ""
         End Select
     End Function
@@ -663,12 +663,12 @@ Public Class MCT4InitConfig
     ''' </summary>
     Private Shared Sub CheckControlLoopConnection(comPort As AxMBAXPLib.AxMbaxp,
                                                  SetupInfoTemp As SetupInfo,
-                                                 SetupEdit As MCT4Setup,
+                                                 MCT4Setup As MCT4Setup,
                                                  ControlMain As Main1,
                                                  loopNumber As Integer)
         Try
             ' Determine control loop address
-            Dim controlLoopAddress As Integer = GetControlLoopAddress(SetupEdit, loopNumber)
+            Dim controlLoopAddress As Integer = GetControlLoopAddress(MCT4Setup, loopNumber)
             ' Read the control loop address register
             comPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, controlLoopAddress, 1, MainStartup.UpdateRate0)
             ' The single register at the chosen address is read back as Register(0, 0).
@@ -685,9 +685,9 @@ Public Class MCT4InitConfig
     ''' <summary>
     ''' Gets the register address for a control loop.
     ''' </summary>
-    Private Shared Function GetControlLoopAddress(ByVal SetupEdit As MCT4Setup, loopNumber As Integer) As Integer
+    Private Shared Function GetControlLoopAddress(ByVal MCT4Setup As MCT4Setup, loopNumber As Integer) As Integer
         ' An empty label matches no digit and falls through to the loop 1 address.
-        Dim loopLabel As String = GetLoopLabel(SetupEdit, loopNumber)
+        Dim loopLabel As String = GetLoopLabel(MCT4Setup, loopNumber)
 
         ' The address comes from the digit in the label text, not from loopNumber. For example,
         ' with labels "Cascade Loop 1" and "Control Loop 1", loop 2 reads 2822 because its label
@@ -718,20 +718,20 @@ Public Class MCT4InitConfig
     ''' <summary>
     ''' Sets the cascade loop message for a specific loop.
     ''' </summary>
-    Private Shared Sub SetCascadeLoopMessage(ByVal SetupEdit As MCT4Setup, loopNumber As Integer)
+    Private Shared Sub SetCascadeLoopMessage(ByVal MCT4Setup As MCT4Setup, loopNumber As Integer)
         ' Loop 4 has no unit label in SetControlUnitLabel, so nothing changes for it.
-        SetControlUnitLabel(SetupEdit, loopNumber, "None")
+        SetControlUnitLabel(MCT4Setup, loopNumber, "None")
     End Sub
 
     ''' <summary>
     ''' Gets the control text for a specific loop.
     ''' </summary>
-    Private Shared Function GetControlText(ByVal SetupEdit As MCT4Setup, loopNumber As Integer) As String
+    Private Shared Function GetControlText(ByVal MCT4Setup As MCT4Setup, loopNumber As Integer) As String
         ' Loop 4 and any number outside 1 to 3 return "".
         Select Case loopNumber
-            Case 1 : Return SetupEdit.CntrlTxBx1.Text
-            Case 2 : Return SetupEdit.CntrlTxBx2.Text
-            Case 3 : Return SetupEdit.CntrlTxBx3.Text
+            Case 1 : Return MCT4Setup.CntrlTxBx1.Text
+            Case 2 : Return MCT4Setup.CntrlTxBx2.Text
+            Case 3 : Return MCT4Setup.CntrlTxBx3.Text
             Case Else
                 Return ""
         End Select
@@ -740,21 +740,21 @@ Public Class MCT4InitConfig
     ''' <summary>
     ''' Sets the control unit label for a specific loop.
     ''' </summary>
-    Private Shared Sub SetControlUnitLabel(ByVal SetupEdit As MCT4Setup, loopNumber As Integer, text As String)
+    Private Shared Sub SetControlUnitLabel(ByVal MCT4Setup As MCT4Setup, loopNumber As Integer, text As String)
         ' Loop numbers outside 1 to 3 leave every label unchanged.
         Select Case loopNumber
-            Case 1 : SetupEdit.CntrlUnitLbl1.Text = text
-            Case 2 : SetupEdit.CntrlUnitLbl2.Text = text
-            Case 3 : SetupEdit.CntrlUnitLbl3.Text = text
+            Case 1 : MCT4Setup.CntrlUnitLbl1.Text = text
+            Case 2 : MCT4Setup.CntrlUnitLbl2.Text = text
+            Case 3 : MCT4Setup.CntrlUnitLbl3.Text = text
         End Select
     End Sub
 
     ''' <summary>
     ''' Connects a cascade loop to a PV.
     ''' </summary>
-    Private Shared Sub ConnectCascadeToPV(ByVal SetupEdit As MCT4Setup, ControlMain As Main1, cascadeLoopNumber As Integer, pvNumber As Integer)
+    Private Shared Sub ConnectCascadeToPV(ByVal MCT4Setup As MCT4Setup, ControlMain As Main1, cascadeLoopNumber As Integer, pvNumber As Integer)
         ' Get the text from the control loop (e.g., "PV 1")
-        Dim controlText As String = GetControlText(SetupEdit, cascadeLoopNumber)
+        Dim controlText As String = GetControlText(MCT4Setup, cascadeLoopNumber)
     End Sub
 
     ''' <summary>
