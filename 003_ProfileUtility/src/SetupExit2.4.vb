@@ -20,11 +20,11 @@ Partial Public Class SetupExit2
     ''' profile editor, graph setup and Chart1. Event and PV titles are applied twice, and the later
     ''' pass is the one that remains.
     ''' </summary>
-    Public Shared Sub MC4TInit(SetupInfoTemp As SetupInfo, ControlMain As Main1, SetupEdit As MCT4Setup, ControlForm As Control1, DataLogSetup As DataLogSetup, DataLogSettingsTemp As DataLogSettings)
+    Public Shared Sub MC4TInit(SetupInfoTemp As SetupInfo, ControlMain As Main1, MCT4Setup As MCT4Setup, ControlForm As Control1, DataLogSetup As DataLogSetup, DataLogSettingsTemp As DataLogSettings)
 
         ' SelectedIndex is -1 when nothing is selected. In that case the Select at 166 matches no
         ' case and no zone or PV names are stored.
-        SetupInfoTemp.MCT4Config = SetupEdit.CtrlTypeCmBx.SelectedIndex
+        SetupInfoTemp.MCT4Config = MCT4Setup.CtrlTypeCmBx.SelectedIndex
         SetupInfoTemp.ZoneButton4 = "NO"
         SetupInfoTemp.ZoneButton5 = "NO"
         SetupInfoTemp.ZoneButton6 = "NO"
@@ -37,25 +37,25 @@ Partial Public Class SetupExit2
         Setup.Cascade2 = False
         SetupInfoTemp.CascadeUsed2 = False
 
-        ControlMain.ProfileUnits1 = SetupEdit.CntrlUnitLbl1.Text
-        ControlMain.ProfileUnits2 = SetupEdit.CntrlUnitLbl2.Text
-        ControlMain.ProfileUnits3 = SetupEdit.CntrlUnitLbl3.Text
+        ControlMain.ProfileUnits1 = MCT4Setup.CntrlUnitLbl1.Text
+        ControlMain.ProfileUnits2 = MCT4Setup.CntrlUnitLbl2.Text
+        ControlMain.ProfileUnits3 = MCT4Setup.CntrlUnitLbl3.Text
 
         SetupInfoTemp.ProfileUnits1 = ControlMain.ProfileUnits1
         SetupInfoTemp.ProfileUnits2 = ControlMain.ProfileUnits2
         SetupInfoTemp.ProfileUnits3 = ControlMain.ProfileUnits3
 
-        SetupInfoTemp.LoopType1 = SetupEdit.LoopLbl1.Text
-        SetupInfoTemp.LoopType2 = SetupEdit.LoopLbl2.Text
-        SetupInfoTemp.LoopType3 = SetupEdit.LoopLbl3.Text
+        SetupInfoTemp.LoopType1 = MCT4Setup.LoopLbl1.Text
+        SetupInfoTemp.LoopType2 = MCT4Setup.LoopLbl2.Text
+        SetupInfoTemp.LoopType3 = MCT4Setup.LoopLbl3.Text
 
-        SetupInfoTemp.Unit1 = SetupEdit.CntrlUnitLbl1.Text
-        SetupInfoTemp.Unit2 = SetupEdit.CntrlUnitLbl2.Text
-        SetupInfoTemp.Unit3 = SetupEdit.CntrlUnitLbl3.Text
+        SetupInfoTemp.Unit1 = MCT4Setup.CntrlUnitLbl1.Text
+        SetupInfoTemp.Unit2 = MCT4Setup.CntrlUnitLbl2.Text
+        SetupInfoTemp.Unit3 = MCT4Setup.CntrlUnitLbl3.Text
 
-        SetupInfoTemp.LoopUnits1 = SetupEdit.CntrlUnitLbl1.Text
-        SetupInfoTemp.LoopUnits2 = SetupEdit.CntrlUnitLbl2.Text
-        SetupInfoTemp.LoopUnits3 = SetupEdit.CntrlUnitLbl3.Text
+        SetupInfoTemp.LoopUnits1 = MCT4Setup.CntrlUnitLbl1.Text
+        SetupInfoTemp.LoopUnits2 = MCT4Setup.CntrlUnitLbl2.Text
+        SetupInfoTemp.LoopUnits3 = MCT4Setup.CntrlUnitLbl3.Text
 
         ' PV numbers flow from ControlMain into SetupInfoTemp, which is the opposite direction to
         ' the units above.
@@ -179,60 +179,60 @@ Partial Public Class SetupExit2
         ' the empty-name checks at 625–650 act on those old values.
         Select Case SetupInfoTemp.MCT4Config
             Case Is = 0
-                SetupInfoTemp.ZoneName1 = SetupEdit.CntrlTxBx1.Text
-                SetupInfoTemp.PV1Name = SetupEdit.CntrlTxBx1.Text
+                SetupInfoTemp.ZoneName1 = MCT4Setup.CntrlTxBx1.Text
+                SetupInfoTemp.PV1Name = MCT4Setup.CntrlTxBx1.Text
             Case Is = 1
-                SetupInfoTemp.ZoneName1 = SetupEdit.CntrlTxBx1.Text
-                SetupInfoTemp.ZoneName2 = SetupEdit.CntrlTxBx2.Text
-                SetupInfoTemp.CASInnerName1 = SetupEdit.CntrlTxBx2.Text
-                SetupInfoTemp.PV1Name = SetupEdit.CntrlTxBx1.Text
+                SetupInfoTemp.ZoneName1 = MCT4Setup.CntrlTxBx1.Text
+                SetupInfoTemp.ZoneName2 = MCT4Setup.CntrlTxBx2.Text
+                SetupInfoTemp.CASInnerName1 = MCT4Setup.CntrlTxBx2.Text
+                SetupInfoTemp.PV1Name = MCT4Setup.CntrlTxBx1.Text
             Case Is = 2
-                SetupInfoTemp.ZoneName1 = SetupEdit.CntrlTxBx1.Text
-                SetupInfoTemp.ZoneName2 = SetupEdit.CntrlTxBx2.Text
-                SetupInfoTemp.PV1Name = SetupEdit.CntrlTxBx1.Text
-                SetupInfoTemp.PV2Name = SetupEdit.CntrlTxBx2.Text
+                SetupInfoTemp.ZoneName1 = MCT4Setup.CntrlTxBx1.Text
+                SetupInfoTemp.ZoneName2 = MCT4Setup.CntrlTxBx2.Text
+                SetupInfoTemp.PV1Name = MCT4Setup.CntrlTxBx1.Text
+                SetupInfoTemp.PV2Name = MCT4Setup.CntrlTxBx2.Text
             Case Is = 3
-                SetupInfoTemp.ZoneName1 = SetupEdit.CntrlTxBx1.Text
-                SetupInfoTemp.ZoneName2 = SetupEdit.CntrlTxBx2.Text
-                SetupInfoTemp.CASInnerName2 = SetupEdit.CntrlTxBx3.Text
-                SetupInfoTemp.ZoneName3 = SetupEdit.CntrlTxBx3.Text
-                SetupInfoTemp.PV1Name = SetupEdit.CntrlTxBx1.Text
-                SetupInfoTemp.PV2Name = SetupEdit.CntrlTxBx2.Text
+                SetupInfoTemp.ZoneName1 = MCT4Setup.CntrlTxBx1.Text
+                SetupInfoTemp.ZoneName2 = MCT4Setup.CntrlTxBx2.Text
+                SetupInfoTemp.CASInnerName2 = MCT4Setup.CntrlTxBx3.Text
+                SetupInfoTemp.ZoneName3 = MCT4Setup.CntrlTxBx3.Text
+                SetupInfoTemp.PV1Name = MCT4Setup.CntrlTxBx1.Text
+                SetupInfoTemp.PV2Name = MCT4Setup.CntrlTxBx2.Text
             Case Is = 4
-                SetupInfoTemp.ZoneName1 = SetupEdit.CntrlTxBx1.Text
-                SetupInfoTemp.ZoneName2 = SetupEdit.CntrlTxBx2.Text
-                SetupInfoTemp.ZoneName3 = SetupEdit.CntrlTxBx3.Text
-                SetupInfoTemp.PV1Name = SetupEdit.CntrlTxBx1.Text
-                SetupInfoTemp.PV2Name = SetupEdit.CntrlTxBx2.Text
-                SetupInfoTemp.PV3Name = SetupEdit.CntrlTxBx3.Text
+                SetupInfoTemp.ZoneName1 = MCT4Setup.CntrlTxBx1.Text
+                SetupInfoTemp.ZoneName2 = MCT4Setup.CntrlTxBx2.Text
+                SetupInfoTemp.ZoneName3 = MCT4Setup.CntrlTxBx3.Text
+                SetupInfoTemp.PV1Name = MCT4Setup.CntrlTxBx1.Text
+                SetupInfoTemp.PV2Name = MCT4Setup.CntrlTxBx2.Text
+                SetupInfoTemp.PV3Name = MCT4Setup.CntrlTxBx3.Text
         End Select
 
-        SetupInfoTemp.EventText1 = SetupEdit.OutButton1.Text
-        SetupInfoTemp.EventText2 = SetupEdit.OutButton2.Text
-        SetupInfoTemp.EventText3 = SetupEdit.OutButton3.Text
-        SetupInfoTemp.EventText4 = SetupEdit.OutButton4.Text
-        SetupInfoTemp.EventText5 = SetupEdit.OutButton5.Text
-        SetupInfoTemp.EventText6 = SetupEdit.OutButton6.Text
-        SetupInfoTemp.EventText7 = SetupEdit.OutButton7.Text
-        SetupInfoTemp.EventText8 = SetupEdit.OutButton8.Text
+        SetupInfoTemp.EventText1 = MCT4Setup.OutButton1.Text
+        SetupInfoTemp.EventText2 = MCT4Setup.OutButton2.Text
+        SetupInfoTemp.EventText3 = MCT4Setup.OutButton3.Text
+        SetupInfoTemp.EventText4 = MCT4Setup.OutButton4.Text
+        SetupInfoTemp.EventText5 = MCT4Setup.OutButton5.Text
+        SetupInfoTemp.EventText6 = MCT4Setup.OutButton6.Text
+        SetupInfoTemp.EventText7 = MCT4Setup.OutButton7.Text
+        SetupInfoTemp.EventText8 = MCT4Setup.OutButton8.Text
 
-        SetupInfoTemp.AlarmUsed1 = SetupEdit.AlmCkBx1.Checked
-        SetupInfoTemp.AlarmUsed2 = SetupEdit.AlmCkBx2.Checked
-        SetupInfoTemp.AlarmUsed3 = SetupEdit.AlmCkBx3.Checked
-        SetupInfoTemp.AlarmUsed4 = SetupEdit.AlmCkBx4.Checked
-        SetupInfoTemp.AlarmUsed5 = SetupEdit.AlmCkBx5.Checked
-        SetupInfoTemp.AlarmUsed6 = SetupEdit.AlmCkBx6.Checked
-        SetupInfoTemp.AlarmUsed7 = SetupEdit.AlmCkBx7.Checked
-        SetupInfoTemp.AlarmUsed8 = SetupEdit.AlmCkBx8.Checked
+        SetupInfoTemp.AlarmUsed1 = MCT4Setup.AlmCkBx1.Checked
+        SetupInfoTemp.AlarmUsed2 = MCT4Setup.AlmCkBx2.Checked
+        SetupInfoTemp.AlarmUsed3 = MCT4Setup.AlmCkBx3.Checked
+        SetupInfoTemp.AlarmUsed4 = MCT4Setup.AlmCkBx4.Checked
+        SetupInfoTemp.AlarmUsed5 = MCT4Setup.AlmCkBx5.Checked
+        SetupInfoTemp.AlarmUsed6 = MCT4Setup.AlmCkBx6.Checked
+        SetupInfoTemp.AlarmUsed7 = MCT4Setup.AlmCkBx7.Checked
+        SetupInfoTemp.AlarmUsed8 = MCT4Setup.AlmCkBx8.Checked
 
-        SetupInfoTemp.AlarmName1 = SetupEdit.AlmTxBx1.Text
-        SetupInfoTemp.AlarmName2 = SetupEdit.AlmTxBx2.Text
-        SetupInfoTemp.AlarmName3 = SetupEdit.AlmTxBx3.Text
-        SetupInfoTemp.AlarmName4 = SetupEdit.AlmTxBx4.Text
-        SetupInfoTemp.AlarmName5 = SetupEdit.AlmTxBx5.Text
-        SetupInfoTemp.AlarmName6 = SetupEdit.AlmTxBx6.Text
-        SetupInfoTemp.AlarmName7 = SetupEdit.AlmTxBx7.Text
-        SetupInfoTemp.AlarmName8 = SetupEdit.AlmTxBx8.Text
+        SetupInfoTemp.AlarmName1 = MCT4Setup.AlmTxBx1.Text
+        SetupInfoTemp.AlarmName2 = MCT4Setup.AlmTxBx2.Text
+        SetupInfoTemp.AlarmName3 = MCT4Setup.AlmTxBx3.Text
+        SetupInfoTemp.AlarmName4 = MCT4Setup.AlmTxBx4.Text
+        SetupInfoTemp.AlarmName5 = MCT4Setup.AlmTxBx5.Text
+        SetupInfoTemp.AlarmName6 = MCT4Setup.AlmTxBx6.Text
+        SetupInfoTemp.AlarmName7 = MCT4Setup.AlmTxBx7.Text
+        SetupInfoTemp.AlarmName8 = MCT4Setup.AlmTxBx8.Text
 
         ' This call comes after the names, event texts and alarm choices above are stored in
         ' SetupInfoTemp, and before the titles and labels below are pushed to the screens.
