@@ -7,7 +7,7 @@ Public Class D4TInitConfig
     ''' Every read goes through ComPort to slave 1, one after another. That is one part-number read,
     ''' six type reads, and one unit read per shown channel, so at most 31 reads per call.
     ''' </summary>
-    Public Shared Sub TabPage(ByRef ControlMain As Main1, ByRef SetupEdit As D4TSetup, ByRef ComPort As AxMBAXPLib.AxMbaxp)
+    Public Shared Sub TabPage(ByRef ControlMain As Main1, ByRef D4TSetup As D4TSetup, ByRef ComPort As AxMBAXPLib.AxMbaxp)
         Dim Chars(14) As String
         Dim Names(19) As String
         Dim SensorTypes(5) As Integer
@@ -64,63 +64,63 @@ Public Class D4TInitConfig
         End If
         ' The label is cleared first so the characters are not appended to text from an earlier
         ' call.
-        SetupEdit.F4TPartNumLbl.Text = vbNullString : For Index = 0 To 14
-            SetupEdit.F4TPartNumLbl.Text = SetupEdit.F4TPartNumLbl.Text & Chars(Index)
+        D4TSetup.F4TPartNumLbl.Text = vbNullString : For Index = 0 To 14
+            D4TSetup.F4TPartNumLbl.Text = D4TSetup.F4TPartNumLbl.Text & Chars(Index)
         Next Index
         ' Only the twelfth part-number character, index 11 of 0 to 14, is kept as the
         ' configuration code.
-        SetupEdit.D4TConfig = Chars(11)
+        D4TSetup.D4TConfig = Chars(11)
 
         ' Initialize all checkboxes
-        SetupEdit.SensorCkBx1.Checked = False : SetupEdit.SensorCkBx1.Visible = False : SetupEdit.NameTxBx1.Visible = False
-        SetupEdit.SensorCkBx2.Checked = False : SetupEdit.SensorCkBx2.Visible = False : SetupEdit.NameTxBx2.Visible = False
-        SetupEdit.SensorCkBx3.Checked = False : SetupEdit.SensorCkBx3.Visible = False : SetupEdit.NameTxBx3.Visible = False
-        SetupEdit.SensorCkBx4.Checked = False : SetupEdit.SensorCkBx4.Visible = False : SetupEdit.NameTxBx4.Visible = False
-        SetupEdit.SensorCkBx5.Checked = False : SetupEdit.SensorCkBx5.Visible = False : SetupEdit.NameTxBx5.Visible = False
-        SetupEdit.SensorCkBx6.Checked = False : SetupEdit.SensorCkBx6.Visible = False : SetupEdit.NameTxBx6.Visible = False
-        SetupEdit.SensorCkBx7.Checked = False : SetupEdit.SensorCkBx7.Visible = False : SetupEdit.NameTxBx7.Visible = False
-        SetupEdit.SensorCkBx8.Checked = False : SetupEdit.SensorCkBx8.Visible = False : SetupEdit.NameTxBx8.Visible = False
-        SetupEdit.SensorCkBx9.Checked = False : SetupEdit.SensorCkBx9.Visible = False : SetupEdit.NameTxBx9.Visible = False
-        SetupEdit.SensorCkBx10.Checked = False : SetupEdit.SensorCkBx10.Visible = False : SetupEdit.NameTxBx10.Visible = False
-        SetupEdit.SensorCkBx11.Checked = False : SetupEdit.SensorCkBx11.Visible = False : SetupEdit.NameTxBx11.Visible = False
-        SetupEdit.SensorCkBx12.Checked = False : SetupEdit.SensorCkBx12.Visible = False : SetupEdit.NameTxBx12.Visible = False
-        SetupEdit.SensorCkBx13.Checked = False : SetupEdit.SensorCkBx13.Visible = False : SetupEdit.NameTxBx13.Visible = False
-        SetupEdit.SensorCkBx14.Checked = False : SetupEdit.SensorCkBx14.Visible = False : SetupEdit.NameTxBx14.Visible = False
-        SetupEdit.SensorCkBx15.Checked = False : SetupEdit.SensorCkBx15.Visible = False : SetupEdit.NameTxBx15.Visible = False
-        SetupEdit.SensorCkBx16.Checked = False : SetupEdit.SensorCkBx16.Visible = False : SetupEdit.NameTxBx16.Visible = False
-        SetupEdit.SensorCkBx17.Checked = False : SetupEdit.SensorCkBx17.Visible = False : SetupEdit.NameTxBx17.Visible = False
-        SetupEdit.SensorCkBx18.Checked = False : SetupEdit.SensorCkBx18.Visible = False : SetupEdit.NameTxBx18.Visible = False
-        SetupEdit.SensorCkBx19.Checked = False : SetupEdit.SensorCkBx19.Visible = False : SetupEdit.NameTxBx19.Visible = False
-        SetupEdit.SensorCkBx20.Checked = False : SetupEdit.SensorCkBx20.Visible = False : SetupEdit.NameTxBx20.Visible = False
-        SetupEdit.SensorCkBx21.Checked = False : SetupEdit.SensorCkBx21.Visible = False : SetupEdit.NameTxBx21.Visible = False
-        SetupEdit.SensorCkBx22.Checked = False : SetupEdit.SensorCkBx22.Visible = False : SetupEdit.NameTxBx22.Visible = False
-        SetupEdit.SensorCkBx23.Checked = False : SetupEdit.SensorCkBx23.Visible = False : SetupEdit.NameTxBx23.Visible = False
-        SetupEdit.SensorCkBx24.Checked = False : SetupEdit.SensorCkBx24.Visible = False : SetupEdit.NameTxBx24.Visible = False
+        D4TSetup.SensorCkBx1.Checked = False : D4TSetup.SensorCkBx1.Visible = False : D4TSetup.NameTxBx1.Visible = False
+        D4TSetup.SensorCkBx2.Checked = False : D4TSetup.SensorCkBx2.Visible = False : D4TSetup.NameTxBx2.Visible = False
+        D4TSetup.SensorCkBx3.Checked = False : D4TSetup.SensorCkBx3.Visible = False : D4TSetup.NameTxBx3.Visible = False
+        D4TSetup.SensorCkBx4.Checked = False : D4TSetup.SensorCkBx4.Visible = False : D4TSetup.NameTxBx4.Visible = False
+        D4TSetup.SensorCkBx5.Checked = False : D4TSetup.SensorCkBx5.Visible = False : D4TSetup.NameTxBx5.Visible = False
+        D4TSetup.SensorCkBx6.Checked = False : D4TSetup.SensorCkBx6.Visible = False : D4TSetup.NameTxBx6.Visible = False
+        D4TSetup.SensorCkBx7.Checked = False : D4TSetup.SensorCkBx7.Visible = False : D4TSetup.NameTxBx7.Visible = False
+        D4TSetup.SensorCkBx8.Checked = False : D4TSetup.SensorCkBx8.Visible = False : D4TSetup.NameTxBx8.Visible = False
+        D4TSetup.SensorCkBx9.Checked = False : D4TSetup.SensorCkBx9.Visible = False : D4TSetup.NameTxBx9.Visible = False
+        D4TSetup.SensorCkBx10.Checked = False : D4TSetup.SensorCkBx10.Visible = False : D4TSetup.NameTxBx10.Visible = False
+        D4TSetup.SensorCkBx11.Checked = False : D4TSetup.SensorCkBx11.Visible = False : D4TSetup.NameTxBx11.Visible = False
+        D4TSetup.SensorCkBx12.Checked = False : D4TSetup.SensorCkBx12.Visible = False : D4TSetup.NameTxBx12.Visible = False
+        D4TSetup.SensorCkBx13.Checked = False : D4TSetup.SensorCkBx13.Visible = False : D4TSetup.NameTxBx13.Visible = False
+        D4TSetup.SensorCkBx14.Checked = False : D4TSetup.SensorCkBx14.Visible = False : D4TSetup.NameTxBx14.Visible = False
+        D4TSetup.SensorCkBx15.Checked = False : D4TSetup.SensorCkBx15.Visible = False : D4TSetup.NameTxBx15.Visible = False
+        D4TSetup.SensorCkBx16.Checked = False : D4TSetup.SensorCkBx16.Visible = False : D4TSetup.NameTxBx16.Visible = False
+        D4TSetup.SensorCkBx17.Checked = False : D4TSetup.SensorCkBx17.Visible = False : D4TSetup.NameTxBx17.Visible = False
+        D4TSetup.SensorCkBx18.Checked = False : D4TSetup.SensorCkBx18.Visible = False : D4TSetup.NameTxBx18.Visible = False
+        D4TSetup.SensorCkBx19.Checked = False : D4TSetup.SensorCkBx19.Visible = False : D4TSetup.NameTxBx19.Visible = False
+        D4TSetup.SensorCkBx20.Checked = False : D4TSetup.SensorCkBx20.Visible = False : D4TSetup.NameTxBx20.Visible = False
+        D4TSetup.SensorCkBx21.Checked = False : D4TSetup.SensorCkBx21.Visible = False : D4TSetup.NameTxBx21.Visible = False
+        D4TSetup.SensorCkBx22.Checked = False : D4TSetup.SensorCkBx22.Visible = False : D4TSetup.NameTxBx22.Visible = False
+        D4TSetup.SensorCkBx23.Checked = False : D4TSetup.SensorCkBx23.Visible = False : D4TSetup.NameTxBx23.Visible = False
+        D4TSetup.SensorCkBx24.Checked = False : D4TSetup.SensorCkBx24.Visible = False : D4TSetup.NameTxBx24.Visible = False
         'initialize Units boxes
-        SetupEdit.UnitsTxBx1.Visible = False
-        SetupEdit.UnitsTxBx2.Visible = False
-        SetupEdit.UnitsTxBx3.Visible = False
-        SetupEdit.UnitsTxBx4.Visible = False
-        SetupEdit.UnitsTxBx5.Visible = False
-        SetupEdit.UnitsTxBx6.Visible = False
-        SetupEdit.UnitsTxBx7.Visible = False
-        SetupEdit.UnitsTxBx8.Visible = False
-        SetupEdit.UnitsTxBx9.Visible = False
-        SetupEdit.UnitsTxBx10.Visible = False
-        SetupEdit.UnitsTxBx11.Visible = False
-        SetupEdit.UnitsTxBx12.Visible = False
-        SetupEdit.UnitsTxBx13.Visible = False
-        SetupEdit.UnitsTxBx14.Visible = False
-        SetupEdit.UnitsTxBx15.Visible = False
-        SetupEdit.UnitsTxBx16.Visible = False
-        SetupEdit.UnitsTxBx17.Visible = False
-        SetupEdit.UnitsTxBx18.Visible = False
-        SetupEdit.UnitsTxBx19.Visible = False
-        SetupEdit.UnitsTxBx20.Visible = False
-        SetupEdit.UnitsTxBx21.Visible = False
-        SetupEdit.UnitsTxBx22.Visible = False
-        SetupEdit.UnitsTxBx23.Visible = False
-        SetupEdit.UnitsTxBx24.Visible = False
+        D4TSetup.UnitsTxBx1.Visible = False
+        D4TSetup.UnitsTxBx2.Visible = False
+        D4TSetup.UnitsTxBx3.Visible = False
+        D4TSetup.UnitsTxBx4.Visible = False
+        D4TSetup.UnitsTxBx5.Visible = False
+        D4TSetup.UnitsTxBx6.Visible = False
+        D4TSetup.UnitsTxBx7.Visible = False
+        D4TSetup.UnitsTxBx8.Visible = False
+        D4TSetup.UnitsTxBx9.Visible = False
+        D4TSetup.UnitsTxBx10.Visible = False
+        D4TSetup.UnitsTxBx11.Visible = False
+        D4TSetup.UnitsTxBx12.Visible = False
+        D4TSetup.UnitsTxBx13.Visible = False
+        D4TSetup.UnitsTxBx14.Visible = False
+        D4TSetup.UnitsTxBx15.Visible = False
+        D4TSetup.UnitsTxBx16.Visible = False
+        D4TSetup.UnitsTxBx17.Visible = False
+        D4TSetup.UnitsTxBx18.Visible = False
+        D4TSetup.UnitsTxBx19.Visible = False
+        D4TSetup.UnitsTxBx20.Visible = False
+        D4TSetup.UnitsTxBx21.Visible = False
+        D4TSetup.UnitsTxBx22.Visible = False
+        D4TSetup.UnitsTxBx23.Visible = False
+        D4TSetup.UnitsTxBx24.Visible = False
 
         ' At this point all 24 channels are unchecked and hidden. A card whose type is 0 or not
         ' listed below therefore leaves its four channels hidden, even if an earlier call showed
@@ -148,8 +148,8 @@ Public Class D4TInitConfig
                     ' The Index tests pick which block of four checkboxes belongs to the card
                     ' being handled.
                     If (Index = 0) Then ' %RH four bytes, one instance
-                        SetupEdit.SensorCkBx1.Checked = True : SetupEdit.SensorCkBx1.Visible = True : SetupEdit.NameTxBx1.Visible = True
-                        SetupEdit.UnitsTxBx1.Visible = True
+                        D4TSetup.SensorCkBx1.Checked = True : D4TSetup.SensorCkBx1.Visible = True : D4TSetup.NameTxBx1.Visible = True
+                        D4TSetup.UnitsTxBx1.Visible = True
                         ' The first unit register of card Index is 27614 + Index * 440, and each
                         ' further instance of the same card is 110 higher. Example: card 2, third
                         ' instance is 27614 + 880 + 220 = 28714.
@@ -165,20 +165,20 @@ Public Class D4TInitConfig
                         ' unit boxes and never clears their text.
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx1.Text = "%"
+                                D4TSetup.UnitsTxBx1.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx1.Text = "PRC"
+                                D4TSetup.UnitsTxBx1.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx1.Text = "%RH"
+                                D4TSetup.UnitsTxBx1.Text = "%RH"
                             Case 1540
                                 ' Code 1540 takes its text from ControlMain.Units rather than a
                                 ' fixed string, so it follows whatever that holds when this runs.
-                                SetupEdit.UnitsTxBx1.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx1.Text = ControlMain.Units
                         End Select
                     End If
                     If (Index = 1) Then ' Temp1 four bytes, one instance
-                        SetupEdit.SensorCkBx5.Checked = True : SetupEdit.SensorCkBx5.Visible = True : SetupEdit.NameTxBx5.Visible = True
-                        SetupEdit.UnitsTxBx5.Visible = True
+                        D4TSetup.SensorCkBx5.Checked = True : D4TSetup.SensorCkBx5.Visible = True : D4TSetup.NameTxBx5.Visible = True
+                        D4TSetup.UnitsTxBx5.Visible = True
                         ' Card 1 unit register: 27614 + 1 * 440 = 28054.
                         ComPort.ReadHoldingRegisters(0, Slave, 28054, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
                         If (WaitFor.F4CommOK(ComPort) = True) Then
@@ -186,18 +186,18 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx5.Text = "%"
+                                D4TSetup.UnitsTxBx5.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx5.Text = "PRC"
+                                D4TSetup.UnitsTxBx5.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx5.Text = "%RH"
+                                D4TSetup.UnitsTxBx5.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx5.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx5.Text = ControlMain.Units
                         End Select
                     End If
                     If (Index = 2) Then ' Temp2 four bytes, one instance
-                        SetupEdit.SensorCkBx9.Checked = True : SetupEdit.SensorCkBx9.Visible = True : SetupEdit.NameTxBx9.Visible = True
-                        SetupEdit.UnitsTxBx9.Visible = True
+                        D4TSetup.SensorCkBx9.Checked = True : D4TSetup.SensorCkBx9.Visible = True : D4TSetup.NameTxBx9.Visible = True
+                        D4TSetup.UnitsTxBx9.Visible = True
                         ' Card 2 unit register: 27614 + 2 * 440 = 28494.
                         ComPort.ReadHoldingRegisters(0, Slave, 28494, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
                         If (WaitFor.F4CommOK(ComPort) = True) Then
@@ -205,18 +205,18 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx9.Text = "%"
+                                D4TSetup.UnitsTxBx9.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx9.Text = "PRC"
+                                D4TSetup.UnitsTxBx9.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx9.Text = "%RH"
+                                D4TSetup.UnitsTxBx9.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx9.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx9.Text = ControlMain.Units
                         End Select
                     End If
                     If (Index = 3) Then ' Temp3 four bytes, one instance
-                        SetupEdit.SensorCkBx13.Checked = True : SetupEdit.SensorCkBx13.Visible = True : SetupEdit.NameTxBx13.Visible = True
-                        SetupEdit.UnitsTxBx13.Visible = True
+                        D4TSetup.SensorCkBx13.Checked = True : D4TSetup.SensorCkBx13.Visible = True : D4TSetup.NameTxBx13.Visible = True
+                        D4TSetup.UnitsTxBx13.Visible = True
                         ' Card 3 unit register: 27614 + 3 * 440 = 28934.
                         ComPort.ReadHoldingRegisters(0, Slave, 28934, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
                         If (WaitFor.F4CommOK(ComPort) = True) Then
@@ -224,18 +224,18 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx13.Text = "%"
+                                D4TSetup.UnitsTxBx13.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx13.Text = "PRC"
+                                D4TSetup.UnitsTxBx13.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx13.Text = "%RH"
+                                D4TSetup.UnitsTxBx13.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx13.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx13.Text = ControlMain.Units
                         End Select
                     End If
                     If (Index = 4) Then ' Temp4 four bytes, one instance
-                        SetupEdit.SensorCkBx17.Checked = True : SetupEdit.SensorCkBx17.Visible = True : SetupEdit.NameTxBx17.Visible = True
-                        SetupEdit.UnitsTxBx17.Visible = True
+                        D4TSetup.SensorCkBx17.Checked = True : D4TSetup.SensorCkBx17.Visible = True : D4TSetup.NameTxBx17.Visible = True
+                        D4TSetup.UnitsTxBx17.Visible = True
                         ' Card 4 unit register: 27614 + 4 * 440 = 29374.
                         ComPort.ReadHoldingRegisters(0, Slave, 29374, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
                         If (WaitFor.F4CommOK(ComPort) = True) Then
@@ -243,18 +243,18 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx17.Text = "%"
+                                D4TSetup.UnitsTxBx17.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx17.Text = "PRC"
+                                D4TSetup.UnitsTxBx17.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx17.Text = "%RH"
+                                D4TSetup.UnitsTxBx17.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx17.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx17.Text = ControlMain.Units
                         End Select
                     End If
                     If (Index = 5) Then ' Temp5 four bytes, one instance
-                        SetupEdit.SensorCkBx21.Checked = True : SetupEdit.SensorCkBx21.Visible = True : SetupEdit.NameTxBx21.Visible = True
-                        SetupEdit.UnitsTxBx21.Visible = True
+                        D4TSetup.SensorCkBx21.Checked = True : D4TSetup.SensorCkBx21.Visible = True : D4TSetup.NameTxBx21.Visible = True
+                        D4TSetup.UnitsTxBx21.Visible = True
                         ' Card 5 unit register: 27614 + 5 * 440 = 29814.
                         ComPort.ReadHoldingRegisters(0, Slave, 29814, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
                         If (WaitFor.F4CommOK(ComPort) = True) Then
@@ -262,13 +262,13 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx21.Text = "%"
+                                D4TSetup.UnitsTxBx21.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx21.Text = "PRC"
+                                D4TSetup.UnitsTxBx21.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx21.Text = "%RH"
+                                D4TSetup.UnitsTxBx21.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx21.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx21.Text = ControlMain.Units
                         End Select
                     End If
                 ' Type 5632 fills all four channels of the card, and each channel gets its own
@@ -276,14 +276,14 @@ Public Class D4TInitConfig
                 Case 5632 ' SIX BYTES for One Sensor, need four instances
                     If (Index = 0) Then ' %RH six bytes, four instances
 
-                        SetupEdit.SensorCkBx1.Checked = True : SetupEdit.SensorCkBx1.Visible = True : SetupEdit.NameTxBx1.Visible = True
-                        SetupEdit.SensorCkBx2.Checked = True : SetupEdit.SensorCkBx2.Visible = True : SetupEdit.NameTxBx2.Visible = True
-                        SetupEdit.SensorCkBx3.Checked = True : SetupEdit.SensorCkBx3.Visible = True : SetupEdit.NameTxBx3.Visible = True
-                        SetupEdit.SensorCkBx4.Checked = True : SetupEdit.SensorCkBx4.Visible = True : SetupEdit.NameTxBx4.Visible = True
-                        SetupEdit.UnitsTxBx1.Visible = True
-                        SetupEdit.UnitsTxBx2.Visible = True
-                        SetupEdit.UnitsTxBx3.Visible = True
-                        SetupEdit.UnitsTxBx4.Visible = True
+                        D4TSetup.SensorCkBx1.Checked = True : D4TSetup.SensorCkBx1.Visible = True : D4TSetup.NameTxBx1.Visible = True
+                        D4TSetup.SensorCkBx2.Checked = True : D4TSetup.SensorCkBx2.Visible = True : D4TSetup.NameTxBx2.Visible = True
+                        D4TSetup.SensorCkBx3.Checked = True : D4TSetup.SensorCkBx3.Visible = True : D4TSetup.NameTxBx3.Visible = True
+                        D4TSetup.SensorCkBx4.Checked = True : D4TSetup.SensorCkBx4.Visible = True : D4TSetup.NameTxBx4.Visible = True
+                        D4TSetup.UnitsTxBx1.Visible = True
+                        D4TSetup.UnitsTxBx2.Visible = True
+                        D4TSetup.UnitsTxBx3.Visible = True
+                        D4TSetup.UnitsTxBx4.Visible = True
 
                         ' The four unit reads of card 0 go to 27614, 27724, 27834 and 27944, each
                         ' 110 above the one before.
@@ -293,13 +293,13 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx1.Text = "%"
+                                D4TSetup.UnitsTxBx1.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx1.Text = "PRC"
+                                D4TSetup.UnitsTxBx1.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx1.Text = "%RH"
+                                D4TSetup.UnitsTxBx1.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx1.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx1.Text = ControlMain.Units
                         End Select
                         ' Second instance of card 0: 27614 + 110 = 27724.
                         ComPort.ReadHoldingRegisters(0, Slave, 27724, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
@@ -308,13 +308,13 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx2.Text = "%"
+                                D4TSetup.UnitsTxBx2.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx2.Text = "PRC"
+                                D4TSetup.UnitsTxBx2.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx2.Text = "%RH"
+                                D4TSetup.UnitsTxBx2.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx2.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx2.Text = ControlMain.Units
                         End Select
                         ' Third instance of card 0: 27614 + 220 = 27834.
                         ComPort.ReadHoldingRegisters(0, Slave, 27834, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
@@ -323,13 +323,13 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx3.Text = "%"
+                                D4TSetup.UnitsTxBx3.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx3.Text = "PRC"
+                                D4TSetup.UnitsTxBx3.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx3.Text = "%RH"
+                                D4TSetup.UnitsTxBx3.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx3.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx3.Text = ControlMain.Units
                         End Select
                         ' Fourth instance of card 0: 27614 + 330 = 27944.
                         ComPort.ReadHoldingRegisters(0, Slave, 27944, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
@@ -338,26 +338,26 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx4.Text = "%"
+                                D4TSetup.UnitsTxBx4.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx4.Text = "PRC"
+                                D4TSetup.UnitsTxBx4.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx4.Text = "%RH"
+                                D4TSetup.UnitsTxBx4.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx4.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx4.Text = ControlMain.Units
                         End Select
                     End If
                     ' Card 1 owns channels 5 to 8. Its unit reads start at 27614 + 440 = 28054 and
                     ' step by 110.
                     If (Index = 1) Then
-                        SetupEdit.SensorCkBx5.Checked = True : SetupEdit.SensorCkBx5.Visible = True : SetupEdit.NameTxBx5.Visible = True
-                        SetupEdit.SensorCkBx6.Checked = True : SetupEdit.SensorCkBx6.Visible = True : SetupEdit.NameTxBx6.Visible = True
-                        SetupEdit.SensorCkBx7.Checked = True : SetupEdit.SensorCkBx7.Visible = True : SetupEdit.NameTxBx7.Visible = True
-                        SetupEdit.SensorCkBx8.Checked = True : SetupEdit.SensorCkBx8.Visible = True : SetupEdit.NameTxBx8.Visible = True
-                        SetupEdit.UnitsTxBx5.Visible = True
-                        SetupEdit.UnitsTxBx6.Visible = True
-                        SetupEdit.UnitsTxBx7.Visible = True
-                        SetupEdit.UnitsTxBx8.Visible = True
+                        D4TSetup.SensorCkBx5.Checked = True : D4TSetup.SensorCkBx5.Visible = True : D4TSetup.NameTxBx5.Visible = True
+                        D4TSetup.SensorCkBx6.Checked = True : D4TSetup.SensorCkBx6.Visible = True : D4TSetup.NameTxBx6.Visible = True
+                        D4TSetup.SensorCkBx7.Checked = True : D4TSetup.SensorCkBx7.Visible = True : D4TSetup.NameTxBx7.Visible = True
+                        D4TSetup.SensorCkBx8.Checked = True : D4TSetup.SensorCkBx8.Visible = True : D4TSetup.NameTxBx8.Visible = True
+                        D4TSetup.UnitsTxBx5.Visible = True
+                        D4TSetup.UnitsTxBx6.Visible = True
+                        D4TSetup.UnitsTxBx7.Visible = True
+                        D4TSetup.UnitsTxBx8.Visible = True
 
                         ComPort.ReadHoldingRegisters(0, Slave, 28054, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
                         If (WaitFor.F4CommOK(ComPort) = True) Then
@@ -365,13 +365,13 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx5.Text = "%"
+                                D4TSetup.UnitsTxBx5.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx5.Text = "PRC"
+                                D4TSetup.UnitsTxBx5.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx5.Text = "%RH"
+                                D4TSetup.UnitsTxBx5.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx5.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx5.Text = ControlMain.Units
                         End Select
                         ' The same UnitCode rule holds here: a failed read reuses the code of the
                         ' channel read just before.
@@ -381,13 +381,13 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx6.Text = "%"
+                                D4TSetup.UnitsTxBx6.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx6.Text = "PRC"
+                                D4TSetup.UnitsTxBx6.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx6.Text = "%RH"
+                                D4TSetup.UnitsTxBx6.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx6.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx6.Text = ControlMain.Units
                         End Select
                         ComPort.ReadHoldingRegisters(0, Slave, 28274, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
                         If (WaitFor.F4CommOK(ComPort) = True) Then
@@ -395,13 +395,13 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx7.Text = "%"
+                                D4TSetup.UnitsTxBx7.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx7.Text = "PRC"
+                                D4TSetup.UnitsTxBx7.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx7.Text = "%RH"
+                                D4TSetup.UnitsTxBx7.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx7.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx7.Text = ControlMain.Units
                         End Select
                         ComPort.ReadHoldingRegisters(0, Slave, 28384, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
                         If (WaitFor.F4CommOK(ComPort) = True) Then
@@ -409,39 +409,39 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx8.Text = "%"
+                                D4TSetup.UnitsTxBx8.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx8.Text = "PRC"
+                                D4TSetup.UnitsTxBx8.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx8.Text = "%RH"
+                                D4TSetup.UnitsTxBx8.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx8.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx8.Text = ControlMain.Units
                         End Select
                     End If
                     ' Card 2 owns channels 9 to 12. Its unit reads start at 27614 + 880 = 28494
                     ' and step by 110.
                     If (Index = 2) Then
-                        SetupEdit.SensorCkBx9.Checked = True : SetupEdit.SensorCkBx9.Visible = True : SetupEdit.NameTxBx9.Visible = True
-                        SetupEdit.SensorCkBx10.Checked = True : SetupEdit.SensorCkBx10.Visible = True : SetupEdit.NameTxBx10.Visible = True
-                        SetupEdit.SensorCkBx11.Checked = True : SetupEdit.SensorCkBx11.Visible = True : SetupEdit.NameTxBx11.Visible = True
-                        SetupEdit.SensorCkBx12.Checked = True : SetupEdit.SensorCkBx12.Visible = True : SetupEdit.NameTxBx12.Visible = True
-                        SetupEdit.UnitsTxBx9.Visible = True
-                        SetupEdit.UnitsTxBx10.Visible = True
-                        SetupEdit.UnitsTxBx11.Visible = True
-                        SetupEdit.UnitsTxBx12.Visible = True
+                        D4TSetup.SensorCkBx9.Checked = True : D4TSetup.SensorCkBx9.Visible = True : D4TSetup.NameTxBx9.Visible = True
+                        D4TSetup.SensorCkBx10.Checked = True : D4TSetup.SensorCkBx10.Visible = True : D4TSetup.NameTxBx10.Visible = True
+                        D4TSetup.SensorCkBx11.Checked = True : D4TSetup.SensorCkBx11.Visible = True : D4TSetup.NameTxBx11.Visible = True
+                        D4TSetup.SensorCkBx12.Checked = True : D4TSetup.SensorCkBx12.Visible = True : D4TSetup.NameTxBx12.Visible = True
+                        D4TSetup.UnitsTxBx9.Visible = True
+                        D4TSetup.UnitsTxBx10.Visible = True
+                        D4TSetup.UnitsTxBx11.Visible = True
+                        D4TSetup.UnitsTxBx12.Visible = True
                         ComPort.ReadHoldingRegisters(0, Slave, 28494, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
                         If (WaitFor.F4CommOK(ComPort) = True) Then
                             UnitCode = ComPort.Register(0, 0)
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx9.Text = "%"
+                                D4TSetup.UnitsTxBx9.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx9.Text = "PRC"
+                                D4TSetup.UnitsTxBx9.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx9.Text = "%RH"
+                                D4TSetup.UnitsTxBx9.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx9.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx9.Text = ControlMain.Units
                         End Select
                         ComPort.ReadHoldingRegisters(0, Slave, 28604, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
                         If (WaitFor.F4CommOK(ComPort) = True) Then
@@ -449,13 +449,13 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx10.Text = "%"
+                                D4TSetup.UnitsTxBx10.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx10.Text = "PRC"
+                                D4TSetup.UnitsTxBx10.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx10.Text = "%RH"
+                                D4TSetup.UnitsTxBx10.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx10.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx10.Text = ControlMain.Units
                         End Select
                         ComPort.ReadHoldingRegisters(0, Slave, 28714, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
                         If (WaitFor.F4CommOK(ComPort) = True) Then
@@ -463,13 +463,13 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx11.Text = "%"
+                                D4TSetup.UnitsTxBx11.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx11.Text = "PRC"
+                                D4TSetup.UnitsTxBx11.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx11.Text = "%RH"
+                                D4TSetup.UnitsTxBx11.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx11.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx11.Text = ControlMain.Units
                         End Select
                         ComPort.ReadHoldingRegisters(0, Slave, 28824, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
                         If (WaitFor.F4CommOK(ComPort) = True) Then
@@ -477,39 +477,39 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx12.Text = "%"
+                                D4TSetup.UnitsTxBx12.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx12.Text = "PRC"
+                                D4TSetup.UnitsTxBx12.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx12.Text = "%RH"
+                                D4TSetup.UnitsTxBx12.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx12.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx12.Text = ControlMain.Units
                         End Select
                     End If
                     ' Card 3 owns channels 13 to 16. Its unit reads start at 27614 + 1320 = 28934
                     ' and step by 110.
                     If (Index = 3) Then
-                        SetupEdit.SensorCkBx13.Checked = True : SetupEdit.SensorCkBx13.Visible = True : SetupEdit.NameTxBx13.Visible = True
-                        SetupEdit.SensorCkBx14.Checked = True : SetupEdit.SensorCkBx14.Visible = True : SetupEdit.NameTxBx14.Visible = True
-                        SetupEdit.SensorCkBx15.Checked = True : SetupEdit.SensorCkBx15.Visible = True : SetupEdit.NameTxBx15.Visible = True
-                        SetupEdit.SensorCkBx16.Checked = True : SetupEdit.SensorCkBx16.Visible = True : SetupEdit.NameTxBx16.Visible = True
-                        SetupEdit.UnitsTxBx13.Visible = True
-                        SetupEdit.UnitsTxBx14.Visible = True
-                        SetupEdit.UnitsTxBx15.Visible = True
-                        SetupEdit.UnitsTxBx16.Visible = True
+                        D4TSetup.SensorCkBx13.Checked = True : D4TSetup.SensorCkBx13.Visible = True : D4TSetup.NameTxBx13.Visible = True
+                        D4TSetup.SensorCkBx14.Checked = True : D4TSetup.SensorCkBx14.Visible = True : D4TSetup.NameTxBx14.Visible = True
+                        D4TSetup.SensorCkBx15.Checked = True : D4TSetup.SensorCkBx15.Visible = True : D4TSetup.NameTxBx15.Visible = True
+                        D4TSetup.SensorCkBx16.Checked = True : D4TSetup.SensorCkBx16.Visible = True : D4TSetup.NameTxBx16.Visible = True
+                        D4TSetup.UnitsTxBx13.Visible = True
+                        D4TSetup.UnitsTxBx14.Visible = True
+                        D4TSetup.UnitsTxBx15.Visible = True
+                        D4TSetup.UnitsTxBx16.Visible = True
                         ComPort.ReadHoldingRegisters(0, Slave, 28934, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
                         If (WaitFor.F4CommOK(ComPort) = True) Then
                             UnitCode = ComPort.Register(0, 0)
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx13.Text = "%"
+                                D4TSetup.UnitsTxBx13.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx13.Text = "PRC"
+                                D4TSetup.UnitsTxBx13.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx13.Text = "%RH"
+                                D4TSetup.UnitsTxBx13.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx13.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx13.Text = ControlMain.Units
                         End Select
                         ComPort.ReadHoldingRegisters(0, Slave, 29044, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
                         If (WaitFor.F4CommOK(ComPort) = True) Then
@@ -517,13 +517,13 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx14.Text = "%"
+                                D4TSetup.UnitsTxBx14.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx14.Text = "PRC"
+                                D4TSetup.UnitsTxBx14.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx14.Text = "%RH"
+                                D4TSetup.UnitsTxBx14.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx14.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx14.Text = ControlMain.Units
                         End Select
                         ComPort.ReadHoldingRegisters(0, Slave, 29154, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
                         If (WaitFor.F4CommOK(ComPort) = True) Then
@@ -531,13 +531,13 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx15.Text = "%"
+                                D4TSetup.UnitsTxBx15.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx15.Text = "PRC"
+                                D4TSetup.UnitsTxBx15.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx15.Text = "%RH"
+                                D4TSetup.UnitsTxBx15.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx15.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx15.Text = ControlMain.Units
                         End Select
                         ComPort.ReadHoldingRegisters(0, Slave, 29264, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
                         If (WaitFor.F4CommOK(ComPort) = True) Then
@@ -545,39 +545,39 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx16.Text = "%"
+                                D4TSetup.UnitsTxBx16.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx16.Text = "PRC"
+                                D4TSetup.UnitsTxBx16.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx16.Text = "%RH"
+                                D4TSetup.UnitsTxBx16.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx16.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx16.Text = ControlMain.Units
                         End Select
                     End If
                     ' Card 4 owns channels 17 to 20. Its unit reads start at 27614 + 1760 = 29374
                     ' and step by 110.
                     If (Index = 4) Then
-                        SetupEdit.SensorCkBx17.Checked = True : SetupEdit.SensorCkBx17.Visible = True : SetupEdit.NameTxBx17.Visible = True
-                        SetupEdit.SensorCkBx18.Checked = True : SetupEdit.SensorCkBx18.Visible = True : SetupEdit.NameTxBx18.Visible = True
-                        SetupEdit.SensorCkBx19.Checked = True : SetupEdit.SensorCkBx19.Visible = True : SetupEdit.NameTxBx19.Visible = True
-                        SetupEdit.SensorCkBx20.Checked = True : SetupEdit.SensorCkBx20.Visible = True : SetupEdit.NameTxBx20.Visible = True
-                        SetupEdit.UnitsTxBx17.Visible = True
-                        SetupEdit.UnitsTxBx18.Visible = True
-                        SetupEdit.UnitsTxBx19.Visible = True
-                        SetupEdit.UnitsTxBx20.Visible = True
+                        D4TSetup.SensorCkBx17.Checked = True : D4TSetup.SensorCkBx17.Visible = True : D4TSetup.NameTxBx17.Visible = True
+                        D4TSetup.SensorCkBx18.Checked = True : D4TSetup.SensorCkBx18.Visible = True : D4TSetup.NameTxBx18.Visible = True
+                        D4TSetup.SensorCkBx19.Checked = True : D4TSetup.SensorCkBx19.Visible = True : D4TSetup.NameTxBx19.Visible = True
+                        D4TSetup.SensorCkBx20.Checked = True : D4TSetup.SensorCkBx20.Visible = True : D4TSetup.NameTxBx20.Visible = True
+                        D4TSetup.UnitsTxBx17.Visible = True
+                        D4TSetup.UnitsTxBx18.Visible = True
+                        D4TSetup.UnitsTxBx19.Visible = True
+                        D4TSetup.UnitsTxBx20.Visible = True
                         ComPort.ReadHoldingRegisters(0, Slave, 29374, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
                         If (WaitFor.F4CommOK(ComPort) = True) Then
                             UnitCode = ComPort.Register(0, 0)
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx17.Text = "%"
+                                D4TSetup.UnitsTxBx17.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx17.Text = "PRC"
+                                D4TSetup.UnitsTxBx17.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx17.Text = "%RH"
+                                D4TSetup.UnitsTxBx17.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx17.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx17.Text = ControlMain.Units
                         End Select
                         ComPort.ReadHoldingRegisters(0, Slave, 29484, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
                         If (WaitFor.F4CommOK(ComPort) = True) Then
@@ -585,13 +585,13 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx18.Text = "%"
+                                D4TSetup.UnitsTxBx18.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx18.Text = "PRC"
+                                D4TSetup.UnitsTxBx18.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx18.Text = "%RH"
+                                D4TSetup.UnitsTxBx18.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx18.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx18.Text = ControlMain.Units
                         End Select
                         ComPort.ReadHoldingRegisters(0, Slave, 29594, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
                         If (WaitFor.F4CommOK(ComPort) = True) Then
@@ -599,13 +599,13 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx19.Text = "%"
+                                D4TSetup.UnitsTxBx19.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx19.Text = "PRC"
+                                D4TSetup.UnitsTxBx19.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx19.Text = "%RH"
+                                D4TSetup.UnitsTxBx19.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx19.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx19.Text = ControlMain.Units
                         End Select
                         ComPort.ReadHoldingRegisters(0, Slave, 29704, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
                         If (WaitFor.F4CommOK(ComPort) = True) Then
@@ -613,39 +613,39 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx20.Text = "%"
+                                D4TSetup.UnitsTxBx20.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx20.Text = "PRC"
+                                D4TSetup.UnitsTxBx20.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx20.Text = "%RH"
+                                D4TSetup.UnitsTxBx20.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx20.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx20.Text = ControlMain.Units
                         End Select
                     End If
                     ' Card 5 owns channels 21 to 24. Its unit reads start at 27614 + 2200 = 29814
                     ' and step by 110, ending at 30144.
                     If (Index = 5) Then
-                        SetupEdit.SensorCkBx21.Checked = True : SetupEdit.SensorCkBx21.Visible = True : SetupEdit.NameTxBx21.Visible = True
-                        SetupEdit.SensorCkBx22.Checked = True : SetupEdit.SensorCkBx22.Visible = True : SetupEdit.NameTxBx22.Visible = True
-                        SetupEdit.SensorCkBx23.Checked = True : SetupEdit.SensorCkBx23.Visible = True : SetupEdit.NameTxBx23.Visible = True
-                        SetupEdit.SensorCkBx24.Checked = True : SetupEdit.SensorCkBx24.Visible = True : SetupEdit.NameTxBx24.Visible = True
-                        SetupEdit.UnitsTxBx21.Visible = True
-                        SetupEdit.UnitsTxBx22.Visible = True
-                        SetupEdit.UnitsTxBx23.Visible = True
-                        SetupEdit.UnitsTxBx24.Visible = True
+                        D4TSetup.SensorCkBx21.Checked = True : D4TSetup.SensorCkBx21.Visible = True : D4TSetup.NameTxBx21.Visible = True
+                        D4TSetup.SensorCkBx22.Checked = True : D4TSetup.SensorCkBx22.Visible = True : D4TSetup.NameTxBx22.Visible = True
+                        D4TSetup.SensorCkBx23.Checked = True : D4TSetup.SensorCkBx23.Visible = True : D4TSetup.NameTxBx23.Visible = True
+                        D4TSetup.SensorCkBx24.Checked = True : D4TSetup.SensorCkBx24.Visible = True : D4TSetup.NameTxBx24.Visible = True
+                        D4TSetup.UnitsTxBx21.Visible = True
+                        D4TSetup.UnitsTxBx22.Visible = True
+                        D4TSetup.UnitsTxBx23.Visible = True
+                        D4TSetup.UnitsTxBx24.Visible = True
                         ComPort.ReadHoldingRegisters(0, Slave, 29814, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
                         If (WaitFor.F4CommOK(ComPort) = True) Then
                             UnitCode = ComPort.Register(0, 0)
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx21.Text = "%"
+                                D4TSetup.UnitsTxBx21.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx21.Text = "PRC"
+                                D4TSetup.UnitsTxBx21.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx21.Text = "%RH"
+                                D4TSetup.UnitsTxBx21.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx21.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx21.Text = ControlMain.Units
                         End Select
                         ComPort.ReadHoldingRegisters(0, Slave, 29924, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
                         If (WaitFor.F4CommOK(ComPort) = True) Then
@@ -653,13 +653,13 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx22.Text = "%"
+                                D4TSetup.UnitsTxBx22.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx22.Text = "PRC"
+                                D4TSetup.UnitsTxBx22.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx22.Text = "%RH"
+                                D4TSetup.UnitsTxBx22.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx22.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx22.Text = ControlMain.Units
                         End Select
                         ComPort.ReadHoldingRegisters(0, Slave, 30034, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
                         If (WaitFor.F4CommOK(ComPort) = True) Then
@@ -667,13 +667,13 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx23.Text = "%"
+                                D4TSetup.UnitsTxBx23.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx23.Text = "PRC"
+                                D4TSetup.UnitsTxBx23.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx23.Text = "%RH"
+                                D4TSetup.UnitsTxBx23.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx23.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx23.Text = ControlMain.Units
                         End Select
                         ' Last unit register read by this method: 29814 + 330 = 30144.
                         ComPort.ReadHoldingRegisters(0, Slave, 30144, 1, MainStartup.UpdateRate0) : ComPort.UpdateOnce(0)
@@ -682,13 +682,13 @@ Public Class D4TInitConfig
                         End If
                         Select Case (UnitCode)
                             Case 73
-                                SetupEdit.UnitsTxBx24.Text = "%"
+                                D4TSetup.UnitsTxBx24.Text = "%"
                             Case 75
-                                SetupEdit.UnitsTxBx24.Text = "PRC"
+                                D4TSetup.UnitsTxBx24.Text = "PRC"
                             Case 1538
-                                SetupEdit.UnitsTxBx24.Text = "%RH"
+                                D4TSetup.UnitsTxBx24.Text = "%RH"
                             Case 1540
-                                SetupEdit.UnitsTxBx24.Text = ControlMain.Units
+                                D4TSetup.UnitsTxBx24.Text = ControlMain.Units
                         End Select
                     End If
             End Select
