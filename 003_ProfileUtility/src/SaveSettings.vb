@@ -1728,54 +1728,54 @@ Public Class SaveSettings
 
     End Sub
     ''' <summary>
-    ''' The parameter MCT4Setup is typed MCT4SetupEdit and hides the MCT4Setup name used in
-    ''' MCT4SaveSetupValues, so every MCT4Setup reference here is the passed edit form. NetworkAddr
+    ''' The parameter MCT4SetupEdit hides the form's default instance, so every MCT4SetupEdit
+    ''' reference here is the passed edit form. NetworkAddr
     ''' is set to 1 only for an Ethernet record and no communication branch follows. A stored Modbus
     ''' slave address is kept, and ComType, BaudRate, IPAddress and ComPortArray keep their stored values.
     ''' </summary>
-    Public Shared Sub MCT4SaveSetupEditValues(ByVal SetupInfoTemp As SetupInfo, ByVal ControlMain As Main1, ByVal MenuMgrTemp As MenuMgr, ByVal MCT4Setup As MCT4SetupEdit)
+    Public Shared Sub MCT4SaveSetupEditValues(ByVal SetupInfoTemp As SetupInfo, ByVal ControlMain As Main1, ByVal MenuMgrTemp As MenuMgr, ByVal MCT4SetupEdit As MCT4SetupEdit)
         Try
 
 
-            SetupInfoTemp.F4tName = MCT4Setup.NameTxtBx.Text
+            SetupInfoTemp.F4tName = MCT4SetupEdit.NameTxtBx.Text
             SetupInfoTemp.SaveFlag = GlobalVariables.Version    'this is a debug flag to see if the save went through, holds current version
             ' Unlike in MCT4SaveSetupValues, nothing later in this method replaces this 1, so it
             ' is the value saved for an Ethernet record. A Modbus record keeps its slave address.
             If SetupInfoTemp.ComType = False Then SetupInfoTemp.NetworkAddr = 1 'Default network address is 1-comeback to this 7-11-08
-            SetupInfoTemp.InputScale = MCT4Setup.InputScaleCmBx.SelectedIndex
+            SetupInfoTemp.InputScale = MCT4SetupEdit.InputScaleCmBx.SelectedIndex
             SetupInfoTemp.ProfileUsed = True
 
-            SetupInfoTemp.EventText1 = MCT4Setup.EventText1.Text
-            SetupInfoTemp.EventText2 = MCT4Setup.EventText2.Text
-            SetupInfoTemp.EventText3 = MCT4Setup.EventText3.Text
-            SetupInfoTemp.EventText4 = MCT4Setup.EventText4.Text
-            SetupInfoTemp.EventText5 = MCT4Setup.EventText5.Text
-            SetupInfoTemp.EventText6 = MCT4Setup.EventText6.Text
-            SetupInfoTemp.EventText7 = MCT4Setup.EventText7.Text
-            SetupInfoTemp.EventText8 = MCT4Setup.EventText8.Text
-            SetupInfoTemp.EventText9 = MCT4Setup.EventText9.Text
-            SetupInfoTemp.OutButton1 = MCT4Setup.OutButton1.Text
-            SetupInfoTemp.OutButton2 = MCT4Setup.OutButton2.Text
-            SetupInfoTemp.OutButton3 = MCT4Setup.OutButton3.Text
-            SetupInfoTemp.OutButton4 = MCT4Setup.OutButton4.Text
-            SetupInfoTemp.OutButton5 = MCT4Setup.OutButton5.Text
-            SetupInfoTemp.OutButton6 = MCT4Setup.OutButton6.Text
-            SetupInfoTemp.OutButton7 = MCT4Setup.OutButton7.Text
-            SetupInfoTemp.OutButton8 = MCT4Setup.OutButton8.Text
-            SetupInfoTemp.OutButton9 = MCT4Setup.OutButton9.Text
-            SetupInfoTemp.ReadOnly1 = MCT4Setup.ReadOnly1.Checked
-            SetupInfoTemp.ReadOnly2 = MCT4Setup.ReadOnly2.Checked
-            SetupInfoTemp.ReadOnly3 = MCT4Setup.ReadOnly3.Checked
-            SetupInfoTemp.ReadOnly4 = MCT4Setup.ReadOnly4.Checked
-            SetupInfoTemp.ReadOnly5 = MCT4Setup.ReadOnly5.Checked
-            SetupInfoTemp.ReadOnly6 = MCT4Setup.ReadOnly6.Checked
-            SetupInfoTemp.ReadOnly7 = MCT4Setup.ReadOnly7.Checked
-            SetupInfoTemp.ReadOnly8 = MCT4Setup.ReadOnly8.Checked
-            SetupInfoTemp.ReadOnly9 = MCT4Setup.ReadOnly9.Checked
-            SetupInfoTemp.InputScale = MCT4Setup.InputScaleCmBx.SelectedIndex
-            SetupInfoTemp.LoopUnits1 = MCT4Setup.CntrlUnitLbl1.Text
-            SetupInfoTemp.LoopUnits2 = MCT4Setup.CntrlUnitLbl2.Text
-            SetupInfoTemp.LoopUnits3 = MCT4Setup.CntrlUnitLbl3.Text
+            SetupInfoTemp.EventText1 = MCT4SetupEdit.EventText1.Text
+            SetupInfoTemp.EventText2 = MCT4SetupEdit.EventText2.Text
+            SetupInfoTemp.EventText3 = MCT4SetupEdit.EventText3.Text
+            SetupInfoTemp.EventText4 = MCT4SetupEdit.EventText4.Text
+            SetupInfoTemp.EventText5 = MCT4SetupEdit.EventText5.Text
+            SetupInfoTemp.EventText6 = MCT4SetupEdit.EventText6.Text
+            SetupInfoTemp.EventText7 = MCT4SetupEdit.EventText7.Text
+            SetupInfoTemp.EventText8 = MCT4SetupEdit.EventText8.Text
+            SetupInfoTemp.EventText9 = MCT4SetupEdit.EventText9.Text
+            SetupInfoTemp.OutButton1 = MCT4SetupEdit.OutButton1.Text
+            SetupInfoTemp.OutButton2 = MCT4SetupEdit.OutButton2.Text
+            SetupInfoTemp.OutButton3 = MCT4SetupEdit.OutButton3.Text
+            SetupInfoTemp.OutButton4 = MCT4SetupEdit.OutButton4.Text
+            SetupInfoTemp.OutButton5 = MCT4SetupEdit.OutButton5.Text
+            SetupInfoTemp.OutButton6 = MCT4SetupEdit.OutButton6.Text
+            SetupInfoTemp.OutButton7 = MCT4SetupEdit.OutButton7.Text
+            SetupInfoTemp.OutButton8 = MCT4SetupEdit.OutButton8.Text
+            SetupInfoTemp.OutButton9 = MCT4SetupEdit.OutButton9.Text
+            SetupInfoTemp.ReadOnly1 = MCT4SetupEdit.ReadOnly1.Checked
+            SetupInfoTemp.ReadOnly2 = MCT4SetupEdit.ReadOnly2.Checked
+            SetupInfoTemp.ReadOnly3 = MCT4SetupEdit.ReadOnly3.Checked
+            SetupInfoTemp.ReadOnly4 = MCT4SetupEdit.ReadOnly4.Checked
+            SetupInfoTemp.ReadOnly5 = MCT4SetupEdit.ReadOnly5.Checked
+            SetupInfoTemp.ReadOnly6 = MCT4SetupEdit.ReadOnly6.Checked
+            SetupInfoTemp.ReadOnly7 = MCT4SetupEdit.ReadOnly7.Checked
+            SetupInfoTemp.ReadOnly8 = MCT4SetupEdit.ReadOnly8.Checked
+            SetupInfoTemp.ReadOnly9 = MCT4SetupEdit.ReadOnly9.Checked
+            SetupInfoTemp.InputScale = MCT4SetupEdit.InputScaleCmBx.SelectedIndex
+            SetupInfoTemp.LoopUnits1 = MCT4SetupEdit.CntrlUnitLbl1.Text
+            SetupInfoTemp.LoopUnits2 = MCT4SetupEdit.CntrlUnitLbl2.Text
+            SetupInfoTemp.LoopUnits3 = MCT4SetupEdit.CntrlUnitLbl3.Text
             ' This method colours one more series than MCT4SaveSetupValues, "PID 4 Setpoint" with
             ' Color23. Colour fields 4 to 8, 15, 16, 19 and 28 are not written and keep their
             ' stored values.
