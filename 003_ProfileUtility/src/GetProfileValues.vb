@@ -370,8 +370,8 @@ Partial Public Class GetProfileValues
                     If Realtest <> 0 Then
                         ReadF4ControllerInformation(ComPort, SetupInfoTemp, ControlMain)
                         ReadF4RealTimeClock(ComPort, SetupInfoTemp, ControlMain)
-                        Dim editor As New DataLogSettings()
-                        F4SetupExit.SaveAdresses(ComPort, ControlMain, SetupInfoTemp, ControlForm, DataLogSetup, SetupGraph, ProfileEditor, editor)
+                        Dim NewDataLogSettings As New DataLogSettings()
+                        F4SetupExit.SaveAdresses(ComPort, ControlMain, SetupInfoTemp, ControlForm, DataLogSetup, SetupGraph, ProfileEditor, NewDataLogSettings)
                         Return True
                     Else
                         Return False
