@@ -9,7 +9,7 @@ Public Class AlarmNames
     ''' </summary>
     Public Shared Function ReadAll(ComPort As AxMbaxp, ByRef SetupInfoTemp As SetupInfo, ControlMain As Main1) As Boolean
 
-        Dim MinuteAvgData As Short = MainStartup.DataGridView1.RowCount
+        Dim GridRowCount As Short = MainStartup.DataGridView1.RowCount
         Dim HourAvgData As Short = MainStartup.DataGridView1.RowCount + 1
 
 
