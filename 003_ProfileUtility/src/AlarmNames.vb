@@ -10,7 +10,7 @@ Public Class AlarmNames
     Public Shared Function ReadAll(ComPort As AxMbaxp, ByRef SetupInfoTemp As SetupInfo, ControlMain As Main1) As Boolean
 
         Dim GridRowCount As Short = MainStartup.DataGridView1.RowCount
-        Dim HourAvgData As Short = MainStartup.DataGridView1.RowCount + 1
+        Dim NextRowNumber As Short = MainStartup.DataGridView1.RowCount + 1
 
 
         Dim GridTabPg As New TabPage
