@@ -140,8 +140,8 @@ Partial Public Class PM_Setup
 
     Private Sub NetworkAddrBtn_Click(sender As Object, e As EventArgs) Handles NetworkAddrBtn.Click
 
-        Dim networkdelinc As Short
-        networkdelinc = MainStartup.DataGridView1.RowCount + 1
+        Dim NextRowNumber As Short
+        NextRowNumber = MainStartup.DataGridView1.RowCount + 1
 
         ' Picks the ActiveX control for the row being added: row count plus one. For example, 3
         ' existing rows select AxMbaxp4. With 50 or more rows, no case matches and ComPort keeps
@@ -287,13 +287,13 @@ Partial Public Class PM_Setup
 
     Private Sub IPAddressLstBx_SelectedIndexChanged(sender As Object, e As EventArgs) Handles IPAddressLstBx.SelectedIndexChanged
 
-        Dim networkdelinc As Short
+        Dim NextRowNumber As Short
 
         ' Selection changes are ignored unless ListBoxFlag is set. An index of -1 means the
         ' selection was cleared, so there is no address to test.
         If ListBoxFlag = True And IPAddressLstBx.SelectedIndex <> -1 Then
 
-            networkdelinc = MainStartup.DataGridView1.RowCount + 1
+            NextRowNumber = MainStartup.DataGridView1.RowCount + 1
 
             ' Same mapping as in NetworkAddrBtn_Click: the next row number selects AxMbaxp1
             ' through AxMbaxp50. Past 50 there is no channel, so the message is shown and no
