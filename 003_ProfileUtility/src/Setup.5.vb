@@ -376,8 +376,8 @@ Partial Public Class Setup
         Dim x As Short
         x = MainStartup.DataGridView1.RowCount + 1
 
-        Dim xyz As Short
-        xyz = MainStartup.DataGridView1.RowCount + 1
+        Dim NextRowNumber As Short
+        NextRowNumber = MainStartup.DataGridView1.RowCount + 1
         Keyboard1.Display1.Text = ""
         Keyboard1.ShowDialog()
 
