@@ -1,9 +1,9 @@
 Public Class Communications
     ''' <summary>
     ''' Registers a newly added controller: picks its slot number, makes its name unique, configures
-    ''' the Modbus link and saves. Setup is read when MCTFlag is False and Setup2 when it is True.
+    ''' the Modbus link and saves. Setup is read when MCTFlag is False and MCT4Setup when it is True.
     ''' </summary>
-    Public Shared Sub Init(ByRef FileName As String, ByRef SetupInfoTemp As SetupInfo, ByVal MCTFlag As Boolean, Optional Setup As Setup = Nothing, Optional Setup2 As MCT4Setup = Nothing)
+    Public Shared Sub Init(ByRef FileName As String, ByRef SetupInfoTemp As SetupInfo, ByVal MCTFlag As Boolean, Optional Setup As Setup = Nothing, Optional MCT4Setup As MCT4Setup = Nothing)
         Dim DataLogSetupConfig As DataLogSetup = My.Forms.IDataLogSetup1
         Dim Cnt As Short = 0
         Dim NewTab As TabPage 'dynamically create new tab
@@ -46,7 +46,7 @@ Public Class Communications
         If MCTFlag = False Then
             AddComm.ToArray(SetupInfoTemp, Cnt, Setup) 'adds new data to array
         Else
-            AddComm.ToMCT4Array(SetupInfoTemp, Cnt, Setup2)
+            AddComm.ToMCT4Array(SetupInfoTemp, Cnt, MCT4Setup)
         End If
 
         ' Cascade flags exist only on the standard setup form.
@@ -71,12 +71,12 @@ Public Class Communications
             End If
         Else
             For i As Integer = 0 To MainStartup.DataGridView1.Rows.Count - 1
-                If MainStartup.DataGridView1.Rows(i).Cells("F4tName").Value = Setup2.NameTxtBx.Text Then
-                    Setup2.NameTxtBx.Text = Setup2.NameTxtBx.Text & "(" & Cnt.ToString & ")"
+                If MainStartup.DataGridView1.Rows(i).Cells("F4tName").Value = MCT4Setup.NameTxtBx.Text Then
+                    MCT4Setup.NameTxtBx.Text = MCT4Setup.NameTxtBx.Text & "(" & Cnt.ToString & ")"
                 End If
             Next
-            If Setup2.NameTxtBx.Text = "F4T Name" Then
-                Setup2.NameTxtBx.Text = "F4T Name " & Cnt.ToString
+            If MCT4Setup.NameTxtBx.Text = "F4T Name" Then
+                MCT4Setup.NameTxtBx.Text = "F4T Name " & Cnt.ToString
             End If
         End If
 
@@ -85,7 +85,7 @@ Public Class Communications
 
             GlobalVariables.IPaddr = Setup.IPLabel.Text
         Else
-            GlobalVariables.IPaddr = Setup2.IPLabel.Text
+            GlobalVariables.IPaddr = MCT4Setup.IPLabel.Text
         End If
         Password.TextBox1.Text = ""
 
@@ -93,13 +93,13 @@ Public Class Communications
         If MCTFlag = False Then
             RTUSelected = Setup.ModbusRTUCkBx.Checked
         Else
-            RTUSelected = Setup2.ModbusRTUCkBx.Checked
+            RTUSelected = MCT4Setup.ModbusRTUCkBx.Checked
         End If
         If RTUSelected = False Then
             If MCTFlag = False Then
                 Setup.IPLabel.Text = GlobalVariables.IPaddr
             Else
-                Setup2.IPLabel.Text = GlobalVariables.IPaddr
+                MCT4Setup.IPLabel.Text = GlobalVariables.IPaddr
             End If
             If MCTFlag = False Then
                 ' An empty label falls back to the address the Mbax control already holds, in
@@ -108,8 +108,8 @@ Public Class Communications
                     Setup.IPLabel.Text = Mbax.IPAddr1 & "." & Mbax.IPAddr2 & "." & Mbax.IPAddr3 & "." & Mbax.IPAddr4
                 End If
             Else
-                If Setup2.IPLabel.Text = "" Then
-                    Setup2.IPLabel.Text = Mbax.IPAddr1 & "." & Mbax.IPAddr2 & "." & Mbax.IPAddr3 & "." & Mbax.IPAddr4
+                If MCT4Setup.IPLabel.Text = "" Then
+                    MCT4Setup.IPLabel.Text = Mbax.IPAddr1 & "." & Mbax.IPAddr2 & "." & Mbax.IPAddr3 & "." & Mbax.IPAddr4
                 End If
             End If
             ' The label must have four dotted numeric parts. Too few parts, non-numeric text or a
@@ -118,7 +118,7 @@ Public Class Communications
             If MCTFlag = False Then
                 Numbers = Setup.IPLabel.Text.Split(New Char() {"."c})
             Else
-                Numbers = Setup2.IPLabel.Text.Split(New Char() {"."c})
+                Numbers = MCT4Setup.IPLabel.Text.Split(New Char() {"."c})
             End If
             ' On failure, octets parsed before the bad part stay assigned, while the timeout and
             ' TCP/IP mode are never set.
@@ -251,7 +251,7 @@ Public Class Communications
                     Port = Setup.PortCmboBx.SelectedItem.ToString
                     Port = Port.Replace("COM", "")
                 Else
-                    Port = Setup2.PortCmboBx.SelectedItem.ToString
+                    Port = MCT4Setup.PortCmboBx.SelectedItem.ToString
                     Port = Port.Replace("COM", "")
                 End If
 
@@ -271,7 +271,7 @@ Public Class Communications
             If MCTFlag = False Then
                 SetupInfoTemp.NetworkAddr = Convert.ToInt16(Setup.NetworkAddr.Text)
             Else
-                SetupInfoTemp.NetworkAddr = Convert.ToInt16(Setup2.NetworkAddr.Text)
+                SetupInfoTemp.NetworkAddr = Convert.ToInt16(MCT4Setup.NetworkAddr.Text)
             End If
 
             SetupInfoTemp.F4ChannelNumber = 0
@@ -284,7 +284,7 @@ Public Class Communications
                 If MCTFlag = False Then
                     BaudIndex = Setup.BaudRateCmboBx.SelectedIndex
                 Else
-                    BaudIndex = Setup2.BaudRateCmboBx.SelectedIndex
+                    BaudIndex = MCT4Setup.BaudRateCmboBx.SelectedIndex
                 End If
                 If BaudIndex = 0 Then
                     Mbax.BaudRate = MBAXPLib.enumBaud.B19200
