@@ -421,8 +421,8 @@ Partial Public Class MCT4Setup
             ' F4ChannelNumber is set to 20 before Init receives SetupInfoTemp.
             If Not FirstTimeFlag Then
                 SetupInfoTemp.F4ChannelNumber = 20
-                Dim Setup = True
-                Communications.Init(FileName1, SetupInfoTemp, Setup, Nothing, Me)
+                Dim MCTFlag = True
+                Communications.Init(FileName1, SetupInfoTemp, MCTFlag, Nothing, Me)
                 MCT4InitConfig.TabPage(ControlMain, Me, SetupInfoTemp)
                 FirstTimeFlag = True
             End If
