@@ -47,7 +47,7 @@ Partial Public Class Setup
                         If File.Exists(Path.Combine(settingsDirPath, $"SettingsF4T{J}.XML")) = False Then
                             MaxCount = CType(J, Int16)
                             ' SettingsF4T1.XML
-                            Dim FileName2 As Int16 = J
+                            Dim FreeFileNumber As Int16 = J
                             CheckForOpen = True
                             Exit For
                         End If
