@@ -22,7 +22,7 @@ Partial Public Class D4TSetup
     ''' item.
     ''' </summary>
     Private Sub ExitButton_Click(sender As Object, e As EventArgs) Handles ExitButton.Click
-        Dim F4tDevice As DataLogSetup
+        Dim UnitDataLogSetup As DataLogSetup
         Dim SettingsFile As String = "SettingsF4T4.XML"
         Dim SettingsFileM = "SettingsF4TM.XML"
         Dim RowCount1 As Short = MainStartup.DataGridView1.RowCount
@@ -40,7 +40,7 @@ Partial Public Class D4TSetup
         ' A filled first cell means the grid already holds a controller, so the new one takes the
         ' next number; RowCount 2 gives rows 3. Otherwise rows stays at RowCount.
         If MainStartup.DataGridView1.Rows.Item(0).Cells(0).Value <> NoString Then rows = rows + 1
-        SelectForm.Used(rows.ToString, ControlMain, ComPort, SetupInfoTemp, Control, Alarm1, Alarm2, SettingsFile, Tune, F4tDevice, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
+        SelectForm.Used(rows.ToString, ControlMain, ComPort, SetupInfoTemp, Control, Alarm1, Alarm2, SettingsFile, Tune, UnitDataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
         GlobalVariables.IPaddr = IPLabel.Text
         IPLabel.Text = GlobalVariables.IPaddr
         ' IPAddress takes the label before the default below is filled in. A blank entry is stored
@@ -115,7 +115,7 @@ Partial Public Class D4TSetup
         ' Nothing is saved and no tab is added unless this read succeeds.
         If GetProfileValues.D4TReadMonitor(ComPort, TempMenus, ControlMain, SetupInfoTemp) Then
             Try
-                If File1.SaveXML(SaveFile, SetupInfoTemp, GetType(SetupInfo)) = True Then
+                If XmlFileHelper.SaveXML(SaveFile, SetupInfoTemp, GetType(SetupInfo)) = True Then
                     Try
                         ' A failed grid update is reported on its own and does not stop the "Setup
                         ' Saved" message.
@@ -255,7 +255,7 @@ Partial Public Class D4TSetup
 
             ' The tab is added only when the menu file saves. With 3 tab pages and rows 3 it is
             ' appended; with 5 pages it is inserted at position 3.
-            If File1.SaveXML(SaveFile, MainStartup.Menus, GetType(MenuMgr)) = True Then
+            If XmlFileHelper.SaveXML(SaveFile, MainStartup.Menus, GetType(MenuMgr)) = True Then
                 If rows < MainStartup.MainTab.TabPages.Count Then
                     MainStartup.MainTab.TabPages.Insert(rows, NewTab)
                 Else
