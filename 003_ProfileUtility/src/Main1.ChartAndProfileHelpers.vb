@@ -391,11 +391,11 @@ Partial Public Class Main1
         Dim ProfileNum As Short = CShort(SelectedProfileNumber())
         Dim Sent As Boolean = True
         If SetupInfoTemp.F4ChannelNumber = 0 Then
-            Sent = ji(16558, 1, {ProfileNum}) AndAlso ji(16562, 1, New Short() {1782})
+            Sent = WriteRegisters(16558, 1, {ProfileNum}) AndAlso WriteRegisters(16562, 1, New Short() {1782})
         ElseIf SetupInfoTemp.F4ChannelNumber < 4 Then
-            Sent = ji(4000, 1, {ProfileNum}) AndAlso ji(4001, 1, New Short() {1}) AndAlso ji(4002, 1, New Short() {5})
+            Sent = WriteRegisters(4000, 1, {ProfileNum}) AndAlso WriteRegisters(4001, 1, New Short() {1}) AndAlso WriteRegisters(4002, 1, New Short() {5})
         ElseIf SetupInfoTemp.F4ChannelNumber > 9 And SetupInfoTemp.F4ChannelNumber < 11 Then
-            Sent = ji(4340 + SetupInfoTemp.RuiOffset, 1, {ProfileNum}) AndAlso ji(4360 + SetupInfoTemp.RuiOffset, 1, New Short() {77})
+            Sent = WriteRegisters(4340 + SetupInfoTemp.RuiOffset, 1, {ProfileNum}) AndAlso WriteRegisters(4360 + SetupInfoTemp.RuiOffset, 1, New Short() {77})
         End If
         If Not Sent Then MessageBox.Show("Profile Start Error")
         If DataTimer.Enabled = True Then
@@ -441,11 +441,11 @@ Partial Public Class Main1
         AddAudit.Controller(Me, "NA", "NA", "Profile " & ProfileCmBx.Text.Trim & " Stopped", SetupInfoTemp, DataLogSettingsTemp)
         Dim Sent As Boolean = True
         If SetupInfoTemp.F4ChannelNumber = 0 Then
-            Sent = ji(16566, 1, New Short() {148})
+            Sent = WriteRegisters(16566, 1, New Short() {148})
         ElseIf SetupInfoTemp.F4ChannelNumber < 4 Then
-            Sent = ji(Address.F4TerminateAddr, 1, New Short() {1})
+            Sent = WriteRegisters(Address.F4TerminateAddr, 1, New Short() {1})
         ElseIf SetupInfoTemp.F4ChannelNumber > 9 And SetupInfoTemp.F4ChannelNumber < 11 Then
-            Sent = ji(4360 + SetupInfoTemp.RuiOffset, 1, New Short() {148})
+            Sent = WriteRegisters(4360 + SetupInfoTemp.RuiOffset, 1, New Short() {148})
         End If
         If Not Sent Then MessageBox.Show("Profile Stop Error")
         If DataTimer.Enabled = True Then

@@ -365,7 +365,7 @@ Partial Public Class Main1
     ''' False if the preset is refused, otherwise the result of WaitFor.F4CommOK after one update.
     ''' The order is preset, load registers, UpdateOnce, then wait.
     ''' </summary>
-    Private Function ji(ByVal startReg As Integer, ByVal regCount As Short, ByVal values() As Short) As Boolean
+    Private Function WriteRegisters(ByVal startReg As Integer, ByVal regCount As Short, ByVal values() As Short) As Boolean
 
         If ComPort.PresetMultipleRegisters(0, SetupInfoTemp.NetworkAddr, startReg, regCount, 25) Then
 
