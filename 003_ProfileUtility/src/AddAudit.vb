@@ -166,6 +166,8 @@ Public Class AddAudit
                     Exit Sub
                 End If
                 Path = Path.Replace("_csv.encrypt", ".csv")
+                'write audit trail
+                WriteData.CreateAuditfile("None", Path, MainStartup.AuditHeaderRow, MainStartup.AuditDataRow, Nothing)
                 'encrypt file 
                 ' Set the file open-password, get the path and generate the encrypted file path
                 Dim Pswd As String = MainStartup.AuditPassword

@@ -230,6 +230,23 @@ Public Class MainMenuTests
     End Sub
 
     <Fact>
+    Public Sub SoftwareExitIsWrittenToTheExistingAuditFile()
+        MainStartup.Menus.AuditEnableCkBx = True
+        MainStartup.Menus.AuditCommentCkBx = False
+        AddAudit.Controller(MainStartup.ControlMain1, "70", "80", "Setpoint changed", MainStartup.SetupInfo1, MainStartup.DataLogSettings1)
+        AddAudit.SystemExit()
+        Dim History As AuditTrailHistory = Global.Profile.Utility.My.MyProject.Forms.AuditTrailHistory
+        Try
+            History.Show()
+            ExternalsTests.AnswerFileDialog(Path.Combine(MainStartup.AuditFolderPath, MainStartup.AuditFileName).Replace("\", "/"), "Open")
+            History.LoadAuditBtn.PerformClick()
+            Assert.Contains(History.AuditHistoryGridView.Rows.Cast(Of DataGridViewRow), Function(Row) "ProcessView Software Exit".Equals(Row.Cells(3).Value))
+        Finally
+            History.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SecurityTreeDropsTheSubFeaturesAStationLacks()
         ' A fresh tree: the start and the refresh prune the shared one for the saved stations.
         Global.Profile.Utility.My.MyProject.Forms.Security1 = Nothing
