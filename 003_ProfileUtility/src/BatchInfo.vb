@@ -56,6 +56,10 @@ Public Class BatchInfo
     ''' One preview dialog serves the form; PrintTable gives it a new document each time.
     ''' </summary>
     Dim ppd As New PrintPreviewDialog
+    ''' <summary>
+    ''' The first table row of the next printed page; back to 0 after the last page.
+    ''' </summary>
+    Dim PrintRow As Integer = 0
     Private Sub BatchInfo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         '----------------------------------------
         '--------- Set form Dimensions ----------
@@ -350,14 +354,14 @@ Public Class BatchInfo
                 Dim currX As Double = 0
 
                 For rowIndex _
-    As Integer = 0 To dtPrint.Rows.Count - 1
+    As Integer = PrintRow To dtPrint.Rows.Count - 1
                     Dim row As DataRow = dtPrint.Rows(rowIndex)
                     For colIndex As Integer = 0 To dtPrint.Columns.Count - 1
                         Dim cellValue As Object = row(colIndex)
                         ' Cells are 7 narrower than the measured width, and currX advances by the
                         ' same amount, so adjacent cells still touch. Row height is the fixed
                         ' rowHeight1 of 20, not the measured rowHeight.
-                        Dim rectn As RectangleF = New RectangleF(startX + currX, startY + rowIndex * rowHeight1, colw(colIndex).Width - 7, rowHeight1)
+                        Dim rectn As RectangleF = New RectangleF(startX + currX, startY + (rowIndex - PrintRow) * rowHeight1, colw(colIndex).Width - 7, rowHeight1)
                         currX += colw(colIndex).Width - 7  ' column.Witdth causes the output data to be squeezed. Ideally this should alleviate the issue but doesn't quite work
                         If rowIndex = 0 Then
                             e.Graphics.FillRectangle(brush2, rectn)
@@ -380,15 +384,16 @@ Public Class BatchInfo
                     currX = 0
                     ' Breaks when the row after the next would cross the bottom margin. Example:
                     ' with MarginBounds.Top 15 and Bottom 835, startY is 15 + 450 + 70 = 535. At
-                    ' row 14, 535 + 16 * 20 = 855 > 835, so rows 0 to 14 are drawn.
-                    If startY + (rowIndex + 2) * rowHeight1 > e.MarginBounds.Bottom Then
+                    ' the page's row 14, 535 + 16 * 20 = 855 > 835, so 15 rows are drawn and the
+                    ' next page goes on from the row after.
+                    If startY + (rowIndex - PrintRow + 2) * rowHeight1 > e.MarginBounds.Bottom AndAlso rowIndex < dtPrint.Rows.Count - 1 Then
 
                         e.HasMorePages = True
-
-                        e.PageSettings.PrinterSettings.Copies += 1
+                        PrintRow = rowIndex + 1
                         Exit For
                     End If
                 Next
+                If Not e.HasMorePages Then PrintRow = 0
 
             End If
 

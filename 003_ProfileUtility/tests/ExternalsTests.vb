@@ -205,6 +205,42 @@ Public Class ExternalsTests
     End Sub
 
     <Fact>
+    Public Sub PrintedBatchTableGoesOnOverPagesAndEnds()
+        Dim Panel As Main1 = MainStartup.ControlMain1
+        Panel.Name = "ControlMain1"
+        MainStartup.DataLogSettings1.DateFormat = "MM/dd/yyyy"
+        Dim Saved As DataTable = Panel.BatchInfo
+        Panel.BatchInfo = New DataTable()
+        Panel.BatchInfo.Columns.Add("Field") : Panel.BatchInfo.Columns.Add("Value")
+        For i = 1 To 30
+            Panel.BatchInfo.Rows.Add("Field " & i, "Value " & i)
+        Next
+        Panel.PrintGraphMenuItem.PerformClick()
+        Dim Batch As BatchInfo = Application.OpenForms.OfType(Of BatchInfo)().First(Function(f) f.Text = "Print 1")
+        Try
+            ' Pages as PrintDocument.Print asks for them (Mono's own print loop needs an installed
+            ' printer): landscape letter with the program's 15 margins fits 15 rows below the chart.
+            Dim PrintPage = CType([Delegate].CreateDelegate(GetType(Drawing.Printing.PrintPageEventHandler), Batch, "PrintPage"), Drawing.Printing.PrintPageEventHandler)
+            Dim Settings As New Drawing.Printing.PageSettings
+            ' A preview, then a print from the preview: each prints the 30 rows once, on two pages.
+            For Pass = 1 To 2
+                Dim Pages As Integer = 0
+                Dim Page As Drawing.Printing.PrintPageEventArgs
+                Do
+                    Page = New Drawing.Printing.PrintPageEventArgs(Drawing.Graphics.FromImage(New Drawing.Bitmap(1100, 850)), New Drawing.Rectangle(15, 15, 1070, 820), New Drawing.Rectangle(0, 0, 1100, 850), Settings)
+                    Assert.Empty(MainMenuTests.Answering(Sub() PrintPage(Nothing, Page)))
+                    Pages += 1
+                Loop While Page.HasMorePages AndAlso Pages < 10
+                Assert.Equal(2, Pages)
+            Next
+            Assert.Equal(1, Settings.PrinterSettings.Copies)
+        Finally
+            Batch.Close()
+            Panel.BatchInfo = Saved
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CrashReportIsWrittenAndTheProgramCarriesOn()
         Dim Closer As New Timer With {.Interval = 300}
         Dim Shown As Boolean = False
