@@ -768,6 +768,7 @@ Partial Public Class MainStartup
     ''' Closes every controller connection, then the main window, which ends the program.
     ''' </summary>
     Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click
+        AddAudit.SystemExit()
         KillComs.Now()
         Close()
     End Sub
