@@ -201,8 +201,6 @@ Partial Public Class MCT4Setup
                 Case 1
                     ComPort = MainStartup.AxMbaxp1
                     SetupInfoTemp = MainStartup.SetupInfo1
-                ' Only slots 1 to 25 assign a SetupInfo. For slots 26 to 50, SetupInfoTemp keeps
-                ' whatever it held before this click and is still passed to CheckF4TConnection.
                 Case 2
                     ComPort = MainStartup.AxMbaxp2
                     SetupInfoTemp = MainStartup.SetupInfo2
@@ -277,54 +275,79 @@ Partial Public Class MCT4Setup
                     SetupInfoTemp = MainStartup.SetupInfo25
                 Case 26
                     ComPort = MainStartup.AxMbaxp26
+                    SetupInfoTemp = MainStartup.SetupInfo26
                 Case 27
                     ComPort = MainStartup.AxMbaxp27
+                    SetupInfoTemp = MainStartup.SetupInfo27
                 Case 28
                     ComPort = MainStartup.AxMbaxp28
+                    SetupInfoTemp = MainStartup.SetupInfo28
                 Case 29
                     ComPort = MainStartup.AxMbaxp29
+                    SetupInfoTemp = MainStartup.SetupInfo29
                 Case 30
                     ComPort = MainStartup.AxMbaxp30
+                    SetupInfoTemp = MainStartup.SetupInfo30
                 Case 31
                     ComPort = MainStartup.AxMbaxp31
+                    SetupInfoTemp = MainStartup.SetupInfo31
                 Case 32
                     ComPort = MainStartup.AxMbaxp32
+                    SetupInfoTemp = MainStartup.SetupInfo32
                 Case 33
                     ComPort = MainStartup.AxMbaxp33
+                    SetupInfoTemp = MainStartup.SetupInfo33
                 Case 34
                     ComPort = MainStartup.AxMbaxp34
+                    SetupInfoTemp = MainStartup.SetupInfo34
                 Case 35
                     ComPort = MainStartup.AxMbaxp35
+                    SetupInfoTemp = MainStartup.SetupInfo35
                 Case 36
                     ComPort = MainStartup.AxMbaxp36
+                    SetupInfoTemp = MainStartup.SetupInfo36
                 Case 37
                     ComPort = MainStartup.AxMbaxp37
+                    SetupInfoTemp = MainStartup.SetupInfo37
                 Case 38
                     ComPort = MainStartup.AxMbaxp38
+                    SetupInfoTemp = MainStartup.SetupInfo38
                 Case 39
                     ComPort = MainStartup.AxMbaxp39
+                    SetupInfoTemp = MainStartup.SetupInfo39
                 Case 40
                     ComPort = MainStartup.AxMbaxp40
+                    SetupInfoTemp = MainStartup.SetupInfo40
                 Case 41
                     ComPort = MainStartup.AxMbaxp41
+                    SetupInfoTemp = MainStartup.SetupInfo41
                 Case 42
                     ComPort = MainStartup.AxMbaxp42
+                    SetupInfoTemp = MainStartup.SetupInfo42
                 Case 43
                     ComPort = MainStartup.AxMbaxp43
+                    SetupInfoTemp = MainStartup.SetupInfo43
                 Case 44
                     ComPort = MainStartup.AxMbaxp44
+                    SetupInfoTemp = MainStartup.SetupInfo44
                 Case 45
                     ComPort = MainStartup.AxMbaxp45
+                    SetupInfoTemp = MainStartup.SetupInfo45
                 Case 46
                     ComPort = MainStartup.AxMbaxp46
+                    SetupInfoTemp = MainStartup.SetupInfo46
                 Case 47
                     ComPort = MainStartup.AxMbaxp47
+                    SetupInfoTemp = MainStartup.SetupInfo47
                 Case 48
                     ComPort = MainStartup.AxMbaxp48
+                    SetupInfoTemp = MainStartup.SetupInfo48
                 Case 49
                     ComPort = MainStartup.AxMbaxp49
+                    SetupInfoTemp = MainStartup.SetupInfo49
                 Case 50
                     ComPort = MainStartup.AxMbaxp50
+                    SetupInfoTemp = MainStartup.SetupInfo50
             End Select
 
             Keyboard1.Display1.Text = ""

@@ -364,6 +364,34 @@ Public Class StationSetupHandlerTests
         Window.Dispose()
     End Sub
 
+    ''' <summary>The IP address of a 26th MCT4 goes with station 26's settings, as for the first 25.</summary>
+    <Fact>
+    Public Sub MCT4IPAddressForTheTwentySixthUnitUsesStation26Settings()
+        Dim Window As New MCT4Setup
+        Dim Grid As DataGridView = Forms.MainStartup.DataGridView1
+        Dim Typer As New Timer With {.Interval = 100}
+        AddHandler Typer.Tick, Sub()
+                                   If Not Forms.Keyboard1.Visible Then Return
+                                   Typer.Stop()
+                                   Forms.Keyboard1.Display1.Text = "127.0.0.1"
+                                   Forms.Keyboard1.EnterBtn.PerformClick()
+                               End Sub
+        Dim Closer = BoxCloser()
+        Grid.Rows.Clear()
+        Grid.Rows.Add(25)
+        Grid("F4tName", 0).Value = "Oven 1"
+        Try
+            Typer.Start()
+            GetType(MCT4Setup).GetMethod("IPaddressBtn_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+            Assert.Same(MainStartup.SetupInfo26, GetType(MCT4Setup).GetField("SetupInfoTemp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Window))
+        Finally
+            Typer.Stop()
+            Closer.Stop()
+            Grid.Rows.Clear()
+            Window.Dispose()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub MCT4NetworkAddressTakesADecimalAsOutOfRange()
         Dim Window As New MCT4Setup
