@@ -653,6 +653,7 @@ Public Class SelectForm
                             Variables = IVariables18
                             PidSets = IPidSets18
                             Analog = IAnalog18
+                            ReportSettingsTemp = MainStartup.ReportSettings18
                             Database = IDatabase18
                             Database.Text = "Database Setup 18"
                             Tolerance = ITolerance18
@@ -684,6 +685,7 @@ Public Class SelectForm
                             Variables = IVariables19
                             PidSets = IPidSets19
                             Analog = IAnalog19
+                            ReportSettingsTemp = MainStartup.ReportSettings19
                             Database = IDatabase19
                             Database.Text = "Database Setup 19"
                             Tolerance = ITolerance19
@@ -715,6 +717,7 @@ Public Class SelectForm
                             Variables = IVariables20
                             PidSets = IPidSets20
                             Analog = IAnalog20
+                            ReportSettingsTemp = MainStartup.ReportSettings20
                             Database = IDatabase20
                             Database.Text = "Database Setup 20"
                             Tolerance = ITolerance20
@@ -745,6 +748,7 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings21
                             Variables = IVariables21
                             Analog = IAnalog21
+                            ReportSettingsTemp = MainStartup.ReportSettings21
                             Database = IDatabase21
                             Database.Text = "Database Setup 21"
                         Case 22
@@ -773,6 +777,7 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings22
                             Variables = IVariables22
                             Analog = IAnalog22
+                            ReportSettingsTemp = MainStartup.ReportSettings22
                             Database = IDatabase22
                             Database.Text = "Database Setup 22"
                         Case 23
@@ -801,6 +806,7 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings23
                             Variables = IVariables23
                             Analog = IAnalog23
+                            ReportSettingsTemp = MainStartup.ReportSettings23
                             Database = IDatabase23
                             Database.Text = "Database Setup 23"
                         Case 24
@@ -829,6 +835,7 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings24
                             Variables = IVariables24
                             Analog = IAnalog24
+                            ReportSettingsTemp = MainStartup.ReportSettings24
                             Database = IDatabase24
                             Database.Text = "Database Setup 24"
                         Case 25
@@ -857,6 +864,7 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings25
                             Variables = IVariables25
                             Analog = IAnalog25
+                            ReportSettingsTemp = MainStartup.ReportSettings25
                             Database = IDatabase25
                             Database.Text = "Database Setup 25"
                         Case 26
@@ -884,6 +892,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit26
                             DataLogSettingsTemp = MainStartup.DataLogSettings26
                             Variables = IVariables26
+                            ReportSettingsTemp = MainStartup.ReportSettings26
                             Database = IDatabase26
                             Database.Text = "Database Setup 26"
                         Case 27
@@ -911,6 +920,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit27
                             DataLogSettingsTemp = MainStartup.DataLogSettings27
                             Variables = IVariables27
+                            ReportSettingsTemp = MainStartup.ReportSettings27
                             Database = IDatabase27
                             Database.Text = "Database Setup 27"
                         Case 28
@@ -938,6 +948,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit28
                             DataLogSettingsTemp = MainStartup.DataLogSettings28
                             Variables = IVariables28
+                            ReportSettingsTemp = MainStartup.ReportSettings28
                             Database = IDatabase28
                             Database.Text = "Database Setup 28"
                         Case 29
@@ -965,6 +976,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit29
                             DataLogSettingsTemp = MainStartup.DataLogSettings29
                             Variables = IVariables29
+                            ReportSettingsTemp = MainStartup.ReportSettings29
                             Database = IDatabase29
                             Database.Text = "Database Setup 29"
                         Case 30
@@ -992,6 +1004,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit30
                             DataLogSettingsTemp = MainStartup.DataLogSettings30
                             Variables = IVariables30
+                            ReportSettingsTemp = MainStartup.ReportSettings30
                             Database = IDatabase30
                             Database.Text = "Database Setup 30"
                         Case 31
@@ -1019,6 +1032,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit31
                             DataLogSettingsTemp = MainStartup.DataLogSettings31
                             Variables = IVariables31
+                            ReportSettingsTemp = MainStartup.ReportSettings31
                         Case 32
                             SetupInfoTemp = MainStartup.SetupInfo32
                             ComPort = MainStartup.AxMbaxp32
@@ -1044,6 +1058,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit32
                             DataLogSettingsTemp = MainStartup.DataLogSettings32
                             Variables = IVariables32
+                            ReportSettingsTemp = MainStartup.ReportSettings32
                         Case 33
                             SetupInfoTemp = MainStartup.SetupInfo33
                             ComPort = MainStartup.AxMbaxp33
@@ -1069,6 +1084,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit33
                             DataLogSettingsTemp = MainStartup.DataLogSettings33
                             Variables = IVariables33
+                            ReportSettingsTemp = MainStartup.ReportSettings33
                         Case 34
                             SetupInfoTemp = MainStartup.SetupInfo34
                             ComPort = MainStartup.AxMbaxp34
@@ -1094,6 +1110,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit34
                             DataLogSettingsTemp = MainStartup.DataLogSettings34
                             Variables = IVariables34
+                            ReportSettingsTemp = MainStartup.ReportSettings34
                         Case 35
                             SetupInfoTemp = MainStartup.SetupInfo35
                             ComPort = MainStartup.AxMbaxp35
@@ -1119,6 +1136,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit35
                             DataLogSettingsTemp = MainStartup.DataLogSettings35
                             Variables = IVariables35
+                            ReportSettingsTemp = MainStartup.ReportSettings35
                         Case 36
                             SetupInfoTemp = MainStartup.SetupInfo36
                             ComPort = MainStartup.AxMbaxp36
@@ -1144,6 +1162,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit36
                             DataLogSettingsTemp = MainStartup.DataLogSettings36
                             Variables = IVariables36
+                            ReportSettingsTemp = MainStartup.ReportSettings36
                         Case 37
                             SetupInfoTemp = MainStartup.SetupInfo37
                             ComPort = MainStartup.AxMbaxp37
@@ -1169,6 +1188,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit37
                             DataLogSettingsTemp = MainStartup.DataLogSettings37
                             Variables = IVariables37
+                            ReportSettingsTemp = MainStartup.ReportSettings37
                         Case 38
                             SetupInfoTemp = MainStartup.SetupInfo38
                             ComPort = MainStartup.AxMbaxp38
@@ -1194,6 +1214,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit38
                             DataLogSettingsTemp = MainStartup.DataLogSettings38
                             Variables = IVariables38
+                            ReportSettingsTemp = MainStartup.ReportSettings38
                         Case 39
                             SetupInfoTemp = MainStartup.SetupInfo39
                             ComPort = MainStartup.AxMbaxp39
@@ -1219,6 +1240,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit39
                             DataLogSettingsTemp = MainStartup.DataLogSettings39
                             Variables = IVariables39
+                            ReportSettingsTemp = MainStartup.ReportSettings39
                         Case 40
                             SetupInfoTemp = MainStartup.SetupInfo40
                             ComPort = MainStartup.AxMbaxp40
@@ -1244,6 +1266,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit40
                             DataLogSettingsTemp = MainStartup.DataLogSettings40
                             Variables = IVariables40
+                            ReportSettingsTemp = MainStartup.ReportSettings40
                         Case 41
                             SetupInfoTemp = MainStartup.SetupInfo41
                             ComPort = MainStartup.AxMbaxp41
@@ -1269,6 +1292,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit41
                             DataLogSettingsTemp = MainStartup.DataLogSettings41
                             Variables = IVariables41
+                            ReportSettingsTemp = MainStartup.ReportSettings41
                         Case 42
                             SetupInfoTemp = MainStartup.SetupInfo42
                             ComPort = MainStartup.AxMbaxp42
@@ -1294,6 +1318,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit42
                             DataLogSettingsTemp = MainStartup.DataLogSettings42
                             Variables = IVariables42
+                            ReportSettingsTemp = MainStartup.ReportSettings42
                         Case 43
                             SetupInfoTemp = MainStartup.SetupInfo43
                             ComPort = MainStartup.AxMbaxp43
@@ -1319,6 +1344,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit43
                             DataLogSettingsTemp = MainStartup.DataLogSettings43
                             Variables = IVariables43
+                            ReportSettingsTemp = MainStartup.ReportSettings43
                         Case 44
                             SetupInfoTemp = MainStartup.SetupInfo44
                             ComPort = MainStartup.AxMbaxp44
@@ -1344,6 +1370,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit44
                             DataLogSettingsTemp = MainStartup.DataLogSettings44
                             Variables = IVariables44
+                            ReportSettingsTemp = MainStartup.ReportSettings44
                         Case 45
                             SetupInfoTemp = MainStartup.SetupInfo45
                             ComPort = MainStartup.AxMbaxp45
@@ -1369,6 +1396,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit45
                             DataLogSettingsTemp = MainStartup.DataLogSettings45
                             Variables = IVariables45
+                            ReportSettingsTemp = MainStartup.ReportSettings45
                         Case 46
                             SetupInfoTemp = MainStartup.SetupInfo46
                             ComPort = MainStartup.AxMbaxp46
@@ -1394,6 +1422,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit46
                             DataLogSettingsTemp = MainStartup.DataLogSettings46
                             Variables = IVariables46
+                            ReportSettingsTemp = MainStartup.ReportSettings46
                         Case 47
                             SetupInfoTemp = MainStartup.SetupInfo47
                             ComPort = MainStartup.AxMbaxp47
@@ -1419,6 +1448,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit47
                             DataLogSettingsTemp = MainStartup.DataLogSettings47
                             Variables = IVariables47
+                            ReportSettingsTemp = MainStartup.ReportSettings47
                         Case 48
                             SetupInfoTemp = MainStartup.SetupInfo48
                             ComPort = MainStartup.AxMbaxp48
@@ -1444,6 +1474,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit48
                             DataLogSettingsTemp = MainStartup.DataLogSettings48
                             Variables = IVariables48
+                            ReportSettingsTemp = MainStartup.ReportSettings48
                         Case 49
                             SetupInfoTemp = MainStartup.SetupInfo49
                             ComPort = MainStartup.AxMbaxp49
@@ -1469,6 +1500,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit49
                             DataLogSettingsTemp = MainStartup.DataLogSettings49
                             Variables = IVariables49
+                            ReportSettingsTemp = MainStartup.ReportSettings49
                         Case 50
                             SetupInfoTemp = MainStartup.SetupInfo50
                             ComPort = MainStartup.AxMbaxp50
@@ -1494,6 +1526,7 @@ Public Class SelectForm
                             PMSetupEdit = IPMSetupEdit50
                             DataLogSettingsTemp = MainStartup.DataLogSettings50
                             Variables = IVariables50
+                            ReportSettingsTemp = MainStartup.ReportSettings50
                     End Select
 
                     ' The port number stored in the unit's setup decides which link object is

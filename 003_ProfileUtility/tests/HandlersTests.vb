@@ -218,6 +218,22 @@ Public Class StationSetupHandlerTests
         End Try
     End Sub
 
+    ''' <summary>Station 18's data log window works on station 18's report settings, as 1 to 17 do.</summary>
+    <Fact>
+    Public Sub AutoSavePdfOnStation18TurnsItsReportAutoSaveOff()
+        MainStartup.SetupInfo18.F4tNumber = 18
+        MainStartup.ReportSettings18.ReportCkBx = True
+        Dim Closer = BoxCloser()
+        Try
+            Call New Main1 With {.Name = "ControlMain18"}.SetupDataLoggingMenuItem.PerformClick()
+            Forms.IDataLogSetup18.PDFProfCkBx.Checked = Not Forms.IDataLogSetup18.PDFProfCkBx.Checked
+            Assert.False(CBool(MainStartup.ReportSettings18.ReportCkBx))
+        Finally
+            Forms.IDataLogSetup18.Close()
+            Closer.Stop()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub F4SetupBlankNameFallsBackAndEthernetShowsTheAddress()
         Dim Setup As New F4Setup
