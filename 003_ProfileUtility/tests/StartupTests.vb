@@ -117,6 +117,42 @@ Public Class StartupTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Setup files saved for slots 10 and 26 are read into SetupInfo10 and SetupInfo26, and a
+    ''' refresh flags the F4 in slot 26 (a "Server #:" address) as slot 26, not slot 2.
+    ''' </summary>
+    <Fact>
+    Public Sub SavedSlots10And26AreReadIntoTheirOwnSlots()
+        ClearSavedControllers()
+        Dim Main As MainStartup = StartProgram()
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            For Each k As Integer In {10, 26}
+                Dim Saved As New SetupInfo()
+                Saved.SaveFlag = GlobalVariables.Version
+                Saved.F4tName = "Oven " & k
+                Saved.F4tNumber = k : Saved.ComPort = k : Saved.ComPortNumber = k
+                Saved.F4ChannelNumber = If(k = 26, 1, 0)
+                Saved.NetworkAddr = 1
+                Saved.IPAddress = If(k = 26, "Server #: 127.0.0.1 .ID:1", "127.0.0.1")
+                Assert.True(XmlFileHelper.SaveXML(Path.Combine(SettingsFolder, "SettingsF4T" & k & ".XML"), Saved, GetType(SetupInfo)))
+            Next
+            ReadSetup.InfoFile()
+            Assert.Equal("Oven 10", MainStartup.SetupInfo10.F4tName)
+            Main.RefreshBtn.Visible = True
+            Main.RefreshBtn.PerformClick()
+            Assert.True(MainStartup.ControllerExists26)
+            Assert.False(MainStartup.ControllerExists2)
+        Finally
+            Closer.Stop()
+            For i As Integer = Main.MainTab.TabCount - 1 To 1 Step -1
+                Main.MainTab.TabPages(i).Controls.Clear()
+            Next
+            Main.Close()
+            ClearSavedControllers()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub StartOnCleanMachineLeavesMenusLoggedOut()
         ClearSavedControllers()
