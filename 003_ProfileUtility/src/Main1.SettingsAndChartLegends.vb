@@ -243,13 +243,76 @@ Partial Public Class Main1
         End Select
     End Sub
     Private Sub StoreReportSettings21To30()
-
+        Select Case SetupInfoTemp.F4tNumber
+            Case 21
+                ReportSettings21 = ReportSettingsTemp
+            Case 22
+                ReportSettings22 = ReportSettingsTemp
+            Case 23
+                ReportSettings23 = ReportSettingsTemp
+            Case 24
+                ReportSettings24 = ReportSettingsTemp
+            Case 25
+                ReportSettings25 = ReportSettingsTemp
+            Case 26
+                ReportSettings26 = ReportSettingsTemp
+            Case 27
+                ReportSettings27 = ReportSettingsTemp
+            Case 28
+                ReportSettings28 = ReportSettingsTemp
+            Case 29
+                ReportSettings29 = ReportSettingsTemp
+            Case 30
+                ReportSettings30 = ReportSettingsTemp
+        End Select
     End Sub
     Private Sub StoreReportSettings31To40()
-
+        Select Case SetupInfoTemp.F4tNumber
+            Case 31
+                ReportSettings31 = ReportSettingsTemp
+            Case 32
+                ReportSettings32 = ReportSettingsTemp
+            Case 33
+                ReportSettings33 = ReportSettingsTemp
+            Case 34
+                ReportSettings34 = ReportSettingsTemp
+            Case 35
+                ReportSettings35 = ReportSettingsTemp
+            Case 36
+                ReportSettings36 = ReportSettingsTemp
+            Case 37
+                ReportSettings37 = ReportSettingsTemp
+            Case 38
+                ReportSettings38 = ReportSettingsTemp
+            Case 39
+                ReportSettings39 = ReportSettingsTemp
+            Case 40
+                ReportSettings40 = ReportSettingsTemp
+        End Select
     End Sub
     Private Sub StoreReportSettings41To50()
-
+        Select Case SetupInfoTemp.F4tNumber
+            Case 41
+                ReportSettings41 = ReportSettingsTemp
+            Case 42
+                ReportSettings42 = ReportSettingsTemp
+            Case 43
+                ReportSettings43 = ReportSettingsTemp
+            Case 44
+                ReportSettings44 = ReportSettingsTemp
+            Case 45
+                ReportSettings45 = ReportSettingsTemp
+            Case 46
+                ReportSettings46 = ReportSettingsTemp
+            Case 47
+                ReportSettings47 = ReportSettingsTemp
+            Case 48
+                ReportSettings48 = ReportSettingsTemp
+            Case 49
+                ReportSettings49 = ReportSettingsTemp
+            Case 50
+                ReportSettings50 = ReportSettingsTemp
+        End Select
     End Sub
     ''' <summary>
     ''' Runs after SetupInfoTemp holds the selected controller. Every step below reads that

@@ -254,6 +254,37 @@ Public Class ModbusTests
         End Try
     End Sub
 
+    ''' <summary>A start with an F4T saved as station 21 keeps its saved report settings as station 21's, as for 1 to 20.</summary>
+    <Fact>
+    Public Sub StartWithStation21KeepsItsReportSettings()
+        StartupTests.ClearSavedControllers()
+        Dim Folder As String = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
+        Dim Saved As SetupInfo = F4TSetup()
+        Saved.SaveFlag = GlobalVariables.Version
+        Saved.F4tName = "Oven 21" : Saved.F4tNumber = 21 : Saved.ComPort = 21 : Saved.ComPortNumber = 21 : Saved.F4TRowNumber = 0 : Saved.ComPortArray(0) = 21
+        Saved.F4TConfig = "1" : Saved.Loop1 = "YES" : Saved.ZoneButton1 = "YES" : Saved.ZoneName1 = "Zone 1" : Saved.ZoneLoopComboBox1 = 0
+        Saved.BandHigh = "5" : Saved.BandLow = "-5" : Saved.BandHigh2 = "5" : Saved.BandLow2 = "-5"
+        Assert.True(XmlFileHelper.SaveXML(System.IO.Path.Combine(Folder, "SettingsF4T21.XML"), Saved, GetType(SetupInfo)))
+        Assert.True(XmlFileHelper.SaveXML(System.IO.Path.Combine(Folder, "ReportSettings21.XML"), New ReportMgr With {.ReportCkBx = True}, GetType(ReportMgr)))
+        Dim Main As MainStartup = Global.Profile.Utility.My.MyProject.Forms.MainStartup
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Main.Show()
+        Try
+            Dim Deadline As DateTime = DateTime.Now.AddSeconds(30)
+            Do Until CBool(MainStartup.ReportSettings21.ReportCkBx) Or DateTime.Now > Deadline : Application.DoEvents() : Loop
+            Assert.True(CBool(MainStartup.ReportSettings21.ReportCkBx))
+        Finally
+            Closer.Stop()
+            For i As Integer = 1 To Main.MainTab.TabCount - 1 : Main.MainTab.TabPages(i).Controls.Clear() : Next
+            Main.Close()
+            StartupTests.ClearSavedControllers()
+            System.IO.File.Delete(System.IO.Path.Combine(Folder, "ReportSettings21.XML"))
+            MainStartup.ReportSettings21 = New ReportMgr
+            Dim Panel As Main1 = MainStartup.ControlMain21
+            Panel.ArrayTimer.Enabled = False : Panel.DataTimer.Enabled = False : Panel.ChartTimer.Enabled = False : Panel.AlarmTimer.Enabled = False
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Three saved F4Ts, the middle one removed through Remove Selected F4T/F4 or PM From Network
     ''' (answered Yes): when the watch (CheckforTCP) finds its address online its link stays
