@@ -218,6 +218,22 @@ Public Class StationSetupHandlerTests
         End Try
     End Sub
 
+    ''' <summary>Station 18's data log window works on station 18's report settings, as 1 to 17 do.</summary>
+    <Fact>
+    Public Sub AutoSavePdfOnStation18TurnsItsReportAutoSaveOff()
+        MainStartup.SetupInfo18.F4tNumber = 18
+        MainStartup.ReportSettings18.ReportCkBx = True
+        Dim Closer = BoxCloser()
+        Try
+            Call New Main1 With {.Name = "ControlMain18"}.SetupDataLoggingMenuItem.PerformClick()
+            Forms.IDataLogSetup18.PDFProfCkBx.Checked = Not Forms.IDataLogSetup18.PDFProfCkBx.Checked
+            Assert.False(CBool(MainStartup.ReportSettings18.ReportCkBx))
+        Finally
+            Forms.IDataLogSetup18.Close()
+            Closer.Stop()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub F4SetupBlankNameFallsBackAndEthernetShowsTheAddress()
         Dim Setup As New F4Setup
@@ -362,6 +378,34 @@ Public Class StationSetupHandlerTests
         Assert.False(Window.LP1CkBx.Checked)
         Assert.DoesNotContain("to SP2", Window.SPLbl1.Text)
         Window.Dispose()
+    End Sub
+
+    ''' <summary>The IP address of a 26th MCT4 goes with station 26's settings, as for the first 25.</summary>
+    <Fact>
+    Public Sub MCT4IPAddressForTheTwentySixthUnitUsesStation26Settings()
+        Dim Window As New MCT4Setup
+        Dim Grid As DataGridView = Forms.MainStartup.DataGridView1
+        Dim Typer As New Timer With {.Interval = 100}
+        AddHandler Typer.Tick, Sub()
+                                   If Not Forms.Keyboard1.Visible Then Return
+                                   Typer.Stop()
+                                   Forms.Keyboard1.Display1.Text = "127.0.0.1"
+                                   Forms.Keyboard1.EnterBtn.PerformClick()
+                               End Sub
+        Dim Closer = BoxCloser()
+        Grid.Rows.Clear()
+        Grid.Rows.Add(25)
+        Grid("F4tName", 0).Value = "Oven 1"
+        Try
+            Typer.Start()
+            GetType(MCT4Setup).GetMethod("IPaddressBtn_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+            Assert.Same(MainStartup.SetupInfo26, GetType(MCT4Setup).GetField("SetupInfoTemp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Window))
+        Finally
+            Typer.Stop()
+            Closer.Stop()
+            Grid.Rows.Clear()
+            Window.Dispose()
+        End Try
     End Sub
 
     <Fact>
