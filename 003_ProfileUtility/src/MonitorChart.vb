@@ -1269,6 +1269,7 @@ Public Class MonitorChart
     Private Sub Chart1_MouseUpForScrollBar(sender As Object, e As MouseEventArgs)
         Try
             If userInteractingWithScrollBar Then
+                userInteractingWithScrollBar = False
                 lastUserInteraction = DateTime.Now
                 ' Fix labels after user finishes scroll bar interaction
                 ScheduleLabelFixAfterScrollBar()

@@ -256,6 +256,36 @@ Public Class StationSetupHandlerTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A press and release on a zoomed monitor's scroll bar redraws its time labels; a later click
+    ''' on the plot leaves the labels as they are.
+    ''' </summary>
+    <Fact>
+    Public Sub MonitorScrollBarReleaseRedrawsLabelsOnlyOnce()
+        Dim Host As New Form With {.Size = New System.Drawing.Size(1500, 900)}
+        Dim Monitor As New MonitorChart
+        Host.Controls.Add(Monitor)
+        Dim Flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim Click = Sub(Y As Integer)
+                        Dim Args As New MouseEventArgs(MouseButtons.Left, 1, 200, Y, 0)
+                        GetType(Control).GetMethod("OnMouseDown", Flags).Invoke(Monitor.Chart1, {Args})
+                        GetType(Control).GetMethod("OnMouseUp", Flags).Invoke(Monitor.Chart1, {Args})
+                        For i As Integer = 1 To 20 : Application.DoEvents() : Threading.Thread.Sleep(20) : Next
+                    End Sub
+        Try
+            Host.Show()
+            Dim Axis = Monitor.Chart1.ChartAreas(0).AxisX
+            Axis.ScaleView.Zoom(Now.ToOADate(), Now.AddMinutes(1).ToOADate())
+            Click(Monitor.Chart1.Height - 5)
+            Assert.False(Axis.LabelStyle.Enabled)
+            Axis.LabelStyle.Enabled = True
+            Click(Monitor.Chart1.Height \ 2)
+            Assert.True(Axis.LabelStyle.Enabled)
+        Finally
+            Host.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub MonitorChartWithUnsetBoundsScalesItselfUnderAnotherCulture()
         Dim Culture = Threading.Thread.CurrentThread.CurrentCulture
