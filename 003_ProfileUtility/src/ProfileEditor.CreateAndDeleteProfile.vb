@@ -133,10 +133,13 @@ Partial Public Class ProfileEditor
                         If SetupInfoTemp.F4ChannelNumber = 0 Then
                             Dim WordResult As Int32
                             Dim AddressToChange As Integer
-                            ' Profiles sit two registers apart from 48002: index 3 reads 48008.
+                            ' The list skips empty names, so the slot comes from the entry's
+                            ' "<slot>:" prefix, as the profile read does.
+                            Dim Slot As Integer = Int32.Parse(ProfileLstBx.SelectedItem.ToString.Split(":")(0)) - 1
+                            ' Profiles sit two registers apart from 48002: slot "4:" reads 48008.
                             ' That single word is then written to 18888 on NetworkAddr and on node
                             ' 1.
-                            AddressToChange = 48002 + (ProfileLstBx.SelectedIndex * 2)
+                            AddressToChange = 48002 + (Slot * 2)
                             ComPort.ReadHoldingRegisters(0, SetupInfoTemp.NetworkAddr, AddressToChange, 1, MainStartup.UpdateRate1)
                             ComPort.UpdateOnce(0)
 
@@ -174,7 +177,7 @@ Partial Public Class ProfileEditor
                             End If
                             ' The name slot is blanked rather than removed, so ProfileNameArray
                             ' keeps its indexes while the lists shrink.
-                            ControlMain.ProfileNameArray(ProfileLstBx.SelectedIndex) = ""
+                            ControlMain.ProfileNameArray(Slot) = ""
                             If Profile1.IsLoaded Then
                                 Profile1.ProfileListBx.Items.RemoveAt(ProfileLstBx.SelectedIndex)
                                 Profile1.ProfileListBx.SelectedIndex = -1

@@ -389,6 +389,59 @@ Public Class ModbusTests
     End Sub
 
     ''' <summary>
+    ''' In an F4T station's editor listing "1:A" and "2:B" (numbers 11 and 12 in 48002 and 48004),
+    ''' deleting A and then B, now listed first, sends B's number 12 to 18888 and blanks B's name.
+    ''' </summary>
+    <Fact>
+    Public Sub DeletingTwoF4TProfilesInARowDeletesTheSecondBySlot()
+        Dim Info = MainStartup.SetupInfo1
+        Info.F4tNumber = 1 : Info.NetworkAddr = 1 : Info.F4ChannelNumber = 0
+        Dim Port = Global.Profile.Utility.My.MyProject.Forms.MainStartup.AxMbaxp1
+        Port.IPAddr1 = 127 : Port.IPAddr2 = 0 : Port.IPAddr3 = 0 : Port.IPAddr4 = 1
+        Port.ConnectTimeout = 5000
+        Assert.True(Port.OpenConnection())
+        Dim Preset = Sub(Values As Integer()())
+                         For Each Pair In Values
+                             Port.PresetSingleRegister(0, 1, Pair(0), MainStartup.UpdateRate0)
+                             Port.Register(0, 0) = CShort(Pair(1))
+                             Port.UpdateOnce(0)
+                             Assert.True(WaitFor.F4CommOK(Port))
+                         Next
+                     End Sub
+        ' Names: slot 1 at 16886, slot 2 at 16926, one character per register.
+        Preset({({16886, AscW("A")}), ({16926, AscW("B")}), ({48002, 11}), ({48004, 12})})
+        Dim Editor = Global.Profile.Utility.My.MyProject.Forms.IProfileEditor1
+        Dim Yes As New Timer With {.Interval = 200}
+        AddHandler Yes.Tick, Sub()
+                                 For Each Box As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                     If Not Box.GetType().Name.Contains("MessageBox") Then Continue For
+                                     Dim YesBtn = Box.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                                     If YesBtn IsNot Nothing Then YesBtn.PerformClick() Else Box.Close()
+                                 Next
+                             End Sub
+        Yes.Start()
+        Try
+            Call New Main1 With {.Name = "ControlMain1", .SetupInfoTemp = Info}.ProfileEditorMenuItem.PerformClick()
+            Application.DoEvents()
+            Assert.Equal({"1:A", "2:B"}, Editor.ProfileLstBx.Items.Cast(Of String).ToArray())
+            Editor.ProfileLstBx.SelectedIndex = 0
+            Editor.DeleteProfileBtn.PerformClick()
+            Assert.Equal({"2:B"}, Editor.ProfileLstBx.Items.Cast(Of String).ToArray())
+            Editor.DeleteProfileBtn.PerformClick()
+            Port.ReadHoldingRegisters(0, 1, 18888, 1, MainStartup.UpdateRate0)
+            Port.UpdateOnce(0)
+            Assert.True(WaitFor.F4CommOK(Port))
+            Assert.Equal(12, CInt(Port.Register(0, 0)))
+            Assert.Equal("", MainStartup.ControlMain1.ProfileNameArray(1))
+        Finally
+            Editor.Close()
+            Yes.Stop()
+            Preset({({16886, 0}), ({16926, 0}), ({48002, 0}), ({48004, 0})})
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' An F4T profile whose log-data register (19038) holds 106 is read into the station's editor
     ''' with its box already ticked: the box stays ticked and the row keeps "Yes", the value a send
     ''' turns back into 106.
