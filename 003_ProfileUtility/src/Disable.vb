@@ -18,15 +18,14 @@ Public Class Disable
         ' both. A Nothing argument throws inside this Try and is swallowed, and the call then
         ' returns with nothing disabled.
         Try
-            ' The whole method is gated here. Nothing is disabled unless F4tNumber and
-            ' F4ChannelNumber are both nonzero and the passed form's Name is not "ControlMain".
-            ' And (not AndAlso) evaluates all three operands, so ControlMain.Name is read even
-            ' when a number check has already failed. Inside this block F4ChannelNumber is never
-            ' zero, and the channel-count checks below rely on that.
-            If SetupInfoTemp.F4tNumber <> 0 And ControlMain.Name <> "ControlMain" And SetupInfoTemp.F4ChannelNumber <> 0 Then
+            ' The whole method is gated here. Nothing is disabled unless F4tNumber is nonzero
+            ' and the passed form's Name is not "ControlMain". And (not AndAlso) evaluates both
+            ' operands, so ControlMain.Name is read even when the number check has already
+            ' failed. Every channel number passes, 0 (F4T) included, and the channel-count checks
+            ' below tell them apart.
+            If SetupInfoTemp.F4tNumber <> 0 And ControlMain.Name <> "ControlMain" Then
                 ' Not binds looser than the comparison, so this reads Not (F4ChannelNumber = 0)
-                ' And F4ChannelNumber < 4. Together with the outer check it holds for every
-                ' channel count below 4, for example 1, 2 or 3.
+                ' And F4ChannelNumber < 4. It holds for channel counts 1, 2 and 3.
                 If Not SetupInfoTemp.F4ChannelNumber = 0 And SetupInfoTemp.F4ChannelNumber < 4 Then
                     ' For channel counts below 4 the same fixed set is always dropped, whatever
                     ' the zones and alarms are. That set is 34 to 41, 96, 19, 23, 29, 30, 122, 123
@@ -1034,7 +1033,7 @@ Public Class Disable
                                 ComPort.UpdateDisable(85)
                         End Select
                     End If
-                ElseIf SetupInfoTemp.F4ChannelNumber < 4 And SetupInfoTemp.F4ChannelNumber <> 0 Then
+                ElseIf SetupInfoTemp.F4ChannelNumber < 4 Then
                     ' In this branch the channel count is below 4. Only the loop selections of
                     ' zones 1 to 3 are looked at, and each picks its own set. A selection with no
                     ' Case here, such as 3 for zone 1, leaves those reads running. For zone 1,
@@ -1087,11 +1086,10 @@ Public Class Disable
 
                     End Select
                 Else
-                    ' This branch is reached for channel counts of 4 and above, because the gate
-                    ' excludes 0 and the branch above takes everything below 4. The set here is
-                    ' fixed and does not depend on the zone loop selections, apart from the zone 1
-                    ' check below. Zones 2 to 8 and their selections are not looked at in this
-                    ' branch.
+                    ' This branch is reached for channel counts of 4 and above, because the
+                    ' branches above take 0 and 1 to 3. The set here is fixed and does not depend
+                    ' on the zone loop selections, apart from the zone 1 check below. Zones 2 to 8
+                    ' and their selections are not looked at in this branch.
                     ComPort.UpdateDisable(5)
                     ComPort.UpdateDisable(10)
                     ComPort.UpdateDisable(29)
@@ -1132,8 +1130,8 @@ Public Class Disable
                 ' method.
                 ComPort.UpdateDisable(13)
 
-                ' Or evaluates both tests. Index 15 is dropped for channel counts above 9, for
-                ' example 10 or 12, and keeps polling for counts from 1 to 9.
+                ' Or evaluates both tests. Index 15 is dropped for channel count 0 and counts
+                ' above 9, for example 10 or 12, and keeps polling for counts from 1 to 9.
                 If SetupInfoTemp.F4ChannelNumber = 0 Or SetupInfoTemp.F4ChannelNumber > 9 Then
                     ComPort.UpdateDisable(15)
                 End If

@@ -501,6 +501,42 @@ Public Class LoopsAndAlarmsTests
         End Try
     End Sub
 
+    ''' <summary>Waits up to two seconds for slot Handle's float to show Value.</summary>
+    Private Shared Function Reaches(Port As AxMBAXPLib.AxMbaxp, Handle As Integer, Value As Single) As Boolean
+        For i As Integer = 1 To 40
+            If Port.Float(Handle, 0) = Value Then Return True
+            System.Threading.Thread.Sleep(50)
+        Next
+        Return False
+    End Function
+
+    <Fact>
+    Public Sub ProfileReadPauseStopsAnF4TLoopReadUntilResumed()
+        Dim Info = MainStartup.SetupInfo1
+        Dim Port = Station()
+        ' Its own link polls, so the shared one's polling is left as it was.
+        Dim Poller As New AxMBAXPLib.AxMbaxp With {.IPAddr1 = 127, .IPAddr2 = 0, .IPAddr3 = 0, .IPAddr4 = 1}
+        Dim Rate = MainStartup.UpdateRate1
+        MainStartup.UpdateRate1 = 100
+        Try
+            Assert.True(Poller.OpenConnection())
+            ReadAllParameters.StartPolling(Poller, Info, MainStartup.ControlMain1)
+            WriteFloats(Port, 2782, 21)
+            Assert.True(Reaches(Poller, 25, 21))
+            ' Loop 1's setpoint read (slot 25) stops while a profile is read and comes back after.
+            Disable.Communications(Info, MainStartup.ControlMain1, Poller)
+            System.Threading.Thread.Sleep(300)
+            WriteFloats(Port, 2782, 22)
+            Assert.False(Reaches(Poller, 25, 22))
+            EnableComs.Address(Poller, Info)
+            Assert.True(Reaches(Poller, 25, 22))
+        Finally
+            MainStartup.UpdateRate1 = Rate
+            Poller.CloseConnection() : Poller.Dispose()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub EditSetupNamesLoopFourInItsOwnBox()
         Dim Port = Station()
