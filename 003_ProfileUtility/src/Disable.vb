@@ -1033,7 +1033,7 @@ Public Class Disable
                                 ComPort.UpdateDisable(85)
                         End Select
                     End If
-                ElseIf SetupInfoTemp.F4ChannelNumber < 4 Then
+                ElseIf SetupInfoTemp.F4ChannelNumber < 4 And SetupInfoTemp.F4ChannelNumber <> 0 Then
                     ' In this branch the channel count is below 4. Only the loop selections of
                     ' zones 1 to 3 are looked at, and each picks its own set. A selection with no
                     ' Case here, such as 3 for zone 1, leaves those reads running. For zone 1,
