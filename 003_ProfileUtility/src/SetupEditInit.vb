@@ -53,6 +53,10 @@ Public Class SetupEditInit
             End If
             If SetupInfoTemp.LoopType2.Contains("Control") Then
                 Setup1.CntrlTxBx2.Text = SetupInfoTemp.ZoneName2
+                ' Behind a loop 1 cascade (ZoneName1 and ZoneName2), loop 2 is kept in ZoneName3.
+                If SetupInfoTemp.LoopType1.Contains("Cascade") And SetupInfoTemp.LoopType2.Contains("Control") Then
+                    Setup1.CntrlTxBx2.Text = SetupInfoTemp.ZoneName3
+                End If
                 Setup1.InnerTxBx2.Visible = False
 
             Else
@@ -66,9 +70,12 @@ Public Class SetupEditInit
                 If SetupInfoTemp.LoopType1.Contains("Control") And SetupInfoTemp.LoopType2.Contains("Control") Then
                     Setup1.CntrlTxBx3.Text = SetupInfoTemp.ZoneName3
                 End If
-                ' With loop 1 cascade and loop 2 control, the third box takes ZoneName5 instead of
-                ' ZoneName3.
+                ' With loop 1 cascade and loop 2 control, the third box takes ZoneName4 instead of
+                ' ZoneName3; with both loops cascade, it takes ZoneName5.
                 If SetupInfoTemp.LoopType1.Contains("Cascade") And SetupInfoTemp.LoopType2.Contains("Control") Then
+                    Setup1.CntrlTxBx3.Text = SetupInfoTemp.ZoneName4
+                End If
+                If SetupInfoTemp.LoopType1.Contains("Cascade") And SetupInfoTemp.LoopType2.Contains("Cascade") Then
                     Setup1.CntrlTxBx3.Text = SetupInfoTemp.ZoneName5
                 End If
 
@@ -78,6 +85,9 @@ Public Class SetupEditInit
                     Setup1.CntrlTxBx4.Text = SetupInfoTemp.ZoneName4
                 End If
                 If SetupInfoTemp.LoopType1.Contains("Cascade") And SetupInfoTemp.LoopType2.Contains("Control") Then
+                    Setup1.CntrlTxBx4.Text = SetupInfoTemp.ZoneName5
+                End If
+                If SetupInfoTemp.LoopType1.Contains("Cascade") And SetupInfoTemp.LoopType2.Contains("Cascade") Then
                     Setup1.CntrlTxBx4.Text = SetupInfoTemp.ZoneName6
                 End If
             End If

@@ -506,15 +506,45 @@ Public Class LoopsAndAlarmsTests
         Dim Port = Station()
         Dim Grid = Forms.MainStartup.DataGridView1
         Grid.Rows.Clear() : Grid.Rows.Add() : Grid.CurrentCell = Grid.Rows(0).Cells(0)
-        ' Loop 1 cascade, loops 2-4 control: boxes 3 and 4 name loops 3 and 4 (ZoneName5, ZoneName6).
+        ' Loop 1 cascade, loops 2-4 control: boxes 3 and 4 name loops 3 and 4 (ZoneName4, ZoneName5).
         Dim Info As New SetupInfo With {.LoopType1 = "Cascade", .LoopType2 = "Control", .LoopType3 = "Control", .LoopType4 = "Control",
-                                        .ZoneName5 = "Three", .ZoneName6 = "Four", .InputScale = 0, .AnalogScale = 0}
+                                        .ZoneName4 = "Three", .ZoneName5 = "Four", .InputScale = 0, .AnalogScale = 0}
         Try
             MainMenuTests.Answering(Sub() Forms.ISetupEdit1.Show())
             SetupEditInit.SetupInit(Info, Forms.ISetupEdit1)
             Assert.Equal("Three", Forms.ISetupEdit1.CntrlTxBx3.Text)
             Assert.Equal("Four", Forms.ISetupEdit1.CntrlTxBx4.Text)
         Finally
+            Forms.ISetupEdit1.Close()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EditSetupOpenAndSaveKeepsTheLoopNamesBehindACascade()
+        Dim Port = Station()
+        Dim Grid = Forms.MainStartup.DataGridView1
+        Grid.Rows.Clear() : Grid.Rows.Add() : Grid.CurrentCell = Grid.Rows(0).Cells(0)
+        ' Stored as the station add stores them: config 9 (loop 1 cascade, loops 2-4 control) in ZoneName1-5,
+        ' config C (loops 1 and 2 cascade, loops 3-4 control) in ZoneName1-6.
+        Dim ConfigNine As New SetupInfo With {.F4TConfig = "9", .LoopType1 = "Cascade", .LoopType2 = "Control", .LoopType3 = "Control", .LoopType4 = "Control",
+                                        .ZoneName1 = "Outer", .ZoneName2 = "Inner", .CASInnerName1 = "Inner", .ZoneName3 = "Two", .ZoneName4 = "Three", .ZoneName5 = "Four",
+                                        .InputScale = 0, .AnalogScale = 0}
+        Dim ConfigC As New SetupInfo With {.F4TConfig = "C", .LoopType1 = "Cascade", .LoopType2 = "Cascade", .LoopType3 = "Control", .LoopType4 = "Control",
+                                           .ZoneName1 = "Outer", .ZoneName2 = "Inner", .CASInnerName1 = "Inner", .ZoneName3 = "Two", .ZoneName4 = "Inner 2", .CASInnerName2 = "Inner 2",
+                                           .ZoneName5 = "Loop 3", .ZoneName6 = "Loop 4", .InputScale = 0, .AnalogScale = 0}
+        Try
+            MainMenuTests.Answering(Sub() Forms.ISetupEdit1.Show())
+            For Each Info In {ConfigNine, ConfigC}
+                ' Open the window on the stored setup (as Setup_Load does), then save it unchanged (as Save & Exit does).
+                SetupEditInit.SetupInit(Info, Forms.ISetupEdit1)
+                Forms.ISetupEdit1.LPBtn1.Text = "YES" : Forms.ISetupEdit1.LPBtn2.Text = "YES" : Forms.ISetupEdit1.LPBtn3.Text = "YES" : Forms.ISetupEdit1.LPBtn4.Text = "YES"
+                SetupEditExit.Init(Info, MainStartup.ControlMain1, Forms.ISetupEdit1)
+            Next
+            Assert.Equal({"Outer", "Inner", "Two", "Three", "Four"}, {ConfigNine.ZoneName1, ConfigNine.ZoneName2, ConfigNine.ZoneName3, ConfigNine.ZoneName4, ConfigNine.ZoneName5})
+            Assert.Equal({"Outer", "Inner", "Two", "Inner 2", "Loop 3", "Loop 4"}, {ConfigC.ZoneName1, ConfigC.ZoneName2, ConfigC.ZoneName3, ConfigC.ZoneName4, ConfigC.ZoneName5, ConfigC.ZoneName6})
+        Finally
+            MainStartup.ControlMain1.Cascade1Used = False : MainStartup.ControlMain1.Cascade2Used = False
             Forms.ISetupEdit1.Close()
             Port.CloseConnection()
         End Try
