@@ -54,7 +54,7 @@ Public Class SetupEditInit
             If SetupInfoTemp.LoopType2.Contains("Control") Then
                 Setup1.CntrlTxBx2.Text = SetupInfoTemp.ZoneName2
                 ' Behind a loop 1 cascade (ZoneName1 and ZoneName2), loop 2 is kept in ZoneName3.
-                If SetupInfoTemp.LoopType1.Contains("Cascade") And SetupInfoTemp.LoopType2.Contains("Control") Then
+                If SetupInfoTemp.LoopType1.Contains("Cascade") Then
                     Setup1.CntrlTxBx2.Text = SetupInfoTemp.ZoneName3
                 End If
                 Setup1.InnerTxBx2.Visible = False
