@@ -42,8 +42,8 @@ Public Class GetMenu
 
         ' The detail tree goes into the SetupInfo passed in, not into a shared object, so the
         ' caller decides where it is kept.
-        SetupInfoTemp.AlarmButton1 = Setup.DetailTreeVw.Nodes("Alarms").Checked
-        SetupInfoTemp.CellButton = Setup.DetailTreeVw.Nodes("Alarms").Nodes("Alarms14").Checked
+        SetupInfoTemp.AlarmsNode = Setup.DetailTreeVw.Nodes("Alarms").Checked
+        SetupInfoTemp.Alarms14Node = Setup.DetailTreeVw.Nodes("Alarms").Nodes("Alarms14").Checked
         SetupInfoTemp.Alarms58Node = Setup.DetailTreeVw.Nodes("Alarms").Nodes("Alarms58").Checked
         SetupInfoTemp.SoftwareAlarmsNode = Setup.DetailTreeVw.Nodes("Alarms").Nodes("SoftwareAlarms").Checked
         SetupInfoTemp.Limit1Node = Setup.DetailTreeVw.Nodes("Alarms").Nodes("Limit1").Checked
@@ -62,9 +62,9 @@ Public Class GetMenu
         SetupInfoTemp.ViewDataNode = Setup.DetailTreeVw.Nodes("DataLog").Nodes("ViewData").Checked
         SetupInfoTemp.ProfileInfoNode = Setup.DetailTreeVw.Nodes("Batch").Checked
         SetupInfoTemp.ReportNode = Setup.DetailTreeVw.Nodes("Report").Checked
-        SetupInfoTemp.ReportNode = Setup.DetailTreeVw.Nodes("Report").Nodes("ViewReport").Checked
-        SetupInfoTemp.ReportNode = Setup.DetailTreeVw.Nodes("Report").Nodes("Tolerance").Checked
-        SetupInfoTemp.ReportNode = Setup.DetailTreeVw.Nodes("Report").Nodes("ConfigReport").Checked
+        SetupInfoTemp.ViewReportNode = Setup.DetailTreeVw.Nodes("Report").Nodes("ViewReport").Checked
+        SetupInfoTemp.TolNode = Setup.DetailTreeVw.Nodes("Report").Nodes("Tolerance").Checked
+        SetupInfoTemp.ConfigReportNode = Setup.DetailTreeVw.Nodes("Report").Nodes("ConfigReport").Checked
         SetupInfoTemp.SaveGraphNode = Setup.DetailTreeVw.Nodes("SaveGraph").Checked
         SetupInfoTemp.AnalogNode = Setup.DetailTreeVw.Nodes("Analog").Checked
         SetupInfoTemp.BatchNode = Setup.DetailTreeVw.Nodes("Batch").Checked
