@@ -139,9 +139,9 @@ Public Class AuditTrailHistory
             Dim AuditIV As System.Byte()
             Dim CSVFullFileName As String = FullFileName
             ' For example "...\Audit Trails\Log_csv.encrypt" becomes "...\CSV Audit
-            ' Trails\Log.csv". A name not ending in "_csv.encrypt" keeps its extension, and every
-            ' occurrence of "Audit Trails" is replaced.
-            CSVFullFileName = CSVFullFileName.Replace("_csv.encrypt", ".csv").Replace("Audit Trails", "CSV Audit Trails")
+            ' Trails\Log.csv". Any other name gets the ".csv" extension, so the output never
+            ' overwrites the file read, and every occurrence of "Audit Trails" is replaced.
+            CSVFullFileName = Path.ChangeExtension(CSVFullFileName.Replace("_csv.encrypt", ".encrypt"), ".csv").Replace("Audit Trails", "CSV Audit Trails")
             ' Only this folder, derived from AuditFolderPath, is created; the output path comes
             ' from the chosen file's own path, so the two agree only for files under
             ' AuditFolderPath.

@@ -310,4 +310,30 @@ Public Class MainMenuTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AuditExportOutsideTheAuditFolderWritesACsvBesideTheSource()
+        MainStartup.Menus.AuditEnableCkBx = True
+        MainStartup.Menus.AuditCommentCkBx = False
+        AddAudit.Controller(MainStartup.ControlMain1, "70", "80", "Setpoint changed", MainStartup.SetupInfo1, MainStartup.DataLogSettings1)
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Dim Copy As String = Path.Combine(Folder, "Log.encrypt")
+        Directory.CreateDirectory(Folder)
+        File.Copy(Path.Combine(MainStartup.AuditFolderPath, MainStartup.AuditFileName).Replace("\", "/"), Copy)
+        Dim Encrypted As Byte() = File.ReadAllBytes(Copy)
+        Dim History As AuditTrailHistory = Global.Profile.Utility.My.MyProject.Forms.AuditTrailHistory
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            History.Show()
+            History.ExportBtn.Enabled = True
+            ExternalsTests.AnswerFileDialog(Copy, "Open")
+            History.ExportBtn.PerformClick()
+            Assert.Equal(Encrypted, File.ReadAllBytes(Copy))
+            Assert.Contains("Setpoint changed", File.ReadAllText(Path.Combine(Folder, "Log.csv")))
+        Finally
+            Closer.Stop()
+            History.Close()
+            Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
 End Class
