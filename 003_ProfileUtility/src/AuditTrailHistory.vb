@@ -48,7 +48,7 @@ Public Class AuditTrailHistory
     End Sub
 
     Private Sub LoadAuditBtn_Click(sender As Object, e As EventArgs) Handles LoadAuditBtn.Click
-        ' Any failure while loading is swallowed without a message.
+        ' Any failure while loading is shown in a message box.
         Try
             ' Rows.Clear throws on a bound grid, so the data source is dropped first.
             AuditHistoryGridView.DataSource = Nothing
@@ -93,8 +93,8 @@ Public Class AuditTrailHistory
 
                 AuditHistoryGridView.Rows.Clear()
                 ' Clearing the designer columns lets the bound table generate its own. The indexes
-                ' below need at least nine columns; with fewer the indexer throws, the empty Catch
-                ' swallows it, and the buttons stay as they were.
+                ' below need at least nine columns; with fewer the indexer throws, the Catch
+                ' shows it, and the buttons stay as they were.
                 AuditHistoryGridView.Columns.Clear()
                 AuditHistoryGridView.DataSource = MainStartup.AuditDataTable
                 AuditHistoryGridView.Columns(0).AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
@@ -120,7 +120,7 @@ Public Class AuditTrailHistory
             OpenAuditFileDialog.Dispose()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub

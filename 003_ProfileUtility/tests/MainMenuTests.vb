@@ -336,4 +336,23 @@ Public Class MainMenuTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AuditHistoryTellsWhyAFileWithTooFewColumnsDoesNotLoad()
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Dim Plain As String = Path.Combine(Folder, "Short.csv"), Encrypted As String = Path.Combine(Folder, "Short_csv.encrypt")
+        Directory.CreateDirectory(Folder)
+        File.WriteAllLines(Plain, {"Time Stamp,User", "01-02-2024 10:00,Admin"})
+        Security.AuditEncryptOrDecryptFile(Plain, Encrypted, Key.CreateKey(MainStartup.AuditPassword), IVector.CreateIV(MainStartup.AuditPassword), Security.CryptoAction.ActionEncrypt, MainStartup.AuditfsInput, MainStartup.AuditfsOutput)
+        Dim History As AuditTrailHistory = Global.Profile.Utility.My.MyProject.Forms.AuditTrailHistory
+        Try
+            History.Show()
+            ExternalsTests.AnswerFileDialog(Encrypted, "Open")
+            Dim Messages = Answering(Sub() History.LoadAuditBtn.PerformClick())
+            Assert.Contains(Messages, Function(m) m.StartsWith("Index was out of range"))
+        Finally
+            History.Close()
+            Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
 End Class
