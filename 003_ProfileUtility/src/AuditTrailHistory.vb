@@ -319,8 +319,8 @@ Public Class AuditTrailHistory
                 mRow = Count + 1
 
                 ' mRow already points past the row just drawn, so a page break resumes on the next
-                ' row; the test keeps room for one more row of the same height.
-                If yPos + rowHeight > e.MarginBounds.Bottom Then
+                ' row; the test keeps room for one more row of the same height, drawn 75 below yPos.
+                If yPos + 75 + rowHeight > e.MarginBounds.Bottom Then
 
                     e.HasMorePages = True
                     newpage = True

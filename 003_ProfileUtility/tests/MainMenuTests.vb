@@ -355,4 +355,34 @@ Public Class MainMenuTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AuditHistoryPrintKeepsEachPagesRowsAboveTheBottomMargin()
+        Dim History As AuditTrailHistory = Global.Profile.Utility.My.MyProject.Forms.AuditTrailHistory
+        Try
+            History.Show()
+            History.AuditHistoryGridView.DataSource = Nothing
+            History.AuditHistoryGridView.Columns.Clear()
+            History.AuditHistoryGridView.Columns.Add("Description", "Description")
+            For i As Integer = 1 To 60
+                History.AuditHistoryGridView.Rows.Add("Setpoint changed " & i)
+            Next
+            History.mRow = 0
+            History.newpage = True
+            Dim Margins As New Rectangle(25, 25, 1000, 700)
+            Using Picture As New Bitmap(1050, 1000), G As Graphics = Graphics.FromImage(Picture)
+                G.Clear(Color.White)
+                Dim Args As New Printing.PrintPageEventArgs(G, Margins, New Rectangle(0, 0, 1050, 750), Nothing)
+                GetType(Printing.PrintDocument).GetMethod("OnPrintPage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(History.PrintDocument1, {Args})
+                Assert.True(Args.HasMorePages)
+                For y As Integer = Margins.Bottom + 1 To Picture.Height - 1
+                    For x As Integer = 0 To Picture.Width - 1
+                        Assert.False(Picture.GetPixel(x, y).R < 128, "ink below the bottom margin at y " & y)
+                    Next
+                Next
+            End Using
+        Finally
+            History.Close()
+        End Try
+    End Sub
+
 End Class
