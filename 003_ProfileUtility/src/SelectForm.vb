@@ -1033,6 +1033,8 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings31
                             Variables = IVariables31
                             ReportSettingsTemp = MainStartup.ReportSettings31
+                            Database = IDatabase31
+                            Database.Text = "Database Setup 31"
                         Case 32
                             SetupInfoTemp = MainStartup.SetupInfo32
                             ComPort = MainStartup.AxMbaxp32
@@ -1059,6 +1061,8 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings32
                             Variables = IVariables32
                             ReportSettingsTemp = MainStartup.ReportSettings32
+                            Database = IDatabase32
+                            Database.Text = "Database Setup 32"
                         Case 33
                             SetupInfoTemp = MainStartup.SetupInfo33
                             ComPort = MainStartup.AxMbaxp33
@@ -1085,6 +1089,8 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings33
                             Variables = IVariables33
                             ReportSettingsTemp = MainStartup.ReportSettings33
+                            Database = IDatabase33
+                            Database.Text = "Database Setup 33"
                         Case 34
                             SetupInfoTemp = MainStartup.SetupInfo34
                             ComPort = MainStartup.AxMbaxp34
@@ -1111,6 +1117,8 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings34
                             Variables = IVariables34
                             ReportSettingsTemp = MainStartup.ReportSettings34
+                            Database = IDatabase34
+                            Database.Text = "Database Setup 34"
                         Case 35
                             SetupInfoTemp = MainStartup.SetupInfo35
                             ComPort = MainStartup.AxMbaxp35
@@ -1137,6 +1145,8 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings35
                             Variables = IVariables35
                             ReportSettingsTemp = MainStartup.ReportSettings35
+                            Database = IDatabase35
+                            Database.Text = "Database Setup 35"
                         Case 36
                             SetupInfoTemp = MainStartup.SetupInfo36
                             ComPort = MainStartup.AxMbaxp36
@@ -1163,6 +1173,8 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings36
                             Variables = IVariables36
                             ReportSettingsTemp = MainStartup.ReportSettings36
+                            Database = IDatabase36
+                            Database.Text = "Database Setup 36"
                         Case 37
                             SetupInfoTemp = MainStartup.SetupInfo37
                             ComPort = MainStartup.AxMbaxp37
@@ -1189,6 +1201,8 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings37
                             Variables = IVariables37
                             ReportSettingsTemp = MainStartup.ReportSettings37
+                            Database = IDatabase37
+                            Database.Text = "Database Setup 37"
                         Case 38
                             SetupInfoTemp = MainStartup.SetupInfo38
                             ComPort = MainStartup.AxMbaxp38
@@ -1215,6 +1229,8 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings38
                             Variables = IVariables38
                             ReportSettingsTemp = MainStartup.ReportSettings38
+                            Database = IDatabase38
+                            Database.Text = "Database Setup 38"
                         Case 39
                             SetupInfoTemp = MainStartup.SetupInfo39
                             ComPort = MainStartup.AxMbaxp39
@@ -1241,6 +1257,8 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings39
                             Variables = IVariables39
                             ReportSettingsTemp = MainStartup.ReportSettings39
+                            Database = IDatabase39
+                            Database.Text = "Database Setup 39"
                         Case 40
                             SetupInfoTemp = MainStartup.SetupInfo40
                             ComPort = MainStartup.AxMbaxp40
@@ -1267,6 +1285,8 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings40
                             Variables = IVariables40
                             ReportSettingsTemp = MainStartup.ReportSettings40
+                            Database = IDatabase40
+                            Database.Text = "Database Setup 40"
                         Case 41
                             SetupInfoTemp = MainStartup.SetupInfo41
                             ComPort = MainStartup.AxMbaxp41
@@ -1293,6 +1313,8 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings41
                             Variables = IVariables41
                             ReportSettingsTemp = MainStartup.ReportSettings41
+                            Database = IDatabase41
+                            Database.Text = "Database Setup 41"
                         Case 42
                             SetupInfoTemp = MainStartup.SetupInfo42
                             ComPort = MainStartup.AxMbaxp42
@@ -1319,6 +1341,8 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings42
                             Variables = IVariables42
                             ReportSettingsTemp = MainStartup.ReportSettings42
+                            Database = IDatabase42
+                            Database.Text = "Database Setup 42"
                         Case 43
                             SetupInfoTemp = MainStartup.SetupInfo43
                             ComPort = MainStartup.AxMbaxp43
@@ -1345,6 +1369,8 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings43
                             Variables = IVariables43
                             ReportSettingsTemp = MainStartup.ReportSettings43
+                            Database = IDatabase43
+                            Database.Text = "Database Setup 43"
                         Case 44
                             SetupInfoTemp = MainStartup.SetupInfo44
                             ComPort = MainStartup.AxMbaxp44
@@ -1371,6 +1397,8 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings44
                             Variables = IVariables44
                             ReportSettingsTemp = MainStartup.ReportSettings44
+                            Database = IDatabase44
+                            Database.Text = "Database Setup 44"
                         Case 45
                             SetupInfoTemp = MainStartup.SetupInfo45
                             ComPort = MainStartup.AxMbaxp45
@@ -1397,6 +1425,8 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings45
                             Variables = IVariables45
                             ReportSettingsTemp = MainStartup.ReportSettings45
+                            Database = IDatabase45
+                            Database.Text = "Database Setup 45"
                         Case 46
                             SetupInfoTemp = MainStartup.SetupInfo46
                             ComPort = MainStartup.AxMbaxp46
@@ -1423,6 +1453,8 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings46
                             Variables = IVariables46
                             ReportSettingsTemp = MainStartup.ReportSettings46
+                            Database = IDatabase46
+                            Database.Text = "Database Setup 46"
                         Case 47
                             SetupInfoTemp = MainStartup.SetupInfo47
                             ComPort = MainStartup.AxMbaxp47
@@ -1449,6 +1481,8 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings47
                             Variables = IVariables47
                             ReportSettingsTemp = MainStartup.ReportSettings47
+                            Database = IDatabase47
+                            Database.Text = "Database Setup 47"
                         Case 48
                             SetupInfoTemp = MainStartup.SetupInfo48
                             ComPort = MainStartup.AxMbaxp48
@@ -1475,6 +1509,8 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings48
                             Variables = IVariables48
                             ReportSettingsTemp = MainStartup.ReportSettings48
+                            Database = IDatabase48
+                            Database.Text = "Database Setup 48"
                         Case 49
                             SetupInfoTemp = MainStartup.SetupInfo49
                             ComPort = MainStartup.AxMbaxp49
@@ -1501,6 +1537,8 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings49
                             Variables = IVariables49
                             ReportSettingsTemp = MainStartup.ReportSettings49
+                            Database = IDatabase49
+                            Database.Text = "Database Setup 49"
                         Case 50
                             SetupInfoTemp = MainStartup.SetupInfo50
                             ComPort = MainStartup.AxMbaxp50
@@ -1527,6 +1565,8 @@ Public Class SelectForm
                             DataLogSettingsTemp = MainStartup.DataLogSettings50
                             Variables = IVariables50
                             ReportSettingsTemp = MainStartup.ReportSettings50
+                            Database = IDatabase50
+                            Database.Text = "Database Setup 50"
                     End Select
 
                     ' The port number stored in the unit's setup decides which link object is

@@ -460,6 +460,21 @@ Public Class StationSetupHandlerTests
         End Try
     End Sub
 
+    ''' <summary>Station 31 gets its own database window, as 1 to 30 do.</summary>
+    <Fact>
+    Public Sub Station31HandsBackItsOwnDatabaseWindow()
+        Dim Main As Main1 = Nothing, Port As AxMBAXPLib.AxMbaxp = Nothing, Info As SetupInfo = Nothing, Control As Control1 = Nothing
+        Dim Alarm1 As Alarm1 = Nothing, Alarm2 As Alarm2 = Nothing, FileName As String = "", Tune As Tune = Nothing, LogSetup As DataLogSetup = Nothing
+        Dim Limit As Limit = Nothing, View As ViewData = Nothing, Profile As Profile1 = Nothing, Edit As SetupEdit = Nothing, F4Edit As F4SetupEdit = Nothing
+        Dim Soft As SoftAlarms = Nothing, Editor As ProfileEditor = Nothing, Graph As SetupGraph = Nothing, PMEdit As PMSetupEdit = Nothing
+        Dim LogSettings As DataLogSettings = Nothing, Vars As Variables = Nothing, Analog As Analog = Nothing, Report As ReportMgr = Nothing
+        Dim Tolerance As Tolerance = Nothing, Pid As PidSets = Nothing
+        Dim Database As Database = Forms.IDatabase30
+        SelectForm.Used("31", Main, Port, Info, Control, Alarm1, Alarm2, FileName, Tune, LogSetup, Limit, View, Profile, Edit, F4Edit, Soft, Editor, Graph, PMEdit, LogSettings, Vars, Analog, Database, Report, Tolerance, Pid)
+        Assert.Same(Forms.IDatabase31, Database)
+        Assert.Equal("Database Setup 31", Database.Text)
+    End Sub
+
 End Class
 
 ''' <summary>
