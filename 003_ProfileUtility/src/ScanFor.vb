@@ -157,10 +157,8 @@ Public Class ScanFor
                 If SetupInfoTemp.ZoneButton3 = "YES" And result = 0 Then
                     Select Case SetupInfoTemp.ZoneLoopComboBox3
                         Case 0
-                            ' Setting 0 on zone 3 writes channel 1's units and primary input, not
-                            ' channel 2's, and still returns 3.
-                            ControlMain.ProfileUnits1 = SetupInfoTemp.Unit3
-                            ControlMain.CascadePriInput1 = SetupInfoTemp.ZoneName3
+                            ControlMain.ProfileUnits2 = SetupInfoTemp.Unit3
+                            ControlMain.CascadePriInput2 = SetupInfoTemp.ZoneName3
                             result = 3
                         Case 1
                             ControlMain.ProfileUnits2 = SetupInfoTemp.Unit3

@@ -586,4 +586,13 @@ Public Class LoopsAndAlarmsTests
         End Try
     End Sub
 
+    ''' <summary>Zone 3 on loop setting 0 gives channel 2 its units and input and leaves channel 1's.</summary>
+    <Fact>
+    Public Sub ScanForLoop2PutsZone3OnChannel2()
+        Dim Info As New SetupInfo With {.F4ChannelNumber = 2, .ZoneButton2 = "NO", .ZoneButton3 = "YES", .ZoneLoopComboBox3 = 0, .Unit3 = "F", .ZoneName3 = "Zone 3"}
+        Dim Main As New Main1 With {.ProfileUnits1 = "C", .CascadePriInput1 = "Zone 1"}
+        Assert.Equal(3, ScanFor.Loop2(Info, Main))
+        Assert.Equal({"C", "Zone 1", "F", "Zone 3"}, {Main.ProfileUnits1, Main.CascadePriInput1, Main.ProfileUnits2, Main.CascadePriInput2})
+    End Sub
+
 End Class
