@@ -340,6 +340,158 @@ Public Class EditMenus
                 NewTab = MainStartup.F4T12
                 Tune = Itune12
 
+            Case 13
+                SetupInfoTemp = MainStartup.SetupInfo13
+                FileName = "SettingsF4T13.XML"
+                ControlMain = MainStartup.ControlMain13
+            Case 14
+                SetupInfoTemp = MainStartup.SetupInfo14
+                FileName = "SettingsF4T14.XML"
+                ControlMain = MainStartup.ControlMain14
+            Case 15
+                SetupInfoTemp = MainStartup.SetupInfo15
+                FileName = "SettingsF4T15.XML"
+                ControlMain = MainStartup.ControlMain15
+            Case 16
+                SetupInfoTemp = MainStartup.SetupInfo16
+                FileName = "SettingsF4T16.XML"
+                ControlMain = MainStartup.ControlMain16
+            Case 17
+                SetupInfoTemp = MainStartup.SetupInfo17
+                FileName = "SettingsF4T17.XML"
+                ControlMain = MainStartup.ControlMain17
+            Case 18
+                SetupInfoTemp = MainStartup.SetupInfo18
+                FileName = "SettingsF4T18.XML"
+                ControlMain = MainStartup.ControlMain18
+            Case 19
+                SetupInfoTemp = MainStartup.SetupInfo19
+                FileName = "SettingsF4T19.XML"
+                ControlMain = MainStartup.ControlMain19
+            Case 20
+                SetupInfoTemp = MainStartup.SetupInfo20
+                FileName = "SettingsF4T20.XML"
+                ControlMain = MainStartup.ControlMain20
+            Case 21
+                SetupInfoTemp = MainStartup.SetupInfo21
+                FileName = "SettingsF4T21.XML"
+                ControlMain = MainStartup.ControlMain21
+            Case 22
+                SetupInfoTemp = MainStartup.SetupInfo22
+                FileName = "SettingsF4T22.XML"
+                ControlMain = MainStartup.ControlMain22
+            Case 23
+                SetupInfoTemp = MainStartup.SetupInfo23
+                FileName = "SettingsF4T23.XML"
+                ControlMain = MainStartup.ControlMain23
+            Case 24
+                SetupInfoTemp = MainStartup.SetupInfo24
+                FileName = "SettingsF4T24.XML"
+                ControlMain = MainStartup.ControlMain24
+            Case 25
+                SetupInfoTemp = MainStartup.SetupInfo25
+                FileName = "SettingsF4T25.XML"
+                ControlMain = MainStartup.ControlMain25
+            Case 26
+                SetupInfoTemp = MainStartup.SetupInfo26
+                FileName = "SettingsF4T26.XML"
+                ControlMain = MainStartup.ControlMain26
+            Case 27
+                SetupInfoTemp = MainStartup.SetupInfo27
+                FileName = "SettingsF4T27.XML"
+                ControlMain = MainStartup.ControlMain27
+            Case 28
+                SetupInfoTemp = MainStartup.SetupInfo28
+                FileName = "SettingsF4T28.XML"
+                ControlMain = MainStartup.ControlMain28
+            Case 29
+                SetupInfoTemp = MainStartup.SetupInfo29
+                FileName = "SettingsF4T29.XML"
+                ControlMain = MainStartup.ControlMain29
+            Case 30
+                SetupInfoTemp = MainStartup.SetupInfo30
+                FileName = "SettingsF4T30.XML"
+                ControlMain = MainStartup.ControlMain30
+            Case 31
+                SetupInfoTemp = MainStartup.SetupInfo31
+                FileName = "SettingsF4T31.XML"
+                ControlMain = MainStartup.ControlMain31
+            Case 32
+                SetupInfoTemp = MainStartup.SetupInfo32
+                FileName = "SettingsF4T32.XML"
+                ControlMain = MainStartup.ControlMain32
+            Case 33
+                SetupInfoTemp = MainStartup.SetupInfo33
+                FileName = "SettingsF4T33.XML"
+                ControlMain = MainStartup.ControlMain33
+            Case 34
+                SetupInfoTemp = MainStartup.SetupInfo34
+                FileName = "SettingsF4T34.XML"
+                ControlMain = MainStartup.ControlMain34
+            Case 35
+                SetupInfoTemp = MainStartup.SetupInfo35
+                FileName = "SettingsF4T35.XML"
+                ControlMain = MainStartup.ControlMain35
+            Case 36
+                SetupInfoTemp = MainStartup.SetupInfo36
+                FileName = "SettingsF4T36.XML"
+                ControlMain = MainStartup.ControlMain36
+            Case 37
+                SetupInfoTemp = MainStartup.SetupInfo37
+                FileName = "SettingsF4T37.XML"
+                ControlMain = MainStartup.ControlMain37
+            Case 38
+                SetupInfoTemp = MainStartup.SetupInfo38
+                FileName = "SettingsF4T38.XML"
+                ControlMain = MainStartup.ControlMain38
+            Case 39
+                SetupInfoTemp = MainStartup.SetupInfo39
+                FileName = "SettingsF4T39.XML"
+                ControlMain = MainStartup.ControlMain39
+            Case 40
+                SetupInfoTemp = MainStartup.SetupInfo40
+                FileName = "SettingsF4T40.XML"
+                ControlMain = MainStartup.ControlMain40
+            Case 41
+                SetupInfoTemp = MainStartup.SetupInfo41
+                FileName = "SettingsF4T41.XML"
+                ControlMain = MainStartup.ControlMain41
+            Case 42
+                SetupInfoTemp = MainStartup.SetupInfo42
+                FileName = "SettingsF4T42.XML"
+                ControlMain = MainStartup.ControlMain42
+            Case 43
+                SetupInfoTemp = MainStartup.SetupInfo43
+                FileName = "SettingsF4T43.XML"
+                ControlMain = MainStartup.ControlMain43
+            Case 44
+                SetupInfoTemp = MainStartup.SetupInfo44
+                FileName = "SettingsF4T44.XML"
+                ControlMain = MainStartup.ControlMain44
+            Case 45
+                SetupInfoTemp = MainStartup.SetupInfo45
+                FileName = "SettingsF4T45.XML"
+                ControlMain = MainStartup.ControlMain45
+            Case 46
+                SetupInfoTemp = MainStartup.SetupInfo46
+                FileName = "SettingsF4T46.XML"
+                ControlMain = MainStartup.ControlMain46
+            Case 47
+                SetupInfoTemp = MainStartup.SetupInfo47
+                FileName = "SettingsF4T47.XML"
+                ControlMain = MainStartup.ControlMain47
+            Case 48
+                SetupInfoTemp = MainStartup.SetupInfo48
+                FileName = "SettingsF4T48.XML"
+                ControlMain = MainStartup.ControlMain48
+            Case 49
+                SetupInfoTemp = MainStartup.SetupInfo49
+                FileName = "SettingsF4T49.XML"
+                ControlMain = MainStartup.ControlMain49
+            Case 50
+                SetupInfoTemp = MainStartup.SetupInfo50
+                FileName = "SettingsF4T50.XML"
+                ControlMain = MainStartup.ControlMain50
 
         End Select
 

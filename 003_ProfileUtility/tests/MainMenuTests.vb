@@ -310,4 +310,21 @@ Public Class MainMenuTests
         End Try
     End Sub
 
+    ''' <summary>Edit Menus with 13 stations saves the menus ticked to station 13's settings file.</summary>
+    <Fact>
+    Public Sub EditMenusWithThirteenStationsSavesStation13sFile()
+        Dim Grid = Global.Profile.Utility.My.MyProject.Forms.MainStartup.DataGridView1
+        Grid.Rows.Clear() : Grid.Rows.Add(13)
+        Dim Edit As New EditMenus
+        Try
+            Answering(Sub() Edit.Show())
+            Edit.DetailTreeVw.Nodes("Alarms").Checked = True
+            Answering(Sub() Record.Exception(Sub() Edit.ExitButton.PerformClick()))
+            Assert.Matches("<AlarmsNode[^>]*>true<", File.ReadAllText(Path.Combine(SettingsFolder, "SettingsF4T13.XML")))
+        Finally
+            Grid.Rows.Clear()
+            Edit.Dispose()
+        End Try
+    End Sub
+
 End Class
