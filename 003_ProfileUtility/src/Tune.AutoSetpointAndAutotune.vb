@@ -320,11 +320,11 @@ Partial Public Class Tune
                     ' controller's state.
                     StartBtn1.Text = "Cancel Autotune"
                     ComPort.Register(0, 0) = 106
-                    AddAudit.Controller(ControlMain, "NA", "NA", "Cancel Autotune 1", SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, "NA", "NA", "Start Autotune 1", SetupInfoTemp, DataLogSettingsTemp)
                 Else
                     StartBtn1.Text = "Start Autotune"
                     ComPort.Register(0, 0) = 59
-                    AddAudit.Controller(ControlMain, "NA", "NA", "Start Autotune 1", SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, "NA", "NA", "Cancel Autotune 1", SetupInfoTemp, DataLogSettingsTemp)
                 End If
                 ComPort.UpdateOnce(0)
                 I = 0

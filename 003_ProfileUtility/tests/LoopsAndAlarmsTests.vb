@@ -586,4 +586,29 @@ Public Class LoopsAndAlarmsTests
         End Try
     End Sub
 
+    ''' <summary>Clicks Tuning 1's autotune Handler while its Button reads Start Autotune; returns the value then at Address and the last audit entry.</summary>
+    Private Shared Function ClickAutotuneStart(Port As AxMBAXPLib.AxMbaxp, Handler As String, Button As Func(Of Tune, Button), Address As Integer) As String
+        Dim Window = TuneWindow()
+        Button(Window).Text = "Start Autotune"
+        GetType(Tune).GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+        Window.Dispose()
+        Port.ReadHoldingRegisters(0, 1, Address, 1, MainStartup.UpdateRate0)
+        Poll(Port, 0)
+        Dim Audit As DataGridView = Forms.AuditTrail.AuditGridView
+        Return Port.Register(0, 0) & " " & CStr(Audit.Rows(Audit.Rows.Count - 1).Cells(3).Value)
+    End Function
+
+    <Fact>
+    Public Sub TuneAutotuneStartIsAuditedAsAStart()
+        Dim Port = Station()
+        MainStartup.Menus.AuditEnableCkBx = True
+        MainStartup.Menus.AuditCommentCkBx = False
+        Try
+            ' 106 (Yes) starts autotune; the audit names what was sent.
+            Assert.Equal("106 Start Autotune 1", ClickAutotuneStart(Port, "StartBtn1_Click_1", Function(w) w.StartBtn1, 2754))
+        Finally
+            Port.CloseConnection()
+        End Try
+    End Sub
+
 End Class
