@@ -358,11 +358,11 @@ Partial Public Class Tune
                 If StartBtn2.Text.Contains("Start") Then
                     StartBtn2.Text = "Cancel Autotune"
                     ComPort.Register(0, 0) = 106
-                    AddAudit.Controller(ControlMain, "NA", "NA", "Cancel Autotune 2", SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, "NA", "NA", "Start Autotune 2", SetupInfoTemp, DataLogSettingsTemp)
                 Else
                     StartBtn2.Text = "Start Autotune"
                     ComPort.Register(0, 0) = 59
-                    AddAudit.Controller(ControlMain, "NA", "NA", "Start Autotune 2", SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, "NA", "NA", "Cancel Autotune 2", SetupInfoTemp, DataLogSettingsTemp)
                 End If
                 ComPort.UpdateOnce(0)
                 I = 0
