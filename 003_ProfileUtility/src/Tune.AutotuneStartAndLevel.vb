@@ -33,11 +33,11 @@ Partial Public Class Tune
                     ComPort.set_Register(0, 0, 106)
                     ' The audit entry is added before UpdateOnce, so it is recorded whether or not
                     ' the device accepts the value.
-                    AddAudit.Controller(ControlMain, "NA", "NA", "Cancel Autotune 3", SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, "NA", "NA", "Start Autotune 3", SetupInfoTemp, DataLogSettingsTemp)
                 Else
                     StartBtn3.Text = "Start Autotune"
                     ComPort.set_Register(0, 0, 59)
-                    AddAudit.Controller(ControlMain, "NA", "NA", "Start Autotune 3", SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, "NA", "NA", "Cancel Autotune 3", SetupInfoTemp, DataLogSettingsTemp)
                 End If
                 ComPort.UpdateOnce(0)
                 counter = 0

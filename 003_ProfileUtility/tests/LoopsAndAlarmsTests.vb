@@ -607,6 +607,7 @@ Public Class LoopsAndAlarmsTests
             ' 106 (Yes) starts autotune; the audit names what was sent.
             Assert.Equal("106 Start Autotune 1", ClickAutotuneStart(Port, "StartBtn1_Click_1", Function(w) w.StartBtn1, 2754))
             Assert.Equal("106 Start Autotune 2", ClickAutotuneStart(Port, "StartBtn2_Click", Function(w) w.StartBtn2, 2914))
+            Assert.Equal("106 Start Autotune 3", ClickAutotuneStart(Port, "StartBtn3_Click", Function(w) w.StartBtn3, 3074))
         Finally
             Port.CloseConnection()
         End Try
