@@ -81,11 +81,11 @@ Partial Public Class Tune
                 If StartBtn4.Text.Contains("Start") Then
                     StartBtn4.Text = "Cancel Autotune"
                     ComPort.set_Register(0, 0, 106)
-                    AddAudit.Controller(ControlMain, "NA", "NA", "Cancel Autotune 4", SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, "NA", "NA", "Start Autotune 4", SetupInfoTemp, DataLogSettingsTemp)
                 Else
                     StartBtn4.Text = "Start Autotune"
                     ComPort.set_Register(0, 0, 59)
-                    AddAudit.Controller(ControlMain, "NA", "NA", "Start Autotune 4", SetupInfoTemp, DataLogSettingsTemp)
+                    AddAudit.Controller(ControlMain, "NA", "NA", "Cancel Autotune 4", SetupInfoTemp, DataLogSettingsTemp)
                 End If
                 ComPort.UpdateOnce(0)
                 counter = 0

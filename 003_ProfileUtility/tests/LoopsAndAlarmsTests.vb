@@ -608,6 +608,7 @@ Public Class LoopsAndAlarmsTests
             Assert.Equal("106 Start Autotune 1", ClickAutotuneStart(Port, "StartBtn1_Click_1", Function(w) w.StartBtn1, 2754))
             Assert.Equal("106 Start Autotune 2", ClickAutotuneStart(Port, "StartBtn2_Click", Function(w) w.StartBtn2, 2914))
             Assert.Equal("106 Start Autotune 3", ClickAutotuneStart(Port, "StartBtn3_Click", Function(w) w.StartBtn3, 3074))
+            Assert.Equal("106 Start Autotune 4", ClickAutotuneStart(Port, "StartBtn4_Click", Function(w) w.StartBtn4, 3234))
         Finally
             Port.CloseConnection()
         End Try
