@@ -439,13 +439,12 @@ Public Class Variables
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 Dim ValueReal As Single
-                ' The TryParse result is not checked. Text that does not parse leaves ValueReal at
-                ' 0, and 0 is then written and shown. Parsing follows the PC's current culture, so
+                ' Text that does not parse, empty text included, ends the handler: nothing is
+                ' written, shown or audited. Parsing follows the PC's current culture, so
                 ' the decimal separator depends on regional settings.
-                Single.TryParse(Keyboard1.Display1.Text, ValueReal)
+                If Not Single.TryParse(Keyboard1.Display1.Text, ValueReal) Then Exit Sub
                 ' Display1 was cleared before the dialog, so empty text means nothing was entered.
-                ' In that case no note is made and nothing is sent, but the label and audit below
-                ' still run with ValueReal at 0.
+                ' In that case no note is made and nothing is sent.
                 If Keyboard1.Display1.Text <> "" Then
                     If ControlMain.DataTimer.Enabled = True Then
                         Note((SetupInfoTemp.VarText5.Replace(vbNewLine, " ")) + " Changed by User", ControlMain, ViewData, DataLogSetup, DataLogSettingsTemp)
@@ -476,8 +475,7 @@ Public Class Variables
                 ' two-decimal layout of the designer placeholder.
                 AnalogLbl5.Text = ValueReal.ToString()
                 If MainStartup.Menus.AuditEnableCkBx = True Then
-                    ' The audit entry is made even when nothing was entered, with 0 as the new
-                    ' value.
+                    ' Only a value that parsed reaches here, so the new value is the one written.
                     Controller(ControlMain, ButtonName, AnalogLbl5.Text, AVarBtn5.Text + " Changed", SetupInfoTemp, DataLogSettingsTemp)
                 End If
             Else
@@ -497,7 +495,7 @@ Public Class Variables
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 Dim ValueReal As Single
-                Single.TryParse(Keyboard1.Display1.Text, ValueReal)
+                If Not Single.TryParse(Keyboard1.Display1.Text, ValueReal) Then Exit Sub
                 If Keyboard1.Display1.Text <> "" Then
                     If ControlMain.DataTimer.Enabled = True Then
                         Note((SetupInfoTemp.VarText6.Replace(vbNewLine, " ")) + " Changed by User", ControlMain, ViewData, DataLogSetup, DataLogSettingsTemp)
@@ -537,7 +535,7 @@ Public Class Variables
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 Dim ValueReal As Single
-                Single.TryParse(Keyboard1.Display1.Text, ValueReal)
+                If Not Single.TryParse(Keyboard1.Display1.Text, ValueReal) Then Exit Sub
                 If Keyboard1.Display1.Text <> "" Then
                     If ControlMain.DataTimer.Enabled = True Then
                         Note((SetupInfoTemp.VarText7.Replace(vbNewLine, " ")) + " Changed by User", ControlMain, ViewData, DataLogSetup, DataLogSettingsTemp)
@@ -577,7 +575,7 @@ Public Class Variables
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 Dim ValueReal As Single
-                Single.TryParse(Keyboard1.Display1.Text, ValueReal)
+                If Not Single.TryParse(Keyboard1.Display1.Text, ValueReal) Then Exit Sub
                 If Keyboard1.Display1.Text <> "" Then
                     If ControlMain.DataTimer.Enabled = True Then
                         Note((SetupInfoTemp.VarText8.Replace(vbNewLine, " ")) + " Changed by User", ControlMain, ViewData, DataLogSetup, DataLogSettingsTemp)
@@ -617,7 +615,7 @@ Public Class Variables
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 Dim ValueReal As Single
-                Single.TryParse(Keyboard1.Display1.Text, ValueReal)
+                If Not Single.TryParse(Keyboard1.Display1.Text, ValueReal) Then Exit Sub
                 If Keyboard1.Display1.Text <> "" Then
                     If ControlMain.DataTimer.Enabled = True Then
                         Note((SetupInfoTemp.VarText9.Replace(vbNewLine, " ")) + " Changed by User", ControlMain, ViewData, DataLogSetup, DataLogSettingsTemp)
@@ -657,7 +655,7 @@ Public Class Variables
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 Dim ValueReal As Single
-                Single.TryParse(Keyboard1.Display1.Text, ValueReal)
+                If Not Single.TryParse(Keyboard1.Display1.Text, ValueReal) Then Exit Sub
                 If Keyboard1.Display1.Text <> "" Then
                     If ControlMain.DataTimer.Enabled = True Then
                         Note((SetupInfoTemp.VarText10.Replace(vbNewLine, " ")) + " Changed by User", ControlMain, ViewData, DataLogSetup, DataLogSettingsTemp)
@@ -697,7 +695,7 @@ Public Class Variables
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 Dim ValueReal As Single
-                Single.TryParse(Keyboard1.Display1.Text, ValueReal)
+                If Not Single.TryParse(Keyboard1.Display1.Text, ValueReal) Then Exit Sub
                 If Keyboard1.Display1.Text <> "" Then
                     If ControlMain.DataTimer.Enabled = True Then
                         Note((SetupInfoTemp.VarText11.Replace(vbNewLine, " ")) + " Changed by User", ControlMain, ViewData, DataLogSetup, DataLogSettingsTemp)
@@ -737,7 +735,7 @@ Public Class Variables
                 Keyboard1.Display1.Text = ""
                 Keyboard1.ShowDialog()
                 Dim ValueReal As Single
-                Single.TryParse(Keyboard1.Display1.Text, ValueReal)
+                If Not Single.TryParse(Keyboard1.Display1.Text, ValueReal) Then Exit Sub
                 If Keyboard1.Display1.Text <> "" Then
                     If ControlMain.DataTimer.Enabled = True Then
                         Note((SetupInfoTemp.VarText12.Replace(vbNewLine, " ")) + " Changed by User", ControlMain, ViewData, DataLogSetup, DataLogSettingsTemp)

@@ -614,4 +614,24 @@ Public Class LoopsAndAlarmsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub VariablesAnalogEntryWithoutANumberLeavesTheControllersValue()
+        Dim Port = Station()
+        WriteFloats(Port, 15940, 4.5)           ' variable 5's analog value
+        Dim Window As New Variables With {.Text = "Variables 1"}
+        Try
+            GetType(Variables).GetMethod("Variables_Load", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+            Window.AnalogLbl5.Text = "4.5"
+            ' Only the minus key: no number was entered, so nothing is written or shown.
+            AnswerKeypad("-")
+            GetType(Variables).GetMethod("AVarBtn5_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+            Port.ReadHoldingRegisters(0, 1, 15940, 2, MainStartup.UpdateRate0)
+            Poll(Port, 0)
+            Assert.Equal({"4.5", "4.5"}, {Port.Float(0, 0).ToString(), Window.AnalogLbl5.Text})
+        Finally
+            Window.Dispose()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
 End Class
