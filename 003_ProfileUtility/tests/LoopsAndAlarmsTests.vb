@@ -595,4 +595,52 @@ Public Class LoopsAndAlarmsTests
         Assert.Equal({"C", "Zone 1", "F", "Zone 3"}, {Main.ProfileUnits1, Main.CascadePriInput1, Main.ProfileUnits2, Main.CascadePriInput2})
     End Sub
 
+    ''' <summary>Clicks Tuning 1's autotune Handler while its Button reads Start Autotune; returns the value then at Address and the last audit entry.</summary>
+    Private Shared Function ClickAutotuneStart(Port As AxMBAXPLib.AxMbaxp, Handler As String, Button As Func(Of Tune, Button), Address As Integer) As String
+        Dim Window = TuneWindow()
+        Button(Window).Text = "Start Autotune"
+        GetType(Tune).GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+        Window.Dispose()
+        Port.ReadHoldingRegisters(0, 1, Address, 1, MainStartup.UpdateRate0)
+        Poll(Port, 0)
+        Dim Audit As DataGridView = Forms.AuditTrail.AuditGridView
+        Return Port.Register(0, 0) & " " & CStr(Audit.Rows(Audit.Rows.Count - 1).Cells(3).Value)
+    End Function
+
+    <Fact>
+    Public Sub TuneAutotuneStartIsAuditedAsAStart()
+        Dim Port = Station()
+        MainStartup.Menus.AuditEnableCkBx = True
+        MainStartup.Menus.AuditCommentCkBx = False
+        Try
+            ' 106 (Yes) starts autotune; the audit names what was sent.
+            Assert.Equal("106 Start Autotune 1", ClickAutotuneStart(Port, "StartBtn1_Click_1", Function(w) w.StartBtn1, 2754))
+            Assert.Equal("106 Start Autotune 2", ClickAutotuneStart(Port, "StartBtn2_Click", Function(w) w.StartBtn2, 2914))
+            Assert.Equal("106 Start Autotune 3", ClickAutotuneStart(Port, "StartBtn3_Click", Function(w) w.StartBtn3, 3074))
+            Assert.Equal("106 Start Autotune 4", ClickAutotuneStart(Port, "StartBtn4_Click", Function(w) w.StartBtn4, 3234))
+        Finally
+            Port.CloseConnection()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub VariablesAnalogEntryWithoutANumberLeavesTheControllersValue()
+        Dim Port = Station()
+        WriteFloats(Port, 15940, 4.5)           ' variable 5's analog value
+        Dim Window As New Variables With {.Text = "Variables 1"}
+        Try
+            GetType(Variables).GetMethod("Variables_Load", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+            Window.AnalogLbl5.Text = "4.5"
+            ' Only the minus key: no number was entered, so nothing is written or shown.
+            AnswerKeypad("-")
+            GetType(Variables).GetMethod("AVarBtn5_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, {Nothing, EventArgs.Empty})
+            Port.ReadHoldingRegisters(0, 1, 15940, 2, MainStartup.UpdateRate0)
+            Poll(Port, 0)
+            Assert.Equal({"4.5", "4.5"}, {Port.Float(0, 0).ToString(), Window.AnalogLbl5.Text})
+        Finally
+            Window.Dispose()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
 End Class
