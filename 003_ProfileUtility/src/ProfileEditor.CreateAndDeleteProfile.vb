@@ -145,69 +145,75 @@ Partial Public Class ProfileEditor
 
                             If WaitFor.F4CommOK(ComPort) = True Then
                                 WordResult = ComPort.get_Register(0, 0)
-                            End If
-
-                            'Delete Step:
-                            ComPort.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, 18888, MainStartup.UpdateRate1)
-                            ' If the read above failed, WordResult keeps its initial 0, and that
-                            ' is the value written.
-                            ComPort.set_Register(0, 0, WordResult)
-                            ComPort.UpdateOnce(0)
-
-                            If WaitFor.F4CommOK(ComPort) <> True Then
+                            Else
                                 flag = False
                             End If
-                            'Addr
-                            ComPort.PresetSingleRegister(0, 1, 18888, MainStartup.UpdateRate1)
-                            ComPort.set_Register(0, 0, WordResult)
-                            ComPort.UpdateOnce(0)
 
-                            If WaitFor.F4CommOK(ComPort) <> True Then
-                                flag = False
-                            End If
-                            'Update Rate
-                            ComPort.PresetSingleRegister(0, 1, 18890, MainStartup.UpdateRate1)
-                            ' 1772 is written to 18890 on node 1 as the last write in this
-                            ' sequence.
-                            ComPort.set_Register(0, 0, 1772)
-                            ComPort.UpdateOnce(0)
+                            If flag Then
+                                'Delete Step:
+                                ComPort.PresetSingleRegister(0, SetupInfoTemp.NetworkAddr, 18888, MainStartup.UpdateRate1)
+                                ' Reached only when the read above passed, so WordResult is the
+                                ' slot's number, not its initial 0.
+                                ComPort.set_Register(0, 0, WordResult)
+                                ComPort.UpdateOnce(0)
 
-                            If WaitFor.F4CommOK(ComPort) <> True Then
-                                flag = False
+                                If WaitFor.F4CommOK(ComPort) <> True Then
+                                    flag = False
+                                End If
+                                'Addr
+                                ComPort.PresetSingleRegister(0, 1, 18888, MainStartup.UpdateRate1)
+                                ComPort.set_Register(0, 0, WordResult)
+                                ComPort.UpdateOnce(0)
+
+                                If WaitFor.F4CommOK(ComPort) <> True Then
+                                    flag = False
+                                End If
+                                'Update Rate
+                                ComPort.PresetSingleRegister(0, 1, 18890, MainStartup.UpdateRate1)
+                                ' 1772 is written to 18890 on node 1 as the last write in this
+                                ' sequence.
+                                ComPort.set_Register(0, 0, 1772)
+                                ComPort.UpdateOnce(0)
+
+                                If WaitFor.F4CommOK(ComPort) <> True Then
+                                    flag = False
+                                End If
                             End If
-                            ' The name slot is blanked rather than removed, so ProfileNameArray
-                            ' keeps its indexes while the lists shrink.
-                            ControlMain.ProfileNameArray(Slot) = ""
-                            If Profile1.IsLoaded Then
-                                Profile1.ProfileListBx.Items.RemoveAt(ProfileLstBx.SelectedIndex)
-                                Profile1.ProfileListBx.SelectedIndex = -1
-                                ' As below, clearing the selection first makes selecting item 0
-                                ' raise the change event again.
-                                Profile1.ProfileListBx.SelectedIndex = 0
-                            End If
-                            If ProfileLstBx.Items.Count <> 0 Then
-                                ' This must run before ProfileLstBx.Items.RemoveAt below, because
-                                ' removing from ProfileLstBx changes its SelectedIndex, which
-                                ' every removal here uses.
-                                ControlMain.ProfileCmBx.Items.RemoveAt(ProfileLstBx.SelectedIndex)
-                                ProfileLstBx.Items.RemoveAt(ProfileLstBx.SelectedIndex)
+                            If flag Then
+                                ' The name slot is blanked rather than removed, so ProfileNameArray
+                                ' keeps its indexes while the lists shrink.
+                                ControlMain.ProfileNameArray(Slot) = ""
+                                If Profile1.IsLoaded Then
+                                    Profile1.ProfileListBx.Items.RemoveAt(ProfileLstBx.SelectedIndex)
+                                    Profile1.ProfileListBx.SelectedIndex = -1
+                                    ' As below, clearing the selection first makes selecting item 0
+                                    ' raise the change event again.
+                                    Profile1.ProfileListBx.SelectedIndex = 0
+                                End If
                                 If ProfileLstBx.Items.Count <> 0 Then
-                                    ProfileLstBx.SelectedIndex = 0
+                                    ' This must run before ProfileLstBx.Items.RemoveAt below, because
+                                    ' removing from ProfileLstBx changes its SelectedIndex, which
+                                    ' every removal here uses.
+                                    ControlMain.ProfileCmBx.Items.RemoveAt(ProfileLstBx.SelectedIndex)
+                                    ProfileLstBx.Items.RemoveAt(ProfileLstBx.SelectedIndex)
+                                    If ProfileLstBx.Items.Count <> 0 Then
+                                        ProfileLstBx.SelectedIndex = 0
+                                    Else
+                                        StepLstBx.Items.Clear()
+                                        StepLstBx.Items.Add("Select Step Type")
+                                        StepLstBx.SelectedIndex = 0
+                                        SendF4Btn.Visible = False
+                                    End If
+
+                                    ProfileLstBx.Refresh()
                                 Else
                                     StepLstBx.Items.Clear()
                                     StepLstBx.Items.Add("Select Step Type")
                                     StepLstBx.SelectedIndex = 0
                                     SendF4Btn.Visible = False
                                 End If
-
-                                ProfileLstBx.Refresh()
-                            Else
-                                StepLstBx.Items.Clear()
-                                StepLstBx.Items.Add("Select Step Type")
-                                StepLstBx.SelectedIndex = 0
-                                SendF4Btn.Visible = False
+                                MessageBox.Show("Profile has been deleted!")
                             End If
-                            MessageBox.Show("Profile has been deleted!")
                         Else
                             ' This branch covers channel numbers 1-3. The Else covers 4 and above,
                             ' plus any negative value.
