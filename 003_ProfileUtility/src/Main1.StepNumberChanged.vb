@@ -239,7 +239,6 @@ Partial Public Class Main1
                     EnableLbl.BackColor = Color.Transparent
                     DataLogOffPxBx.Visible = False
                     DataLogPxBx.Visible = True
-                    EnableLbl.Text = " ON "
                     ViewData.FileLbl.Text = DataLogFile
                     ' The data source is unbound first, so that the rows and columns can be
                     ' cleared for the new log.

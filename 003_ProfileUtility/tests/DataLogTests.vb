@@ -289,6 +289,37 @@ Public Class DataLogTests
         Assert.False(InStream.CanRead)
     End Sub
 
+    ''' <summary>
+    ''' A profile auto-started with "Start/Stop with profile" starts station 1's log on reaching step
+    ''' 2: the file is named in the log folder, the header built and the timer runs.
+    ''' </summary>
+    <Fact>
+    Public Sub AutoStartedProfileStartsTheLogAtStep2()
+        Dim Panel = MainStartup.ControlMain1
+        Dim Folder = IO.Path.Combine(IO.Path.GetTempPath(), "DataLogTests" & Guid.NewGuid().ToString("N"))
+        MainStartup.DataLogSettings1.DataFileFolderPath = Folder
+        MainStartup.DataLogSettings1.DataLogProfCkBx = True
+        MainStartup.DataLogSettings1.EncryptCkBx = False
+        MainStartup.DataLogSettings1.DateFormat = "MM/dd/yyyy"
+        Panel.Name = "ControlMain1"
+        Panel.StepNumber.Text = "1"
+        Panel.EnableLbl.Text = "OFF"
+        Panel.DataLogFile = ""
+        Panel.AutoStartStep = True
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            Panel.StepNumber.Text = "2"
+            Assert.True(Panel.DataTimer.Enabled)
+            Assert.StartsWith(Folder, Panel.DataLogFile)
+            Assert.Equal(" ON ", Panel.EnableLbl.Text)
+        Finally
+            Panel.DataTimer.Enabled = False
+            MainStartup.DataLogSettings1.DataLogProfCkBx = False
+            Closer.Stop()
+            If IO.Directory.Exists(Folder) Then IO.Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
 End Class
 
 ''' <summary>
