@@ -167,11 +167,14 @@ Public Class EnableDataLog
             RuiOffset = SetupInfo.RuiOffset
 
             ' Channel 0 reads 20 registers and channels 1 to 3 read 10, one name character per
-            ' register. No new read is set up here for channel 4 and above.
+            ' register. Above 9 three registers are read, the current file at the third. No new
+            ' read is set up here for channels 4 to 9.
             If SetupInfo.F4ChannelNumber = 0 Then
                 F4Mbaxp.ReadHoldingRegisters(0, CShort(SetupInfo.NetworkAddr), ControlMain.CurrentProfileAddr + RuiOffset, 20, MainStartup.UpdateRate2)
             ElseIf SetupInfo.F4ChannelNumber < 4 And SetupInfo.F4ChannelNumber <> 0 Then
                 F4Mbaxp.ReadHoldingRegisters(0, CShort(SetupInfo.NetworkAddr), ControlMain.CurrentProfileAddr + RuiOffset, 10, MainStartup.UpdateRate2)
+            ElseIf SetupInfo.F4ChannelNumber > 9 Then
+                F4Mbaxp.ReadHoldingRegisters(0, CShort(SetupInfo.NetworkAddr), ControlMain.CurrentProfileAddr + RuiOffset, 3, MainStartup.UpdateRate2)
             End If
 
             F4Mbaxp.UpdateOnce(0)

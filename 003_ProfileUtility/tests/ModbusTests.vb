@@ -563,6 +563,39 @@ Public Class ModbusTests
             Info.F4ChannelNumber = Channel
         End Try
     End Sub
+
+    ''' <summary>
+    ''' A data log started at a file reader's start (channel 10) with file 7 current (the third
+    ''' register of its current-profile block) names that file as the active profile.
+    ''' </summary>
+    <Fact>
+    Public Sub DataLogAtStartOnAFileReaderNamesItsCurrentFile()
+        Dim Info = MainStartup.SetupInfo1
+        Dim Channel As Integer = Info.F4ChannelNumber
+        Info.F4tNumber = 1 : Info.NetworkAddr = 1 : Info.F4ChannelNumber = 10 : Info.RuiOffset = 0
+        Dim Panel = MainStartup.ControlMain1
+        Panel.Name = "ControlMain1" : Panel.EnableLbl.Text = "OFF"
+        Dim Port = Global.Profile.Utility.My.MyProject.Forms.MainStartup.AxMbaxp1
+        Port.IPAddr1 = 127 : Port.IPAddr2 = 0 : Port.IPAddr3 = 0 : Port.IPAddr4 = 1
+        Port.ConnectTimeout = 5000
+        Assert.True(Port.OpenConnection())
+        Dim Folder = IO.Path.Combine(IO.Path.GetTempPath(), "ModbusTests" & Guid.NewGuid().ToString("N"))
+        Try
+            For Each Preset In {({Panel.ProfileStatusAddr, 2}), ({Panel.CurrentProfileAddr + 2, 7})}
+                Port.PresetSingleRegister(0, 1, Preset(0), MainStartup.UpdateRate0)
+                Port.Register(0, 0) = CShort(Preset(1))
+                Port.UpdateOnce(0)
+                Assert.True(WaitFor.F4CommOK(Port))
+            Next
+            MainMenuTests.Answering(Sub() EnableDataLog.AtStartup(Panel, New DataLogSettings With {.DataFileFolderPath = Folder, .DateFormat = "MM/dd/yyyy"}))
+            Assert.Equal("Current File: 7", Panel.ActiveProfileName)
+        Finally
+            Panel.DataTimer.Enabled = False
+            Port.CloseConnection()
+            Info.F4ChannelNumber = Channel
+            If IO.Directory.Exists(Folder) Then IO.Directory.Delete(Folder, True)
+        End Try
+    End Sub
 End Class
 
 ''' <summary>
