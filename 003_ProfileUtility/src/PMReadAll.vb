@@ -25,6 +25,7 @@ Public Class PMReadAll
             ' zone-loop tables. The reads in this block are only defined here; a slot is polled
             ' only after UpdateEnable is called for it.
             ComPort.ReadHoldingRegisters(2, NetAddr, ControlMain.ZoneTempAddr2, 2, MainStartup.UpdateRate1)
+            ComPort.ReadHoldingRegisters(3, NetAddr, ControlMain.ZoneTempAddr3, 2, MainStartup.UpdateRate1)
             ComPort.ReadHoldingRegisters(4, NetAddr, ControlMain.TargetSetpointAddr, 4, MainStartup.UpdateRate1)
             ComPort.ReadHoldingRegisters(5, NetAddr, ControlMain.CurrentSetpointAddr, 4, MainStartup.UpdateRate1)
             ComPort.ReadHoldingRegisters(16, NetAddr, ControlMain.LimitStatusAddr, 1, MainStartup.UpdateRate1)

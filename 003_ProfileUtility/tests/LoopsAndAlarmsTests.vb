@@ -586,4 +586,27 @@ Public Class LoopsAndAlarmsTests
         End Try
     End Sub
 
+    ''' <summary>A PM with zone 3 in use has zone 3's temperature (a float) polled on slot 3.</summary>
+    <Fact>
+    Public Sub PMZone3TemperatureIsPolledWhenZone3IsUsed()
+        Dim Info = MainStartup.SetupInfo1
+        Dim Panel = MainStartup.ControlMain1
+        Dim Port = ModbusTests.OpenPort(ModbusTests.F4TSetup())
+        Dim Zone3 As String = Info.ZoneButton3
+        Info.NetworkAddr = 1 : Info.F4ChannelNumber = 10 : Info.ZoneButton3 = "YES"
+        Dim Grid As DataGridView = Forms.MainStartup.DataGridView1
+        If Grid.Rows.Count = 0 Then Grid.Rows.Add()
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Try
+            WriteFloats(Port, Panel.ZoneTempAddr3, 72.5F)
+            PMReadAll.Parameters(Port, Info, Panel)
+            Poll(Port, 3)
+            Assert.Equal(72.5F, Port.Float(3, 0))
+        Finally
+            Info.ZoneButton3 = Zone3
+            Closer.Stop()
+            Port.CloseConnection()
+        End Try
+    End Sub
+
 End Class
