@@ -84,7 +84,8 @@ Partial Public Class ReadF4Profile
                     ControlMain.ProfileCmBx.Items.Add(ControlMain.ProfileNameArray(PlaceInStr).ToString)
                 End If
             Next
-        Catch
+        Catch xmsg As Exception
+            MessageBox.Show(xmsg.Message)
         Finally
             PauseSerialComPort = False
         End Try

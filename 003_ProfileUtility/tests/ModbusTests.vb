@@ -596,6 +596,28 @@ Public Class ModbusTests
             If IO.Directory.Exists(Folder) Then IO.Directory.Delete(Folder, True)
         End Try
     End Sub
+
+    ''' <summary>An F4 profile name holding a character Chr cannot decode (300) is reported, not dropped in silence.</summary>
+    <Fact>
+    Public Sub F4ProfileNameThatCannotBeDecodedIsReported()
+        Dim SetupInfoTemp As SetupInfo = F4TSetup()
+        SetupInfoTemp.F4ChannelNumber = 1
+        Dim Port As AxMBAXPLib.AxMbaxp = OpenPort(SetupInfoTemp)
+        Try
+            Port.PresetSingleRegister(0, 1, 3500, MainStartup.UpdateRate0)
+            Port.Register(0, 0) = 300
+            Port.UpdateOnce(0)
+            Assert.True(WaitFor.F4CommOK(Port))
+            Dim Texts = MainMenuTests.Answering(Sub() ReadF4Profile.Names(New Main1, Port, SetupInfoTemp, New Profile1, 3500, 0, New ProfileEditor))
+            Assert.Contains(Assert.ThrowsAny(Of ArgumentException)(Sub() Chr(300)).Message, Texts)
+        Finally
+            Port.PresetSingleRegister(0, 1, 3500, MainStartup.UpdateRate0)
+            Port.Register(0, 0) = 0
+            Port.UpdateOnce(0)
+            WaitFor.F4CommOK(Port)
+            Port.CloseConnection()
+        End Try
+    End Sub
 End Class
 
 ''' <summary>
