@@ -24,8 +24,8 @@ Public Class StartGraph
 
     ''' <summary>
     ''' Prepares the chart and the panel controls for a new trend run. The whole body sits in one
-    ''' Try with an empty Catch, so the first exception ends setup at that step with no message and
-    ''' every later step is skipped, including the sample-rate setup and enabling ChartTimer at the
+    ''' Try whose Catch shows the error, so the first exception ends setup at that step with a message
+    ''' and every later step is skipped, including the sample-rate setup and enabling ChartTimer at the
     ''' end. Steps here that can throw include a series name missing from Chart1, a non-numeric
     ''' Y-axis limit string, and setting SelectedIndex on an empty combo box.
     ''' </summary>
@@ -1376,7 +1376,7 @@ Public Class StartGraph
             ControlMain.MinTimeLbl.Text = "Start: " + time.ToString("MM/dd/yy HH:mm:ss")
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 

@@ -257,4 +257,11 @@ Public Class PanelTests
             Cell.Close()
         End Try
     End Sub
+
+    ''' <summary>A trend started with a left axis limit that is no number says so instead of stopping in silence.</summary>
+    <Fact>
+    Public Sub TrendWithANonNumericAxisLimitSaysWhy()
+        Dim Texts = MainMenuTests.Answering(Sub() StartGraph.Trending(New SetupInfo With {.YaxisMinL = "low", .YaxisMaxL = "100"}, New Main1, New SetupGraph, MainStartup.Menus, Nothing))
+        Assert.Contains(Assert.ThrowsAny(Of FormatException)(Sub() Convert.ToDouble("low")).Message, Texts)
+    End Sub
 End Class
