@@ -612,6 +612,61 @@ Public Class ModbusTests
             Port.CloseConnection()
         End Try
     End Sub
+
+    ''' <summary>
+    ''' A data log started at a file reader's start (channel 10) with file 7 current (the third
+    ''' register of its current-profile block) names that file as the active profile.
+    ''' </summary>
+    <Fact>
+    Public Sub DataLogAtStartOnAFileReaderNamesItsCurrentFile()
+        Dim Info = MainStartup.SetupInfo1
+        Dim Channel As Integer = Info.F4ChannelNumber
+        Info.F4tNumber = 1 : Info.NetworkAddr = 1 : Info.F4ChannelNumber = 10 : Info.RuiOffset = 0
+        Dim Panel = MainStartup.ControlMain1
+        Panel.Name = "ControlMain1" : Panel.EnableLbl.Text = "OFF"
+        Dim Port = Global.Profile.Utility.My.MyProject.Forms.MainStartup.AxMbaxp1
+        Port.IPAddr1 = 127 : Port.IPAddr2 = 0 : Port.IPAddr3 = 0 : Port.IPAddr4 = 1
+        Port.ConnectTimeout = 5000
+        Assert.True(Port.OpenConnection())
+        Dim Folder = IO.Path.Combine(IO.Path.GetTempPath(), "ModbusTests" & Guid.NewGuid().ToString("N"))
+        Try
+            For Each Preset In {({Panel.ProfileStatusAddr, 2}), ({Panel.CurrentProfileAddr + 2, 7})}
+                Port.PresetSingleRegister(0, 1, Preset(0), MainStartup.UpdateRate0)
+                Port.Register(0, 0) = CShort(Preset(1))
+                Port.UpdateOnce(0)
+                Assert.True(WaitFor.F4CommOK(Port))
+            Next
+            MainMenuTests.Answering(Sub() EnableDataLog.AtStartup(Panel, New DataLogSettings With {.DataFileFolderPath = Folder, .DateFormat = "MM/dd/yyyy"}))
+            Assert.Equal("Current File: 7", Panel.ActiveProfileName)
+        Finally
+            Panel.DataTimer.Enabled = False
+            Port.CloseConnection()
+            Info.F4ChannelNumber = Channel
+            If IO.Directory.Exists(Folder) Then IO.Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
+    ''' <summary>An F4 profile name holding a character Chr cannot decode (300) is reported, not dropped in silence.</summary>
+    <Fact>
+    Public Sub F4ProfileNameThatCannotBeDecodedIsReported()
+        Dim SetupInfoTemp As SetupInfo = F4TSetup()
+        SetupInfoTemp.F4ChannelNumber = 1
+        Dim Port As AxMBAXPLib.AxMbaxp = OpenPort(SetupInfoTemp)
+        Try
+            Port.PresetSingleRegister(0, 1, 3500, MainStartup.UpdateRate0)
+            Port.Register(0, 0) = 300
+            Port.UpdateOnce(0)
+            Assert.True(WaitFor.F4CommOK(Port))
+            Dim Texts = MainMenuTests.Answering(Sub() ReadF4Profile.Names(New Main1, Port, SetupInfoTemp, New Profile1, 3500, 0, New ProfileEditor))
+            Assert.Contains(Assert.ThrowsAny(Of ArgumentException)(Sub() Chr(300)).Message, Texts)
+        Finally
+            Port.PresetSingleRegister(0, 1, 3500, MainStartup.UpdateRate0)
+            Port.Register(0, 0) = 0
+            Port.UpdateOnce(0)
+            WaitFor.F4CommOK(Port)
+            Port.CloseConnection()
+        End Try
+    End Sub
 End Class
 
 ''' <summary>
