@@ -67,8 +67,7 @@ Partial Public Class MainStartup
             End If
 
             ' LastSerialComs is one-based and covers 1 to 50. A value outside that range matches
-            ' no case, so no unit is refreshed, but the SerialComsFinished1 check below still
-            ' runs.
+            ' no case and has no finished flag, so no unit is refreshed and nothing advances.
             Select Case LastSerialComs
                 Case 1
                     ' Only cases 1, 2 and 3 check their finished flag and skip the refresh when it
@@ -595,11 +594,11 @@ Partial Public Class MainStartup
                     ProfileSerialGUI.UpdateProfileStatus(Profile1, AxMbaxp51Serial, e.handle, Unit, ProfileTime50, Alarm1, ControlMain50, IAlarm1_50, ILimit50, SetupInfo50, SerialComsFinished50)
             End Select
 
-            ' The advance to the next controller depends on SerialComsFinished1 alone. Whichever
-            ' case ran above, nothing moves on until that flag reads -1. While it holds any other
-            ' value, LastSerialComs keeps its number and the same controller is handled again on
-            ' the next ResultOk event.
-            If SerialComsFinished1 = -1 Then
+            ' The advance to the next controller depends on the finished flag of the controller
+            ' just handled (SerialComsFinished2 for LastSerialComs 2). Nothing moves on until that
+            ' flag reads -1. While it holds any other value, LastSerialComs keeps its number and
+            ' the same controller is handled again on the next ResultOk event.
+            If CShort(GetType(MainStartup).GetField("SerialComsFinished" & LastSerialComs)?.GetValue(Nothing)) = -1 Then
                 LastSerialComs = LastSerialComs
                 ' GotoNext.Controller decides which controller is polled next. Its return value is
                 ' stored back in LastSerialComs, so the next ResultOk event enters the matching
@@ -763,8 +762,8 @@ Partial Public Class MainStartup
                 ' the screen and setup passed here belong to the controller that will be polled
                 ' next, not the one just handled. Offset is passed through unchanged.
                 ChangeMain.Address(AxMbaxp51Serial, mainScreen, setup, Offset)
-                ' AddNewF4T is cleared only on this path, after a switch of the main view. While
-                ' SerialComsFinished1 stays other than -1, this handler leaves it set.
+                ' AddNewF4T is cleared only on this path, after a switch of the main view. While the
+                ' current controller's finished flag stays other than -1, this handler leaves it set.
                 If AddNewF4T Then
                     AddNewF4T = False
                 End If

@@ -563,6 +563,29 @@ Public Class ModbusTests
             Info.F4ChannelNumber = Channel
         End Try
     End Sub
+
+    ''' <summary>
+    ''' The serial link moves on once the station it polls has finished its pass: with station 2 done
+    ''' and station 1 not, the next result hands the link to station 1 (MainStartup.AxMbaxp51Serial_ResultOk).
+    ''' </summary>
+    <Fact>
+    Public Sub SerialLinkMovesOnWhenThePolledStationIsDone()
+        Dim Main = Global.Profile.Utility.My.MyProject.Forms.MainStartup
+        Dim Grid As DataGridView = Main.DataGridView1
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
+        Grid.Rows.Clear()
+        Grid.Rows.Add(2)
+        Grid("NetworkAddress", 0).Value = "Slave #: 1" : Grid("NetworkAddress", 1).Value = "Slave #: 2"
+        MainStartup.LastSerialComs = 2 : MainStartup.SerialComsFinished1 = 0 : MainStartup.SerialComsFinished2 = -1
+        Try
+            GetType(MainStartup).GetMethod("AxMbaxp51Serial_ResultOk", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main, {Nothing, New AxMBAXPLib._DMbaxpEvents_ResultOkEvent(1)})
+            Assert.Equal(1, MainStartup.LastSerialComs)
+        Finally
+            Closer.Stop()
+            Grid.Rows.Clear()
+            MainStartup.LastSerialComs = 0 : MainStartup.SerialComsFinished2 = 0
+        End Try
+    End Sub
 End Class
 
 ''' <summary>
