@@ -599,6 +599,9 @@ Partial Public Class MainStartup
             ' flag reads -1. While it holds any other value, LastSerialComs keeps its number and
             ' the same controller is handled again on the next ResultOk event.
             If CShort(GetType(MainStartup).GetField("SerialComsFinished" & LastSerialComs)?.GetValue(Nothing)) = -1 Then
+                ' The flag is cleared as the link moves on, so the controller's next turn is a new
+                ' pass (cases 1 to 3 refresh only while it is 0).
+                GetType(MainStartup).GetField("SerialComsFinished" & LastSerialComs).SetValue(Nothing, 0S)
                 LastSerialComs = LastSerialComs
                 ' GotoNext.Controller decides which controller is polled next. Its return value is
                 ' stored back in LastSerialComs, so the next ResultOk event enters the matching

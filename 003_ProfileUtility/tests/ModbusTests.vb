@@ -566,7 +566,8 @@ Public Class ModbusTests
 
     ''' <summary>
     ''' The serial link moves on once the station it polls has finished its pass: with station 2 done
-    ''' and station 1 not, the next result hands the link to station 1 (MainStartup.AxMbaxp51Serial_ResultOk).
+    ''' and station 1 not, the next result hands the link to station 1 and clears station 2's flag
+    ''' (MainStartup.AxMbaxp51Serial_ResultOk).
     ''' </summary>
     <Fact>
     Public Sub SerialLinkMovesOnWhenThePolledStationIsDone()
@@ -580,6 +581,7 @@ Public Class ModbusTests
         Try
             GetType(MainStartup).GetMethod("AxMbaxp51Serial_ResultOk", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main, {Nothing, New AxMBAXPLib._DMbaxpEvents_ResultOkEvent(1)})
             Assert.Equal(1, MainStartup.LastSerialComs)
+            Assert.Equal(0S, MainStartup.SerialComsFinished2)    ' station 2's next turn is a new pass
         Finally
             Closer.Stop()
             Grid.Rows.Clear()
