@@ -49,10 +49,10 @@ Partial Public Class MainStartup
         mainScreen = ControlMain1
         guiUnits = ControlMain1.Units
 
-        ' An exception from any call inside this block ends the handler without a message. The
-        ' remaining steps are skipped for that event, including the advance to the next controller
-        ' and the main view switch. The status label above has already been set by then, so it
-        ' still reads "Serial OK".
+        ' An exception from any call inside this block ends the handler with its message in a box.
+        ' The remaining steps are skipped for that event, including the advance to the next
+        ' controller and the main view switch. The status label above has already been set by then,
+        ' so it still reads "Serial OK".
         Try
 
         ' A zero handle skips everything below. There is no display refresh, no profile status
@@ -774,6 +774,7 @@ Partial Public Class MainStartup
         End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
