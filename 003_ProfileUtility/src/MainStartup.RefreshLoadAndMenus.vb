@@ -505,7 +505,7 @@ Partial Public Class MainStartup
             ' Reached only after every step above has finished.
             RefreshFlag = False
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 

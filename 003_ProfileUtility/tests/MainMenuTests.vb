@@ -310,4 +310,19 @@ Public Class MainMenuTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub RefreshSaysWhyItStopped()
+        ' A saved station without an address stops the refresh partway; the reason is shown.
+        StartupTests.ClearSavedControllers()
+        Dim Main As MainStartup = ShownMain()
+        Try
+            Assert.True(XmlFileHelper.SaveXML(Path.Combine(SettingsFolder, "SettingsF4T1.XML"), New SetupInfo With {.F4tName = "Oven 1"}, GetType(SetupInfo)))
+            Main.RefreshBtn.Visible = True
+            Assert.Single(Answering(Sub() Main.RefreshBtn.PerformClick()))
+        Finally
+            CloseMain(Main)
+            StartupTests.ClearSavedControllers()
+        End Try
+    End Sub
+
 End Class
