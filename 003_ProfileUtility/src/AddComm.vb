@@ -46,9 +46,9 @@ Public Class AddComm
         ' SettingsF4TN.XML inside it. The existence check uses this full path, while
         ' GetSetupInfo.ReadFile below is given only the file name.
         Dim CheckF4 As String = System.IO.Path.Combine(System.Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
-        ' Any exception in the body ends the sub silently through the empty Catch, for example a
-        ' null SelectedItem, a short IP label or an Array.Copy size mismatch. ControllerExists
-        ' flags and control names set before the failure stay set.
+        ' Any exception in the body ends the sub through the Catch, which shows its message, for
+        ' example a null SelectedItem, a short IP label or an Array.Copy size mismatch.
+        ' ControllerExists flags and control names set before the failure stay set.
         Try
             ' A null object ends the sub before any file is read or any slot is marked.
             If SetupInfoTemp Is Nothing Then
@@ -937,7 +937,7 @@ Public Class AddComm
             If Setup.ModbusRTUCkBx.Checked = True Then
                 ' Removes every "COM" from the selected port name, so "COM3" gives "3" and "COM12"
                 ' gives "12". The match is case-sensitive, and a null SelectedItem throws into the
-                ' empty Catch.
+                ' Catch.
                 PortName = Setup.PortCmboBx.SelectedItem.ToString.Replace("COM", "")
                 ' ComType is only ever set to True here. On the Ethernet path it keeps whatever
                 ' value SetupInfoTemp already held.
@@ -961,7 +961,7 @@ Public Class AddComm
                 ' neither ComType nor ComPort.
                 If Setup.IPLabel.Text <> "" Then
                     ' Splitting on "." and taking index 3 gives the fourth part of the address, so
-                    ' "a.b.c.d" gives "d". Text with fewer than four parts throws into the empty
+                    ' "a.b.c.d" gives "d". Text with fewer than four parts throws into the
                     ' Catch. Addresses that differ only in their first three parts reach IPCheck
                     ' as the same value.
                     NewNumber = Duplicate.IPCheck(Setup.IPLabel.Text.Split(".")(3))
@@ -985,7 +985,7 @@ Public Class AddComm
             If Regex.IsMatch(myAXARCtrl.Name, "\d") Then
                 ' Every digit in the control's name is joined into one number, so "AxMbaxp3" gives
                 ' 3 and "A1b2" gives 12. A name with more digits than an Integer holds (over
-                ' 2147483647) throws OverflowException, and the empty Catch ends the sub.
+                ' 2147483647) throws OverflowException, and the Catch ends the sub.
                 T = Integer.Parse(Regex.Replace(myAXARCtrl.Name, "[^\d]", ""))
                 ' When the name has a digit, this number overwrites the ComPortNumber set from
                 ' PortCheck or IPCheck. Those results survive only when the name has no digit.
@@ -1019,7 +1019,7 @@ Public Class AddComm
                     ' Copies the first SetupInfoTemp.ComPortArray.Length entries of the group list
                     ' into the object. Array.Copy copies the values, so later changes to
                     ' MainStartup.ComPortArray1 do not reach this object. The MainStartup list
-                    ' must be at least that long, or Array.Copy throws into the empty Catch.
+                    ' must be at least that long, or Array.Copy throws into the Catch.
                     Array.Copy(MainStartup.ComPortArray1, SetupInfoTemp.ComPortArray, SetupInfoTemp.ComPortArray.Length)
                 ' Group 2 uses the same add-once logic on ComPortArray2, and LastSerialComs2 gets
                 ' the new slot.
@@ -1658,6 +1658,7 @@ Public Class AddComm
             End Select
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub

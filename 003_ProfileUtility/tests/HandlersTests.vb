@@ -460,6 +460,20 @@ Public Class StationSetupHandlerTests
         End Try
     End Sub
 
+    ''' <summary>An Ethernet add whose address has only three parts says why it stopped (AddComm's Catch).</summary>
+    <Fact>
+    Public Sub AddWithAThreePartAddressSaysWhy()
+        StartupTests.ClearSavedControllers()
+        Dim Window As New Setup
+        Window.IPLabel.Text = "127.0.0"
+        Try
+            Assert.Single(MainMenuTests.Answering(Sub() AddComm.ToArray(New SetupInfo, 1, Window)))
+        Finally
+            Window.Dispose()
+            StartupTests.ClearSavedControllers()
+        End Try
+    End Sub
+
 End Class
 
 ''' <summary>
