@@ -1701,8 +1701,8 @@ Public Class AddComm
         Dim AddMainStartup As Boolean = True
         ' Same settings folder as ToArray, so both methods search and claim the same 50 slots.
         Dim CheckF4 As String = System.IO.Path.Combine(System.Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
-        ' The empty Catch ends the sub silently on any exception; slots and names already marked
-        ' stay marked.
+        ' The Catch ends the sub on any exception and shows its message; slots and names already
+        ' marked stay marked.
         Try
             ' A null object ends the sub before any slot is marked.
             If SetupInfoTemp Is Nothing Then
@@ -2571,7 +2571,7 @@ Public Class AddComm
             ' Records the chosen slot, for example 3 when slots 1 and 2 are taken.
             SetupInfoTemp.F4tNumber = RowNumber
             If Setup.ModbusRTUCkBx.Checked = True Then
-                ' "COM5" becomes "5". A null SelectedItem throws into the empty Catch.
+                ' "COM5" becomes "5". A null SelectedItem throws into the Catch.
                 PortName = Setup.PortCmboBx.SelectedItem.ToString.Replace("COM", "")
                 SetupInfoTemp.ComType = True
                 NewNumber = Duplicate.PortCheck(PortName)
@@ -2592,7 +2592,7 @@ Public Class AddComm
                 ' ComPort.
                 If Setup.IPLabel.Text <> "" Then
                     ' Only the fourth dot-separated part of the label goes to IPCheck. Fewer than
-                    ' four parts throws into the empty Catch.
+                    ' four parts throws into the Catch.
                     NewNumber = Duplicate.IPCheck(Setup.IPLabel.Text.Split(".")(3))
                     If NewNumber Then
                         SetupInfoTemp.ComPortNumber = NewNumber
@@ -2610,7 +2610,7 @@ Public Class AddComm
             Dim T As Integer = 0
             If Regex.IsMatch(myAXARCtrl.Name, "\d") Then
                 ' Digits are joined, so "AxMbaxp2" gives 2 and "x1y4" gives 14. An overflowing
-                ' number throws into the empty Catch.
+                ' number throws into the Catch.
                 T = Integer.Parse(Regex.Replace(myAXARCtrl.Name, "[^\d]", ""))
                 ' Overwrites the port number chosen from PortCheck or IPCheck whenever the name
                 ' contains a digit.
@@ -2636,7 +2636,7 @@ Public Class AddComm
                         End If
                     Next
                     ' SetupInfoTemp.ComPortArray receives a copy of the values, limited to its own
-                    ' length. A shorter MainStartup list throws into the empty Catch.
+                    ' length. A shorter MainStartup list throws into the Catch.
                     Array.Copy(MainStartup.ComPortArray1, SetupInfoTemp.ComPortArray, SetupInfoTemp.ComPortArray.Length)
                 Case 2
                     MainStartup.LastSerialComs2 = RowNumber
@@ -3272,6 +3272,7 @@ Public Class AddComm
             End Select
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub

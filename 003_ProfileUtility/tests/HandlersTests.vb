@@ -460,16 +460,20 @@ Public Class StationSetupHandlerTests
         End Try
     End Sub
 
-    ''' <summary>An Ethernet add whose address has only three parts says why it stopped (AddComm's Catch).</summary>
+    ''' <summary>An Ethernet add whose address has only three parts says why it stopped (AddComm's Catches).</summary>
     <Fact>
     Public Sub AddWithAThreePartAddressSaysWhy()
         StartupTests.ClearSavedControllers()
         Dim Window As New Setup
+        Dim Mct4 As New MCT4Setup
         Window.IPLabel.Text = "127.0.0"
+        Mct4.IPLabel.Text = "127.0.0"
         Try
             Assert.Single(MainMenuTests.Answering(Sub() AddComm.ToArray(New SetupInfo, 1, Window)))
+            Assert.Single(MainMenuTests.Answering(Sub() AddComm.ToMCT4Array(New SetupInfo, 1, Mct4)))
         Finally
             Window.Dispose()
+            Mct4.Dispose()
             StartupTests.ClearSavedControllers()
         End Try
     End Sub
