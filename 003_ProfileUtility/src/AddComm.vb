@@ -46,9 +46,9 @@ Public Class AddComm
         ' SettingsF4TN.XML inside it. The existence check uses this full path, while
         ' GetSetupInfo.ReadFile below is given only the file name.
         Dim CheckF4 As String = System.IO.Path.Combine(System.Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
-        ' Any exception in the body ends the sub silently through the empty Catch, for example a
-        ' null SelectedItem, a short IP label or an Array.Copy size mismatch. ControllerExists
-        ' flags and control names set before the failure stay set.
+        ' Any exception in the body ends the sub through the Catch, which shows its message, for
+        ' example a null SelectedItem, a short IP label or an Array.Copy size mismatch.
+        ' ControllerExists flags and control names set before the failure stay set.
         Try
             ' A null object ends the sub before any file is read or any slot is marked.
             If SetupInfoTemp Is Nothing Then
@@ -937,7 +937,7 @@ Public Class AddComm
             If Setup.ModbusRTUCkBx.Checked = True Then
                 ' Removes every "COM" from the selected port name, so "COM3" gives "3" and "COM12"
                 ' gives "12". The match is case-sensitive, and a null SelectedItem throws into the
-                ' empty Catch.
+                ' Catch.
                 PortName = Setup.PortCmboBx.SelectedItem.ToString.Replace("COM", "")
                 ' ComType is only ever set to True here. On the Ethernet path it keeps whatever
                 ' value SetupInfoTemp already held.
@@ -961,7 +961,7 @@ Public Class AddComm
                 ' neither ComType nor ComPort.
                 If Setup.IPLabel.Text <> "" Then
                     ' Splitting on "." and taking index 3 gives the fourth part of the address, so
-                    ' "a.b.c.d" gives "d". Text with fewer than four parts throws into the empty
+                    ' "a.b.c.d" gives "d". Text with fewer than four parts throws into the
                     ' Catch. Addresses that differ only in their first three parts reach IPCheck
                     ' as the same value.
                     NewNumber = Duplicate.IPCheck(Setup.IPLabel.Text.Split(".")(3))
@@ -985,7 +985,7 @@ Public Class AddComm
             If Regex.IsMatch(myAXARCtrl.Name, "\d") Then
                 ' Every digit in the control's name is joined into one number, so "AxMbaxp3" gives
                 ' 3 and "A1b2" gives 12. A name with more digits than an Integer holds (over
-                ' 2147483647) throws OverflowException, and the empty Catch ends the sub.
+                ' 2147483647) throws OverflowException, and the Catch ends the sub.
                 T = Integer.Parse(Regex.Replace(myAXARCtrl.Name, "[^\d]", ""))
                 ' When the name has a digit, this number overwrites the ComPortNumber set from
                 ' PortCheck or IPCheck. Those results survive only when the name has no digit.
@@ -1019,7 +1019,7 @@ Public Class AddComm
                     ' Copies the first SetupInfoTemp.ComPortArray.Length entries of the group list
                     ' into the object. Array.Copy copies the values, so later changes to
                     ' MainStartup.ComPortArray1 do not reach this object. The MainStartup list
-                    ' must be at least that long, or Array.Copy throws into the empty Catch.
+                    ' must be at least that long, or Array.Copy throws into the Catch.
                     Array.Copy(MainStartup.ComPortArray1, SetupInfoTemp.ComPortArray, SetupInfoTemp.ComPortArray.Length)
                 ' Group 2 uses the same add-once logic on ComPortArray2, and LastSerialComs2 gets
                 ' the new slot.
@@ -1658,6 +1658,7 @@ Public Class AddComm
             End Select
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -1700,8 +1701,8 @@ Public Class AddComm
         Dim AddMainStartup As Boolean = True
         ' Same settings folder as ToArray, so both methods search and claim the same 50 slots.
         Dim CheckF4 As String = System.IO.Path.Combine(System.Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessView\Settings")
-        ' The empty Catch ends the sub silently on any exception; slots and names already marked
-        ' stay marked.
+        ' The Catch ends the sub on any exception and shows its message; slots and names already
+        ' marked stay marked.
         Try
             ' A null object ends the sub before any slot is marked.
             If SetupInfoTemp Is Nothing Then
@@ -2570,7 +2571,7 @@ Public Class AddComm
             ' Records the chosen slot, for example 3 when slots 1 and 2 are taken.
             SetupInfoTemp.F4tNumber = RowNumber
             If Setup.ModbusRTUCkBx.Checked = True Then
-                ' "COM5" becomes "5". A null SelectedItem throws into the empty Catch.
+                ' "COM5" becomes "5". A null SelectedItem throws into the Catch.
                 PortName = Setup.PortCmboBx.SelectedItem.ToString.Replace("COM", "")
                 SetupInfoTemp.ComType = True
                 NewNumber = Duplicate.PortCheck(PortName)
@@ -2591,7 +2592,7 @@ Public Class AddComm
                 ' ComPort.
                 If Setup.IPLabel.Text <> "" Then
                     ' Only the fourth dot-separated part of the label goes to IPCheck. Fewer than
-                    ' four parts throws into the empty Catch.
+                    ' four parts throws into the Catch.
                     NewNumber = Duplicate.IPCheck(Setup.IPLabel.Text.Split(".")(3))
                     If NewNumber Then
                         SetupInfoTemp.ComPortNumber = NewNumber
@@ -2609,7 +2610,7 @@ Public Class AddComm
             Dim T As Integer = 0
             If Regex.IsMatch(myAXARCtrl.Name, "\d") Then
                 ' Digits are joined, so "AxMbaxp2" gives 2 and "x1y4" gives 14. An overflowing
-                ' number throws into the empty Catch.
+                ' number throws into the Catch.
                 T = Integer.Parse(Regex.Replace(myAXARCtrl.Name, "[^\d]", ""))
                 ' Overwrites the port number chosen from PortCheck or IPCheck whenever the name
                 ' contains a digit.
@@ -2635,7 +2636,7 @@ Public Class AddComm
                         End If
                     Next
                     ' SetupInfoTemp.ComPortArray receives a copy of the values, limited to its own
-                    ' length. A shorter MainStartup list throws into the empty Catch.
+                    ' length. A shorter MainStartup list throws into the Catch.
                     Array.Copy(MainStartup.ComPortArray1, SetupInfoTemp.ComPortArray, SetupInfoTemp.ComPortArray.Length)
                 Case 2
                     MainStartup.LastSerialComs2 = RowNumber
@@ -3271,6 +3272,7 @@ Public Class AddComm
             End Select
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
