@@ -421,7 +421,8 @@ Public Class ModbusTests
 
     ''' <summary>
     ''' In an F4T station's editor listing "1:A" and "2:B" (numbers 11 and 12 in 48002 and 48004),
-    ''' deleting A and then B, now listed first, sends B's number 12 to 18888 and blanks B's name.
+    ''' deleting A and then B, now listed first, sends B's number 12 to 18888 and blanks B's name; a
+    ''' delete tried while the controller can't be reached first changes nothing.
     ''' </summary>
     <Fact>
     Public Sub DeletingTwoF4TProfilesInARowDeletesTheSecondBySlot()
@@ -455,6 +456,13 @@ Public Class ModbusTests
             Call New Main1 With {.Name = "ControlMain1", .SetupInfoTemp = Info}.ProfileEditorMenuItem.PerformClick()
             Application.DoEvents()
             Assert.Equal({"1:A", "2:B"}, Editor.ProfileLstBx.Items.Cast(Of String).ToArray())
+            ' A delete while the controller can't be reached leaves both listed and A's name kept.
+            Port.CloseConnection()
+            Editor.ProfileLstBx.SelectedIndex = 0
+            Editor.DeleteProfileBtn.PerformClick()
+            Assert.Equal({"1:A", "2:B"}, Editor.ProfileLstBx.Items.Cast(Of String).ToArray())
+            Assert.NotEqual("", MainStartup.ControlMain1.ProfileNameArray(0))
+            Assert.True(Port.OpenConnection())
             Editor.ProfileLstBx.SelectedIndex = 0
             Editor.DeleteProfileBtn.PerformClick()
             Assert.Equal({"2:B"}, Editor.ProfileLstBx.Items.Cast(Of String).ToArray())
@@ -467,6 +475,7 @@ Public Class ModbusTests
         Finally
             Editor.Close()
             Yes.Stop()
+            Port.OpenConnection()    ' closed still if the offline delete's check failed
             Preset({({16886, 0}), ({16926, 0}), ({48002, 0}), ({48004, 0})})
             Port.CloseConnection()
         End Try
@@ -561,55 +570,6 @@ Public Class ModbusTests
             Closer.Stop()
             Port.CloseConnection()
             Info.F4ChannelNumber = Channel
-        End Try
-    End Sub
-
-    ''' <summary>
-    ''' In an F4T station's editor listing "1:A" and "2:B", a delete while the controller can't be
-    ''' reached leaves both listed and A's name kept.
-    ''' </summary>
-    <Fact>
-    Public Sub F4TDeleteThatCannotReachTheControllerKeepsTheProfile()
-        Dim Info = MainStartup.SetupInfo1
-        Info.F4tNumber = 1 : Info.NetworkAddr = 1 : Info.F4ChannelNumber = 0
-        Dim Port = Global.Profile.Utility.My.MyProject.Forms.MainStartup.AxMbaxp1
-        Port.IPAddr1 = 127 : Port.IPAddr2 = 0 : Port.IPAddr3 = 0 : Port.IPAddr4 = 1
-        Port.ConnectTimeout = 5000
-        Assert.True(Port.OpenConnection())
-        Dim Preset = Sub(Values As Integer()())
-                         For Each Pair In Values
-                             Port.PresetSingleRegister(0, 1, Pair(0), MainStartup.UpdateRate0)
-                             Port.Register(0, 0) = CShort(Pair(1))
-                             Port.UpdateOnce(0)
-                             Assert.True(WaitFor.F4CommOK(Port))
-                         Next
-                     End Sub
-        Preset({({16886, AscW("A")}), ({16926, AscW("B")}), ({48002, 11}), ({48004, 12})})
-        Dim Editor = Global.Profile.Utility.My.MyProject.Forms.IProfileEditor1
-        Dim Yes As New Timer With {.Interval = 200}
-        AddHandler Yes.Tick, Sub()
-                                 For Each Box As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                     If Not Box.GetType().Name.Contains("MessageBox") Then Continue For
-                                     Dim YesBtn = Box.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
-                                     If YesBtn IsNot Nothing Then YesBtn.PerformClick() Else Box.Close()
-                                 Next
-                             End Sub
-        Yes.Start()
-        Try
-            Call New Main1 With {.Name = "ControlMain1", .SetupInfoTemp = Info}.ProfileEditorMenuItem.PerformClick()
-            Application.DoEvents()
-            Assert.Equal({"1:A", "2:B"}, Editor.ProfileLstBx.Items.Cast(Of String).ToArray())
-            Port.CloseConnection()
-            Editor.ProfileLstBx.SelectedIndex = 0
-            Editor.DeleteProfileBtn.PerformClick()
-            Assert.Equal({"1:A", "2:B"}, Editor.ProfileLstBx.Items.Cast(Of String).ToArray())
-            Assert.NotEqual("", MainStartup.ControlMain1.ProfileNameArray(0))
-        Finally
-            Editor.Close()
-            Yes.Stop()
-            Assert.True(Port.OpenConnection())
-            Preset({({16886, 0}), ({16926, 0}), ({48002, 0}), ({48004, 0})})
-            Port.CloseConnection()
         End Try
     End Sub
 
