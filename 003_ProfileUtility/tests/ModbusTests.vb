@@ -198,6 +198,9 @@ Public Class ModbusTests
             ' The station's panel is shared; it is taken out before the window closes and disposes its tabs.
             If Main.MainTab.TabCount > 1 Then Main.MainTab.TabPages(1).Controls.Clear()
             Main.Close()
+            ' Its timers stop too: a chart tick left running on the closed link shows its error boxes in later tests.
+            Dim Panel = MainStartup.ControlMain1
+            Panel.ArrayTimer.Enabled = False : Panel.DataTimer.Enabled = False : Panel.ChartTimer.Enabled = False : Panel.AlarmTimer.Enabled = False
             System.IO.File.Delete(System.IO.Path.Combine(Folder, "SettingsF4T1.XML"))
         End Try
     End Sub
