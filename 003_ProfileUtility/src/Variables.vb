@@ -443,8 +443,8 @@ Public Class Variables
                 ' written, shown or audited. Parsing follows the PC's current culture, so
                 ' the decimal separator depends on regional settings.
                 If Not Single.TryParse(Keyboard1.Display1.Text, ValueReal) Then Exit Sub
-                ' Display1 was cleared before the dialog, so empty text means nothing was entered.
-                ' In that case no note is made and nothing is sent.
+                ' Display1 was cleared before the dialog; empty text, nothing entered, has already
+                ' ended the handler above, so this test always passes here.
                 If Keyboard1.Display1.Text <> "" Then
                     If ControlMain.DataTimer.Enabled = True Then
                         Note((SetupInfoTemp.VarText5.Replace(vbNewLine, " ")) + " Changed by User", ControlMain, ViewData, DataLogSetup, DataLogSettingsTemp)
