@@ -78,14 +78,14 @@ Public Class Build
             ' "x" is not matched.
             If DataLogSettingsTemp.ZoneOuterCkBx1 AndAlso ControlMain.ZoneValue1?.Text IsNot Nothing Then
                 If Not ControlMain.ZoneValue1.Text.Contains("X") Then
-                    ' The source of the outer process value depends on the channel setup. Channel
-                    ' 0 or 20 reads ZoneValue1; ZoneLoopComboBox1 = 1 on any other channel reads
-                    ' ZoneValue3.
+                    ' The source of the outer process value depends on the channel setup.
+                    ' ZoneLoopComboBox1 = 1 on a channel other than 0 or 20 reads ZoneValue3; every
+                    ' other setup reads loop 1's ZoneValue1, as the panel shows it.
                     If SetupInfoTemp.F4ChannelNumber = 0 Then
                         builder.Append(",").Append(NumberRegex.Replace(ControlMain.ZoneValue1.Text, ""))
                     ElseIf SetupInfoTemp.ZoneLoopComboBox1 = 1 And SetupInfoTemp.F4ChannelNumber <> 20 Then
                         builder.Append(",").Append(NumberRegex.Replace(If(ControlMain.ZoneValue3?.Text, ""), ""))
-                    ElseIf SetupInfoTemp.F4ChannelNumber = 20 Then
+                    Else
                         builder.Append(",").Append(NumberRegex.Replace(ControlMain.ZoneValue1.Text, ""))
                     End If
                 Else

@@ -320,6 +320,28 @@ Public Class DataLogTests
         End Try
     End Sub
 
+    ''' <summary>Builds the header and one row for a new panel showing 72.5 F; gives the row's field under Column.</summary>
+    Private Shared Function FieldUnder(Column As String, Settings As DataLogSettings, Setup As SetupInfo) As String
+        Dim Panel As New Main1
+        Panel.EnableLbl.Text = "OFF"
+        Panel.ZoneValue1.Text = "72.5 F"
+        Settings.DateFormat = "MM/dd/yyyy"
+        Setup.LoopUnits1 = "F"
+        Setup.BandHigh = "5"
+        Assert.True(Build.HeaderRow(Panel, Settings, Nothing, Nothing, Setup, Nothing))
+        Build.DataRow(Panel, Settings, Setup, Nothing, Nothing)
+        Return Panel.DataRow.Split(","c)(Array.IndexOf(Panel.HeaderRow.Split(","c), Column))
+    End Function
+
+    ''' <summary>Loop 1's process value on channel 1 without cascade is logged under its header, and the tolerance after it stays in place.</summary>
+    <Fact>
+    Public Sub OuterProcessValueOnChannel1IsLoggedUnderItsHeader()
+        Dim Settings As New DataLogSettings With {.ZoneOuterCkBx1 = True, .HighTolCkBx1 = True}
+        Dim Setup As New SetupInfo With {.F4ChannelNumber = 1, .ZoneName1 = "Chamber"}
+        Assert.Equal("72.5", FieldUnder("Chamber Process Value (F)", Settings, Setup))
+        Assert.Equal("5", FieldUnder("* High Tolerance 1", Settings, Setup))
+    End Sub
+
 End Class
 
 ''' <summary>
