@@ -232,8 +232,8 @@ Public Class Build
             If DataLogSettingsTemp.LimitStatusCkBx2 Then AppendRawValue(builder, ControlMain.LimitStatus2?.Text, 96, flag)
             If DataLogSettingsTemp.UserNameCkBx Then builder.Append(",").Append(MainStartup.CurrentUser)
             ' Commas in the profile name become "_" so the name stays in one field. When nothing
-            ' is selected, a single space is logged.
-            If DataLogSettingsTemp.ActiveProfileCkBx AndAlso SetupInfoTemp.ProfileUsed Then builder.Append(",").Append(If(ControlMain.ProfileCmBx?.SelectedIndex <> -1, ControlMain.ProfileCmBx.SelectedItem.ToString.Replace(",", "_"), " "))
+            ' is selected or profiles are not used, a single space is logged.
+            If DataLogSettingsTemp.ActiveProfileCkBx Then builder.Append(",").Append(If(SetupInfoTemp.ProfileUsed AndAlso ControlMain.ProfileCmBx?.SelectedIndex <> -1, ControlMain.ProfileCmBx.SelectedItem.ToString.Replace(",", "_"), " "))
             If DataLogSettingsTemp.HighTolCkBx1 Then builder.Append(",").Append(SetupInfoTemp.BandHigh)
             If DataLogSettingsTemp.LowTolCkBx1 Then builder.Append(",").Append(SetupInfoTemp.BandLow)
             If DataLogSettingsTemp.HighTolCkBx2 Then builder.Append(",").Append(SetupInfoTemp.BandHigh2)

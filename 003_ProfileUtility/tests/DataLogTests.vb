@@ -342,6 +342,13 @@ Public Class DataLogTests
         Assert.Equal("5", FieldUnder("* High Tolerance 1", Settings, Setup))
     End Sub
 
+    ''' <summary>With profiles not used, the Active Profile column still gets a field, so the tolerance after it stays in place.</summary>
+    <Fact>
+    Public Sub ActiveProfileWithoutProfilesKeepsTheToleranceUnderItsHeader()
+        Dim Settings As New DataLogSettings With {.ActiveProfileCkBx = True, .HighTolCkBx1 = True}
+        Assert.Equal("5", FieldUnder("* High Tolerance 1", Settings, New SetupInfo With {.ProfileUsed = False}))
+    End Sub
+
 End Class
 
 ''' <summary>
