@@ -871,9 +871,9 @@ Public Class GetF4Profile
             '=========================================================================================================================
             'Variables
             Dim StepTypeAddr As Short = 1
-            Dim Temp1Col As Integer = 22
-            Dim Temp2Col As Integer = 24
-            Dim Temp3Col As Integer = 26
+            Dim Temp1Col As Integer = 1
+            Dim Temp2Col As Integer = 3
+            Dim Temp3Col As Integer = 5
             Dim Rate As Decimal
             Dim TempSoakHr As Double
             Dim TempSoakMin As Double
@@ -1453,7 +1453,9 @@ Public Class GetF4Profile
                         '------------------------------------------------------------------------------------------
 
 
-                        ComPort.ReadHoldingRegisters(0, SlaveAddress, 4021, 3, MainStartup.UpdateRate0)
+                        ' The six registers from 4021 pair each enable with its value, as the profile
+                        ' send writes them: 4021/4022, 4023/4024 and 4025/4026.
+                        ComPort.ReadHoldingRegisters(0, SlaveAddress, 4021, 6, MainStartup.UpdateRate0)
                         ComPort.UpdateOnce(0)
                         If WaitFor.F4CommOK(ComPort) = True Then
 
@@ -1468,7 +1470,7 @@ Public Class GetF4Profile
                             ProfileEditor.TempProfile.Rows(TotalCount)("WaitAnlgValue1") = 0
                             ProfileEditor.TempProfile.Rows(TotalCount)("WaitValue1") = 0
                         End If
-                        If ComPort.Register(0, 1) = 1 Then
+                        If ComPort.Register(0, 2) = 1 Then
                             ProfileEditor.TempProfile.Rows(TotalCount)("WaitCond2") = "Wait Analog"
                             ProfileEditor.TempProfile.Rows(TotalCount)("WaitAnlgValue2") = ComPort.Register(0, Temp2Col) / ControlMain.F4Divisor2
                             ProfileEditor.TempProfile.Rows(TotalCount)("WaitValue2") = ComPort.Register(0, Temp2Col) / ControlMain.F4Divisor2
@@ -1476,7 +1478,7 @@ Public Class GetF4Profile
                             ProfileEditor.TempProfile.Rows(TotalCount)("WaitAnlgValue2") = 0
                             ProfileEditor.TempProfile.Rows(TotalCount)("WaitValue2") = 0
                         End If
-                        If ComPort.Register(0, 2) = 1 Then
+                        If ComPort.Register(0, 4) = 1 Then
                             ProfileEditor.TempProfile.Rows(TotalCount)("WaitCond3") = "Wait Analog"
                             ProfileEditor.TempProfile.Rows(TotalCount)("WaitAnlgValue3") = ComPort.Register(0, Temp3Col) / ControlMain.F4Divisor3
                             ProfileEditor.TempProfile.Rows(TotalCount)("WaitValue3") = ComPort.Register(0, Temp3Col) / ControlMain.F4Divisor3

@@ -655,6 +655,37 @@ Public Class ModbusTests
             MainStartup.LastSerialComs = 0 : MainStartup.SerialComsFinished2 = 0
         End Try
     End Sub
+
+    ''' <summary>
+    ''' An F4 soak step waiting on analog input 1 (enable 4021, value 4022, as the profile send
+    ''' writes them) is read into the editor's table with that value.
+    ''' </summary>
+    <Fact>
+    Public Sub ReadF4ProfileKeepsTheAnalogWaitValue()
+        Dim Info = F4TSetup()
+        Info.F4ChannelNumber = 1
+        Dim Port = OpenPort(Info)
+        Try
+            For Each Preset In {({4003, 3}), ({4021, 1}), ({4022, 755})}
+                Port.PresetSingleRegister(0, 1, Preset(0), MainStartup.UpdateRate0)
+                Port.Register(0, 0) = CShort(Preset(1))
+                Port.UpdateOnce(0)
+                Assert.True(WaitFor.F4CommOK(Port))
+            Next
+            Dim Editor As New ProfileEditor
+            Editor.ProfileLstBx.SelectedIndex = Editor.ProfileLstBx.Items.Add("1:Bake")
+            GetF4Profile.FromF4(New Main1, Port, Info, New Profile1, Editor)
+            Assert.Equal(755.0, CDbl(Editor.TempProfile.Rows(0)("WaitAnlgValue1")))
+        Finally
+            For Each Address In {4003, 4021, 4022}
+                Port.PresetSingleRegister(0, 1, Address, MainStartup.UpdateRate0)
+                Port.Register(0, 0) = 0
+                Port.UpdateOnce(0)
+                WaitFor.F4CommOK(Port)
+            Next
+            Port.CloseConnection()
+        End Try
+    End Sub
 End Class
 
 ''' <summary>
