@@ -434,23 +434,25 @@ Partial Public Class ProfileEditor
                                     End If
                                     ProfAddr = ProfAddr + 1000
                                 Next
-                                ' Only tables 1-4 are cleared in this branch, and the clear does
-                                ' not depend on flag.
-                                Select Case ProfileLstBx.SelectedIndex
-                                    Case 0
-                                        ControlMain.ProfileTable1.Clear()
-                                    Case 1
-                                        ControlMain.ProfileTable2.Clear()
-                                    Case 2
-                                        ControlMain.ProfileTable3.Clear()
-                                    Case 3
-                                        ControlMain.ProfileTable4.Clear()
-                                End Select
-                                StepLstBx.Items.Clear()
-                                StepLstBx.Items.Add("Select Step Type")
-                                StepLstBx.SelectedIndex = 0
-                                StepTypeCmboBx.SelectedIndex = 0
-                                MessageBox.Show("Profile has been deleted")
+                                ' Only tables 1-4 are cleared in this branch, and only if every
+                                ' write above succeeded.
+                                If flag Then
+                                    Select Case ProfileLstBx.SelectedIndex
+                                        Case 0
+                                            ControlMain.ProfileTable1.Clear()
+                                        Case 1
+                                            ControlMain.ProfileTable2.Clear()
+                                        Case 2
+                                            ControlMain.ProfileTable3.Clear()
+                                        Case 3
+                                            ControlMain.ProfileTable4.Clear()
+                                    End Select
+                                    StepLstBx.Items.Clear()
+                                    StepLstBx.Items.Add("Select Step Type")
+                                    StepLstBx.SelectedIndex = 0
+                                    StepTypeCmboBx.SelectedIndex = 0
+                                    MessageBox.Show("Profile has been deleted")
+                                End If
                             End If
                             'End FP-PM If
 

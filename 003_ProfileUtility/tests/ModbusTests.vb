@@ -425,7 +425,8 @@ Public Class ModbusTests
     ''' <summary>
     ''' In an F4T station's editor listing "1:A" and "2:B" (numbers 11 and 12 in 48002 and 48004),
     ''' deleting A and then B, now listed first, sends B's number 12 to 18888 and blanks B's name; a
-    ''' delete tried while the controller can't be reached first changes nothing.
+    ''' delete tried while the controller can't be reached first changes nothing, and on a PM station
+    ''' (channel 10) it keeps the profile's table and says nothing was deleted.
     ''' </summary>
     <Fact>
     Public Sub DeletingTwoF4TProfilesInARowDeletesTheSecondBySlot()
@@ -447,9 +448,11 @@ Public Class ModbusTests
         Preset({({16886, AscW("A")}), ({16926, AscW("B")}), ({48002, 11}), ({48004, 12})})
         Dim Editor = Global.Profile.Utility.My.MyProject.Forms.IProfileEditor1
         Dim Yes As New Timer With {.Interval = 200}
+        Dim Shown As New List(Of String)
         AddHandler Yes.Tick, Sub()
                                  For Each Box As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                      If Not Box.GetType().Name.Contains("MessageBox") Then Continue For
+                                     Shown.Add(CStr(Box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Box)))
                                      Dim YesBtn = Box.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
                                      If YesBtn IsNot Nothing Then YesBtn.PerformClick() Else Box.Close()
                                  Next
@@ -475,10 +478,19 @@ Public Class ModbusTests
             Assert.True(WaitFor.F4CommOK(Port))
             Assert.Equal(12, CInt(Port.Register(0, 0)))
             Assert.Equal("", MainStartup.ControlMain1.ProfileNameArray(1))
+            Editor.ProfileLstBx.SelectedIndex = Editor.ProfileLstBx.Items.Add("1:PROFILE1")
+            Info.F4ChannelNumber = 10
+            MainStartup.ControlMain1.ProfileTable1.Rows.Add(MainStartup.ControlMain1.ProfileTable1.NewRow())
+            Port.CloseConnection()
+            Shown.Clear()
+            Editor.DeleteProfileBtn.PerformClick()
+            Assert.NotEmpty(MainStartup.ControlMain1.ProfileTable1.Rows)
+            Assert.DoesNotContain("Profile has been deleted", Shown)
         Finally
             Editor.Close()
             Yes.Stop()
-            Port.OpenConnection()    ' closed still if the offline delete's check failed
+            Info.F4ChannelNumber = 0
+            Port.OpenConnection()    ' closed still if an offline delete's check failed
             Preset({({16886, 0}), ({16926, 0}), ({48002, 0}), ({48004, 0})})
             Port.CloseConnection()
         End Try
