@@ -499,8 +499,8 @@ SecondForm:
 
         End If
         If Tune.PIDGrpBx2.Visible = True Then
-            ' While Cascade1Used is set, panel 2 is routed differently. A title of "Control Loop
-            ' 1" reads ControlActionAddr1. Any other title reads CascadeControlActionAddr2.
+            ' Panel 2 reads ControlActionAddr2 when titled "Control Loop 2" or ending in " Control
+            ' Loop", with or without Cascade1Used. Any other title reads CascadeControlActionAddr2.
             If Not ControlMain.Cascade1Used Then
                 If Tune.PIDGrpBx2.Text = "Control Loop 2" OrElse Tune.PIDGrpBx2.Text.EndsWith(" Control Loop", StringComparison.Ordinal) Then
                     ' Without cascade 1, the title "Control Loop 2" or one ending in " Control
@@ -511,8 +511,8 @@ SecondForm:
                     ComPort.ReadHoldingRegisters(0, NetworkAddr, ControlMain.CascadeControlActionAddr2, 1, 500)
                 End If
             Else
-                If Tune.PIDGrpBx2.Text = "Control Loop 1" Then
-                    ComPort.ReadHoldingRegisters(0, NetworkAddr, ControlMain.ControlActionAddr1, 1, 500)
+                If Tune.PIDGrpBx2.Text = "Control Loop 2" OrElse Tune.PIDGrpBx2.Text.EndsWith(" Control Loop", StringComparison.Ordinal) Then
+                    ComPort.ReadHoldingRegisters(0, NetworkAddr, ControlMain.ControlActionAddr2, 1, 500)
                 Else
                     ComPort.ReadHoldingRegisters(0, NetworkAddr, ControlMain.CascadeControlActionAddr2, 1, 500)
                 End If

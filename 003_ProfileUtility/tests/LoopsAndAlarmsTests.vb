@@ -101,7 +101,13 @@ Public Class LoopsAndAlarmsTests
             MainMenuTests.Answering(Sub() Call New Main1 With {.Name = "ControlMain1"}.TuningMenuItem.PerformClick())
             Assert.Equal({False, False}, {Forms.Itune1.HeatPBBtn1.Enabled, Forms.Itune1.CoolPBBtn1.Enabled})
             Assert.Equal({False, True}, {Forms.Itune1.HeatPBBtn2.Enabled, Forms.Itune1.CoolPBBtn2.Enabled})
+            ' A plain loop on panel 2 behind cascade 1 still reads loop 2's control action.
+            Forms.Itune1.Dispose()
+            MainStartup.SetupInfo1.F4TConfig = "7" : MainStartup.ControlMain1.Cascade1Used = True
+            MainMenuTests.Answering(Sub() Call New Main1 With {.Name = "ControlMain1"}.TuningMenuItem.PerformClick())
+            Assert.Equal({False, True}, {Forms.Itune1.HeatPBBtn2.Enabled, Forms.Itune1.CoolPBBtn2.Enabled})
         Finally
+            MainStartup.ControlMain1.Cascade1Used = False
             If Not Forms.Itune1.IsDisposed Then Forms.Itune1.Dispose()
             Port.CloseConnection()
         End Try
