@@ -465,8 +465,8 @@ Public Class BatchInfo
 
     ''' <summary>
     ''' Renames and filters dt in place, so callers pass a copy. Captures Chart1 as an image, lays
-    ''' out the table and notes, then asks where to save. Any exception ends the method without a
-    ''' message.
+    ''' out the table and notes, then asks where to save. Any exception ends the method with its
+    ''' message shown.
     ''' </summary>
     Public Sub DrawTable(dt As DataTable, marginLeft As Double, marginTop As Double, Chart1 As DataVisualization.Charting.Chart)
 
@@ -585,7 +585,7 @@ Public Class BatchInfo
             ' Save the chart image to disk
             Dim bmp As New Bitmap(ms)
             ' XImage is loaded from this path below. Each export overwrites the file. If the file is
-            ' locked, Save throws and the Catch at the end ends the export with no PDF and no message.
+            ' locked, Save throws and the Catch at the end shows why and ends the export with no PDF.
             Dim imageFilePath As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "capture.jpg")
             bmp.Save(imageFilePath, System.Drawing.Imaging.ImageFormat.Jpeg)
 
@@ -739,7 +739,7 @@ Public Class BatchInfo
             ControlMain.SaveFD.Dispose()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub

@@ -189,7 +189,10 @@ Public Class ExternalsTests
         Dim FileName As String = Path.Combine(Path.GetTempPath(), "ExternalsTests-graph.pdf")
         File.Delete(FileName)
         AnswerFileDialog(FileName, "Save")
+        ' No program here opens the saved PDF; the box that says so is closed.
+        Dim Closer = StationSetupHandlerTests.BoxCloser()
         Batch.ReturnBtn.PerformClick()
+        Closer.Stop()
 
         Dim Pdf As String = File.ReadAllText(FileName, Text.Encoding.GetEncoding(28591))
         Assert.Contains("/Subtype/Image", Pdf)
@@ -202,6 +205,18 @@ Public Class ExternalsTests
         Assert.Contains("/I0 Do", Page)
         Assert.Contains("(User Notes:) Tj", Page)
         Assert.Contains("(Door closed) Tj", Page)
+
+        ' A chart image that can't be written (a folder in its place) ends the export with its message.
+        Dim Capture As String = Path.Combine(Path.GetTempPath(), "capture.jpg")
+        File.Delete(Capture) : Directory.CreateDirectory(Capture)
+        Try
+            Panel.GraphPDFMenuItem.PerformClick()
+            Batch = Application.OpenForms.OfType(Of BatchInfo)().First()
+            Dim Why As String = Assert.ThrowsAny(Of Exception)(Sub() Call New Drawing.Bitmap(1, 1).Save(Capture, Drawing.Imaging.ImageFormat.Jpeg)).Message
+            Assert.Contains(Why, MainMenuTests.Answering(Sub() Batch.ReturnBtn.PerformClick()))
+        Finally
+            Directory.Delete(Capture)
+        End Try
     End Sub
 
     <Fact>
