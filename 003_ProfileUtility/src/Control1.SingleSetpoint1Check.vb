@@ -16,8 +16,8 @@ Partial Public Class Control1
         SelectForm.Used(OldText, ControlMain, ComPort, SetupInfoTemp, Me, Alarm11, Alarm22, FileName, Tune, DataLogSetup, Limit, ViewData, Profile1, SetupEdit, F4SetupEdit, SoftAlarms, ProfileEditor, SetupGraph, PMSetupEdit, _
                         DataLogSettingsTemp, Variables, Analog, Database, ReportSettingsTemp, Tolerance, PidSets)
         Me.Text = OldText
-        ' Any exception below ends the handler silently. Steps already done stay done, and
-        ' everything after the failing step is skipped.
+        ' Any exception below ends the handler with its message shown. Steps already done stay
+        ' done, and everything after the failing step is skipped.
         Try
             ' Until IsLoaded is True, toggling the box writes nothing, asks for no login, and
             ' records no audit.
@@ -465,7 +465,8 @@ Partial Public Class Control1
 
 
 
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
 
